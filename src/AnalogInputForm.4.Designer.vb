@@ -1,0 +1,49 @@
+Partial Class AnalogInputForm
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents cmdUpdateMisc As System.Windows.Forms.Button
+	Friend WithEvents cmdRestoreMisc As System.Windows.Forms.Button
+	Friend WithEvents grpAIOffset As System.Windows.Forms.GroupBox
+	Friend WithEvents lblMisceCalibration As System.Windows.Forms.Label
+	Friend WithEvents lblDeg3 As System.Windows.Forms.Label
+	Friend WithEvents lblDeg1 As System.Windows.Forms.Label
+	Friend WithEvents lblDeg2 As System.Windows.Forms.Label
+	Friend WithEvents lblDeg0 As System.Windows.Forms.Label
+	Friend WithEvents txtAIOffset2 As System.Windows.Forms.TextBox
+	Friend WithEvents lblMisAI2 As System.Windows.Forms.Label
+	Friend WithEvents txtAIOffset3 As System.Windows.Forms.TextBox
+	Friend WithEvents lblMisAI3 As System.Windows.Forms.Label
+	Friend WithEvents txtAIOffset0 As System.Windows.Forms.TextBox
+	Friend WithEvents lblMisAI0 As System.Windows.Forms.Label
+	Friend WithEvents txtAIOffset1 As System.Windows.Forms.TextBox
+	Friend WithEvents lblMisAI1 As System.Windows.Forms.Label
+	Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+	Friend WithEvents lblms As System.Windows.Forms.Label
+	Friend WithEvents txtTimeout As System.Windows.Forms.TextBox
+	Friend WithEvents lblTimeout As System.Windows.Forms.Label
+	Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+	Friend WithEvents lblSN As System.Windows.Forms.Label
+	Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+	Friend WithEvents lblDataBit As System.Windows.Forms.Label
+	Friend WithEvents cmdUp As System.Windows.Forms.Button
+	Friend WithEvents cmdDown As System.Windows.Forms.Button
+	Friend WithEvents txtDec As System.Windows.Forms.TextBox
+	Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+	Friend WithEvents lblFirmware As System.Windows.Forms.Label
+	Friend WithEvents txtVer As System.Windows.Forms.TextBox
+	Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+	Friend WithEvents lblProtocol As System.Windows.Forms.Label
+	Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+	Friend WithEvents lblStopBit As System.Windows.Forms.Label
+	Friend WithEvents cboParity As System.Windows.Forms.ComboBox
+	Friend WithEvents lblParity As System.Windows.Forms.Label
+	Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+	Friend WithEvents lblDec As System.Windows.Forms.Label
+	Friend WithEvents lblHex As System.Windows.Forms.Label
+	Friend WithEvents txtHex As System.Windows.Forms.TextBox
+	Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+	Friend WithEvents lblStation As System.Windows.Forms.Label
+	Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+	Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class AnalogIoForm
+    Inherits System.Windows.Forms.Form
+#Region "Designer Code"
+#End Region
+End Class

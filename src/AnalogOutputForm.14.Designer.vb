@@ -1,0 +1,57 @@
+Partial Class AnalogOutputForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdAQ1PA As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0PA As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton7 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton6 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton5 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton4 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton3 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton2 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton1 As System.Windows.Forms.Button
+    Friend WithEvents AqPfButton0 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ7PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ6PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ5PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ4PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ3PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ2PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ1PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0PR As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ3ABA As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ2ABA As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ1ABA As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0ABA As System.Windows.Forms.Button
+    Friend WithEvents AqAbfButton3 As System.Windows.Forms.Button
+    Friend WithEvents AqAbfButton2 As System.Windows.Forms.Button
+    Friend WithEvents AqAbfButton1 As System.Windows.Forms.Button
+    Friend WithEvents AqAbfButton0 As System.Windows.Forms.Button
+    Friend WithEvents GridColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GridColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn18 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txtAQOffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQOffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQOffset5 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,65 @@
+Partial Class ControllerCalibrationForm
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Friend WithEvents grpARController As System.Windows.Forms.GroupBox
+    Friend WithEvents txtStopBit As System.Windows.Forms.TextBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+    Friend WithEvents txtProtocol As System.Windows.Forms.TextBox
+    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+    Friend WithEvents txtParity As System.Windows.Forms.TextBox
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents txtBaudRate As System.Windows.Forms.TextBox
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents lblDataBit As System.Windows.Forms.Label
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents lblDec As System.Windows.Forms.Label
+    Friend WithEvents lblHex As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+    Friend WithEvents lblStation As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabController As System.Windows.Forms.TabPage
+    Friend WithEvents cmdDBController As System.Windows.Forms.Button
+    Friend WithEvents grpRTC As System.Windows.Forms.GroupBox
+    Friend WithEvents lblsec As System.Windows.Forms.Label
+    Friend WithEvents txtCalibration As System.Windows.Forms.TextBox
+    Friend WithEvents lblCalibration As System.Windows.Forms.Label
+    Friend WithEvents cmdSyncRTC As System.Windows.Forms.Button
+    Friend WithEvents cboMonth As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDay As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDay As System.Windows.Forms.Label
+    Friend WithEvents lblMonth As System.Windows.Forms.Label
+    Friend WithEvents lblYear As System.Windows.Forms.Label
+    Friend WithEvents txtWeekday As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateRTC As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreRTC As System.Windows.Forms.Button
+    Friend WithEvents cboYear As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSemicolon2 As System.Windows.Forms.Label
+    Friend WithEvents lblSemicolon1 As System.Windows.Forms.Label
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents txtSec As System.Windows.Forms.TextBox
+    Friend WithEvents txtMin As System.Windows.Forms.TextBox
+    Friend WithEvents txtHour As System.Windows.Forms.TextBox
+    Friend WithEvents lblWeekday As System.Windows.Forms.Label
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents GridControllerCOM As System.Windows.Forms.DataGridView
+    Friend WithEvents ComPortColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TimerSearch1188 As System.Windows.Forms.Timer
+    Friend WithEvents cmdWiFiSettings As System.Windows.Forms.Button
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+#End Region
+End Class

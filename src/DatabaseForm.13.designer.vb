@@ -1,0 +1,54 @@
+Partial Class DatabaseForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents optFunBlock2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Image16 As System.Windows.Forms.ImageList
+    Friend WithEvents TimerMonitor As System.Windows.Forms.Timer
+    Friend WithEvents TimerDisplay As System.Windows.Forms.Timer
+    Friend WithEvents StatusPolling As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents cboFormat1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFormat1 As System.Windows.Forms.Label
+    Friend WithEvents lblFormat2 As System.Windows.Forms.Label
+    Friend WithEvents cboFormat2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboFormat3 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabHistTrend As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDisplay As System.Windows.Forms.Label
+    Friend WithEvents Length120Option As System.Windows.Forms.RadioButton
+    Friend WithEvents Length90Option As System.Windows.Forms.RadioButton
+    Friend WithEvents Length60Option As System.Windows.Forms.RadioButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Length30Option As System.Windows.Forms.RadioButton
+    Friend WithEvents hscDisplay As System.Windows.Forms.HScrollBar
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboID As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCOM As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboHourTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboDayTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMonthTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYearTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMinTo As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboHourFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cboMinFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDayFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMonthFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYearFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPen1 As System.Windows.Forms.Label
+    Friend WithEvents lblPen8 As System.Windows.Forms.Label
+    Friend WithEvents lblPen7 As System.Windows.Forms.Label
+    Friend WithEvents lblPen6 As System.Windows.Forms.Label
+    Friend WithEvents lblPen5 As System.Windows.Forms.Label
+    Friend WithEvents lblPen4 As System.Windows.Forms.Label
+    Friend WithEvents lblPen3 As System.Windows.Forms.Label
+    Friend WithEvents lblPen2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSNum As System.Windows.Forms.ComboBox
+End Class

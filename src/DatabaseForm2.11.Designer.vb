@@ -1,0 +1,67 @@
+Partial Class DatabaseForm2
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Friend WithEvents ItemAM3 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ItemAM4 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ItemAM5 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ItemAM6 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ItemAM7 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents ItemAM8 As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents lblRecords As System.Windows.Forms.Label
+	Friend WithEvents cmdExcel As System.Windows.Forms.Button
+	Friend WithEvents cmdDelete As System.Windows.Forms.Button
+	Friend WithEvents cmdQuery As System.Windows.Forms.Button
+	Friend WithEvents TabController As System.Windows.Forms.TabPage
+	Friend WithEvents SSTabController As System.Windows.Forms.TabControl
+	Friend WithEvents TabSystemInfo As System.Windows.Forms.TabPage
+	Friend WithEvents grpLastShutdown As System.Windows.Forms.GroupBox
+	Friend WithEvents lblLastShutTime As System.Windows.Forms.Label
+	Friend WithEvents lblLastShutDate As System.Windows.Forms.Label
+	Friend WithEvents lblTime As System.Windows.Forms.Label
+	Friend WithEvents lblDate As System.Windows.Forms.Label
+	Friend WithEvents grpBasicInfo As System.Windows.Forms.GroupBox
+	Friend WithEvents lblFirmware As System.Windows.Forms.Label
+	Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+	Friend WithEvents lblInterTemp As System.Windows.Forms.Label
+	Friend WithEvents lblFW As System.Windows.Forms.Label
+	Friend WithEvents lblSN As System.Windows.Forms.Label
+	Friend WithEvents lblTemp As System.Windows.Forms.Label
+	Friend WithEvents grpMisc As System.Windows.Forms.GroupBox
+	Friend WithEvents lblSTF As System.Windows.Forms.Label
+	Friend WithEvents lblScanTimeFlag As System.Windows.Forms.Label
+	Friend WithEvents lblPowerOnCount As System.Windows.Forms.Label
+	Friend WithEvents lblPowerOnHour As System.Windows.Forms.Label
+	Friend WithEvents lblScanCycleTime As System.Windows.Forms.Label
+	Friend WithEvents lblDownloadNum As System.Windows.Forms.Label
+	Friend WithEvents lblControllerFault As System.Windows.Forms.Label
+	Friend WithEvents lblLCMCtrol As System.Windows.Forms.Label
+	Friend WithEvents lblPOC As System.Windows.Forms.Label
+	Friend WithEvents lblPOH As System.Windows.Forms.Label
+	Friend WithEvents lblSCT As System.Windows.Forms.Label
+	Friend WithEvents lblDNT As System.Windows.Forms.Label
+	Friend WithEvents lblCFS As System.Windows.Forms.Label
+	Friend WithEvents lblLCM As System.Windows.Forms.Label
+	Friend WithEvents grpHistTemp As System.Windows.Forms.GroupBox
+	Friend WithEvents lblHisTempMax As System.Windows.Forms.Label
+	Friend WithEvents lblHisTempMin As System.Windows.Forms.Label
+	Friend WithEvents lblHistMaxTemp As System.Windows.Forms.Label
+	Friend WithEvents lblHistMinTemp As System.Windows.Forms.Label
+	Friend WithEvents grpSysStatus As System.Windows.Forms.GroupBox
+	Friend WithEvents lblSysStatus2 As System.Windows.Forms.Label
+	Friend WithEvents lblSysStatus1 As System.Windows.Forms.Label
+	Friend WithEvents lblStatus2 As System.Windows.Forms.Label
+	Friend WithEvents lblStatus1 As System.Windows.Forms.Label
+	Friend WithEvents TabDigital As System.Windows.Forms.TabPage
+	Friend WithEvents SSTabDigital As System.Windows.Forms.TabControl
+	Friend WithEvents TabIO As System.Windows.Forms.TabPage
+	Friend WithEvents optOutputForceOn As System.Windows.Forms.RadioButton
+	Friend WithEvents optInputForceOff As System.Windows.Forms.RadioButton
+	Friend WithEvents optOutputForceOff As System.Windows.Forms.RadioButton
+	Friend WithEvents optInputForceOn As System.Windows.Forms.RadioButton
+	Friend WithEvents optOutput As System.Windows.Forms.RadioButton
+	Friend WithEvents optInput As System.Windows.Forms.RadioButton
+	Friend WithEvents GridDigitalDisplay As System.Windows.Forms.DataGridView
+	Friend WithEvents TabFlag As System.Windows.Forms.TabPage
+	Friend WithEvents GridDigitalFlagDisplay As System.Windows.Forms.DataGridView
+#End Region 
+End Class

@@ -1,0 +1,57 @@
+Partial Class DatabaseForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents optFlagBottom As System.Windows.Forms.RadioButton
+    Friend WithEvents optFlagTop As System.Windows.Forms.RadioButton
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents GridShiftRegister As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn18 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TabAnalog As System.Windows.Forms.TabPage
+    Friend WithEvents SSTabAnalog As System.Windows.Forms.TabControl
+    Friend WithEvents TabAnalogIO As System.Windows.Forms.TabPage
+    Friend WithEvents optAnalogOutput As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnalogInput As System.Windows.Forms.RadioButton
+    Friend WithEvents GridAnalogDisplay As System.Windows.Forms.DataGridView
+    Friend WithEvents TabAnalogFlag As System.Windows.Forms.TabPage
+    Friend WithEvents GridAnalogFlagDisplay As System.Windows.Forms.DataGridView
+    Friend WithEvents optAnalogFlagBottom As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnalogFlagTop As System.Windows.Forms.RadioButton
+    Friend WithEvents TabFunBlock As System.Windows.Forms.TabPage
+    Friend WithEvents GridFunBlock As System.Windows.Forms.DataGridView
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDigital As System.Windows.Forms.TextBox
+    Friend WithEvents txtAnalog As System.Windows.Forms.TextBox
+    Friend WithEvents optFunBlock16 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock15 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock14 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock12 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock13 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock11 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock10 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock9 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock8 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock7 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock6 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock4 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock5 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock3 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock2 As System.Windows.Forms.RadioButton
+    Friend WithEvents optFunBlock1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Image16 As System.Windows.Forms.ImageList
+    Friend WithEvents TimerMonitor As System.Windows.Forms.Timer
+    Friend WithEvents TimerDisplay As System.Windows.Forms.Timer
+    Friend WithEvents StatusPolling As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents cboFormat1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFormat1 As System.Windows.Forms.Label
+    Friend WithEvents lblFormat2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,66 @@
+Partial Class DatabaseForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PenV7 As System.Windows.Forms.Panel
+    Friend WithEvents PenV5 As System.Windows.Forms.Panel
+    Friend WithEvents PenV1 As System.Windows.Forms.Panel
+    Friend WithEvents cmdSwitch5 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch3 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch1 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch8 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch6 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch4 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch2 As System.Windows.Forms.Button
+    Friend WithEvents cmdSwitch7 As System.Windows.Forms.Button
+    Friend WithEvents cmdMainSwitch As System.Windows.Forms.Button
+    Friend WithEvents lblLowL1 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR1 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL1 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR1 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL4 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR4 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL4 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR4 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL2 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR2 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL2 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR2 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL3 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR3 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL3 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR3 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL8 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR8 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL8 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR8 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL6 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR6 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL6 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR6 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL7 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR7 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL7 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR7 As System.Windows.Forms.Label
+    Friend WithEvents lblLowL5 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR5 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL5 As System.Windows.Forms.Label
+    Friend WithEvents lblHighR5 As System.Windows.Forms.Label
+    Friend WithEvents cmdAudioFile As System.Windows.Forms.Button
+    Friend WithEvents TimerAlarm As System.Windows.Forms.Timer
+    Friend WithEvents OpenAudioFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdMainAlarm As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm1 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm3 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm8 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm6 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm4 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm7 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm5 As System.Windows.Forms.Button
+    Friend WithEvents grpInterval As System.Windows.Forms.GroupBox
+    Friend WithEvents cboInterval As System.Windows.Forms.ComboBox
+    Friend WithEvents txtInterval As System.Windows.Forms.TextBox
+    Friend WithEvents cboFormatDB As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSCateDIO As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class DatabaseForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabAnalog As System.Windows.Forms.TabPage
+    Friend WithEvents SSTabAnalog As System.Windows.Forms.TabControl
+    Friend WithEvents TabAnalogIO As System.Windows.Forms.TabPage
+    Friend WithEvents cboUnit2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboUnit1 As System.Windows.Forms.ComboBox
+    Friend WithEvents GridAIQ As System.Windows.Forms.DataGridView
+    Friend WithEvents cTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cValue As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cUnit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblDisplayAIO As System.Windows.Forms.Label
+    Friend WithEvents cboDisplayAIO As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSCateAIO As System.Windows.Forms.Label
+    Friend WithEvents cboSCateAIO As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMCateAIO As System.Windows.Forms.Label
+    Friend WithEvents cboMCateAIO As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFormat1 As System.Windows.Forms.Label
+    Friend WithEvents cboFormat1 As System.Windows.Forms.ComboBox
+    Friend WithEvents optAnalogOutput As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnalogInput As System.Windows.Forms.RadioButton
+    Friend WithEvents GridAnalogDisplay As System.Windows.Forms.DataGridView
+    Friend WithEvents AnalogDisplayColumn00 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn07 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn08 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn09 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0A As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0B As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0C As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0D As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0E As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0F As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0G As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents AnalogDisplayColumn0H As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TabAnalogFlag As System.Windows.Forms.TabPage
+    Friend WithEvents optAnalogFlagRAM As System.Windows.Forms.RadioButton
+    Friend WithEvents lblDisplayAFlag As System.Windows.Forms.Label
+    Friend WithEvents cboDisplayAFlag As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSCateAFlag As System.Windows.Forms.Label
+    Friend WithEvents cboSCateAFlag As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMCateAFlag As System.Windows.Forms.Label
+    Friend WithEvents cboMCateAFlag As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFormat2 As System.Windows.Forms.Label
+    Friend WithEvents cboFormat2 As System.Windows.Forms.ComboBox
+    Friend WithEvents GridAnalogFlagDisplay As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn49 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn50 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,50 @@
+Partial Class DatabaseForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboDBMinTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDBHourTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboDBMinFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDBHourFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDBDayFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDBMonthFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDBYearFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmdDBStop As System.Windows.Forms.Button
+    Friend WithEvents cmdDBWrite As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuSelection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemSysInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemDigital As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemDIO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemI1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemI2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemI3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemI4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemO1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemO2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemIFOn1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOn2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOn3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOn4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemIFOff1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOff2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOff3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemIFOff4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemOFOn1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemOFOn2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemOFOff1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemOFOff2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemDFlag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM3 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class DatabaseForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ItemM4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemM8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemMisc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemShiftRegisters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemAnalog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAIO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemAO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ItemAFlag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemAM8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblRecords As System.Windows.Forms.Label
+    Friend WithEvents cmdExcel As System.Windows.Forms.Button
+    Friend WithEvents cmdDelete As System.Windows.Forms.Button
+    Friend WithEvents cmdQuery As System.Windows.Forms.Button
+    Friend WithEvents TabHistTrend As System.Windows.Forms.TabPage
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents AxChartSpace1 As AxOWC11.AxChartSpace
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboFirmware As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSettings As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPaint As System.Windows.Forms.Button
+    Friend WithEvents optLine As System.Windows.Forms.RadioButton
+    Friend WithEvents optColumn As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSNum As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdTagInfo08 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo07 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo06 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo05 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo04 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo03 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,59 @@
+Partial Class DatabaseForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdTagInfo02 As System.Windows.Forms.Button
+    Friend WithEvents cmdTagInfo01 As System.Windows.Forms.Button
+    Friend WithEvents cmdSetPens As System.Windows.Forms.Button
+    Friend WithEvents lblPen8 As System.Windows.Forms.Label
+    Friend WithEvents lblPen7 As System.Windows.Forms.Label
+    Friend WithEvents lblPen6 As System.Windows.Forms.Label
+    Friend WithEvents lblPen5 As System.Windows.Forms.Label
+    Friend WithEvents lblPen4 As System.Windows.Forms.Label
+    Friend WithEvents lblPen3 As System.Windows.Forms.Label
+    Friend WithEvents lblPen2 As System.Windows.Forms.Label
+    Friend WithEvents lblPen1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDisplay As System.Windows.Forms.Label
+    Friend WithEvents opt120 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt90 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt60 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents opt30 As System.Windows.Forms.RadioButton
+    Friend WithEvents hscDisplay As System.Windows.Forms.HScrollBar
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboID As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCOM As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboHourTo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboDayTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMonthTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYearTo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMinTo As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboHourFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cboMinFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDayFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMonthFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYearFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents TabRTTrend As System.Windows.Forms.TabPage
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblRTStatusII As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblRTStatus As System.Windows.Forms.Label
+    Friend WithEvents cmdMainAlarm As System.Windows.Forms.Button
+    Friend WithEvents cmdAudioFile As System.Windows.Forms.Button
+    Friend WithEvents cmdMainSwitch As System.Windows.Forms.Button
+    Friend WithEvents grpPen8 As System.Windows.Forms.GroupBox
+    Friend WithEvents AxChartPen8 As AxOWC11.AxChartSpace
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents cmdTagInfo8 As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarm8 As System.Windows.Forms.Button
+    Friend WithEvents lblLowL8 As System.Windows.Forms.Label
+    Friend WithEvents lblLowR8 As System.Windows.Forms.Label
+    Friend WithEvents lblHighL8 As System.Windows.Forms.Label
+
+End Class

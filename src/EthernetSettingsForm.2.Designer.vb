@@ -1,0 +1,54 @@
+Partial Class EthernetSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents grpDO As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDO As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cmdDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO1 As System.Windows.Forms.Button
+    Friend WithEvents grpDI As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmdDI1 As System.Windows.Forms.Label
+    Friend WithEvents picDI0 As System.Windows.Forms.PictureBox
+    Friend WithEvents picDI1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtDI As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabSettings As System.Windows.Forms.TabPage
+    Friend WithEvents TabEthernet As System.Windows.Forms.TabPage
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateEthernet As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreEthernet As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolEthernet As System.Windows.Forms.ComboBox
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblP2 As System.Windows.Forms.Label
+    Friend WithEvents lblP1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG3 As System.Windows.Forms.Label
+    Friend WithEvents lblG2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG1 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblM3 As System.Windows.Forms.Label
+    Friend WithEvents lblM2 As System.Windows.Forms.Label
+End Class

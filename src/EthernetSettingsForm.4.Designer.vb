@@ -1,0 +1,51 @@
+Partial Class EthernetSettingsForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdPowerOnDO2 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO3 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe2 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe3 As System.Windows.Forms.Button
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents lnkToIP As System.Windows.Forms.LinkLabel
+    Friend WithEvents TabAlias As System.Windows.Forms.TabPage
+    Friend WithEvents grpDIAlias As System.Windows.Forms.GroupBox
+    Friend WithEvents grpDOAlias As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDQ3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtDQ2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txtDQ1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtDQ0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtDI7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtDI6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDI5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDI4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtDI3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDI2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtDI1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtDI0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmdRestoreAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdUpdateAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdClearAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdDefaultAlias As System.Windows.Forms.Button
+    Friend WithEvents txtRPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblRPort As System.Windows.Forms.Label
+    Friend WithEvents lblAutoSec As System.Windows.Forms.Label
+    Friend WithEvents lblAuto As System.Windows.Forms.Label
+    Friend WithEvents chkAuto As System.Windows.Forms.CheckBox
+    Friend WithEvents txtAuto As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+End Class

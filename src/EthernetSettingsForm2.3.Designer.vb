@@ -1,0 +1,52 @@
+Partial Class EthernetSettingsForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateEthernet As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreEthernet As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolEthernet As System.Windows.Forms.ComboBox
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents _lblIPDot2 As System.Windows.Forms.Label
+    Friend WithEvents _lblIPDot1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents _lblGatewayDot3 As System.Windows.Forms.Label
+    Friend WithEvents _lblGatewayDot2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents _lblGatewayDot1 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents _lblMaskDot3 As System.Windows.Forms.Label
+    Friend WithEvents _lblMaskDot2 As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents _lblMaskDot1 As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents _lblIPDot3 As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents TabAlias As System.Windows.Forms.TabPage
+    Friend WithEvents cmdClearAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdDefaultAlias As System.Windows.Forms.Button
+End Class

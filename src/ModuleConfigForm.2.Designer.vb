@@ -1,0 +1,51 @@
+Partial Class ModuleConfigForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents lnkToIP As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateEthernet As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreEthernet As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolEthernet As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocolEthernet As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblP2 As System.Windows.Forms.Label
+    Friend WithEvents lblP1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG3 As System.Windows.Forms.Label
+    Friend WithEvents lblG2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG1 As System.Windows.Forms.Label
+    Friend WithEvents lblGateway As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblM3 As System.Windows.Forms.Label
+    Friend WithEvents lblM2 As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblM1 As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents lblP3 As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,75 @@
+Partial Class ModuleConfigForm
+	Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents DiGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents InfoLabel1 As System.Windows.Forms.Label
+    Friend WithEvents DigitalInputLabel0 As System.Windows.Forms.Label
+    Friend WithEvents DigitalInputLabel1 As System.Windows.Forms.Label
+    Friend WithEvents DigitalInputPicture0 As System.Windows.Forms.PictureBox
+    Friend WithEvents DigitalInputPicture1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtDI As System.Windows.Forms.TextBox
+    Friend WithEvents lblHexDI As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel2 As System.Windows.Forms.Label
+    Friend WithEvents grpBurnoutSignal As System.Windows.Forms.GroupBox
+    Friend WithEvents BurnoutSignalLabel1 As System.Windows.Forms.Label
+    Friend WithEvents BurnoutSignalLabel2 As System.Windows.Forms.Label
+    Friend WithEvents BurnoutSignalLabel3 As System.Windows.Forms.Label
+    Friend WithEvents BurnoutSignalLabel4 As System.Windows.Forms.Label
+    Friend WithEvents AnalogInputLabel2 As System.Windows.Forms.Label
+    Friend WithEvents AnalogInputLabel3 As System.Windows.Forms.Label
+    Friend WithEvents picBurnOut2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut3 As System.Windows.Forms.PictureBox
+    Friend WithEvents AnalogInputLabel0 As System.Windows.Forms.Label
+    Friend WithEvents AnalogInputLabel1 As System.Windows.Forms.Label
+    Friend WithEvents picBurnOut0 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtBurnOut As System.Windows.Forms.TextBox
+    Friend WithEvents lblHexBurnout As System.Windows.Forms.Label
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabTypeCode As System.Windows.Forms.TabPage
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents AoGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAQ1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0 As System.Windows.Forms.TextBox
+    Friend WithEvents AnalogOutputLabel2 As System.Windows.Forms.Label
+    Friend WithEvents AnalogOutputLabel1 As System.Windows.Forms.Label
+    Friend WithEvents cmdAQ1 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0 As System.Windows.Forms.Button
+    Friend WithEvents TabSettings As System.Windows.Forms.TabPage
+    Friend WithEvents TabEthernet As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCFS As System.Windows.Forms.Button
+    Friend WithEvents cmdUpdateCodeOutput As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCodeOutput As System.Windows.Forms.Button
+    Friend WithEvents grpOutputType As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCodeOut1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCodeOut0 As System.Windows.Forms.ComboBox
+    Friend WithEvents grpInputType As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
+    Friend WithEvents txtStopBit As System.Windows.Forms.TextBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+
+    Friend WithEvents txtProtocol As System.Windows.Forms.TextBox
+    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+    Friend WithEvents txtParity As System.Windows.Forms.TextBox
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents txtBaudRate As System.Windows.Forms.TextBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents lblDataBit As System.Windows.Forms.Label
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents lblDec As System.Windows.Forms.Label
+    Friend WithEvents lblHex As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+    Friend WithEvents lblStation As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,3 @@
+Partial Public Class ModuleSettingsForm10
+    Inherits System.Windows.Forms.Form
+End Class

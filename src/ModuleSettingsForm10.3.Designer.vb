@@ -1,0 +1,54 @@
+Partial Class ModuleSettingsForm10
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDO As System.Windows.Forms.TextBox
+    Friend WithEvents cmdDO2 As System.Windows.Forms.Button
+    Friend WithEvents grpDO As System.Windows.Forms.GroupBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cmdDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO1 As System.Windows.Forms.Button
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents cmdPowerOnDO6 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO7 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO4 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO5 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe6 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe7 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe4 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe5 As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents cmdDO6 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO7 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO4 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO5 As System.Windows.Forms.Button
+    Friend WithEvents GridAI As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column31 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column32 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblTip As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class ModuleSettingsForm11
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents grpBurnoutSignal As System.Windows.Forms.GroupBox
+    Friend WithEvents BurnOutLabel1 As System.Windows.Forms.Label
+    Friend WithEvents BurnOutLabel2 As System.Windows.Forms.Label
+    Friend WithEvents BurnOutLabel3 As System.Windows.Forms.Label
+    Friend WithEvents BurnOutLabel4 As System.Windows.Forms.Label
+    Friend WithEvents picBurnOut2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut0 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtBurnOut As System.Windows.Forms.TextBox
+    Friend WithEvents lblHexBurnout As System.Windows.Forms.Label
+	Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabTypeCode As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
+	Friend WithEvents TabEthernet As System.Windows.Forms.TabPage
+	Friend WithEvents lnkToIP As System.Windows.Forms.LinkLabel
+	Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+	Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+	Friend WithEvents lblPassword As System.Windows.Forms.Label
+	Friend WithEvents lblSSID As System.Windows.Forms.Label
+	Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateEthernet As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreEthernet As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolEthernet As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocolEthernet As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+	Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblP2 As System.Windows.Forms.Label
+    Friend WithEvents lblP1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG3 As System.Windows.Forms.Label
+    Friend WithEvents lblG2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG1 As System.Windows.Forms.Label
+    Friend WithEvents lblGateway As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,51 @@
+Partial Class ModuleSettingsForm11
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAIAlias4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblAAI4 As System.Windows.Forms.Label
+    Friend WithEvents cmdHelp7 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp6 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp5 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp4 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp3 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp2 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp1 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp0 As System.Windows.Forms.Button
+    Friend WithEvents cboCode7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode0 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateMisc As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreMisc As System.Windows.Forms.Button
+    Friend WithEvents lblDeg01 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg00 As System.Windows.Forms.Label
+    Friend WithEvents grpAIOffset As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDeg7 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg6 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg5 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg4 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg3 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg2 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg1 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI7 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI6 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI2 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset3 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI3 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset5 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI5 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI4 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset0 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset1 As System.Windows.Forms.TextBox
+End Class

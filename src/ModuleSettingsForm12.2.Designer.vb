@@ -1,0 +1,53 @@
+Partial Class ModuleSettingsForm12
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+	Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+	Friend WithEvents DiGroup As System.Windows.Forms.GroupBox
+	Friend WithEvents Label20 As System.Windows.Forms.Label
+	Friend WithEvents Label12 As System.Windows.Forms.Label
+	Friend WithEvents cmdDI1 As System.Windows.Forms.Label
+	Friend WithEvents DiZeroPicture As System.Windows.Forms.PictureBox
+	Friend WithEvents DiOnePicture As System.Windows.Forms.PictureBox
+	Friend WithEvents txtDI As System.Windows.Forms.TextBox
+	Friend WithEvents Label27 As System.Windows.Forms.Label
+	Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabEthernet As System.Windows.Forms.TabPage
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateEthernet As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreEthernet As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolEthernet As System.Windows.Forms.ComboBox
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents IdLabel As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents DhcpOption As System.Windows.Forms.RadioButton
+    Friend WithEvents IpGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents Part2Label As System.Windows.Forms.Label
+    Friend WithEvents Part1Label As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents Gateway3Label As System.Windows.Forms.Label
+    Friend WithEvents Gateway2Label As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents Gateway1Label As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents Mask3Label As System.Windows.Forms.Label
+    Friend WithEvents Mask2Label As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents Mask1Label As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents Part3Label As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class ModuleSettingsForm13
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents IpPrefixLabel2 As System.Windows.Forms.Label
+    Friend WithEvents IpPrefixLabel1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel3 As System.Windows.Forms.Label
+    Friend WithEvents GatewayLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel1 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskLabel3 As System.Windows.Forms.Label
+    Friend WithEvents MaskLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskLabel1 As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents IpPrefixLabel3 As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents IpLabel As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents TabAlias As System.Windows.Forms.TabPage
+    Friend WithEvents cmdClearAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdDefaultAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreAlias As System.Windows.Forms.Button
+    Friend WithEvents cmdUpdateAlias As System.Windows.Forms.Button
+    Friend WithEvents grpDIAlias As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDI15 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtDI14 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtDI13 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtDI12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtDI11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtDI10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtDI9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class ModuleSettingsForm13
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDI8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtDI7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtDI6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDI5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDI4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtDI3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDI2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtDI1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtDI0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents txtStop1188 As System.Windows.Forms.TextBox
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents txtProtocol1188 As System.Windows.Forms.TextBox
+    Friend WithEvents txtData1188 As System.Windows.Forms.TextBox
+    Friend WithEvents txtParity1188 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDec1188 As System.Windows.Forms.TextBox
+    Friend WithEvents txtBaudRate1188 As System.Windows.Forms.TextBox
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents txtHex1188 As System.Windows.Forms.TextBox
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+    Friend WithEvents SerialNumberValueLabel As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+    Friend WithEvents lblAutoSec As System.Windows.Forms.Label
+    Friend WithEvents lblAuto As System.Windows.Forms.Label
+    Friend WithEvents chkAuto As System.Windows.Forms.CheckBox
+    Friend WithEvents txtAuto As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+End Class

@@ -1,0 +1,51 @@
+Partial Class ModuleSettingsForm15
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents grpLED As System.Windows.Forms.GroupBox
+    Friend WithEvents txtOffTime As System.Windows.Forms.TextBox
+    Friend WithEvents txtOnTime As System.Windows.Forms.TextBox
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents cboPower As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLine As System.Windows.Forms.Label
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents lblPower As System.Windows.Forms.Label
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdate As System.Windows.Forms.Button
+    Friend WithEvents cmdReset As System.Windows.Forms.Button
+    Friend WithEvents cboSleep As System.Windows.Forms.ComboBox
+    Friend WithEvents txtWiFiKey As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblLine2 As System.Windows.Forms.Label
+    Friend WithEvents grpLocal As System.Windows.Forms.GroupBox
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents DhcpRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIPL4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIPL3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIPL2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIPL1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel3 As System.Windows.Forms.Label
+    Friend WithEvents GatewayLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel1 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class ModuleSettingsForm2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picBurnOut7 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picBurnOut5 As System.Windows.Forms.PictureBox
+    Friend WithEvents cboCode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode4 As System.Windows.Forms.ComboBox
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents cmdHelp7 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp6 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp5 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp4 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp3 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp2 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp1 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp0 As System.Windows.Forms.Button
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents grpAIOffset As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCJCOffset As System.Windows.Forms.Label
+    Friend WithEvents txtCJCOffset As System.Windows.Forms.TextBox
+    Friend WithEvents lblCJC As System.Windows.Forms.Label
+    Friend WithEvents txtCJC As System.Windows.Forms.TextBox
+    Friend WithEvents txtAIOffset5 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI5 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI4 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset0 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI1 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI7 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI6 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI2 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset3 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI3 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg7 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg6 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg5 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg4 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg3 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class ModuleSettingsForm3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTCAI3 As System.Windows.Forms.Label
+    Friend WithEvents lblTCAI2 As System.Windows.Forms.Label
+    Friend WithEvents lblTCAI1 As System.Windows.Forms.Label
+    Friend WithEvents lblTCAI0 As System.Windows.Forms.Label
+    Friend WithEvents cboCode7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode5 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateMisc As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreMisc As System.Windows.Forms.Button
+    Friend WithEvents lblDeg01 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg00 As System.Windows.Forms.Label
+    Friend WithEvents grpAIOffset As System.Windows.Forms.GroupBox
+    Friend WithEvents lblMisceCalibration As System.Windows.Forms.Label
+    Friend WithEvents lblDeg7 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg6 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg5 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg4 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg3 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg2 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg1 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI7 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI6 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI2 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset3 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI3 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset5 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI5 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI4 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset0 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI1 As System.Windows.Forms.Label
+    Friend WithEvents lblCJCOffset As System.Windows.Forms.Label
+    Friend WithEvents txtCJCOffset As System.Windows.Forms.TextBox
+    Friend WithEvents lblCJC As System.Windows.Forms.Label
+    Friend WithEvents txtCJC As System.Windows.Forms.TextBox
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents lblms As System.Windows.Forms.Label
+End Class

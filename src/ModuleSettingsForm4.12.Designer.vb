@@ -1,0 +1,49 @@
+Partial Class ModuleSettingsForm4
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblAQ0ABAPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1ABAPOAO As System.Windows.Forms.Label
+    Friend WithEvents TabABFPOAO As System.Windows.Forms.TabPage
+    Friend WithEvents AbfPhase2Box As System.Windows.Forms.TextBox
+    Friend WithEvents AbfPhase1Box As System.Windows.Forms.TextBox
+    Friend WithEvents AbfPhase0Box As System.Windows.Forms.TextBox
+    Friend WithEvents SecondaryLabelAq2 As System.Windows.Forms.Label
+    Friend WithEvents SecondaryLabelAq0 As System.Windows.Forms.Label
+    Friend WithEvents SecondaryLabelAq1 As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdatePOAO As System.Windows.Forms.Button
+    Friend WithEvents cmdRestorePOAO As System.Windows.Forms.Button
+    Friend WithEvents TabTypeCode As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateMisc As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreMisc As System.Windows.Forms.Button
+    Friend WithEvents grpAQOffset As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAQOffset5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQOffset4 As System.Windows.Forms.TextBox
+    Friend WithEvents MiscLabel4 As System.Windows.Forms.Label
+    Friend WithEvents MiscLabel5 As System.Windows.Forms.Label
+    Friend WithEvents lblMisceCalibration As System.Windows.Forms.Label
+    Friend WithEvents txtAQOffset2 As System.Windows.Forms.TextBox
+    Friend WithEvents MiscLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtAQOffset3 As System.Windows.Forms.TextBox
+    Friend WithEvents MiscLabel3 As System.Windows.Forms.Label
+    Friend WithEvents MiscLabel0 As System.Windows.Forms.Label
+    Friend WithEvents MiscLabel1 As System.Windows.Forms.Label
+    Friend WithEvents TimeoutUnitLabel As System.Windows.Forms.Label
+    Friend WithEvents lblTimeout As System.Windows.Forms.Label
+    Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
+    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+    Friend WithEvents lblDataBit As System.Windows.Forms.Label
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+End Class

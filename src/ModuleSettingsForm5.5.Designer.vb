@@ -1,0 +1,67 @@
+Partial Class ModuleSettingsForm5
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+    Friend WithEvents picModule As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents grpDI As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDI6 As System.Windows.Forms.Label
+    Friend WithEvents lblDI7 As System.Windows.Forms.Label
+    Friend WithEvents picDI6 As System.Windows.Forms.PictureBox
+    Friend WithEvents picDI7 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblDI4 As System.Windows.Forms.Label
+    Friend WithEvents lblDI5 As System.Windows.Forms.Label
+    Friend WithEvents picDI4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picDI5 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblDI2 As System.Windows.Forms.Label
+    Friend WithEvents lblDI3 As System.Windows.Forms.Label
+    Friend WithEvents picDI2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picDI3 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblDI0 As System.Windows.Forms.Label
+    Friend WithEvents lblDI1 As System.Windows.Forms.Label
+    Friend WithEvents picDI0 As System.Windows.Forms.PictureBox
+    Friend WithEvents picDI1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtDI As System.Windows.Forms.TextBox
+    Friend WithEvents lblHexDI As System.Windows.Forms.Label
+    Friend WithEvents grpDO As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDO As System.Windows.Forms.TextBox
+    Friend WithEvents lblHexDO As System.Windows.Forms.Label
+    Friend WithEvents cmdDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO1 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO2 As System.Windows.Forms.Button
+    Friend WithEvents cmdDO3 As System.Windows.Forms.Button
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabMapping As System.Windows.Forms.TabPage
+    Friend WithEvents GridMapping As System.Windows.Forms.DataGridView
+    Friend WithEvents TabCFS As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCFS As System.Windows.Forms.Button
+    Friend WithEvents lblsec As System.Windows.Forms.Label
+    Friend WithEvents txtTimeoutCFS As System.Windows.Forms.TextBox
+    Friend WithEvents lblTimeoutCFS As System.Windows.Forms.Label
+    Friend WithEvents cmdCommFailSafe0 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe1 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe2 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe3 As System.Windows.Forms.Button
+    Friend WithEvents TabPODO As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdatePODO As System.Windows.Forms.Button
+    Friend WithEvents cmdRestorePODO As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO1 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO2 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO3 As System.Windows.Forms.Button
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+    Friend WithEvents lblDataBit As System.Windows.Forms.Label
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents lblCSEnable As System.Windows.Forms.Label
+    Friend WithEvents txtCSEnable As System.Windows.Forms.TextBox
+    Friend WithEvents txtCSFlag As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+#End Region
+End Class

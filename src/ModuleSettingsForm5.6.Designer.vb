@@ -1,0 +1,61 @@
+Partial Class ModuleSettingsForm5
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+    Friend WithEvents cboParity As System.Windows.Forms.ComboBox
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDec As System.Windows.Forms.Label
+    Friend WithEvents lblCSFlag As System.Windows.Forms.Label
+    Friend WithEvents lblHex As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+    Friend WithEvents lblStation As System.Windows.Forms.Label
+    Friend WithEvents SSTab As System.Windows.Forms.TabControl
+    Friend WithEvents Tab1 As System.Windows.Forms.TabPage
+    Friend WithEvents Tab2 As System.Windows.Forms.TabPage
+    Friend WithEvents Tab3 As System.Windows.Forms.TabPage
+    Friend WithEvents btnSMFlag As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ActionButton24 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton25 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton26 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton27 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton28 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton29 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton31 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton30 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton16 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton17 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton18 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton19 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton20 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton21 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton23 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton22 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton8 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton9 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton10 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton11 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton12 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton13 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton15 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton14 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton0 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton1 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton2 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton3 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton4 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton5 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton7 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton6 As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+
+    Friend WithEvents Tab4 As System.Windows.Forms.TabPage
+    Friend WithEvents Tab5 As System.Windows.Forms.TabPage
+    Friend WithEvents lblCounter15 As System.Windows.Forms.Label
+    Friend WithEvents lblCounter14 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class ModuleSettingsForm6
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grpInputType As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCode3 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCode0 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
+    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
+    Friend WithEvents lblms As System.Windows.Forms.Label
+    Friend WithEvents txtTimeout As System.Windows.Forms.TextBox
+    Friend WithEvents lblTimeout As System.Windows.Forms.Label
+    Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
+    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
+    Friend WithEvents lblDataBit As System.Windows.Forms.Label
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+    Friend WithEvents cboParity As System.Windows.Forms.ComboBox
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDec As System.Windows.Forms.Label
+    Friend WithEvents lblHex As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+    Friend WithEvents lblStation As System.Windows.Forms.Label
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+    Friend WithEvents TabWiFi As System.Windows.Forms.TabPage
+    Friend WithEvents cboPower As System.Windows.Forms.ComboBox
+    Friend WithEvents cboChannel As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents chkEncryption As System.Windows.Forms.CheckBox
+    Friend WithEvents lblPower As System.Windows.Forms.Label
+    Friend WithEvents lblChannel As System.Windows.Forms.Label
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents lblMode As System.Windows.Forms.Label
+    Friend WithEvents cboMode As System.Windows.Forms.ComboBox
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class ModuleSettingsForm6
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayOctet3Label As System.Windows.Forms.Label
+    Friend WithEvents GatewayOctet2Label As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayOctet1Label As System.Windows.Forms.Label
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents lblGateway As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents SubnetMaskOctet3Label As System.Windows.Forms.Label
+    Friend WithEvents SubnetMaskOctet2Label As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents SubnetMaskOctet1Label As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents IpOctet3Label As System.Windows.Forms.Label
+    Friend WithEvents IpOctet2Label As System.Windows.Forms.Label
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents IpOctet1Label As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents IpAddressLabel As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents IdLabel As System.Windows.Forms.Label
+    Friend WithEvents cboProtocolWiFi As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocolWiFi As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateWiFi As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreWiFi As System.Windows.Forms.Button
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents txtRPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblRPort As System.Windows.Forms.Label
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents SSTabAnalog As System.Windows.Forms.TabControl
+    Friend WithEvents TabAnalog1 As System.Windows.Forms.TabPage
+    Friend WithEvents GridAI1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,49 @@
+Partial Class ModuleSettingsForm7
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdUp As System.Windows.Forms.Button
+    Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocol As System.Windows.Forms.Label
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStopBit As System.Windows.Forms.Label
+    Friend WithEvents cboParity As System.Windows.Forms.ComboBox
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDec As System.Windows.Forms.Label
+    Friend WithEvents lblHex As System.Windows.Forms.Label
+    Friend WithEvents txtHex As System.Windows.Forms.TextBox
+    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
+    Friend WithEvents lblStation As System.Windows.Forms.Label
+    Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents TabWiFi As System.Windows.Forms.TabPage
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblRPort As Label
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As Label
+    Friend WithEvents cmdUpdateWiFi As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreWiFi As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolWiFi As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProtocolWiFi As Label
+    Friend WithEvents cboMode As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPower As System.Windows.Forms.ComboBox
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents optDHCP As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblP2 As Label
+    Friend WithEvents lblP1 As Label
+    Friend WithEvents txtGway4 As TextBox
+    Friend WithEvents txtGway3 As TextBox
+End Class

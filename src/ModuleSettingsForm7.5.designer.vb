@@ -1,0 +1,61 @@
+Partial Class ModuleSettingsForm7
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG3 As System.Windows.Forms.Label
+    Friend WithEvents lblG2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblG1 As System.Windows.Forms.Label
+    Friend WithEvents lblGateway As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblM3 As System.Windows.Forms.Label
+    Friend WithEvents lblM2 As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblM1 As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents lblP3 As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents cboChannel As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+    Friend WithEvents chkEncryption As System.Windows.Forms.CheckBox
+    Friend WithEvents lblPower As System.Windows.Forms.Label
+    Friend WithEvents lblChannel As System.Windows.Forms.Label
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents lblMode As System.Windows.Forms.Label
+    Friend WithEvents cmdHelp7 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp6 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp5 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp4 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp3 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp2 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp1 As System.Windows.Forms.Button
+    Friend WithEvents cmdHelp0 As System.Windows.Forms.Button
+    Friend WithEvents TabMisc As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateMisc As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreMisc As System.Windows.Forms.Button
+    Friend WithEvents lblDeg01 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg00 As System.Windows.Forms.Label
+    Friend WithEvents grpAIOffset As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDeg7 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg6 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg5 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg4 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg3 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg2 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg1 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg0 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset7 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI7 As System.Windows.Forms.Label
+    Friend WithEvents txtAIOffset6 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMisAI6 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class ModuleSettingsForm8
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtRPort As TextBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label6 As Label
+    Friend WithEvents lblMS As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents Label55 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtTimeout As TextBox
+    Friend WithEvents lblTimeout As Label
+    Friend WithEvents lblSerialNumber As Label
+    Friend WithEvents lblSN As Label
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents Label63 As Label
+    Friend WithEvents cmdUp As Button
+    Friend WithEvents cmdDown As Button
+    Friend WithEvents txtDec As TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As Button
+    Friend WithEvents Label25 As Label
+    Friend WithEvents txtVer As TextBox
+    Friend WithEvents cboProtocol As ComboBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents cboStopBits As ComboBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents cboParity As ComboBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents SSTabModule As TabControl
+    Friend WithEvents TabWiFi As TabPage
+    Friend WithEvents grpPort As GroupBox
+    Friend WithEvents lblRPort As Label
+    Friend WithEvents txtLPort As TextBox
+    Friend WithEvents lblLPort As Label
+    Friend WithEvents cmdUpdateWiFi As Button
+    Friend WithEvents cmdRestoreWiFi As Button
+    Friend WithEvents cboProtocolWiFi As ComboBox
+    Friend WithEvents Label82 As Label
+    Friend WithEvents cboMode As ComboBox
+    Friend WithEvents cboPower As ComboBox
+    Friend WithEvents txtID As TextBox
+    Friend WithEvents lblID As Label
+    Friend WithEvents optUseIP As RadioButton
+    Friend WithEvents optDHCP As RadioButton
+    Friend WithEvents grpIP As GroupBox
+    Friend WithEvents txtIP4 As TextBox
+    Friend WithEvents txtIP3 As TextBox
+    Friend WithEvents txtIP2 As TextBox
+    Friend WithEvents txtIP1 As TextBox
+    Friend WithEvents lblP2 As Label
+    Friend WithEvents lblP1 As Label
+End Class

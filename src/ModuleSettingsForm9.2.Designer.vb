@@ -1,0 +1,62 @@
+Partial Class ModuleSettingsForm9
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Friend WithEvents txtRPort As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtTimeoutCFS As System.Windows.Forms.TextBox
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents lblMS As System.Windows.Forms.Label
+	Friend WithEvents Label56 As System.Windows.Forms.Label
+	Friend WithEvents Label14 As System.Windows.Forms.Label
+	Friend WithEvents Label54 As System.Windows.Forms.Label
+	Friend WithEvents Label55 As System.Windows.Forms.Label
+	Friend WithEvents Label86 As System.Windows.Forms.Label
+	Friend WithEvents Label20 As System.Windows.Forms.Label
+	Friend WithEvents Label85 As System.Windows.Forms.Label
+	Friend WithEvents Label17 As System.Windows.Forms.Label
+	Friend WithEvents txtTimeout As System.Windows.Forms.TextBox
+	Friend WithEvents lblTimeout As System.Windows.Forms.Label
+	Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
+	Friend WithEvents lblSN As System.Windows.Forms.Label
+	Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+	Friend WithEvents Label63 As System.Windows.Forms.Label
+	Friend WithEvents cmdUp As System.Windows.Forms.Button
+	Friend WithEvents cmdCommFailSafe1 As System.Windows.Forms.Button
+	Friend WithEvents cmdDown As System.Windows.Forms.Button
+    Friend WithEvents txtDec As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
+	Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtVer As System.Windows.Forms.TextBox
+    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents cboParity As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents lblGrpAI As System.Windows.Forms.Label
+	Friend WithEvents grpAI As System.Windows.Forms.GroupBox
+	Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabSettings As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdatePODO As System.Windows.Forms.Button
+	Friend WithEvents cmdRestorePODO As System.Windows.Forms.Button
+    Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCFS As System.Windows.Forms.Button
+    Friend WithEvents grpPODO As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdPowerOnDO2 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO3 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO1 As System.Windows.Forms.Button
+    Friend WithEvents grpCFS As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdCommFailSafe2 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe3 As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cmdCommFailSafe0 As System.Windows.Forms.Button
+    Friend WithEvents TabWiFi As System.Windows.Forms.TabPage
+    Friend WithEvents grpPort As System.Windows.Forms.GroupBox
+    Friend WithEvents lblRPort As System.Windows.Forms.Label
+#End Region 
+End Class

@@ -1,0 +1,49 @@
+Partial Class ModuleSettingsForm9
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtLPort As System.Windows.Forms.TextBox
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateWiFi As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreWiFi As System.Windows.Forms.Button
+    Friend WithEvents cboProtocolWiFi As System.Windows.Forms.ComboBox
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents cboMode As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPower As System.Windows.Forms.ComboBox
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents optUseIP As System.Windows.Forms.RadioButton
+    Friend WithEvents DhcpOption As System.Windows.Forms.RadioButton
+    Friend WithEvents grpIP As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIP1 As System.Windows.Forms.TextBox
+    Friend WithEvents IpLabel2 As System.Windows.Forms.Label
+    Friend WithEvents IpLabel1 As System.Windows.Forms.Label
+    Friend WithEvents txtGway4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtGway2 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel3 As System.Windows.Forms.Label
+    Friend WithEvents GatewayLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtGway1 As System.Windows.Forms.TextBox
+    Friend WithEvents GatewayLabel1 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents txtMask4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMask2 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskLabel3 As System.Windows.Forms.Label
+    Friend WithEvents MaskLabel2 As System.Windows.Forms.Label
+    Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
+    Friend WithEvents MaskLabel1 As System.Windows.Forms.Label
+    Friend WithEvents txtMask As System.Windows.Forms.TextBox
+    Friend WithEvents IpLabel3 As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents txtIP As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMAC As System.Windows.Forms.TextBox
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents cboChannel As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtSSID As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class RuleForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolbarOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolbarSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolbarExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolbarUpload As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolbarDownload As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolbarSaveAs As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents Status1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents panParent As System.Windows.Forms.Panel
+    Friend WithEvents ILRule As System.Windows.Forms.ImageList
+    Friend WithEvents grpRule As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents picLogicGate As System.Windows.Forms.PictureBox
+    Friend WithEvents ILLogicGate As System.Windows.Forms.ImageList
+    Friend WithEvents lblLogicGate As System.Windows.Forms.Label
+    Friend WithEvents picLGLeft As System.Windows.Forms.PictureBox
+    Friend WithEvents ILBothSide As System.Windows.Forms.ImageList
+    Friend WithEvents lblInput1 As System.Windows.Forms.Label
+    Friend WithEvents lblInput2 As System.Windows.Forms.Label
+    Friend WithEvents lblInput0 As System.Windows.Forms.Label
+    Friend WithEvents lblOutput As System.Windows.Forms.Label
+    Friend WithEvents picLGRight As System.Windows.Forms.PictureBox
+    Friend WithEvents VScrollRule As System.Windows.Forms.VScrollBar
+    Friend WithEvents panChild As System.Windows.Forms.Panel
+    Friend WithEvents picRule49 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule48 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule47 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule46 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule45 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule44 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule43 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule42 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule41 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule40 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR49 As System.Windows.Forms.Label
+    Friend WithEvents lblR48 As System.Windows.Forms.Label
+    Friend WithEvents lblR47 As System.Windows.Forms.Label
+    Friend WithEvents lblR46 As System.Windows.Forms.Label
+    Friend WithEvents lblR45 As System.Windows.Forms.Label
+    Friend WithEvents lblR44 As System.Windows.Forms.Label
+    Friend WithEvents lblR43 As System.Windows.Forms.Label
+    Friend WithEvents lblR42 As System.Windows.Forms.Label
+    Friend WithEvents lblR41 As System.Windows.Forms.Label
+    Friend WithEvents lblR40 As System.Windows.Forms.Label
+    Friend WithEvents picRule39 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule38 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule37 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule36 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule35 As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class RuleForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picRule34 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule33 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule32 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule31 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule30 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR39 As System.Windows.Forms.Label
+    Friend WithEvents lblR38 As System.Windows.Forms.Label
+    Friend WithEvents lblR37 As System.Windows.Forms.Label
+    Friend WithEvents lblR36 As System.Windows.Forms.Label
+    Friend WithEvents lblR35 As System.Windows.Forms.Label
+    Friend WithEvents lblR34 As System.Windows.Forms.Label
+    Friend WithEvents lblR33 As System.Windows.Forms.Label
+    Friend WithEvents lblR32 As System.Windows.Forms.Label
+    Friend WithEvents lblR31 As System.Windows.Forms.Label
+    Friend WithEvents lblR30 As System.Windows.Forms.Label
+    Friend WithEvents picRule29 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule28 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule27 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule26 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule25 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule24 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule23 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule22 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule21 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule20 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR29 As System.Windows.Forms.Label
+    Friend WithEvents lblR28 As System.Windows.Forms.Label
+    Friend WithEvents lblR27 As System.Windows.Forms.Label
+    Friend WithEvents lblR26 As System.Windows.Forms.Label
+    Friend WithEvents lblR25 As System.Windows.Forms.Label
+    Friend WithEvents lblR24 As System.Windows.Forms.Label
+    Friend WithEvents lblR23 As System.Windows.Forms.Label
+    Friend WithEvents lblR22 As System.Windows.Forms.Label
+    Friend WithEvents lblR21 As System.Windows.Forms.Label
+    Friend WithEvents lblR20 As System.Windows.Forms.Label
+    Friend WithEvents picRule19 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule18 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule17 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule16 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule15 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule14 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule13 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule12 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule11 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule10 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR19 As System.Windows.Forms.Label
+    Friend WithEvents lblR18 As System.Windows.Forms.Label
+    Friend WithEvents lblR17 As System.Windows.Forms.Label
+    Friend WithEvents lblR16 As System.Windows.Forms.Label
+    Friend WithEvents lblR15 As System.Windows.Forms.Label
+    Friend WithEvents lblR14 As System.Windows.Forms.Label
+End Class

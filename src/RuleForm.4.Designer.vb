@@ -1,0 +1,56 @@
+Partial Class RuleForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblR13 As System.Windows.Forms.Label
+    Friend WithEvents lblR12 As System.Windows.Forms.Label
+    Friend WithEvents lblR11 As System.Windows.Forms.Label
+    Friend WithEvents lblR10 As System.Windows.Forms.Label
+    Friend WithEvents picRule9 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule8 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule7 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule6 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule5 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule0 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR9 As System.Windows.Forms.Label
+    Friend WithEvents lblR8 As System.Windows.Forms.Label
+    Friend WithEvents lblR7 As System.Windows.Forms.Label
+    Friend WithEvents lblR6 As System.Windows.Forms.Label
+    Friend WithEvents lblR5 As System.Windows.Forms.Label
+    Friend WithEvents lblR4 As System.Windows.Forms.Label
+    Friend WithEvents lblR3 As System.Windows.Forms.Label
+    Friend WithEvents lblR2 As System.Windows.Forms.Label
+    Friend WithEvents lblR1 As System.Windows.Forms.Label
+    Friend WithEvents lblR0 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ToolbarNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolbarSwitchControl As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolbarProjectContent As System.Windows.Forms.ToolStripButton
+    Friend WithEvents picRule59 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule58 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule57 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule56 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule55 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule54 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule53 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule52 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule51 As System.Windows.Forms.PictureBox
+    Friend WithEvents picRule50 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblR59 As System.Windows.Forms.Label
+    Friend WithEvents lblR58 As System.Windows.Forms.Label
+    Friend WithEvents lblR57 As System.Windows.Forms.Label
+    Friend WithEvents lblR56 As System.Windows.Forms.Label
+    Friend WithEvents lblR55 As System.Windows.Forms.Label
+    Friend WithEvents lblR54 As System.Windows.Forms.Label
+    Friend WithEvents lblR53 As System.Windows.Forms.Label
+    Friend WithEvents lblR52 As System.Windows.Forms.Label
+    Friend WithEvents lblR51 As System.Windows.Forms.Label
+    Friend WithEvents lblR50 As System.Windows.Forms.Label
+    Friend WithEvents picRule69 As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class frm1060NFlag
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FlagButton69 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton71 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton70 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton72 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton73 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton74 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton75 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton76 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton77 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton79 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton78 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton56 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton57 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton58 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton59 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton60 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton61 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton63 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton62 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton48 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton49 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton50 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton51 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton52 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton53 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton55 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton54 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton40 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton41 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton42 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton43 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton44 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton45 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton47 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton46 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton32 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton33 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton34 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton35 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton36 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton37 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton39 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton38 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton24 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton25 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton26 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton27 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton28 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton29 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton31 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton30 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton16 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton17 As System.Windows.Forms.Button
+End Class

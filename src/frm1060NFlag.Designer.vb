@@ -1,0 +1,57 @@
+Partial Class frm1060NFlag
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FlagButton120 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton121 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton122 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton123 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton124 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton125 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton127 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton126 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton112 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton113 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton114 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton115 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton116 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton117 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton119 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton118 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton104 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton105 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton106 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton107 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton108 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton109 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton111 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton110 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton96 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton97 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton98 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton99 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton100 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton101 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton103 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton102 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton88 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton89 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton90 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton91 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton92 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton93 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton95 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton94 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton80 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton81 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton82 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton83 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton84 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton85 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton87 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton86 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton64 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton65 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton66 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton67 As System.Windows.Forms.Button
+    Friend WithEvents FlagButton68 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmAnalogInfo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn87 As Button
+    Friend WithEvents btn86 As Button
+    Friend WithEvents btn64 As Button
+    Friend WithEvents btn65 As Button
+    Friend WithEvents btn66 As Button
+    Friend WithEvents btn67 As Button
+    Friend WithEvents btn68 As Button
+    Friend WithEvents btn69 As Button
+    Friend WithEvents btn71 As Button
+    Friend WithEvents btn70 As Button
+    Friend WithEvents btn48 As Button
+    Friend WithEvents btn49 As Button
+    Friend WithEvents btn50 As Button
+    Friend WithEvents btn51 As Button
+    Friend WithEvents btn52 As Button
+    Friend WithEvents btn53 As Button
+    Friend WithEvents btn55 As Button
+    Friend WithEvents btn54 As Button
+    Friend WithEvents btn72 As Button
+    Friend WithEvents btn73 As Button
+    Friend WithEvents btn74 As Button
+    Friend WithEvents btn75 As Button
+    Friend WithEvents btn76 As Button
+    Friend WithEvents btn77 As Button
+    Friend WithEvents btn79 As Button
+    Friend WithEvents btn78 As Button
+    Friend WithEvents btn56 As Button
+    Friend WithEvents btn57 As Button
+    Friend WithEvents btn58 As Button
+    Friend WithEvents btn59 As Button
+    Friend WithEvents btn60 As Button
+    Friend WithEvents btn61 As Button
+    Friend WithEvents btn63 As Button
+    Friend WithEvents btn62 As Button
+    Friend WithEvents btn40 As Button
+    Friend WithEvents btn41 As Button
+    Friend WithEvents btn42 As Button
+    Friend WithEvents btn43 As Button
+    Friend WithEvents btn44 As Button
+    Friend WithEvents btn45 As Button
+    Friend WithEvents btn47 As Button
+    Friend WithEvents btn46 As Button
+    Friend WithEvents btn32 As Button
+    Friend WithEvents btn33 As Button
+    Friend WithEvents btn34 As Button
+    Friend WithEvents btn35 As Button
+    Friend WithEvents btn36 As Button
+    Friend WithEvents btn37 As Button
+    Friend WithEvents btn39 As Button
+    Friend WithEvents btn38 As Button
+    Friend WithEvents btn112 As Button
+    Friend WithEvents btn113 As Button
+    Friend WithEvents btn114 As Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmAnalogInfo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1152 As System.Windows.Forms.Button
+    Friend WithEvents Button1162 As System.Windows.Forms.Button
+    Friend WithEvents Button1172 As System.Windows.Forms.Button
+    Friend WithEvents Button1192 As System.Windows.Forms.Button
+    Friend WithEvents Button1182 As System.Windows.Forms.Button
+    Friend WithEvents Button1042 As System.Windows.Forms.Button
+    Friend WithEvents Button1052 As System.Windows.Forms.Button
+    Friend WithEvents Button1062 As System.Windows.Forms.Button
+    Friend WithEvents Button1072 As System.Windows.Forms.Button
+    Friend WithEvents Button1082 As System.Windows.Forms.Button
+    Friend WithEvents Button1092 As System.Windows.Forms.Button
+    Friend WithEvents Button1112 As System.Windows.Forms.Button
+    Friend WithEvents Button1102 As System.Windows.Forms.Button
+    Friend WithEvents Button962 As System.Windows.Forms.Button
+    Friend WithEvents Button972 As System.Windows.Forms.Button
+    Friend WithEvents Button982 As System.Windows.Forms.Button
+    Friend WithEvents Button992 As System.Windows.Forms.Button
+    Friend WithEvents Button1002 As System.Windows.Forms.Button
+    Friend WithEvents Button1012 As System.Windows.Forms.Button
+    Friend WithEvents Button1032 As System.Windows.Forms.Button
+    Friend WithEvents Button1022 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents Button27 As System.Windows.Forms.Button
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Button21 As System.Windows.Forms.Button
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents Button82 As System.Windows.Forms.Button
+    Friend WithEvents Button93 As System.Windows.Forms.Button
+    Friend WithEvents Button1010 As System.Windows.Forms.Button
+    Friend WithEvents Button1110 As System.Windows.Forms.Button
+    Friend WithEvents Button128 As System.Windows.Forms.Button
+    Friend WithEvents Button132 As System.Windows.Forms.Button
+    Friend WithEvents Button152 As System.Windows.Forms.Button
+    Friend WithEvents Button142 As System.Windows.Forms.Button
+    Friend WithEvents Button02 As System.Windows.Forms.Button
+    Friend WithEvents Button129 As System.Windows.Forms.Button
+    Friend WithEvents Button210 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Button42 As System.Windows.Forms.Button
+    Friend WithEvents Button52 As System.Windows.Forms.Button
+    Friend WithEvents Button72 As System.Windows.Forms.Button
+    Friend WithEvents Button62 As System.Windows.Forms.Button
+End Class

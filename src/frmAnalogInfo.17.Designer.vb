@@ -1,0 +1,57 @@
+Partial Class frmAnalogInfo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AnalogInfoButton93 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton95 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton94 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton80 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton81 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton82 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton83 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton84 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton85 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton87 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton86 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton64 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton65 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton66 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton67 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton68 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton69 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton71 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton70 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton72 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton73 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton74 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton75 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton76 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton77 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton79 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton78 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton56 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton57 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton58 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton59 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton60 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton61 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton63 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton62 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton48 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton49 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton50 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton51 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton52 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton53 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton55 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton54 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton40 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton41 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton42 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton43 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton44 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton45 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton47 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton46 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton32 As System.Windows.Forms.Button
+    Friend WithEvents AnalogInfoButton33 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmAudioSettings
+    Inherits System.Windows.Forms.Form
+
+End Class

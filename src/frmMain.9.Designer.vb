@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
+    Friend WithEvents TabMapping As System.Windows.Forms.TabPage
+    Friend WithEvents GridMapping As System.Windows.Forms.DataGridView
+    Friend WithEvents TabCFS As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCFS As System.Windows.Forms.Button
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtTimeoutCFS As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cmdCommFailSafe8 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe9 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe10 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe11 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe4 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe5 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe6 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe7 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe0 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe1 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe2 As System.Windows.Forms.Button
+    Friend WithEvents cmdCommFailSafe3 As System.Windows.Forms.Button
+    Friend WithEvents TabPODO As System.Windows.Forms.TabPage
+    Friend WithEvents cmdUpdatePODO As System.Windows.Forms.Button
+    Friend WithEvents cmdRestorePODO As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO8 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO9 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO10 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO11 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO4 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO5 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO6 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO7 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO0 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO1 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO2 As System.Windows.Forms.Button
+    Friend WithEvents cmdPowerOnDO3 As System.Windows.Forms.Button
+    Friend WithEvents TabCFSAudio As System.Windows.Forms.TabPage
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cboPlayModeCFS As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtSectionCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtTimeoutAudio As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateCFSAudio As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreCFSAudio As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents TabPOAO As System.Windows.Forms.TabPage
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+End Class

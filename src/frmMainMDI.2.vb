@@ -1,0 +1,194 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Data.SqlClient
+Imports System.Resources
+Imports VB = Microsoft.VisualBasic
+Imports Microsoft.Win32
+Imports System.Runtime.InteropServices.Marshal
+
+
+Partial Public Class frmMainMDI
+    Inherits System.Windows.Forms.Form
+
+
+#Region "Variables/Includes"
+
+#End Region
+
+    ''' <summary>
+    ''' Message hook for the main window: keeps it from staying minimized and pauses the current
+    ''' screen's search timer while the window is moved.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+
+        ' A minimized window is set back to Normal here, before the base handler runs, so it never
+        ' stays minimized after a position change with zero WParam.
+        If m.Msg = WM_WINDOWPOSCHANGING AndAlso m.WParam = CType(0, System.IntPtr) Then
+            If Me.WindowState = FormWindowState.Minimized Then
+                Me.WindowState = FormWindowState.Normal
+            End If
+        End If
+
+        ' A set flag means the previous message was WM_MOVING. Whatever message comes next, even
+        ' another WM_MOVING, resumes the timer, so each pause lasts only one message.
+        If flgSwitch = True Then
+            ' This list must match the pause list below case for case. A screen paused there but
+            ' missing here keeps its timer off for good.
+            Select Case g_sPreForm
+                Case "1010"
+                    frm1010.TimerSearch.Enabled = True
+                Case "1012"
+                    frm1012.TimerSearch.Enabled = True
+                Case "1013"
+                    frm1013.TimerSearch.Enabled = True
+                Case "1019"
+                    frm1019.TimerSearch.Enabled = True
+                Case "1020"
+                    frm1020.TimerSearch.Enabled = True
+                ' Both names share frm1026, so either one pauses and resumes the same timer.
+                Case "1026", "1036"
+                    frm1026.TimerSearch.Enabled = True
+                Case "1051"
+                    frm1051.TimerSearch.Enabled = True
+                Case "1055"
+                    frm1055.TimerSearch.Enabled = True
+                Case "1057"
+                    frm1057.TimerSearch.Enabled = True
+                Case "1060"
+                    frm1060.TimerSearch.Enabled = True
+                Case "1060N"
+                    frm1060N.TimerSearch.Enabled = True
+                Case "1068"
+                    frm1068.TimerSearch.Enabled = True
+                Case "1212"
+                    frm1212.TimerSearch.Enabled = True
+                Case "1213"
+                    frm1213.TimerSearch.Enabled = True
+                Case "1219"
+                    frm1219.TimerSearch.Enabled = True
+                Case "1251"
+                    frm1251.TimerSearch.Enabled = True
+                Case "1255"
+                    frm1255.TimerSearch.Enabled = True
+                Case "1260"
+                    frm1260.TimerSearch.Enabled = True
+                Case "1269"
+                    frm1269.TimerSearch.Enabled = True
+                Case "1812"
+                    frm1812.TimerSearch.Enabled = True
+                Case "1819"
+                    frm1819.TimerSearch.Enabled = True
+                Case "1851"
+                    frm1851.TimerSearch.Enabled = True
+                Case "1855"
+                    frm1855.TimerSearch.Enabled = True
+                Case "1869"
+                    frm1869.TimerSearch.Enabled = True
+                Case "1951"
+                    frm1951.TimerSearch.Enabled = True
+                Case "1955"
+                    frm1955.TimerSearch.Enabled = True
+                Case "3016"
+                    frm3016.TimerSearch.Enabled = True
+                Case "3030"
+                    frm3030.TimerSearch.Enabled = True
+                Case "3084"
+                    frm3084.TimerSearch.Enabled = True
+                Case "3289"
+                    frm3289.TimerSearch.Enabled = True
+                Case "3450"
+                    frm3450.TimerSearch.Enabled = True
+                Case "4848"
+                    frm4848.TimerSearch.Enabled = True
+                Case "1188"
+                    frm1188.TimerSearch.Enabled = True
+                ' frm5288 is driven by its TimerSearch1188 timer, not TimerSearch.
+                Case "5288"
+                    frm5288.TimerSearch1188.Enabled = True
+            End Select
+            ' Cleared so later messages leave the timer alone until the next WM_MOVING.
+            flgSwitch = False
+        ElseIf m.Msg = &H216 Then
+
+            ' &H216 is WM_MOVING, sent while the user drags the window. Only the screen named by
+            ' g_sPreForm is paused. An unmatched name pauses nothing but still sets flgSwitch.
+            Select Case g_sPreForm
+                Case "1010"
+                    frm1010.TimerSearch.Enabled = False
+                Case "1012"
+                    frm1012.TimerSearch.Enabled = False
+                Case "1013"
+                    frm1013.TimerSearch.Enabled = False
+                Case "1019"
+                    frm1019.TimerSearch.Enabled = False
+                Case "1020"
+                    frm1020.TimerSearch.Enabled = False
+                Case "1026", "1036"
+                    frm1026.TimerSearch.Enabled = False
+                Case "1051"
+                    frm1051.TimerSearch.Enabled = False
+                Case "1055"
+                    frm1055.TimerSearch.Enabled = False
+                Case "1057"
+                    frm1057.TimerSearch.Enabled = False
+                Case "1060"
+                    frm1060.TimerSearch.Enabled = False
+                Case "1060N"
+                    frm1060N.TimerSearch.Enabled = False
+                Case "1068"
+                    frm1068.TimerSearch.Enabled = False
+                Case "1212"
+                    frm1212.TimerSearch.Enabled = False
+                Case "1213"
+                    frm1213.TimerSearch.Enabled = False
+                Case "1219"
+                    frm1219.TimerSearch.Enabled = False
+                Case "1251"
+                    frm1251.TimerSearch.Enabled = False
+                Case "1255"
+                    frm1255.TimerSearch.Enabled = False
+                Case "1260"
+                    frm1260.TimerSearch.Enabled = False
+                Case "1269"
+                    frm1269.TimerSearch.Enabled = False
+                Case "1812"
+                    frm1812.TimerSearch.Enabled = False
+                Case "1819"
+                    frm1819.TimerSearch.Enabled = False
+                Case "1851"
+                    frm1851.TimerSearch.Enabled = False
+                Case "1855"
+                    frm1855.TimerSearch.Enabled = False
+                Case "1869"
+                    frm1869.TimerSearch.Enabled = False
+                Case "1951"
+                    frm1951.TimerSearch.Enabled = False
+                Case "1955"
+                    frm1955.TimerSearch.Enabled = False
+                Case "3016"
+                    frm3016.TimerSearch.Enabled = False
+                Case "3030"
+                    frm3030.TimerSearch.Enabled = False
+                Case "3084"
+                    frm3084.TimerSearch.Enabled = False
+                Case "3289"
+                    frm3289.TimerSearch.Enabled = False
+                Case "3450"
+                    frm3450.TimerSearch.Enabled = False
+                Case "4848"
+                    frm4848.TimerSearch.Enabled = False
+                Case "1188"
+                    frm1188.TimerSearch.Enabled = False
+                Case "5288"
+                    frm5288.TimerSearch1188.Enabled = False
+            End Select
+            ' The resume branch is tested before this one, so the very next message is the one
+            ' that turns the timer back on.
+            flgSwitch = True
+        End If
+        ' Every message, including those that toggle the timers, still reaches the base handler.
+        MyBase.WndProc(m)
+    End Sub
+
+End Class

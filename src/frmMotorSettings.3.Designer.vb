@@ -1,0 +1,4 @@
+Partial Class frmMotorSettings
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmSMFlag
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn75 As System.Windows.Forms.Button
+    Friend WithEvents btn76 As System.Windows.Forms.Button
+    Friend WithEvents btn77 As System.Windows.Forms.Button
+    Friend WithEvents btn79 As System.Windows.Forms.Button
+    Friend WithEvents btn78 As System.Windows.Forms.Button
+    Friend WithEvents btn56 As System.Windows.Forms.Button
+    Friend WithEvents btn57 As System.Windows.Forms.Button
+    Friend WithEvents btn58 As System.Windows.Forms.Button
+    Friend WithEvents btn59 As System.Windows.Forms.Button
+    Friend WithEvents btn60 As System.Windows.Forms.Button
+    Friend WithEvents btn61 As System.Windows.Forms.Button
+    Friend WithEvents btn63 As System.Windows.Forms.Button
+    Friend WithEvents btn62 As System.Windows.Forms.Button
+    Friend WithEvents btn40 As System.Windows.Forms.Button
+    Friend WithEvents btn41 As System.Windows.Forms.Button
+    Friend WithEvents btn42 As System.Windows.Forms.Button
+    Friend WithEvents btn43 As System.Windows.Forms.Button
+    Friend WithEvents btn44 As System.Windows.Forms.Button
+    Friend WithEvents btn45 As System.Windows.Forms.Button
+    Friend WithEvents btn47 As System.Windows.Forms.Button
+    Friend WithEvents btn46 As System.Windows.Forms.Button
+    Friend WithEvents btn32 As System.Windows.Forms.Button
+    Friend WithEvents btn33 As System.Windows.Forms.Button
+    Friend WithEvents btn34 As System.Windows.Forms.Button
+    Friend WithEvents btn35 As System.Windows.Forms.Button
+    Friend WithEvents btn36 As System.Windows.Forms.Button
+    Friend WithEvents btn37 As System.Windows.Forms.Button
+    Friend WithEvents btn39 As System.Windows.Forms.Button
+    Friend WithEvents btn38 As System.Windows.Forms.Button
+    Friend WithEvents btn120 As System.Windows.Forms.Button
+    Friend WithEvents btn121 As System.Windows.Forms.Button
+    Friend WithEvents btn122 As System.Windows.Forms.Button
+    Friend WithEvents btn123 As System.Windows.Forms.Button
+    Friend WithEvents btn124 As System.Windows.Forms.Button
+    Friend WithEvents btn125 As System.Windows.Forms.Button
+    Friend WithEvents btn127 As System.Windows.Forms.Button
+    Friend WithEvents btn126 As System.Windows.Forms.Button
+    Friend WithEvents btn112 As System.Windows.Forms.Button
+    Friend WithEvents btn113 As System.Windows.Forms.Button
+    Friend WithEvents btn114 As System.Windows.Forms.Button
+    Friend WithEvents btn115 As System.Windows.Forms.Button
+    Friend WithEvents btn116 As System.Windows.Forms.Button
+    Friend WithEvents btn117 As System.Windows.Forms.Button
+    Friend WithEvents btn119 As System.Windows.Forms.Button
+    Friend WithEvents btn118 As System.Windows.Forms.Button
+    Friend WithEvents btn104 As System.Windows.Forms.Button
+    Friend WithEvents btn105 As System.Windows.Forms.Button
+    Friend WithEvents btn106 As System.Windows.Forms.Button
+    Friend WithEvents btn107 As System.Windows.Forms.Button
+    Friend WithEvents btn108 As System.Windows.Forms.Button
+    Friend WithEvents btn109 As System.Windows.Forms.Button
+    Friend WithEvents btn111 As System.Windows.Forms.Button
+    Friend WithEvents btn110 As System.Windows.Forms.Button
+End Class
