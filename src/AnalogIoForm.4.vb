@@ -440,7 +440,7 @@ Partial Public Class AnalogIoForm
 		Call SettingForUpdateOK(g_strUpdateSuccess & Space(6), MsgBoxStyle.Information, TimerSearch, True)
 	End Sub
 
-	Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ0.Click
+	Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalogOutputButton0.Click
 		Cursor = System.Windows.Forms.Cursors.WaitCursor
 		If g_strErrMessage <> "OK" Then
 			System.Threading.Thread.Sleep(100)
@@ -467,7 +467,7 @@ Partial Public Class AnalogIoForm
 		
 	End Sub
 	
-	Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ1.Click
+	Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalogOutputButton1.Click
 		
 		Cursor = System.Windows.Forms.Cursors.WaitCursor
 		If g_strErrMessage <> "OK" Then

@@ -8,7 +8,7 @@ Partial Public Class AnalogOutputForm
 	''' show it modally, then restore the cursor and enable TimerSearch. They differ only in tag,
 	''' index, limits, address and source text box, so a new channel needs all five set together.
 	''' </summary>
-	Private Sub cmdAQ1PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ1PF.Click
+	Private Sub cmdAQ1PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton1.Click
 		Me.Cursor = Cursors.WaitCursor
 		' Only the exact text "OK" counts as a working link. Any other value shows the warning and
 		' returns before any dialog field is set.
@@ -48,7 +48,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ2PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ2PF.Click
+    Private Sub cmdAQ2PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton2.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)
@@ -70,7 +70,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ3PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ3PF.Click
+    Private Sub cmdAQ3PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton3.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)
@@ -92,7 +92,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ4PF.Click
+    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton4.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)
@@ -114,7 +114,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ5PF.Click
+    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton5.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)
@@ -136,7 +136,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ6PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ6PF.Click
+    Private Sub cmdAQ6PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton6.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)
@@ -158,7 +158,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ7PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ7PF.Click
+    Private Sub cmdAQ7PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton7.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(10)

@@ -103,7 +103,7 @@ Partial Public Class AnalogOutputForm
 
     End Sub
 
-    Private Sub cmdAQ0ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ0ABF.Click
+    Private Sub cmdAQ0ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqAbfButton0.Click
         Me.Cursor = Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -135,7 +135,7 @@ Partial Public Class AnalogOutputForm
 
     End Sub
 
-    Private Sub cmdAQ1ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ1ABF.Click
+    Private Sub cmdAQ1ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqAbfButton1.Click
         Me.Cursor = Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -164,7 +164,7 @@ Partial Public Class AnalogOutputForm
 
     End Sub
 
-    Private Sub cmdAQ2ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ2ABF.Click
+    Private Sub cmdAQ2ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqAbfButton2.Click
         Me.Cursor = Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -193,7 +193,7 @@ Partial Public Class AnalogOutputForm
 
     End Sub
 
-    Private Sub cmdAQ3ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ3ABF.Click
+    Private Sub cmdAQ3ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqAbfButton3.Click
         Me.Cursor = Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then

@@ -14,7 +14,7 @@ Partial Public Class AnalogOutputForm
         ' The form is reloaded once per request, and the tick ends if the reload did not leave the
         ' status at OK.
         If g_flgReloadFrom = True Then
-            frm1038_Load(sender, e)
+            AnalogOutputForm_Load(sender, e)
             g_flgReloadFrom = False
             If g_strErrMessage <> "OK" Then
                 ClearFormForTimeout("Disconnected")
@@ -117,13 +117,13 @@ Partial Public Class AnalogOutputForm
         If iBoardNo = 0 Then
             sBoardNo = ""
         Else
-            sBoardNo = Chr$(iBoardNo)
+            sBoardNo = Chr(iBoardNo)
         End If
 
         If iBoardRevision = 0 Then
             sBoardRevision = ""
         Else
-            sBoardRevision = Chr$(iBoardRevision)
+            sBoardRevision = Chr(iBoardRevision)
         End If
 
         sModule = sModule & sBoardNo & sBoardRevision

@@ -344,40 +344,40 @@ Partial Public Class AnalogOutputForm
     ''' <summary>
     ''' The ABFCFS boxes also cover channels 0 to 3 with the same digit-only filter.
     ''' </summary>
-    Private Sub txtAQ0ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0ABFCFS.KeyPress
+    Private Sub txtAQ0ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbPhase0Box.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then e.KeyChar = ChrW(0)
         End If
     End Sub
 
-    Private Sub txtAQ0ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFCFS.Leave
+    Private Sub txtAQ0ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbPhase0Box.Leave
         sender.Text = Val(sender.Text)
 
     End Sub
 
-    Private Sub txtAQ1ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ1ABFCFS.KeyPress
+    Private Sub txtAQ1ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbPhase1Box.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then e.KeyChar = ChrW(0)
         End If
     End Sub
 
-    Private Sub txtAQ1ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFCFS.Leave
+    Private Sub txtAQ1ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbPhase1Box.Leave
         sender.Text = Val(sender.Text)
 
     End Sub
 
-    Private Sub txtAQ2ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ2ABFCFS.KeyPress
+    Private Sub txtAQ2ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbPhase2Box.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then e.KeyChar = ChrW(0)
         End If
     End Sub
 
-    Private Sub txtAQ2ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFCFS.Leave
+    Private Sub txtAQ2ABFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbPhase2Box.Leave
         sender.Text = Val(sender.Text)
 
     End Sub
 
-    Private Sub txtAQ3ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ3ABFCFS.KeyPress
+    Private Sub txtAQ3ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbPhase3Box.KeyPress
         If Not Asc(e.KeyChar) = 8 Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then e.KeyChar = ChrW(0)
         End If

@@ -11,7 +11,7 @@ Partial Public Class AnalogOutputForm
 	''' This handles the plain AQ0 button. The seventeen handlers differ only in tag, index, source
 	''' text box, limits and address.
 	''' </summary>
-	Private Sub cmdAQ0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ0.Click
+	Private Sub cmdAQ0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton0.Click
 		' The wait cursor is set before the link check, so both the early exit and the normal path
 		' must put the default cursor back.
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -54,7 +54,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ1.Click
+	Private Sub cmdAQ1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton1.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -78,7 +78,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ2.Click
+	Private Sub cmdAQ2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton2.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -102,7 +102,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ3.Click
+	Private Sub cmdAQ3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton3.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -126,7 +126,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ4.Click
+	Private Sub cmdAQ4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton4.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -150,7 +150,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ5.Click
+	Private Sub cmdAQ5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton5.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -174,7 +174,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ6.Click
+	Private Sub cmdAQ6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton6.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -198,7 +198,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ7.Click
+	Private Sub cmdAQ7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton7.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -425,7 +425,7 @@ Partial Public Class AnalogOutputForm
 	''' This handles the single PF channel. It is the only handler that sets a lower limit as well
 	''' as an upper one.
 	''' </summary>
-	Private Sub cmdAQ0PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ0PF.Click
+	Private Sub cmdAQ0PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AqPfButton0.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then

@@ -481,39 +481,39 @@ Public Class ControllerRtcForm
         ' Over Ethernet the 5288 form is used for every model, with the serial fields set to "--"
         ' and the IP taken from the parent node.
         If g_isEthernetConnected Then
-            frmDB5288.f_sProtocol = g_sProtocol
-            frmDB5288.f_iBaudRate = g_iBaudRate
-            frmDB5288.f_iStation = g_iStation
-            frmDB5288.f_sSettings = "--"
-            frmDB5288.f_sModuleType = g_sModuleType
-            frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
-            frmDB5288.f_sProtocolEthernet = g_sProtocol
-            frmDB5288.f_sIPEthernet = g_SelectedNode.Parent.Text
-            frmDB5288.f_sServerIPEthernet = g_sServerIP
-            frmDB5288.f_sCOMPortWrite = "--"
-            frmDB5288.f_sProtocolWrite = "--"
+            DatabaseForm2.f_sProtocol = g_sProtocol
+            DatabaseForm2.f_iBaudRate = g_iBaudRate
+            DatabaseForm2.f_iStation = g_iStation
+            DatabaseForm2.f_sSettings = "--"
+            DatabaseForm2.f_sModuleType = g_sModuleType
+            DatabaseForm2.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+            DatabaseForm2.f_sProtocolEthernet = g_sProtocol
+            DatabaseForm2.f_sIPEthernet = g_SelectedNode.Parent.Text
+            DatabaseForm2.f_sServerIPEthernet = g_sServerIP
+            DatabaseForm2.f_sCOMPortWrite = "--"
+            DatabaseForm2.f_sProtocolWrite = "--"
         Else
             ' This model list must match the one used to choose which form to Show below.
             If (g_sModuleType = "5288") Or (g_sModuleType = "5289") Or (g_sModuleType = "5290") Or _
              (g_sModuleType = "5388") Or (g_sModuleType = "5389") Or (g_sModuleType = "5390") Then
 
-                frmDB5288.f_sProtocol = g_sProtocol
-                frmDB5288.f_iBaudRate = g_iBaudRate
-                frmDB5288.f_iStation = g_iStation
-                frmDB5288.f_sSettings = g_iBaudRate & "," & g_sSettings
-                frmDB5288.f_sModuleType = g_sModuleType
-                frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm2.f_sProtocol = g_sProtocol
+                DatabaseForm2.f_iBaudRate = g_iBaudRate
+                DatabaseForm2.f_iStation = g_iStation
+                DatabaseForm2.f_sSettings = g_iBaudRate & "," & g_sSettings
+                DatabaseForm2.f_sModuleType = g_sModuleType
+                DatabaseForm2.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
                 g_strClientType = "--"
-                frmDB5288.f_sCOMPortWrite = g_iCOMPort
-                frmDB5288.f_sProtocolWrite = g_sProtocol
+                DatabaseForm2.f_sCOMPortWrite = g_iCOMPort
+                DatabaseForm2.f_sProtocolWrite = g_sProtocol
 
             Else
-                frmDB1188.f_sProtocol = g_sProtocol
-                frmDB1188.f_iBaudRate = g_iBaudRate
-                frmDB1188.f_iStation = g_iStation
-                frmDB1188.f_sSettings = g_iBaudRate & "," & g_sSettings
-                frmDB1188.f_sModuleType = g_sModuleType
-                frmDB1188.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm.f_sProtocol = g_sProtocol
+                DatabaseForm.f_iBaudRate = g_iBaudRate
+                DatabaseForm.f_iStation = g_iStation
+                DatabaseForm.f_sSettings = g_iBaudRate & "," & g_sSettings
+                DatabaseForm.f_sModuleType = g_sModuleType
+                DatabaseForm.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
             End If
 
         End If
@@ -536,15 +536,15 @@ Public Class ControllerRtcForm
 
         If g_isEthernetConnected Then
             g_sOpenDBForm = "5288"
-            frmDB5288.Show()
+            DatabaseForm2.Show()
         Else
             If (g_sModuleType = "5288") Or (g_sModuleType = "5289") Or (g_sModuleType = "5290") Or _
               (g_sModuleType = "5388") Or (g_sModuleType = "5389") Or (g_sModuleType = "5390") Then
                 g_sOpenDBForm = "5288"
-                frmDB5288.Show()
+                DatabaseForm2.Show()
             Else
                 g_sOpenDBForm = "1188"
-                frmDB1188.Show()
+                DatabaseForm.Show()
             End If
         End If
 
@@ -773,7 +773,7 @@ Public Class ControllerRtcForm
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpYear), 4)
             sTmpMonth = CStr(Month(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpMonth), 4)
-            sTmpDay = CStr(Day(Now))
+            sTmpDay = CStr(DateAndTime.Day(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpDay), 4)
             sTmpHour = CStr(Hour(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpHour), 4)
@@ -800,7 +800,7 @@ Public Class ControllerRtcForm
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpYear), 4)
             sTmpMonth = CStr(Month(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpMonth), 4)
-            sTmpDay = CStr(Day(Now))
+            sTmpDay = CStr(DateAndTime.Day(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpDay), 4)
             sTmpHour = CStr(Hour(Now))
             sData = sData & Microsoft.VisualBasic.Right("000" & Hex(sTmpHour), 4)

@@ -16,7 +16,7 @@ Partial Public Class DatabaseForm2
     ''' in-memory channel arrays. Any failed check shows a message and returns before anything
     ''' is written.
     ''' </summary>
-    Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit.Click
 
         Dim iCount As Integer
         Dim cmdTagExist As OleDbCommand

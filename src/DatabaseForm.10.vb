@@ -18,7 +18,7 @@ Partial Public Class DatabaseForm
     Protected WithEvents btnRollBack1 As System.Windows.Forms.Button
     Protected WithEvents btnCommit1 As System.Windows.Forms.Button
 
-    Private Sub btnCommit1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnCommit1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCommit1.Click
         Dim flgExist As Boolean
         Dim iIndex, iRowCount, iSelectedRow, j, k As Integer
         Dim cmdDatabase As OleDbCommand
@@ -246,7 +246,7 @@ Process:
         m_flgDBRefresh = True
     End Sub
 
-    Private Sub btnRollBack1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnRollBack1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRollBack1.Click
         Dim i, j As Integer
 
         ' Only after Add or Query are all sub rows made visible again and the current sub
@@ -276,7 +276,7 @@ Process:
         End If
     End Sub
 
-    Private Sub btnImport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnImport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnImport.Click
         With OpenCategoryFile
             ' Import is refused while data is being written to the database or real-time
             ' sampling is running.

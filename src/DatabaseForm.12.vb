@@ -284,7 +284,7 @@ SkipCheckDataExit:
         m_iGridSelected = 1 ' Main
     End Sub
 
-    Private Sub GridCategoryMain_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategoryMain_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategoryMain.CellClick
 
         ' RowIndex is -1 for header clicks, which select no record.
         If e.RowIndex < 0 Then
@@ -296,15 +296,15 @@ SkipCheckDataExit:
 
     End Sub
 
-    Private Sub GridCategoryMain_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub GridCategoryMain_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles GridCategoryMain.ColumnHeaderMouseClick
         'Do Nothing
     End Sub
 
-    Private Sub GridCategoryMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridCategoryMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridCategoryMain.KeyDown
         m_iGridSelected = 1 ' Main
     End Sub
 
-    Private Sub GridCategoryMain_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategoryMain_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategoryMain.RowEnter
 
         ' g_flgExitRowEnter suppresses this handler while other code moves rows.
         If g_flgExitRowEnter = True Then Exit Sub
@@ -362,7 +362,7 @@ SkipCheckDataExit:
     ''' m_iCurrentRow is zero-based within 0 to m_iRowCount - 1. Each move exits on an empty
     ''' table or when it is already at that end.
     ''' </summary>
-    Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
         If m_iRowCount = 0 Or m_iCurrentRow = 0 Then
             Exit Sub
         End If
@@ -374,7 +374,7 @@ SkipCheckDataExit:
 
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
         If m_iRowCount = 0 Or m_iCurrentRow = 0 Then
             Exit Sub
         End If
@@ -388,7 +388,7 @@ SkipCheckDataExit:
 
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If m_iRowCount = 0 Or m_iCurrentRow = m_iRowCount - 1 Then
             Exit Sub
         End If
@@ -403,7 +403,7 @@ SkipCheckDataExit:
         End If
     End Sub
 
-    Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
         If m_iRowCount = 0 Or m_iCurrentRow = m_iRowCount - 1 Then
             Exit Sub
         End If
@@ -419,7 +419,7 @@ SkipCheckDataExit:
     ''' Puts the tag tab into query mode. The category pickers and help are locked so the
     ''' criteria come from the text fields.
     ''' </summary>
-    Private Sub btnQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuery.Click
         gs_SetActionLayout(TabTag, lblRecordTag, m_objKey, btnCommit, btnRollBack, m_sAction, _
         "Query", m_sTagStatus, "Query", DataGridView1)
 

@@ -17,7 +17,7 @@ Partial Public Class DatabaseForm
 
     Protected WithEvents lblStatusTag As System.Windows.Forms.Label
 
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         ' Both categories must be chosen, because the new tag's Category text is built from them.
         If (cboMCateTag.Text = "") Then
             MsgBox(LoadLangString("0315") & Space(6) & vbNewLine & _
@@ -45,7 +45,7 @@ Partial Public Class DatabaseForm
 
     End Sub
 
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         ' An update needs a selected record key.
         If (m_objKey.Text = "") Then
             MsgBox(LoadLangString("0311") & vbNewLine & _
@@ -68,7 +68,7 @@ Partial Public Class DatabaseForm
         sAlias.Focus()
     End Sub
 
-    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         Dim iAnswer, iResult As Integer
         Dim cmdUpdate As OleDbCommand
         Dim sCmd As String
@@ -269,7 +269,7 @@ Partial Public Class DatabaseForm
 
     End Sub
 
-    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTagHelp.Click
         Dim sMsg As String = ""
 
         sMsg = LoadLangString("9051") & Space(6) & vbNewLine & vbNewLine

@@ -1,7 +1,7 @@
 Partial Public Class DatabaseForm
     Inherits Form
 
-    Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCommit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit.Click
         Dim Index As Integer
         Dim Index1 As Integer
         Dim objRow As Integer

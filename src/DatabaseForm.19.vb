@@ -73,19 +73,19 @@ Partial Public Class DatabaseForm
         g_flgFormDBControllerIsOpen = False
         frmMainMDI.MenuItemRefresh.Enabled = True
         frmMainMDI.ToolbarRefresh.Enabled = True
-        frm1188.cboYear.Enabled = True
-        frm1188.cboMonth.Enabled = True
-        frm1188.cboDay.Enabled = True
-        frm1188.txtHour.Enabled = True
-        frm1188.txtMin.Enabled = True
-        frm1188.txtSec.Enabled = True
-        frm1188.cmdSyncRTC.Enabled = True
-        frm1188.cmdDBController.Enabled = True
+        ControllerRtcForm.cboYear.Enabled = True
+        ControllerRtcForm.cboMonth.Enabled = True
+        ControllerRtcForm.cboDay.Enabled = True
+        ControllerRtcForm.txtHour.Enabled = True
+        ControllerRtcForm.txtMin.Enabled = True
+        ControllerRtcForm.txtSec.Enabled = True
+        ControllerRtcForm.cmdSyncRTC.Enabled = True
+        ControllerRtcForm.cmdDBController.Enabled = True
         ' This pause blocks the calling thread for a time that depends on the baud rate. The
         ' tree and the search and display timers are re-enabled only after it ends.
         System.Threading.Thread.Sleep(Delay(f_iBaudRate))
         frmTree.TreeView1.Enabled = True
-        frm1188.TimerSearch.Enabled = True
+        ControllerRtcForm.TimerSearch.Enabled = True
         frmMainMDI.TimerDisplay.Enabled = True
         ' The connection is closed last. The query methods below run on g_cnControl and fail
         ' until it is reopened.

@@ -214,7 +214,7 @@ Partial Public Class DatabaseForm
 
             ' The firmware text is taken once, at Start, and is not read again while logging
             ' runs.
-            m_sFirmware = frm1188.txtVer.Text
+            m_sFirmware = ControllerRtcForm.txtVer.Text
 
             ' Val keeps only the leading number and turns text with none into 0. For example,
             ' "10s" becomes 10 and "abc" becomes 0, so the CInt calls below get numeric text.

@@ -301,7 +301,7 @@ Partial Public Class DatabaseForm
                 End If
                 rdoMain.Close()
 
-                m_sFirmware = frm1188.txtVer.Text
+                m_sFirmware = ControllerRtcForm.txtVer.Text
                 lblFirmware.Text = m_sFirmware
                 sSQL = "Select * From Firmware Where version=?"
                 cmmdSelect = New OleDb.OleDbCommand(sSQL, g_cnControl)
@@ -312,7 +312,7 @@ Partial Public Class DatabaseForm
                 If Not rdoMain.HasRows Then
                     m_sSql = "Insert Into Firmware Values (?,'1')"
                     m_Command = New OleDbCommand(m_sSql, g_cnControl)
-                    m_Command.Parameters.AddWithValue("?", frm1188.txtVer.Text)
+                    m_Command.Parameters.AddWithValue("?", ControllerRtcForm.txtVer.Text)
                     Try
                         _rowsAffected = m_Command.ExecuteNonQuery
                     Catch excr As Exception

@@ -369,8 +369,8 @@ errHandle:
             ' Any other data string is split after its second character into a name and a numeric
             ' index, so "XY7" gives "XY" and 7. The string must be at least two characters long,
             ' and the rest must convert to an integer.
-            m_sPenName(iPen - 1) = Left(f_sData, 2)
-            m_iPenIndex(iPen - 1) = Right(f_sData, Len(f_sData) - 2)
+            m_sPenName(iPen - 1) = Strings.Left(f_sData, 2)
+            m_iPenIndex(iPen - 1) = Strings.Right(f_sData, Len(f_sData) - 2)
         End If
 
         If lblDataR1.Text <> "" Then

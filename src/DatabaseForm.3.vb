@@ -85,6 +85,33 @@ Partial Public Class DatabaseForm
     Friend WithEvents AxChartPen3 As AxOWC11.AxChartSpace
     Friend WithEvents AxChartPen1 As AxOWC11.AxChartSpace
     Friend WithEvents AxChartPen8 As AxOWC11.AxChartSpace
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnAdd1 As System.Windows.Forms.Button
+    Friend WithEvents btnDel As System.Windows.Forms.Button
+    Friend WithEvents btnDel1 As System.Windows.Forms.Button
+    Friend WithEvents btnFirst As System.Windows.Forms.Button
+    Friend WithEvents btnFirst1 As System.Windows.Forms.Button
+    Friend WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents btnLast As System.Windows.Forms.Button
+    Friend WithEvents btnLast1 As System.Windows.Forms.Button
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnNext1 As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious1 As System.Windows.Forms.Button
+    Friend WithEvents btnQuery As System.Windows.Forms.Button
+    Friend WithEvents btnQuery1 As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate1 As System.Windows.Forms.Button
+    Friend WithEvents lblAlarmMDescChi As System.Windows.Forms.Label
+    Friend WithEvents lblAlias As System.Windows.Forms.Label
+    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents lblMCateTag As System.Windows.Forms.Label
+    Friend WithEvents lblMainID As System.Windows.Forms.Label
+    Friend WithEvents lblSCateTag As System.Windows.Forms.Label
+    Friend WithEvents lblTag As System.Windows.Forms.Label
+    Friend WithEvents cTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cValue As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cUnit As System.Windows.Forms.DataGridViewTextBoxColumn
 
 #End Region
 

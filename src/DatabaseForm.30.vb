@@ -37,16 +37,16 @@ Partial Public Class DatabaseForm
         cboMCateTag.Text = m_arrCateMain(0).sMDesc
     End Sub
 
-    Private Sub cboMCateTag_Click(sender As Object, e As EventArgs)
+    Private Sub cboMCateTag_Click(sender As Object, e As EventArgs) Handles cboMCateTag.Click
         ' A click re-arms the guard so the following text change is handled.
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboMCateTag_Enter(sender As Object, e As EventArgs)
+    Private Sub cboMCateTag_Enter(sender As Object, e As EventArgs) Handles cboMCateTag.Enter
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboMCateTag_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cboMCateTag_KeyDown(sender As Object, e As KeyEventArgs) Handles cboMCateTag.KeyDown
         ' A key press counts as an operator action, so the guard is reset and the next
         ' TextChanged is processed.
         m_iTagCalledCount = 1
@@ -60,13 +60,13 @@ Partial Public Class DatabaseForm
     ''' Clearing KeyChar stops typed characters from editing the text, so only list picks change
     ''' the selection.
     ''' </summary>
-    Private Sub cboMCateTag_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cboMCateTag_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboMCateTag.KeyPress
         ' Ignore key press
         e.KeyChar = ChrW(0)
     End Sub
 
     'Handle Main Categroy
-    Private Sub cboMCateTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMCateTag.TextChanged
 
         ' A value above 1 means a sub handler already ran, or the empty-list path set it to
         ' 10. Text changes made by code then do nothing until a click or key press resets it.
@@ -153,27 +153,27 @@ Partial Public Class DatabaseForm
 
     End Sub
 
-    Private Sub cboSCateTag_Click(sender As Object, e As EventArgs)
+    Private Sub cboSCateTag_Click(sender As Object, e As EventArgs) Handles cboSCateTag.Click
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboSCateTag_Enter(sender As Object, e As EventArgs)
+    Private Sub cboSCateTag_Enter(sender As Object, e As EventArgs) Handles cboSCateTag.Enter
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboSCateTag_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cboSCateTag_KeyDown(sender As Object, e As KeyEventArgs) Handles cboSCateTag.KeyDown
         m_iTagCalledCount = 1
 
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboSCateTag_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub cboSCateTag_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboSCateTag.KeyPress
         ' Ignore key press
         e.KeyChar = ChrW(0)
     End Sub
 
     'Handle Sub Categroy
-    Private Sub cboSCateTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSCateTag.TextChanged
 
         If m_iTagCalledCount > 1 Then Exit Sub
 

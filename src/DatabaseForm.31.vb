@@ -109,11 +109,11 @@ Partial Public Class DatabaseForm
         GetConversion = CStr(sngMA)
     End Function
 
-    Private Sub cboUnit1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboUnit1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboUnit1.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboUnit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboUnit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboUnit2.KeyPress
         e.KeyChar = ""
     End Sub
 

@@ -258,9 +258,9 @@ Partial Public Class DatabaseForm
 			' sBuf is reused to hold the sixth field.
 			sBuf = Mid(sBuf, 21, 4)
 			
-			sTemp = sPID & "-" & sSNum & "-" & sFW & "-" & sDate & "-" & sSeq & "-" & sBuf
-			' The joined string is six 4-character fields plus five dashes, 29 characters. The
-			' mismatch check runs only when m_sSNum has that same length.
+			sTemp = sPID & sSNum & sFW & sDate & sSeq & sBuf
+			' The joined string is six 4-character fields, 24 characters, the form m_sSNum is
+			' stored in. The mismatch check runs only when m_sSNum has that same length.
 			If Len(sTemp) = Len(m_sSNum) Then
 				If sTemp <> m_sSNum Then
 					' Stop the timer before the message box, because a Windows Forms timer keeps

@@ -32,7 +32,7 @@ Partial Public Class DatabaseForm
     Private m_flgDIQRefresh As Boolean
     Private m_flgDBRefresh As Boolean
 
-    Private Sub btnDel1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDel1.Click
         Dim iCurrentRow As Integer
         Dim iCount As Integer
         Dim dbCom As OleDbCommand

@@ -28,7 +28,7 @@ Partial Public Class DatabaseForm2
 
     Dim m_flgDBRefresh As Boolean
 
-    Private Sub btnDel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel1.Click
 
         Dim iCount As Integer
         Dim msg1 As String

@@ -23,7 +23,7 @@ Partial Public Class DatabaseForm2
 
     Protected WithEvents btnCommit1 As System.Windows.Forms.Button
 
-    Private Sub btnCommit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCommit1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit1.Click
         Dim sSql As String = ""
         Dim cmd As OleDbCommand
         Dim drCheck As OleDbDataReader

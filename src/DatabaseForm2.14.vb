@@ -287,7 +287,7 @@ Jump2:
         Call gs_DisplayRecord(grpSubClass, lblSubRecord, m_dtSubTable, GridCategorySub, m_iSubCurrentRow, m_iSubRowCount)
     End Sub
 
-    Private Sub btnFirst_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFirst_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFirst.Click
         If m_iRowCount = 0 Or m_iCurrentRow = 0 Then Exit Sub
 
         m_iCurrentRow = 0
@@ -296,7 +296,7 @@ Jump2:
         DataGridView1.FirstDisplayedScrollingRowIndex = 0
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
         If m_iRowCount = 0 Or m_iCurrentRow = 0 Then Exit Sub
 
         m_iCurrentRow = m_iCurrentRow - 1
@@ -306,7 +306,7 @@ Jump2:
         End If
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If m_iRowCount = 0 Or m_iCurrentRow = m_iRowCount - 1 Then Exit Sub
 
         m_iCurrentRow = m_iCurrentRow + 1
@@ -316,7 +316,7 @@ Jump2:
         End If
     End Sub
 
-    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLast.Click
         If m_iRowCount = 0 Or m_iCurrentRow = m_iRowCount - 1 Then Exit Sub
 
         m_iCurrentRow = m_iRowCount - 1
@@ -325,7 +325,7 @@ Jump2:
         DataGridView1.FirstDisplayedScrollingRowIndex = DataGridView1.Rows.Count - 1
     End Sub
 
-    Private Sub btnQuery_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnQuery_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuery.Click
         Call gs_SetActionLayout(TabTag, lblRecordTag, m_objKey, btnCommit, btnRollBack, m_sAction, "Query", m_sTagStatus, "Query", DataGridView1)
         cboMCateTag.Enabled = False
         cboSCateTag.Enabled = False

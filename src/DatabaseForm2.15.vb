@@ -16,7 +16,7 @@ Partial Public Class DatabaseForm2
     Private m_objUpdateFocus As Object
 
 
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If cboMCateTag.Text = "" Then
             MsgBox(LoadLangString("0315") & Space(6) & vbNewLine & LoadLangString("0314"), MsgBoxStyle.Exclamation, "ATC")
             Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class DatabaseForm2
     '----------------------------------------------------------------------------
     '--- ACTION : BUTTON UPDATE ---
     '----------------------------------------------------------------------------
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
 
         ' m_objKey is late-bound, so .Text and .ReadOnly are resolved at run time and the key must
         ' be a control that has both.
@@ -78,7 +78,7 @@ Partial Public Class DatabaseForm2
     '----------------------------------------------------------------------------
     '--- ACTION : BUTTON DELETE ---
     '----------------------------------------------------------------------------
-    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         Dim iReply As Integer, iRecord As Integer, sMsg As String, sTags As String, sSQL As String
         Dim iIndex As Integer
 
@@ -274,7 +274,7 @@ Partial Public Class DatabaseForm2
     '-------------------------------------------------------------------------------------------
     '-  Subroutine : Request Tag Help
     '-------------------------------------------------------------------------------------------
-    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTagHelp.Click
 
         Dim str As String = ""
 

@@ -12,7 +12,7 @@ Partial Public Class DatabaseForm2
     ''' Cancels the pending edit: it unlocks the category combos and key field, clears the action,
     ''' and shows the current row again or blank controls if the grid is empty.
     ''' </summary>
-    Private Sub btnRollBack_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnRollBack_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRollBack.Click
 
         cboMCateTag.Enabled = True
         cboSCateTag.Enabled = True
@@ -31,7 +31,7 @@ Partial Public Class DatabaseForm2
         gs_SetControlsEnabled(TabTag, btnCommit, btnRollBack, True)
 
     End Sub
-    Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' A header click gives RowIndex -1 and is ignored.
         If e.RowIndex < 0 Then
 
@@ -43,13 +43,13 @@ Partial Public Class DatabaseForm2
         End If
 
     End Sub
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
     End Sub
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         m_iGridSelected = 3
     End Sub
-    Private Sub DataGridView1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.RowEnter
         ' The flag skips exactly one RowEnter and then resets, so a single programmatic row change
         ' does not redisplay the record.
         If g_flgExitRowEnter = True Then
@@ -61,7 +61,7 @@ Partial Public Class DatabaseForm2
 
     End Sub
 
-    Private Sub Tag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Tag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Tags.KeyPress
 
         ' Only a to z are changed. Subtracting 32 maps ASCII 97 ('a') to 65 ('A'), and every other
         ' key passes through unchanged.

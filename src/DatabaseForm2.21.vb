@@ -73,30 +73,30 @@ Partial Public Class DatabaseForm2
         g_flgFormDBControllerIsOpen = False
         frmMainMDI.MenuItemRefresh.Enabled = True
         frmMainMDI.ToolbarRefresh.Enabled = True
-        frm5288.cboYear.Enabled = True
-        frm5288.cboMonth.Enabled = True
-        frm5288.cboDay.Enabled = True
-        frm5288.txtHour.Enabled = True
-        frm5288.txtMin.Enabled = True
-        frm5288.txtSec.Enabled = True
-        frm5288.cmdSyncRTC.Enabled = True
-        frm5288.cmdDBController.Enabled = True
+        ControllerCalibrationForm.cboYear.Enabled = True
+        ControllerCalibrationForm.cboMonth.Enabled = True
+        ControllerCalibrationForm.cboDay.Enabled = True
+        ControllerCalibrationForm.txtHour.Enabled = True
+        ControllerCalibrationForm.txtMin.Enabled = True
+        ControllerCalibrationForm.txtSec.Enabled = True
+        ControllerCalibrationForm.cmdSyncRTC.Enabled = True
+        ControllerCalibrationForm.cmdDBController.Enabled = True
         ' The WiFi settings button comes back only for a TCP_RTU client over Ethernet, or for
         ' station 0 on a non-Ethernet link.
         If g_isEthernetConnected = True Then
             If g_strClientType = "TCP_RTU" Then
-                frm5288.cmdWiFiSettings.Enabled = True
+                ControllerCalibrationForm.cmdWiFiSettings.Enabled = True
             End If
         Else
             If f_iStation = 0 Then
-                frm5288.cmdWiFiSettings.Enabled = True
+                ControllerCalibrationForm.cmdWiFiSettings.Enabled = True
             End If
         End If
         ' Blocks the UI thread for Delay(f_iBaudRate) milliseconds before the tree and both
         ' timers are enabled again and the connection is closed.
         Threading.Thread.Sleep(Delay(f_iBaudRate))
         frmTree.TreeView1.Enabled = True
-        frm5288.TimerSearch1188.Enabled = True
+        ControllerCalibrationForm.TimerSearch1188.Enabled = True
 
         frmMainMDI.TimerDisplay.Enabled = True
         ' Closing the shared connection comes last, after every control that could start a new

@@ -270,7 +270,7 @@ ExportToExcelError_Handler:
                 For iUnit = 1 To 8
                     lblPercentLeft(iUnit).Text = 0
                     For iChannel = 0 To 9
-                        arrLight(iUnit).Item(iChannel).BackColor = Color.FromArgb(230, 230, 230)
+                        arrLight(iUnit)(iChannel).BackColor = Color.FromArgb(230, 230, 230)
                     Next iChannel
                     ' Alarm icons are reset only for units whose switch was on.
                     If arrSwitch(iUnit) Then

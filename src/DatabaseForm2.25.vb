@@ -261,9 +261,9 @@ Partial Public Class DatabaseForm2
         ' Hidden for the length of the run. cmdDBStop_Click shows it again at index 2.
         Call HideTabPage(SSTabController, TabTagName)
 
-        ' The firmware text is captured once at start. Later edits to frm5288.txtVer are not
+        ' The firmware text is captured once at start. Later edits to ControllerCalibrationForm.txtVer are not
         ' picked up until the next start.
-        m_sFirmware = frm5288.txtVer.Text
+        m_sFirmware = ControllerCalibrationForm.txtVer.Text
 
         ' Val reads only the leading number and gives 0 for text with no number, so the CInt
         ' calls below get digits rather than letters. For example, "12abc" becomes "12" and

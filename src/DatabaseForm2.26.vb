@@ -298,8 +298,8 @@ Partial Public Class DatabaseForm2
                 End If
                 queryReader.Close()
 
-                ' The firmware text is taken from frm5288.txtVer at this moment.
-                m_sFirmware = frm5288.txtVer.Text
+                ' The firmware text is taken from ControllerCalibrationForm.txtVer at this moment.
+                m_sFirmware = ControllerCalibrationForm.txtVer.Text
                 lblFirmware.Text = m_sFirmware
 
                 sSql = "Select * From Firmware Where version=?"
@@ -309,7 +309,7 @@ Partial Public Class DatabaseForm2
                 If Not queryReader.HasRows Then
                     m_sSql = "Insert Into Firmware Values (?,'2')"
                     m_Command = New OleDb.OleDbCommand(m_sSql, g_cnControl)
-                    m_Command.Parameters.AddWithValue("@version", If(frm5288.txtVer.Text, ""))
+                    m_Command.Parameters.AddWithValue("@version", If(ControllerCalibrationForm.txtVer.Text, ""))
                     Try
                         _rowsAffected = m_Command.ExecuteNonQuery()
                     Catch ex As Exception

@@ -48,16 +48,16 @@ Partial Public Class DatabaseForm2
         cboMCateTag.Text = m_arrCateMain(0).sMDesc
     End Sub
 
-    Private Sub cboMCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.Click
         ' A mouse click reopens the gate so the following TextChanged is handled.
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboMCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.Enter
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboMCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboMCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboMCateTag.KeyDown
         m_iTagCalledCount = 1
         ' Delete produces no KeyPress character, so it is blocked here to keep it from
         ' clearing the text. Keyboard navigation counts as a user action, so the counter is
@@ -67,13 +67,13 @@ Partial Public Class DatabaseForm2
         End If
     End Sub
 
-    Private Sub cboMCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMCateTag.KeyPress
         ' Replacing the character with Chr(0) swallows every typed key, so the text can only
         ' come from the list.
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboMCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.TextChanged
 
         ' The counter gates re-entry. Click or KeyDown sets it to 1, the sub handler raises it
         ' to 2, and 10 marks that there are no sub categories. Any value above 1 makes this
@@ -165,26 +165,26 @@ Partial Public Class DatabaseForm2
     End Sub
 
 
-    Private Sub cboSCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.Click
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboSCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.Enter
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboSCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboSCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSCateTag.KeyDown
         m_iTagCalledCount = 1
         If e.KeyCode = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub cboSCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboSCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSCateTag.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboSCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.TextChanged
         If m_iTagCalledCount > 1 Then
             Exit Sub
         End If

@@ -96,4 +96,50 @@ Partial Public Class DatabaseForm2
     Friend WithEvents DigitalDisplayColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DigitalDisplayColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DigitalDisplayColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TabWiFi As System.Windows.Forms.TabPage
+    Friend WithEvents btnFirst As System.Windows.Forms.Button
+    Friend WithEvents btnLast As System.Windows.Forms.Button
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents cTag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cUnit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cValue As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblAlias As System.Windows.Forms.Label
+    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents lblChannel As System.Windows.Forms.Label
+    Friend WithEvents lblDHCP As System.Windows.Forms.Label
+    Friend WithEvents lblEncryption As System.Windows.Forms.Label
+    Friend WithEvents lblHide As System.Windows.Forms.Label
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+    Friend WithEvents lblLPort As System.Windows.Forms.Label
+    Friend WithEvents lblMAC As System.Windows.Forms.Label
+    Friend WithEvents lblMCateTag As System.Windows.Forms.Label
+    Friend WithEvents lblMask As System.Windows.Forms.Label
+    Friend WithEvents lblMode As System.Windows.Forms.Label
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblPower As System.Windows.Forms.Label
+    Friend WithEvents lblRPort As System.Windows.Forms.Label
+    Friend WithEvents lblSCateTag As System.Windows.Forms.Label
+    Friend WithEvents lblSSID As System.Windows.Forms.Label
+    Friend WithEvents lblTag As System.Windows.Forms.Label
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle10 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle11 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle12 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle13 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle14 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle3 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle5 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle6 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle7 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle8 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle9 As System.Windows.Forms.Label
 End Class

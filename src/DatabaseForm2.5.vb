@@ -87,11 +87,11 @@ Partial Public Class DatabaseForm2
             strSer4 = Mid(strTemp, 13, 4)
             strSer5 = Mid(strTemp, 17, 4)
             strSer6 = Mid(strTemp, 21, 4)
-            l_strGetSN = strSer1 & "-" & strSer2 & "-" & strSer3 & "-" & strSer4 & "-" & strSer5 & "-" & strSer6
+            l_strGetSN = strSer1 & strSer2 & strSer3 & strSer4 & strSer5 & strSer6
 
             ' The serial number is compared only when both strings have the same length, so an
-            ' empty stored serial never closes the form. Six registers give six 4-character groups
-            ' plus five dashes, 29 characters in all.
+            ' empty stored serial never closes the form. Six registers give six 4-character groups,
+            ' 24 characters, joined as Load joins m_sSNum.
             If Len(l_strGetSN) <> Len(m_sSNum) OrElse l_strGetSN = m_sSNum Then
             Else
                 ' The timer is stopped before the message box because the box keeps pumping

@@ -707,7 +707,7 @@ Partial Class DatabaseForm2
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
-        Me.Name = "DatabaseForm2"
+        Me.Name = "frmDB5288"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Database"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized

@@ -1,6 +1,6 @@
 Imports AxOWC11.AxChartSpace
-Imports OWC11.ChartSpace
-Imports OWC11.ChartChartTypeEnum
+Imports Microsoft.Office.Interop.Owc11.ChartSpace
+Imports Microsoft.Office.Interop.Owc11.ChartChartTypeEnum
 Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Math
@@ -181,6 +181,105 @@ Partial Public Class DatabaseForm2
     Private cmdAlarm(8) As Button
     Private arrAlarm(8) As Boolean
     Private m_flgAlarmOnOff(8) As Boolean
+
+    Private Const WM_SYSCOMMAND As Integer = 274
+    Private Const SC_MINIMIZE As Integer = 61472
+
+    'PortSetup
+    Public f_sSettings As String
+    Public f_sCOMPortWrite As String
+    Public f_sProtocolWrite As String
+    'Ethernet Setup
+    Public f_sProtocolEthernet As String
+
+    Private m_iGridAnalogHeight As Integer
+
+    Private m_sMainStatus As String
+    Private m_objMainUpdateFocus As Object
+    Private m_sSubSelectFrom As String
+    Private m_sSubWhere As String
+    Private m_objSubAnd1 As Object
+    Private m_objSubAnd2 As Object
+    Private m_objSubAnd3 As Object
+    Private m_objSubAnd4 As Object
+    Private m_objSubAnd5 As Object
+    Private m_sSubOrderBy As String
+
+    Private m_isFromResize As Boolean
+
+    Private m_iDIQCalledCount As Integer
+    Private m_iDFlagCalledCount As Integer
+    Private m_iAIQCalledCount As Integer
+
+    Private m_flgExitTabChanged As Boolean
+    Private m_flgTabControllerLoaded As Boolean
+    Private m_flgTabDatabaseLoaded As Boolean
+    Private m_flgTabHistTrendLoaded As Boolean
+    Private m_flgTabRTTrendLoaded As Boolean
+    Private m_iSystemOption As Integer
+    'Tab-WiFi: the layout is set the first time the tab is shown
+    Private m_isWiFiSet As Boolean
+
+    'Tab-Symbol
+    Private SSTabPageL1 As TabPage
+    Private SSTabPageL2 As TabPage
+
+    '-----------------------Miscellaneous----------------------
+    Private m_sWeekday As String
+    Private m_sYear As String
+    Private m_sMonth As String
+    Private m_sDay As String
+    Private m_sHour As String
+    Private m_sMin As String
+    Private m_sSec As String
+
+    Private HighBits As String
+    Private LowBits As String
+
+    Private m_isARController As Boolean
+
+    'Last DB
+    Private m_sLastDBFile As String
+
+    'Tab-Controller-SystemInfo
+    Private m_iLCMCtrol As Integer
+    Private m_iInterTemp As Integer
+    Private m_iStatus1 As Integer
+    Private m_iStatus2 As Integer
+    Private m_iHistMinTemp As Integer
+    Private m_iHistMaxTemp As Integer
+    Private m_iControllerFault As Integer
+    Private m_iScanCycleTime As Integer
+    Private m_iUScanTime As Integer
+    Private m_iPowerOnHour As Integer
+    Private m_iPowerOnCount As Integer
+    Private m_iDownloadNum As Integer
+    Private m_lngLastWrite As Long
+
+    'Tab-Controller-WiFi (logged in Main columns 29 to 36)
+    Private m_sWiFiMode As String
+    Private m_sWiFiChannel As String
+    Private m_sWiFiEncryption As String
+    Private m_sWiFiSSID As String
+    Private m_sWiFiIP As String
+    Private m_sWiFiID As String
+    Private m_sWiFiLPort As String
+    Private m_sWiFiRPort As String
+    Private m_sWiFiMAC As String
+
+    Public f_sData As String
+    Public f_iMax As Integer
+    Public f_iHigh As Integer
+    Public f_iLow As Integer
+    Public f_flgCancel As Boolean
+
+    Private m_flgMainAlarmOnOff As Boolean
+    Private m_ChartSpace As AxOWC11.AxChartSpace
+    Private m_ChartRealTime As Microsoft.Office.Interop.Owc11.ChChart
+
+    Private m_sAudioFile As String
+    Private objControlPlay As QuartzTypeLib.IMediaControl
+    Private objPositionPlay As QuartzTypeLib.IMediaPosition
 
     Public Sub New()
         InitializeComponent()

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports System.Data.OleDb
 Imports AxOWC11.AxChartSpace
-Imports Owc11
+Imports Microsoft.Office.Interop.Owc11
 Imports System.Reflection
 Imports System.Management
 Imports System.Threading
@@ -573,7 +573,7 @@ Partial Public Class DatabaseForm3
         cboMonthFrom.Text = s
         cboMonthTo.Text = s
 
-        s = Day(Now)
+        s = DateAndTime.Day(Now)
         s = IIf(Len(s) = 2, s, "0" & s)
         cboDBDayFrom.Text = s
         cboDBDayTo.Text = s

@@ -17,7 +17,7 @@ Partial Public Class DatabaseForm3
     ''' every digital and analog tag whose category starts with that key, first in the in-memory
     ''' lists and then in the database.
     ''' </summary>
-    Private Sub btnDel1_Click(sender As Object, e As EventArgs)
+    Private Sub btnDel1_Click(sender As Object, e As EventArgs) Handles btnDel1.Click
 
         Dim iRecord As Integer
         Dim command As OleDb.OleDbCommand

@@ -16,7 +16,7 @@ Partial Public Class DatabaseForm3
     Protected WithEvents btnRollBack1 As System.Windows.Forms.Button
     Protected WithEvents btnCommit1 As System.Windows.Forms.Button
 
-    Private Sub btnCommit1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCommit1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCommit1.Click
         Dim flgExist As Boolean
         Dim iCurrentRow As Integer
         Dim objCommand As OleDbCommand
@@ -199,7 +199,7 @@ NormalQuery:
         m_flgDBRefresh = True
     End Sub
 
-    Private Sub btnRollBack1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRollBack1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRollBack1.Click
         Dim iFor As Integer
 
         If m_sMainAction = "Add" Or m_sMainAction = "Query" Then
@@ -228,7 +228,7 @@ NormalQuery:
         End If
     End Sub
 
-    Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
 
         Dim dlgOpenFile As OpenFileDialog
 
@@ -318,7 +318,7 @@ NormalQuery:
         GridCategorySub.FirstDisplayedScrollingRowIndex = GridCategorySub.Rows.Count - 1
     End Sub
 
-    Private Sub btnQuery2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnQuery2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuery2.Click
         If GridCategoryMain.RowCount = 0 Then Exit Sub
 
         gs_SetActionLayout(grpSubClass, lblSubStatus, m_objSubKey, btnCommit2, btnRollBack2, m_sSubAction, _

@@ -99,7 +99,7 @@ Partial Public Class DatabaseForm3
 
     End Sub
 
-    Private Sub btnDel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel2.Click
 
         Dim iReply As Integer
         Dim iRecordAffected As Integer

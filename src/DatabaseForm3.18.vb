@@ -8,7 +8,7 @@ Partial Public Class DatabaseForm3
     Public WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Protected WithEvents btnRollBack As System.Windows.Forms.Button
 
-    Private Sub btnCommit2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCommit2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCommit2.Click
         Dim l_flgFound As Boolean
         Dim l_iDummy As Integer = 0
         Dim l_sSQL As String = ""
@@ -242,13 +242,13 @@ Jump_Sub_Query:
 
     End Sub
 
-    Private Sub grpMainClass_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grpMainClass_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpMainClass.Click
 
         m_iGridSelected = 1
 
     End Sub
 
-    Private Sub GridCategoryMain_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategoryMain_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategoryMain.CellClick
         If e.RowIndex < 0 Then
             Exit Sub
         End If
@@ -256,18 +256,18 @@ Jump_Sub_Query:
         Me.m_iMainCurrentRow = e.RowIndex
     End Sub
 
-    Private Sub GridCategoryMain_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub GridCategoryMain_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles GridCategoryMain.ColumnHeaderMouseClick
 
     End Sub
 
 
-    Private Sub GridCategoryMain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridCategoryMain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridCategoryMain.KeyDown
 
         m_iGridSelected = 1
 
     End Sub
 
-    Private Sub GridCategoryMain_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategoryMain_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategoryMain.RowEnter
 
         If g_flgExitRowEnter = True Then
             Exit Sub
@@ -292,7 +292,7 @@ Jump_Sub_Query:
 
     End Sub
 
-    Private Sub GridCategorySub_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategorySub_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategorySub.CellClick
         If e.RowIndex < 0 Then
             Exit Sub
         End If
@@ -300,17 +300,17 @@ Jump_Sub_Query:
         Me.m_iSubCurrentRow = e.RowIndex
     End Sub
 
-    Private Sub GridCategorySub_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategorySub_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategorySub.CellDoubleClick
 
     End Sub
 
-    Private Sub GridCategorySub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridCategorySub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridCategorySub.KeyDown
 
         m_iGridSelected = 2
 
     End Sub
 
-    Private Sub GridCategorySub_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridCategorySub_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridCategorySub.RowEnter
 
         If g_flgExitRowEnter = True Then
             Exit Sub
@@ -323,7 +323,7 @@ Jump_Sub_Query:
     End Sub
 
 
-    Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
 
         If Me.m_iRowCount = 0 Or Me.m_iCurrentRow = 0 Then
             Exit Sub
@@ -337,7 +337,7 @@ Jump_Sub_Query:
 
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrevious.Click
 
         If Me.m_iRowCount = 0 Or Me.m_iCurrentRow = 0 Then
             Exit Sub
@@ -351,7 +351,7 @@ Jump_Sub_Query:
 
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
         If Me.m_iRowCount = 0 Or Me.m_iCurrentRow = Me.m_iRowCount - 1 Then
             Exit Sub
@@ -365,7 +365,7 @@ Jump_Sub_Query:
 
     End Sub
 
-    Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
 
         If Me.m_iRowCount = 0 Or Me.m_iCurrentRow = Me.m_iRowCount - 1 Then
             Exit Sub

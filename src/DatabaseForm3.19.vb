@@ -8,7 +8,7 @@ Partial Public Class DatabaseForm3
     ''' Both category combos must be chosen first, because the new record's Category is built from
     ''' their main and sub IDs.
     ''' </summary>
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If (cboMCateTag.Text = "") Then
             MsgBox(modOperation.LoadLangString("0315") & Space(6) & vbCrLf & modOperation.LoadLangString("0314"), MsgBoxStyle.Exclamation, "ATC")
             Exit Sub
@@ -28,7 +28,7 @@ Partial Public Class DatabaseForm3
         Category.ReadOnly = True
     End Sub
 
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         ' Editing needs a selected record. The key becomes read-only, so an update only changes
         ' fields of that same record.
         If (m_objKey.Text = "") Then
@@ -49,7 +49,7 @@ Partial Public Class DatabaseForm3
     ''' Clears a tag's category and alias after confirmation, in both in-memory arrays and the
     ''' table, then reloads the grid and keeps the selection near the same row.
     ''' </summary>
-    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         Dim iRet As Integer
         Dim iCnt As Integer
         Dim sSql As String
@@ -247,7 +247,7 @@ Partial Public Class DatabaseForm3
         lblStatusTag.Text = modOperation.LoadLangString("0153") & " : " & modOperation.LoadLangString("0304")
     End Sub
 
-    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTagHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTagHelp.Click
         Dim sMsg As String
 
         sMsg = ""

@@ -8,7 +8,7 @@ Partial Public Class DatabaseForm3
 #End Region
 
 
-    Private Sub btnRollBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRollBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRollBack.Click
         cboMCateTag.Enabled = True
         cboSCateTag.Enabled = True
         ' This is a late-bound call, so m_objKey must be a control that exposes ReadOnly, or a
@@ -37,7 +37,7 @@ Partial Public Class DatabaseForm3
     End Sub
 
 
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' A click on the column header gives RowIndex -1, which is ignored so the current row is
         ' not set to a negative index.
         If e.RowIndex < 0 Then
@@ -52,15 +52,15 @@ Partial Public Class DatabaseForm3
 
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
     End Sub
 
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         m_iGridSelected = 3
     End Sub
 
-    Private Sub DataGridView1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.RowEnter
         ' The flag suppresses exactly one RowEnter and then clears itself, so the next row change
         ' redisplays normally.
         If g_flgExitRowEnter = True Then
@@ -75,7 +75,7 @@ Partial Public Class DatabaseForm3
 
     End Sub
 
-    Private Sub Tag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Tag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Tags.KeyPress
         Dim iChr As Integer
 
         If e.KeyChar >= "a" And e.KeyChar <= "z" Then

@@ -1,7 +1,6 @@
 Partial Public Class DatabaseForm3
     Inherits System.Windows.Forms.Form
 
-    Private Const WM_WINDOWPOSCHANGING = &H46
 
     ''' <summary>
     ''' Places the sixteen block selectors in two rows of eight that share the same x positions,

@@ -1,7 +1,6 @@
 Partial Public Class DatabaseForm3
     Inherits System.Windows.Forms.Form
 
-    Const WM_WINDOWPOSCHANGING As Int32 = &H46
 
     Private Sub GridAnalogFlagDisplay_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAnalogFlagDisplay.CellDoubleClick
         Dim strTemp As String
@@ -82,23 +81,23 @@ Partial Public Class DatabaseForm3
         g_flgFormDBControllerIsOpen = False
         frmMainMDI.MenuItemRefresh.Enabled = True
         frmMainMDI.ToolbarRefresh.Enabled = True
-        frm5288.cboYear.Enabled = True
-        frm5288.cboMonth.Enabled = True
-        frm5288.cboDay.Enabled = True
-        frm5288.txtHour.Enabled = True
-        frm5288.txtMin.Enabled = True
-        frm5288.txtSec.Enabled = True
-        frm5288.cmdSyncRTC.Enabled = True
-        frm5288.cmdDBController.Enabled = True
+        ControllerCalibrationForm.cboYear.Enabled = True
+        ControllerCalibrationForm.cboMonth.Enabled = True
+        ControllerCalibrationForm.cboDay.Enabled = True
+        ControllerCalibrationForm.txtHour.Enabled = True
+        ControllerCalibrationForm.txtMin.Enabled = True
+        ControllerCalibrationForm.txtSec.Enabled = True
+        ControllerCalibrationForm.cmdSyncRTC.Enabled = True
+        ControllerCalibrationForm.cmdDBController.Enabled = True
         ' Over Ethernet, WiFi settings are re-enabled only for the TCP_RTU client. Over a
         ' serial link they are re-enabled only for station 0.
         If g_isEthernetConnected = True Then
             If g_strClientType = "TCP_RTU" Then
-                frm5288.cmdWiFiSettings.Enabled = True
+                ControllerCalibrationForm.cmdWiFiSettings.Enabled = True
             End If
         Else
             If f_iStation = 0 Then
-                frm5288.cmdWiFiSettings.Enabled = True
+                ControllerCalibrationForm.cmdWiFiSettings.Enabled = True
             End If
         End If
 
@@ -106,7 +105,7 @@ Partial Public Class DatabaseForm3
         ' the search timer and the display timer come back and the shared connection close.
         System.Threading.Thread.Sleep(Delay(f_iBaudRate))
         frmTree.TreeView1.Enabled = True
-        frm5288.TimerSearch1188.Enabled = True
+        ControllerCalibrationForm.TimerSearch1188.Enabled = True
         frmMainMDI.TimerDisplay.Enabled = True
         ' g_cnControl is shared by all queries on this form. The query routines assume it is
         ' open.

@@ -240,7 +240,7 @@ Partial Public Class DatabaseForm3
 			cboInterval.Enabled = False
 			
             HideTabPage(SSTabController, TabTagName)
-            m_sFirmware = My.Forms.frm5288.txtVer.Text
+            m_sFirmware = My.Forms.ControllerCalibrationForm.txtVer.Text
 			' Val keeps only the leading number, so "12s" becomes 12 and text with no leading
 			' digits becomes 0. The cleaned value is written back so the box shows the value
 			' that is used.

@@ -334,9 +334,9 @@ Partial Public Class DatabaseForm3
                 End If
 
                 oDR.Close()
-                ' The version is read from frm5288's text box, so that box should hold the
+                ' The version is read from ControllerCalibrationForm's text box, so that box should hold the
                 ' version before this page first loads. An empty box records an empty version.
-                m_sFirmware = My.Forms.frm5288.txtVer.Text
+                m_sFirmware = My.Forms.ControllerCalibrationForm.txtVer.Text
                 lblFirmware.Text = m_sFirmware
                 sSql = "Select * From Firmware Where version=?"
                 oCommand = New OleDbCommand(sSql, g_cnControl)
@@ -345,7 +345,7 @@ Partial Public Class DatabaseForm3
                 If Not oDR.HasRows Then
                     m_sSql = "Insert Into Firmware Values (?,'2')"
                     m_Command = New OleDbCommand(m_sSql, g_cnControl)
-                    m_Command.Parameters.AddWithValue("@version", If(My.Forms.frm5288.txtVer.Text, ""))
+                    m_Command.Parameters.AddWithValue("@version", If(My.Forms.ControllerCalibrationForm.txtVer.Text, ""))
                     Try
                         RowsAffected = m_Command.ExecuteNonQuery
                     Catch ex As Exception

@@ -1,9 +1,5 @@
 Partial Public Class DatabaseForm3
     Inherits System.Windows.Forms.Form
-    ''' <summary>
-    ''' This is the Windows message sent before a window's size or position changes.
-    ''' </summary>
-    Const WM_WINDOWPOSCHANGING As Integer = &H46
 
     ' DB
 

@@ -333,35 +333,35 @@ Partial Public Class DatabaseForm3
         PictureBox1.Visible = True
     End Sub
 
-    Private Sub cmdTagInfo01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo01.Click
         Call TagInfo(lblPen1.Text)
     End Sub
 
-    Private Sub cmdTagInfo02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo02.Click
         Call TagInfo(lblPen2.Text)
     End Sub
 
-    Private Sub cmdTagInfo03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo03.Click
         Call TagInfo(lblPen3.Text)
     End Sub
 
-    Private Sub cmdTagInfo04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo04.Click
         Call TagInfo(lblPen4.Text)
     End Sub
 
-    Private Sub cmdTagInfo05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo05.Click
         Call TagInfo(lblPen5.Text)
     End Sub
 
-    Private Sub cmdTagInfo06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo06.Click
         Call TagInfo(lblPen6.Text)
     End Sub
 
-    Private Sub cmdTagInfo07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo07.Click
         Call TagInfo(lblPen7.Text)
     End Sub
 
-    Private Sub cmdTagInfo08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTagInfo08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTagInfo08.Click
         Call TagInfo(lblPen8.Text)
     End Sub
     ''' <summary>
@@ -376,7 +376,7 @@ Partial Public Class DatabaseForm3
         cmdData.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
         cmdData.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
     End Sub
-    Private Sub cmdPaint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPaint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPaint.Click
         Dim intCounter As Integer
         Dim strSQL As String
         Dim strSQLCondition As String
@@ -601,7 +601,7 @@ SkipComplete:
         End If
     End Sub
 
-    Private Sub hscDisplay_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub hscDisplay_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hscDisplay.ValueChanged
         ' A Maximum of 0 means no data is loaded. m_flgExitDisplayValueChanged lets other code
         ' move the bar without a repaint.
         If hscDisplay.Maximum = 0 Or m_flgExitDisplayValueChanged Then
@@ -609,12 +609,12 @@ SkipComplete:
         End If
         Call PaintHistTrend()
     End Sub
-    Private Sub optLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optLine.Click
         ' Nothing to redraw until a query has filled the data arrays.
         If hscDisplay.Maximum = 0 Then Exit Sub
         Call PaintHistTrend()
     End Sub
-    Private Sub optColumn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optColumn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optColumn.Click
         If hscDisplay.Maximum = 0 Then Exit Sub
         Call PaintHistTrend()
     End Sub
@@ -681,45 +681,45 @@ SkipComplete:
         Next iCounter
         lblDisplay.Text = LoadLangString("0255") & " " & hscDisplay.Value + 1 & " ~ " & hscDisplay.Value + m_iHistTrendLength
     End Sub
-    Private Sub cboYearFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboYearFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboYearFrom.KeyDown
         ' Swallowing Delete here, together with the KeyPress handler below, keeps these boxes
         ' limited to picks from the list. Their text goes straight into the query range.
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboYearFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboYearFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboYearFrom.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboMonthFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboMonthFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboMonthFrom.KeyDown
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboMonthFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMonthFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMonthFrom.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboDayFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboDayFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboDayFrom.KeyDown
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboDayFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboDayFrom_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboDayFrom.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboYearTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboYearTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboYearTo.KeyDown
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboYearTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboYearTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboYearTo.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboMonthTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboMonthTo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboMonthTo.KeyDown
         If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
-    Private Sub cboMonthTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMonthTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMonthTo.KeyPress
         e.KeyChar = ""
     End Sub
 

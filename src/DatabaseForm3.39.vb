@@ -68,16 +68,16 @@ Partial Public Class DatabaseForm3
     ''' sets the sub text. The sub TextChanged then runs and raises the counter to 2. Later text
     ''' changes are skipped until the next click or key press.
     ''' </summary>
-    Private Sub cboMCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.Click
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboMCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.Enter
         ' Cleared whenever the combo gets focus.
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboMCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboMCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboMCateTag.KeyDown
         m_iTagCalledCount = 1
         ' Delete produces no KeyPress character, so it is blocked here. Without this it could
         ' still erase the text.
@@ -86,12 +86,12 @@ Partial Public Class DatabaseForm3
         End If
     End Sub
 
-    Private Sub cboMCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMCateTag.KeyPress
         '註銷鍵盤
         e.KeyChar = ChrW(0)
     End Sub
 
-    Private Sub cboMCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMCateTag.TextChanged
         ' A counter above 1 means this selection has already been handled, or was blocked on
         ' purpose with 10. Programmatic text changes then do not rebuild the list again.
         If m_iTagCalledCount > 1 Then
@@ -179,27 +179,27 @@ Partial Public Class DatabaseForm3
 
     End Sub
 
-    Private Sub cboSCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.Click
         m_iTagCalledCount = 1
     End Sub
 
-    Private Sub cboSCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.Enter
         m_flgHandleDel = False
     End Sub
 
-    Private Sub cboSCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboSCateTag_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSCateTag.KeyDown
         m_iTagCalledCount = 1
         If e.KeyCode = Keys.Delete Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub cboSCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboSCateTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSCateTag.KeyPress
         '註銷鍵盤
         e.KeyChar = ChrW(0)
     End Sub
 
-    Private Sub cboSCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSCateTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSCateTag.TextChanged
         ' Proceeds only right after a click or key press, when the counter is at most 1.
         If m_iTagCalledCount <= 1 Then
             HandleSCateTagTextChanged()

@@ -167,7 +167,7 @@ Partial Public Class DatabaseForm3
         Me.Controls.Add(Me.StatusStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
-        Me.Name = "DatabaseForm3"
+        Me.Name = "frmDB5388"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Database"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized

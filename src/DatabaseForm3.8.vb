@@ -84,7 +84,7 @@ Partial Public Class DatabaseForm3
             sSlaveDAY = Mid(sReceive, 17, 4)
             sSlaveYEAR = Mid(sReceive, 21, 4)
 
-            sSNumber = sSlaveHR & "-" & sSlaveMIN & "-" & sSlaveSEC & "-" & sSlaveMONTH & "-" & sSlaveDAY & "-" & sSlaveYEAR
+            sSNumber = sSlaveHR & sSlaveMIN & sSlaveSEC & sSlaveMONTH & sSlaveDAY & sSlaveYEAR
 
             ' Flag a mismatch only when the lengths match, so a short or partial reply is never
             ' taken for a different device.

@@ -382,15 +382,6 @@ Partial Public Class DatabaseForm3
     Private m_iHistTrendLength As Integer
 
 
-    ''' <summary>
-    ''' This is a jagged array, like the other ()() arrays below (real-time, high and low values,
-    ''' arrLight). Sizing the outer array leaves every inner array Nothing, so each inner array
-    ''' needs its own ReDim before an element is written. ReDim without Preserve also clears what an
-    ''' inner array held.
-    ''' </summary>
-    Private m_arrHistoricalX()() As Object
-    Private m_arrHistoricalValue()() As Object
-
     Public f_sData As String
     Public f_iMax As Integer
     Public f_iHigh As Integer
@@ -398,12 +389,7 @@ Partial Public Class DatabaseForm3
     Public f_flgCancel As Boolean
 
 
-    Private m_arrRealTimeX()() As Object
-    Private m_arrRealTimeValue()() As Object
-    Private m_arrHighValue()() As Object
-    Private m_arrLowValue()() As Object
 
-    Private arrLight()() As Panel
 
     Private m_flgMainSwitchOnOff As Boolean
     Private m_flgMainAlarmOnOff As Boolean

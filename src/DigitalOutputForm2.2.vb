@@ -19,8 +19,8 @@ Partial Public Class DigitalOutputForm2
         ' before VScrollBar1 moves anything.
         iTop1 = grpARModules.Top
         iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
+        iTop3 = doGroup.Top
+        iTop4 = diGroup.Top
         ' Control arrays, captions and fonts are set only on a first load. On a reload, the
         ' arrays filled the first time are reused.
         If g_flgReloadFrom = False Then
@@ -87,9 +87,9 @@ Partial Public Class DigitalOutputForm2
             cmdUpdateCFS.Text = g_strCmdUpdate
             cmdRestorePODO.Text = g_strCmdRestore
             cmdUpdatePODO.Text = g_strCmdUpdate
-            grpDO.Text = " " & LoadLangString("1020") & " "
+            doGroup.Text = " " & LoadLangString("1020") & " "
             lblHexDO.Text = LoadLangString("1030")
-            grpDI.Text = " " & LoadLangString("1021") & " "
+            diGroup.Text = " " & LoadLangString("1021") & " "
             lblHexDI.Text = LoadLangString("1031")
 
             'Font
@@ -147,14 +147,14 @@ Partial Public Class DigitalOutputForm2
 
             cmdRestorePODO.Font = g_fFontA9
             cmdUpdatePODO.Font = g_fFontA9
-            grpDO.Font = g_fFontA9
+            doGroup.Font = g_fFontA9
             lblHexDO.Font = g_fFontA9
             txtDO.Font = g_fFontA9
             Dim h As Integer
             For h = 0 To UBound(cmdDO)
                 cmdDO(h).Font = g_fFontA625
             Next h
-            grpDI.Font = g_fFontA9
+            diGroup.Font = g_fFontA9
             lblHexDI.Font = g_fFontA9
             txtDI.Font = g_fFontA9
             diLabel0.Font = g_fFontA675
@@ -243,8 +243,8 @@ Partial Public Class DigitalOutputForm2
         ' 100 and Value = 40 put grpARModules at 60.
         grpARModules.Top = iTop1 - VScrollBar1.Value
         SSTabModule.Top = iTop2 - VScrollBar1.Value
-        grpDO.Top = iTop3 - VScrollBar1.Value
-        grpDI.Top = iTop4 - VScrollBar1.Value
+        doGroup.Top = iTop3 - VScrollBar1.Value
+        diGroup.Top = iTop4 - VScrollBar1.Value
     End Sub
 
     Private Sub cmdUpdateModuleCommParameter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateModuleCommParameter.Click

@@ -10,26 +10,26 @@ Partial Class DigitalOutputForm2
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DigitalOutputForm2))
         Me.picModule = New System.Windows.Forms.Panel
         Me.VScrollBar1 = New System.Windows.Forms.VScrollBar
-        Me.grpDI = New System.Windows.Forms.GroupBox
-        Me.lblDI6 = New System.Windows.Forms.Label
-        Me.lblDI7 = New System.Windows.Forms.Label
-        Me.picDI6 = New System.Windows.Forms.PictureBox
-        Me.picDI7 = New System.Windows.Forms.PictureBox
-        Me.lblDI4 = New System.Windows.Forms.Label
-        Me.lblDI5 = New System.Windows.Forms.Label
-        Me.picDI4 = New System.Windows.Forms.PictureBox
-        Me.picDI5 = New System.Windows.Forms.PictureBox
-        Me.lblDI2 = New System.Windows.Forms.Label
-        Me.lblDI3 = New System.Windows.Forms.Label
-        Me.picDI2 = New System.Windows.Forms.PictureBox
-        Me.picDI3 = New System.Windows.Forms.PictureBox
-        Me.lblDI0 = New System.Windows.Forms.Label
-        Me.lblDI1 = New System.Windows.Forms.Label
-        Me.picDI0 = New System.Windows.Forms.PictureBox
-        Me.picDI1 = New System.Windows.Forms.PictureBox
+        Me.diGroup = New System.Windows.Forms.GroupBox
+        Me.diLabel6 = New System.Windows.Forms.Label
+        Me.diLabel7 = New System.Windows.Forms.Label
+        Me.diPicture6 = New System.Windows.Forms.PictureBox
+        Me.diPicture7 = New System.Windows.Forms.PictureBox
+        Me.diLabel4 = New System.Windows.Forms.Label
+        Me.diLabel5 = New System.Windows.Forms.Label
+        Me.diPicture4 = New System.Windows.Forms.PictureBox
+        Me.diPicture5 = New System.Windows.Forms.PictureBox
+        Me.diLabel2 = New System.Windows.Forms.Label
+        Me.diLabel3 = New System.Windows.Forms.Label
+        Me.diPicture2 = New System.Windows.Forms.PictureBox
+        Me.diPicture3 = New System.Windows.Forms.PictureBox
+        Me.diLabel0 = New System.Windows.Forms.Label
+        Me.diLabel1 = New System.Windows.Forms.Label
+        Me.diPicture0 = New System.Windows.Forms.PictureBox
+        Me.diPicture1 = New System.Windows.Forms.PictureBox
         Me.txtDI = New System.Windows.Forms.TextBox
         Me.lblHexDI = New System.Windows.Forms.Label
-        Me.grpDO = New System.Windows.Forms.GroupBox
+        Me.doGroup = New System.Windows.Forms.GroupBox
         Me.txtDO = New System.Windows.Forms.TextBox
         Me.lblHexDO = New System.Windows.Forms.Label
         Me.cmdDO0 = New System.Windows.Forms.Button
@@ -84,16 +84,16 @@ Partial Class DigitalOutputForm2
         Me.TimerSearch = New System.Windows.Forms.Timer(Me.components)
         Me.ImageBulb = New System.Windows.Forms.ImageList(Me.components)
         Me.picModule.SuspendLayout()
-        Me.grpDI.SuspendLayout()
-        CType(Me.picDI6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI0, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.picDI1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.grpDO.SuspendLayout()
+        Me.diGroup.SuspendLayout()
+        CType(Me.diPicture6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture0, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.diPicture1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.doGroup.SuspendLayout()
         Me.SSTabModule.SuspendLayout()
         Me.TabMapping.SuspendLayout()
         CType(Me.GridMapping, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -106,8 +106,8 @@ Partial Class DigitalOutputForm2
         '
         Me.picModule.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.picModule.Controls.Add(Me.VScrollBar1)
-        Me.picModule.Controls.Add(Me.grpDI)
-        Me.picModule.Controls.Add(Me.grpDO)
+        Me.picModule.Controls.Add(Me.diGroup)
+        Me.picModule.Controls.Add(Me.doGroup)
         Me.picModule.Controls.Add(Me.SSTabModule)
         Me.picModule.Controls.Add(Me.grpARModules)
         Me.picModule.Location = New System.Drawing.Point(3, 5)
@@ -128,194 +128,194 @@ Partial Class DigitalOutputForm2
         '
         'grpDI
         '
-        Me.grpDI.Controls.Add(Me.lblDI6)
-        Me.grpDI.Controls.Add(Me.lblDI7)
-        Me.grpDI.Controls.Add(Me.picDI6)
-        Me.grpDI.Controls.Add(Me.picDI7)
-        Me.grpDI.Controls.Add(Me.lblDI4)
-        Me.grpDI.Controls.Add(Me.lblDI5)
-        Me.grpDI.Controls.Add(Me.picDI4)
-        Me.grpDI.Controls.Add(Me.picDI5)
-        Me.grpDI.Controls.Add(Me.lblDI2)
-        Me.grpDI.Controls.Add(Me.lblDI3)
-        Me.grpDI.Controls.Add(Me.picDI2)
-        Me.grpDI.Controls.Add(Me.picDI3)
-        Me.grpDI.Controls.Add(Me.lblDI0)
-        Me.grpDI.Controls.Add(Me.lblDI1)
-        Me.grpDI.Controls.Add(Me.picDI0)
-        Me.grpDI.Controls.Add(Me.picDI1)
-        Me.grpDI.Controls.Add(Me.txtDI)
-        Me.grpDI.Controls.Add(Me.lblHexDI)
-        Me.grpDI.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grpDI.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.grpDI.Location = New System.Drawing.Point(12, 374)
-        Me.grpDI.Margin = New System.Windows.Forms.Padding(2)
-        Me.grpDI.Name = "grpDI"
-        Me.grpDI.Padding = New System.Windows.Forms.Padding(2)
-        Me.grpDI.Size = New System.Drawing.Size(510, 65)
-        Me.grpDI.TabIndex = 28
-        Me.grpDI.TabStop = False
-        Me.grpDI.Text = " Digital Input "
+        Me.diGroup.Controls.Add(Me.diLabel6)
+        Me.diGroup.Controls.Add(Me.diLabel7)
+        Me.diGroup.Controls.Add(Me.diPicture6)
+        Me.diGroup.Controls.Add(Me.diPicture7)
+        Me.diGroup.Controls.Add(Me.diLabel4)
+        Me.diGroup.Controls.Add(Me.diLabel5)
+        Me.diGroup.Controls.Add(Me.diPicture4)
+        Me.diGroup.Controls.Add(Me.diPicture5)
+        Me.diGroup.Controls.Add(Me.diLabel2)
+        Me.diGroup.Controls.Add(Me.diLabel3)
+        Me.diGroup.Controls.Add(Me.diPicture2)
+        Me.diGroup.Controls.Add(Me.diPicture3)
+        Me.diGroup.Controls.Add(Me.diLabel0)
+        Me.diGroup.Controls.Add(Me.diLabel1)
+        Me.diGroup.Controls.Add(Me.diPicture0)
+        Me.diGroup.Controls.Add(Me.diPicture1)
+        Me.diGroup.Controls.Add(Me.txtDI)
+        Me.diGroup.Controls.Add(Me.lblHexDI)
+        Me.diGroup.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.diGroup.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.diGroup.Location = New System.Drawing.Point(12, 374)
+        Me.diGroup.Margin = New System.Windows.Forms.Padding(2)
+        Me.diGroup.Name = "grpDI"
+        Me.diGroup.Padding = New System.Windows.Forms.Padding(2)
+        Me.diGroup.Size = New System.Drawing.Size(510, 65)
+        Me.diGroup.TabIndex = 28
+        Me.diGroup.TabStop = False
+        Me.diGroup.Text = " Digital Input "
         '
         'lblDI6
         '
-        Me.lblDI6.AutoSize = True
-        Me.lblDI6.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI6.Location = New System.Drawing.Point(79, 40)
-        Me.lblDI6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI6.Name = "lblDI6"
-        Me.lblDI6.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI6.TabIndex = 145
-        Me.lblDI6.Text = "DI 6"
+        Me.diLabel6.AutoSize = True
+        Me.diLabel6.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel6.Location = New System.Drawing.Point(79, 40)
+        Me.diLabel6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel6.Name = "lblDI6"
+        Me.diLabel6.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel6.TabIndex = 145
+        Me.diLabel6.Text = "DI 6"
         '
         'lblDI7
         '
-        Me.lblDI7.AutoSize = True
-        Me.lblDI7.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI7.Location = New System.Drawing.Point(40, 40)
-        Me.lblDI7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI7.Name = "lblDI7"
-        Me.lblDI7.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI7.TabIndex = 144
-        Me.lblDI7.Text = "DI 7"
+        Me.diLabel7.AutoSize = True
+        Me.diLabel7.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel7.Location = New System.Drawing.Point(40, 40)
+        Me.diLabel7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel7.Name = "lblDI7"
+        Me.diLabel7.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel7.TabIndex = 144
+        Me.diLabel7.Text = "DI 7"
         '
         'picDI6
         '
-        Me.picDI6.Image = CType(resources.GetObject("picDI6.Image"), System.Drawing.Image)
-        Me.picDI6.Location = New System.Drawing.Point(72, 20)
-        Me.picDI6.Name = "picDI6"
-        Me.picDI6.Size = New System.Drawing.Size(38, 35)
-        Me.picDI6.TabIndex = 143
-        Me.picDI6.TabStop = False
+        Me.diPicture6.Image = CType(resources.GetObject("picDI6.Image"), System.Drawing.Image)
+        Me.diPicture6.Location = New System.Drawing.Point(72, 20)
+        Me.diPicture6.Name = "picDI6"
+        Me.diPicture6.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture6.TabIndex = 143
+        Me.diPicture6.TabStop = False
         '
         'picDI7
         '
-        Me.picDI7.Image = CType(resources.GetObject("picDI7.Image"), System.Drawing.Image)
-        Me.picDI7.Location = New System.Drawing.Point(33, 20)
-        Me.picDI7.Name = "picDI7"
-        Me.picDI7.Size = New System.Drawing.Size(38, 35)
-        Me.picDI7.TabIndex = 142
-        Me.picDI7.TabStop = False
+        Me.diPicture7.Image = CType(resources.GetObject("picDI7.Image"), System.Drawing.Image)
+        Me.diPicture7.Location = New System.Drawing.Point(33, 20)
+        Me.diPicture7.Name = "picDI7"
+        Me.diPicture7.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture7.TabIndex = 142
+        Me.diPicture7.TabStop = False
         '
         'lblDI4
         '
-        Me.lblDI4.AutoSize = True
-        Me.lblDI4.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI4.Location = New System.Drawing.Point(157, 40)
-        Me.lblDI4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI4.Name = "lblDI4"
-        Me.lblDI4.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI4.TabIndex = 141
-        Me.lblDI4.Text = "DI 4"
+        Me.diLabel4.AutoSize = True
+        Me.diLabel4.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel4.Location = New System.Drawing.Point(157, 40)
+        Me.diLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel4.Name = "lblDI4"
+        Me.diLabel4.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel4.TabIndex = 141
+        Me.diLabel4.Text = "DI 4"
         '
         'lblDI5
         '
-        Me.lblDI5.AutoSize = True
-        Me.lblDI5.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI5.Location = New System.Drawing.Point(118, 40)
-        Me.lblDI5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI5.Name = "lblDI5"
-        Me.lblDI5.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI5.TabIndex = 140
-        Me.lblDI5.Text = "DI 5"
+        Me.diLabel5.AutoSize = True
+        Me.diLabel5.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel5.Location = New System.Drawing.Point(118, 40)
+        Me.diLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel5.Name = "lblDI5"
+        Me.diLabel5.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel5.TabIndex = 140
+        Me.diLabel5.Text = "DI 5"
         '
         'picDI4
         '
-        Me.picDI4.Image = CType(resources.GetObject("picDI4.Image"), System.Drawing.Image)
-        Me.picDI4.Location = New System.Drawing.Point(150, 20)
-        Me.picDI4.Name = "picDI4"
-        Me.picDI4.Size = New System.Drawing.Size(38, 35)
-        Me.picDI4.TabIndex = 139
-        Me.picDI4.TabStop = False
+        Me.diPicture4.Image = CType(resources.GetObject("picDI4.Image"), System.Drawing.Image)
+        Me.diPicture4.Location = New System.Drawing.Point(150, 20)
+        Me.diPicture4.Name = "picDI4"
+        Me.diPicture4.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture4.TabIndex = 139
+        Me.diPicture4.TabStop = False
         '
         'picDI5
         '
-        Me.picDI5.Image = CType(resources.GetObject("picDI5.Image"), System.Drawing.Image)
-        Me.picDI5.Location = New System.Drawing.Point(111, 20)
-        Me.picDI5.Name = "picDI5"
-        Me.picDI5.Size = New System.Drawing.Size(38, 35)
-        Me.picDI5.TabIndex = 138
-        Me.picDI5.TabStop = False
+        Me.diPicture5.Image = CType(resources.GetObject("picDI5.Image"), System.Drawing.Image)
+        Me.diPicture5.Location = New System.Drawing.Point(111, 20)
+        Me.diPicture5.Name = "picDI5"
+        Me.diPicture5.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture5.TabIndex = 138
+        Me.diPicture5.TabStop = False
         '
         'lblDI2
         '
-        Me.lblDI2.AutoSize = True
-        Me.lblDI2.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI2.Location = New System.Drawing.Point(235, 40)
-        Me.lblDI2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI2.Name = "lblDI2"
-        Me.lblDI2.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI2.TabIndex = 137
-        Me.lblDI2.Text = "DI 2"
+        Me.diLabel2.AutoSize = True
+        Me.diLabel2.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel2.Location = New System.Drawing.Point(235, 40)
+        Me.diLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel2.Name = "lblDI2"
+        Me.diLabel2.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel2.TabIndex = 137
+        Me.diLabel2.Text = "DI 2"
         '
         'lblDI3
         '
-        Me.lblDI3.AutoSize = True
-        Me.lblDI3.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI3.Location = New System.Drawing.Point(196, 40)
-        Me.lblDI3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI3.Name = "lblDI3"
-        Me.lblDI3.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI3.TabIndex = 136
-        Me.lblDI3.Text = "DI 3"
+        Me.diLabel3.AutoSize = True
+        Me.diLabel3.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel3.Location = New System.Drawing.Point(196, 40)
+        Me.diLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel3.Name = "lblDI3"
+        Me.diLabel3.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel3.TabIndex = 136
+        Me.diLabel3.Text = "DI 3"
         '
         'picDI2
         '
-        Me.picDI2.Image = CType(resources.GetObject("picDI2.Image"), System.Drawing.Image)
-        Me.picDI2.Location = New System.Drawing.Point(228, 20)
-        Me.picDI2.Name = "picDI2"
-        Me.picDI2.Size = New System.Drawing.Size(38, 35)
-        Me.picDI2.TabIndex = 135
-        Me.picDI2.TabStop = False
+        Me.diPicture2.Image = CType(resources.GetObject("picDI2.Image"), System.Drawing.Image)
+        Me.diPicture2.Location = New System.Drawing.Point(228, 20)
+        Me.diPicture2.Name = "picDI2"
+        Me.diPicture2.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture2.TabIndex = 135
+        Me.diPicture2.TabStop = False
         '
         'picDI3
         '
-        Me.picDI3.Image = CType(resources.GetObject("picDI3.Image"), System.Drawing.Image)
-        Me.picDI3.Location = New System.Drawing.Point(189, 20)
-        Me.picDI3.Name = "picDI3"
-        Me.picDI3.Size = New System.Drawing.Size(38, 35)
-        Me.picDI3.TabIndex = 134
-        Me.picDI3.TabStop = False
+        Me.diPicture3.Image = CType(resources.GetObject("picDI3.Image"), System.Drawing.Image)
+        Me.diPicture3.Location = New System.Drawing.Point(189, 20)
+        Me.diPicture3.Name = "picDI3"
+        Me.diPicture3.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture3.TabIndex = 134
+        Me.diPicture3.TabStop = False
         '
         'lblDI0
         '
-        Me.lblDI0.AutoSize = True
-        Me.lblDI0.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI0.Location = New System.Drawing.Point(313, 40)
-        Me.lblDI0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI0.Name = "lblDI0"
-        Me.lblDI0.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI0.TabIndex = 133
-        Me.lblDI0.Text = "DI 0"
+        Me.diLabel0.AutoSize = True
+        Me.diLabel0.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel0.Location = New System.Drawing.Point(313, 40)
+        Me.diLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel0.Name = "lblDI0"
+        Me.diLabel0.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel0.TabIndex = 133
+        Me.diLabel0.Text = "DI 0"
         '
         'lblDI1
         '
-        Me.lblDI1.AutoSize = True
-        Me.lblDI1.Font = New System.Drawing.Font("Arial", 6.75!)
-        Me.lblDI1.Location = New System.Drawing.Point(274, 40)
-        Me.lblDI1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblDI1.Name = "lblDI1"
-        Me.lblDI1.Size = New System.Drawing.Size(23, 12)
-        Me.lblDI1.TabIndex = 132
-        Me.lblDI1.Text = "DI 1"
+        Me.diLabel1.AutoSize = True
+        Me.diLabel1.Font = New System.Drawing.Font("Arial", 6.75!)
+        Me.diLabel1.Location = New System.Drawing.Point(274, 40)
+        Me.diLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.diLabel1.Name = "lblDI1"
+        Me.diLabel1.Size = New System.Drawing.Size(23, 12)
+        Me.diLabel1.TabIndex = 132
+        Me.diLabel1.Text = "DI 1"
         '
         'picDI0
         '
-        Me.picDI0.Image = CType(resources.GetObject("picDI0.Image"), System.Drawing.Image)
-        Me.picDI0.Location = New System.Drawing.Point(306, 20)
-        Me.picDI0.Name = "picDI0"
-        Me.picDI0.Size = New System.Drawing.Size(38, 35)
-        Me.picDI0.TabIndex = 131
-        Me.picDI0.TabStop = False
+        Me.diPicture0.Image = CType(resources.GetObject("picDI0.Image"), System.Drawing.Image)
+        Me.diPicture0.Location = New System.Drawing.Point(306, 20)
+        Me.diPicture0.Name = "picDI0"
+        Me.diPicture0.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture0.TabIndex = 131
+        Me.diPicture0.TabStop = False
         '
         'picDI1
         '
-        Me.picDI1.Image = CType(resources.GetObject("picDI1.Image"), System.Drawing.Image)
-        Me.picDI1.Location = New System.Drawing.Point(267, 20)
-        Me.picDI1.Name = "picDI1"
-        Me.picDI1.Size = New System.Drawing.Size(38, 35)
-        Me.picDI1.TabIndex = 130
-        Me.picDI1.TabStop = False
+        Me.diPicture1.Image = CType(resources.GetObject("picDI1.Image"), System.Drawing.Image)
+        Me.diPicture1.Location = New System.Drawing.Point(267, 20)
+        Me.diPicture1.Name = "picDI1"
+        Me.diPicture1.Size = New System.Drawing.Size(38, 35)
+        Me.diPicture1.TabIndex = 130
+        Me.diPicture1.TabStop = False
         '
         'txtDI
         '
@@ -339,22 +339,22 @@ Partial Class DigitalOutputForm2
         '
         'grpDO
         '
-        Me.grpDO.Controls.Add(Me.txtDO)
-        Me.grpDO.Controls.Add(Me.lblHexDO)
-        Me.grpDO.Controls.Add(Me.cmdDO0)
-        Me.grpDO.Controls.Add(Me.cmdDO1)
-        Me.grpDO.Controls.Add(Me.cmdDO2)
-        Me.grpDO.Controls.Add(Me.cmdDO3)
-        Me.grpDO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grpDO.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.grpDO.Location = New System.Drawing.Point(12, 305)
-        Me.grpDO.Margin = New System.Windows.Forms.Padding(2)
-        Me.grpDO.Name = "grpDO"
-        Me.grpDO.Padding = New System.Windows.Forms.Padding(2)
-        Me.grpDO.Size = New System.Drawing.Size(510, 65)
-        Me.grpDO.TabIndex = 26
-        Me.grpDO.TabStop = False
-        Me.grpDO.Text = " Digital Output "
+        Me.doGroup.Controls.Add(Me.txtDO)
+        Me.doGroup.Controls.Add(Me.lblHexDO)
+        Me.doGroup.Controls.Add(Me.cmdDO0)
+        Me.doGroup.Controls.Add(Me.cmdDO1)
+        Me.doGroup.Controls.Add(Me.cmdDO2)
+        Me.doGroup.Controls.Add(Me.cmdDO3)
+        Me.doGroup.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.doGroup.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.doGroup.Location = New System.Drawing.Point(12, 305)
+        Me.doGroup.Margin = New System.Windows.Forms.Padding(2)
+        Me.doGroup.Name = "grpDO"
+        Me.doGroup.Padding = New System.Windows.Forms.Padding(2)
+        Me.doGroup.Size = New System.Drawing.Size(510, 65)
+        Me.doGroup.TabIndex = 26
+        Me.doGroup.TabStop = False
+        Me.doGroup.Text = " Digital Output "
         '
         'txtDO
         '
@@ -1020,18 +1020,18 @@ Partial Class DigitalOutputForm2
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.picModule.ResumeLayout(False)
-        Me.grpDI.ResumeLayout(False)
-        Me.grpDI.PerformLayout()
-        CType(Me.picDI6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI0, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.picDI1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.grpDO.ResumeLayout(False)
-        Me.grpDO.PerformLayout()
+        Me.diGroup.ResumeLayout(False)
+        Me.diGroup.PerformLayout()
+        CType(Me.diPicture6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture0, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.diPicture1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.doGroup.ResumeLayout(False)
+        Me.doGroup.PerformLayout()
         Me.SSTabModule.ResumeLayout(False)
         Me.TabMapping.ResumeLayout(False)
         CType(Me.GridMapping, System.ComponentModel.ISupportInitialize).EndInit()

@@ -7,82 +7,13 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class DigitalOutputForm3
 	Inherits System.Windows.Forms.Form
 
-    Friend WithEvents picModule As System.Windows.Forms.Panel
-    Friend WithEvents DigitalOutputGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents txtDO As System.Windows.Forms.TextBox
-    Friend WithEvents lblHexDO As System.Windows.Forms.Label
-    Friend WithEvents cmdDO0 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO1 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO2 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO3 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO4 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO5 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO6 As System.Windows.Forms.Button
-    Friend WithEvents cmdDO7 As System.Windows.Forms.Button
-    Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
-    Friend WithEvents TabMapping As System.Windows.Forms.TabPage
-    Friend WithEvents GridMapping As System.Windows.Forms.DataGridView
-    Friend WithEvents TabCFS As System.Windows.Forms.TabPage
-    Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button
-    Friend WithEvents cmdRestoreCFS As System.Windows.Forms.Button
-    Friend WithEvents lblsec As System.Windows.Forms.Label
-    Friend WithEvents txtTimeoutCFS As System.Windows.Forms.TextBox
-    Friend WithEvents lblTimeoutCFS As System.Windows.Forms.Label
-    Friend WithEvents cmdCommFailSafe4 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe5 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe6 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe7 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe0 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe1 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe2 As System.Windows.Forms.Button
-    Friend WithEvents cmdCommFailSafe3 As System.Windows.Forms.Button
-    Friend WithEvents TabPODO As System.Windows.Forms.TabPage
-    Friend WithEvents cmdUpdatePODO As System.Windows.Forms.Button
-    Friend WithEvents cmdRestorePODO As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO4 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO5 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO6 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO7 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO0 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO1 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO2 As System.Windows.Forms.Button
-    Friend WithEvents cmdPowerOnDO3 As System.Windows.Forms.Button
-    Friend WithEvents grpARModules As System.Windows.Forms.GroupBox
-    Friend WithEvents txtDataBit As System.Windows.Forms.TextBox
-    Friend WithEvents lblDataBit As System.Windows.Forms.Label
-    Friend WithEvents txtDec As System.Windows.Forms.TextBox
-    Friend WithEvents lblCSEnable As System.Windows.Forms.Label
-    Friend WithEvents txtCSEnable As System.Windows.Forms.TextBox
-    Friend WithEvents txtCSFlag As System.Windows.Forms.TextBox
-    Friend WithEvents cmdUpdateModuleCommParameter As System.Windows.Forms.Button
-    Friend WithEvents lblFirmware As System.Windows.Forms.Label
-    Friend WithEvents txtVer As System.Windows.Forms.TextBox
-    Friend WithEvents cboProtocol As System.Windows.Forms.ComboBox
-    Friend WithEvents lblProtocol As System.Windows.Forms.Label
-    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
-    Friend WithEvents lblStopBit As System.Windows.Forms.Label
-    Friend WithEvents cboParity As System.Windows.Forms.ComboBox
-    Friend WithEvents lblParity As System.Windows.Forms.Label
-    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
-    Friend WithEvents lblDec As System.Windows.Forms.Label
-    Friend WithEvents lblCSFlag As System.Windows.Forms.Label
-    Friend WithEvents lblHex As System.Windows.Forms.Label
-    Friend WithEvents txtHex As System.Windows.Forms.TextBox
-    Friend WithEvents lblBaudRate As System.Windows.Forms.Label
-    Friend WithEvents lblStation As System.Windows.Forms.Label
-    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
-    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
-
     ''' <summary>
-    ''' Index 0 to 7 of each array is the button for that channel, filled in Load.
+    ''' Build-variant switches: a DO8 two-channel HID build and a 1017/1018 build. This build is
+    ''' neither, so the 1068/1069/1080 rules below apply.
     ''' </summary>
-    Dim cmdDO() As System.Windows.Forms.Button
-    Dim cmdCommFailSafe() As System.Windows.Forms.Button
-    Dim cmdPowerOnDO() As System.Windows.Forms.Button
-    Dim _diChannelCount As Integer, _doCount As Integer
-    Dim iTop1 As Integer, iTop2 As Integer, iTop3 As Integer
-    Dim _is1080Module As Boolean
-    Dim m_flgLoaded As Boolean
+    Private Const modCheckDO82ChannelHID As Boolean = False
+    Private Const modCheck1017_1018 As Boolean = False
+
 	
 	''' <summary>
 	''' Sets up the module view: detects the module variant, lays out and translates controls on

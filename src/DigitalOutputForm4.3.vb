@@ -109,11 +109,11 @@ Partial Public Class DigitalOutputForm4
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdDO0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdDO0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDO0.Click
         cmdDO_Click(0)
     End Sub
 
-    Private Sub cmdDO1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdDO1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDO1.Click
         cmdDO_Click(1)
     End Sub
 
@@ -151,7 +151,7 @@ Partial Public Class DigitalOutputForm4
         cmdCommFailSafe_Click(0)
     End Sub
 
-    Private Sub cmdCommFailSafe1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdCommFailSafe1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCommFailSafe1.Click
         cmdCommFailSafe_Click(1)
     End Sub
 
@@ -163,7 +163,7 @@ Partial Public Class DigitalOutputForm4
         cmdCommFailSafe_Click(3)
     End Sub
 
-    Private Sub txtTimeoutCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTimeoutCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeoutCFS.KeyPress
         If Asc(e.KeyChar) = Asc(g_sDecimalSeparator) Then
         ElseIf Asc(e.KeyChar) = System.Windows.Forms.Keys.Back Or (Asc(e.KeyChar) >= Asc("0") And Asc(e.KeyChar) <= Asc("9")) Then
         Else
@@ -172,7 +172,7 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val keeps only the leading number and always reads "." as the decimal point, so ""
         ' becomes "0" and "12a" becomes "12".
         sender.Text = Val(sender.Text)

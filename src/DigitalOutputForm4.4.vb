@@ -121,7 +121,7 @@ Partial Public Class DigitalOutputForm4
     Next
     Return True
   End Function
-  Private Sub cmdRestoreWiFi_Click(sender As System.Object, e As System.EventArgs)
+  Private Sub cmdRestoreWiFi_Click(sender As System.Object, e As System.EventArgs) Handles cmdRestoreWiFi.Click
     Dim flgAlarm As Boolean
     m_flgBypassScanIP = False
     If Not CommandButtonPreHandle(TimerSearch) Then Exit Sub

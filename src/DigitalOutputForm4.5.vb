@@ -14,7 +14,7 @@ Partial Public Class DigitalOutputForm4
     ''' 499-502 IP, 503-506 mask, 507-510 gateway, 511 ID, 512 local port, 513 remote port, 514
     ''' address assignment, 515 protocol, 516 power.
     ''' </summary>
-    Private Sub cmdUpdateWiFi_Click(sender As Object, e As EventArgs)
+    Private Sub cmdUpdateWiFi_Click(sender As Object, e As EventArgs) Handles cmdUpdateWiFi.Click
         Dim i As Integer, iHigh As Integer, iLow As Integer, lSend As Integer
         Dim intTemp1 As Integer, intTemp2 As Integer, intTemp3 As Integer, intTemp4 As Integer
         Dim strHex1 As String, strHex2 As String, strHex3 As String, strHex4 As String

@@ -268,7 +268,7 @@ Partial Public Class DigitalOutputForm4
         frmMainMDI.Status4.Image = frmMainMDI.Image16.Images(3)
     End Sub
 
-    Private Sub cmdUp_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub cmdUp_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles cmdUp.Click
 
         ' The station number wraps within 1 to 255: Up at 255 gives 1, and Down at 1 gives 255.
         If Val(Me.txtDec.Text) = 255 Then
@@ -279,7 +279,7 @@ Partial Public Class DigitalOutputForm4
 
     End Sub
 
-    Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles cmdDown.Click
 
         If Val(Me.txtDec.Text) = 1 Then
             Me.txtDec.Text = 255
@@ -289,7 +289,7 @@ Partial Public Class DigitalOutputForm4
 
     End Sub
 
-    Private Sub txtDec_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDec_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDec.Leave
         ' Val of empty or non-numeric text is 0, so an empty box becomes 1.
         If Val(txtDec.Text) = 0 Then
             Me.txtDec.Text = 1
@@ -298,7 +298,7 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub txtDec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDec.KeyPress
         ' Only backspace (8) and the digits 0 to 9 (48 to 57) pass. Setting KeyChar to Chr(0)
         ' cancels the key.
         If Not (Asc(e.KeyChar) = 8 OrElse (Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57)) Then
@@ -306,14 +306,14 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub txtTimeout_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTimeout_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTimeout.Leave
         ' Val normalises the text, so "007" becomes "7" and empty becomes "0". 65535 is the
         ' largest value one register holds.
         txtTimeout.Text = Val(txtTimeout.Text)
         If Val(txtTimeout.Text) > 65535 Then txtTimeout.Text = 65535
     End Sub
 
-    Private Sub txtTimeout_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTimeout_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeout.KeyPress
         If Not (Asc(e.KeyChar) = 8 OrElse (Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57)) Then
             e.KeyChar = Chr(0)
         End If
@@ -324,7 +324,7 @@ Partial Public Class DigitalOutputForm4
     ''' swallowing every character, only list selection can change the value. The flag is shared by
     ''' all four combos, but each KeyDown sets it afresh.
     ''' </summary>
-    Private Sub cboBaudRate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboBaudRate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboBaudRate.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboText = Me.cboBaudRate.Text
             m_flgPressDel = True
@@ -333,15 +333,15 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub cboBaudRate_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboBaudRate_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboBaudRate.KeyUp
         If m_flgPressDel Then Me.cboBaudRate.Text = m_sPreCboText
     End Sub
 
-    Private Sub cboBaudRate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboBaudRate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboBaudRate.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboParity_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboParity_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboParity.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboText = Me.cboParity.Text
             m_flgPressDel = True
@@ -350,15 +350,15 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub cboParity_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboParity_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboParity.KeyUp
         If m_flgPressDel Then Me.cboParity.Text = m_sPreCboText
     End Sub
 
-    Private Sub cboParity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboParity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboParity.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboStopBits_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboStopBits_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboStopBits.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboText = Me.cboStopBits.Text
             m_flgPressDel = True
@@ -367,15 +367,15 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub cboStopBits_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboStopBits_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboStopBits.KeyUp
         If m_flgPressDel Then Me.cboStopBits.Text = m_sPreCboText
     End Sub
 
-    Private Sub cboStopBits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboStopBits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboStopBits.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboProtocol_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboProtocol_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboProtocol.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboText = Me.cboProtocol.Text
             m_flgPressDel = True
@@ -384,17 +384,17 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub cboProtocol_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboProtocol_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboProtocol.KeyUp
         If m_flgPressDel Then Me.cboProtocol.Text = m_sPreCboText
     End Sub
 
-    Private Sub cboProtocol_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboProtocol_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboProtocol.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 #End Region
 
 #Region "TimerSearch"
-    Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSearch.Tick
         Dim lTimeStart As Long
         Dim lTimeEnd As Long
         Dim lTimeSpan As Long

@@ -492,13 +492,13 @@ Partial Public Class DigitalOutputForm4
         End If
     End Function
 
-    Private Sub cboMode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboMode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMode.KeyPress
         ' Every typed character is discarded, so the combo can only be changed by picking from its
         ' list.
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboMode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMode.TextChanged
         ' Until m_flgLoaded is set, text changes, such as those made while the form loads, do not
         ' trigger a layout change.
         If m_flgLoaded = False Then
@@ -508,7 +508,7 @@ Partial Public Class DigitalOutputForm4
         SetLayout(sender.Text)
     End Sub
 
-    Private Sub chkEncryption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkEncryption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEncryption.Click
         If chkEncryption.Checked = False Then
             ' The length hint applies only while encryption is checked.
             ToolTip1.SetToolTip(txtPassword, "")
@@ -517,29 +517,29 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub txtSSID_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSSID_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSSID.KeyPress
         ' Spaces are discarded, so the SSID cannot contain them.
         If e.KeyChar = " " Then e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub txtPassword_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPassword_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPassword.KeyPress
         ' Spaces are discarded, so the password cannot contain them.
         If e.KeyChar = " " Then e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboChannel_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboChannel_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboChannel.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboPower_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboPower_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboPower.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboProtocolWiFi_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboProtocolWiFi_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboProtocolWiFi.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub txtIP1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtIP1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIP1.KeyDown
         If e.KeyCode = Keys.Right Then
             ' Right arrow moves to the next octet box only when the caret is already at the end of
             ' the text. Otherwise it moves inside the box as usual.
@@ -550,7 +550,7 @@ Partial Public Class DigitalOutputForm4
         End If
     End Sub
 
-    Private Sub txtIP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtIP2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIP2.KeyDown
         If e.KeyCode = Keys.Left Then
             ' Left arrow at the start of the box jumps to the end of the previous octet box.
             If sender.SelectionStart = 0 Then

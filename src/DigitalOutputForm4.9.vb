@@ -274,7 +274,7 @@ Partial Public Class DigitalOutputForm4
         Return True
     End Function
 
-    Private Sub lblSerialNumber_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblSerialNumber_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSerialNumber.DoubleClick
         Dim sVsersion As String
         sVsersion = lblSerialNumber.Text
         ' Removes the dashes before copying, so "12-34" becomes "1234". An empty label makes

@@ -155,10 +155,12 @@ Partial Public Class DigitalOutputForm5
             Case "0001"
                 optDHCP.Checked = False
                 optUseIP.Checked = True
+                m_sDHCPenabled = "Disabled"
 
             Case "0000"
                 optDHCP.Checked = True
                 optUseIP.Checked = False
+                m_sDHCPenabled = "Enabled"
         End Select
         Call SetIP()
 

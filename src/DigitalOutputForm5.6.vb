@@ -552,7 +552,7 @@ Partial Public Class DigitalOutputForm5
 
   End Sub
 
-  Private Sub txtRPort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub txtRPort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRPort.KeyPress
 
     If (Asc(e.KeyChar) <> 8) Then
       If (Asc(e.KeyChar) < 48 OrElse Asc(e.KeyChar) > 57) Then

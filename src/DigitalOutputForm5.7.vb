@@ -142,7 +142,7 @@ Partial Public Class DigitalOutputForm5
         End If
     End Sub
 
-    Private Sub txtDQ4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ4.KeyPress
+    Private Sub txtDQ4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Not (Asc(e.KeyChar) = 8 Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57)) Then                           'Not Allow 0..9, Backspace key
             If (Asc(e.KeyChar) = 32) Then                                           'Allow Space
             ElseIf ((Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122)) Then         'Allow a..z, A..Z
@@ -152,7 +152,7 @@ Partial Public Class DigitalOutputForm5
         End If
     End Sub
 
-    Private Sub txtDQ5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ5.KeyPress
+    Private Sub txtDQ5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Not (Asc(e.KeyChar) = 8 Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57)) Then                           'Not Allow 0..9, Backspace key
             If (Asc(e.KeyChar) = 32) Then                                           'Allow Space
             ElseIf ((Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122)) Then         'Allow a..z, A..Z
@@ -162,7 +162,7 @@ Partial Public Class DigitalOutputForm5
         End If
     End Sub
 
-    Private Sub txtDQ6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ6.KeyPress
+    Private Sub txtDQ6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Not (Asc(e.KeyChar) = 8 Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57)) Then                           'Not Allow 0..9, Backspace key
             If (Asc(e.KeyChar) = 32) Then                                           'Allow Space
             ElseIf ((Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122)) Then         'Allow a..z, A..Z
@@ -172,7 +172,7 @@ Partial Public Class DigitalOutputForm5
         End If
     End Sub
 
-    Private Sub txtDQ7_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ7.KeyPress
+    Private Sub txtDQ7_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Not (Asc(e.KeyChar) = 8 Or (Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57)) Then                           'Not Allow 0..9, Backspace key
             If (Asc(e.KeyChar) = 32) Then                                           'Allow Space
             ElseIf ((Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90) Or (Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122)) Then         'Allow a..z, A..Z

@@ -67,6 +67,10 @@ Partial Public Class DigitalOutputForm5
     Dim m_GridCellBgColor2 As System.Drawing.Color = System.Drawing.Color.LightGoldenrodYellow
     Dim iTop1, iTop2, iTop3, iTop4 As Integer
     Dim m_iDHCPcount As Integer
+    ''' <summary>
+    ''' "Enabled" when the module last reported DHCP (IP mode register 523 = 0), else "Disabled".
+    ''' </summary>
+    Dim m_sDHCPenabled As String = ""
     'This variable is to count error when copying from clxxx.mdb file
     Dim m_iErrCount As Integer
     'This variable is to determine whether the form has been totally loaded

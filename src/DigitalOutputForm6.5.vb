@@ -18,12 +18,12 @@ Partial Public Class DigitalOutputForm6
             frmMainMDI.TimerDisplay.Enabled = False
             Me.TimerSearch.Enabled = False
             g_flgRedo = True
-            frmRF.f_sProtocol = g_sProtocol
-            frmRF.f_iBaudRate = g_iBaudRate
-            frmRF.f_iStation = g_iStation
-            frmRF.f_sSettings = g_sSettings
-            frmRF.f_sForm = ""
-            frmRF.ShowDialog()
+            RuleForm.f_sProtocol = g_sProtocol
+            RuleForm.f_iBaudRate = g_iBaudRate
+            RuleForm.f_iStation = g_iStation
+            RuleForm.f_sSettings = g_sSettings
+            RuleForm.f_sForm = ""
+            RuleForm.ShowDialog()
 
             Me.Cursor = Cursors.Default
             System.Threading.Thread.Sleep(Delay(g_iBaudRate))

@@ -19,7 +19,7 @@ Partial Public Class EthernetSettingsForm
 
         ' The main window stops repainting until the LockWindowUpdate(0) call near the end. Any
         ' early exit added in between would leave it frozen.
-        modOperation.LockWindowUpdate(CLng(frmMainMDI.Handle))
+        modAPI.LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' The original tops are stored so the scroll handler can offset each group from where it
         ' started.
@@ -296,7 +296,7 @@ Retry:
         grpARModules.Text = " " & g_sCaption & " Modbus "
 
 
-        modOperation.LockWindowUpdate(0)
+        modAPI.LockWindowUpdate(0)
 
         Me.Cursor = Cursors.Default
         frmTree.Cursor = Cursors.Default

@@ -57,7 +57,7 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtAuto_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAuto_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAuto.KeyPress
         '只能输入数字
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -251,7 +251,7 @@ Partial Public Class EthernetSettingsForm2
         System.Diagnostics.Process.Start(lnkToIP.Text)
     End Sub
 
-    Private Sub txtDQ0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDQ0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ0.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -266,23 +266,7 @@ Partial Public Class EthernetSettingsForm2
             End If
         End If
     End Sub
-    Private Sub txtDQ1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
-        '只能输入字母, 数字,若是其他字符，则不输入
-        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
-        Else
-            If (Asc(eventArgs.KeyChar) = 32) Then
-                '允许空格输入
-            Else
-                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
-                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
-                Else
-                    eventArgs.KeyChar = Chr(0)
-                End If
-            End If
-        End If
-    End Sub
-
-    Private Sub txtDQ2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDQ1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ1.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -298,37 +282,7 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDQ3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
-        '只能输入字母, 数字,若是其他字符，则不输入
-        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
-        Else
-            If (Asc(eventArgs.KeyChar) = 32) Then
-                '允许空格输入
-            Else
-                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
-                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
-                Else
-                    eventArgs.KeyChar = Chr(0)
-                End If
-            End If
-        End If
-    End Sub
-    Private Sub txtDI0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
-        '只能输入字母, 数字,若是其他字符，则不输入
-        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
-        Else
-            If (Asc(eventArgs.KeyChar) = 32) Then
-                '允许空格输入
-            Else
-                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
-                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
-                Else
-                    eventArgs.KeyChar = Chr(0)
-                End If
-            End If
-        End If
-    End Sub
-    Private Sub txtDI1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDQ2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ2.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -344,7 +298,37 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDI2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDQ3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDQ3.KeyPress
+        '只能输入字母, 数字,若是其他字符，则不输入
+        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
+        Else
+            If (Asc(eventArgs.KeyChar) = 32) Then
+                '允许空格输入
+            Else
+                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
+                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
+                Else
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+    End Sub
+    Private Sub txtDI0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI0.KeyPress
+        '只能输入字母, 数字,若是其他字符，则不输入
+        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
+        Else
+            If (Asc(eventArgs.KeyChar) = 32) Then
+                '允许空格输入
+            Else
+                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
+                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
+                Else
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+    End Sub
+    Private Sub txtDI1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI1.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -360,7 +344,7 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDI3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDI2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI2.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -376,22 +360,7 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDI4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
-        '只能输入字母, 数字,若是其他字符，则不输入
-        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
-        Else
-            If (Asc(eventArgs.KeyChar) = 32) Then
-                '允许空格输入
-            Else
-                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
-                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
-                Else
-                    eventArgs.KeyChar = Chr(0)
-                End If
-            End If
-        End If
-    End Sub
-    Private Sub txtDI5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDI3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI3.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -407,7 +376,22 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDI6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDI4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI4.KeyPress
+        '只能输入字母, 数字,若是其他字符，则不输入
+        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
+        Else
+            If (Asc(eventArgs.KeyChar) = 32) Then
+                '允许空格输入
+            Else
+                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
+                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
+                Else
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+    End Sub
+    Private Sub txtDI5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI5.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -423,7 +407,23 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Sub txtDI7_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDI6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI6.KeyPress
+        '只能输入字母, 数字,若是其他字符，则不输入
+        If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
+        Else
+            If (Asc(eventArgs.KeyChar) = 32) Then
+                '允许空格输入
+            Else
+                If (Asc(eventArgs.KeyChar) >= Asc("A") And Asc(eventArgs.KeyChar) <= Asc("Z")) Then
+                ElseIf (Asc(eventArgs.KeyChar) >= Asc("a") And Asc(eventArgs.KeyChar) <= Asc("z")) Then
+                Else
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub txtDI7_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtDI7.KeyPress
         '只能输入字母, 数字,若是其他字符，则不输入
         If (Asc(eventArgs.KeyChar) = 8) Or (Asc(eventArgs.KeyChar) >= 48) And (Asc(eventArgs.KeyChar) <= 57) Then
         Else
@@ -445,7 +445,7 @@ Partial Public Class EthernetSettingsForm2
     ''' set is the same: backspace, digits, space, A-Z and a-z. For example "Pump 2" passes and
     ''' "Pump-2" stops at the '-'.
     ''' </summary>
-    Private Sub cmdUpdateAlias_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdUpdateAlias_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUpdateAlias.Click
         Dim i As Integer
         Dim j As Integer
         Dim iLen As Integer

@@ -10,7 +10,7 @@ Partial Public Class EthernetSettingsForm2
     Private m_flgReadData2 As Boolean
 
     '恢復原廠值
-    Private Sub cmdRestoreAlias_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdRestoreAlias_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRestoreAlias.Click
 
         If CommandButtonPreHandle(TimerSearch) = False Then Return
         If IsInitMode() = False Then Return
@@ -173,7 +173,7 @@ ReadDataExit:
     End Sub
 
     '雙擊複製，避免因字型關係看錯
-    Private Sub lblSerialNumber_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblSerialNumber_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSerialNumber.DoubleClick
         Dim strTemp As String
         strTemp = lblSerialNumber.Text
         ' Dashes are removed so the pasted serial is digits only.
@@ -181,7 +181,7 @@ ReadDataExit:
         Clipboard.SetText(strTemp)
     End Sub
 
-    Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
         If chkAuto.Checked = False Then
             ' The placeholder replaces the shown value, and checking the box again restores
             ' m_sPreAuto, not the replaced text.

@@ -11,7 +11,7 @@ Partial Public Class EthernetSettingsForm2
         If g_flgUpdate Then
             ' In update mode the first three characters are dropped and the station is not
             ' parsed from the text.
-            g_sCaption = Right(sWholeModuleType, Len(sWholeModuleType) - 3)
+            g_sCaption = Strings.Right(sWholeModuleType, Len(sWholeModuleType) - 3)
 
             ' A serial link in update mode always addresses station 0.
             If g_isEthernetConnected = False Then g_iStation = 0
@@ -20,7 +20,7 @@ Partial Public Class EthernetSettingsForm2
             ' = 12 and caption "Caption". A ")" at position 1 or missing makes the Mid length
             ' negative.
             bPos = InStr(sWholeModuleType, ")")
-            g_sCaption = Right(sWholeModuleType, Len(sWholeModuleType) - bPos)
+            g_sCaption = Strings.Right(sWholeModuleType, Len(sWholeModuleType) - bPos)
             g_iStation = Val(Mid(sWholeModuleType, 2, bPos - 2))
         End If
         g_iModInfoIndex = g_SelectedNode.Index
@@ -516,7 +516,7 @@ L400:
             sLowDO = HexToBin(sLowDO)
             ' Only the first four characters of the reversed second byte are kept. Outputs
             ' past the end of sRetDO get "" from Mid and keep their current image.
-            sLowDO = Left(Reverse(sLowDO), 4)
+            sLowDO = Strings.Left(Reverse(sLowDO), 4)
             sRetDO = sHighDO & sLowDO
         End If
 

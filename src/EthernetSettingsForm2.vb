@@ -142,8 +142,7 @@ Partial Public Class EthernetSettingsForm2
     ''' <summary>
     ''' Read flags, one per block of module data; each is False until set.
     ''' </summary>
-    Private m_flgReadVer As Boolean, m_flgReadCFS As Boolean, m_flgReadPODO As Boolean, _
-        m_flgReadEthernet As Boolean, m_flgReadData1 As Boolean, m_flgReadData2 As Boolean
+    Private m_flgReadVer As Boolean
     Private m_iLabelMismatched As Integer
     ''' <summary>
     ''' The monitor count also starts at -1 rather than 0, together with monitoring switched off.

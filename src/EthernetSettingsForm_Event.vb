@@ -46,7 +46,7 @@ Partial Public Class EthernetSettingsForm
 				e.KeyChar = ChrW(0)
 		End Select
 	End Sub
-	Private Sub txtRPort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtRPort_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRPort.KeyPress
 		Select Case Asc(e.KeyChar)
 			Case 8 'Backspace
 			Case 48 To 57

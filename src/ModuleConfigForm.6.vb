@@ -76,29 +76,29 @@ Partial Public Class ModuleConfigForm
         End If
 
 240:    If Mid(cboCode2.Text, 1, 7) = "PT-1000" Then
-250:        If Right(cboCode2.Text, 8) = "0.003916" Then
+250:        If Strings.Right(cboCode2.Text, 8) = "0.003916" Then
 260:            sCode = sCode & "0003"
-270:        ElseIf Right(cboCode2.Text, 7) = "0.00385" Then
+270:        ElseIf Strings.Right(cboCode2.Text, 7) = "0.00385" Then
 280:            sCode = sCode & "0002"
             End If
 290:    ElseIf Mid(cboCode2.Text, 1, 6) = "PT-100" Then
-300:        If Right(cboCode2.Text, 8) = "0.003916" Then
+300:        If Strings.Right(cboCode2.Text, 8) = "0.003916" Then
 310:            sCode = sCode & "0001"
-320:        ElseIf Right(cboCode2.Text, 7) = "0.00385" Then
+320:        ElseIf Strings.Right(cboCode2.Text, 7) = "0.00385" Then
 330:            sCode = sCode & "0000"
             End If
         End If
 
 340:    If Mid(cboCode3.Text, 1, 7) = "PT-1000" Then
-350:        If Right(cboCode3.Text, 8) = "0.003916" Then
+350:        If Strings.Right(cboCode3.Text, 8) = "0.003916" Then
 360:            sCode = sCode & "0003"
-370:        ElseIf Right(cboCode3.Text, 7) = "0.00385" Then
+370:        ElseIf Strings.Right(cboCode3.Text, 7) = "0.00385" Then
 380:            sCode = sCode & "0002"
             End If
 390:    ElseIf Mid(cboCode3.Text, 1, 6) = "PT-100" Then
-400:        If Right(cboCode3.Text, 8) = "0.003916" Then
+400:        If Strings.Right(cboCode3.Text, 8) = "0.003916" Then
 410:            sCode = sCode & "0001"
-420:        ElseIf Right(cboCode3.Text, 7) = "0.00385" Then
+420:        ElseIf Strings.Right(cboCode3.Text, 7) = "0.00385" Then
 430:            sCode = sCode & "0000"
             End If
         End If

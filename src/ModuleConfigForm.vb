@@ -25,10 +25,6 @@ Partial Public Class ModuleConfigForm
 
     Private m_iSelectedTabIndex As Integer
 
-    Private m_iInputTypeCode1 As Integer
-
-    Private m_iOutputTypeCode1 As Integer
-
     'IP No. of Vista (use for GO TO IP button)
     Private m_sIP As String
     ''' <summary>

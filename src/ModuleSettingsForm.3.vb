@@ -32,8 +32,8 @@ Partial Public Class ModuleSettingsForm
         m_flgExitUpdate = True
 
         'Clear the serial buffers
-        frmMainMDI.SerialPort1.DiscardInBuffer()
-        frmMainMDI.SerialPort1.DiscardOutBuffer()
+        modOperationMDI.SerialPort1.DiscardInBuffer()
+        modOperationMDI.SerialPort1.DiscardOutBuffer()
 
         ' On Error Resume Next is active, so a failed discard on a closed port shows up only
         ' here.
@@ -278,8 +278,8 @@ Partial Public Class ModuleSettingsForm
         strBit = strValue & "00"
 
         On Error Resume Next
-        frmMainMDI.SerialPort1.DiscardInBuffer()
-        frmMainMDI.SerialPort1.DiscardOutBuffer()
+        modOperationMDI.SerialPort1.DiscardInBuffer()
+        modOperationMDI.SerialPort1.DiscardOutBuffer()
         If Err.Number > 0 Then
             g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
             ComIsDisconnected()
@@ -480,8 +480,8 @@ Partial Public Class ModuleSettingsForm
 
         Dim flgTmp As Boolean
         On Error Resume Next
-        frmMainMDI.SerialPort1.DiscardInBuffer()
-        frmMainMDI.SerialPort1.DiscardOutBuffer()
+        modOperationMDI.SerialPort1.DiscardInBuffer()
+        modOperationMDI.SerialPort1.DiscardOutBuffer()
 
         If Err.Number > 0 Then
             g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected

@@ -68,11 +68,11 @@ Partial Public Class ModuleSettingsForm
                     Call ReadVersion(txtVer)
                 End If
 
-                Call ReadPODO()
-                Call ReadCFS()
-                Call ReadAIType()
-                Call ReadAQType()
-                Call ReadMisc()
+                Call ReadPODO(False)
+                Call ReadCFS(False)
+                Call ReadAIType(False)
+                Call ReadAQType(False)
+                Call ReadMisc(False)
 
             End If
             frmMainMDI.Status4.Text = "Polling"

@@ -433,7 +433,7 @@ DoExit_And_LoadStatus:
     End Sub
 #End Region
 #Region "frmMain1819_Action_Sheet Controls"
-    Private Sub GridAI1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub GridAI1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles GridAI1.MouseMove
         If TimerSearch.Enabled = False And m_flgClick = True Then
             TimerSearch.Enabled = True
             m_flgClick = False

@@ -17,6 +17,9 @@ Partial Public Class ModuleSettingsForm12
     ''' </summary>
     Private m_Command As OleDbCommand
     Private m_Reader As OleDbDataReader
+    Private Const OK_Renamed As String = "OK"
+    Private Const ATCText As String = "Fabrikam"
+    Private Const COMText As String = "COM"
 
     ''' <summary>
     ''' VB array bounds are inclusive, so (15) gives sixteen slots, indices 0 to 15, one for

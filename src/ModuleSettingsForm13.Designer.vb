@@ -110,7 +110,7 @@ Partial Class ModuleSettingsForm13
         Me.txtMask = New System.Windows.Forms.TextBox()
         Me.lblP3 = New System.Windows.Forms.Label()
         Me.lblMask = New System.Windows.Forms.Label()
-        Me.lblIP = New System.Windows.Forms.Label()
+        Me.IpLabel = New System.Windows.Forms.Label()
         Me.txtIP = New System.Windows.Forms.TextBox()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
         Me.txtMAC = New System.Windows.Forms.TextBox()
@@ -1117,7 +1117,7 @@ Partial Class ModuleSettingsForm13
         Me.grpIP.Controls.Add(Me.txtMask)
         Me.grpIP.Controls.Add(Me.lblP3)
         Me.grpIP.Controls.Add(Me.lblMask)
-        Me.grpIP.Controls.Add(Me.lblIP)
+        Me.grpIP.Controls.Add(Me.IpLabel)
         Me.grpIP.Controls.Add(Me.txtIP)
         Me.grpIP.Controls.Add(Me.TextBox6)
         Me.grpIP.Location = New System.Drawing.Point(27, 132)
@@ -1398,13 +1398,13 @@ Partial Class ModuleSettingsForm13
         '
         'lblIP
         '
-        Me.lblIP.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblIP.Location = New System.Drawing.Point(12, 19)
-        Me.lblIP.Name = "lblIP"
-        Me.lblIP.Size = New System.Drawing.Size(54, 15)
-        Me.lblIP.TabIndex = 246
-        Me.lblIP.Text = "IP"
-        Me.lblIP.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.IpLabel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.IpLabel.Location = New System.Drawing.Point(12, 19)
+        Me.IpLabel.Name = "lblIP"
+        Me.IpLabel.Size = New System.Drawing.Size(54, 15)
+        Me.IpLabel.TabIndex = 246
+        Me.IpLabel.Text = "IP"
+        Me.IpLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtIP
         '

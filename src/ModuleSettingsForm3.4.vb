@@ -141,7 +141,7 @@ Partial Public Class ModuleSettingsForm3
 
         ' After a reload, polling goes on only if the load left the message as "OK".
         If g_flgReloadFrom Then
-            frm1020_Load(sender, e)
+            ModuleSettingsForm3_Load(sender, e)
             g_flgReloadFrom = False
             If Not (g_strErrMessage = "OK") Then
                 ClearDIDOForTimeout("Disconnected")

@@ -29,11 +29,11 @@ Partial Public Class ModuleSettingsForm4
 		eventArgs.KeyChar = Chr(0)
 	End Sub
 	
-	Private Sub cboCodeOut0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub cboCodeOut0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cboCodeOut0.KeyPress
 		eventArgs.KeyChar = Chr(0)
 	End Sub
 	
-	Private Sub cboCodeOut1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub cboCodeOut1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cboCodeOut1.KeyPress
 		eventArgs.KeyChar = Chr(0)
 	End Sub
 	

@@ -13,7 +13,7 @@ Partial Public Class ModuleSettingsForm4
     ''' The same frmForceAOMDI object serves every button. Any field not assigned before ShowDialog
     ''' keeps the value from the previous opening.
     ''' </summary>
-    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ4PF.Click
+    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FilterButton4.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -45,7 +45,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ5PF.Click
+    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FilterButton5.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -286,7 +286,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub cmdAQ0ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ0ABF.Click
+    Private Sub cmdAQ0ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Aq0AbfButton.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -312,7 +312,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub cmdAQ1ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ1ABF.Click
+    Private Sub cmdAQ1ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Aq1AbfButton.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -336,7 +336,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub cmdAQ2ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ2ABF.Click
+    Private Sub cmdAQ2ABF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Aq2AbfButton.Click
 
         Me.Cursor = Cursors.WaitCursor
 

@@ -210,7 +210,7 @@ Partial Public Class ModuleSettingsForm6
         cmdUpdatePODO_Click(sender, e)
     End Sub
 
-    Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ0.Click
+    Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalogOutput0Button.Click
         Me.Cursor = Cursors.WaitCursor
         ' Forcing is refused while the last communication reported an error.
         If g_strErrMessage <> "OK" Then
@@ -236,7 +236,7 @@ Partial Public Class ModuleSettingsForm6
         End If
     End Sub
 
-    Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ1.Click
+    Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalogOutput1Button.Click
         Me.Cursor = Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(100)

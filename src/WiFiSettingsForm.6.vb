@@ -201,7 +201,7 @@ Partial Public Class WiFiSettingsForm
         Call cmdUpdatePODO_Click(sender, e)
     End Sub
 
-    Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ0.Click
+    Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AQ0Button.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         ' Forcing is only offered while the last communication succeeded.
         If g_strErrMessage <> "OK" Then
@@ -226,7 +226,7 @@ Partial Public Class WiFiSettingsForm
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ1.Click
+    Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AQ1Button.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         If g_strErrMessage <> "OK" Then
             System.Threading.Thread.Sleep(100)

@@ -96,12 +96,6 @@ Partial Public Class WiFiSettingsForm
     Dim _digitalInputCount As Integer
     Dim DoChannelCount As Integer
 
-    Dim iTop2 As Integer
-    Dim iTop3 As Integer
-    Dim iTop4 As Integer
-    Dim iTop5 As Integer
-    Dim iTop6 As Integer
-    Dim iTop7 As Integer
     Dim m_iDHCPcount As Integer
     Dim m_iErrCount As Integer
 

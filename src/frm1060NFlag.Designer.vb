@@ -54,4 +54,26 @@ Partial Class frm1060NFlag
     Friend WithEvents FlagButton66 As System.Windows.Forms.Button
     Friend WithEvents FlagButton67 As System.Windows.Forms.Button
     Friend WithEvents FlagButton68 As System.Windows.Forms.Button
+    Friend WithEvents bb0 As System.Windows.Forms.Button
+    Friend WithEvents bb1 As System.Windows.Forms.Button
+    Friend WithEvents bb2 As System.Windows.Forms.Button
+    Friend WithEvents bb3 As System.Windows.Forms.Button
+    Friend WithEvents bb4 As System.Windows.Forms.Button
+    Friend WithEvents bb5 As System.Windows.Forms.Button
+    Friend WithEvents bb6 As System.Windows.Forms.Button
+    Friend WithEvents bb7 As System.Windows.Forms.Button
+    Friend WithEvents bb8 As System.Windows.Forms.Button
+    Friend WithEvents bb9 As System.Windows.Forms.Button
+    Friend WithEvents bb10 As System.Windows.Forms.Button
+    Friend WithEvents bb11 As System.Windows.Forms.Button
+    Friend WithEvents bb12 As System.Windows.Forms.Button
+    Friend WithEvents bb13 As System.Windows.Forms.Button
+    Friend WithEvents bb14 As System.Windows.Forms.Button
+    Friend WithEvents bb15 As System.Windows.Forms.Button
+    Friend WithEvents bb18 As System.Windows.Forms.Button
+    Friend WithEvents bb19 As System.Windows.Forms.Button
+    Friend WithEvents bb20 As System.Windows.Forms.Button
+    Friend WithEvents bb21 As System.Windows.Forms.Button
+    Friend WithEvents bb22 As System.Windows.Forms.Button
+    Friend WithEvents bb23 As System.Windows.Forms.Button
 End Class

@@ -7,6 +7,13 @@ Partial Public Class frmAnalogInfo
 	Inherits System.Windows.Forms.Form
 	
     ''' <summary>
+    ''' WaitCallback target queued by cmdExcel_Click: runs the export on a thread-pool thread.
+    ''' </summary>
+    Private Sub ExportToExcelAction(ByVal state As Object)
+        ExportToExcel()
+    End Sub
+
+    ''' <summary>
     ''' Any runtime error jumps to ExitSub, so the flag reset, tree re-enable and result message run
     ''' on every path.
     ''' </summary>

@@ -1,14 +1,6 @@
 Partial Public Class frmAnalogInfo
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Jagged arrays indexed by pen number 1 to 10 first, then by sample position.
-    ''' </summary>
-    Dim m_arrRealTimeValue()() As Object
-    Dim m_arrHighValue()() As Object
-    Dim m_arrLowValue()() As Object
-
-    Dim arrLight()() As Windows.Forms.Panel
 
     ''' <summary>
     ''' Ignored while the realtime timer is stopped. Turning a pen off also disarms its alarm, so an

@@ -148,7 +148,7 @@ Partial Public Class frmAnalogInfo
 
         Dim sDay As String
 
-        sDay = Day(Now)
+        sDay = DateAndTime.Day(Now)
         sDay = IIf(Len(sDay) = 2, sDay, "0" & sDay)
         cboDBDayFrom.Text = sDay
         cboDBDayTo.Text = sDay
@@ -213,7 +213,7 @@ Partial Public Class frmAnalogInfo
 
 
         '=== For Firmware table, insert new one if it's needed. ===============================================================================
-        m_sFirmware = frm1010.txtVer.Text
+        m_sFirmware = AnalogIoForm.txtVer.Text
         lblFirmware.Text = m_sFirmware
         sSQL = "Select * From Firmware Where version=?"
         rsIV = New OleDbCommand(sSQL, g_cnAnalog)

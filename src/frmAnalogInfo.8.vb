@@ -381,17 +381,17 @@ Partial Public Class frmAnalogInfo
         ' to them once this form is gone.
         frmMainMDI.MenuItemRefresh.Enabled = True
         frmMainMDI.ToolbarRefresh.Enabled = True
-        frm1010.cmdAnaloInfo.Enabled = True
+        AnalogIoForm.cmdAnaloInfo.Enabled = True
         ' This sleep blocks the UI thread for the delay that Delay returns for the current baud
         ' rate, before the tree and the search and display timers resume.
         Threading.Thread.Sleep(Delay(f_iBaudRate))
         frmTree.TreeView1.Enabled = True
-        frm1010.TimerSearch.Enabled = True
+        AnalogIoForm.TimerSearch.Enabled = True
         frmMainMDI.TimerDisplay.Enabled = True
-        frm1010.grpARModules.Enabled = True
-        frm1010.SSTabModule.Enabled = True
-        frm1010.grpAO.Enabled = True
-        frm1010.grpDO.Enabled = True
+        AnalogIoForm.grpARModules.Enabled = True
+        AnalogIoForm.SSTabModule.Enabled = True
+        AnalogIoForm.AnalogOutputGroup.Enabled = True
+        AnalogIoForm.grpDO.Enabled = True
 
         ' The shared connection is closed last, after every caller that might still use it has
         ' been re-enabled.

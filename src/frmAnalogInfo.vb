@@ -234,16 +234,6 @@ Partial Public Class frmAnalogInfo
 
     Private m_iQueryCount As Integer
     Private m_iHistTrendLength As Integer
-    ''' <summary>
-    ''' Jagged arrays: the outer array and each inner array are created separately. Inner lengths
-    ''' can differ, and an inner array not yet created is Nothing.
-    ''' </summary>
-    Private m_arrHistoricalX()() As Object
-    ''' <summary>
-    ''' Jagged like m_arrHistoricalX. Each inner array needs its own creation before its elements
-    ''' can be set.
-    ''' </summary>
-    Private m_arrHistoricalValue()() As Object
     Public f_sData As String
     Public f_iMax As Integer
     Public f_iHigh As Integer
@@ -254,21 +244,6 @@ Partial Public Class frmAnalogInfo
     Public LowValue As Integer
     Public f_flgCancel As Boolean
 
-    ''' <summary>
-    ''' Jagged like m_arrHistoricalX. Inner arrays are allocated one by one.
-    ''' </summary>
-    Private m_arrRealTimeX()() As Object
-    Private m_arrRealTimeValue()() As Object
-    ''' <summary>
-    ''' Jagged. An inner array not yet created is Nothing, and indexing into it throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Private m_arrHighValue()() As Object
-    Private m_arrLowValue()() As Object
-    ''' <summary>
-    ''' Jagged array of panels. Each inner array holds references to existing panels, not copies.
-    ''' </summary>
-    Private arrLight()() As Panel
     Private m_flgMainSwitchOnOff As Boolean
     Private m_flgMainAlarmOnOff As Boolean
     Private m_ChartSpace As AxOWC11.AxChartSpace

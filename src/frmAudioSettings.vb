@@ -37,10 +37,6 @@ Partial Public Class frmAudioSettings
 
 #Region "Data Type Structures"
 
-    Private Structure structFile
-        Dim sPath As String
-        Dim iDuration As Integer
-    End Structure
 
 #End Region
 

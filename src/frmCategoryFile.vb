@@ -285,11 +285,11 @@ Public Class frmCategoryFile
         ' Sets the refresh flag on the device form whose name contains 1188, 5288 or 5388. Any
         ' other form name sets no flag.
         If InStr(f_sFormName, "1188") > 0 Then
-            frmDB1188.f_flgRefreshDB1188 = True
+            DatabaseForm.f_flgRefreshDB1188 = True
         ElseIf InStr(f_sFormName, "5288") > 0 Then
-            frmDB5288.f_flgRefreshDB1188 = True
+            DatabaseForm2.f_flgRefreshDB1188 = True
         ElseIf InStr(f_sFormName, "5388") > 0 Then
-            frmDB5388.f_flgRefreshDB1188 = True
+            DatabaseForm3.f_flgRefreshDB1188 = True
         End If
 
         m_BackupConnection = Nothing

@@ -53,67 +53,67 @@ Partial Public Class ControllerCalibrationForm
         ' editor on ARController_53.mdb, and any other Ethernet link opens the 5288 editor.
         If g_isEthernetConnected = True Then
             If _useTcp = True Then
-                frmDB5388.f_flgTCP = True
-                frmDB5388.f_sProtocol = g_sProtocol
-                frmDB5388.f_iBaudRate = g_iBaudRate
-                frmDB5388.f_iStation = g_iStation
+                DatabaseForm3.UseTcp = True
+                DatabaseForm3.f_sProtocol = g_sProtocol
+                DatabaseForm3.f_iBaudRate = g_iBaudRate
+                DatabaseForm3.f_iStation = g_iStation
                 ' There is no serial line over Ethernet, so the serial settings and write COM port
                 ' are set to "--".
-                frmDB5388.f_sSettings = "--"
-                frmDB5388.f_sModuleType = g_sModuleType
-                frmDB5388.f_sDatabaseFile = Application.StartupPath & "\ARController_53.mdb"
-                frmDB5388.f_sProtocolEthernet = g_sProtocol
-                frmDB5388.f_sIPEthernet = g_SelectedNode.Parent.Text
-                frmDB5388.f_sServerIPEthernet = g_sServerIP
-                frmDB5388.f_sCOMPortWrite = "--"
-                frmDB5388.f_sProtocolWrite = "Modbus TCP"
+                DatabaseForm3.f_sSettings = "--"
+                DatabaseForm3.f_sModuleType = g_sModuleType
+                DatabaseForm3.f_sDatabaseFile = Application.StartupPath & "\ARController_53.mdb"
+                DatabaseForm3.f_sProtocolEthernet = g_sProtocol
+                DatabaseForm3.f_sIPEthernet = g_SelectedNode.Parent.Text
+                DatabaseForm3.f_sServerIPEthernet = g_sServerIP
+                DatabaseForm3.f_sCOMPortWrite = "--"
+                DatabaseForm3.f_sProtocolWrite = "Modbus TCP"
             Else
-                frmDB5288.f_sProtocol = g_sProtocol
-                frmDB5288.f_iBaudRate = g_iBaudRate
-                frmDB5288.f_iStation = g_iStation
-                frmDB5288.f_sSettings = "--"
-                frmDB5288.f_sModuleType = g_sModuleType
-                frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
-                frmDB5288.f_sProtocolEthernet = g_sProtocol
-                frmDB5288.f_sIPEthernet = g_SelectedNode.Parent.Text
-                frmDB5288.f_sServerIPEthernet = g_sServerIP
-                frmDB5288.f_sCOMPortWrite = "--"
-                frmDB5288.f_sProtocolWrite = g_strConnectType
+                DatabaseForm2.f_sProtocol = g_sProtocol
+                DatabaseForm2.f_iBaudRate = g_iBaudRate
+                DatabaseForm2.f_iStation = g_iStation
+                DatabaseForm2.f_sSettings = "--"
+                DatabaseForm2.f_sModuleType = g_sModuleType
+                DatabaseForm2.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm2.f_sProtocolEthernet = g_sProtocol
+                DatabaseForm2.f_sIPEthernet = g_SelectedNode.Parent.Text
+                DatabaseForm2.f_sServerIPEthernet = g_sServerIP
+                DatabaseForm2.f_sCOMPortWrite = "--"
+                DatabaseForm2.f_sProtocolWrite = g_strConnectType
             End If
         Else
             If g_sModuleType = "5288" OrElse _
                g_sModuleType = "5289" OrElse _
                g_sModuleType = "5290" Then
-                frmDB5288.f_sProtocol = g_sProtocol
-                frmDB5288.f_iBaudRate = g_iBaudRate
-                frmDB5288.f_iStation = g_iStation
+                DatabaseForm2.f_sProtocol = g_sProtocol
+                DatabaseForm2.f_iBaudRate = g_iBaudRate
+                DatabaseForm2.f_iStation = g_iStation
                 ' The serial settings string is the baud rate, a comma, then g_sSettings.
-                frmDB5288.f_sSettings = g_iBaudRate & "," & g_sSettings
-                frmDB5288.f_sModuleType = g_sModuleType
-                frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm2.f_sSettings = g_iBaudRate & "," & g_sSettings
+                DatabaseForm2.f_sModuleType = g_sModuleType
+                DatabaseForm2.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
                 g_strClientType = "--"
-                frmDB5288.f_sCOMPortWrite = g_iCOMPort
-                frmDB5288.f_sProtocolWrite = g_sProtocol
+                DatabaseForm2.f_sCOMPortWrite = g_iCOMPort
+                DatabaseForm2.f_sProtocolWrite = g_sProtocol
             ElseIf g_sModuleType = "5388" OrElse _
                    g_sModuleType = "5389" OrElse _
                    g_sModuleType = "5390" Then
-                frmDB5388.f_flgTCP = False
-                frmDB5388.f_sProtocol = g_sProtocol
-                frmDB5388.f_iBaudRate = g_iBaudRate
-                frmDB5388.f_iStation = g_iStation
-                frmDB5388.f_sSettings = g_iBaudRate & "," & g_sSettings
-                frmDB5388.f_sModuleType = g_sModuleType
-                frmDB5388.f_sDatabaseFile = Application.StartupPath & "\ARController_53.mdb"
+                DatabaseForm3.UseTcp = False
+                DatabaseForm3.f_sProtocol = g_sProtocol
+                DatabaseForm3.f_iBaudRate = g_iBaudRate
+                DatabaseForm3.f_iStation = g_iStation
+                DatabaseForm3.f_sSettings = g_iBaudRate & "," & g_sSettings
+                DatabaseForm3.f_sModuleType = g_sModuleType
+                DatabaseForm3.f_sDatabaseFile = Application.StartupPath & "\ARController_53.mdb"
                 g_strClientType = "--"
-                frmDB5388.f_sCOMPortWrite = g_iCOMPort
-                frmDB5388.f_sProtocolWrite = g_sProtocol
+                DatabaseForm3.f_sCOMPortWrite = g_iCOMPort
+                DatabaseForm3.f_sProtocolWrite = g_sProtocol
             Else
-                frmDB1188.f_sProtocol = g_sProtocol
-                frmDB1188.f_iBaudRate = g_iBaudRate
-                frmDB1188.f_iStation = g_iStation
-                frmDB1188.f_sSettings = g_iBaudRate & "," & g_sSettings
-                frmDB1188.f_sModuleType = g_sModuleType
-                frmDB1188.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm.f_sProtocol = g_sProtocol
+                DatabaseForm.f_iBaudRate = g_iBaudRate
+                DatabaseForm.f_iStation = g_iStation
+                DatabaseForm.f_sSettings = g_iBaudRate & "," & g_sSettings
+                DatabaseForm.f_sModuleType = g_sModuleType
+                DatabaseForm.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
             End If
         End If
 
@@ -136,25 +136,25 @@ Partial Public Class ControllerCalibrationForm
                 g_sOpenDBForm = "5388"
                 ' Show is non-modal, so this handler returns at once. The disabled controls and
                 ' g_flgFormDBControllerIsOpen remain set after it returns.
-                frmDB5388.Show()
+                DatabaseForm3.Show()
             Else
                 g_sOpenDBForm = "5288"
-                frmDB5288.Show()
+                DatabaseForm2.Show()
             End If
         Else
             If g_sModuleType = "5288" OrElse _
                g_sModuleType = "5289" OrElse _
                g_sModuleType = "5290" Then
                 g_sOpenDBForm = "5288"
-                frmDB5288.Show()
+                DatabaseForm2.Show()
             ElseIf g_sModuleType = "5388" OrElse _
                    g_sModuleType = "5389" OrElse _
                    g_sModuleType = "5390" Then
                 g_sOpenDBForm = "5388"
-                frmDB5388.Show()
+                DatabaseForm3.Show()
             Else
                 g_sOpenDBForm = "1188"
-                frmDB1188.Show()
+                DatabaseForm.Show()
             End If
         End If
 

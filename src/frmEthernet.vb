@@ -508,9 +508,9 @@ Public Class frmEthernet
         frmMainMDI.Cursor = Cursors.WaitCursor
         Me.Cursor = Cursors.WaitCursor
         ' Only the first three octets are passed to the search form.
-        frmSearchIP.f_sIP1 = txtIP1.Text
-        frmSearchIP.f_sIP2 = txtIP2.Text
-        frmSearchIP.f_sIP3 = txtIP3.Text
+        frmSearchIP.FirstIpPart = txtIP1.Text
+        frmSearchIP.SecondIpPart = txtIP2.Text
+        frmSearchIP.ThirdIpPart = txtIP3.Text
         frmSearchIP.f_sSelectedNodeIP = g_SelectedNode.Text
         frmSearchIP.ShowDialog()
         frmMainMDI.Cursor = Cursors.Default

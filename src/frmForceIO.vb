@@ -26,10 +26,10 @@ Public Class frmForceIO
         scmd.Parameters.AddWithValue("@Tags", f_strTag)
         srd = scmd.ExecuteReader
         srd.Read()
-        ' Category holds two 2-character IDs, main then sub; for example, "0102" gives main ID
-        ' "01" and sub ID "02".
-        m_sMainID = Mid(srd("Category").ToString, 1, 2)
-        m_sSubID = Mid(srd("Category").ToString, 3, 2)
+        ' Category holds two 4-character IDs, main then sub; for example, "00010002" gives main
+        ' ID "0001" and sub ID "0002".
+        m_sMainID = Mid(srd("Category").ToString, 1, 4)
+        m_sSubID = Mid(srd("Category").ToString, 5, 4)
         txtAlias.Text = srd("sAlias").ToString
         ' Each reader is closed before the next command runs on the same connection.
         srd.Close()
@@ -152,6 +152,17 @@ Public Class frmForceIO
         '寫入繼電器(Coil)
         Dim iStatus As String
         Dim strVal As String
+        Dim sProtocol As String
+        Dim iStation As Integer
+
+        ' The controller database screen that opened this dialog holds the line settings.
+        If g_sOpenDBForm = "5288" Then
+            sProtocol = DatabaseForm2.f_sProtocol : iStation = DatabaseForm2.f_iStation
+        ElseIf g_sOpenDBForm = "5388" Then
+            sProtocol = DatabaseForm3.f_sProtocol : iStation = DatabaseForm3.f_iStation
+        Else
+            sProtocol = DatabaseForm.f_sProtocol : iStation = DatabaseForm.f_iStation
+        End If
 
         ' Modbus function 05 sets a coil on with FF00 and off with 0000; FF or 00 is passed here.
         If optOn.Checked = True Then
@@ -161,10 +172,10 @@ Public Class frmForceIO
         End If
         ' With any protocol other than RTU or ASCII nothing is written, but the dialog still
         ' closes.
-        If frmAnalogInfo.f_sProtocol = "RTU" Then
-            iStatus = Modbus05H_RTU(frmAnalogInfo.f_iStation, f_iPos, strVal)
-        ElseIf frmAnalogInfo.f_sProtocol = "ASCII" Then
-            iStatus = Modbus05H_ASCII(frmAnalogInfo.f_iStation, f_iPos, strVal)
+        If sProtocol = "RTU" Then
+            iStatus = Modbus05H_RTU(iStation, f_iPos, strVal)
+        ElseIf sProtocol = "ASCII" Then
+            iStatus = Modbus05H_ASCII(iStation, f_iPos, strVal)
         End If
         Me.Dispose()
 
@@ -237,90 +248,90 @@ Public Class frmForceIO
                 '更新主畫面 TagIndexMapping DI 相關資料
                 For iIndex = 0 To 255
                     ' DI slots start at 0, so the slot position itself indexes f_arrTagDI.
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
                         Exit For
                     End If
                 Next iIndex
-                frmDB1188.f_arrTagDI(iIndex).Tags = f_strTag
-                frmDB1188.f_arrTagDI(iIndex).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDI(iIndex).sAlias = txtAlias.Text
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_arrTagDI(iIndex).Tags = f_strTag
+                DatabaseForm.f_arrTagDI(iIndex).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDI(iIndex).sAlias = txtAlias.Text
+                DatabaseForm.f_flgDigitalRefresh = True
 
             ElseIf Mid(f_strTag, 1, 1) = "Q" Then
 
                 '更新主畫面 TagIndexMapping DQ 相關資料
                 For iIndex = 256 To 383
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
-                        iTagIndex = frmDB1188.f_arrTagIndexMapping(iIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                        iTagIndex = DatabaseForm.f_arrTagIndexMapping(iIndex).Index
                         Exit For
                     End If
                 Next iIndex
                 ' Mapping indexes for outputs are offset by 257; for example, a mapping Index of
                 ' 257 lands in f_arrTagDQ(0).
-                frmDB1188.f_arrTagDQ(iTagIndex - 257).Tags = f_strTag
-                frmDB1188.f_arrTagDQ(iTagIndex - 257).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDQ(iTagIndex - 257).sAlias = txtAlias.Text
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_arrTagDQ(iTagIndex - 257).Tags = f_strTag
+                DatabaseForm.f_arrTagDQ(iTagIndex - 257).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDQ(iTagIndex - 257).sAlias = txtAlias.Text
+                DatabaseForm.f_flgDigitalRefresh = True
 
             ElseIf Mid(f_strTag, 1, 1) = "M" Then
 
                 '更新主畫面 TagIndexMapping DFlag 相關資料
                 For iIndex = 384 To 895
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
-                        iTagIndex = frmDB1188.f_arrTagIndexMapping(iIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                        iTagIndex = DatabaseForm.f_arrTagIndexMapping(iIndex).Index
                         Exit For
                     End If
                 Next iIndex
                 ' Flag mapping indexes are offset by 385 into f_arrTagDFlag.
-                frmDB1188.f_arrTagDFlag(iTagIndex - 385).Tags = f_strTag
-                frmDB1188.f_arrTagDFlag(iTagIndex - 385).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDFlag(iTagIndex - 385).sAlias = txtAlias.Text
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_arrTagDFlag(iTagIndex - 385).Tags = f_strTag
+                DatabaseForm.f_arrTagDFlag(iTagIndex - 385).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDFlag(iTagIndex - 385).sAlias = txtAlias.Text
+                DatabaseForm.f_flgDigitalRefresh = True
 
             ElseIf Mid(f_strTag, 1, 2) = "AI" Then
 
                 '更新主畫面 TagIndexMapping AI 相關資料
                 For iIndex = 896 To 959
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
-                        iTagIndex = frmDB1188.f_arrTagIndexMapping(iIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                        iTagIndex = DatabaseForm.f_arrTagIndexMapping(iIndex).Index
                         Exit For
                     End If
                 Next iIndex
                 ' Analog input mapping indexes are offset by 897 into f_arrTagAI.
-                frmDB1188.f_arrTagAI(iTagIndex - 897).Tags = f_strTag
-                frmDB1188.f_arrTagAI(iTagIndex - 897).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAI(iTagIndex - 897).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAI(iTagIndex - 897).Tags = f_strTag
+                DatabaseForm.f_arrTagAI(iTagIndex - 897).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAI(iTagIndex - 897).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
 
             ElseIf Mid(f_strTag, 1, 2) = "AQ" Then
 
                 '更新主畫面 TagIndexMapping AQ 相關資料
                 For iIndex = 960 To 991
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
-                        iTagIndex = frmDB1188.f_arrTagIndexMapping(iIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                        iTagIndex = DatabaseForm.f_arrTagIndexMapping(iIndex).Index
                         Exit For
                     End If
                 Next iIndex
                 ' Analog output mapping indexes are offset by 961 into f_arrTagAQ.
-                frmDB1188.f_arrTagAQ(iTagIndex - 961).Tags = f_strTag
-                frmDB1188.f_arrTagAQ(iTagIndex - 961).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAQ(iTagIndex - 961).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAQ(iTagIndex - 961).Tags = f_strTag
+                DatabaseForm.f_arrTagAQ(iTagIndex - 961).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAQ(iTagIndex - 961).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
 
             ElseIf Mid(f_strTag, 1, 2) = "AM" Then
 
                 '更新主畫面 TagIndexMapping AFlag 相關資料
                 For iIndex = 992 To 1503
-                    If frmDB1188.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
-                        iTagIndex = frmDB1188.f_arrTagIndexMapping(iIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(iIndex).Tags = f_strTag Then
+                        iTagIndex = DatabaseForm.f_arrTagIndexMapping(iIndex).Index
                         Exit For
                     End If
                 Next iIndex
                 ' Analog flag mapping indexes are offset by 993 into f_arrTagAFlag.
-                frmDB1188.f_arrTagAFlag(iTagIndex - 993).Tags = f_strTag
-                frmDB1188.f_arrTagAFlag(iTagIndex - 993).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAFlag(iTagIndex - 993).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAFlag(iTagIndex - 993).Tags = f_strTag
+                DatabaseForm.f_arrTagAFlag(iTagIndex - 993).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAFlag(iTagIndex - 993).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
 
             End If
 
@@ -329,9 +340,9 @@ Public Class frmForceIO
             txtAlias.ReadOnly = True
 
             '當資料修改後需要更新主畫面列表中的資料
-            frmDB1188.f_flgIOUpdate = True
-            frmDB1188.f_sPrimaryCategory = txtMain.Text
-            frmDB1188.f_sSecondaryCategory = txtSub.Text
+            DatabaseForm.f_flgIOUpdate = True
+            DatabaseForm.f_sPrimaryCategory = txtMain.Text
+            DatabaseForm.f_sSecondaryCategory = txtSub.Text
 
             MsgBox("The operation is completed." & Space(6), vbInformation, "ATC")
 

@@ -34,7 +34,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If frmDB1188.cmdDBWrite.Enabled = False Then
+            If DatabaseForm.cmdDBWrite.Enabled = False Then
                 strBuffer = LoadLangString("9007") & Space(6) & vbNewLine   'No data in database need to be transferred.
             Else
                 strBuffer = LoadLangString("9008") & Space(6) & vbNewLine   '"There is/are some data in database that need to be transferred."
@@ -67,9 +67,9 @@ Partial Public Class frmMain
                 ' Only the form named by m_sOpenDBForm is disposed; any other value disposes
                 ' neither form.
                 If m_sOpenDBForm = "5288" Or m_sOpenDBForm = "5388" Then
-                    frmDB5288.Dispose()
+                    DatabaseForm3.Dispose()
                 ElseIf m_sOpenDBForm = "1188" Then
-                    frmDB1188.Dispose()
+                    DatabaseForm.Dispose()
                 End If
             End If
         End If

@@ -49,7 +49,7 @@ Partial Public Class frmMain
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
             strTemp = Month(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
-            strTemp = Day(Now)
+            strTemp = DateAndTime.Day(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
             strTemp = Hour(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
@@ -74,7 +74,7 @@ Partial Public Class frmMain
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
             strTemp = Month(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
-            strTemp = Day(Now)
+            strTemp = DateAndTime.Day(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
             strTemp = Hour(Now)
             strValue = strValue & Strings.Right("000" & Hex(strTemp), 4)
@@ -117,7 +117,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCYear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCYear_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboControllerRTCYear.TextChanged
         ' Zero means no year entry is in progress, so text set from code is ignored here.
         If m_i1188FocusOnWho = 0 Then Exit Sub
 
@@ -136,7 +136,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCYear_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCYear_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCYear.DropDown
         m_flgControllerRTCTextChanged = True
         m_i1188FocusOnWho = 1
 
@@ -146,11 +146,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCYear_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCYear_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCYear.DropDownClosed
         m_flgControllerRTCTextChanged = False
     End Sub
 
-    Private Sub cboControllerRTCYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCYear.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboTextYear = cboControllerRTCYear.Text
             m_flgPressDelYear = True
@@ -167,7 +167,7 @@ Partial Public Class frmMain
         m_i1188FocusOnWho = 1
     End Sub
 
-    Private Sub cboControllerRTCYear_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCYear_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCYear.KeyUp
         'if KeyCode is Del, then return the previous text in the Text Box
         If m_flgPressDelYear Then
             ' Delete produces no KeyPress, so the KeyPress handler cannot block it. The text saved
@@ -177,13 +177,13 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboControllerRTCYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboControllerRTCYear.KeyPress
         ' Overwrites every typed character, so the year changes only through the list or the arrow
         ' keys.
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboControllerRTCMonth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCMonth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboControllerRTCMonth.TextChanged
 
         ' Zero means no month entry is in progress, so text set from code is ignored here.
         If m_i1188FocusOnWho = 0 Then Exit Sub
@@ -202,7 +202,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub cboControllerRTCMonth_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCMonth_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCMonth.DropDown
 
         m_flgControllerRTCTextChanged = True
         m_i1188FocusOnWho = 2
@@ -213,11 +213,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCMonth_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCMonth_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCMonth.DropDownClosed
         m_flgControllerRTCTextChanged = False
     End Sub
 
-    Private Sub cboControllerRTCMonth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCMonth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCMonth.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboTextMonth = cboControllerRTCMonth.Text
             m_flgPressDelMonth = True
@@ -233,7 +233,7 @@ Partial Public Class frmMain
         m_i1188FocusOnWho = 2
     End Sub
 
-    Private Sub cboControllerRTCMonth_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCMonth_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCMonth.KeyUp
         'if KeyCode is Del, then return the previous text in the Text Box
         If m_flgPressDelMonth Then
             ' Delete produces no KeyPress, so the text saved at KeyDown is restored here.
@@ -241,11 +241,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub cboControllerRTCMonth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboControllerRTCMonth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboControllerRTCMonth.KeyPress
         e.KeyChar = ""
     End Sub
 
-    Private Sub cboControllerRTCDay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCDay_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboControllerRTCDay.TextChanged
 
         ' Zero means no day entry is in progress, so text set from code is ignored here.
         If m_i1188FocusOnWho = 0 Then Exit Sub
@@ -264,7 +264,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub cboControllerRTCDay_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCDay_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCDay.DropDown
 
         m_flgControllerRTCTextChanged = True
         m_i1188FocusOnWho = 3
@@ -275,11 +275,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboControllerRTCDay_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboControllerRTCDay_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboControllerRTCDay.DropDownClosed
         m_flgControllerRTCTextChanged = False
     End Sub
 
-    Private Sub cboControllerRTCDay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCDay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCDay.KeyDown
         If e.KeyCode = Keys.Delete Then
             m_sPreCboTextDay = cboControllerRTCDay.Text
             m_flgPressDelDay = True
@@ -295,7 +295,7 @@ Partial Public Class frmMain
         m_i1188FocusOnWho = 2
     End Sub
 
-    Private Sub cboControllerRTCDay_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboControllerRTCDay_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboControllerRTCDay.KeyUp
         'if KeyCode is Del, then return the previous text in the Text Box
         If m_flgPressDelDay Then
             ' Delete produces no KeyPress, so the text saved at KeyDown is restored here.
@@ -303,7 +303,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub cboControllerRTCDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboControllerRTCDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboControllerRTCDay.KeyPress
         e.KeyChar = ""
     End Sub
 
@@ -407,7 +407,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub txtControllerRTCSec_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtControllerRTCSec_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtControllerRTCSec.TextChanged
         If m_i1188FocusOnWho = 0 Then Exit Sub
 
         ' Seconds above 59 are capped, for example "99" becomes "59".
@@ -416,11 +416,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub txtControllerRTCSec_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtControllerRTCSec_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtControllerRTCSec.GotFocus
         m_i1188FocusOnWho = 6
     End Sub
 
-    Private Sub txtControllerRTCSec_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtControllerRTCSec_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtControllerRTCSec.Leave
         ' Pads to two digits when leaving, for example "3" becomes "03" and an empty box becomes
         ' "00".
         If Len(txtControllerRTCSec.Text) = 1 Then
@@ -435,7 +435,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub txtControllerRTCSec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtControllerRTCSec_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtControllerRTCSec.KeyPress
         ' Only Backspace (8) and digits (48 to 57) are accepted. Each accepted key marks the time
         ' as edited.
         If Asc(e.KeyChar) <> 8 Then

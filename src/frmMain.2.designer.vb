@@ -5,8 +5,8 @@ Partial Class frmMain
     Private Sub InitializeComponentPart2()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Me.picRoot.Controls.Add(Me.TopLabel)
-        Me.picRoot.Controls.Add(Me.lbl_1051)
-        Me.picRoot.Controls.Add(Me.lbl_1000)
+        Me.picRoot.Controls.Add(Me.Model1051Label)
+        Me.picRoot.Controls.Add(Me.SeriesModulesLabel)
         Me.picRoot.Controls.Add(Me.lblSupport)
         Me.picRoot.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.picRoot.Location = New System.Drawing.Point(15, 138)
@@ -159,32 +159,32 @@ Partial Class frmMain
         Me.StatusLabel1057.TabIndex = 41
         Me.StatusLabel1057.Text = "1057"
         'lbl_1010
-        Me.lbl_1010.AutoSize = True
-        Me.lbl_1010.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_1010.Location = New System.Drawing.Point(60, 220)
-        Me.lbl_1010.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lbl_1010.Name = "lbl_1010"
-        Me.lbl_1010.Size = New System.Drawing.Size(35, 15)
-        Me.lbl_1010.TabIndex = 39
-        Me.lbl_1010.Text = "1010"
+        Me.Model1010Label.AutoSize = True
+        Me.Model1010Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Model1010Label.Location = New System.Drawing.Point(60, 220)
+        Me.Model1010Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Model1010Label.Name = "lbl_1010"
+        Me.Model1010Label.Size = New System.Drawing.Size(35, 15)
+        Me.Model1010Label.TabIndex = 39
+        Me.Model1010Label.Text = "1010"
         'lbl_1189
-        Me.lbl_1189.AutoSize = True
-        Me.lbl_1189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_1189.Location = New System.Drawing.Point(120, 115)
-        Me.lbl_1189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lbl_1189.Name = "lbl_1189"
-        Me.lbl_1189.Size = New System.Drawing.Size(35, 15)
-        Me.lbl_1189.TabIndex = 38
-        Me.lbl_1189.Text = "1189"
+        Me.Model1189Label.AutoSize = True
+        Me.Model1189Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Model1189Label.Location = New System.Drawing.Point(120, 115)
+        Me.Model1189Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Model1189Label.Name = "lbl_1189"
+        Me.Model1189Label.Size = New System.Drawing.Size(35, 15)
+        Me.Model1189Label.TabIndex = 38
+        Me.Model1189Label.Text = "1189"
         'lbl_1188
-        Me.lbl_1188.AutoSize = True
-        Me.lbl_1188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_1188.Location = New System.Drawing.Point(60, 115)
-        Me.lbl_1188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lbl_1188.Name = "lbl_1188"
-        Me.lbl_1188.Size = New System.Drawing.Size(35, 15)
-        Me.lbl_1188.TabIndex = 37
-        Me.lbl_1188.Text = "1188"
+        Me.Model1188Label.AutoSize = True
+        Me.Model1188Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Model1188Label.Location = New System.Drawing.Point(60, 115)
+        Me.Model1188Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Model1188Label.Name = "lbl_1188"
+        Me.Model1188Label.Size = New System.Drawing.Size(35, 15)
+        Me.Model1188Label.TabIndex = 37
+        Me.Model1188Label.Text = "1188"
         'lbl_Controller
         Me.lbl_Controller.AutoSize = True
         Me.lbl_Controller.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -195,14 +195,14 @@ Partial Class frmMain
         Me.lbl_Controller.TabIndex = 36
         Me.lbl_Controller.Text = "Controllers"
         'lbl_3016U
-        Me.lbl_3016U.AutoSize = True
-        Me.lbl_3016U.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_3016U.Location = New System.Drawing.Point(120, 295)
-        Me.lbl_3016U.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lbl_3016U.Name = "lbl_3016U"
-        Me.lbl_3016U.Size = New System.Drawing.Size(44, 15)
-        Me.lbl_3016U.TabIndex = 31
-        Me.lbl_3016U.Text = "3016U"
+        Me.Model3016ULabel.AutoSize = True
+        Me.Model3016ULabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Model3016ULabel.Location = New System.Drawing.Point(120, 295)
+        Me.Model3016ULabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Model3016ULabel.Name = "lbl_3016U"
+        Me.Model3016ULabel.Size = New System.Drawing.Size(44, 15)
+        Me.Model3016ULabel.TabIndex = 31
+        Me.Model3016ULabel.Text = "3016U"
         'WriteStatusLabel
         Me.WriteStatusLabel.AutoSize = True
         Me.WriteStatusLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -222,14 +222,14 @@ Partial Class frmMain
         Me.WriteCountLabel.TabIndex = 29
         Me.WriteCountLabel.Text = "4000 Series Time Switches"
         'lblOS
-        Me.lblOS.AutoSize = True
-        Me.lblOS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblOS.Location = New System.Drawing.Point(30, 45)
-        Me.lblOS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lblOS.Name = "lblOS"
-        Me.lblOS.Size = New System.Drawing.Size(211, 15)
-        Me.lblOS.TabIndex = 22
-        Me.lblOS.Text = "For Windows XP, 2000, 2003, Vista, 7"
+        Me.OSLabel.AutoSize = True
+        Me.OSLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OSLabel.Location = New System.Drawing.Point(30, 45)
+        Me.OSLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.OSLabel.Name = "lblOS"
+        Me.OSLabel.Size = New System.Drawing.Size(211, 15)
+        Me.OSLabel.TabIndex = 22
+        Me.OSLabel.Text = "For Windows XP, 2000, 2003, Vista, 7"
         'TimeoutValueLabel
         Me.TimeoutValueLabel.AutoSize = True
         Me.TimeoutValueLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -276,14 +276,14 @@ Partial Class frmMain
         Me.TopLabel.TabIndex = 23
         Me.TopLabel.Text = "1060"
         'lbl_1051
-        Me.lbl_1051.AutoSize = True
-        Me.lbl_1051.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_1051.Location = New System.Drawing.Point(60, 235)
-        Me.lbl_1051.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.lbl_1051.Name = "lbl_1051"
-        Me.lbl_1051.Size = New System.Drawing.Size(35, 15)
-        Me.lbl_1051.TabIndex = 21
-        Me.lbl_1051.Text = "1051"
+        Me.Model1051Label.AutoSize = True
+        Me.Model1051Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Model1051Label.Location = New System.Drawing.Point(60, 235)
+        Me.Model1051Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.Model1051Label.Name = "lbl_1051"
+        Me.Model1051Label.Size = New System.Drawing.Size(35, 15)
+        Me.Model1051Label.TabIndex = 21
+        Me.Model1051Label.Text = "1051"
         'picCOM
         Me.picCOM.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.picCOM.Controls.Add(Me.grpDelay)

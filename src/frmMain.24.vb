@@ -387,7 +387,7 @@ EndDisplayDOs:
                 strTemp2 = HexToBin(strTemp2)
                 ' Only the low 4 bits of the second byte are kept, so 12 DO channels decode at
                 ' most. Channels 12 and up get "" and their lamps stay as they were.
-                strTemp2 = Left(Reverse(strTemp2), 4)
+                strTemp2 = Strings.Left(Reverse(strTemp2), 4)
                 strSecondTemp = strTemp1 & strTemp2
             End If
 

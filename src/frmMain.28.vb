@@ -7,7 +7,6 @@ Imports System.Drawing.Imaging
 Imports System.Math
 Imports Microsoft.Win32
 Imports System.Threading.Timer
-Imports System.Threading.TimerCallback
 Imports Microsoft.VisualBasic
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Web.Mail

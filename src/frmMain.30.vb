@@ -209,7 +209,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Drops pending clock edits and rereads the clock from the module.
     ''' </summary>
-    Private Sub cmdRestoreRTC_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdRestoreRTC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRestoreRTC.Click
 
         Dim flgOK As Boolean
 
@@ -249,7 +249,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Writes weekday, hour, minute and second to the timer module one register at a time.
     ''' </summary>
-    Private Sub cmdUpdateRTC_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdUpdateRTC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUpdateRTC.Click
 
         Dim sTxData As String
         Dim sRxData As String
@@ -421,7 +421,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdWTimer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdWTimer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdWTimer.Click
 
         ' Opening the timer dialog is refused unless the last exchange ended with g_strErrMessage
         ' "OK".
@@ -455,7 +455,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboWeekdayRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboWeekdayRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboWeekdayRTC.TextChanged
 
         ' Text set from code while no RTC field is marked in m_iFocusOnWho returns here. Only user
         ' edits enable the update and restore buttons.
@@ -477,17 +477,17 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboWeekdayRTC_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboWeekdayRTC_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboWeekdayRTC.DropDown
         m_flgRTCTextChanged = True
         m_iFocusOnWho = 1
         m_sWeekday = cboWeekdayRTC.Text
     End Sub
 
-    Private Sub cboWeekdayRTC_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboWeekdayRTC_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboWeekdayRTC.DropDownClosed
         m_flgRTCTextChanged = False
     End Sub
 
-    Private Sub cboWeekdayRTC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboWeekdayRTC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboWeekdayRTC.KeyDown
 
         ' Delete saves the current text so KeyUp can put it back, which means the weekday can't be
         ' blanked from the keyboard.
@@ -515,17 +515,17 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboWeekdayRTC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboWeekdayRTC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboWeekdayRTC.KeyUp
         If m_flgPressDel = True Then cboWeekdayRTC.Text = m_sPreCboText     'Modify on SS-002 20070518
     End Sub
 
-    Private Sub cboWeekdayRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboWeekdayRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboWeekdayRTC.KeyPress
         ' Every typed character is cleared, so the weekday changes only through the list or the
         ' arrow keys.
         e.KeyChar = ""                          'Modify on SS-002 20070518
     End Sub
 
-    Private Sub txtHourRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHourRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourRTC.TextChanged
 
         If m_iFocusOnWho = 0 Then Exit Sub
 
@@ -536,11 +536,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtHourRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHourRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourRTC.GotFocus
         m_iFocusOnWho = 2
     End Sub
 
-    Private Sub txtHourRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHourRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourRTC.Leave
 
         ' A single digit is padded, so "5" becomes "05". An empty field becomes "00". Both happen
         ' before the focus marker is cleared.
@@ -556,7 +556,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtHourRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtHourRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHourRTC.KeyPress
 
         ' Only digits (48 to 57) and Backspace (8) get through. An accepted key marks the clock as
         ' edited, enables Update and Restore, and disables cmdWTimer until the clock is written or
@@ -572,7 +572,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtMinRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMinRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMinRTC.TextChanged
 
         If m_iFocusOnWho = 0 Then Exit Sub
 
@@ -583,11 +583,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtMinRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMinRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMinRTC.GotFocus
         m_iFocusOnWho = 3
     End Sub
 
-    Private Sub txtMinRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtMinRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMinRTC.Leave
 
         If Len(txtMinRTC.Text) = 1 Then
             txtMinRTC.Text = "0" & txtMinRTC.Text
@@ -601,7 +601,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtMinRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtMinRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMinRTC.KeyPress
 
         If (Asc(e.KeyChar) <> 8 AndAlso (Asc(e.KeyChar) < 48 OrElse Asc(e.KeyChar) > 57)) Then 'Integer
             e.KeyChar = ""                          'Modify on SS-002 20070518
@@ -614,7 +614,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtSecRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSecRTC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSecRTC.TextChanged
 
         If m_iFocusOnWho = 0 Then Exit Sub
 
@@ -624,11 +624,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtSecRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSecRTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSecRTC.GotFocus
         m_iFocusOnWho = 4
     End Sub
 
-    Private Sub txtSecRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSecRTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSecRTC.Leave
 
         If Len(txtSecRTC.Text) = 1 Then
             txtSecRTC.Text = "0" & txtSecRTC.Text
@@ -641,5 +641,510 @@ Partial Public Class frmMain
         m_iFocusOnWho = 0
 
     End Sub
+
+#Region "Audio 3030"
+    ''' <summary>
+    ''' Reads the power-on play mode and section from register 66.
+    ''' </summary>
+    Private Function ReadPOAP(ByVal flgAlarm As Boolean) As Boolean
+        Dim sSection As String
+        Dim sPlayMode As String
+        Dim strTempValue As String
+
+        ' Without traffic the function returns False (the default), so Restore shows no success
+        ' message.
+        If g_sGartatiaKey = "GartatiaKey" Then Exit Function
+        strTempValue = ""
+
+        Thread.Sleep(1)
+        If m_sProtocol = "RTU" Then
+            strTempValue = Modbus03H_RTU(m_iStation, 66, 1, False)
+        ElseIf m_sProtocol = "ASCII" Then
+            strTempValue = Modbus03H_ASCII(m_iStation, 66, 1, False)
+        End If
+
+        ' A stop request counts as success even though no value is shown.
+        If g_flgStopQuerying = True Then
+            Return True
+        ElseIf g_strErrMessage = "OK" And strTempValue <> "" Then
+            Thread.Sleep(Delay(m_iBaudRate))
+        Else
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(m_SelectedNode)
+            End If
+            ' Messages appear only on Restore. Load and polling pass False and fail silently.
+            If flgAlarm = True Then
+                ClearForTimeoutAudio()
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            End If
+            Return False
+        End If
+
+        ' The high byte is the play mode and the low byte is the 0-based section. Example: "010B"
+        ' reads as Direct, section 12. An unknown mode byte leaves the combo text unchanged.
+        sPlayMode = Mid(strTempValue, 1, 2)
+        If sPlayMode = "00" Then
+            cboPlayModePOAO.Text = "Stop"
+        ElseIf sPlayMode = "01" Then
+            cboPlayModePOAO.Text = "Direct"
+        ElseIf sPlayMode = "02" Then
+            cboPlayModePOAO.Text = "Cycle"
+        End If
+
+        sSection = Mid(strTempValue, 3, 2)
+        txtSectionPOAO.Text = Val("&H" & sSection) + 1
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Reads the fail-safe play mode and section (register 65), then the timeout (register 64).
+    ''' Returns False on the first failed read.
+    ''' </summary>
+    Private Function ReadCFSAudio(ByVal flgAlarm As Boolean) As Boolean
+        Dim iHexValue As Integer
+        Dim sSection As String
+        Dim sPlayMode As String
+        Dim strTempValue As String
+
+        If g_sGartatiaKey = "GartatiaKey" Then Exit Function
+        strTempValue = ""
+
+        Thread.Sleep(1)
+        If m_sProtocol = "RTU" Then
+            strTempValue = Modbus03H_RTU(m_iStation, 65, 1, False)
+        ElseIf m_sProtocol = "ASCII" Then
+            strTempValue = Modbus03H_ASCII(m_iStation, 65, 1, False)
+        End If
+
+        If g_flgStopQuerying = True Then
+            Return True
+        ElseIf g_strErrMessage = "OK" And strTempValue <> "" Then
+            Thread.Sleep(Delay(m_iBaudRate))
+        Else
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(m_SelectedNode)
+            End If
+            If flgAlarm = True Then
+                ClearForTimeoutAudio()
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            End If
+            Return False
+        End If
+
+        sPlayMode = Mid(strTempValue, 1, 2)
+        If sPlayMode = "00" Then
+            cboPlayModeCFS.Text = "Stop"
+        ElseIf sPlayMode = "01" Then
+            cboPlayModeCFS.Text = "Direct"
+        ElseIf sPlayMode = "02" Then
+            cboPlayModeCFS.Text = "Cycle"
+        End If
+
+        sSection = Mid(strTempValue, 3, 2)
+        txtSectionCFS.Text = Val("&H" & sSection) + 1
+
+        g_iSignalFrom = 2
+        sSection = ""
+
+        Thread.Sleep(1)
+        If m_sProtocol = "RTU" Then
+            sSection = Modbus03H_RTU(m_iStation, 64, 1, False)
+        ElseIf m_sProtocol = "ASCII" Then
+            sSection = Modbus03H_ASCII(m_iStation, 64, 1, False)
+        End If
+
+        If g_flgStopQuerying = True Then
+            Return True
+        ElseIf g_strErrMessage = "OK" And sSection <> "" Then
+            Thread.Sleep(Delay(m_iBaudRate))
+        Else
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(m_SelectedNode)
+            End If
+            If flgAlarm = True Then
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            End If
+            Return False
+        End If
+
+        ' Register 64 holds tenths of a second. Example: "0064" becomes "100", which shows as
+        ' "10" & sep & "0".
+        sSection = CInt("&H" & sSection)
+        iHexValue = CInt(sSection)
+        iHexValue = iHexValue \ 10
+        txtTimeoutAudio.Text = CStr(iHexValue) & g_sDecimalSeparator & Strings.Right(sSection, 1)
+
+        Return True
+    End Function
+
+    Private Sub cmdRestoreCFSAudio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestoreCFSAudio.Click
+        Dim bRet As Boolean
+        If CommandButtonPreHandle(TimerSearchAudio) = False Then Exit Sub
+
+        On Error Resume Next
+        SerialPort1.DiscardInBuffer()
+        SerialPort1.DiscardOutBuffer()
+        If Err.Number > 0 Then
+            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+            ComIsDisconnected()
+            Exit Sub
+        End If
+        ' The success message is shown only if every read succeeded. SettingParams_Main runs
+        ' either way.
+        bRet = ReadCFSAudio(True)
+        SettingParams_Main(TimerSearchAudio)
+        If bRet = False Then Exit Sub
+
+        MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "DRADETO")
+    End Sub
+
+    Private Sub cmdUpdateCFSAudio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateCFSAudio.Click
+        Dim iHexValue As Integer
+        Dim iTemp As Integer
+        Dim sPlayMode As String
+        Dim sReadVal As String
+        Dim strSection As String
+        Dim strWriteValue As String
+        Dim sRegValue As String
+
+        If g_iCOMPort = 99 Then Exit Sub
+        If CommandButtonPreHandle(TimerSearchAudio) = False Then Exit Sub
+
+        If IsNumeric(txtSectionCFS.Text) = False Then
+            txtSectionCFS.Focus()
+            MsgBox(LoadLangString("9033") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            TimerSearchAudio.Enabled = True
+            Exit Sub
+        End If
+
+        ' The section must be 1..50 so it fits the 0-based byte 00..31 hex.
+        If Val(txtSectionCFS.Text) < 1 Or Val(txtSectionCFS.Text) > 50 Then
+            txtSectionCFS.Focus()
+            MsgBox(LoadLangString("9034") & " 1 ~ 50" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            TimerSearchAudio.Enabled = True
+            Exit Sub
+        End If
+
+        If IsNumeric(txtTimeoutAudio.Text) = False Then
+            txtTimeoutAudio.Focus()
+            MsgBox(LoadLangString("9033") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            TimerSearchAudio.Enabled = True
+            Exit Sub
+        End If
+
+        sPlayMode = ""
+        On Error Resume Next
+        SerialPort1.DiscardInBuffer()
+        SerialPort1.DiscardOutBuffer()
+        If Err.Number > 0 Then
+            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+            ComIsDisconnected()
+            Exit Sub
+        End If
+
+        ' The register word is the play-mode byte followed by the 0-based section byte. Example:
+        ' Direct with section 12 gives "01" & "0B" = "010B".
+        strSection = Strings.Right("0" & Hex$(Val(txtSectionCFS.Text) - 1), 2)
+        If cboPlayModeCFS.Text = "Stop" Then
+            sPlayMode = "00" & strSection
+        ElseIf cboPlayModeCFS.Text = "Direct" Then
+            sPlayMode = "01" & strSection
+        ElseIf cboPlayModeCFS.Text = "Cycle" Then
+            sPlayMode = "02" & strSection
+        End If
+
+        Thread.Sleep(1)
+        sReadVal = Modbus06H_RTU(0, 65, sPlayMode, True)
+        Thread.Sleep(250)
+        If sReadVal <> sPlayMode Then
+            ClearForTimeoutAudio()
+            SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearchAudio)
+            Exit Sub
+        End If
+
+        ' The timeout register holds tenths of a second. Example: "2.5" becomes 25, and the
+        ' expected echo is "0019".
+        iTemp = CType(txtTimeoutAudio.Text, Single) * 10
+        sRegValue = CStr(iTemp)
+        Thread.Sleep(10)
+
+        strWriteValue = Strings.Right("000" & Hex$(sRegValue), 4)
+        sReadVal = Modbus06H_RTU(0, 64, sRegValue, False)
+        Thread.Sleep(750)
+        If sReadVal <> strWriteValue Then
+            ClearForTimeoutAudio()
+            SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearchAudio)
+            Exit Sub
+        End If
+
+        Thread.Sleep(1)
+        g_iSignalFrom = 2
+        strSection = ""
+        ' Reads register 64 back and shows the stored value in place of what was typed.
+        strSection = Modbus03H_RTU(m_iStation, 64, 1, False)
+        If g_strErrMessage = "OK" And strSection <> "" Then Thread.Sleep(Delay(m_iBaudRate))
+        If g_strErrMessage <> "OK" Or strSection = "" Then
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(m_SelectedNode)
+            Else
+                ClearForTimeoutAudio()
+                SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearchAudio)
+            End If
+            Exit Sub
+        Else
+            strSection = CInt("&H" & strSection)
+            iHexValue = CInt(strSection)
+            iHexValue = iHexValue \ 10
+            txtTimeoutAudio.Text = CStr(iHexValue) & g_sDecimalSeparator & Strings.Right(strSection, 1)
+
+            SettingForUpdateOK_Main(g_strUpdateSuccess, MsgBoxStyle.Information, TimerSearchAudio, True)
+        End If
+    End Sub
+
+    Private Sub cmdRestorePOAO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestorePOAO.Click
+        Dim bRet As Boolean
+        If CommandButtonPreHandle(TimerSearchAudio) = False Then Exit Sub
+
+        On Error Resume Next
+        SerialPort1.DiscardInBuffer()
+        SerialPort1.DiscardOutBuffer()
+        If Err.Number > 0 Then
+            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+            ComIsDisconnected()
+            Exit Sub
+        End If
+        bRet = ReadPOAP(True)
+        SettingParams_Main(TimerSearchAudio)
+        If bRet = False Then Exit Sub
+
+        MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "DRADETO")
+    End Sub
+
+    Private Sub cmdUpdatePOAO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdatePOAO.Click
+        Dim sPlayMode As String
+        Dim strSection As String
+        Dim sReadVal As String
+
+        If g_iCOMPort = 99 Then Exit Sub
+        If CommandButtonPreHandle(TimerSearchAudio) = False Then Exit Sub
+        If IsNumeric(txtSectionPOAO.Text) = False Then
+            txtSectionPOAO.Focus()
+            MsgBox(LoadLangString("9033") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            TimerSearchAudio.Enabled = True
+            Exit Sub
+        End If
+
+        If Val(txtSectionPOAO.Text) < 1 Or Val(txtSectionPOAO.Text) > 50 Then
+            txtSectionPOAO.Focus()
+            MsgBox(LoadLangString("9034") & " 1 ~ 50" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            TimerSearchAudio.Enabled = True
+            Exit Sub
+        End If
+
+        sPlayMode = ""
+        On Error Resume Next
+        SerialPort1.DiscardInBuffer()
+        SerialPort1.DiscardOutBuffer()
+        If Err.Number > 0 Then
+            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+            ComIsDisconnected()
+            Exit Sub
+        End If
+
+        ' Same word layout as the fail-safe play mode. Example: Cycle with section 1 gives "0200".
+        strSection = Strings.Right("0" & Hex$(Val(txtSectionPOAO.Text) - 1), 2)
+        If cboPlayModePOAO.Text = "Stop" Then
+            sPlayMode = "00" & strSection
+        ElseIf cboPlayModePOAO.Text = "Direct" Then
+            sPlayMode = "01" & strSection
+        ElseIf cboPlayModePOAO.Text = "Cycle" Then
+            sPlayMode = "02" & strSection
+        End If
+
+        Thread.Sleep(1)
+        ' Power-on play mode uses register 66, with the same word layout as register 65.
+        sReadVal = Modbus06H_RTU(0, 66, sPlayMode, True)
+        Thread.Sleep(250)
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            RemoveModuleNodes(m_SelectedNode)
+            Exit Sub
+        ElseIf sReadVal <> sPlayMode Then
+            ClearForTimeoutAudio()
+            SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearchAudio)
+            Exit Sub
+        End If
+
+        SettingForUpdateOK_Main(g_strUpdateSuccess, MsgBoxStyle.Information, TimerSearchAudio, True)
+    End Sub
+
+    Private Sub cmdAudioSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAudioSettings.Click
+        Dim flgPlay As Boolean
+        Dim iHexValue As Integer
+        Dim sTemp As String
+        Dim strTimeout As String
+        Dim sReadVal As String
+
+        If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
+
+        ' Refuses to open the dialog unless the last exchange succeeded.
+        If g_strErrMessage <> "OK" Then
+            Me.Cursor = Cursors.WaitCursor
+            Thread.Sleep(1000)
+            MsgBox(LoadLangString("9035") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+
+        sTemp = ""
+        strTimeout = ""
+
+        Me.Cursor = Cursors.WaitCursor
+        ' Both timers stay off for the whole dialog, so no polling uses the port during it.
+        TimerDisplay.Enabled = False
+        TimerSearchAudio.Enabled = False
+
+        ' Stop frame: the station as two hex digits, function 06, register 0000, value 0000.
+        sReadVal = Strings.Right("0" & Hex$(m_iStation), 2) & "0600000000"
+        Thread.Sleep(350)
+        If m_sProtocol = "RTU" Then
+            sTemp = modModbusRTU.ModbusSelf_RTU("Stop", sReadVal)
+        ElseIf m_sProtocol = "ASCII" Then
+            sTemp = modModbusASCII.ModbusSelf_ASCII("Stop", sReadVal)
+        End If
+        Thread.Sleep(350)
+
+        If m_sProtocol = "RTU" Then
+            sTemp = Modbus03H_RTU(m_iStation, 64, 1, False)
+        ElseIf m_sProtocol = "ASCII" Then
+            sTemp = Modbus03H_ASCII(m_iStation, 64, 1, False)
+        End If
+        If sTemp = "" Or g_strErrMessage <> "OK" Then
+            Me.Cursor = Cursors.Default
+            flgPlay = False
+        Else
+            flgPlay = True
+            sTemp = CInt("&H" & sTemp)
+
+            iHexValue = CInt(sTemp)
+            iHexValue = iHexValue \ 10
+            strTimeout = CStr(iHexValue) & g_sDecimalSeparator & Strings.Right(sTemp, 1)
+
+            Thread.Sleep(1)
+            ' Register 64 is held at 0 while the dialog is open.
+            sTemp = Modbus06H_RTU(0, 64, "0", False)
+            Thread.Sleep(350)
+        End If
+        ' frmAudioSettings keeps its file lists in this module's entry.
+        g_iModInfoIndex = f_iModInfoIndex
+        frmAudioSettings.f_sProtocol = m_sProtocol
+        frmAudioSettings.f_iStation = m_iStation
+        frmAudioSettings.ShowDialog()
+
+        Thread.Sleep(1)
+        ' Restores the timeout only if it was read before the dialog opened.
+        If flgPlay = True Then sTemp = Modbus06H_RTU(0, 64, CSng(strTimeout) * 10, False)
+        Wait(1200)
+
+        Me.Cursor = Cursors.Default
+        TimerSearchAudio.Enabled = True
+        TimerDisplay.Enabled = True
+    End Sub
+
+    Private Sub cmdPlaySec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPlaySec.Click
+        If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
+        AudioOperation1("01", "Play")
+    End Sub
+
+    Private Sub cmdCycle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCycle.Click
+        If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
+        AudioOperation1("02", "Cycle")
+    End Sub
+
+    Private Sub txtSectionCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSectionCFS.KeyPress
+        If Asc(e.KeyChar) = Asc(g_sDecimalSeparator) Then
+        ElseIf Asc(e.KeyChar) <> 8 And (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+            e.KeyChar = ""
+        End If
+    End Sub
+
+    Private Sub txtSectionPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSectionPOAO.KeyPress
+        If Asc(e.KeyChar) = Asc(g_sDecimalSeparator) Then
+        ElseIf Asc(e.KeyChar) <> 8 And (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+            e.KeyChar = ""
+        End If
+    End Sub
+
+    Private Sub txtTimeoutAudio_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutAudio.TextChanged
+        ' 6553.5 seconds is the largest value whose tenths fit the 16-bit register.
+        If Val(txtTimeoutAudio.Text) > 6553.5 Then txtTimeoutAudio.Text = "6553.5"
+    End Sub
+
+    Private Sub txtTimeoutAudio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeoutAudio.KeyPress
+        If Asc(e.KeyChar) = Asc(g_sDecimalSeparator) Then
+        ElseIf Asc(e.KeyChar) <> 8 And (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+            e.KeyChar = ""
+        End If
+    End Sub
+
+    Private Sub txtTimeoutAudio_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutAudio.Leave
+        sender.Text = Val(sender.Text)
+    End Sub
+
+    Private Sub cboPlayModeCFS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPlayModeCFS.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            ' Delete is undone on KeyUp, and KeyPress drops every typed character, so the text
+            ' stays what is selected from the list.
+            m_sPreCboText = cboPlayModeCFS.Text
+            m_flgPressDel = True
+        Else
+            m_flgPressDel = False
+        End If
+    End Sub
+
+    Private Sub cboPlayModeCFS_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPlayModeCFS.KeyUp
+        If m_flgPressDel = True Then cboPlayModeCFS.Text = m_sPreCboText
+    End Sub
+
+    Private Sub cboPlayModeCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboPlayModeCFS.KeyPress
+        e.KeyChar = ""
+    End Sub
+
+    Private Sub cboPlayModePOAO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPlayModePOAO.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            m_sPreCboText = cboPlayModePOAO.Text
+            m_flgPressDel = True
+        Else
+            m_flgPressDel = False
+        End If
+    End Sub
+
+    Private Sub cboPlayModePOAO_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPlayModePOAO.KeyUp
+        If m_flgPressDel = True Then cboPlayModePOAO.Text = m_sPreCboText
+    End Sub
+
+    Private Sub cboPlayModePOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboPlayModePOAO.KeyPress
+        e.KeyChar = ""
+    End Sub
+
+    Private Sub txtSection_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSection.KeyPress
+        If Asc(e.KeyChar) = Asc(g_sDecimalSeparator) Then
+        ElseIf Asc(e.KeyChar) <> 8 And (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
+            e.KeyChar = ""
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores the section per module so it stays with the selected tree node (read back when the
+    ''' node is selected again).
+    ''' </summary>
+    Private Sub txtSection_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSection.TextChanged
+        g_arrCOMModule(g_iModuleIndex).arrModuleInfo(f_iModInfoIndex).sSection = txtSection.Text
+    End Sub
+#End Region
 
 End Class

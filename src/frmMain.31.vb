@@ -6,7 +6,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Numeric Only"
-    Private Sub txtSecRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSecRTC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSecRTC.KeyPress
         ' Keys.D0..D9 have the same codes as the characters '0'..'9', and 8 is backspace. Any
         ' other key is swallowed by setting KeyChar to ChrW(0).
         If Asc(e.KeyChar) = 8 OrElse (Asc(e.KeyChar) >= Keys.D0 AndAlso Asc(e.KeyChar) <= Keys.D9) Then
@@ -396,11 +396,11 @@ OutOfSub1:
         TimerDisplay.Enabled = False
         TimerSearch.Enabled = False
         g_flgRedo = True
-        frmRF.f_sProtocol = m_sProtocol
-        frmRF.f_iBaudRate = m_iBaudRate
-        frmRF.f_iStation = m_iStation
-        frmRF.f_sSettings = m_sSettings
-        frmRF.ShowDialog()
+        RuleForm.f_sProtocol = m_sProtocol
+        RuleForm.f_iBaudRate = m_iBaudRate
+        RuleForm.f_iStation = m_iStation
+        RuleForm.f_sSettings = m_sSettings
+        RuleForm.ShowDialog()
         Me.Cursor = Cursors.Default
         System.Threading.Thread.Sleep(Delay(m_iBaudRate))
         TimerSearch.Enabled = True

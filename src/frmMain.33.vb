@@ -377,45 +377,45 @@ Validation:
         g_flgRedo = True
 
         If g_isEthernetConnected Then   '   Ethernet connection
-            frmDB5288.f_sProtocol = m_sProtocol
-            frmDB5288.f_iBaudRate = m_iBaudRate
-            frmDB5288.f_iStation = m_iStation
+            DatabaseForm3.f_sProtocol = m_sProtocol
+            DatabaseForm3.f_iBaudRate = m_iBaudRate
+            DatabaseForm3.f_iStation = m_iStation
             ' "--" tells the database form to hide the settings line.
-            frmDB5288.f_sSettings = "--"   '   don't show settings on form
-            frmDB5288.f_sModuleType = m_sModuleType
-            frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+            DatabaseForm3.f_sSettings = "--"   '   don't show settings on form
+            DatabaseForm3.f_sModuleType = m_sModuleType
+            DatabaseForm3.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
             '---WiFi Protocol
-            frmDB5288.f_sProtocolEthernet = m_sProtocol
+            DatabaseForm3.f_sProtocolEthernet = m_sProtocol
             ' Needs m_SelectedNode to have a parent node; that parent's text is used as the device
             ' IP.
-            frmDB5288.f_sIPEthernet = m_SelectedNode.Parent.Text
-            frmDB5288.f_sServerIPEthernet = m_sServerIP
+            DatabaseForm3.f_sIPEthernet = m_SelectedNode.Parent.Text
+            DatabaseForm3.f_sServerIPEthernet = m_sServerIP
             '---Serail COM Protocol
-            frmDB5288.f_sCOMPortWrite = "--"
-            frmDB5288.f_sProtocolWrite = "--"
+            DatabaseForm3.f_sCOMPortWrite = "--"
+            DatabaseForm3.f_sProtocolWrite = "--"
         Else                             '   COM connection
             If m_sModuleType = "5288" Or m_sModuleType = "5289" Or m_sModuleType = "5290" _
                 Or m_sModuleType = "5388" Or m_sModuleType = "5389" Or m_sModuleType = "5390" Then
 
-                frmDB5288.f_sProtocol = m_sProtocol
-                frmDB5288.f_iBaudRate = m_iBaudRate
-                frmDB5288.f_iStation = m_iStation
-                frmDB5288.f_sSettings = m_iBaudRate & "," & m_sSettings
-                frmDB5288.f_sModuleType = m_sModuleType
-                frmDB5288.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm3.f_sProtocol = m_sProtocol
+                DatabaseForm3.f_iBaudRate = m_iBaudRate
+                DatabaseForm3.f_iStation = m_iStation
+                DatabaseForm3.f_sSettings = m_iBaudRate & "," & m_sSettings
+                DatabaseForm3.f_sModuleType = m_sModuleType
+                DatabaseForm3.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
                 '---WiFi Protocol
                 g_strClientType = "--"
                 '---Serail COM Protocol
-                frmDB5288.f_sCOMPortWrite = CStr(g_iCOMPort)
-                frmDB5288.f_sProtocolWrite = m_sProtocol
+                DatabaseForm3.f_sCOMPortWrite = CStr(g_iCOMPort)
+                DatabaseForm3.f_sProtocolWrite = m_sProtocol
 
             Else
-                frmDB1188.f_sProtocol = m_sProtocol
-                frmDB1188.f_iBaudRate = m_iBaudRate
-                frmDB1188.f_iStation = m_iStation
-                frmDB1188.f_sSettings = m_iBaudRate & "," & m_sSettings
-                frmDB1188.f_sModuleType = m_sModuleType
-                frmDB1188.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
+                DatabaseForm.f_sProtocol = m_sProtocol
+                DatabaseForm.f_iBaudRate = m_iBaudRate
+                DatabaseForm.f_iStation = m_iStation
+                DatabaseForm.f_sSettings = m_iBaudRate & "," & m_sSettings
+                DatabaseForm.f_sModuleType = m_sModuleType
+                DatabaseForm.f_sDatabaseFile = Application.StartupPath & "\ARController.mdb"
 
             End If
         End If
@@ -437,21 +437,21 @@ Validation:
             cmdWiFiSettings.Enabled = False
             ' Records which database form was shown, so later code can tell the two apart.
             m_sOpenDBForm = "5288"
-            frmDB5288.Show()
+            DatabaseForm3.Show()
         Else
             If m_sModuleType = "5288" Or m_sModuleType = "5289" Or m_sModuleType = "5290" Then
                 cmdWiFiSettings.Enabled = False
                 m_sOpenDBForm = "5288"
-                frmDB5288.Show()
+                DatabaseForm3.Show()
             Else
                 m_sOpenDBForm = "1188"
-                frmDB1188.Show()
+                DatabaseForm.Show()
             End If
         End If
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub lbl_1057_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbl_1057_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1057.Click
         Dim sHelpFile As String
 
         ' The help file is looked up in the application folder, and the topic path is given inside
@@ -460,21 +460,21 @@ Validation:
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1058_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbl_1058_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1058.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1068_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbl_1068_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1068.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1069_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbl_1069_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1069.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"

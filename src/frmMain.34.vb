@@ -359,6 +359,81 @@ Partial Public Class frmMain
         lblHexE1.Text = "(Hex : " & strTemp & ")"
     End Sub
 
+    Private Sub txtStation0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStation0.TextChanged
+        Dim strTemp As String
+
+        ' Shows the start station in hex, padded to two digits: 5 gives "05", 26 gives "1A".
+        strTemp = Trim(Val(txtStation0.Text))
+        strTemp = Hex(strTemp)
+        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        lblHex0.Text = "(Hex : " & strTemp & ")"
+    End Sub
+
+    Private Sub txtStation0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtStation0.KeyPress
+        ' Only Backspace (8) and the digits 0 to 9 (48 to 57) get through.
+        If Not (Asc(e.KeyChar) = 8 OrElse Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57) Then
+            e.KeyChar = Chr(0)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Also run directly by the serial search before it reads the station range.
+    ''' </summary>
+    Private Sub txtStation0_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStation0.LostFocus
+        Dim strTemp As String
+
+        ' The station is clamped to 255 at most. Val also drops leading zeros, so "007" becomes
+        ' "7".
+        strTemp = Trim(Val(txtStation0.Text))
+
+        If Len(strTemp) = 0 Then
+            txtStation0.Text = "1"
+        ElseIf Val(strTemp) > 255 Then
+            txtStation0.Text = 255 : strTemp = 255
+        Else
+            txtStation0.Text = strTemp
+        End If
+
+        strTemp = Hex(strTemp)
+        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        lblHex0.Text = "(Hex : " & strTemp & ")"
+    End Sub
+
+    Private Sub txtStation1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStation1.TextChanged
+        Dim strTemp As String
+
+        ' Shows the end station in hex the same way as the start station.
+        strTemp = Trim(Val(txtStation1.Text))
+        strTemp = Hex(strTemp)
+        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        lblHex1.Text = "(Hex : " & strTemp & ")"
+    End Sub
+
+    Private Sub txtStation1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtStation1.KeyPress
+        If Not (Asc(e.KeyChar) = 8 OrElse Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57) Then
+            e.KeyChar = Chr(0)
+        End If
+    End Sub
+
+    Private Sub txtStation1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStation1.LostFocus
+        Dim strTemp As String
+
+        ' Clamps the value the same way as the start station.
+        strTemp = Trim(Val(txtStation1.Text))
+
+        If Len(strTemp) = 0 Then
+            txtStation1.Text = "1"
+        ElseIf Val(strTemp) > 255 Then
+            txtStation1.Text = 255 : strTemp = 255
+        Else
+            txtStation1.Text = strTemp
+        End If
+
+        strTemp = Hex(strTemp)
+        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        lblHex1.Text = "(Hex : " & strTemp & ")"
+    End Sub
+
     'UPGRADE_WARNING: 事件 txtTimeoutEthernet.KeyPress 可能會在元件初始化期間觸發。請點一下 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"' 以取得詳細資訊。
     Private Sub txtTimeoutEthernet_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeoutEthernet.KeyPress
         If Not (Asc(e.KeyChar) = 8 OrElse Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57) Then

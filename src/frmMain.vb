@@ -39,8 +39,8 @@ Partial Public Class frmMain
     Friend WithEvents TopStatusLabel As Label
     Friend WithEvents TopValueLabel As Label
     Friend WithEvents SaveFileDialog1 As SaveFileDialog
-    Friend WithEvents TimerSearch As Timer
-    Friend WithEvents TimerSearchAudio As Timer
+    Friend WithEvents TimerSearch As System.Windows.Forms.Timer
+    Friend WithEvents TimerSearchAudio As System.Windows.Forms.Timer
     Friend WithEvents grpAudio As GroupBox
     Friend WithEvents cmdLouder As Button
     Friend WithEvents cmdStopSec As Button
@@ -54,7 +54,7 @@ Partial Public Class frmMain
     Friend WithEvents ToolTip1 As ToolTip
     Friend WithEvents TimeoutValueLabel As Label
     Friend WithEvents TimeoutUnitLabel As Label
-    Friend WithEvents TimerSearchWTimer As Timer
+    Friend WithEvents TimerSearchWTimer As System.Windows.Forms.Timer
     Friend WithEvents grpTimeout As GroupBox
     Friend WithEvents lblMSec1 As Label
     Friend WithEvents txtTimeout As TextBox
@@ -230,11 +230,11 @@ Partial Public Class frmMain
     Friend WithEvents txtControllerRTCMin As TextBox
     Friend WithEvents txtControllerRTCHour As TextBox
     Friend WithEvents Label115 As Label
-    Friend WithEvents TimerSearch1188 As Timer
+    Friend WithEvents TimerSearch1188 As System.Windows.Forms.Timer
     Friend WithEvents cmdControllerSyncRTC As Button
     Friend WithEvents cmdDataBase As Button
     Friend WithEvents GridMonitorAll As DataGridView
-    Friend WithEvents TimerInsertMonitor As Timer
+    Friend WithEvents TimerInsertMonitor As System.Windows.Forms.Timer
     Friend WithEvents cmdDetailedDesc As Button
     Friend WithEvents panDetailedDesc As Panel
     Friend WithEvents Label20 As Label

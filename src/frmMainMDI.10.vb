@@ -404,6 +404,36 @@ Partial Public Class frmMainMDI
 
 #Region "SubScript"
 
+    ''' <summary>
+    ''' True when the model (its first four characters, so suffixed names such as 1055S, 1060N or
+    ''' 3016U count as their base model) is one this program supports. Sets m_iDI, m_iDO, m_iAI and
+    ''' m_iAO to the model's channel counts, which AddNodes stores and Save uses; they match the
+    ''' channel controls of each model's screen. Controllers, 2401, 3030, 3450 and 4848 get zero.
+    ''' </summary>
+    Private Function IsModuleTypeFounded(ByVal sModulePass As String) As Boolean
+        m_iDI = 0 : m_iDO = 0 : m_iAI = 0 : m_iAO = 0
+        Select Case Mid(sModulePass, 1, 4)
+            Case "1188", "1189", "2188", "2189", "5188", "5189", "5190", "5191", "5288", "5289", "5290", _
+                "5388", "5389", "5390", "6188", "6189", "2401", "3030", "3450", "4848", "3289", "3290"
+            Case "1010" : m_iDI = 8 : m_iDO = 4 : m_iAI = 8 : m_iAO = 2
+            Case "1012", "1013", "1212", "1213" : m_iDI = 2 : m_iDO = 2 : m_iAI = 4 : m_iAO = 2
+            Case "1019", "1020", "1219", "1719", "1819" : m_iDI = 4 : m_iAI = 8
+            Case "1026", "1036" : m_iAO = 6
+            Case "1038" : m_iDO = 4 : m_iAO = 8
+            Case "1051", "1251", "1751", "1851", "1951" : m_iDI = 16
+            Case "1055", "3016" : m_iDI = 8 : m_iDO = 8
+            Case "1057", "1058" : m_iDI = 8 : m_iDO = 12
+            Case "1060", "1255", "1755", "1760", "1855", "1860", "1955", "1960" : m_iDI = 8 : m_iDO = 4
+            Case "1068", "1069", "1080", "1269", "1769", "1869" : m_iDO = 8
+            Case "1260" : m_iDI = 7 : m_iDO = 4
+            Case "1712", "1812" : m_iDI = 2 : m_iAI = 4 : m_iAO = 2
+            Case "3084" : m_iDI = 4 : m_iDO = 2
+            Case Else
+                Return False
+        End Select
+        Return True
+    End Function
+
 #End Region
 
 

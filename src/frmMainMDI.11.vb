@@ -58,7 +58,7 @@ Partial Public Class frmMainMDI
             frmCOM.chkBaudRate(i).Enabled = False
         Next i
 
-        frm1057.txtTimeoutCFS.Enabled = False
+        DigitalOutputForm.txtTimeoutCFS.Enabled = False
     End Sub
     Private Sub EnableScreen()
 
@@ -75,7 +75,7 @@ Partial Public Class frmMainMDI
             frmCOM.chkBaudRate(i).Enabled = True
         Next i
 
-        frm1057.txtTimeoutCFS.Enabled = True
+        DigitalOutputForm.txtTimeoutCFS.Enabled = True
     End Sub
     Private Sub DisableScreenEthernet()
 

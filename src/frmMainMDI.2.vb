@@ -37,75 +37,75 @@ Partial Public Class frmMainMDI
             ' missing here keeps its timer off for good.
             Select Case g_sPreForm
                 Case "1010"
-                    frm1010.TimerSearch.Enabled = True
+                    AnalogIoForm.TimerSearch.Enabled = True
                 Case "1012"
-                    frm1012.TimerSearch.Enabled = True
+                    ModuleSettingsForm.TimerSearch.Enabled = True
                 Case "1013"
-                    frm1013.TimerSearch.Enabled = True
+                    AnalogInputForm.TimerSearch.Enabled = True
                 Case "1019"
-                    frm1019.TimerSearch.Enabled = True
+                    ModuleSettingsForm2.TimerSearch.Enabled = True
                 Case "1020"
-                    frm1020.TimerSearch.Enabled = True
+                    ModuleSettingsForm3.TimerSearch.Enabled = True
                 ' Both names share frm1026, so either one pauses and resumes the same timer.
                 Case "1026", "1036"
-                    frm1026.TimerSearch.Enabled = True
+                    ModuleSettingsForm4.TimerSearch.Enabled = True
                 Case "1051"
                     frm1051.TimerSearch.Enabled = True
                 Case "1055"
-                    frm1055.TimerSearch.Enabled = True
+                    DiDoMonitorForm.TimerSearch.Enabled = True
                 Case "1057"
-                    frm1057.TimerSearch.Enabled = True
+                    DigitalOutputForm.TimerSearch.Enabled = True
                 Case "1060"
-                    frm1060.TimerSearch.Enabled = True
+                    DigitalOutputForm2.TimerSearch.Enabled = True
                 Case "1060N"
-                    frm1060N.TimerSearch.Enabled = True
+                    ModuleSettingsForm5.TimerSearch.Enabled = True
                 Case "1068"
-                    frm1068.TimerSearch.Enabled = True
+                    DigitalOutputForm3.TimerSearch.Enabled = True
                 Case "1212"
-                    frm1212.TimerSearch.Enabled = True
+                    ModuleSettingsForm6.TimerSearch.Enabled = True
                 Case "1213"
-                    frm1213.TimerSearch.Enabled = True
+                    WiFiSettingsForm.TimerSearch.Enabled = True
                 Case "1219"
-                    frm1219.TimerSearch.Enabled = True
+                    ModuleSettingsForm7.TimerSearch.Enabled = True
                 Case "1251"
-                    frm1251.TimerSearch.Enabled = True
+                    ModuleSettingsForm8.TimerSearch.Enabled = True
                 Case "1255"
-                    frm1255.TimerSearch.Enabled = True
+                    DigitalOutputForm4.TimerSearch.Enabled = True
                 Case "1260"
-                    frm1260.TimerSearch.Enabled = True
+                    ModuleSettingsForm9.TimerSearch.Enabled = True
                 Case "1269"
-                    frm1269.TimerSearch.Enabled = True
+                    ModuleSettingsForm10.TimerSearch.Enabled = True
                 Case "1812"
-                    frm1812.TimerSearch.Enabled = True
+                    ModuleConfigForm.TimerSearch.Enabled = True
                 Case "1819"
-                    frm1819.TimerSearch.Enabled = True
+                    ModuleSettingsForm11.TimerSearch.Enabled = True
                 Case "1851"
-                    frm1851.TimerSearch.Enabled = True
+                    ModuleSettingsForm12.TimerSearch.Enabled = True
                 Case "1855"
-                    frm1855.TimerSearch.Enabled = True
+                    EthernetSettingsForm.TimerSearch.Enabled = True
                 Case "1869"
-                    frm1869.TimerSearch.Enabled = True
+                    DigitalOutputForm5.TimerSearch.Enabled = True
                 Case "1951"
-                    frm1951.TimerSearch.Enabled = True
+                    ModuleSettingsForm13.TimerSearch.Enabled = True
                 Case "1955"
-                    frm1955.TimerSearch.Enabled = True
+                    EthernetSettingsForm2.TimerSearch.Enabled = True
                 Case "3016"
-                    frm3016.TimerSearch.Enabled = True
+                    DigitalOutputForm6.TimerSearch.Enabled = True
                 Case "3030"
                     frm3030.TimerSearch.Enabled = True
                 Case "3084"
-                    frm3084.TimerSearch.Enabled = True
+                    ModuleSettingsForm14.TimerSearch.Enabled = True
                 Case "3289"
-                    frm3289.TimerSearch.Enabled = True
+                    ModuleSettingsForm15.TimerSearch.Enabled = True
                 Case "3450"
-                    frm3450.TimerSearch.Enabled = True
+                    ModbusModuleForm.TimerSearch.Enabled = True
                 Case "4848"
-                    frm4848.TimerSearch.Enabled = True
+                    frmMain.TimerSearch.Enabled = True
                 Case "1188"
-                    frm1188.TimerSearch.Enabled = True
+                    ControllerRtcForm.TimerSearch.Enabled = True
                 ' frm5288 is driven by its TimerSearch1188 timer, not TimerSearch.
                 Case "5288"
-                    frm5288.TimerSearch1188.Enabled = True
+                    ControllerCalibrationForm.TimerSearch1188.Enabled = True
             End Select
             ' Cleared so later messages leave the timer alone until the next WM_MOVING.
             flgSwitch = False
@@ -115,73 +115,73 @@ Partial Public Class frmMainMDI
             ' g_sPreForm is paused. An unmatched name pauses nothing but still sets flgSwitch.
             Select Case g_sPreForm
                 Case "1010"
-                    frm1010.TimerSearch.Enabled = False
+                    AnalogIoForm.TimerSearch.Enabled = False
                 Case "1012"
-                    frm1012.TimerSearch.Enabled = False
+                    ModuleSettingsForm.TimerSearch.Enabled = False
                 Case "1013"
-                    frm1013.TimerSearch.Enabled = False
+                    AnalogInputForm.TimerSearch.Enabled = False
                 Case "1019"
-                    frm1019.TimerSearch.Enabled = False
+                    ModuleSettingsForm2.TimerSearch.Enabled = False
                 Case "1020"
-                    frm1020.TimerSearch.Enabled = False
+                    ModuleSettingsForm3.TimerSearch.Enabled = False
                 Case "1026", "1036"
-                    frm1026.TimerSearch.Enabled = False
+                    ModuleSettingsForm4.TimerSearch.Enabled = False
                 Case "1051"
                     frm1051.TimerSearch.Enabled = False
                 Case "1055"
-                    frm1055.TimerSearch.Enabled = False
+                    DiDoMonitorForm.TimerSearch.Enabled = False
                 Case "1057"
-                    frm1057.TimerSearch.Enabled = False
+                    DigitalOutputForm.TimerSearch.Enabled = False
                 Case "1060"
-                    frm1060.TimerSearch.Enabled = False
+                    DigitalOutputForm2.TimerSearch.Enabled = False
                 Case "1060N"
-                    frm1060N.TimerSearch.Enabled = False
+                    ModuleSettingsForm5.TimerSearch.Enabled = False
                 Case "1068"
-                    frm1068.TimerSearch.Enabled = False
+                    DigitalOutputForm3.TimerSearch.Enabled = False
                 Case "1212"
-                    frm1212.TimerSearch.Enabled = False
+                    ModuleSettingsForm6.TimerSearch.Enabled = False
                 Case "1213"
-                    frm1213.TimerSearch.Enabled = False
+                    WiFiSettingsForm.TimerSearch.Enabled = False
                 Case "1219"
-                    frm1219.TimerSearch.Enabled = False
+                    ModuleSettingsForm7.TimerSearch.Enabled = False
                 Case "1251"
-                    frm1251.TimerSearch.Enabled = False
+                    ModuleSettingsForm8.TimerSearch.Enabled = False
                 Case "1255"
-                    frm1255.TimerSearch.Enabled = False
+                    DigitalOutputForm4.TimerSearch.Enabled = False
                 Case "1260"
-                    frm1260.TimerSearch.Enabled = False
+                    ModuleSettingsForm9.TimerSearch.Enabled = False
                 Case "1269"
-                    frm1269.TimerSearch.Enabled = False
+                    ModuleSettingsForm10.TimerSearch.Enabled = False
                 Case "1812"
-                    frm1812.TimerSearch.Enabled = False
+                    ModuleConfigForm.TimerSearch.Enabled = False
                 Case "1819"
-                    frm1819.TimerSearch.Enabled = False
+                    ModuleSettingsForm11.TimerSearch.Enabled = False
                 Case "1851"
-                    frm1851.TimerSearch.Enabled = False
+                    ModuleSettingsForm12.TimerSearch.Enabled = False
                 Case "1855"
-                    frm1855.TimerSearch.Enabled = False
+                    EthernetSettingsForm.TimerSearch.Enabled = False
                 Case "1869"
-                    frm1869.TimerSearch.Enabled = False
+                    DigitalOutputForm5.TimerSearch.Enabled = False
                 Case "1951"
-                    frm1951.TimerSearch.Enabled = False
+                    ModuleSettingsForm13.TimerSearch.Enabled = False
                 Case "1955"
-                    frm1955.TimerSearch.Enabled = False
+                    EthernetSettingsForm2.TimerSearch.Enabled = False
                 Case "3016"
-                    frm3016.TimerSearch.Enabled = False
+                    DigitalOutputForm6.TimerSearch.Enabled = False
                 Case "3030"
                     frm3030.TimerSearch.Enabled = False
                 Case "3084"
-                    frm3084.TimerSearch.Enabled = False
+                    ModuleSettingsForm14.TimerSearch.Enabled = False
                 Case "3289"
-                    frm3289.TimerSearch.Enabled = False
+                    ModuleSettingsForm15.TimerSearch.Enabled = False
                 Case "3450"
-                    frm3450.TimerSearch.Enabled = False
+                    ModbusModuleForm.TimerSearch.Enabled = False
                 Case "4848"
-                    frm4848.TimerSearch.Enabled = False
+                    frmMain.TimerSearch.Enabled = False
                 Case "1188"
-                    frm1188.TimerSearch.Enabled = False
+                    ControllerRtcForm.TimerSearch.Enabled = False
                 Case "5288"
-                    frm5288.TimerSearch1188.Enabled = False
+                    ControllerCalibrationForm.TimerSearch1188.Enabled = False
             End Select
             ' The resume branch is tested before this one, so the very next message is the one
             ' that turns the timer back on.

@@ -132,8 +132,9 @@ Partial Public Class frmMainMDI
 
         For Each sSerialPortName As String In My.Computer.Ports.SerialPortNames
             sNextPortNumber = ""
-            ' Reads the digits after "COM" up to the first non-digit, e.g. "COM12" gives 12.
-            For vLen = 4 To Len(sSerialPortName)
+            ' Reads the trailing digits, e.g. "COM12" gives 12, as does "/dev/ttyUSB12" (the names
+            ' Mono lists; the port is then opened as "COM12").
+            For vLen = Len(sSerialPortName.TrimEnd("0123456789".ToCharArray())) + 1 To Len(sSerialPortName)
                 If Asc(Mid(sSerialPortName, vLen, 1)) >= Asc("0") AndAlso Asc(Mid(sSerialPortName, vLen, 1)) <= Asc("9") Then
                 Else
                     Exit For

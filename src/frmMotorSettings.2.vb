@@ -484,4 +484,104 @@ SkipFrequency:
 		MsgBox(g_strUpdateSuccess & Space(6), MsgBoxStyle.Information, "DRADETO")
 	End Sub
 
+	''' <summary>
+	''' The reverse of UpdateChannel: reads control mode (register = channel), single/repeat (14 +
+	''' channel), time value (6 + channel), frequency (13 or 14, channels 3 and 5) and the 96
+	''' register table block of channel iIndex into its controls. flgAlarm shows a failed read.
+	''' </summary>
+	Private Sub ReadChannel(ByVal iIndex As Integer, ByVal flgAlarm As Boolean)
+		Dim Grid As DataGridView = Grid1
+		Dim optButtonMode As RadioButton = optButtonMode1
+		Dim optTableMode As RadioButton = optTableMode1
+		Dim optSingle As RadioButton = optSingle1
+		Dim optRepeat As RadioButton = optRepeat1
+		Dim txtButtonMode As TextBox = txtButtonMode1
+		Dim txtFrequency As TextBox = Nothing
+		Dim intRegAddress, i, j As Integer
+		Dim strResponse As String = ""
+		Dim strDataList As String = ""
+		Dim arrRegAddress() As Integer
+
+		Select Case iIndex
+			Case 1 : Grid = Grid1 : optButtonMode = optButtonMode1 : optTableMode = optTableMode1 : optSingle = optSingle1 : optRepeat = optRepeat1 : txtButtonMode = txtButtonMode1 : intRegAddress = 689
+			Case 2 : Grid = Grid2 : optButtonMode = optButtonMode2 : optTableMode = optTableMode2 : optSingle = optSingle2 : optRepeat = optRepeat2 : txtButtonMode = txtButtonMode2 : intRegAddress = 785
+			Case 3 : Grid = Grid3 : optButtonMode = optButtonMode3 : optTableMode = optTableMode3 : optSingle = optSingle3 : optRepeat = optRepeat3 : txtButtonMode = txtButtonMode3 : intRegAddress = 305 : txtFrequency = txtFrequency3
+			Case 4 : Grid = Grid4 : optButtonMode = optButtonMode4 : optTableMode = optTableMode4 : optSingle = optSingle4 : optRepeat = optRepeat4 : txtButtonMode = txtButtonMode4 : intRegAddress = 401
+			Case 5 : Grid = Grid5 : optButtonMode = optButtonMode5 : optTableMode = optTableMode5 : optSingle = optSingle5 : optRepeat = optRepeat5 : txtButtonMode = txtButtonMode5 : intRegAddress = 497 : txtFrequency = txtFrequency5
+			Case 6 : Grid = Grid6 : optButtonMode = optButtonMode6 : optTableMode = optTableMode6 : optSingle = optSingle6 : optRepeat = optRepeat6 : txtButtonMode = txtButtonMode6 : intRegAddress = 593
+		End Select
+
+		' Control mode, single/repeat, time value and (channels 3 and 5) frequency, one register
+		' each, in the order UpdateChannel writes them.
+		If iIndex = 3 Then
+			arrRegAddress = New Integer() {iIndex, 14 + iIndex, 6 + iIndex, 13}
+		ElseIf iIndex = 5 Then
+			arrRegAddress = New Integer() {iIndex, 14 + iIndex, 6 + iIndex, 14}
+		Else
+			arrRegAddress = New Integer() {iIndex, 14 + iIndex, 6 + iIndex}
+		End If
+		For i = 0 To UBound(arrRegAddress)
+			Select Case (g_sProtocol)
+				Case "RTU"
+					strResponse = Modbus03H_RTU(g_iStation, arrRegAddress(i), 1, False)
+				Case Else
+					strResponse = Modbus03H_ASCII(g_iStation, arrRegAddress(i), 1, False)
+			End Select
+			If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+				Call RemoveModuleNodes(g_SelectedNode)
+				Exit Sub
+			End If
+			If g_strErrMessage <> "OK" Or Len(strResponse) < 4 Then
+				If flgAlarm = True Then MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+				Exit Sub
+			End If
+			strResponse = Mid(strResponse, 1, 4)
+			Select Case i
+				Case 0
+					optButtonMode.Checked = (strResponse = "0000")
+					optTableMode.Checked = (strResponse = "0001")
+				Case 1
+					optSingle.Checked = (strResponse = "0000")
+					optRepeat.Checked = (strResponse = "0001")
+				Case 2
+					txtButtonMode.Text = CStr(GetHexValue(strResponse))
+				Case 3
+					txtFrequency.Text = CStr(GetHexValue(strResponse))
+			End Select
+		Next i
+
+		' The table block: three reads of 32 registers, three registers per row (mode, column 2,
+		' column 3), 12 hex characters a row.
+		For j = 0 To 2
+			Select Case (g_sProtocol)
+				Case "RTU"
+					strResponse = Modbus03H_RTU(g_iStation, intRegAddress + j * 32, 32, False)
+				Case Else
+					strResponse = Modbus03H_ASCII(g_iStation, intRegAddress + j * 32, 32, False)
+			End Select
+			If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+				Call RemoveModuleNodes(g_SelectedNode)
+				Exit Sub
+			End If
+			If g_strErrMessage <> "OK" Or Len(strResponse) < 128 Then
+				If flgAlarm = True Then MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+				Exit Sub
+			End If
+			strDataList = strDataList & Mid(strResponse, 1, 128)
+		Next j
+
+		With Grid
+			For i = 0 To .RowCount - 1
+				Select Case Mid(strDataList, i * 12 + 1, 4)
+					Case "0000" : .Rows(i).Cells(1).Value = "0 : Forward Driver"
+					Case "0001" : .Rows(i).Cells(1).Value = "1 : Reverse Driver"
+					Case "0002" : .Rows(i).Cells(1).Value = "2 : Forward Speed Driver"
+					Case "0003" : .Rows(i).Cells(1).Value = "3 : Reverse Speed Driver"
+				End Select
+				.Rows(i).Cells(2).Value = CStr(GetHexValue(Mid(strDataList, i * 12 + 5, 4)))
+				.Rows(i).Cells(3).Value = CStr(GetHexValue(Mid(strDataList, i * 12 + 9, 4)))
+			Next i
+		End With
+	End Sub
+
 End Class

@@ -16,7 +16,7 @@ Partial Public Class frmMotorSettings
         ' The model value picks the visible tabs. 1 keeps the two stepper tabs, for channels 1 and
         ' 2. 2 keeps the four DC tabs, for channels 3 to 6. Any other value keeps stepper tab 1
         ' and DC tabs 3 and 4, and reads channels 1, 5 and 6.
-        If frm3084.f_iMotorSettings = 1 Then
+        If ModuleSettingsForm14.f_iMotorSettings = 1 Then
             Me.Text = LoadLangString("1061") + LoadLangString("1064")
             With Grid1
                 ' RowCount has to be set before the loop because it creates the rows 0 to 31 that
@@ -53,7 +53,7 @@ Partial Public Class frmMotorSettings
             Call SetComponent(TabStepC1)
             Call SetComponent(TabStepC2)
 
-        ElseIf frm3084.f_iMotorSettings = 2 Then
+        ElseIf ModuleSettingsForm14.f_iMotorSettings = 2 Then
             Me.Text = LoadLangString("1062") + LoadLangString("1064")
             With Grid3
                 .RowCount = 32

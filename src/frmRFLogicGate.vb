@@ -1,5 +1,5 @@
 ''' <summary>
-''' Edits the gate type of rule frmRF.f_iRuleIndex. Slot use lives in frmRF's f_arr*Index flag
+''' Edits the gate type of rule RuleForm.f_iRuleIndex. Slot use lives in frmRF's f_arr*Index flag
 ''' arrays (True = in use). This form claims and frees slots in them only on OK.
 ''' </summary>
 Public Class frmRFLogicGate
@@ -54,7 +54,7 @@ Public Class frmRFLogicGate
         lblWarning.Visible = False
 
         ' Display the Logic type on its combo-box
-        cboLogicGate.Text = frmRF.f_structRule(frmRF.f_iRuleIndex).sLogicGate
+        cboLogicGate.Text = RuleForm.f_structRule(RuleForm.f_iRuleIndex).sLogicGate
 
         ' Only the loaded type takes its index and value from the rule. Every other type starts at
         ' its first free slot with value 0.
@@ -63,9 +63,9 @@ Public Class frmRFLogicGate
             SetIndex(cboLogicGate.Text)
             SetComponent(True, ".Timer")
             ' Previous Index if change Logic Type to Timer
-            m_iPreTimerIndex = frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex
+            m_iPreTimerIndex = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex
             ' Previous Value if change Logic Type to Timer
-            m_iPreTimerValue = frmRF.f_structRule(frmRF.f_iRuleIndex).iValue
+            m_iPreTimerValue = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue
             ' Previous Index if change Logic Type to Counter
             m_iPreCounterIndex = FindCounterIndex()
             ' Previous Value if change Logic Type to Counter
@@ -91,9 +91,9 @@ Public Class frmRFLogicGate
             ' Previous Value if change Logic Type to Timer
             m_iPreTimerValue = 0
             ' Previous Index if change Logic Type to Counter
-            m_iPreCounterIndex = frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex
+            m_iPreCounterIndex = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex
             ' Previous Value if change Logic Type to Counter
-            m_iPreCounterValue = frmRF.f_structRule(frmRF.f_iRuleIndex).iValue
+            m_iPreCounterValue = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue
             ' Previous Index if change Logic Type to Entity Output
             m_iPreEntityIndex = FindEntityIndex()
             ' Previous Index if change Logic Type to M Flag
@@ -121,7 +121,7 @@ Public Class frmRFLogicGate
             ' Previous Value if change Logic Type to Counter
             m_iPreCounterValue = 0
             ' Previous Index if change Logic Type to Entity Output
-            m_iPreEntityIndex = frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex
+            m_iPreEntityIndex = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex
             ' Previous Index if change Logic Type to M Flag
             m_iPreMFlagIndex = FindMFlagIndex()
 
@@ -151,7 +151,7 @@ Public Class frmRFLogicGate
             ' Previous Index if change Logic Type to Entity Output
             m_iPreEntityIndex = FindEntityIndex()
             ' Previous Index if change Logic Type to M Flag
-            m_iPreMFlagIndex = frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex
+            m_iPreMFlagIndex = RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex
 
             ' Loaded Logic type
             m_sLoadedLogicType = "M Flag"
@@ -255,7 +255,7 @@ Public Class frmRFLogicGate
         Dim i As Integer
 
         For i = 0 To 15
-            If frmRF.f_arrTimerIndex(i) = False Then
+            If RuleForm.f_arrTimerIndex(i) = False Then
                 FindTimerIndex = i
                 Return FindTimerIndex
             End If
@@ -270,7 +270,7 @@ Public Class frmRFLogicGate
         Dim i As Integer
 
         For i = 0 To 15
-            If frmRF.f_arrCounterIndex(i) = False Then
+            If RuleForm.f_arrCounterIndex(i) = False Then
                 FindCounterIndex = i
                 Return FindCounterIndex
             End If
@@ -285,7 +285,7 @@ Public Class frmRFLogicGate
         Dim i As Integer
 
         For i = 0 To 6
-            If frmRF.f_arrEntityIndex(i) = False Then
+            If RuleForm.f_arrEntityIndex(i) = False Then
                 FindEntityIndex = i
                 Return FindEntityIndex
             End If
@@ -300,7 +300,7 @@ Public Class frmRFLogicGate
         Dim i As Integer
 
         For i = 0 To 31
-            If frmRF.f_arrMFlagIndex(i) = False Then
+            If RuleForm.f_arrMFlagIndex(i) = False Then
                 FindMFlagIndex = i
                 Return FindMFlagIndex
             End If
@@ -319,7 +319,7 @@ Public Class frmRFLogicGate
 
         ' & binds looser than +, so the index is added first. f_iRuleIndex 0 with ".Timer" gives
         ' "Rule1.Timer".
-        lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & sDescription
+        lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & sDescription
     End Sub
 
 
@@ -339,21 +339,21 @@ Public Class frmRFLogicGate
         Select Case sType
             Case "Timer"
                 For iTimerIndex = 0 To 15
-                    If frmRF.f_arrTimerIndex(iTimerIndex) = True AndAlso frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex <> iTimerIndex Then
+                    If RuleForm.f_arrTimerIndex(iTimerIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex <> iTimerIndex Then
                     Else
                         cboIndex.Items.Add(iTimerIndex)
                     End If
                 Next
             Case "Counter"
                 For iCounterIndex = 0 To 15
-                    If frmRF.f_arrCounterIndex(iCounterIndex) = True AndAlso frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex <> iCounterIndex Then
+                    If RuleForm.f_arrCounterIndex(iCounterIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex <> iCounterIndex Then
                     Else
                         cboIndex.Items.Add(iCounterIndex)
                     End If
                 Next
             Case "Entity Output"
                 For iEntityIndex = 0 To 6
-                    If frmRF.f_arrEntityIndex(iEntityIndex) = True AndAlso frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex <> iEntityIndex Then
+                    If RuleForm.f_arrEntityIndex(iEntityIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex <> iEntityIndex Then
                     Else
                         cboIndex.Items.Add(iEntityIndex)
                     End If
@@ -374,106 +374,106 @@ Public Class frmRFLogicGate
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         ' Record the Logic Gate
-        frmRF.f_structRule(frmRF.f_iRuleIndex).sLogicGate = cboLogicGate.Text
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).sLogicGate = cboLogicGate.Text
 
         ' Should clear those values of not this Logic Type
         Select Case cboLogicGate.Text   ' New Logic Type
             Case "Timer"  ' NOT EGO Timer
-                frmRF.lblOutput.Text = "Timer(" & Val(cboIndex.Text) & ")"
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex = CInt(cboIndex.Text)
+                RuleForm.lblOutput.Text = "Timer(" & Val(cboIndex.Text) & ")"
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex = CInt(cboIndex.Text)
                 ' Val turns text that does not start with a number into 0 before CInt.
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = CInt(Val(txtValue.Text))
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = CInt(Val(txtValue.Text))
                 ' The new slot is claimed before the old one is released.
-                frmRF.f_arrTimerIndex(CInt(cboIndex.Text)) = True
+                RuleForm.f_arrTimerIndex(CInt(cboIndex.Text)) = True
 
                 ' Should clear flag if the loaded Logic Type is not this Logic Type
                 If m_sLoadedLogicType = "Timer" Then
                     ' The old slot is freed only when the index changed. With the same index,
                     ' freeing it would undo the claim just made above.
                     If m_iLoadedIndex <> CDbl(cboIndex.Text) Then
-                        frmRF.f_arrTimerIndex(m_iLoadedIndex) = False
+                        RuleForm.f_arrTimerIndex(m_iLoadedIndex) = False
                     End If
                     ' The type is unchanged, so the rule's inputs stay and ClearInput is skipped.
                     Exit Select
                 ElseIf m_sLoadedLogicType = "Counter" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex = -1
-                    frmRF.f_arrCounterIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex = -1
+                    RuleForm.f_arrCounterIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Entity Output" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex = -1
-                    frmRF.f_arrEntityIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex = -1
+                    RuleForm.f_arrEntityIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "M Flag" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex = -1
-                    frmRF.f_arrMFlagIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex = -1
+                    RuleForm.f_arrMFlagIndex(m_iLoadedIndex) = False
                 End If
 
                 ' When the rule leaves another type, that type's slot is freed and its index set
                 ' to -1. The inputs are cleared because they were chosen for the old gate.
                 ClearInput()
             Case "Counter"  ' NOT EGO Counter
-                frmRF.lblOutput.Text = "Counter(" & Val(cboIndex.Text) & ")"
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex = CInt(cboIndex.Text)
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = CInt(txtValue.Text)
-                frmRF.f_arrCounterIndex(CInt(cboIndex.Text)) = True
+                RuleForm.lblOutput.Text = "Counter(" & Val(cboIndex.Text) & ")"
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex = CInt(cboIndex.Text)
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = CInt(txtValue.Text)
+                RuleForm.f_arrCounterIndex(CInt(cboIndex.Text)) = True
                 If m_sLoadedLogicType = "Timer" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex = -1
-                    frmRF.f_arrTimerIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex = -1
+                    RuleForm.f_arrTimerIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Counter" Then
                     If m_iLoadedIndex <> CDbl(cboIndex.Text) Then
-                        frmRF.f_arrCounterIndex(m_iLoadedIndex) = False
+                        RuleForm.f_arrCounterIndex(m_iLoadedIndex) = False
                     End If
                     Exit Select
                 ElseIf m_sLoadedLogicType = "Entity Output" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex = -1
-                    frmRF.f_arrEntityIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex = -1
+                    RuleForm.f_arrEntityIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "M Flag" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex = -1
-                    frmRF.f_arrMFlagIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex = -1
+                    RuleForm.f_arrMFlagIndex(m_iLoadedIndex) = False
                 End If
 
                 ClearInput()
             Case "Entity Output"  ' NOT EGO Entity Output
-                frmRF.lblOutput.Text = "Entity Output(" & Val(cboIndex.Text) & ")"
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex = CInt(cboIndex.Text)
-                frmRF.f_arrEntityIndex(CInt(cboIndex.Text)) = True
+                RuleForm.lblOutput.Text = "Entity Output(" & Val(cboIndex.Text) & ")"
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex = CInt(cboIndex.Text)
+                RuleForm.f_arrEntityIndex(CInt(cboIndex.Text)) = True
                 If m_sLoadedLogicType = "Timer" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex = -1
                     ' The value belongs only to timers and counters, so it is reset to 0 when the
                     ' rule leaves those types.
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrTimerIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrTimerIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Counter" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex = -1
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrCounterIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrCounterIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Entity Output" Then
                     If m_iLoadedIndex <> CDbl(cboIndex.Text) Then
-                        frmRF.f_arrEntityIndex(m_iLoadedIndex) = False
+                        RuleForm.f_arrEntityIndex(m_iLoadedIndex) = False
                     End If
                     Exit Select
                 ElseIf m_sLoadedLogicType = "M Flag" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex = -1
-                    frmRF.f_arrMFlagIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex = -1
+                    RuleForm.f_arrMFlagIndex(m_iLoadedIndex) = False
                 End If
 
                 ClearInput()
             Case "M Flag"  ' NOT EGO Mflags
-                frmRF.lblOutput.Text = "M Flag(" & Val(cboIndex.Text) & ")"
-                frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex = CInt(cboIndex.Text)
-                frmRF.f_arrMFlagIndex(CInt(cboIndex.Text)) = True
+                RuleForm.lblOutput.Text = "M Flag(" & Val(cboIndex.Text) & ")"
+                RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex = CInt(cboIndex.Text)
+                RuleForm.f_arrMFlagIndex(CInt(cboIndex.Text)) = True
                 If m_sLoadedLogicType = "Timer" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex = -1
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrTimerIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrTimerIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Counter" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex = -1
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrCounterIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrCounterIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Entity Output" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex = -1
-                    frmRF.f_arrEntityIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex = -1
+                    RuleForm.f_arrEntityIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "M Flag" Then
                     If m_iLoadedIndex <> CDbl(cboIndex.Text) Then
-                        frmRF.f_arrMFlagIndex(m_iLoadedIndex) = False
+                        RuleForm.f_arrMFlagIndex(m_iLoadedIndex) = False
                     End If
                     Exit Select
                 End If
@@ -482,21 +482,21 @@ Public Class frmRFLogicGate
             Case Else
                 ' Uses the zero-based rule index. Rule index 2 gives "Logic Gate Output(2)" while
                 ' the description reads "Rule3.Logic".
-                frmRF.lblOutput.Text = "Logic Gate Output(" & frmRF.f_iRuleIndex & ")"
+                RuleForm.lblOutput.Text = "Logic Gate Output(" & RuleForm.f_iRuleIndex & ")"
                 If m_sLoadedLogicType = "Timer" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iTimerIndex = -1
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrTimerIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrTimerIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Counter" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iCounterIndex = -1
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iValue = 0
-                    frmRF.f_arrCounterIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex = -1
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iValue = 0
+                    RuleForm.f_arrCounterIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "Entity Output" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iEntityIndex = -1
-                    frmRF.f_arrEntityIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex = -1
+                    RuleForm.f_arrEntityIndex(m_iLoadedIndex) = False
                 ElseIf m_sLoadedLogicType = "M Flag" Then
-                    frmRF.f_structRule(frmRF.f_iRuleIndex).iMFlagIndex = -1
-                    frmRF.f_arrMFlagIndex(m_iLoadedIndex) = False
+                    RuleForm.f_structRule(RuleForm.f_iRuleIndex).iMFlagIndex = -1
+                    RuleForm.f_arrMFlagIndex(m_iLoadedIndex) = False
                 ElseIf (cboLogicGate.Text <> "NOT" AndAlso m_sLoadedLogicType = "NOT") _
                     OrElse (cboLogicGate.Text = "NOT" AndAlso m_sLoadedLogicType <> "NOT") Then
                     ' Clear the inputs due to input # varies
@@ -511,22 +511,22 @@ Public Class frmRFLogicGate
         End Select
 
         ' Set the output
-        frmRF.f_structRule(frmRF.f_iRuleIndex).sOutput = frmRF.lblOutput.Text
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).sOutput = RuleForm.lblOutput.Text
 
         ' The title is rebuilt from f_sFormTitle and f_sRulFName each time, so pressing OK
         ' repeatedly leaves a single "*".
-        frmRF.Text = frmRF.f_sFormTitle + frmRF.f_sRulFName + "*"   ' to save rule file when quit
+        RuleForm.Text = RuleForm.f_sFormTitle + RuleForm.f_sRulFName + "*"   ' to save rule file when quit
     End Sub
 
 
     Private Sub ClearInput()
         ' Every input slot goes back to "NOP" with index -1, whatever the new gate's input count.
-        frmRF.f_structRule(frmRF.f_iRuleIndex).sInput0 = "NOP"
-        frmRF.f_structRule(frmRF.f_iRuleIndex).iIndex0 = -1
-        frmRF.f_structRule(frmRF.f_iRuleIndex).sInput1 = "NOP"
-        frmRF.f_structRule(frmRF.f_iRuleIndex).iIndex1 = -1
-        frmRF.f_structRule(frmRF.f_iRuleIndex).sInput2 = "NOP"
-        frmRF.f_structRule(frmRF.f_iRuleIndex).iIndex2 = -1
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).sInput0 = "NOP"
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).iIndex0 = -1
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).sInput1 = "NOP"
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).iIndex1 = -1
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).sInput2 = "NOP"
+        RuleForm.f_structRule(RuleForm.f_iRuleIndex).iIndex2 = -1
     End Sub
 
 
@@ -561,7 +561,7 @@ Public Class frmRFLogicGate
 
         Select Case cboLogicGate.Text
             Case "Timer"
-                lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & ".Timer"
+                lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & ".Timer"
                 lblIndex.Visible = True
                 cboIndex.Visible = True
                 lblValue.Visible = True
@@ -583,7 +583,7 @@ Public Class frmRFLogicGate
                     txtValue.Text = CStr(m_iPreTimerValue)
                 End If
             Case "Counter"
-                lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & ".Counter"
+                lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & ".Counter"
                 lblIndex.Visible = True
                 cboIndex.Visible = True
                 lblValue.Visible = True
@@ -603,7 +603,7 @@ Public Class frmRFLogicGate
                     txtValue.Text = CStr(m_iPreCounterValue)
                 End If
             Case "Entity Output"
-                lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & ".Entity Output"
+                lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & ".Entity Output"
                 lblIndex.Visible = True
                 cboIndex.Visible = True
                 lblValue.Visible = False
@@ -619,7 +619,7 @@ Public Class frmRFLogicGate
                     cboIndex.Text = CStr(m_iPreEntityIndex)
                 End If
             Case "M Flag"
-                lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & ".M Flag"
+                lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & ".M Flag"
                 lblIndex.Visible = True
                 cboIndex.Visible = True
                 lblValue.Visible = False
@@ -635,7 +635,7 @@ Public Class frmRFLogicGate
                     cboIndex.Text = CStr(m_iPreMFlagIndex)
                 End If
             Case Else
-                lblDescription.Text = "Rule" & frmRF.f_iRuleIndex + 1 & ".Logic"
+                lblDescription.Text = "Rule" & RuleForm.f_iRuleIndex + 1 & ".Logic"
                 lblIndex.Visible = False
                 cboIndex.Visible = False
                 lblValue.Visible = False

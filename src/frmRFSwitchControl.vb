@@ -58,10 +58,10 @@ Public Class frmRFSwitchControl
         System.Threading.Thread.Sleep(100)
         ' If f_sProtocol is neither value no request is sent and strTemp stays empty, which the
         ' check below treats as a failure.
-        If frmRF.f_sProtocol = "RTU" Then
-            strTemp = Modbus03H_RTU(frmRF.f_iStation, 0, 1, False)
-        ElseIf frmRF.f_sProtocol = "ASCII" Then
-            strTemp = Modbus03H_ASCII(frmRF.f_iStation, 0, 1, False)
+        If RuleForm.f_sProtocol = "RTU" Then
+            strTemp = Modbus03H_RTU(RuleForm.f_iStation, 0, 1, False)
+        ElseIf RuleForm.f_sProtocol = "ASCII" Then
+            strTemp = Modbus03H_ASCII(RuleForm.f_iStation, 0, 1, False)
         End If
 
         If g_strErrMessage = "OK" And strTemp <> "" Then
@@ -77,11 +77,11 @@ Public Class frmRFSwitchControl
                     cmdRFRun.Image = Image16.Images.Item(1)
                     cmdRFStop.Image = Image16.Images.Item(1)
 
-                    frm3016.cmdRFRun.Image = Image16.Images.Item(1)
-                    frm3016.cmdRFStop.Image = Image16.Images.Item(1)
+                    DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(1)
+                    DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(1)
 
-                    frm3016.cmdRFRun.Tag = 0
-                    frm3016.cmdRFStop.Tag = 0
+                    DigitalOutputForm6.cmdRFRun.Tag = 0
+                    DigitalOutputForm6.cmdRFStop.Tag = 0
 
                     MsgBox(g_strErrMessage & "." & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
                 End If
@@ -104,11 +104,11 @@ Public Class frmRFSwitchControl
                 cmdRFStop.Tag = 1
                 cmdRFRun.Tag = 0
 
-                frm3016.cmdRFStop.Image = Image16.Images.Item(0)
-                frm3016.cmdRFRun.Image = Image16.Images.Item(1)
+                DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(0)
+                DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(1)
 
-                frm3016.cmdRFStop.Tag = 1
-                frm3016.cmdRFRun.Tag = 0
+                DigitalOutputForm6.cmdRFStop.Tag = 1
+                DigitalOutputForm6.cmdRFRun.Tag = 0
 
             ElseIf Mid(strTemp, 3, 2) = "01" Then
                 cmdRFRun.Image = Image16.Images.Item(0)
@@ -117,11 +117,11 @@ Public Class frmRFSwitchControl
                 cmdRFRun.Tag = 1
                 cmdRFStop.Tag = 0
 
-                frm3016.cmdRFRun.Image = Image16.Images.Item(0)
-                frm3016.cmdRFStop.Image = Image16.Images.Item(1)
+                DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(0)
+                DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(1)
 
-                frm3016.cmdRFRun.Tag = 1
-                frm3016.cmdRFStop.Tag = 0
+                DigitalOutputForm6.cmdRFRun.Tag = 1
+                DigitalOutputForm6.cmdRFStop.Tag = 0
 
             End If
 
@@ -226,10 +226,10 @@ Public Class frmRFSwitchControl
         Dim strSwitchTemp As String = ""
 
         System.Threading.Thread.Sleep(100)
-        If frmRF.f_sProtocol = "RTU" Then
-            strSwitchTemp = Modbus06H_RTU(frmRF.f_iStation, 0, sUpdate, True)
-        ElseIf frmRF.f_sProtocol = "ASCII" Then
-            strSwitchTemp = Modbus06H_ASCII(frmRF.f_iStation, 0, sUpdate, True)
+        If RuleForm.f_sProtocol = "RTU" Then
+            strSwitchTemp = Modbus06H_RTU(RuleForm.f_iStation, 0, sUpdate, True)
+        ElseIf RuleForm.f_sProtocol = "ASCII" Then
+            strSwitchTemp = Modbus06H_ASCII(RuleForm.f_iStation, 0, sUpdate, True)
         End If
 
         ' A write counts as done only when the reply equals the value sent; on any mismatch both
@@ -242,8 +242,8 @@ Public Class frmRFSwitchControl
             cmdRFRun.Tag = 0
             cmdRFStop.Tag = 0
 
-            frm3016.cmdRFRun.Image = Image16.Images.Item(1)
-            frm3016.cmdRFStop.Image = Image16.Images.Item(1)
+            DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(1)
+            DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(1)
 
             MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 
@@ -254,8 +254,8 @@ Public Class frmRFSwitchControl
             ' An empty sAction means only the option changed, so the main screen's radios are
             ' copied; Run and Stop also relight the bulbs.
             If sAction = "" Then
-                frm3016.optKeepRFValue.Checked = optKeepRFValue.Checked
-                frm3016.optClearRFValue.Checked = optClearRFValue.Checked
+                DigitalOutputForm6.optKeepRFValue.Checked = optKeepRFValue.Checked
+                DigitalOutputForm6.optClearRFValue.Checked = optClearRFValue.Checked
 
             Else
                 ' Put the radios back to the option actually written.
@@ -269,20 +269,20 @@ Public Class frmRFSwitchControl
                     cmdRFRun.Image = Image16.Images.Item(0)
                     cmdRFStop.Image = Image16.Images.Item(1)
 
-                    frm3016.cmdRFRun.Image = Image16.Images.Item(0)
-                    frm3016.cmdRFStop.Image = Image16.Images.Item(1)
+                    DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(0)
+                    DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(1)
 
-                    frm3016.cmdRFRun.Tag = 1
-                    frm3016.cmdRFStop.Tag = 0
+                    DigitalOutputForm6.cmdRFRun.Tag = 1
+                    DigitalOutputForm6.cmdRFStop.Tag = 0
                 ElseIf sAction = "Stop" Then
                     cmdRFRun.Image = Image16.Images.Item(1)
                     cmdRFStop.Image = Image16.Images.Item(0)
 
-                    frm3016.cmdRFRun.Image = Image16.Images.Item(1)
-                    frm3016.cmdRFStop.Image = Image16.Images.Item(0)
+                    DigitalOutputForm6.cmdRFRun.Image = Image16.Images.Item(1)
+                    DigitalOutputForm6.cmdRFStop.Image = Image16.Images.Item(0)
 
-                    frm3016.cmdRFRun.Tag = 0
-                    frm3016.cmdRFStop.Tag = 1
+                    DigitalOutputForm6.cmdRFRun.Tag = 0
+                    DigitalOutputForm6.cmdRFStop.Tag = 1
                 End If
             End If
 

@@ -22,6 +22,39 @@ Public Class frmSearchIP
         AddHandler Me.Load, AddressOf frmSearchIP_Load
     End Sub
 
+    ''' <summary>
+    ''' Pings FirstIpPart.SecondIpPart.ThirdIpPart.1 to .254, one thread each, waits until every
+    ''' ping has finished, then lists the hosts that answered, with the module each one reports.
+    ''' </summary>
+    Private Sub frmSearchIP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim arrSquare(253) As SquareClass
+        Dim i As Integer
+        Dim iCount As Integer = -1
+        For i = 1 To 254
+            arrIP(i) = Nothing
+            arrSquare(i - 1) = New SquareClass
+            arrSquare(i - 1).IPv4Address = FirstIpPart & "." & SecondIpPart & "." & ThirdIpPart & "." & i
+            arrSquare(i - 1).iIndex = i
+            Dim p As New Thread(AddressOf arrSquare(i - 1).ByPing)
+            p.Start()
+        Next
+        For i = 0 To 253
+            Do Until arrSquare(i).flgDone
+                Thread.Sleep(10)
+            Loop
+        Next
+        For i = 1 To 254
+            If arrIP(i) <> "" Then
+                iCount = iCount + 1
+                ReDim Preserve arrIPStruct(iCount)
+                arrIPStruct(iCount).IpAddress = arrIP(i)
+                arrIPStruct(iCount).iIndex = i
+            End If
+        Next
+        ' HandleCombox reads UBound(arrIPStruct), so it runs only when some host answered.
+        If iCount >= 0 Then HandleCombox()
+    End Sub
+
     Private Sub frmSearchIP_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' KeyPreview is on, so Escape reaches the form even while the combo box has focus.

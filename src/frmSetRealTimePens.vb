@@ -206,23 +206,23 @@ Public Class frmSetRealTimePens
         ' The calling form is picked by a substring of its name, and any other name falls through
         ' to frmAnalogInfo. The values are handed back as text and converted on assignment.
         If InStr(f_sFormName, "1188") > 0 Then
-            frmDB1188.f_sData = cboPen.Text + txtPen.Text
-            frmDB1188.f_iMax = txtMax.Text
-            frmDB1188.f_iHigh = txtHigh.Text
-            frmDB1188.f_iLow = txtLow.Text
-            frmDB1188.f_flgCancel = False
+            DatabaseForm.f_sData = cboPen.Text + txtPen.Text
+            DatabaseForm.f_iMax = txtMax.Text
+            DatabaseForm.f_iHigh = txtHigh.Text
+            DatabaseForm.f_iLow = txtLow.Text
+            DatabaseForm.f_flgCancel = False
         ElseIf InStr(f_sFormName, "5288") > 0 Then
-            frmDB5288.f_sData = cboPen.Text + txtPen.Text
-            frmDB5288.f_iMax = txtMax.Text
-            frmDB5288.f_iHigh = txtHigh.Text
-            frmDB5288.f_iLow = txtLow.Text
-            frmDB5288.f_flgCancel = False
+            DatabaseForm2.f_sData = cboPen.Text + txtPen.Text
+            DatabaseForm2.f_iMax = txtMax.Text
+            DatabaseForm2.f_iHigh = txtHigh.Text
+            DatabaseForm2.f_iLow = txtLow.Text
+            DatabaseForm2.f_flgCancel = False
         ElseIf InStr(f_sFormName, "5388") > 0 Then
-            frmDB5388.f_sData = cboPen.Text + txtPen.Text
-            frmDB5388.f_iMax = txtMax.Text
-            frmDB5388.f_iHigh = txtHigh.Text
-            frmDB5388.f_iLow = txtLow.Text
-            frmDB5388.f_flgCancel = False
+            DatabaseForm3.f_sData = cboPen.Text + txtPen.Text
+            DatabaseForm3.f_iMax = txtMax.Text
+            DatabaseForm3.f_iHigh = txtHigh.Text
+            DatabaseForm3.f_iLow = txtLow.Text
+            DatabaseForm3.f_flgCancel = False
         Else
             frmAnalogInfo.f_sData = cboPen.Text + txtPen.Text
             frmAnalogInfo.f_iMax = txtMax.Text

@@ -76,13 +76,13 @@ Public Class frmTagInformation
             ' The monitor whose name appears in f_sFormName is told to pause I/O updates while
             ' this dialog is open.
             If InStr(f_sFormName, "1188") > 0 Then
-                frmDB1188.StatusMessage.Text = ""
-                frmDB1188.Status2.Text = ""
-                frmDB1188.f_flgIOUpdate = False
+                DatabaseForm.StatusMessage.Text = ""
+                DatabaseForm.Status2.Text = ""
+                DatabaseForm.f_flgIOUpdate = False
             Else
-                frmDB5288.StatusMessage.Text = ""
-                frmDB5288.Status2.Text = ""
-                frmDB5288.f_flgIOUpdate = False
+                DatabaseForm2.StatusMessage.Text = ""
+                DatabaseForm2.Status2.Text = ""
+                DatabaseForm2.f_flgIOUpdate = False
             End If
 
             lblMain.SetBounds(47, 20, 101, 15)
@@ -191,74 +191,74 @@ Public Class frmTagInformation
             ' AQ or AM tags, because those start with "A".
             If Mid(txtTag.Text, 1, 1) = "I" Then
                 For nIndex = 0 To 255
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then Exit For
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then Exit For
                 Next nIndex
-                frmDB1188.f_arrTagDI(nIndex).Tags = txtTag.Text
+                DatabaseForm.f_arrTagDI(nIndex).Tags = txtTag.Text
                 ' Rejoining the two 4-character IDs gives the same combined form that the Category
                 ' column holds.
-                frmDB1188.f_arrTagDI(nIndex).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDI(nIndex).sAlias = txtAlias.Text
+                DatabaseForm.f_arrTagDI(nIndex).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDI(nIndex).sAlias = txtAlias.Text
                 ' These flags tell the board monitor to redraw the affected digital or analog
                 ' view.
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_flgDigitalRefresh = True
             ElseIf Mid(txtTag.Text, 1, 1) = "Q" Then
                 For nIndex = 256 To 383
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
-                        nCounter = frmDB1188.f_arrTagIndexMapping(nIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
+                        nCounter = DatabaseForm.f_arrTagIndexMapping(nIndex).Index
                         Exit For
                     End If
                 Next nIndex
                 ' The mapping's Index runs across all types, so the type's starting offset is
                 ' subtracted. For example, Index 257 is f_arrTagDQ(0). The same applies to 385 for
                 ' M, 897 for AI, 961 for AQ and 993 for AM.
-                frmDB1188.f_arrTagDQ(nCounter - 257).Tags = txtTag.Text
-                frmDB1188.f_arrTagDQ(nCounter - 257).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDQ(nCounter - 257).sAlias = txtAlias.Text
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_arrTagDQ(nCounter - 257).Tags = txtTag.Text
+                DatabaseForm.f_arrTagDQ(nCounter - 257).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDQ(nCounter - 257).sAlias = txtAlias.Text
+                DatabaseForm.f_flgDigitalRefresh = True
             ElseIf Mid(txtTag.Text, 1, 1) = "M" Then
                 For nIndex = 384 To 895
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
-                        nCounter = frmDB1188.f_arrTagIndexMapping(nIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
+                        nCounter = DatabaseForm.f_arrTagIndexMapping(nIndex).Index
                         Exit For
                     End If
                 Next nIndex
-                frmDB1188.f_arrTagDFlag(nCounter - 385).Tags = txtTag.Text
-                frmDB1188.f_arrTagDFlag(nCounter - 385).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagDFlag(nCounter - 385).sAlias = txtAlias.Text
-                frmDB1188.f_flgDigitalRefresh = True
+                DatabaseForm.f_arrTagDFlag(nCounter - 385).Tags = txtTag.Text
+                DatabaseForm.f_arrTagDFlag(nCounter - 385).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagDFlag(nCounter - 385).sAlias = txtAlias.Text
+                DatabaseForm.f_flgDigitalRefresh = True
             ElseIf Mid(txtTag.Text, 1, 2) = "AI" Then
                 For nIndex = 896 To 959
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
-                        nCounter = frmDB1188.f_arrTagIndexMapping(nIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
+                        nCounter = DatabaseForm.f_arrTagIndexMapping(nIndex).Index
                         Exit For
                     End If
                 Next nIndex
-                frmDB1188.f_arrTagAI(nCounter - 897).Tags = txtTag.Text
-                frmDB1188.f_arrTagAI(nCounter - 897).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAI(nCounter - 897).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAI(nCounter - 897).Tags = txtTag.Text
+                DatabaseForm.f_arrTagAI(nCounter - 897).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAI(nCounter - 897).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
             ElseIf Mid(txtTag.Text, 1, 2) = "AQ" Then
                 For nIndex = 960 To 991
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
-                        nCounter = frmDB1188.f_arrTagIndexMapping(nIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
+                        nCounter = DatabaseForm.f_arrTagIndexMapping(nIndex).Index
                         Exit For
                     End If
                 Next nIndex
-                frmDB1188.f_arrTagAQ(nCounter - 961).Tags = txtTag.Text
-                frmDB1188.f_arrTagAQ(nCounter - 961).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAQ(nCounter - 961).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAQ(nCounter - 961).Tags = txtTag.Text
+                DatabaseForm.f_arrTagAQ(nCounter - 961).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAQ(nCounter - 961).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
             ElseIf Mid(txtTag.Text, 1, 2) = "AM" Then
                 For nIndex = 992 To 1503
-                    If frmDB1188.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
-                        nCounter = frmDB1188.f_arrTagIndexMapping(nIndex).Index
+                    If DatabaseForm.f_arrTagIndexMapping(nIndex).Tags = txtTag.Text Then
+                        nCounter = DatabaseForm.f_arrTagIndexMapping(nIndex).Index
                         Exit For
                     End If
                 Next nIndex
-                frmDB1188.f_arrTagAFlag(nCounter - 993).Tags = txtTag.Text
-                frmDB1188.f_arrTagAFlag(nCounter - 993).Category = m_sMainID & m_sSubID
-                frmDB1188.f_arrTagAFlag(nCounter - 993).sAlias = txtAlias.Text
-                frmDB1188.f_flgAnalogRefresh = True
+                DatabaseForm.f_arrTagAFlag(nCounter - 993).Tags = txtTag.Text
+                DatabaseForm.f_arrTagAFlag(nCounter - 993).Category = m_sMainID & m_sSubID
+                DatabaseForm.f_arrTagAFlag(nCounter - 993).sAlias = txtAlias.Text
+                DatabaseForm.f_flgAnalogRefresh = True
             End If
 
             sender.Text = "Update"
@@ -267,10 +267,10 @@ Public Class frmTagInformation
             txtAlias.ReadOnly = True
 
             ' I/O updates are turned back on only after a successful save.
-            frmDB1188.f_flgIOUpdate = True
+            DatabaseForm.f_flgIOUpdate = True
 
-            frmDB1188.f_sPrimaryCategory = txtMain.Text
-            frmDB1188.f_sSecondaryCategory = txtSub.Text
+            DatabaseForm.f_sPrimaryCategory = txtMain.Text
+            DatabaseForm.f_sSecondaryCategory = txtSub.Text
 
             MsgBox("The operation is completed." & Space(6), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "ATC")
         End If

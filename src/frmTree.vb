@@ -56,7 +56,7 @@ Public Class frmTree
 
             ' The first line of the prompt depends on whether the write button on frmDB1188 is
             ' enabled.
-            If frmDB1188.cmdDBWrite.Enabled = False Then
+            If DatabaseForm.cmdDBWrite.Enabled = False Then
                 WarningMessage = LoadLangString("9007") & Space(6) & vbNewLine
             Else
                 WarningMessage = LoadLangString("9008") & Space(6) & vbNewLine
@@ -1033,7 +1033,7 @@ Public Class frmTree
                                 g_sPreForm = "3450"
 
                             Case "4848"
-                                gs_CloseActiveForm(frm4848)
+                                gs_CloseActiveForm(frmMain)
                                 If g_sPreForm = "4848" Then
                                     If (g_PreParentNode Is g_SelectedNode.Parent) And (g_iModInfoIndex = g_iPreModInfoIndex) Then
                                         'nop

@@ -160,7 +160,7 @@ Partial Public Class frmWTimer
 
     End Sub
 
-    Private Sub ToolbarOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolbarOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarOpen.Click
 
         Dim iMsgValue As Integer        'message box value
         Dim sFile As String             'hold the file to be open

@@ -441,4 +441,197 @@ Partial Public Class frmWTimer
 
 #End Region
 
+#Region "    LoadFromFileAdvanced"
+    ''' <summary>
+    ''' The advanced-mode twin of LoadFromFileBasic, for the layout SaveAdvanced writes: 6 setting
+    ''' lines, 7 holiday lines, then per output a mode line ("Timer", or "Pulse Minute n" / "Pulse
+    ''' Second n") and 20 rows (lines 14-34 and 35-55). All lines are checked before any control
+    ''' changes, so a bad file returns False and leaves the form as it was.
+    ''' </summary>
+    Private Function LoadFromFileAdvanced(ByRef arrRow() As String) As Boolean
+        Dim i As Integer
+        Dim j As Integer
+        Dim k As Integer
+        Dim iCols As Integer
+        Dim iRowSt As Integer
+        Dim sDays() As String = {"Sun", "Mon", "Tue", "Wed", "Thu", "Fri", "Sat"}
+        Dim sManual() As String = {"Auto", "Off", "On", "Off_Return", "On_Return"}
+        Dim chkHolidays() As CheckBox = {chkSun, chkMon, chkTue, chkWed, chkThu, chkFri, chkSat}
+        Dim optTimer() As RadioButton = {optTimer1, optTimer2}
+        Dim optPulse() As RadioButton = {optPulse1, optPulse2}
+        Dim optMinute() As RadioButton = {optMinute1, optMinute2}
+        Dim optSecond() As RadioButton = {optSecond1, optSecond2}
+        Dim lblUnit() As Label = {lblUnit1, lblUnit2}
+        Dim txtPulseWidth() As TextBox = {txtPulseWidth1, txtPulseWidth2}
+        Dim txtTimer() As TextBox = {txtTimer1, txtTimer2}
+        Dim txtCycle() As TextBox = {txtCycle1, txtCycle2}
+        Dim GridTimer() As DataGridView = {GridAdvTimer1, GridAdvTimer2}
+        Dim GridPulse() As DataGridView = {GridAdvPulse1, GridAdvPulse2}
+        Dim g As DataGridView
+        Dim color_back As Color
+
+        arrFileRows(1).sCol = Split(arrRow(1), " ")
+        If arrFileRows(1).sCol(0) <> "KeyProtection" Then
+            Return False
+        End If
+        If arrFileRows(1).sCol(1) <> "On" And arrFileRows(1).sCol(1) <> "Off" Then
+            Return False
+        End If
+        arrFileRows(2).sCol = Split(arrRow(2), " ")
+        If arrFileRows(2).sCol(0) <> "ManualControl1" Then
+            Return False
+        End If
+        If Array.IndexOf(sManual, arrFileRows(2).sCol(1)) < 0 Then
+            Return False
+        End If
+        arrFileRows(3).sCol = Split(arrRow(3), " ")
+        If arrFileRows(3).sCol(0) <> "ManualControl2" Then
+            Return False
+        End If
+        If Array.IndexOf(sManual, arrFileRows(3).sCol(1)) < 0 Then
+            Return False
+        End If
+        arrFileRows(4).sCol = Split(arrRow(4), " ")
+        If arrFileRows(4).sCol(0) <> "HourFormat" Then
+            Return False
+        End If
+        If arrFileRows(4).sCol(1) <> "12" And arrFileRows(4).sCol(1) <> "24" Then
+            Return False
+        End If
+        arrFileRows(5).sCol = Split(arrRow(5), " ")
+        If arrFileRows(5).sCol(0) <> "DST" Then
+            Return False
+        End If
+        If arrFileRows(5).sCol(1) <> "On" And arrFileRows(5).sCol(1) <> "Off" Then
+            Return False
+        End If
+        arrFileRows(6).sCol = Split(arrRow(6), " ")
+        If arrFileRows(6).sCol(0) <> "Switch" Then
+            Return False
+        End If
+        If arrFileRows(6).sCol(1) <> "1" And arrFileRows(6).sCol(1) <> "2" Then
+            Return False
+        End If
+        For i = 0 To 6
+            If arrRow(7 + i) <> "None" And arrRow(7 + i) <> sDays(i) Then
+                Return False
+            End If
+        Next i
+        ' The mode line of output 1 is line 14 and that of output 2 is line 35; the 20 rows
+        ' follow each one.
+        For k = 0 To 1
+            iRowSt = 14 + k * 21
+            arrFileRows(iRowSt).sCol = Split(arrRow(iRowSt), " ")
+            If arrFileRows(iRowSt).sCol(0) = "Timer" Then
+                If VerifyLoadingTimer(arrRow, k + 1) = False Then
+                    Return False
+                End If
+            ElseIf arrFileRows(iRowSt).sCol(0) = "Pulse" Then
+                If UBound(arrFileRows(iRowSt).sCol) < 2 Then
+                    Return False
+                End If
+                If arrFileRows(iRowSt).sCol(1) <> "Minute" And arrFileRows(iRowSt).sCol(1) <> "Second" Then
+                    Return False
+                End If
+                If IsNumeric(arrFileRows(iRowSt).sCol(2)) = False Then
+                    Return False
+                End If
+                If VerifyLoadingPulse(arrRow, k + 1) = False Then
+                    Return False
+                End If
+            Else
+                Return False
+            End If
+        Next k
+
+        ' From here on the file is known to be valid, so the form is switched to advanced mode
+        ' and filled.
+        g_flgRedo = True
+        optAdvance.Checked = True
+        SetVisivleEasy(False)
+        Me.grpDisplayMode.Enabled = True
+        Me.grpDST.Enabled = True
+        Me.grpSwitch.Enabled = True
+        Me.grpHolidays.Enabled = True
+        m_sFormTitle = "Advanced Mode" & " - "
+        Me.Text = m_sFormTitle & m_sTmrFName
+        f_iSelectedIndex1 = 0
+        f_iSelectedIndex2 = 0
+        If arrFileRows(1).sCol(1) = "On" Then
+            Me.optProtectionOn.Checked = True
+        Else
+            Me.optProtectionOff.Checked = True
+        End If
+        ' The list position is the stored code: Auto 0, Off 1, On 2, Off_Return 3, On_Return 4.
+        m_iManualControlAdv1 = Array.IndexOf(sManual, arrFileRows(2).sCol(1))
+        m_iManualControlAdv2 = Array.IndexOf(sManual, arrFileRows(3).sCol(1))
+        SetCboManualControl(2)
+        If arrFileRows(4).sCol(1) = "12" Then
+            Me.opt12hr.Checked = True
+        Else
+            Me.opt24hr.Checked = True
+        End If
+        If arrFileRows(5).sCol(1) = "On" Then
+            optDSTOn.Checked = True
+        Else
+            optDSTOff.Checked = True
+        End If
+        If arrFileRows(6).sCol(1) = "1" Then
+            Me.optSwitch1.Checked = True
+        Else
+            Me.optSwitch2.Checked = True
+        End If
+        For i = 0 To 6
+            chkHolidays(i).Checked = (arrRow(7 + i) = sDays(i))
+        Next i
+
+        For k = 0 To 1
+            iRowSt = 14 + k * 21
+            If arrFileRows(iRowSt).sCol(0) = "Timer" Then
+                optTimer(k).Checked = True
+                g = GridTimer(k)
+                iCols = 16
+                If k = 0 Then SetPositionAdvanceTimer1() Else SetPositionAdvanceTimer2()
+            Else
+                optPulse(k).Checked = True
+                g = GridPulse(k)
+                iCols = 8
+                If arrFileRows(iRowSt).sCol(1) = "Minute" Then
+                    optMinute(k).Checked = True
+                    lblUnit(k).Text = "Minute"
+                Else
+                    optSecond(k).Checked = True
+                    lblUnit(k).Text = "Second"
+                End If
+                txtPulseWidth(k).Text = arrFileRows(iRowSt).sCol(2)
+                If k = 0 Then SetPositionAdvancePulse1() Else SetPositionAdvancePulse2()
+            End If
+            ' Cells 0, 1 and 9 hold the row number and the times; the others are day flags saved
+            ' as 1 or 0. A filled row takes the legend colours, on side and off side.
+            For j = 0 To 19
+                For i = 0 To iCols
+                    If i = 0 Or i = 1 Or i = 9 Then
+                        g.Rows(j).Cells(i).Value = arrFileRows(iRowSt + 1 + j).sCol(i)
+                    Else
+                        g.Rows(j).Cells(i).Value = (Trim(arrFileRows(iRowSt + 1 + j).sCol(i)) = "1")
+                    End If
+                    If arrFileRows(iRowSt + 1 + j).sCol(1) = "" Then
+                        color_back = Color.White
+                    ElseIf i <= 8 Then
+                        color_back = txtTimer(k).BackColor
+                    Else
+                        color_back = txtCycle(k).BackColor
+                    End If
+                    g.Rows(j).Cells(i).Style.BackColor = color_back
+                Next i
+            Next j
+        Next k
+        g_flgRedo = False
+        ' Records that the form now holds an advanced-mode schedule.
+        m_flgOptAdvanced = True
+        Return True
+    End Function
+
+#End Region
+
 End Class

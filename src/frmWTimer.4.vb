@@ -326,7 +326,7 @@ Partial Public Class frmWTimer
 		VerifyTime = True
 	End Function
 
-	Private Sub ToolbarSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ToolbarSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolbarSave.Click
 
 		' A name equal to m_sNewFile marks an untitled schedule, so the user is asked for a file
 		' name. A named file is written again without asking.
@@ -691,7 +691,7 @@ Partial Public Class frmWTimer
 	End Sub
 
 
-	Private Sub ToolbarSaveAs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ToolbarSaveAs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolbarSaveAs.Click
 
 		With SaveFileDialog1
 			.Title = LoadLangString("9020") 'Save file as
@@ -721,7 +721,7 @@ Partial Public Class frmWTimer
 
 	End Sub
 
-	Private Sub ToolbarInsert_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ToolbarInsert_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolbarInsert.Click
 
 		' The tab is matched by its Name, so renaming TabPage1 or TabPage2 makes this do nothing.
 		If SSTab.SelectedTab.Name = "TabPage1" Then
@@ -746,7 +746,7 @@ Partial Public Class frmWTimer
 
 	End Sub
 
-	Private Sub ToolbarDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub ToolbarDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolbarDelete.Click
 		Dim iCount As Integer
 
 		' g starts as GridBasic1 so that it is never Nothing, even when no mode option matches.
@@ -808,8 +808,8 @@ Partial Public Class frmWTimer
 	Private Sub ToolbarDownload_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolbarDownload.Click
 		Dim fRet As Boolean
 
-		' Nothing is sent while the write-in field on frm4848 reads "Off".
-		If frm4848.txtWriteIn.Text = "Off" Then
+		' Nothing is sent while the write-in field on frmMain reads "Off".
+		If frmMain.txtWriteIn.Text = "Off" Then
 			VB.MsgBox("The write-in is off." & Space(6) & vbNewLine & _
 				"Unable to update." & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "DRADETO")
 			Exit Sub

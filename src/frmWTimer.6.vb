@@ -506,7 +506,7 @@ Partial Public Class frmWTimer
     ''' <summary>
     ''' Closes the form, asking first only when there are unsaved changes.
     ''' </summary>
-    Private Sub ToolbarExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolbarExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarExit.Click
         'Unload the form...
         Dim iResponse As Integer
 

@@ -217,11 +217,11 @@ Partial Public Class frmWTimer
     End Sub
 
 
-    Private Sub optProtectionOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optProtectionOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optProtectionOn.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optProtectionOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optProtectionOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optProtectionOff.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
@@ -297,7 +297,7 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub opt12hr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub opt12hr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opt12hr.Click
 
         ' Only the grid of the checked mode for each output is converted; the grid of the
         ' unchecked mode keeps its current text.
@@ -318,7 +318,7 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub opt24hr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub opt24hr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles opt24hr.Click
         If optTimer1.Checked = True Then
             AdjustGridDisplayMode(GridAdvTimer1, "Timer")
         End If
@@ -336,19 +336,19 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub optDSTOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDSTOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDSTOn.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optDSTOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDSTOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDSTOff.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optSwitch1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optSwitch1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSwitch1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optSwitch2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optSwitch2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSwitch2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
@@ -418,7 +418,7 @@ Partial Public Class frmWTimer
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optSecond1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optSecond1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSecond1.Click
         lblUnit1.Text = "Second"
         ' The minute limit of 60 is one above the second limit of 59, so only an exact "60" can be
         ' out of range when switching to seconds. Switching to minutes needs no clamp.
@@ -428,7 +428,7 @@ Partial Public Class frmWTimer
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub optMinute1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optMinute1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optMinute1.Click
         lblUnit1.Text = "Minute"
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
@@ -448,7 +448,7 @@ Partial Public Class frmWTimer
     End Sub
 
 
-    Private Sub txtPulseWidth1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPulseWidth1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPulseWidth1.TextChanged
 
         ' While g_flgRedo is set the text is neither clamped nor marked as unsaved.
         If g_flgRedo Then Exit Sub
@@ -472,7 +472,7 @@ Partial Public Class frmWTimer
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub txtPulseWidth1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPulseWidth1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPulseWidth1.Leave
 
         ' Val keeps only the leading number, so "007" becomes 7, "12ab" becomes 12 and "" becomes
         ' 0. Zero is raised to 1, so after leaving the box the width is between 1 and the unit's
@@ -483,7 +483,7 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub txtPulseWidth1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPulseWidth1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPulseWidth1.KeyPress
         ' Only backspace (8) and the digits 0 to 9 (48 to 57) get through. Any other key is
         ' replaced with Chr(0), so it never reaches the box.
         If Not (Asc(e.KeyChar) = 8 OrElse (Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57)) Then
@@ -521,7 +521,7 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub SSTab_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SSTab_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SSTab.SelectedIndexChanged
         ' During a download the toolbar keeps its current state.
         If m_isDownloading Then Exit Sub
         ' Matching is by tab page Name, so renaming a page in the designer silently stops the
@@ -537,13 +537,13 @@ Partial Public Class frmWTimer
 
     End Sub
 
-    Private Sub cboManualControl1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboManualControl1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboManualControl1.KeyPress
         ' Every key is discarded, so the text can only change by picking from the list, and
         ' SelectedIndex always matches a listed item.
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboManualControl1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboManualControl1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboManualControl1.TextChanged
         If g_flgRedo Then Exit Sub
 
         If optBasic.Checked Then
@@ -556,11 +556,11 @@ Partial Public Class frmWTimer
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub cboManualControl2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboManualControl2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboManualControl2.KeyPress
         e.KeyChar = Chr(0)
     End Sub
 
-    Private Sub cboManualControl2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboManualControl2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboManualControl2.TextChanged
         If g_flgRedo Then Exit Sub
 
         If optBasic.Checked Then
@@ -575,101 +575,175 @@ Partial Public Class frmWTimer
     ''' The checkbox handlers only mark the window as unsaved; the day values themselves go into the
     ''' grids through the f_ fields.
     ''' </summary>
-    Private Sub chkSun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSun.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkMon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMon.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkTue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkTue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTue.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkWed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkWed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWed.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkThu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkThu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkThu.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkFri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkFri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFri.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkSat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSat.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub chkSun1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Text = m_sFormTitle & m_sTmrFName & "*"
-    End Sub
-
-
-    Private Sub chkMon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSun1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSun1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkTue1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMon1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkWed1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkTue1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTue1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkThu1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkWed1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWed1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkFri1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkThu1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkThu1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkSat1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkFri1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFri1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkSun2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSat1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSat1.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkMon2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSun2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSun2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkTue2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMon2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMon2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkWed2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkTue2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTue2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkThu2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkWed2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWed2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkFri2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkThu2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkThu2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
 
-    Private Sub chkSat2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkFri2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFri2.Click
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
+    End Sub
+
+
+    Private Sub chkSat2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSat2.Click
+        Me.Text = m_sFormTitle & m_sTmrFName & "*"
+    End Sub
+
+    ''' <summary>
+    ''' Basic mode shows the basic grid of each output; the advanced grids and pulse widths hide.
+    ''' </summary>
+    Private Sub SetPositionBasic()
+        GridBasic1.SetBounds(10, 60, 660, 420)
+        GridBasic1.Visible = True
+        GridAdvTimer1.Visible = False
+        GridAdvPulse1.Visible = False
+        grpPulseWidth1.Visible = False
+        txtCycle1.Visible = True
+
+        GridBasic2.SetBounds(10, 60, 660, 420)
+        GridBasic2.Visible = True
+        GridAdvTimer2.Visible = False
+        GridAdvPulse2.Visible = False
+        grpPulseWidth2.Visible = False
+        txtCycle2.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' True shows what only the basic (easy) mode uses, the days of each output; False shows the
+    ''' output mode groups of the advanced mode instead. The legends name the row kinds.
+    ''' </summary>
+    Private Sub SetVisivleEasy(ByVal flgVisible As Boolean)
+        grpDays1.Visible = flgVisible
+        grpDays2.Visible = flgVisible
+        grpOutputMode1.Visible = Not flgVisible
+        grpOutputMode2.Visible = Not flgVisible
+        If flgVisible Then
+            txtTimer1.Text = "Timer" : txtCycle1.Text = "Cycle"
+            txtTimer2.Text = "Timer" : txtCycle2.Text = "Cycle"
+        Else
+            txtTimer1.Text = "On" : txtCycle1.Text = "Off"
+            txtTimer2.Text = "On" : txtCycle2.Text = "Off"
+        End If
+    End Sub
+
+    Private Sub SetPositionAdvanceTimer1()
+        GridAdvTimer1.SetBounds(10, 60, 660, 420)
+        GridAdvTimer1.Visible = True
+        GridBasic1.Visible = False
+        GridAdvPulse1.Visible = False
+        grpPulseWidth1.Visible = False
+        txtCycle1.Visible = True
+    End Sub
+
+    Private Sub SetPositionAdvancePulse1()
+        GridAdvPulse1.SetBounds(10, 60, 660, 420)
+        GridAdvPulse1.Visible = True
+        GridBasic1.Visible = False
+        GridAdvTimer1.Visible = False
+        grpPulseWidth1.Visible = True
+        ' A pulse row has only a start time, so there is no off colour to show.
+        txtCycle1.Visible = False
+    End Sub
+
+    Private Sub SetPositionAdvanceTimer2()
+        GridAdvTimer2.SetBounds(10, 60, 660, 420)
+        GridAdvTimer2.Visible = True
+        GridBasic2.Visible = False
+        GridAdvPulse2.Visible = False
+        grpPulseWidth2.Visible = False
+        txtCycle2.Visible = True
+    End Sub
+
+    Private Sub SetPositionAdvancePulse2()
+        GridAdvPulse2.SetBounds(10, 60, 660, 420)
+        GridAdvPulse2.Visible = True
+        GridBasic2.Visible = False
+        GridAdvTimer2.Visible = False
+        grpPulseWidth2.Visible = True
+        txtCycle2.Visible = False
     End Sub
 
 End Class

@@ -14,6 +14,8 @@ Partial Public Class frmWTimer
 
     Public f_sProtocol As String
     Public f_iStation As Integer
+    Public f_iBaudRate As Integer
+    Public f_sSettings As String
 
     Public f_sHourOn As String
     Public f_sMinOn As String
@@ -36,6 +38,56 @@ Partial Public Class frmWTimer
 
     Private m_sFormTitle As String
     Private m_sTmrFName As String
+
+    ''' <summary>
+    ''' Opens on a new, untitled schedule in advanced mode, with both outputs' timer grids read
+    ''' from the module (20 slots of 8 registers at 384 and at 544). The caller sets g_flgRedo so
+    ''' that the change handlers do not mark the new schedule as changed; it is cleared at the end.
+    ''' </summary>
+    Private Sub frmWTimer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim GridPass As DataGridView
+
+        For Each GridPass In New DataGridView() {GridBasic1, GridBasic2, GridAdvTimer1, GridAdvTimer2, GridAdvPulse1, GridAdvPulse2}
+            GridPass.RowCount = 20
+            SortHeaderNo(GridPass)
+        Next
+
+        m_sNewFile = "NewFile.tab"
+        m_sTmrFName = m_sNewFile
+
+        optProtectionOff.Checked = True
+        opt24hr.Checked = True
+        optDSTOff.Checked = True
+        optSwitch1.Checked = True
+        optTimer1.Checked = True
+        optTimer2.Checked = True
+        optSecond1.Checked = True
+        optSecond2.Checked = True
+        txtPulseWidth1.Text = "1"
+        txtPulseWidth2.Text = "1"
+        f_iSelectedIndex1 = 0
+        f_iSelectedIndex2 = 0
+
+        optAdvance.Checked = True
+        m_flgOptAdvanced = True
+        SetVisivleEasy(False)
+        SetCboManualControl(2)
+        SetPositionAdvanceTimer1()
+        SetPositionAdvanceTimer2()
+        m_sFormTitle = "Advanced Mode - "
+        Me.Text = m_sFormTitle & m_sTmrFName
+        ToolbarInsert.Enabled = False
+        ToolbarDelete.Enabled = False
+        ProgressBar1.Visible = False
+
+        Me.Cursor = Cursors.WaitCursor
+        If ReadAdvance(GridAdvTimer1, txtTimer1, txtCycle1, "Timer", 384) Then
+            ReadAdvance(GridAdvTimer2, txtTimer2, txtCycle2, "Timer", 544)
+        End If
+        Me.Cursor = Cursors.Default
+
+        g_flgRedo = False
+    End Sub
 
     Private Function ReadAdvance(ByRef GridPass As DataGridView, ByRef txtTimer As TextBox, ByRef txtCycle As TextBox, ByVal strType As String, ByVal iAddr As Integer) As Boolean
         Dim iTimerAddr As Integer
@@ -258,7 +310,7 @@ Partial Public Class frmWTimer
     ''' f_iSelectedIndex1 is shared by all three grids of the first set, so it holds the row last
     ''' clicked in whichever of them. The checked option decides which grid the move is applied to.
     ''' </summary>
-    Private Sub cmdUp1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdUp1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUp1.Click
         If optBasic.Checked = True Then
             cmdUp(GridBasic1, f_iSelectedIndex1, 7)
             SortHeaderNo(GridBasic1)
@@ -273,7 +325,7 @@ Partial Public Class frmWTimer
         Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
-    Private Sub cmdUp2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdUp2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUp2.Click
         If optBasic.Checked = True Then
             cmdUp(GridBasic2, f_iSelectedIndex2, 7)
             SortHeaderNo(GridBasic2)
@@ -314,7 +366,7 @@ Partial Public Class frmWTimer
         GridPass.Rows(iSelectedIndex).Cells(0).Selected = True
     End Sub
 
-    Private Sub cmdDown1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdDown1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown1.Click
         If optBasic.Checked = True Then
             cmdDown(GridBasic1, f_iSelectedIndex1, 7)
             SortHeaderNo(GridBasic1)
@@ -327,7 +379,7 @@ Partial Public Class frmWTimer
         End If
     End Sub
 
-    Private Sub cmdDown2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdDown2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown2.Click
         If optBasic.Checked = True Then
             cmdDown(GridBasic2, f_iSelectedIndex2, 7)
             SortHeaderNo(GridBasic2)
@@ -363,17 +415,17 @@ Partial Public Class frmWTimer
         GridPass.Rows(iSelectedIndex).Cells(0).Selected = True
     End Sub
 
-    Private Sub GridBasic1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridBasic1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic1.CellClick
         ' The move and edit handlers act on this stored index, not on the grid's current row at
         ' the time they run.
         f_iSelectedIndex1 = GridBasic1.CurrentRow.Index
     End Sub
 
-    Private Sub GridBasic2_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridBasic2_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic2.CellClick
         f_iSelectedIndex2 = GridBasic2.CurrentRow.Index
     End Sub
 
-    Private Sub GridAdvTimer1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridAdvTimer1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvTimer1.CellClick
         f_iSelectedIndex1 = GridAdvTimer1.CurrentRow.Index
     End Sub
 
@@ -381,22 +433,22 @@ Partial Public Class frmWTimer
         f_iSelectedIndex2 = GridAdvTimer2.CurrentRow.Index
     End Sub
 
-    Private Sub GridAdvPulse1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridAdvPulse1_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvPulse1.CellClick
         f_iSelectedIndex1 = GridAdvPulse1.CurrentRow.Index
     End Sub
 
     Private Sub GridAdvPulse2_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvPulse2.CellClick
         f_iSelectedIndex2 = GridAdvPulse2.CurrentRow.Index
     End Sub
-    Private Sub GridBasic1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridBasic1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic1.CellDoubleClick
         GridBasicCellDouleClick(GridBasic1, f_iSelectedIndex1, txtTimer1, txtCycle1)
     End Sub
 
-    Private Sub GridBasic2_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridBasic2_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic2.CellDoubleClick
         GridBasicCellDouleClick(GridBasic2, f_iSelectedIndex2, txtTimer2, txtCycle2)
     End Sub
 
-    Private Sub GridAdvTimer1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridAdvTimer1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvTimer1.CellDoubleClick
         GridAdvTimerCellDouleClick(GridAdvTimer1, f_iSelectedIndex1, txtTimer1, txtCycle1)
     End Sub
 
@@ -404,7 +456,7 @@ Partial Public Class frmWTimer
         GridAdvTimerCellDouleClick(GridAdvTimer2, f_iSelectedIndex2, txtTimer2, txtCycle2)
     End Sub
 
-    Private Sub GridAdvPulse1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridAdvPulse1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvPulse1.CellDoubleClick
         GridAdvPulseCellDouleClick(GridAdvPulse1, f_iSelectedIndex1, txtTimer1)
     End Sub
 

@@ -109,9 +109,11 @@ Module modOperation
     Public g_strClientType, g_strConnectType As String
 
     Public g_iLimitPolling As Integer
+    Public g_iLimit, g_iLogNumber, g_iLogCount As Integer
     Public g_flgWriteToLog As Boolean
     Public g_sLog As String
     Public g_sJasonKey As String
+    Public g_sGartatiaKey As String
 
     'Font
     Public g_fFontA6, g_fFontA625, g_fFontA675, g_fFontA75, g_fFontA8, g_fFontA825, g_fFontA9, _
@@ -123,7 +125,6 @@ Module modOperation
     Public g_cnControl As OleDb.OleDbConnection
     Public g_cnSettings As OleDb.OleDbConnection
 
-    Public Declare Function LockWindowUpdate Lib "user32" (ByVal hwndLock As Long) As Long
 
 
     Public g_strForSettings As String
@@ -138,6 +139,16 @@ Module modOperation
     Public g_iSignalFrom As Integer
     Public g_iTimeout As Integer
     Public g_iDelay As Integer
+    Public g_iCeil As Integer
+
+    Public Enum eSignalFrom
+        eSave = 2
+        eSearchCancel = 3
+    End Enum
+    Public Enum eLimitPolling
+        eInit = 0
+        eEXIT = 3
+    End Enum
 
 
     Public g_isInSearching As Boolean

@@ -51,13 +51,16 @@ Module modOperationMDI
     Public g_iStation As Integer
     Public g_sModuleType As String
     Public g_sProtocol As String
+    Public g_sTheOldProtocol As String
     Public g_iBaudRate As Integer
     Public g_iPreBaudRate As Integer
 
     Public g_flgUpdate As Boolean
+    Public g_flgUpdate3289 As Boolean
     Public g_sSettings As String
     Public g_sCSEnable As String
     Public g_sCSFlag As String
+    Public g_iSumDO As Integer
 
     Public g_iWaitTime As Integer
     Public g_iStation0 As Integer

@@ -1,0 +1,156 @@
+Imports System.Reflection
+Imports System.Net.Sockets
+
+''' <summary>
+''' The 1188 controller screens: DatabaseForm (frmDB1188) and the dialogs it opens, against the
+''' device stand-in's 1188 controller (station 34) reached with RTU frames over TCP on 127.0.0.1.
+''' </summary>
+Public Class Db1188Tests
+    Private Const Station As Integer = 34
+    Private Const Port As Integer = 5621
+    Private Shared s_Device As Process
+
+    ''' <summary>Starts the device stand-in once and points the program's RTU link at it.</summary>
+    Private Shared Sub Connect()
+        ' The program starts as it does for a user (language strings, databases).
+        Ui.MainForm()
+        If s_Device Is Nothing Then
+            Dim dir As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "device"))
+            Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(dir, "bin", "Debug", "net48", "DeviceStandIn.exe") & """ --modules """ & IO.Path.Combine(dir, "modules.txt") & """ --tcp 0 --udp 0 --rtu-udp 0 --rtu-tcp " & Port)
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            s_Device = Process.Start(psi)
+            Do
+                Dim sLine As String = s_Device.StandardOutput.ReadLine()
+                If sLine Is Nothing OrElse sLine = "ready" Then Exit Do
+            Loop
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not s_Device.HasExited Then s_Device.Kill()
+        End If
+        Ui.Run(Sub()
+                   g_isEthernetConnected = True
+                   g_strClientType = "TCP_RTU"
+                   If g_TcpClient Is Nothing OrElse Not g_TcpClient.Connected Then g_TcpClient = New TcpClient("127.0.0.1", Port)
+                   g_strErrMessage = "OK"
+                   g_iLimitPolling = 3
+                   ' The program's own OleDb (the Jet stand-in compiled into it), as cmdDBController opens it.
+                   If g_cnControl Is Nothing Then g_cnControl = Activator.CreateInstance(GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb"))
+                   If g_cnControl.State <> ConnectionState.Open Then g_cnControl.Open()
+               End Sub)
+    End Sub
+
+    Private Shared Function Count(ByVal sTable As String, ByVal sSNum As String) As Integer
+        Return gf_GetRowCount("Select Count(*) From " & sTable & " Where SNum='" & sSNum & "'")
+    End Function
+
+    Private Shared Function Member(ByVal obj As Object, ByVal sName As String) As Object
+        Dim f As FieldInfo = obj.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Return f.GetValue(obj)
+    End Function
+
+    Private Shared Sub SetMember(ByVal obj As Object, ByVal sName As String, ByVal value As Object)
+        obj.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).SetValue(obj, value)
+    End Sub
+
+    Private Shared Function CallMember(ByVal obj As Object, ByVal sName As String, ByVal ParamArray args() As Object) As Object
+        Return obj.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
+    End Function
+
+    ''' <summary>Opens the 1188 database screen as cmdDBController does; its Load reads the serial number.</summary>
+    Private Shared Function OpenDatabaseForm() As DatabaseForm
+        Connect()
+        Return Ui.Run(Function()
+                          Dim f As DatabaseForm = WindowsApplication1.My.MyProject.Forms.DatabaseForm
+                          If Not f.Visible Then
+                              f.f_sProtocol = "RTU"
+                              f.f_iStation = Station
+                              f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
+                              g_sOpenDBForm = "1188"
+                              f.Show()
+                          End If
+                          Return f
+                      End Function)
+    End Function
+
+    <Fact>
+    Public Sub LoadSeedsTagsAndPensOfTheControllerSerialNumber()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sSNum As String = Ui.Run(Function() CStr(Member(f, "m_sSNum")))
+        ' 214..219 read as six 4-digit words.
+        Assert.Equal(24, sSNum.Length)
+        Assert.Equal(1504, Ui.Run(Function() Count("TagName", sSNum)))
+        Assert.Equal(8, Ui.Run(Function() Count("TrendHist", sSNum)))
+        Assert.Equal(8, Ui.Run(Function() Count("TrendRealTime", sSNum)))
+    End Sub
+
+    <Fact>
+    Public Sub F2OnThePrimaryCategoryGridProposesTheNextFreeMainID()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sMainID As String = Ui.Run(Function()
+                                           SetMember(f, "m_iGridSelected", 1)
+                                           CallMember(f, "frmDB1188_KeyDown", f, New KeyEventArgs(Keys.F2))
+                                           Dim s As String = f.MainID.Text
+                                           CallMember(f, "btnRollBack1_Click", f, EventArgs.Empty)
+                                           Return s
+                                       End Function)
+        Assert.Equal("0001", sMainID)
+    End Sub
+
+    <Fact>
+    Public Sub ByCategoryListsOnlyTheTagsOfTheChosenCategory()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim rows As List(Of String) = Ui.Run(Function()
+                                                 f.f_arrTagDI(5).Tags = "I5" : f.f_arrTagDI(5).Category = "00010002" : f.f_arrTagDI(5).Index = 6
+                                                 f.f_arrTagDI(6).Tags = "I6" : f.f_arrTagDI(6).Category = "00010003" : f.f_arrTagDI(6).Index = 7
+                                                 SetMember(f, "m_sCateAllTagsMainID", "0001")
+                                                 SetMember(f, "m_sCateAllTagsSubID", "0002")
+                                                 CallMember(f, "RefreshGridAllTags")
+                                                 Return f.GridTagDI.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+                                             End Function)
+        Assert.Equal(New List(Of String) From {"I5"}, rows)
+    End Sub
+
+    <Fact>
+    Public Sub RealTimePenReadsItsAnalogRegisterFromTheController()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sValue As String = Ui.Run(Function()
+                                          modModbusRTU.Modbus06H_RTU(Station, 503, "1234")
+                                          CType(Member(f, "m_sPenName"), String())(0) = "AI"
+                                          CType(Member(f, "m_iPenIndex"), String())(0) = "3"
+                                          CType(Member(f, "arrSwitch"), Boolean())(1) = True
+                                          CType(Member(f, "lblValRight"), Label())(1) = New Label
+                                          SetMember(f, "m_flgMainSwitchOnOff", True)
+                                          SetMember(f, "m_flgPollingErr", False)
+                                          CallMember(f, "GetRealTrendValue")
+                                          SetMember(f, "m_flgMainSwitchOnOff", False)
+                                          Return CType(Member(f, "lblValRight"), Label())(1).Text
+                                      End Function)
+        Assert.Equal("1234", sValue)
+    End Sub
+
+    <Fact>
+    Public Sub ForceIOWritesTheCoilOfTheControllerThatOpenedIt()
+        OpenDatabaseForm()
+        Dim sCoils As String = Ui.Run(Function()
+                                          Dim dlg As New frmForceIO
+                                          dlg.f_iPos = "1030"
+                                          dlg.optOn.Checked = True
+                                          CallMember(dlg, "cmdWrite_Click", dlg.cmdWrite, EventArgs.Empty)
+                                          Return modModbusRTU.Modbus01H_RTU(Station, 1024, 8)
+                                      End Function)
+        ' Coil 1030 is bit 6 of the first byte.
+        Assert.Equal("40", sCoils)
+    End Sub
+
+    <Fact>
+    Public Sub SerialSettingsPickerWritesBackToTheMonitorForm()
+        Dim sSettings As String = Ui.Run(Function()
+                                             Dim dlg As New frmSettings
+                                             dlg.f_sFormName = "frmDBMonitor"
+                                             WindowsApplication1.My.MyProject.Forms.frmDBMonitor.f_sPreSettings = "19200,e,8,1"
+                                             CallMember(dlg, "frmSettings_Load", dlg, EventArgs.Empty)
+                                             CallMember(dlg, "cmdOK_Click", dlg.cmdOK, EventArgs.Empty)
+                                             Return WindowsApplication1.My.MyProject.Forms.frmDBMonitor.cboSettings.Text
+                                         End Function)
+        Assert.Equal("19200,e,8,1", sSettings)
+    End Sub
+End Class

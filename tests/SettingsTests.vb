@@ -1,0 +1,277 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>Settings part: the module settings screens open from their tree node's Load, read the
+''' module, poll it and write what their buttons update, against a Modbus peer on 127.0.0.1.</summary>
+Public Class SettingsTests
+
+    ''' <summary>A one-client Modbus peer on 127.0.0.1 with registers and coils in memory: what is
+    ''' written is read back. Speaks Modbus TCP (MBAP) or RTU frames over TCP.</summary>
+    Private Class ModbusPeer
+        Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly m_Rtu As Boolean
+        Public ReadOnly Regs As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Coils As New Dictionary(Of Integer, Boolean)
+
+        Public Sub New(rtu As Boolean)
+            m_Rtu = rtu
+            m_Listener.Start()
+            Dim t As New Thread(AddressOf Serve)
+            t.IsBackground = True
+            t.Start()
+            g_TcpClient = New TcpClient()
+            g_TcpClient.Connect(IPAddress.Loopback, Port)
+            g_isEthernetConnected = True
+            g_strClientType = If(rtu, "TCP_RTU", "TCP")
+            g_isInSearching = False
+            g_flgStopQuerying = False
+            g_flgCmdPressing = False
+            g_flgForcedLeave = False
+            g_iSignalFrom = 0
+            g_strErrMessage = "OK"
+        End Sub
+
+        Public ReadOnly Property Port As Integer
+            Get
+                Return CType(m_Listener.LocalEndpoint, IPEndPoint).Port
+            End Get
+        End Property
+
+        Public Sub Text(addr As Integer, s As String)
+            For i = 0 To s.Length - 1
+                Regs(addr + i) = AscW(s(i))
+            Next
+        End Sub
+
+        Private Function Reg(a As Integer) As Integer
+            SyncLock Regs
+                Return If(Regs.ContainsKey(a), Regs(a), 0)
+            End SyncLock
+        End Function
+
+        Private Sub Serve()
+            Try
+                Dim s = m_Listener.AcceptTcpClient().GetStream()
+                Dim buf(1023) As Byte
+                Do
+                    Dim n = s.Read(buf, 0, buf.Length)
+                    If n <= 0 Then Exit Do
+                    Dim head = If(m_Rtu, 0, 6)
+                    Dim pdu = Answer(buf.Skip(head + 1).Take(n - head - 1 - If(m_Rtu, 2, 0)).ToArray())
+                    Dim rep As New List(Of Byte)
+                    If m_Rtu Then
+                        rep.Add(buf(0)) : rep.AddRange(pdu)
+                        rep.AddRange(Crc(rep.ToArray()))
+                    Else
+                        rep.AddRange(buf.Take(4)) : rep.Add(0) : rep.Add(CByte(pdu.Length + 1)) : rep.Add(buf(6)) : rep.AddRange(pdu)
+                    End If
+                    s.Write(rep.ToArray(), 0, rep.Count)
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Function Answer(p As Byte()) As Byte()
+            Dim fc = p(0), a = p(1) * 256 + p(2), n = p(3) * 256 + p(4)
+            Select Case fc
+                Case 1
+                    Dim bytes((n + 7) \ 8 - 1) As Byte
+                    SyncLock Coils
+                        For i = 0 To n - 1
+                            If Coils.ContainsKey(a + i) AndAlso Coils(a + i) Then bytes(i \ 8) = bytes(i \ 8) Or CByte(1 << (i Mod 8))
+                        Next
+                    End SyncLock
+                    Return {fc, CByte(bytes.Length)}.Concat(bytes).ToArray()
+                Case 3
+                    Dim r As New List(Of Byte) From {fc, CByte(n * 2)}
+                    For i = 0 To n - 1
+                        r.Add(CByte(Reg(a + i) >> 8)) : r.Add(CByte(Reg(a + i) And &HFF))
+                    Next
+                    Return r.ToArray()
+                Case 5
+                    SyncLock Coils
+                        Coils(a) = (p(3) = &HFF)
+                    End SyncLock
+                Case 6
+                    SyncLock Regs
+                        Regs(a) = n
+                    End SyncLock
+                Case 15
+                    SyncLock Coils
+                        For i = 0 To n - 1
+                            Coils(a + i) = (p(6 + i \ 8) >> (i Mod 8) And 1) = 1
+                        Next
+                    End SyncLock
+                Case 16
+                    SyncLock Regs
+                        For i = 0 To n - 1
+                            Regs(a + i) = p(6 + 2 * i) * 256 + p(7 + 2 * i)
+                        Next
+                    End SyncLock
+            End Select
+            Return p.Take(5).ToArray()
+        End Function
+
+        Private Shared Function Crc(b As Byte()) As Byte()
+            Dim c As Integer = &HFFFF
+            For Each x In b
+                c = c Xor x
+                For i = 1 To 8
+                    c = If((c And 1) = 1, (c >> 1) Xor &HA001, c >> 1)
+                Next
+            Next
+            Return {CByte(c And &HFF), CByte(c >> 8)}
+        End Function
+    End Class
+
+    ''' <summary>Puts one module under the selected tree node, as the search leaves it, and returns
+    ''' the peer that plays the module.</summary>
+    Private Shared Function PlayModule(type As String, nodeText As String, rtu As Boolean, Optional di As Integer = 8, Optional dout As Integer = 4) As ModbusPeer
+        Ui.MainForm()
+        Dim peer As New ModbusPeer(rtu)
+        peer.Regs(210) = Convert.ToInt32(type, 16)
+        g_iStation = 1
+        ReDim g_arrCOMModule(0)
+        g_iModuleIndex = 0
+        g_iModInfoIndex = 0
+        g_arrCOMModule(0).sIP = "127.0.0.1"
+        g_arrCOMModule(0).arrModuleInfo = New ModuleInfoStruct(0) {}
+        With g_arrCOMModule(0).arrModuleInfo(0)
+            .sServerIP = "127.0.0.1"
+            .sPortTx = CStr(peer.Port)
+            .iDICh = di
+            .iDOCh = dout
+            .sVer = ""
+        End With
+        g_sModuleType = type
+        g_sProtocol = "RTU"
+        g_sGartatiaKey = ""
+        g_flgReloadFrom = False
+        g_isTreeProcessing = False
+        Ui.Run(Sub()
+                   Dim parent As New TreeNode("127.0.0.1")
+                   g_SelectedNode = parent.Nodes.Add(nodeText)
+               End Sub)
+        Return peer
+    End Function
+
+    ''' <summary>Clicks a button with its message box, if any, answered, as a user would.</summary>
+    Private Shared Sub Click(b As Button)
+        Ui.Run(Sub() b.BeginInvoke(New Action(AddressOf b.PerformClick)))
+        For i = 1 To 20
+            Thread.Sleep(100)
+            Ui.Run(Sub()
+                       For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                           If f.GetType().Name.Contains("MessageBox") Then f.Close()
+                       Next
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EthernetThermocoupleScreenOpensAndReadsSerialNumberAndAliases()
+        Dim peer = PlayModule("1819", "(1)1819", False)
+        peer.Regs(214) = &H12 : peer.Regs(219) = &HAB
+        peer.Text(1415, "Oven")
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm11
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Assert.Equal("0012-0000-0000-0000-0000-00AB", Ui.Run(Function() f.lblSerialNumber.Text))
+        Assert.Equal("Oven", Ui.Run(Function() f.txtAIAlias0.Text))
+        Assert.True(Ui.Run(Function() f.TimerSearch.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub EthernetDioScreenOpensAndItsDoButtonWritesTheCoil()
+        Dim peer = PlayModule("1955", "(1)1955", False)
+        Dim f = WindowsApplication1.My.MyProject.Forms.EthernetSettingsForm2
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Ui.Run(Sub() f.cmdDO2.Tag = "0")
+        Click(f.cmdDO2)
+        Assert.True(peer.Coils(16 + 2))
+        Assert.Equal("1", Ui.Run(Function() CStr(f.cmdDO2.Tag)))
+    End Sub
+
+    <Fact>
+    Public Sub EthernetDioMonitorShowsTheInputs()
+        Dim peer = PlayModule("1855", "(1)1855", False)
+        peer.Coils(0) = True : peer.Coils(2) = True
+        Dim f = WindowsApplication1.My.MyProject.Forms.EthernetSettingsForm
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Assert.True(Ui.WaitFor(Function() f.txtDI.Text = "0x05", 8000))
+        Assert.Equal("1", Ui.Run(Function() CStr(f.picDI0.Tag)))
+    End Sub
+
+    <Fact>
+    Public Sub EthernetDiAliasUpdateWritesEightCharactersPerInput()
+        Dim peer = PlayModule("1851", "(*)1851", False, 16, 0)
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm12
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Ui.Run(Sub() f.txtDI3.Text = "Pump")
+        Click(f.cmdUpdateAlias)
+        ' Input 3 starts at 1095 + 3 * 10, one character per register, padded with spaces.
+        Assert.Equal(AscW("P"c), peer.Regs(1125))
+        Assert.Equal(AscW("p"c), peer.Regs(1128))
+        Assert.Equal(32, peer.Regs(1132))
+    End Sub
+
+    <Fact>
+    Public Sub AliasUpdateRefusesCharactersOutsideLettersDigitsAndSpace()
+        Dim peer = PlayModule("1851", "(*)1851", False, 16, 0)
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm12
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Ui.Run(Sub() f.txtDI0.Text = "a-b")
+        Click(f.cmdUpdateAlias)
+        Assert.False(peer.Regs.ContainsKey(1095))
+    End Sub
+
+    <Fact>
+    Public Sub AnalogScreenCommFailSafeUpdateWritesOutputsAnalogValuesAndTimeout()
+        Dim peer = PlayModule("1012", "(*)1012", True, 2, 2)
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Ui.Run(Sub()
+                   f.cmdCommFailSafe1.Tag = "1" : f.cmdCommFailSafe0.Tag = "0"
+                   f.txtAQ0CFS.Text = "4000" : f.txtAQ1CFS.Text = "12"
+                   f.txtTimeoutCFS.Text = "300"
+                   f.txtAQ0POAO.Text = "0" : f.txtAQ1POAO.Text = "0"
+               End Sub)
+        Click(f.cmdUpdateCFS)
+        Assert.True(peer.Coils(49))
+        Assert.False(peer.Coils(48))
+        Assert.Equal(4000, peer.Regs(&H30))
+        Assert.Equal(12, peer.Regs(&H31))
+        Assert.Equal(300, peer.Regs(176))
+    End Sub
+
+    <Fact>
+    Public Sub LogicModuleOpensAndShowsItsStoredPassword()
+        Dim peer = PlayModule("1060", "(1)1060N", True, 8, 4)
+        peer.Regs(211) = AscW("N"c) << 8
+        ' Two characters per register, low byte first: "3132" holds "21".
+        peer.Regs(&HF0) = &H3132 : peer.Regs(&HF1) = &H3334
+        g_sModuleType = "1060N"
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm5
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Assert.Equal("2143", Ui.Run(Function() f.txtPassword.Text))
+    End Sub
+
+    <Fact>
+    Public Sub NarrowHelpListsTheThermistorFromItsRangeAtItsNominalResistance()
+        Ui.MainForm()
+        Dim rows = Ui.Run(Function()
+                              Dim h As New frmHelpNarrow With {.f_sPass = "4.7K"}
+                              h.Show()
+                              Dim r = h.GridT1.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(2).Value)).ToList()
+                              Dim title = h.Text
+                              h.Close()
+                              r.Insert(0, title)
+                              Return r
+                          End Function)
+        Assert.Equal("4.7K Thermistor Output Table", rows(0))
+        ' -10 to 100 °C in whole degrees; 25 °C is row 35.
+        Assert.Equal(111, rows.Count - 1)
+        Assert.Equal(Format(4700.0, "#,##0.00"), rows(1 + 35))
+    End Sub
+
+End Class
