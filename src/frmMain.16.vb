@@ -228,6 +228,150 @@ Partial Public Class frmMain
         m_flgExitTextChanged = False
     End Sub
 
+#Region "Load and closing"
+
+    ''' <summary>
+    ''' Opens this window's database (module catalogue and texts), sets the texts, the serial port
+    ''' object and the control arrays, lays the panels out, applies the search defaults and fills
+    ''' the tree with the PC's COM ports and Ethernet adapters.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim iDefaultLCID As Integer
+        Dim strCnt As String
+
+        ' The file holds table Main (module catalogue, read by IsModuleTypeFounded) and table
+        ' MultiLanguage (read by HandleLanguage). A failure is shown and loading continues with
+        ' the texts already loaded.
+        Try
+            strCnt = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\" & "ARModule.mdb"
+            f_Connection = New OleDb.OleDbConnection(strCnt)
+            f_Connection.Open()
+            m_CnLanguage = New OleDb.OleDbConnection(strCnt)
+            m_CnLanguage.Open()
+            HandleLanguage()
+        Catch ex As Exception
+            MsgBox(ex.Message & Space(6), MsgBoxStyle.Critical, "DRADETO")
+        End Try
+
+        g_strCmdRestore = LoadLangString("0500")
+        g_strCmdUpdate = LoadLangString("0501")
+        g_strCmdOK = LoadLangString("0502")
+        g_strCmdCancel = LoadLangString("0503")
+        g_strCmdWrite = LoadLangString("0504")
+        g_strCmdExit = LoadLangString("0505")
+        g_strCmdSync = LoadLangString("0506")
+        g_strIsDisconnected = LoadLangString("0920")
+        g_strUpdateSuccess = LoadLangString("9000")
+        g_strTimeout = LoadLangString("9001")
+        g_strStation = LoadLangString("0910")
+        g_strSettings = LoadLangString("0911")
+
+        SerialPort1 = New ClassSerialPort("SerialPort1")
+
+        ' The control arrays index the same-named controls, so code can loop over channels.
+        radSettings(0) = radSettings0 : radSettings(1) = radSettings1 : radSettings(2) = radSettings2
+        radSettings(3) = radSettings3 : radSettings(4) = radSettings4 : radSettings(5) = radSettings5
+        chkBaudRate(0) = chkBaudRate0 : chkBaudRate(1) = chkBaudRate1 : chkBaudRate(2) = chkBaudRate2 : chkBaudRate(3) = chkBaudRate3
+        chkBaudRate(4) = chkBaudRate4 : chkBaudRate(5) = chkBaudRate5 : chkBaudRate(6) = chkBaudRate6 : chkBaudRate(7) = chkBaudRate7
+        chkBaudRate(8) = chkBaudRate8 : chkBaudRate(9) = chkBaudRate9 : chkBaudRate(10) = chkBaudRate10 : chkBaudRate(11) = chkBaudRate11
+        chkBaudRate(12) = chkBaudRate12 : chkBaudRate(13) = chkBaudRate13 : chkBaudRate(14) = chkBaudRate14 : chkBaudRate(15) = chkBaudRate15
+        cmdDO(0) = cmdDO0 : cmdDO(1) = cmdDO1 : cmdDO(2) = cmdDO2 : cmdDO(3) = cmdDO3 : cmdDO(4) = cmdDO4 : cmdDO(5) = cmdDO5
+        cmdDO(6) = cmdDO6 : cmdDO(7) = cmdDO7 : cmdDO(8) = cmdDO8 : cmdDO(9) = cmdDO9 : cmdDO(10) = cmdDO10 : cmdDO(11) = cmdDO11
+        cmdCommFailSafe(0) = cmdCommFailSafe0 : cmdCommFailSafe(1) = cmdCommFailSafe1 : cmdCommFailSafe(2) = cmdCommFailSafe2
+        cmdCommFailSafe(3) = cmdCommFailSafe3 : cmdCommFailSafe(4) = cmdCommFailSafe4 : cmdCommFailSafe(5) = cmdCommFailSafe5
+        cmdCommFailSafe(6) = cmdCommFailSafe6 : cmdCommFailSafe(7) = cmdCommFailSafe7 : cmdCommFailSafe(8) = cmdCommFailSafe8
+        cmdCommFailSafe(9) = cmdCommFailSafe9 : cmdCommFailSafe(10) = cmdCommFailSafe10 : cmdCommFailSafe(11) = cmdCommFailSafe11
+        cmdPowerOnDO(0) = cmdPowerOnDO0 : cmdPowerOnDO(1) = cmdPowerOnDO1 : cmdPowerOnDO(2) = cmdPowerOnDO2
+        cmdPowerOnDO(3) = cmdPowerOnDO3 : cmdPowerOnDO(4) = cmdPowerOnDO4 : cmdPowerOnDO(5) = cmdPowerOnDO5
+        cmdPowerOnDO(6) = cmdPowerOnDO6 : cmdPowerOnDO(7) = cmdPowerOnDO7 : cmdPowerOnDO(8) = cmdPowerOnDO8
+        cmdPowerOnDO(9) = cmdPowerOnDO9 : cmdPowerOnDO(10) = cmdPowerOnDO10 : cmdPowerOnDO(11) = cmdPowerOnDO11
+        cmdDI(0) = cmdDI0 : cmdDI(1) = cmdDI1 : cmdDI(2) = cmdDI2 : cmdDI(3) = cmdDI3 : cmdDI(4) = cmdDI4 : cmdDI(5) = cmdDI5 : cmdDI(6) = cmdDI6 : cmdDI(7) = cmdDI7
+        cmdDI(8) = cmdDI8 : cmdDI(9) = cmdDI9 : cmdDI(10) = cmdDI10 : cmdDI(11) = cmdDI11 : cmdDI(12) = cmdDI12 : cmdDI(13) = cmdDI13 : cmdDI(14) = cmdDI14 : cmdDI(15) = cmdDI15
+        txtCounter(0) = txtCounter0 : txtCounter(1) = txtCounter1 : txtCounter(2) = txtCounter2 : txtCounter(3) = txtCounter3
+        txtCounter(4) = txtCounter4 : txtCounter(5) = txtCounter5 : txtCounter(6) = txtCounter6 : txtCounter(7) = txtCounter7
+        txtCounter(8) = txtCounter8 : txtCounter(9) = txtCounter9 : txtCounter(10) = txtCounter10 : txtCounter(11) = txtCounter11
+        txtCounter(12) = txtCounter12 : txtCounter(13) = txtCounter13 : txtCounter(14) = txtCounter14 : txtCounter(15) = txtCounter15
+        txtTimer(0) = txtTimer0 : txtTimer(1) = txtTimer1 : txtTimer(2) = txtTimer2 : txtTimer(3) = txtTimer3
+        txtTimer(4) = txtTimer4 : txtTimer(5) = txtTimer5 : txtTimer(6) = txtTimer6 : txtTimer(7) = txtTimer7
+        txtTimer(8) = txtTimer8 : txtTimer(9) = txtTimer9 : txtTimer(10) = txtTimer10 : txtTimer(11) = txtTimer11
+        txtTimer(12) = txtTimer12 : txtTimer(13) = txtTimer13 : txtTimer(14) = txtTimer14 : txtTimer(15) = txtTimer15
+
+        SetMisc()
+        SetGrpEthernet()
+        SetGrpARController()
+        SetWTimer()
+        SetGrpDO()
+        SetGrpDI()
+        SetGrpAO()
+        SetGrpAI()
+        SetGrpAudio()
+        SetSSTabRFValue()
+
+        ' Search defaults: Modbus RTU, stations 0 to 10, n,8,1, 9600 and 115200 baud.
+        chkModbus0.Checked = True
+        txtStation0.Text = "0"
+        txtStation1.Text = "10"
+        radSettings(0).Checked = True
+        chkBaudRate(3).Checked = True
+        chkBaudRate(9).Checked = True
+
+        'Set Decimal Separator
+        iDefaultLCID = GetSystemDefaultLCID()
+        Try
+            SetLocaleInfo(iDefaultLCID, LOCALE_SYSTEM_DEFAULT, "English (United States)")
+            g_sDecimalSeparator = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+
+        Me.Text = "Utility"
+        Status4.Text = ""
+        g_flgCmdPressing = False
+        g_iSignalFrom = 5
+        g_isInSearching = False
+        g_flgEthernetEnabled = True
+
+        ' RefreshTreeView reads this flag to leave the start-up selection alone. It rebuilds the
+        ' shared port list g_arrCOMModule; opened from frmTree's time-switch node the list already
+        ' holds frmTree's ports and modules, so it is left to frmTree and Refresh fills this tree.
+        m_flgJustLoaded = True
+        If g_arrCOMModule Is Nothing Then RefreshTreeView()
+    End Sub
+
+    ''' <summary>
+    ''' Answering No cancels the close. On Yes, this window's timers stop and the connections it
+    ''' opened close, as Exit on the File menu does.
+    ''' </summary>
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If MsgBox(LoadLangString("0900") & Space(6), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "DRADETO") = MsgBoxResult.No Then
+            e.Cancel = True
+            Exit Sub
+        End If
+
+        g_isInSearching = False
+        TimerDisplay.Enabled = False
+        TimerSearch.Enabled = False
+        TimerSearchAudio.Enabled = False
+        TimerSearchWTimer.Enabled = False
+        TimerSearch1188.Enabled = False
+        TimerInsertMonitor.Enabled = False
+
+        ' Errors are ignored so every close is attempted.
+        On Error Resume Next
+
+        If m_isUdpOpen Then g_UdpSendClient.Close()
+        If m_isUdpOpen Then g_UdpReceClient.Close()
+
+        If SerialPort1.IsOpen Then
+            SerialPort1.Close()
+        End If
+
+        f_Connection.Close()
+        m_CnLanguage.Close()
+    End Sub
+
+#End Region
+
 #Region "MenuItem"
 
     Private Sub MenuItemSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSave.Click

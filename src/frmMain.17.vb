@@ -183,9 +183,9 @@ Partial Public Class frmMain
         '1. Query existing COM ports
         For Each sName As String In My.Computer.Ports.SerialPortNames
             nodText = ""
-            ' Digits are read from position 4, just after "COM", until the first non-digit (codes
-            ' 48 to 57 are "0" to "9"), so "COM12" gives "12".
-            For i = 4 To Len(sName)
+            ' Reads the trailing digits (codes 48 to 57 are "0" to "9"), so "COM12" gives "12", as
+            ' does "/dev/ttyUSB12" (the names Mono lists; the port is then opened as "COM12").
+            For i = Len(sName.TrimEnd("0123456789".ToCharArray())) + 1 To Len(sName)
                 If Asc(Mid$(sName, i, 1)) >= 48 And Asc(Mid$(sName, i, 1)) <= 57 Then
                 Else
                     Exit For

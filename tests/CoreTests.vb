@@ -53,6 +53,64 @@ Public Class CoreTests
         Return b.Concat({CByte(crc And &HFF), CByte(crc >> 8)}).ToArray()
     End Function
 
+    ''' <summary>Starts the device stand-in once (stubs/device-up.sh, idempotent), COM3 linked beside the tests.</summary>
+    Private Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
+                                                                 Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+                                                                 Do Until d Is Nothing OrElse IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
+                                                                     d = d.Parent
+                                                                 Loop
+                                                                 Assert.True(d IsNot Nothing, "stubs/device-up.sh not found above the tests' folder")
+                                                                 Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(d.FullName, "stubs", "device-up.sh")) With {.UseShellExecute = False}
+                                                                 psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
+                                                                 Using p = Diagnostics.Process.Start(psi)
+                                                                     p.WaitForExit()
+                                                                     Return p.ExitCode
+                                                                 End Using
+                                                             End Function)
+
+    ''' <summary>Selects a root's child node by text, as a click in the tree does.</summary>
+    Private Shared Function SelectNode(sRoot As String, sText As String) As TreeNode
+        Dim tree = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1
+        Dim node = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = sRoot).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = sText)
+        tree.SelectedNode = node
+        Return node
+    End Function
+
+    <Fact>
+    Public Sub EthernetSearchOverTcpRtuAddsTheFirstModuleFound()
+        Assert.Equal(0, m_Device.Value)
+        Ui.MainForm()
+        Dim sNodes = Ui.Run(Function()
+                                Dim ip = SelectNode("Ethernet", "127.0.0.1")
+                                Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
+                                eth.cboConnection.Text = "Modbus RTU Over TCP/IP"
+                                eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
+                                eth.txtPortTx.Text = "5021"
+                                eth.txtStationE0.Text = "0" : eth.txtStationE1.Text = "3"
+                                WindowsApplication1.My.MyProject.Forms.frmMainMDI.ToolbarSearch.PerformClick()
+                                Return String.Join(",", ip.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                            End Function)
+        Assert.Equal("TCP_RTU", g_strClientType)
+        ' Station 0 of modules.txt is a 1060 in set-up mode; the search stops at the first module.
+        Assert.Contains("1060", sNodes)
+        Assert.DoesNotContain(",", sNodes)
+    End Sub
+
+    <Fact>
+    Public Sub SerialSearchOnCom3FindsTheModulesAtTheirLineSetting()
+        Assert.Equal(0, m_Device.Value)
+        Ui.MainForm()
+        Dim sNodes = Ui.Run(Function()
+                                Dim com = SelectNode("Ports", "COM3")
+                                Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
+                                frm.txtStation0.Text = "1" : frm.txtStation1.Text = "3"
+                                WindowsApplication1.My.MyProject.Forms.frmMainMDI.ToolbarSearch.PerformClick()
+                                Return String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                            End Function)
+        ' Stations 1-3 of modules.txt: 1010, 1012, 1013 at 9600,n,8,1 over RTU.
+        Assert.Equal("(1)1010,(2)1012,(3)1013", sNodes)
+    End Sub
+
     <Fact>
     Public Sub StartShowsTheInfoPageWithTheSupportedSeries()
         Ui.MainForm()

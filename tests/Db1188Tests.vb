@@ -86,6 +86,10 @@ Public Class Db1188Tests
     Public Sub F2OnThePrimaryCategoryGridProposesTheNextFreeMainID()
         Dim f As DatabaseForm = OpenDatabaseForm()
         Dim sMainID As String = Ui.Run(Function()
+                                           ' The primary-category page is in front, as when the user works there.
+                                           f.SSTabMain.SelectedTab = f.TabController
+                                           f.SSTabController.SelectedTab = f.TabTagName
+                                           f.SSTabTagName.SelectedTab = f.TabCategory
                                            SetMember(f, "m_iGridSelected", 1)
                                            CallMember(f, "frmDB1188_KeyDown", f, New KeyEventArgs(Keys.F2))
                                            Dim s As String = f.MainID.Text
@@ -132,13 +136,13 @@ Public Class Db1188Tests
         OpenDatabaseForm()
         Dim sCoils As String = Ui.Run(Function()
                                           Dim dlg As New frmForceIO
-                                          dlg.f_iPos = "1030"
+                                          dlg.f_iPos = "261"
                                           dlg.optOn.Checked = True
                                           CallMember(dlg, "cmdWrite_Click", dlg.cmdWrite, EventArgs.Empty)
-                                          Return modModbusRTU.Modbus01H_RTU(Station, 1024, 8)
+                                          Return modModbusRTU.Modbus01H_RTU(Station, 256, 8)
                                       End Function)
-        ' Coil 1030 is bit 6 of the first byte.
-        Assert.Equal("40", sCoils)
+        ' Coil 261 (Q5) is bit 5 of the byte read from 256.
+        Assert.Equal("20", sCoils)
     End Sub
 
     <Fact>

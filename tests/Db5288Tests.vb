@@ -1,30 +1,76 @@
 Imports System.Reflection
 
-''' <summary>The 5288 (DatabaseForm2) and 5388 (DatabaseForm3) controller database screens and the
-''' historical pen picker frmSetPens, run on the UI thread against an .mdb of the OleDb stand-in.</summary>
+''' <summary>The 5288 (DatabaseForm2, WiFi) and 5388 (DatabaseForm3, Ethernet) controller database
+''' screens and the historical pen picker frmSetPens: against the device stand-in's 5288 (station
+''' 35) and 5388 (station 36) over RTU frames on TCP 127.0.0.1, or against a scratch .mdb.</summary>
 Public Class Db5288Tests
     Private Const SNUM As String = "000100020003000400050006"
     Private Const ALL As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+    Private Const Port As Integer = 5622
+    Private Shared s_Device As Process
+    Private Shared s_PreviousCn As Object
 
-    ''' <summary>A fresh database holding the category and pen tables, opened as g_cnControl.</summary>
-    Private Shared Sub OpenDb()
-        Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), "db5288_" & Guid.NewGuid().ToString("N") & ".mdb")
-        IO.File.WriteAllBytes(sFile, New Byte() {})
-        Dim cnType = GetType(DatabaseForm2).Assembly.GetType("System.Data.OleDb.OleDbConnection")
-        Dim cn As Object = Activator.CreateInstance(cnType, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sFile)
-        cn.Open()
-        WindowsApplication1.modOperation.g_cnControl = cn
-        Sql("Create Table CategoryPrimary (SNum Text, MainID Text, MDesc Text)")
-        Sql("Create Table CategorySecondary (SNum Text, MainID Text, SubID Text, SDesc Text)")
-        Sql("Create Table TrendHist (SNum Text, Pen Text, sData Text)")
-        For i = 1 To 8
-            Sql("Insert Into TrendHist Values ('" & SNUM & "','Pen" & i & "','None')")
-        Next
+    Public Sub New()
+        AddHandler AppDomain.CurrentDomain.UnhandledException, Sub(o, ev) IO.File.AppendAllText("/tmp/db5288/trace.txt", "UNHANDLED " & ev.ExceptionObject.ToString() & vbLf)
+        Ui.Run(Sub()
+                   If g_arrLang IsNot Nothing Then Return
+                   Dim m As New frmMainMDI()
+                   GetType(frmMainMDI).GetMethod("HandleLanguage", ALL).Invoke(m, Nothing)
+                   For Each fld In GetType(frmMainMDI).Assembly.GetType("WindowsApplication1.modOperation").GetFields()
+                       If fld.FieldType Is GetType(Drawing.Font) AndAlso fld.GetValue(Nothing) Is Nothing Then fld.SetValue(Nothing, New Drawing.Font("Arial", 9))
+                   Next
+               End Sub)
+    End Sub
+
+    ''' <summary>Opens g_cnControl on a database file (a scratch one when sMdb is Nothing).</summary>
+    Private Shared Sub OpenDb(Optional sMdb As String = Nothing)
+        Dim sFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, If(sMdb, ""))
+        If sMdb Is Nothing Then
+            sFile = IO.Path.Combine(IO.Path.GetTempPath(), "db5288_" & Guid.NewGuid().ToString("N") & ".mdb")
+            IO.File.WriteAllBytes(sFile, New Byte() {})
+        End If
+        s_PreviousCn = g_cnControl
+        g_cnControl = Activator.CreateInstance(GetType(DatabaseForm2).Assembly.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sFile)
+        g_cnControl.Open()
+        If sMdb Is Nothing Then
+            Sql("Create Table CategoryPrimary (SNum Text, MainID Text, MDesc Text)")
+            Sql("Create Table CategorySecondary (SNum Text, MainID Text, SubID Text, SDesc Text)")
+            Sql("Create Table TrendHist (SNum Text, Pen Text, sData Text)")
+            For i = 1 To 8
+                Sql("Insert Into TrendHist Values ('" & SNUM & "','Pen" & i & "','None')")
+            Next
+        End If
+    End Sub
+
+    ''' <summary>Puts back the connection the other screens use.</summary>
+    Private Shared Sub CloseDb()
+        g_cnControl.Close()
+        g_cnControl = s_PreviousCn
+    End Sub
+
+    ''' <summary>Starts the device stand-in once and points the program's RTU link at it.</summary>
+    Private Shared Sub Connect()
+        If s_Device Is Nothing Then
+            Dim dir As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "device"))
+            Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(dir, "bin", "Debug", "net48", "DeviceStandIn.exe") & """ --modules """ & IO.Path.Combine(dir, "modules.txt") & """ --tcp 0 --udp 0 --rtu-udp 0 --rtu-tcp " & Port)
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            s_Device = Process.Start(psi)
+            Do
+                Dim sLine As String = s_Device.StandardOutput.ReadLine()
+                If sLine Is Nothing OrElse sLine = "ready" Then Exit Do
+            Loop
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not s_Device.HasExited Then s_Device.Kill()
+        End If
+        g_isEthernetConnected = True
+        g_strClientType = "TCP_RTU"
+        If g_TcpClient IsNot Nothing Then g_TcpClient.Close()
+        g_TcpClient = New Net.Sockets.TcpClient("127.0.0.1", Port)
+        g_strErrMessage = "OK"
     End Sub
 
     Private Shared Function Sql(s As String) As Object
-        Dim cmdType = GetType(DatabaseForm2).Assembly.GetType("System.Data.OleDb.OleDbCommand")
-        Dim cmd As Object = Activator.CreateInstance(cmdType, s, WindowsApplication1.modOperation.g_cnControl)
+        Dim cmd As Object = Activator.CreateInstance(GetType(DatabaseForm2).Assembly.GetType("System.Data.OleDb.OleDbCommand"), s, g_cnControl)
         If s.StartsWith("Select") Then Return cmd.ExecuteScalar()
         Return cmd.ExecuteNonQuery()
     End Function
@@ -43,30 +89,108 @@ Public Class Db5288Tests
         o.GetType().GetMethod(name, ALL).Invoke(o, args)
     End Sub
 
+    Private Shared Function Pen(dlg As frmSetPens, sArray As String, i As Integer) As Control
+        Return CType(CType(Member(dlg, sArray), Array).GetValue(i), Control)
+    End Function
+
+    <Fact>
+    Public Sub WiFiScreenIdentifiesTheControllerShowsSystemAndWiFiInfoAndLogsThem()
+        Ui.Run(Sub()
+                   Connect()
+                   OpenDb("ARController.mdb")
+                   Dim f = WindowsApplication1.My.MyProject.Forms.DatabaseForm2
+                   Try
+                       f.f_sProtocol = "RTU" : f.f_iStation = 35 : f.f_iBaudRate = 9600
+                       f.f_sSettings = "--" : f.f_sModuleType = "5288" : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "TCP_RTU"
+                       f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
+                       g_sOpenDBForm = "5288"
+                       IO.File.AppendAllText("/tmp/db5288/trace.txt", "before show" & vbLf)
+                       Try
+                           If Not f.Visible Then f.Show()
+                       Catch ex As Exception
+                           IO.File.AppendAllText("/tmp/db5288/trace.txt", "EX " & ex.ToString() & vbLf)
+                       End Try
+                       IO.File.AppendAllText("/tmp/db5288/trace.txt", "after show" & vbLf)
+                       f.TimerMonitor.Enabled = False
+                       Dim sSNum = CStr(Member(f, "m_sSNum"))
+                       Assert.Equal(24, sSNum.Length)
+                       Assert.Equal(1504, gf_GetRowCount("Select Count(*) From TagName Where SNum='" & sSNum & "'"))
+
+                       SetMember(f, "m_iSystemOption", 1)
+                       SetMember(f, "m_flgPollingErr", False)
+                       SetMember(f, "m_flgWriteToDB", True)
+                       SetMember(f, "m_flgResetWriting", True)
+                       Dim iBefore = gf_GetRowCount("Select Count(*) From Main Where mType='2'")
+                       CallPrivate(f, "PollingController", "2026-01-02", "03:04:05")
+                       SetMember(f, "m_flgWriteToDB", False)
+                       Assert.Equal("00-60-E9-2A-15-C7", f.lblMAC.Text)
+                       Assert.Equal("Server", f.lblMode.Text)
+                       Assert.Equal("0 °C", f.lblInterTemp.Text)
+                       Assert.Equal(iBefore + 1, gf_GetRowCount("Select Count(*) From Main Where mType='2'"))
+                       Assert.Equal("00-60-E9-2A-15-C7", Sql("Select MAC From Main Where mType='2' And [Time]='03:04:05'"))
+                   Finally
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       CloseDb()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EthernetScreenIdentifiesTheControllerAndShowsItsEthernetSettings()
+        Ui.Run(Sub()
+                   Connect()
+                   OpenDb("ARController_53.mdb")
+                   Dim f = WindowsApplication1.My.MyProject.Forms.DatabaseForm3
+                   Try
+                       f.UseTcp = False
+                       f.f_sProtocol = "RTU" : f.f_iStation = 36 : f.f_iBaudRate = 9600
+                       f.f_sSettings = "--" : f.f_sModuleType = "5388" : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "RTU"
+                       f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController_53.mdb")
+                       g_sOpenDBForm = "5388"
+                       If Not f.Visible Then f.Show()
+                       f.TimerMonitor.Enabled = False
+                       Assert.Equal("frmDB5388", f.Name)
+                       Assert.Equal(24, CStr(Member(f, "m_sSNum")).Length)
+                       SetMember(f, "m_iSystemOption", 1)
+                       SetMember(f, "m_flgPollingErr", False)
+                       CallPrivate(f, "PollingController", "2026-01-02", "03:04:05")
+                       Assert.Equal("Modbus TCP", f.lblProtocol.Text)
+                       Assert.Equal("0.0.0.0", f.lblLIPAddress.Text)
+                   Finally
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       CloseDb()
+                   End Try
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub SetPensSavesTheEightHistoricalPensAndShowsThemOnTheCallingScreen()
         Ui.Run(Sub()
                    OpenDb()
-                   Dim db = WindowsApplication1.My.MyProject.Forms.DatabaseForm2
-                   Dim dlg As New frmSetPens()
-                   dlg.f_sFormName = db.Name
-                   dlg.f_sSNum = SNUM
-                   AddHandler dlg.Shown, Sub()
-                                             Dim cbo = CType(dlg.Controls.Find("cboPen1", True)(0), ComboBox)
-                                             cbo.SelectedItem = "AI"
-                                             dlg.Controls.Find("txtPen1", True)(0).Text = "3"
-                                             cbo = CType(dlg.Controls.Find("cboPen8", True)(0), ComboBox)
-                                             cbo.SelectedItem = "AM"
-                                             dlg.Controls.Find("txtPen8", True)(0).Text = "12"
-                                             CType(Member(dlg, "cmdOK"), Button).PerformClick()
-                                         End Sub
-                   dlg.ShowDialog()
-                   Assert.Equal("frmDB5288", db.Name)
-                   Assert.Equal("AI3", Sql("Select sData From TrendHist Where Pen='Pen1'"))
-                   Assert.Equal("AM12", Sql("Select sData From TrendHist Where Pen='Pen8'"))
-                   Assert.Equal("None", Sql("Select sData From TrendHist Where Pen='Pen2'"))
-                   Assert.Equal("AI3", CType(Member(db, "lblPen1"), Label).Text)
-                   Assert.Equal("AM12", CType(Member(db, "lblPen8"), Label).Text)
+                   Try
+                       Dim db = WindowsApplication1.My.MyProject.Forms.DatabaseForm2
+                       Dim dlg As New frmSetPens()
+                       dlg.f_sFormName = db.Name
+                       dlg.f_sSNum = SNUM
+                       AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                                       CType(Pen(dlg, "cboPen", 1), ComboBox).SelectedItem = "AI"
+                                                                       Pen(dlg, "txtPen", 1).Text = "3"
+                                                                       CType(Pen(dlg, "cboPen", 8), ComboBox).SelectedItem = "AM"
+                                                                       Pen(dlg, "txtPen", 8).Text = "12"
+                                                                       dlg.cmdOK.PerformClick()
+                                                                   End Sub)
+                       dlg.ShowDialog()
+                       Assert.Equal("frmDB5288", db.Name)
+                       Assert.Equal("AI3", Sql("Select sData From TrendHist Where Pen='Pen1'"))
+                       Assert.Equal("AM12", Sql("Select sData From TrendHist Where Pen='Pen8'"))
+                       Assert.Equal("None", Sql("Select sData From TrendHist Where Pen='Pen2'"))
+                       Assert.Equal("AI3", db.lblPen1.Text)
+                       Assert.Equal("AM12", db.lblPen8.Text)
+                   Finally
+                       CloseDb()
+                   End Try
                End Sub)
     End Sub
 
@@ -74,30 +198,34 @@ Public Class Db5288Tests
     Public Sub SetPensRefusesAnAnalogInputIndexAbove63()
         Ui.Run(Sub()
                    OpenDb()
-                   Dim dlg As New frmSetPens()
-                   dlg.f_sFormName = "frmDB5388"
-                   dlg.f_sSNum = SNUM
-                   Dim sItems As String = ""
-                   AddHandler dlg.Shown, Sub()
-                                             Dim cbo = CType(dlg.Controls.Find("cboPen2", True)(0), ComboBox)
-                                             sItems = String.Join(",", cbo.Items.Cast(Of Object)())
-                                             cbo.SelectedItem = "AI"
-                                             dlg.Controls.Find("txtPen2", True)(0).Text = "64"
-                                             ' The range message box is closed by a timer that ticks inside its modal loop.
-                                             Dim t As New Timer With {.Interval = 200}
-                                             AddHandler t.Tick, Sub()
-                                                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                                                        If f.GetType().Name.Contains("MessageBox") Then f.Close()
-                                                                    Next
-                                                                End Sub
-                                             t.Start()
-                                             CType(Member(dlg, "cmdOK"), Button).PerformClick()
-                                             t.Dispose()
-                                             dlg.Close()
-                                         End Sub
-                   dlg.ShowDialog()
-                   Assert.Equal("None,AI,AQ,AM,RAM", sItems)
-                   Assert.Equal("None", Sql("Select sData From TrendHist Where Pen='Pen2'"))
+                   Try
+                       Dim dlg As New frmSetPens()
+                       dlg.f_sFormName = "frmDB5388"
+                       dlg.f_sSNum = SNUM
+                       Dim sItems As String = ""
+                       AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                                       Dim cbo = CType(Pen(dlg, "cboPen", 2), ComboBox)
+                                                                       sItems = String.Join(",", cbo.Items.Cast(Of Object)())
+                                                                       cbo.SelectedItem = "AI"
+                                                                       Pen(dlg, "txtPen", 2).Text = "64"
+                                                                       ' The range message box is closed by a timer ticking in its modal loop.
+                                                                       Dim t As New Timer With {.Interval = 200}
+                                                                       AddHandler t.Tick, Sub()
+                                                                                              For Each m As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                                                                  If m.GetType().Name.Contains("MessageBox") Then m.Close()
+                                                                                              Next
+                                                                                          End Sub
+                                                                       t.Start()
+                                                                       dlg.cmdOK.PerformClick()
+                                                                       t.Dispose()
+                                                                       dlg.Close()
+                                                                   End Sub)
+                       dlg.ShowDialog()
+                       Assert.Equal("None,AI,AQ,AM,RAM", sItems)
+                       Assert.Equal("None", Sql("Select sData From TrendHist Where Pen='Pen2'"))
+                   Finally
+                       CloseDb()
+                   End Try
                End Sub)
     End Sub
 
@@ -105,19 +233,23 @@ Public Class Db5288Tests
     Public Sub AddMainCategoryProposesTheFirstFreePrimaryId()
         Ui.Run(Sub()
                    OpenDb()
-                   For Each id In {"0001", "0002", "0004"}
-                       Sql("Insert Into CategoryPrimary Values ('" & SNUM & "','" & id & "','C" & id & "')")
-                   Next
-                   For Each db As Form In {CType(New DatabaseForm2(), Form), New DatabaseForm3()}
-                       SetMember(db, "m_sSNum", SNUM)
-                       SetMember(db, "m_sMainTableName", "CategoryPrimary")
-                       SetMember(db, "m_objMainKey", Member(db, "MainID"))
-                       CallPrivate(db, "btnAdd1_Click", db, EventArgs.Empty)
-                       Assert.Equal("0003", CType(Member(db, "MainID"), TextBox).Text)
-                       Assert.Equal("Add", Member(db, "m_sMainAction"))
-                       Assert.False(CType(Member(db, "grpSubClass"), GroupBox).Enabled)
-                       db.Dispose()
-                   Next
+                   Try
+                       For Each id In {"0001", "0002", "0004"}
+                           Sql("Insert Into CategoryPrimary Values ('" & SNUM & "','" & id & "','C" & id & "')")
+                       Next
+                       For Each db As Form In {CType(New DatabaseForm2(), Form), New DatabaseForm3()}
+                           SetMember(db, "m_sSNum", SNUM)
+                           SetMember(db, "m_sMainTableName", "CategoryPrimary")
+                           SetMember(db, "m_objMainKey", Member(db, "MainID"))
+                           CallPrivate(db, "btnAdd1_Click", db, EventArgs.Empty)
+                           Assert.Equal("0003", CType(Member(db, "MainID"), TextBox).Text)
+                           Assert.Equal("Add", Member(db, "m_sMainAction"))
+                           Assert.False(CType(Member(db, "grpSubClass"), GroupBox).Enabled)
+                           db.Dispose()
+                       Next
+                   Finally
+                       CloseDb()
+                   End Try
                End Sub)
     End Sub
 
@@ -125,23 +257,26 @@ Public Class Db5288Tests
     Public Sub CategoriesOfTheControllerLoadIntoTheCategoryLists()
         Ui.Run(Sub()
                    OpenDb()
-                   Sql("Insert Into CategoryPrimary Values ('" & SNUM & "','0001','Pumps')")
-                   Sql("Insert Into CategoryPrimary Values ('OTHER','0002','Fans')")
-                   Sql("Insert Into CategorySecondary Values ('" & SNUM & "','0001','0001','Inlet')")
-                   Dim db As New DatabaseForm2()
-                   SetMember(db, "m_sSNum", SNUM)
-                   CallPrivate(db, "InitialMainStruct")
-                   CallPrivate(db, "InitialSubStruct")
-                   Dim main = CType(Member(db, "m_arrCateMain"), Array)
-                   Dim subs = CType(Member(db, "m_arrCateSub"), Array)
-                   Assert.Equal(1, main.Length)
-                   Assert.Equal("Pumps", Member(main.GetValue(0), "sMDesc"))
-                   Assert.Equal("Inlet", Member(subs.GetValue(0), "sDesc"))
-                   ' A serial number with no categories leaves the list empty (Nothing).
-                   SetMember(db, "m_sSNum", "NONE")
-                   CallPrivate(db, "InitialMainStruct")
-                   Assert.Null(Member(db, "m_arrCateMain"))
-                   db.Dispose()
+                   Try
+                       Sql("Insert Into CategoryPrimary Values ('" & SNUM & "','0001','Pumps')")
+                       Sql("Insert Into CategoryPrimary Values ('OTHER','0002','Fans')")
+                       Sql("Insert Into CategorySecondary Values ('" & SNUM & "','0001','0001','Inlet')")
+                       Dim db As New DatabaseForm2()
+                       SetMember(db, "m_sSNum", SNUM)
+                       CallPrivate(db, "InitialMainStruct")
+                       CallPrivate(db, "InitialSubStruct")
+                       Dim main = CType(Member(db, "m_arrCateMain"), Array)
+                       Assert.Equal(1, main.Length)
+                       Assert.Equal("Pumps", Member(main.GetValue(0), "sMDesc"))
+                       Assert.Equal("Inlet", Member(CType(Member(db, "m_arrCateSub"), Array).GetValue(0), "sDesc"))
+                       ' A serial number with no categories leaves the list empty (Nothing).
+                       SetMember(db, "m_sSNum", "NONE")
+                       CallPrivate(db, "InitialMainStruct")
+                       Assert.Null(Member(db, "m_arrCateMain"))
+                       db.Dispose()
+                   Finally
+                       CloseDb()
+                   End Try
                End Sub)
     End Sub
 
@@ -149,9 +284,8 @@ Public Class Db5288Tests
     Public Sub TagBoxForcesUpperCaseThroughItsJoinedKeyPressHandler()
         Ui.Run(Sub()
                    For Each db As Form In {CType(New DatabaseForm2(), Form), New DatabaseForm3()}
-                       Dim tags = CType(Member(db, "Tags"), TextBox)
                        Dim e As New KeyPressEventArgs("q"c)
-                       GetType(Control).GetMethod("OnKeyPress", ALL).Invoke(tags, New Object() {e})
+                       GetType(Control).GetMethod("OnKeyPress", ALL).Invoke(Member(db, "Tags"), New Object() {e})
                        Assert.Equal("Q"c, e.KeyChar)
                        db.Dispose()
                    Next

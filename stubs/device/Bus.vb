@@ -92,18 +92,26 @@ Public Class Bus
         m.Registers(211) = (AscW(sSuffix(0)) << 8) Or AscW(sSuffix(1))
         Dim ver() As String = m.Firmware.Split("."c)
         m.Registers(212) = (Convert.ToInt32(ver(0), 16) << 8) Or Convert.ToInt32(ver(ver.Length - 1), 16)
-        ' Line setting: 302 parity (0 n, 1 o, 2 e), 303 stop bits (0 one, 1 two); a 4848 keeps
-        ' parity, data bits (0 seven, 1 eight) and stop bits at 222-224, so its 223 is not the mode.
+        ' Communication settings as the modules' screens read them: 299 station, 300 protocol
+        ' (0 RTU), 301 baud code, 302 parity (0 n, 1 o, 2 e), 303 stop bits (0 one, 1 two). A 4848
+        ' keeps parity, data bits (0 seven, 1 eight) and stop bits at 222-224, so its 223 is not
+        ' the mode; on a controller 300-306 are its clock (weekday, year ... second).
         Dim iParity As Integer = "noe".IndexOf(m.Parity)
         If iParity < 0 Then Throw New FormatException("parity must be n, o or e")
+        Dim iBaudCode As Integer = Array.IndexOf(BaudCodes, m.Baud)
+        If iBaudCode < 0 Then Throw New FormatException("baud must be one of " & String.Join(" ", BaudCodes))
         If m.Model = "4848" Then
             m.Registers(222) = iParity
             m.Registers(223) = If(m.DataBits = 7, 0, 1)
             m.Registers(224) = m.StopBits - 1
         Else
             m.Registers(223) = If(m.SetupMode, 0, 1)
-            m.Registers(302) = iParity
-            m.Registers(303) = m.StopBits - 1
+            If Not IsController(m.Model) Then
+                m.Registers(299) = m.Station
+                m.Registers(301) = iBaudCode
+                m.Registers(302) = iParity
+                m.Registers(303) = m.StopBits - 1
+            End If
         End If
         ' Optional presets: register=hex[,hex...] fills consecutive registers.
         For i As Integer = 6 To f.Length - 1
@@ -115,6 +123,15 @@ Public Class Bus
             Next
         Next
         Return m
+    End Function
+
+    ''' <summary>Baud rates by their code in register 301.</summary>
+    Private Shared ReadOnly BaudCodes() As Integer = {1200, 2400, 4800, 9600, 14400, 19200, 28800, 38400, 57600, 115200, 230400, 460800, 921600}
+
+    ''' <summary>The controllers, which the search adds without a line-setting check.</summary>
+    Private Shared Function IsController(ByVal sModel As String) As Boolean
+        Return {"1188", "1189", "2188", "2189", "5188", "5189", "5190", "5191", "5288", "5289", "5290",
+                "5388", "5389", "5390", "6188", "6189"}.Contains(sModel)
     End Function
 
     Public Function Find(ByVal iStation As Integer) As DeviceModule

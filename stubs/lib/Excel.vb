@@ -1,9 +1,9 @@
 ' Stand-in for Microsoft Excel reached through CreateObject("Excel.Application"), because Excel is
 ' a Windows COM server that cannot be had here. It keeps the cells and column widths the export
-' code sets on the active sheet of the workbook it adds. Where real Excel would show the filled
-' workbook (Visible = True) or save it (SaveAs), the cells are written to a file: SaveAs writes to
-' the file named; showing writes BookN.csv in the temporary folder, N counting the books added,
-' as Excel names a new unsaved book. Only the members the export code calls are here.
+' code sets on the active sheet of the workbook it adds. The export never saves (it shows the
+' filled workbook with Visible = True and leaves it to the user), so showing writes each book's
+' cells as comma-separated text to BookN.csv in the temporary folder, N counting the books added,
+' as Excel names a new unsaved book. Only the members the export code calls are public.
 Namespace Global.ExcelStandIn
 
     <System.Runtime.InteropServices.ComVisible(True), System.Runtime.InteropServices.ProgId("Excel.Application")>
@@ -22,14 +22,14 @@ Namespace Global.ExcelStandIn
             End Get
         End Property
 
-        Public ReadOnly Property ActiveWorkbook() As Workbook
+        Private ReadOnly Property ActiveWorkbook() As Workbook
             Get
                 If m_Workbooks.Count = 0 Then Throw New InvalidOperationException("No workbook is open")
                 Return m_Workbooks(m_Workbooks.Count)
             End Get
         End Property
 
-        Public ReadOnly Property ActiveSheet() As Worksheet
+        Private ReadOnly Property ActiveSheet() As Worksheet
             Get
                 Return ActiveWorkbook.Worksheets(1)
             End Get
@@ -83,12 +83,12 @@ Namespace Global.ExcelStandIn
             m_List.Add(b)
             Return b
         End Function
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Workbook
+        Default Friend ReadOnly Property Item(ByVal Index As Object) As Workbook
             Get
                 Return m_List(CInt(Index) - 1)
             End Get
         End Property
-        Public ReadOnly Property Count() As Integer
+        Friend ReadOnly Property Count() As Integer
             Get
                 Return m_List.Count
             End Get
@@ -97,28 +97,17 @@ Namespace Global.ExcelStandIn
 
     Public Class Workbook
         Private ReadOnly m_Sheets As New Worksheets
-        Private m_sFullName As String
+        Private ReadOnly m_sFullName As String
 
         Friend Sub New(ByVal sFullName As String)
             m_sFullName = sFullName
         End Sub
 
-        Public ReadOnly Property Worksheets() As Worksheets
+        Friend ReadOnly Property Worksheets() As Worksheets
             Get
                 Return m_Sheets
             End Get
         End Property
-
-        Public ReadOnly Property FullName() As String
-            Get
-                Return m_sFullName
-            End Get
-        End Property
-
-        Public Sub SaveAs(ByVal Filename As Object)
-            m_sFullName = CStr(Filename)
-            Write()
-        End Sub
 
         ''' <summary>Writes the first sheet as comma-separated text, one line per row up to the last used row.</summary>
         Friend Sub Write()
@@ -134,7 +123,7 @@ Namespace Global.ExcelStandIn
                 Next
                 sb.Append(String.Join(",", cols.ToArray())).Append(ControlChars.CrLf)
             Next
-            IO.File.WriteAllText(m_sFullName.Replace("\"c, IO.Path.DirectorySeparatorChar), sb.ToString(), Text.Encoding.UTF8)
+            IO.File.WriteAllText(m_sFullName, sb.ToString(), Text.Encoding.UTF8)
         End Sub
     End Class
 
@@ -156,7 +145,7 @@ Namespace Global.ExcelStandIn
         Friend LastRow As Integer
         Friend LastColumn As Integer
 
-        Public Property Cells(ByVal RowIndex As Object, ByVal ColumnIndex As Object) As Object
+        Friend Property Cells(ByVal RowIndex As Object, ByVal ColumnIndex As Object) As Object
             Get
                 Dim r As Integer = CInt(RowIndex), c As Integer = CInt(ColumnIndex)
                 If r < 1 OrElse c < 1 Then Throw New ArgumentOutOfRangeException("Cells", "Row and column start at 1")
@@ -199,7 +188,7 @@ Namespace Global.ExcelStandIn
             m_Sheet = sheet : m_iRow = r : m_iCol = c
         End Sub
 
-        Public Property Value() As Object
+        Friend Property Value() As Object
             Get
                 Return m_Value
             End Get

@@ -18,7 +18,7 @@ Namespace Global.System.Management
                 If Not m_Properties.ContainsKey(propertyName) Then Throw New ManagementException("Not found: " & propertyName)
                 Return m_Properties(propertyName)
             End Get
-            Set(ByVal value As Object)
+            Friend Set(ByVal value As Object)
                 m_Properties(propertyName) = value
             End Set
         End Property
@@ -30,11 +30,6 @@ Namespace Global.System.Management
         Friend Sub New(ByVal list As List(Of ManagementObject))
             m_List = list
         End Sub
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return m_List.Count
-            End Get
-        End Property
         Public Function GetEnumerator() As IEnumerator(Of ManagementObject) Implements IEnumerable(Of ManagementObject).GetEnumerator
             Return m_List.GetEnumerator()
         End Function

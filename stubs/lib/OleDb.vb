@@ -9,6 +9,7 @@
 '   text + text (a text column, a text literal or a String parameter on either side) -> ||
 '   True / False                       -> 1 / 0          (Where False gives the empty table)
 '   Delete From Main A Where ...       -> Delete From Main As A Where ...
+'   Union Select 3 beside a text column -> Union Select '3' (Jet unites them as text)
 '   the reserved word Index as a name  -> [Index]
 ' The connection string's Data Source=...\x.mdb has its backslashes mapped to '/' (SQLite does not
 ' see MONO_IOMAP) and, when the exact name is absent, the file is found case-insensitively, as on
@@ -21,28 +22,15 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
         Implements IDisposable
 
-        Private m_sConnectionString As String = ""
+        Private ReadOnly m_sConnectionString As String
         Private m_Sqlite As SqliteConnection
         Private m_TextColumns As HashSet(Of String)
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal connectionString As String)
             m_sConnectionString = connectionString
         End Sub
 
-        Public Property ConnectionString() As String
-            Get
-                Return m_sConnectionString
-            End Get
-            Set(ByVal value As String)
-                If State <> ConnectionState.Closed Then Throw New InvalidOperationException("The connection is open.")
-                m_sConnectionString = value
-            End Set
-        End Property
-
-        Public ReadOnly Property State() As ConnectionState
+        Friend ReadOnly Property State() As ConnectionState
             Get
                 If m_Sqlite Is Nothing Then Return ConnectionState.Closed
                 Return m_Sqlite.State
@@ -165,21 +153,17 @@ Namespace Global.System.Data.OleDb
             Return p
         End Function
 
-        Public ReadOnly Property Count() As Integer
+        Friend ReadOnly Property Count() As Integer
             Get
                 Return m_List.Count
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Integer) As OleDbParameter
+        Default Friend ReadOnly Property Item(ByVal index As Integer) As OleDbParameter
             Get
                 Return m_List(index)
             End Get
         End Property
-
-        Public Sub Clear()
-            m_List.Clear()
-        End Sub
     End Class
 
     Public Class OleDbCommand
@@ -190,10 +174,6 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly m_Parameters As New OleDbParameterCollection
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            m_sCommandText = cmdText
         End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
@@ -234,12 +214,6 @@ Namespace Global.System.Data.OleDb
         Public Function ExecuteReader() As OleDbDataReader
             Dim cmd As SqliteCommand = ToSqlite()
             Return New OleDbDataReader(cmd, cmd.ExecuteReader())
-        End Function
-
-        Public Function ExecuteScalar() As Object
-            Using cmd As SqliteCommand = ToSqlite()
-                Return cmd.ExecuteScalar()
-            End Using
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -327,14 +301,6 @@ Namespace Global.System.Data.OleDb
             Using cmd As SqliteCommand = m_Select.ToSqlite()
                 Using da As New SqliteDataAdapter(cmd)
                     Return da.Fill(dataSet, srcTable)
-                End Using
-            End Using
-        End Function
-
-        Public Function Fill(ByVal dataTable As DataTable) As Integer
-            Using cmd As SqliteCommand = m_Select.ToSqlite()
-                Using da As New SqliteDataAdapter(cmd)
-                    Return da.Fill(dataTable)
                 End Using
             End Using
         End Function
@@ -429,6 +395,22 @@ Namespace Global.System.Data.OleDb
             Return -1
         End Function
 
+        ''' <summary>Is the first column of the Select before the Union at index u a text column?</summary>
+        Private Function UnionedColumnIsText(ByVal list As List(Of Token), ByVal u As Integer, ByVal isTextColumn As Func(Of String, Boolean)) As Boolean
+            Dim iDepth As Integer = 0
+            For j As Integer = u - 1 To 0 Step -1
+                If list(j).S = ")" Then iDepth += 1
+                If list(j).S = "(" Then iDepth -= 1
+                If iDepth < 0 Then Return False
+                If iDepth = 0 AndAlso IsWord(list(j), "Select") Then
+                    Dim q As Integer = NextSolid(list, j)
+                    If q >= 0 AndAlso IsWord(list(q), "Distinct") Then q = NextSolid(list, q)
+                    Return q >= 0 AndAlso list(q).K = Kind.Name AndAlso isTextColumn(list(q).S.Trim("["c, "]"c))
+                End If
+            Next
+            Return False
+        End Function
+
         ''' <param name="values">The parameter values in order; a String value makes its ? a text operand.</param>
         ''' <param name="isTextColumn">Tells whether a column name is a text column of the database.</param>
         ''' <param name="iParams">Returns how many ? the SQL holds.</param>
@@ -471,6 +453,13 @@ Namespace Global.System.Data.OleDb
                 Select Case t.K
                     Case Kind.Param
                         sOut = "@p" & (paramIndex(t) + 1)
+                    Case Kind.Number
+                        ' Union Select 3 From ... beside a text column: Jet unites them as text, so
+                        ' 3 and '3' are one row.
+                        Dim p As Integer = PrevSolid(list, i)
+                        If p >= 0 AndAlso IsWord(list(p), "Select") AndAlso IsWord(list(Math.Max(0, PrevSolid(list, p))), "Union") AndAlso UnionedColumnIsText(list, PrevSolid(list, p), isTextColumn) Then
+                            sOut = "'" & t.S & "'"
+                        End If
                     Case Kind.Symbol
                         If t.S = "(" Then
                             depth += 1

@@ -49,15 +49,6 @@ Namespace Global.Microsoft.Office.Interop.Owc11
     ''' <summary>The class CreateObject("OWC11.Chartspace") makes at start-up: a chart space without a window.</summary>
     <System.Runtime.InteropServices.ComVisible(True), System.Runtime.InteropServices.ProgId("OWC11.Chartspace")>
     Public Class ChartSpace
-        Private ReadOnly m_Charts As New ChCharts(Nothing)
-        Public ReadOnly Property Charts() As ChCharts
-            Get
-                Return m_Charts
-            End Get
-        End Property
-        Public Sub Clear()
-            m_Charts.Clear()
-        End Sub
     End Class
 
     Public Class ChFont
@@ -95,7 +86,7 @@ Namespace Global.Microsoft.Office.Interop.Owc11
     End Class
 
     Public Class ChAxis
-        Public ReadOnly Position As ChartAxisPositionEnum
+        Friend ReadOnly Position As ChartAxisPositionEnum
         Public ReadOnly Scaling As New ChScaling
         Public ReadOnly MajorGridlines As New ChGridlines
         Public ReadOnly Font As New ChFont
@@ -111,9 +102,9 @@ Namespace Global.Microsoft.Office.Interop.Owc11
         Friend ReadOnly Owner As ChChart
         Public ReadOnly Line As New ChLine
         Public ReadOnly Interior As New ChInterior
-        Public Caption As String = ""
-        Public Categories As Object()
-        Public Values As Object()
+        Friend Caption As String = ""
+        Friend Categories As Object()
+        Friend Values As Object()
 
         Friend Sub New(ByVal oOwner As ChChart)
             Owner = oOwner
@@ -168,7 +159,7 @@ Namespace Global.Microsoft.Office.Interop.Owc11
                 Return m_List(CInt(Index))
             End Get
         End Property
-        Public ReadOnly Property Count() As Integer
+        Friend ReadOnly Property Count() As Integer
             Get
                 Return m_List.Count
             End Get
@@ -312,12 +303,12 @@ Namespace Global.Microsoft.Office.Interop.Owc11
             If m_Space IsNot Nothing Then m_Space.Invalidate()
             Return c
         End Function
-        Default Public ReadOnly Property Item(ByVal Index As Object) As ChChart
+        Default Friend ReadOnly Property Item(ByVal Index As Object) As ChChart
             Get
                 Return m_List(CInt(Index))
             End Get
         End Property
-        Public ReadOnly Property Count() As Integer
+        Friend ReadOnly Property Count() As Integer
             Get
                 Return m_List.Count
             End Get

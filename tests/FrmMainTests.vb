@@ -1,0 +1,239 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>frmMain part: the earlier main window's audio and search-setting handlers, and its
+''' small forms (time switch and its pulse dialog, 1060N flags, motor settings), each through its
+''' own code against a Modbus RTU peer on 127.0.0.1.</summary>
+Public Class FrmMainTests
+
+    Private Const ALL As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>One-client RTU-over-TCP peer with registers and coils in memory.</summary>
+    Private Class Peer
+        Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
+        Public ReadOnly Regs As New Dictionary(Of Integer, Integer)
+        Public ReadOnly Coils As New Dictionary(Of Integer, Boolean)
+
+        Public Sub New()
+            ' The program's English texts, as frmMainMDI's Load loads them (modLangEng).
+            If g_arrLang Is Nothing Then
+                ReDim g_arrLang(g_arrLangEng.Length \ 2 - 1)
+                For i = 0 To UBound(g_arrLang)
+                    g_arrLang(i).sIndex = g_arrLangEng(2 * i) : g_arrLang(i).sLang = g_arrLangEng(2 * i + 1)
+                Next
+            End If
+            ReDim g_arrCOMModule(0)
+            g_arrCOMModule(0).sIP = "127.0.0.1"
+            g_arrCOMModule(0).arrModuleInfo = New ModuleInfoStruct(0) {}
+            g_iModuleIndex = 0 : g_iModInfoIndex = 0
+            m_Listener.Start()
+            Dim t As New Thread(AddressOf Serve) With {.IsBackground = True}
+            t.Start()
+            g_TcpClient = New TcpClient()
+            g_TcpClient.Connect(IPAddress.Loopback, CType(m_Listener.LocalEndpoint, IPEndPoint).Port)
+            g_isEthernetConnected = True
+            g_strClientType = "TCP_RTU"
+            g_isInSearching = False : g_flgStopQuerying = False : g_flgCmdPressing = False
+            g_strErrMessage = "OK" : g_sGartatiaKey = "" : g_sDecimalSeparator = "."
+            g_iStation = 1 : g_sProtocol = "RTU" : g_iBaudRate = 9600
+        End Sub
+
+        Private Sub Serve()
+            Try
+                Dim s = m_Listener.AcceptTcpClient().GetStream()
+                Dim buf(1023) As Byte
+                Do
+                    Dim n = s.Read(buf, 0, buf.Length)
+                    If n <= 0 Then Exit Do
+                    Dim rep As New List(Of Byte) From {buf(0)}
+                    rep.AddRange(Answer(buf.Skip(1).Take(n - 3).ToArray()))
+                    rep.AddRange(Crc(rep.ToArray()))
+                    s.Write(rep.ToArray(), 0, rep.Count)
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Function Answer(p As Byte()) As Byte()
+            Dim fc = p(0), a = p(1) * 256 + p(2), n = p(3) * 256 + p(4)
+            SyncLock Regs
+                Select Case fc
+                    Case 1
+                        Dim bytes((n + 7) \ 8 - 1) As Byte
+                        For i = 0 To n - 1
+                            If Coils.ContainsKey(a + i) AndAlso Coils(a + i) Then bytes(i \ 8) = bytes(i \ 8) Or CByte(1 << (i Mod 8))
+                        Next
+                        Return {fc, CByte(bytes.Length)}.Concat(bytes).ToArray()
+                    Case 3
+                        Dim r As New List(Of Byte) From {fc, CByte(n * 2)}
+                        For i = 0 To n - 1
+                            Dim v = If(Regs.ContainsKey(a + i), Regs(a + i), 0)
+                            r.Add(CByte(v >> 8)) : r.Add(CByte(v And &HFF))
+                        Next
+                        Return r.ToArray()
+                    Case 5 : Coils(a) = (p(3) = &HFF)
+                    Case 6 : Regs(a) = n
+                    Case 16
+                        For i = 0 To n - 1
+                            Regs(a + i) = p(6 + 2 * i) * 256 + p(7 + 2 * i)
+                        Next
+                End Select
+            End SyncLock
+            Return p.Take(5).ToArray()
+        End Function
+
+        Private Shared Function Crc(b As Byte()) As Byte()
+            Dim c As Integer = &HFFFF
+            For Each x In b
+                c = c Xor x
+                For i = 1 To 8
+                    c = If((c And 1) = 1, (c >> 1) Xor &HA001, c >> 1)
+                Next
+            Next
+            Return {CByte(c And &HFF), CByte(c >> 8)}
+        End Function
+    End Class
+
+    Private Shared Function Invoke(o As Object, name As String, ParamArray args As Object()) As Object
+        Return o.GetType().GetMethod(name, ALL).Invoke(o, args)
+    End Function
+
+    Private Shared Sub SetField(o As Object, name As String, value As Object)
+        o.GetType().GetField(name, ALL).SetValue(o, value)
+    End Sub
+
+    ''' <summary>frmMain with the module it talks to (station 1, RTU), without its Load.</summary>
+    Private Shared Function AudioMain() As frmMain
+        Dim f As New frmMain()
+        SetField(f, "m_sProtocol", "RTU")
+        SetField(f, "m_iStation", 1)
+        SetField(f, "m_iBaudRate", 9600)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub AudioFailSafeAndPowerOnPlayModesAreReadFromTheirRegisters()
+        Dim peer As New Peer()
+        peer.Regs(65) = &H10B : peer.Regs(64) = 25 : peer.Regs(66) = &H200
+        Ui.Run(Sub()
+                   Dim f = AudioMain()
+                   Assert.True(CBool(Invoke(f, "ReadCFSAudio", False)))
+                   Assert.Equal("Direct", f.cboPlayModeCFS.Text)
+                   Assert.Equal("12", f.txtSectionCFS.Text)
+                   Assert.Equal("2.5", f.txtTimeoutAudio.Text)
+                   Assert.True(CBool(Invoke(f, "ReadPOAP", False)))
+                   Assert.Equal("Cycle", f.cboPlayModePOAO.Text)
+                   Assert.Equal("1", f.txtSectionPOAO.Text)
+                   f.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StationBoxesClampAndShowHexAndAudioTimeoutIsCapped()
+        Ui.Run(Sub()
+                   Dim f As New frmMain()
+                   f.txtStation0.Text = "300"
+                   Invoke(f, "txtStation0_LostFocus", f.txtStation0, EventArgs.Empty)
+                   Assert.Equal("255", f.txtStation0.Text)
+                   Assert.Equal("(Hex : FF)", f.lblHex0.Text)
+                   f.txtStation1.Text = "26"
+                   Assert.Equal("(Hex : 1A)", f.lblHex1.Text)
+                   f.txtTimeoutAudio.Text = "7000"
+                   Assert.Equal("6553.5", f.txtTimeoutAudio.Text)
+                   f.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Flags1060NOpenWithTheModuleCoilsAndAClickSwitchesOne()
+        Dim peer As New Peer()
+        peer.Coils(205) = True : peer.Coils(290) = True
+        Ui.Run(Sub()
+                   Dim f As New frm1060NFlag()
+                   f.Show()
+                   Assert.Equal("1", CStr(f.bb5.Tag))
+                   Assert.Equal("0", CStr(f.bb4.Tag))
+                   Assert.Equal("1", CStr(f.FlagButton90.Tag))
+                   f.bb4.PerformClick()
+                   Assert.True(peer.Coils(204))
+                   Assert.Equal("1", CStr(f.bb4.Tag))
+                   f.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MotorSettingsReadEachChannelBackFromTheModule()
+        Dim peer As New Peer()
+        peer.Regs(1) = 1 : peer.Regs(15) = 1 : peer.Regs(7) = 500
+        peer.Regs(689) = 1 : peer.Regs(690) = 100 : peer.Regs(691) = 200
+        Ui.Run(Sub()
+                   WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm14.f_iMotorSettings = 1
+                   Dim f As New frmMotorSettings()
+                   f.Show()
+                   Assert.True(f.optTableMode1.Checked)
+                   Assert.True(f.optRepeat1.Checked)
+                   Assert.Equal("500", f.txtButtonMode1.Text)
+                   Assert.Equal("1 : Reverse Driver", CStr(f.Grid1.Rows(0).Cells(1).Value))
+                   Assert.Equal("100", CStr(f.Grid1.Rows(0).Cells(2).Value))
+                   Assert.Equal("200", CStr(f.Grid1.Rows(0).Cells(3).Value))
+                   f.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TimeSwitchOpensWithTheModuleSchedulesAndAFileRoundTrips()
+        Dim peer As New Peer()
+        ' Slot 1 of output 1: timer, on 12:30 Sun+Sat, off 18:00 Fri.
+        peer.Regs(384) = 0 : peer.Regs(385) = &HC1E : peer.Regs(386) = &H41 : peer.Regs(387) = &H1200 : peer.Regs(388) = 2
+        Dim sFile = IO.Path.GetTempFileName()
+        Ui.Run(Sub()
+                   Dim f = WindowsApplication1.My.MyProject.Forms.frmWTimer
+                   f.f_sProtocol = "RTU" : f.f_iStation = 1
+                   g_flgRedo = True
+                   f.Show()
+                   Dim g = f.GridAdvTimer1
+                   Assert.Equal("12:30", CStr(g.Rows(0).Cells(1).Value))
+                   Assert.True(CBool(g.Rows(0).Cells(2).Value))
+                   Assert.True(CBool(g.Rows(0).Cells(8).Value))
+                   Assert.Equal("18:00", CStr(g.Rows(0).Cells(9).Value))
+                   Assert.True(CBool(g.Rows(0).Cells(15).Value))
+                   Assert.False(g_flgRedo)
+
+                   SetField(f, "m_sTmrFName", sFile)
+                   f.SaveAdvanced()
+                   g.Rows(0).Cells(1).Value = ""
+                   Dim lines = Split(IO.File.ReadAllText(sFile), vbCrLf).Select(Function(s) Trim(s)).ToArray()
+                   Dim fld = f.GetType().GetField("arrFileRows", ALL)
+                   fld.SetValue(f, Array.CreateInstance(fld.FieldType.GetElementType(), 56))
+                   Assert.True(CBool(Invoke(f, "LoadFromFileAdvanced", New Object() {lines})))
+                   Assert.Equal("12:30", CStr(g.Rows(0).Cells(1).Value))
+                   Assert.True(CBool(g.Rows(0).Cells(8).Value))
+                   ' A mode line other than Timer or Pulse is a corrupted file.
+                   lines(14) = "Bogus"
+                   Assert.False(CBool(Invoke(f, "LoadFromFileAdvanced", New Object() {lines})))
+                   f.Dispose()
+               End Sub)
+        IO.File.Delete(sFile)
+    End Sub
+
+    <Fact>
+    Public Sub PulseRowDialogHandsTheStartTimeAndDaysBack()
+        Ui.Run(Sub()
+                   Dim w = WindowsApplication1.My.MyProject.Forms.frmWTimer
+                   w.opt24hr.Checked = True
+                   w.f_sHourOn = "" : w.f_chkMonOn = True : w.f_flgCancel = True
+                   Dim d As New frmSettingAdvPulse()
+                   d.Show()
+                   d.txtHourOn.Text = "07"
+                   d.txtMinOn.Text = "30"
+                   d.cmdOK.PerformClick()
+                   Assert.False(w.f_flgCancel)
+                   Assert.Equal("07", w.f_sHourOn)
+                   Assert.Equal("30", w.f_sMinOn)
+                   Assert.True(w.f_chkMonOn)
+                   d.Dispose()
+               End Sub)
+    End Sub
+End Class
