@@ -335,7 +335,6 @@ Partial Public Class EthernetSettingsForm2
 
             If _usingTcp Then
                 g_sModule = Modbus03H_TCP(g_iStation, 210, 2)
-                If g_strErrMessage <> "Error" AndAlso g_sModule <> "" Then GoTo L300
             Else
                 g_sModule = Modbus03H_RTU(g_iStation, 210, 2)
             End If
@@ -382,7 +381,6 @@ L300:
 
         If _usingTcp Then
             sRetDI = Modbus01H_TCP(g_iStation, 0, m_iDI)
-            If g_strErrMessage <> "Error" AndAlso sRetDI <> "" Then GoTo L400
         Else
             sRetDI = Modbus01H_RTU(g_iStation, 0, m_iDI)
         End If
@@ -471,7 +469,6 @@ L400:
 
         If _usingTcp Then
             sRetDO = Modbus01H_TCP(g_iStation, 16, m_iDO)
-            If g_strErrMessage <> "Error" AndAlso sRetDO <> "" Then GoTo L500
         Else
             sRetDO = Modbus01H_RTU(g_iStation, 16, m_iDO)
         End If
@@ -544,9 +541,8 @@ L400:
             End If
         Next j
 
-        Exit Sub
 
-' Reached only by the jump from the TCP DO read.
+' The DHCP address refresh follows the DI and DO reads on every pass.
 L500:
 
         If g_isEthernetConnected Then

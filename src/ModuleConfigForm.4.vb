@@ -130,7 +130,7 @@ Partial Public Class ModuleConfigForm
                 ' 11, so this grid needs at least 12 columns.
                 .RowCount = 4
                 '=== Set Value Column Invisible
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
                 For i = 0 To .RowCount - 1
                     For j = 0 To .ColumnCount - 1
@@ -203,9 +203,9 @@ Partial Public Class ModuleConfigForm
                 ' Columns 1 and 7 are hidden, which is why no unit is written to column 7 in
                 ' this grid, unlike GridAI1.
                 .RowCount = 4
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
 
                 For i = 0 To .RowCount - 1
@@ -266,9 +266,9 @@ Partial Public Class ModuleConfigForm
                 ' This grid uses the same layout as GridAI2: columns 1 and 7 hidden, and units
                 ' in columns 3, 5, 9 and 11.
                 .RowCount = 4
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
 
                 For i = 0 To .RowCount - 1

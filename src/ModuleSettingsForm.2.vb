@@ -83,7 +83,7 @@ Partial Public Class ModuleSettingsForm
 
                 ' Setting the width to 0 as well as Visible = False keeps the column from taking
                 ' space.
-                .Columns(1).Width = 0   ' 隱藏表頭的序號行
+                .Columns(1).Width = .Columns(1).MinimumWidth   ' 隱藏表頭的序號行
                 .Columns(1).Visible = False
 
                 For r1 = 0 To .RowCount - 1
@@ -150,12 +150,12 @@ Partial Public Class ModuleSettingsForm
 
                 .RowCount = 4
 
-                .Columns(1).Width = 0   ' 隱藏表頭的序號行
+                .Columns(1).Width = .Columns(1).MinimumWidth   ' 隱藏表頭的序號行
                 .Columns(1).Visible = False
 
                 ' Column 7 is hidden in grids 2 and 3, so they write no unit into column 7, unlike
                 ' grid 1.
-                .Columns(7).Width = 0   ' 隱藏表頭的 CMY
+                .Columns(7).Width = .Columns(7).MinimumWidth   ' 隱藏表頭的 CMY
                 .Columns(7).Visible = False
 
                 For r2 = 0 To .RowCount - 1
@@ -213,10 +213,10 @@ Partial Public Class ModuleSettingsForm
 
                 .RowCount = 4
 
-                .Columns(1).Width = 0   ' 隱藏表頭的序號行
+                .Columns(1).Width = .Columns(1).MinimumWidth   ' 隱藏表頭的序號行
                 .Columns(1).Visible = False
 
-                .Columns(7).Width = 0   ' 隱藏表頭的 CMY
+                .Columns(7).Width = .Columns(7).MinimumWidth   ' 隱藏表頭的 CMY
                 .Columns(7).Visible = False
 
                 For r3 = 0 To .RowCount - 1

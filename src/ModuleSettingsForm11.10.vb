@@ -112,10 +112,10 @@ Partial Public Class ModuleSettingsForm11
             For Each grid As DataGridView In New DataGridView() {GridAI1, GridAI2, GridAI3}
                 With grid
                     .RowCount = 8
-                    .Columns(1).Width = 0
+                    .Columns(1).Width = .Columns(1).MinimumWidth
                     .Columns(1).Visible = False
                     If grid IsNot GridAI1 Then
-                        .Columns(7).Width = 0
+                        .Columns(7).Width = .Columns(7).MinimumWidth
                         .Columns(7).Visible = False
                     End If
                     For iRow = 0 To .RowCount - 1

@@ -80,7 +80,7 @@ Partial Public Class ModuleSettingsForm3
 
             With GridAI1
                 .RowCount = 8
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
 
                 ' Styles cells in blocks of four columns. Columns 0 and 1 of each block get the
@@ -130,23 +130,23 @@ Partial Public Class ModuleSettingsForm3
                 .RowCount = 8
                 ' Every odd column (1, 3, 5, 7, 9, 11) is hidden in this grid, leaving only the
                 ' even columns on screen.
-                .Columns(1).Width = 0 'VALUE
+                .Columns(1).Width = .Columns(1).MinimumWidth 'VALUE
 
                 .Columns(1).Visible = False
 
-                .Columns(3).Width = 0 'VALUE
+                .Columns(3).Width = .Columns(3).MinimumWidth 'VALUE
 
                 .Columns(3).Visible = False
-                .Columns(5).Width = 0 'VALUE
+                .Columns(5).Width = .Columns(5).MinimumWidth 'VALUE
 
                 .Columns(5).Visible = False
-                .Columns(7).Width = 0 'VALUE
+                .Columns(7).Width = .Columns(7).MinimumWidth 'VALUE
 
                 .Columns(7).Visible = False
-                .Columns(9).Width = 0 'VALUE
+                .Columns(9).Width = .Columns(9).MinimumWidth 'VALUE
 
                 .Columns(9).Visible = False
-                .Columns(11).Width = 0 'VALUE
+                .Columns(11).Width = .Columns(11).MinimumWidth 'VALUE
 
                 .Columns(11).Visible = False
 
@@ -181,23 +181,23 @@ Partial Public Class ModuleSettingsForm3
 
             With GridAI3
                 .RowCount = 8
-                .Columns(1).Width = 0 'VALUE
+                .Columns(1).Width = .Columns(1).MinimumWidth 'VALUE
 
                 .Columns(1).Visible = False
 
-                .Columns(3).Width = 0 'VALUE
+                .Columns(3).Width = .Columns(3).MinimumWidth 'VALUE
 
                 .Columns(3).Visible = False
-                .Columns(5).Width = 0 'VALUE
+                .Columns(5).Width = .Columns(5).MinimumWidth 'VALUE
 
                 .Columns(5).Visible = False
-                .Columns(7).Width = 0 'VALUE
+                .Columns(7).Width = .Columns(7).MinimumWidth 'VALUE
 
                 .Columns(7).Visible = False
-                .Columns(9).Width = 0 'VALUE
+                .Columns(9).Width = .Columns(9).MinimumWidth 'VALUE
 
                 .Columns(9).Visible = False
-                .Columns(11).Width = 0 'VALUE
+                .Columns(11).Width = .Columns(11).MinimumWidth 'VALUE
 
                 .Columns(11).Visible = False
 

@@ -92,7 +92,7 @@ Partial Public Class ModuleSettingsForm4
             With GridAQ1
                 .RowCount = 6
                 ' Column 9 is given zero width and hidden, so its blank unit text is never seen.
-                .Columns(9).Width = 0
+                .Columns(9).Width = .Columns(9).MinimumWidth
                 .Columns(9).Visible = False
             End With
 
@@ -188,11 +188,11 @@ Partial Public Class ModuleSettingsForm4
                 .RowCount = 6
                 ' GridAQ2 hides columns 1, 5 and 9, which GridAQ1 keeps visible apart from 9. The
                 ' unit text written to them below does not show.
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
-                .Columns(5).Width = 0
+                .Columns(5).Width = .Columns(5).MinimumWidth
                 .Columns(5).Visible = False
-                .Columns(9).Width = 0
+                .Columns(9).Width = .Columns(9).MinimumWidth
                 .Columns(9).Visible = False
             End With
             For i = 0 To GridAQ2.RowCount - 1

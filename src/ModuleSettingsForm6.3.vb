@@ -111,7 +111,7 @@ Partial Public Class ModuleSettingsForm6
             With GridAI1
                 ' RowCount must be set before the styling loop, which runs to RowCount - 1.
                 .RowCount = 4
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
                 For iRow = 0 To .RowCount - 1
                     For iColumn = 0 To .ColumnCount - 1
@@ -173,10 +173,10 @@ Partial Public Class ModuleSettingsForm6
             'AI Grid
             With GridAI2
                 .RowCount = 4
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
                 ' Column 7 is hidden on this grid, so no unit is written to it, unlike GridAI1.
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
                 For iRow = 0 To .RowCount - 1
                     For iColumn = 0 To .ColumnCount - 1
@@ -226,10 +226,10 @@ Partial Public Class ModuleSettingsForm6
             'AI Grid
             With GridAI3
                 .RowCount = 4
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
                 ' Same layout as GridAI2: columns 1 and 7 are hidden, and column 7 gets no unit.
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
                 For iRow = 0 To .RowCount - 1
                     For iColumn = 0 To .ColumnCount - 1

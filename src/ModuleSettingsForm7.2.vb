@@ -124,7 +124,7 @@ Partial Public Class ModuleSettingsForm7
             With GridAI1
                 .RowCount = 8
                 ' Column 1 is hidden twice, with Width 0 and Visible False.
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
 
                 ' Formatting repeats every 4 columns. Columns with Mod 4 of 0 or 1 use the first
@@ -178,10 +178,10 @@ Partial Public Class ModuleSettingsForm7
 
             With GridAI2
                 .RowCount = 8
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
                 ' GridAI2 and GridAI3 also hide column 7, which GridAI1 keeps visible.
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
 
                 For iRow = 0 To .RowCount - 1
@@ -217,9 +217,9 @@ Partial Public Class ModuleSettingsForm7
 
             With GridAI3
                 .RowCount = 8
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
-                .Columns(7).Width = 0
+                .Columns(7).Width = .Columns(7).MinimumWidth
                 .Columns(7).Visible = False
 
                 For iRow = 0 To .RowCount - 1

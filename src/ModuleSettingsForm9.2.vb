@@ -84,13 +84,13 @@ Partial Public Class ModuleSettingsForm9
                 .RowCount = 4
                 ' Columns 9, 11, 13 and 15 are kept in the grid but take no width and are not
                 ' shown.
-                .Columns(9).Width = 0
+                .Columns(9).Width = .Columns(9).MinimumWidth
                 .Columns(9).Visible = False
-                .Columns(11).Width = 0
+                .Columns(11).Width = .Columns(11).MinimumWidth
                 .Columns(11).Visible = False
-                .Columns(13).Width = 0
+                .Columns(13).Width = .Columns(13).MinimumWidth
                 .Columns(13).Visible = False
-                .Columns(15).Width = 0
+                .Columns(15).Width = .Columns(15).MinimumWidth
                 .Columns(15).Visible = False
 
                 For iRowIndex = 0 To .RowCount - 1

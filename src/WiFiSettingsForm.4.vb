@@ -132,7 +132,7 @@ Partial Public Class WiFiSettingsForm
                 .RowCount = 4
 
                 ' Column 1 is hidden by both a zero width and Visible = False.
-                .Columns(1).Width = 0 : .Columns(1).Visible = False
+                .Columns(1).Width = .Columns(1).MinimumWidth : .Columns(1).Visible = False
 
                 For i0 = 0 To .RowCount - 1  'Background Color
                     For col0 = 0 To .ColumnCount - 1
@@ -184,9 +184,9 @@ Partial Public Class WiFiSettingsForm
             grid2 = GridAI2
             With grid2
                 .RowCount = 4
-                .Columns(1).Width = 0 : .Columns(1).Visible = False
+                .Columns(1).Width = .Columns(1).MinimumWidth : .Columns(1).Visible = False
                 ' Column 7 is hidden on this tab as well, which is why no unit is written to it.
-                .Columns(7).Width = 0 : .Columns(7).Visible = False
+                .Columns(7).Width = .Columns(7).MinimumWidth : .Columns(7).Visible = False
 
                 For i2 = 0 To .RowCount - 1  'Background Color
                     For col2 = 0 To .ColumnCount - 1
@@ -227,8 +227,8 @@ Partial Public Class WiFiSettingsForm
             grid4 = GridAI3
             With grid4
                 .RowCount = 4
-                .Columns(1).Width = 0 : .Columns(1).Visible = False
-                .Columns(7).Width = 0 : .Columns(7).Visible = False
+                .Columns(1).Width = .Columns(1).MinimumWidth : .Columns(1).Visible = False
+                .Columns(7).Width = .Columns(7).MinimumWidth : .Columns(7).Visible = False
 
                 For i4 = 0 To .RowCount - 1  'Background Color
                     For col4 = 0 To .ColumnCount - 1

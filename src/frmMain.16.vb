@@ -331,6 +331,10 @@ Partial Public Class frmMain
         g_isInSearching = False
         g_flgEthernetEnabled = True
 
+        ' The tree fills the client height left below the menu and tool strips, above the status
+        ' strip.
+        TreeView1.Height = Me.ClientSize.Height - TreeView1.Top - StatusStrip1.Height - 4
+
         ' RefreshTreeView reads this flag to leave the start-up selection alone. It rebuilds the
         ' shared port list g_arrCOMModule; opened from frmTree's time-switch node the list already
         ' holds frmTree's ports and modules, so it is left to frmTree and Refresh fills this tree.

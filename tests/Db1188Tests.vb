@@ -24,12 +24,16 @@ Public Class Db1188Tests
                 Dim sLine As String = s_Device.StandardOutput.ReadLine()
                 If sLine Is Nothing OrElse sLine = "ready" Then Exit Do
             Loop
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() If Not s_Device.HasExited Then s_Device.Kill()
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not s_Device.HasExited Then s_Device.Kill()
         End If
         Ui.Run(Sub()
                    g_isEthernetConnected = True
                    g_strClientType = "TCP_RTU"
                    If g_TcpClient Is Nothing OrElse Not g_TcpClient.Connected Then g_TcpClient = New TcpClient("127.0.0.1", Port)
+                   ' As after a search: querying allowed, no pending stop.
+                   g_flgStopQuerying = False
+                   g_flgForcedLeave = False
                    g_strErrMessage = "OK"
                    g_iLimitPolling = 3
                    ' The program's own OleDb (the Jet stand-in compiled into it), as cmdDBController opens it.
@@ -70,6 +74,21 @@ Public Class Db1188Tests
                           Return f
                       End Function)
     End Function
+
+    <Fact>
+    Public Sub ControllerPanelShowsTheClockTheControllerKeeps()
+        Connect()
+        Dim sClock As String = Ui.Run(Function()
+                                          g_sModuleType = "1188" : g_iStation = Station : g_sProtocol = "RTU"
+                                          ' The 1188 clock write (0xDC at 301: Y, M, D, h, m, s), as cmdSyncRTC sends it.
+                                          modModbusRTU.ModbusDCH_RTU(Station, "301", 6, "07E9000C000E0014001E0009")
+                                          Dim f As ControllerRtcForm = WindowsApplication1.My.MyProject.Forms.ControllerRtcForm
+                                          ' The clock part of the panel poll (DisplayController) and of Restore.
+                                          CallMember(f, "ReadRTC1188", False)
+                                          Return f.cboYear.Text & "-" & f.cboMonth.Text & "-" & f.cboDay.Text & " " & f.txtHour.Text & ":" & f.txtMin.Text & ":" & f.txtSec.Text
+                                      End Function)
+        Assert.Equal("2025-12-14 20:30:09", sClock)
+    End Sub
 
     <Fact>
     Public Sub LoadSeedsTagsAndPensOfTheControllerSerialNumber()
@@ -143,6 +162,22 @@ Public Class Db1188Tests
                                       End Function)
         ' Coil 261 (Q5) is bit 5 of the byte read from 256.
         Assert.Equal("20", sCoils)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheScreenHandsBackToTheControllerPanel()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sState As String = Ui.Run(Function()
+                                          g_flgFormDBControllerIsOpen = True
+                                          WindowsApplication1.My.MyProject.Forms.ControllerRtcForm.cmdDBController.Enabled = False
+                                          f.Close()
+                                          Dim panel As ControllerRtcForm = WindowsApplication1.My.MyProject.Forms.ControllerRtcForm
+                                          Dim s As String = f.IsDisposed & " " & g_flgFormDBControllerIsOpen & " " & panel.cmdDBController.Enabled & " " & panel.TimerSearch.Enabled
+                                          ' No controller was searched here, so the panel's poll stays off.
+                                          panel.TimerSearch.Enabled = False
+                                          Return s
+                                      End Function)
+        Assert.Equal("True False True True", sState)
     End Sub
 
     <Fact>

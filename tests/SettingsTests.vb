@@ -127,8 +127,14 @@ Public Class SettingsTests
 
     ''' <summary>Puts one module under the selected tree node, as the search leaves it, and returns
     ''' the peer that plays the module.</summary>
+    Private Shared m_Hooked As Boolean
+
     Private Shared Function PlayModule(type As String, nodeText As String, rtu As Boolean, Optional di As Integer = 8, Optional dout As Integer = 4) As ModbusPeer
         Ui.MainForm()
+        ' Mono repaints a form that the screen switch has just disposed; without a handler that
+        ' exception would end the test's message loop.
+        If Not m_Hooked Then Ui.Run(Sub() AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine(e.Exception.Message))
+        m_Hooked = True
         Dim peer As New ModbusPeer(rtu)
         peer.Regs(210) = Convert.ToInt32(type, 16)
         g_iStation = 1

@@ -46,7 +46,7 @@ Namespace Global.Microsoft.Office.Interop.Owc11
         chTickMarkOutside = 2
     End Enum
 
-    ''' <summary>The class CreateObject("OWC11.Chartspace") makes at start-up: a chart space without a window.</summary>
+    ''' <summary>What CreateObject("OWC11.Chartspace") makes in the start-up check that OWC11 is installed; the check uses no member of it.</summary>
     <System.Runtime.InteropServices.ComVisible(True), System.Runtime.InteropServices.ProgId("OWC11.Chartspace")>
     Public Class ChartSpace
     End Class
