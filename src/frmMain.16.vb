@@ -266,7 +266,10 @@ Partial Public Class frmMain
         g_strStation = LoadLangString("0910")
         g_strSettings = LoadLangString("0911")
 
-        SerialPort1 = New ClassSerialPort("SerialPort1")
+        ' One port object serves the program: the Modbus modules talk through modOperationMDI's
+        ' SerialPort1, so this window opens and sets that same object.
+        If modOperationMDI.SerialPort1 Is Nothing Then modOperationMDI.SerialPort1 = New ClassSerialPort("SerialPort1")
+        SerialPort1 = modOperationMDI.SerialPort1
 
         ' The control arrays index the same-named controls, so code can loop over channels.
         radSettings(0) = radSettings0 : radSettings(1) = radSettings1 : radSettings(2) = radSettings2
@@ -334,6 +337,11 @@ Partial Public Class frmMain
         ' The tree fills the client height left below the menu and tool strips, above the status
         ' strip.
         TreeView1.Height = Me.ClientSize.Height - TreeView1.Top - StatusStrip1.Height - 4
+        ' The panels share the place right of the tree; ReArrangePictureBox shows one at a time.
+        For Each objPanel As Panel In New Panel() {picRoot, picCOM, picEthernet, picModule, picNone, picMonitorAll}
+            objPanel.SetBounds(TreeView1.Right + 4, TreeView1.Top, Me.ClientSize.Width - TreeView1.Right - 8, TreeView1.Height)
+        Next
+        ReArrangePictureBox(picRoot)
 
         ' RefreshTreeView reads this flag to leave the start-up selection alone. It rebuilds the
         ' shared port list g_arrCOMModule; opened from frmTree's time-switch node the list already

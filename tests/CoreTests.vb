@@ -76,20 +76,32 @@ Public Class CoreTests
         Return node
     End Function
 
+    ''' <summary>Clicks Search as the user does (posted, so its message boxes get answered) and
+    ''' returns the module nodes added under the node once the search has ended.</summary>
+    Private Shared Function Search(node As TreeNode) As String
+        Ui.Run(Sub()
+                   Ui.Messages.Clear()
+                   Dim f = WindowsApplication1.My.MyProject.Forms.frmMainMDI
+                   f.BeginInvoke(New Action(Sub() f.ToolbarSearch.PerformClick()))
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000), String.Join("|", Ui.Messages))
+        Return Ui.Run(Function() String.Join(",", node.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
+    End Function
+
     <Fact>
     Public Sub EthernetSearchOverTcpRtuAddsTheFirstModuleFound()
         Assert.Equal(0, m_Device.Value)
         Ui.MainForm()
-        Dim sNodes = Ui.Run(Function()
-                                Dim ip = SelectNode("Ethernet", "127.0.0.1")
+        Dim ip = Ui.Run(Function()
+                                Dim node = SelectNode("Ethernet", "127.0.0.1")
                                 Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
                                 eth.cboConnection.Text = "Modbus RTU Over TCP/IP"
                                 eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
                                 eth.txtPortTx.Text = "5021"
                                 eth.txtStationE0.Text = "0" : eth.txtStationE1.Text = "3"
-                                WindowsApplication1.My.MyProject.Forms.frmMainMDI.ToolbarSearch.PerformClick()
-                                Return String.Join(",", ip.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                                Return node
                             End Function)
+        Dim sNodes = Search(ip)
         Assert.Equal("TCP_RTU", g_strClientType)
         ' Station 0 of modules.txt is a 1060 in set-up mode; the search stops at the first module.
         Assert.Contains("1060", sNodes)
@@ -100,13 +112,13 @@ Public Class CoreTests
     Public Sub SerialSearchOnCom3FindsTheModulesAtTheirLineSetting()
         Assert.Equal(0, m_Device.Value)
         Ui.MainForm()
-        Dim sNodes = Ui.Run(Function()
-                                Dim com = SelectNode("Ports", "COM3")
+        Dim com = Ui.Run(Function()
+                                Dim node = SelectNode("Ports", "COM3")
                                 Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
                                 frm.txtStation0.Text = "1" : frm.txtStation1.Text = "3"
-                                WindowsApplication1.My.MyProject.Forms.frmMainMDI.ToolbarSearch.PerformClick()
-                                Return String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                                Return node
                             End Function)
+        Dim sNodes = Search(com)
         ' Stations 1-3 of modules.txt: 1010, 1012, 1013 at 9600,n,8,1 over RTU.
         Assert.Equal("(1)1010,(2)1012,(3)1013", sNodes)
     End Sub

@@ -9,6 +9,7 @@ Public Class Db1188Tests
     Private Const Station As Integer = 34
     Private Const Port As Integer = 5621
     Private Shared s_Device As Process
+    Private Shared s_cnControl As Object
 
     ''' <summary>Starts the device stand-in once and points the program's RTU link at it.</summary>
     Private Shared Sub Connect()
@@ -36,8 +37,10 @@ Public Class Db1188Tests
                    g_flgForcedLeave = False
                    g_strErrMessage = "OK"
                    g_iLimitPolling = 3
-                   ' The program's own OleDb (the Jet stand-in compiled into it), as cmdDBController opens it.
-                   If g_cnControl Is Nothing Then g_cnControl = Activator.CreateInstance(GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb"))
+                   ' ARController.mdb on the program's own OleDb (the Jet stand-in compiled into it), as
+                   ' cmdDBController opens it for a 1188; start-up leaves g_cnControl on another file.
+                   If s_cnControl Is Nothing Then s_cnControl = Activator.CreateInstance(GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbConnection"), "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb"))
+                   g_cnControl = s_cnControl
                    If g_cnControl.State <> ConnectionState.Open Then g_cnControl.Open()
                End Sub)
     End Sub
@@ -162,6 +165,24 @@ Public Class Db1188Tests
                                       End Function)
         ' Coil 261 (Q5) is bit 5 of the byte read from 256.
         Assert.Equal("20", sCoils)
+    End Sub
+
+    <Fact>
+    Public Sub LoggingWritesOnePollOfTheControllerPerInterval()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim rows As Integer() = Ui.Run(Function()
+                                          Dim sSNum As String = CStr(Member(f, "m_sSNum"))
+                                          Dim iBefore As Integer = Count("Main", sSNum)
+                                          g_flgARControllerFound = True
+                                          CallMember(f, "cmdDBWrite_Click", f.cmdDBWrite, EventArgs.Empty)
+                                          CallMember(f, "TimerMonitor_Tick", f.TimerMonitor, EventArgs.Empty)
+                                          ' Within the interval: no second row.
+                                          CallMember(f, "TimerMonitor_Tick", f.TimerMonitor, EventArgs.Empty)
+                                          CallMember(f, "cmdDBStop_Click", f.cmdDBStop, EventArgs.Empty)
+                                          Return New Integer() {Count("Main", sSNum) - iBefore, Count("DigitalInput_1", sSNum), Count("AnalogFlag_8", sSNum)}
+                                      End Function)
+        Assert.Equal(1, rows(0))
+        Assert.True(rows(1) > 0 AndAlso rows(2) > 0)
     End Sub
 
     <Fact>

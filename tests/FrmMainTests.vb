@@ -236,4 +236,21 @@ Public Class FrmMainTests
                    d.Dispose()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub OldMainWindowLoadsItsDatabaseTextsSearchDefaultsAndPortTree()
+        Dim peer As New Peer()
+        g_arrCOMModule = Nothing
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f As New frmMain()
+                   f.Show()
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal("It is not a numeric number.", LoadLangString("9033"))
+                   Assert.NotNull(frmMain.SerialPort1)
+                   Assert.True(f.chkBaudRate3.Checked AndAlso f.chkBaudRate9.Checked AndAlso f.radSettings0.Checked)
+                   Assert.Equal("PC", f.TreeView1.Nodes(0).Text)
+                   Assert.Equal("Ethernet", f.TreeView1.Nodes(1).Text)
+                   f.Dispose()
+               End Sub)
+    End Sub
 End Class

@@ -5,6 +5,15 @@ Imports System.Threading
 ''' <summary>Settings part: the module settings screens open from their tree node's Load, read the
 ''' module, poll it and write what their buttons update, against a Modbus peer on 127.0.0.1.</summary>
 Public Class SettingsTests
+    Implements IDisposable
+
+    ''' <summary>Each test leaves no screen polling behind: the open one is closed, as when the
+    ''' user leaves it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   If g_frmActiveForm IsNot Nothing AndAlso Not g_frmActiveForm.IsDisposed Then g_frmActiveForm.Close()
+               End Sub)
+    End Sub
 
     ''' <summary>A one-client Modbus peer on 127.0.0.1 with registers and coils in memory: what is
     ''' written is read back. Speaks Modbus TCP (MBAP) or RTU frames over TCP.</summary>
@@ -169,7 +178,10 @@ Public Class SettingsTests
             Thread.Sleep(100)
             Ui.Run(Sub()
                        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                           If f.GetType().Name.Contains("MessageBox") Then f.Close()
+                           If f.GetType().Name.Contains("MessageBox") Then
+                               Console.WriteLine("MsgBox: " & String.Join(" | ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                               f.Close()
+                           End If
                        Next
                    End Sub)
         Next
@@ -213,7 +225,10 @@ Public Class SettingsTests
         Dim peer = PlayModule("1851", "(*)1851", False, 16, 0)
         Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm12
         Ui.Run(Sub() gs_CloseActiveForm(f))
-        Ui.Run(Sub() f.txtDI3.Text = "Pump")
+        Ui.Run(Sub()
+                   f.SSTabModule.SelectedTab = f.TabAlias
+                   f.txtDI3.Text = "Pump"
+               End Sub)
         Click(f.cmdUpdateAlias)
         ' Input 3 starts at 1095 + 3 * 10, one character per register, padded with spaces.
         Assert.Equal(AscW("P"c), peer.Regs(1125))
@@ -226,7 +241,10 @@ Public Class SettingsTests
         Dim peer = PlayModule("1851", "(*)1851", False, 16, 0)
         Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm12
         Ui.Run(Sub() gs_CloseActiveForm(f))
-        Ui.Run(Sub() f.txtDI0.Text = "a-b")
+        Ui.Run(Sub()
+                   f.SSTabModule.SelectedTab = f.TabAlias
+                   f.txtDI0.Text = "a-b"
+               End Sub)
         Click(f.cmdUpdateAlias)
         Assert.False(peer.Regs.ContainsKey(1095))
     End Sub
