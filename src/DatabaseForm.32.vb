@@ -659,7 +659,6 @@ Partial Public Class DatabaseForm
         Me.cboDisplayDB.Items.Add(m_sAlias)
         Me.cboDisplayDB.Text = m_sTag
 
-
         ' Monitoring starts only after the serial number, index tables and tag arrays are filled.
         ' m_flgLoaded is set last.
         Me.TimerMonitor.Enabled = True
@@ -1548,6 +1547,8 @@ SKIPMAKEZERODI:
             cboDBSNum.Items.Clear()
             cboDBFirmware.Items.Clear()
 
+            ' The current g_iCOMPort is unioned in so it is listed even if no mType='1' row uses
+            ' it. Union also drops the duplicate. If Main has no rows, nothing is added.
             SQL = "Select Distinct COM From (Select Distinct COM From Main Where mType='1' Union Select " & g_iCOMPort & " From Main) Order By COM"
 
             m_Command = New OleDbCommand(SQL, g_cnControl)

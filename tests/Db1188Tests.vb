@@ -10,6 +10,7 @@ Public Class Db1188Tests
     Private Const Port As Integer = 5621
     Private Shared s_Device As Process
     Private Shared s_cnControl As Object
+    Private Shared s_TcpClient As TcpClient
 
     ''' <summary>Starts the device stand-in once and points the program's RTU link at it.</summary>
     Private Shared Sub Connect()
@@ -31,7 +32,9 @@ Public Class Db1188Tests
         Ui.Run(Sub()
                    g_isEthernetConnected = True
                    g_strClientType = "TCP_RTU"
-                   If g_TcpClient Is Nothing OrElse Not g_TcpClient.Connected Then g_TcpClient = New TcpClient("127.0.0.1", Port)
+                   ' This class's own link to its own stand-in, whatever another test left in g_TcpClient.
+                   If s_TcpClient Is Nothing OrElse Not s_TcpClient.Connected Then s_TcpClient = New TcpClient("127.0.0.1", Port)
+                   g_TcpClient = s_TcpClient
                    ' As after a search: querying allowed, no pending stop.
                    g_flgStopQuerying = False
                    g_flgForcedLeave = False
@@ -91,6 +94,20 @@ Public Class Db1188Tests
                                           Return f.cboYear.Text & "-" & f.cboMonth.Text & "-" & f.cboDay.Text & " " & f.txtHour.Text & ":" & f.txtMin.Text & ":" & f.txtSec.Text
                                       End Function)
         Assert.Equal("2025-12-14 20:30:09", sClock)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationPanelShowsThe5288ClockWithItsWeekday()
+        Connect()
+        Dim sClock As String = Ui.Run(Function()
+                                          g_sModuleType = "5288" : g_iStation = 35 : g_sProtocol = "RTU"
+                                          ' The 5188-family clock write: weekday first, 7 words (DCH5188).
+                                          modModbusRTU.ModbusDCH5188_RTU(35, "301", 7, "000107E9000C000F0008000A0000")
+                                          Dim f As ControllerCalibrationForm = WindowsApplication1.My.MyProject.Forms.ControllerCalibrationForm
+                                          CallMember(f, "ReadRTC1188", False)
+                                          Return f.txtWeekday.Text & " " & f.cboYear.Text & "-" & f.cboMonth.Text & "-" & f.cboDay.Text & " " & f.txtHour.Text & ":" & f.txtMin.Text
+                                      End Function)
+        Assert.Equal("Monday 2025-12-15 08:10", sClock)
     End Sub
 
     <Fact>

@@ -11,15 +11,8 @@ Public Class Db5288Tests
     Private Shared s_PreviousCn As Object
 
     Public Sub New()
-        AddHandler AppDomain.CurrentDomain.UnhandledException, Sub(o, ev) IO.File.AppendAllText("/tmp/db5288/trace.txt", "UNHANDLED " & ev.ExceptionObject.ToString() & vbLf)
-        Ui.Run(Sub()
-                   If g_arrLang IsNot Nothing Then Return
-                   Dim m As New frmMainMDI()
-                   GetType(frmMainMDI).GetMethod("HandleLanguage", ALL).Invoke(m, Nothing)
-                   For Each fld In GetType(frmMainMDI).Assembly.GetType("WindowsApplication1.modOperation").GetFields()
-                       If fld.FieldType Is GetType(Drawing.Font) AndAlso fld.GetValue(Nothing) Is Nothing Then fld.SetValue(Nothing, New Drawing.Font("Arial", 9))
-                   Next
-               End Sub)
+        ' The program's start (language table, fonts) comes first, as in the program.
+        Ui.MainForm()
     End Sub
 
     ''' <summary>Opens g_cnControl on a database file (a scratch one when sMdb is Nothing).</summary>
@@ -71,8 +64,11 @@ Public Class Db5288Tests
 
     Private Shared Function Sql(s As String) As Object
         Dim cmd As Object = Activator.CreateInstance(GetType(DatabaseForm2).Assembly.GetType("System.Data.OleDb.OleDbCommand"), s, g_cnControl)
-        If s.StartsWith("Select") Then Return cmd.ExecuteScalar()
-        Return cmd.ExecuteNonQuery()
+        If Not s.StartsWith("Select") Then Return cmd.ExecuteNonQuery()
+        Dim rd As Object = cmd.ExecuteReader()
+        rd.Read()
+        Sql = rd.Item(0)
+        rd.Close()
     End Function
 
     Private Shared Function Member(o As Object, name As String) As Object
@@ -104,13 +100,7 @@ Public Class Db5288Tests
                        f.f_sSettings = "--" : f.f_sModuleType = "5288" : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "TCP_RTU"
                        f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
                        g_sOpenDBForm = "5288"
-                       IO.File.AppendAllText("/tmp/db5288/trace.txt", "before show" & vbLf)
-                       Try
-                           If Not f.Visible Then f.Show()
-                       Catch ex As Exception
-                           IO.File.AppendAllText("/tmp/db5288/trace.txt", "EX " & ex.ToString() & vbLf)
-                       End Try
-                       IO.File.AppendAllText("/tmp/db5288/trace.txt", "after show" & vbLf)
+                       If Not f.Visible Then f.Show()
                        f.TimerMonitor.Enabled = False
                        Dim sSNum = CStr(Member(f, "m_sSNum"))
                        Assert.Equal(24, sSNum.Length)
