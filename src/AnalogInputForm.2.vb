@@ -74,7 +74,7 @@ Partial Public Class AnalogInputForm
             ' There are four rows, one per analog input (AI0 to AI3). Column 1 is hidden with zero
             ' width.
             DGV.RowCount = 4
-            DGV.Columns(1).Width = 0
+            DGV.Columns(1).Width = DGV.Columns(1).MinimumWidth
             DGV.Columns(1).Visible = False
             For iRow = 0 To DGV.RowCount - 1
                 For iCol = 0 To DGV.ColumnCount - 1
@@ -139,10 +139,10 @@ Partial Public Class AnalogInputForm
             ' GridAI2
             DGV = GridAI2
             DGV.RowCount = 4
-            DGV.Columns(1).Width = 0
+            DGV.Columns(1).Width = DGV.Columns(1).MinimumWidth
             DGV.Columns(1).Visible = False
             ' GridAI2 and GridAI3 also hide column 7, so no unit is written there, unlike GridAI1.
-            DGV.Columns(7).Width = 0
+            DGV.Columns(7).Width = DGV.Columns(7).MinimumWidth
             DGV.Columns(7).Visible = False
             For iRow = 0 To DGV.RowCount - 1
                 For iCol = 0 To DGV.ColumnCount - 1
@@ -197,9 +197,9 @@ Partial Public Class AnalogInputForm
             ' GridAI3
             DGV = GridAI3
             DGV.RowCount = 4
-            DGV.Columns(1).Width = 0
+            DGV.Columns(1).Width = DGV.Columns(1).MinimumWidth
             DGV.Columns(1).Visible = False
-            DGV.Columns(7).Width = 0
+            DGV.Columns(7).Width = DGV.Columns(7).MinimumWidth
             DGV.Columns(7).Visible = False
             For iRow = 0 To DGV.RowCount - 1
                 For iCol = 0 To DGV.ColumnCount - 1

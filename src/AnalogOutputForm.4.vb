@@ -101,8 +101,8 @@ Partial Public Class AnalogOutputForm
             ' 5 Mod 4 = 1, so it gets the first background and blue text.
             With GridAQ1
                 .RowCount = 8
-                ' Column 9 is hidden with zero width, and its unit cells are set to empty below.
-                .Columns(9).Width = 0
+                ' Column 9 is hidden at its minimum width, and its unit cells are set to empty below.
+                .Columns(9).Width = .Columns(9).MinimumWidth
                 .Columns(9).Visible = False
                 For i = 0 To .RowCount - 1
                     For j = 0 To .ColumnCount - 1
@@ -195,11 +195,11 @@ Partial Public Class AnalogOutputForm
             ' GridAQ2 uses the same four-column colour pattern, but hides columns 1, 5 and 9.
             With GridAQ2
                 .RowCount = 8
-                .Columns(1).Width = 0
+                .Columns(1).Width = .Columns(1).MinimumWidth
                 .Columns(1).Visible = False
-                .Columns(5).Width = 0
+                .Columns(5).Width = .Columns(5).MinimumWidth
                 .Columns(5).Visible = False
-                .Columns(9).Width = 0
+                .Columns(9).Width = .Columns(9).MinimumWidth
                 .Columns(9).Visible = False
                 For i = 0 To .RowCount - 1
                     For j = 0 To .ColumnCount - 1

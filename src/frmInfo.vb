@@ -8,8 +8,16 @@ Option Explicit On
 Public Class frmInfo
     Dim m_flgLoaded As Boolean = False
 
-    Private Sub frmInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' An MDI child from the start: frmMainMDI's Load shows it directly, and a parent set only in
+    ''' Load re-creates the window, which Mono still paints once the page is disposed.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
         Me.MdiParent = frmMainMDI
+    End Sub
+
+    Private Sub frmInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         picInfo.Location = New Point(3, 5)
         lblInfo.Text = LoadLangString("0040") & vbCrLf & vbCrLf & LoadLangString("0041")
         For Each sIndex As String In New String() {"0042", "0043", "0044", "0045", "0046", "0048", "0049"}

@@ -200,6 +200,9 @@ ErrHandler:
         ' Window redraw is held while the new form is placed and the old one disposed, and
         ' released with 0 at the end.
         Call LockWindowUpdate(CLng(frmMainMDI.Handle))
+        ' Made an MDI child before it is shown: set only in its Load, the parent change re-creates
+        ' the window, and under Mono the old window is still painted after Dispose.
+        frmPass.MdiParent = frmMainMDI
         frmPass.Show()
         frmPass.Location = New Point(g_iFrmTreeWidth, 0)
         frmPass.Height = frmTree.Height

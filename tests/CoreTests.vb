@@ -9,11 +9,12 @@ Public Class CoreTests
     ''' <summary>A one-client RTU peer on 127.0.0.1: logs each request as hex and answers it by the rule.</summary>
     Private Class RtuPeer
         Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly m_Thread As Thread
         Public ReadOnly Frames As New List(Of String)
 
         Public Sub New(answer As Func(Of Byte(), Byte()))
             m_Listener.Start()
-            Dim t As New Thread(Sub()
+            m_Thread = New Thread(Sub()
                                     Try
                                         Dim s = m_Listener.AcceptTcpClient().GetStream()
                                         Dim buf(511) As Byte
@@ -30,8 +31,8 @@ Public Class CoreTests
                                     Catch ex As Exception
                                     End Try
                                 End Sub)
-            t.IsBackground = True
-            t.Start()
+            m_Thread.IsBackground = True
+            m_Thread.Start()
             g_TcpClient = New TcpClient()
             g_TcpClient.Connect(IPAddress.Loopback, CType(m_Listener.LocalEndpoint, IPEndPoint).Port)
             g_isEthernetConnected = True
@@ -39,6 +40,14 @@ Public Class CoreTests
             g_isInSearching = False
             g_flgStopQuerying = False
             g_iSignalFrom = 0
+        End Sub
+
+        ''' <summary>Ends the link and the peer's thread before the next test (Mono 6.8 crashed when
+        ''' it ended later, during another form's resource loading).</summary>
+        Public Sub Close()
+            g_TcpClient.Close()
+            m_Thread.Join(2000)
+            m_Listener.Stop()
         End Sub
     End Class
 
@@ -88,21 +97,25 @@ Public Class CoreTests
         Return Ui.Run(Function() String.Join(",", node.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
     End Function
 
-    <Fact>
-    Public Sub EthernetSearchOverTcpRtuAddsTheFirstModuleFound()
+    <Theory>
+    <InlineData("Modbus RTU Over TCP/IP", "TCP_RTU", "5021")>
+    <InlineData("Modbus RTU Over UDP/IP", "UDP_RTU", "5021")>
+    <InlineData("Modbus TCP/IP", "TCP", "5020")>
+    <InlineData("Modbus UDP/IP", "UDP", "5020")>
+    Public Sub EthernetSearchAddsTheFirstModuleFound(sConnection As String, sClientType As String, sPort As String)
         Assert.Equal(0, m_Device.Value)
         Ui.MainForm()
         Dim ip = Ui.Run(Function()
-                                Dim node = SelectNode("Ethernet", "127.0.0.1")
-                                Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
-                                eth.cboConnection.Text = "Modbus RTU Over TCP/IP"
-                                eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
-                                eth.txtPortTx.Text = "5021"
-                                eth.txtStationE0.Text = "0" : eth.txtStationE1.Text = "3"
-                                Return node
-                            End Function)
+                            Dim node = SelectNode("Ethernet", "127.0.0.1")
+                            Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
+                            eth.cboConnection.Text = sConnection
+                            eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
+                            eth.txtPortTx.Text = sPort : eth.txtPortRx.Text = "2000"
+                            eth.txtStationE0.Text = "0" : eth.txtStationE1.Text = "3"
+                            Return node
+                        End Function)
         Dim sNodes = Search(ip)
-        Assert.Equal("TCP_RTU", g_strClientType)
+        Assert.Equal(sClientType, g_strClientType)
         ' Station 0 of modules.txt is a 1060 in set-up mode; the search stops at the first module.
         Assert.Contains("1060", sNodes)
         Assert.DoesNotContain(",", sNodes)
@@ -124,9 +137,13 @@ Public Class CoreTests
     End Sub
 
     <Fact>
-    Public Sub StartShowsTheInfoPageWithTheSupportedSeries()
+    Public Sub EthernetRootShowsTheInfoPageWithTheSupportedSeries()
         Ui.MainForm()
-        Assert.True(Ui.Run(Function() g_frmActiveForm Is WindowsApplication1.My.MyProject.Forms.frmInfo))
+        Assert.True(Ui.Run(Function()
+                               Dim tree = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1
+                               tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ethernet")
+                               Return g_frmActiveForm Is WindowsApplication1.My.MyProject.Forms.frmInfo
+                           End Function))
         Dim text = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmInfo.lblInfo.Text)
         Assert.Contains(LoadLangString("0040"), text)
         Assert.Contains(LoadLangString("0049"), text)
@@ -141,6 +158,7 @@ Public Class CoreTests
         Assert.Equal("106000024E00", sData)
         ' 01 03 00D2 0003 and its CRC, low byte first.
         Assert.Equal("010300D20003A5F2", peer.Frames(0))
+        peer.Close()
     End Sub
 
     <Fact>
@@ -152,6 +170,7 @@ Public Class CoreTests
         Assert.Equal("Illegal Data Address", g_strErrMessage)
         ' A read that got an answer is retried 3 more times (g_iLimitPolling), then given up.
         Assert.Equal(4, peer.Frames.Count)
+        peer.Close()
 
         Dim bad As New RtuPeer(Function(req) {1, 6, 0, &H40, 0, &H64, 0, 0})
         Assert.Equal("", Ui.Run(Function() modModbusRTU.Modbus06H_RTU(1, 64, "100")))
@@ -159,6 +178,7 @@ Public Class CoreTests
         ' Decimal "100" goes out as 0064; a write is tried 4 times.
         Assert.StartsWith("010600400064", bad.Frames(0))
         Assert.Equal(4, bad.Frames.Count)
+        bad.Close()
     End Sub
 
     <Fact>
@@ -177,6 +197,7 @@ Public Class CoreTests
         Assert.Equal(2, peer.Frames.Count)
         Assert.StartsWith("010601A80001", peer.Frames(0))
         Assert.StartsWith("010601A90002", peer.Frames(1))
+        peer.Close()
     End Sub
 
     <Fact>

@@ -136,14 +136,8 @@ Public Class SettingsTests
 
     ''' <summary>Puts one module under the selected tree node, as the search leaves it, and returns
     ''' the peer that plays the module.</summary>
-    Private Shared m_Hooked As Boolean
-
     Private Shared Function PlayModule(type As String, nodeText As String, rtu As Boolean, Optional di As Integer = 8, Optional dout As Integer = 4) As ModbusPeer
         Ui.MainForm()
-        ' Mono repaints a form that the screen switch has just disposed; without a handler that
-        ' exception would end the test's message loop.
-        If Not m_Hooked Then Ui.Run(Sub() AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine(e.Exception.Message))
-        m_Hooked = True
         Dim peer As New ModbusPeer(rtu)
         peer.Regs(210) = Convert.ToInt32(type, 16)
         g_iStation = 1
@@ -171,19 +165,19 @@ Public Class SettingsTests
         Return peer
     End Function
 
-    ''' <summary>Clicks a button with its message box, if any, answered, as a user would.</summary>
-    Private Shared Sub Click(b As Button)
+    ''' <summary>Clicks a button as a user would, closing its message boxes, until done holds (or
+    ''' 10 s pass).</summary>
+    Private Shared Sub Click(b As Button, done As Func(Of Boolean))
         Ui.Run(Sub() b.BeginInvoke(New Action(AddressOf b.PerformClick)))
-        For i = 1 To 20
+        For i = 1 To 100
             Thread.Sleep(100)
             Ui.Run(Sub()
-                       For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                           If f.GetType().Name.Contains("MessageBox") Then
-                               Console.WriteLine("MsgBox: " & String.Join(" | ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                               f.Close()
-                           End If
+                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                           Ui.Messages.Add(f.Text)
+                           f.Close()
                        Next
                    End Sub)
+            If done() Then Exit For
         Next
     End Sub
 
@@ -205,7 +199,7 @@ Public Class SettingsTests
         Dim f = WindowsApplication1.My.MyProject.Forms.EthernetSettingsForm2
         Ui.Run(Sub() gs_CloseActiveForm(f))
         Ui.Run(Sub() f.cmdDO2.Tag = "0")
-        Click(f.cmdDO2)
+        Click(f.cmdDO2, Function() peer.Coils.ContainsKey(18))
         Assert.True(peer.Coils(16 + 2))
         Assert.Equal("1", Ui.Run(Function() CStr(f.cmdDO2.Tag)))
     End Sub
@@ -225,11 +219,12 @@ Public Class SettingsTests
         Dim peer = PlayModule("1851", "(*)1851", False, 16, 0)
         Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm12
         Ui.Run(Sub() gs_CloseActiveForm(f))
+        Ui.Messages.Clear()
         Ui.Run(Sub()
                    f.SSTabModule.SelectedTab = f.TabAlias
                    f.txtDI3.Text = "Pump"
                End Sub)
-        Click(f.cmdUpdateAlias)
+        Click(f.cmdUpdateAlias, Function() Ui.Messages.Count > 0)
         ' Input 3 starts at 1095 + 3 * 10, one character per register, padded with spaces.
         Assert.Equal(AscW("P"c), peer.Regs(1125))
         Assert.Equal(AscW("p"c), peer.Regs(1128))
@@ -245,7 +240,8 @@ Public Class SettingsTests
                    f.SSTabModule.SelectedTab = f.TabAlias
                    f.txtDI0.Text = "a-b"
                End Sub)
-        Click(f.cmdUpdateAlias)
+        Ui.Messages.Clear()
+        Click(f.cmdUpdateAlias, Function() Ui.Messages.Count > 0)
         Assert.False(peer.Regs.ContainsKey(1095))
     End Sub
 
@@ -260,7 +256,7 @@ Public Class SettingsTests
                    f.txtTimeoutCFS.Text = "300"
                    f.txtAQ0POAO.Text = "0" : f.txtAQ1POAO.Text = "0"
                End Sub)
-        Click(f.cmdUpdateCFS)
+        Click(f.cmdUpdateCFS, Function() peer.Regs.ContainsKey(&H21))
         Assert.True(peer.Coils(49))
         Assert.False(peer.Coils(48))
         Assert.Equal(4000, peer.Regs(&H30))
