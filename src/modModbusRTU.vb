@@ -3,7 +3,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Modbus RTU: frames are built as hex text, sent as bytes with a CRC16 (low byte first) over
-''' SerialPort1, or over the Ethernet link when g_strClientType is "TCP_RTU" or "UDP_RTU".
+''' SerialPort1, or over the open Ethernet link (TCP_RTU or UDP_RTU; also TCP or UDP, as AddNodes reads).
 ''' Results are reported through g_strErrMessage ("OK" on success) and g_flgForcedLeave, as in
 ''' modModbusASCII and modModbusTCP.
 ''' </summary>
@@ -204,7 +204,9 @@ Module modModbusRTU
         Dim byteArray() As Byte = Nothing
         Dim sRetData As String = ""
         Dim stream As NetworkStream = Nothing
-        Dim isEthernet As Boolean = g_isEthernetConnected AndAlso (g_strClientType = "TCP_RTU" OrElse g_strClientType = "UDP_RTU")
+        ' On an Ethernet link the frame goes over its socket: TCP_RTU (and a TCP link, which AddNodes
+        ' also reads through here) on g_TcpClient, UDP_RTU and UDP on the UDP clients.
+        Dim isEthernet As Boolean = g_isEthernetConnected AndAlso (Left(g_strClientType, 3) = "TCP" OrElse Left(g_strClientType, 3) = "UDP")
 
         If g_flgEnd Then End
         sTx = sTx & CRC16(sTx)
@@ -226,7 +228,7 @@ Module modModbusRTU
         m_flgConnected = False
         Try
             ' Bytes left from an earlier reply would otherwise be counted as part of this one.
-            If isEthernet AndAlso g_strClientType = "TCP_RTU" Then
+            If isEthernet AndAlso Left(g_strClientType, 3) = "TCP" Then
                 stream = g_TcpClient.GetStream()
                 Do While stream.DataAvailable
                     stream.ReadByte()

@@ -27,6 +27,7 @@ Public Module Ui
                                                           For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                                               Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                                                               box.DialogResult = MsgBoxAnswer
+                                                              box.Close()
                                                           Next
                                                           Dim w As Tuple(Of Func(Of Object), ManualResetEvent, Object()) = Nothing
                                                           While m_Work.TryTake(w)
