@@ -55,6 +55,8 @@ Public Class Db5288Tests
             Loop
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not s_Device.HasExited Then s_Device.Kill()
         End If
+        ' The controller panel that opens these screens lets querying run again (its Load).
+        g_flgStopQuerying = False
         g_isEthernetConnected = True
         g_strClientType = "TCP_RTU"
         If g_TcpClient IsNot Nothing Then g_TcpClient.Close()

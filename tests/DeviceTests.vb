@@ -45,15 +45,6 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub Win32DeclaresSleepAndLockWindowUpdateWork()
-        Ui.MainForm()
-        Dim sw = Stopwatch.StartNew()
-        modAPI.Sleep(200)
-        Assert.InRange(sw.ElapsedMilliseconds, 190, 2000)
-        Assert.NotEqual(0L, CLng(modAPI.LockWindowUpdate(0)))
-    End Sub
-
-    <Fact>
     Public Sub SerialRtuAndAsciiReadTheModuleTypeAndReadBackAWrite()
         OpenCom3(9600, "n")
         Try

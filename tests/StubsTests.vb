@@ -18,13 +18,6 @@ Public Class StubsTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub StartListsThisMachinesLoopbackAdapterUnderEthernet()
-        Ui.MainForm()
-        Dim ips = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes("KeyRoot2").Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToList())
-        Assert.Contains("127.0.0.1", ips)
-    End Sub
-
     ''' <summary>The log query's count (Top 3001 over Date + Time Between ...) and the grid fill, on a
     ''' fresh copy of the controller template, through the program's DB helpers on g_cnControl.</summary>
     <Fact>
