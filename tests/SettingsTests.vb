@@ -255,6 +255,9 @@ Public Class SettingsTests
                    f.txtAQ0CFS.Text = "4000" : f.txtAQ1CFS.Text = "12"
                    f.txtTimeoutCFS.Text = "300"
                    f.txtAQ0POAO.Text = "0" : f.txtAQ1POAO.Text = "0"
+                   ' The click comes between two polls, after one that answered.
+                   f.TimerSearch.Enabled = False
+                   g_strErrMessage = "OK"
                End Sub)
         Click(f.cmdUpdateCFS, Function() peer.Regs.ContainsKey(&H21))
         Assert.True(peer.Coils(49))
