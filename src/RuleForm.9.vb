@@ -148,6 +148,7 @@ Partial Public Class RuleForm
 
         ' A title ending in "*" marks unsaved changes. Without it the form closes at once.
         If Microsoft.VisualBasic.Right(Text, 1) <> "*" Then
+            Call Close()
             Call Dispose()
         Else
             iReturnCode = MsgBox(LoadLangString("0899") & Space(6) & _
@@ -160,6 +161,7 @@ Partial Public Class RuleForm
                 Exit Sub
             Else
                 ' Yes closes the form without saving.
+                Call Close()
                 Call Dispose()
             End If
         End If

@@ -170,6 +170,7 @@ Partial Public Class frm1060NFlag
 
         ' A lost COM port closes the form instead of showing stale flags.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End If
@@ -217,6 +218,7 @@ Partial Public Class frm1060NFlag
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             MsgBox(LoadLangString("0914") & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Utility")
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End If

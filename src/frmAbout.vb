@@ -104,14 +104,16 @@ Public Class frmAbout
             ' 27 is Escape. KeyPreview is set in the designer, so this fires even while the OK
             ' button has focus.
             Case 27
-                ' Dispose closes and frees the form, so a caller must create a new frmAbout to
-                ' show it again.
+                ' Close ends the dialog and Dispose frees the form, so a caller must create a new
+                ' frmAbout to show it again.
+                Me.Close()
                 Me.Dispose()
         End Select
     End Sub
 
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -54,6 +54,7 @@ Public Class frmCategoryFile
 
         Catch ex As Exception
             MsgBox(LoadLangString("9002") + " " + s(UBound(s)) + Space(6), vbCritical, "ATC")
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End Try
@@ -71,12 +72,14 @@ Public Class frmCategoryFile
             ' closes.
             If m_BackupReader.HasRows = False Then
                 MsgBox(LoadLangString("9062") + " " + s(UBound(s)) + " " + LoadLangString("9063") + Space(6), vbInformation, "ATC")
+                Me.Close()
                 Me.Dispose()
                 Exit Sub
             End If
 
         Catch ex As Exception
             MsgBox(LoadLangString("9062") + " " + s(UBound(s)) + " " + LoadLangString("9064") + Space(6), vbCritical, "ATC")
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End Try

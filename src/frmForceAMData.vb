@@ -71,10 +71,12 @@ Public Class frmForceAMData
             MsgBox(LoadLangString("9036") & Space(6), MsgBoxStyle.Exclamation, "Utility")
             Exit Sub
         End If
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class

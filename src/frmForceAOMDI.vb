@@ -166,6 +166,7 @@ Public Class frmForceAOMDI
         ' Write can be retried.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             MsgBox(LoadLangString("0914") & Space(6), MsgBoxStyle.Exclamation, "Utility")
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End If
@@ -357,12 +358,14 @@ Public Class frmForceAOMDI
             MsgBox(LoadLangString("9036") & Space(6), MsgBoxStyle.Exclamation, "Utility")
             Exit Sub
         End If
+        Me.Close()
         Me.Dispose()
 
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Closes without writing to the device or touching the calling form.
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class

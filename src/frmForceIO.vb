@@ -177,12 +177,14 @@ Public Class frmForceIO
         ElseIf sProtocol = "ASCII" Then
             iStatus = Modbus05H_ASCII(iStation, f_iPos, strVal)
         End If
+        Me.Close()
         Me.Dispose()
 
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 
+        Me.Close()
         Me.Dispose()
 
     End Sub

@@ -194,6 +194,7 @@ Partial Public Class frmHelpNarrow
     Private Sub frmHelpNarrow_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview lets the form see Escape even while the grid has focus.
         If Asc(e.KeyChar) = Keys.Escape Then
+            Me.Close()
             Me.Dispose()
         End If
     End Sub

@@ -226,6 +226,7 @@ Partial Public Class frmHelpWide
     ' KeyPreview lets the form see Escape even while the grid has focus. The Escape character code
     ' equals Keys.Escape (27), so the comparison works.
     If Asc(e.KeyChar) = Keys.Escape Then
+      Me.Close()
       Me.Dispose()
     End If
   End Sub

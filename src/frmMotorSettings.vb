@@ -8,6 +8,7 @@ Partial Public Class frmMotorSettings
     End Sub
     Private Sub frmMotorSettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Key code 27 is Escape, and it disposes the form at once.
+        If e.KeyCode = 27 Then Me.Close()
         If e.KeyCode = 27 Then Me.Dispose()
     End Sub
 

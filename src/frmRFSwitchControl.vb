@@ -72,6 +72,7 @@ Public Class frmRFSwitchControl
             If flgAlarm Then
                 If m_flgIsLoading Then
                     MsgBox(LoadLangString("9035") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+                    Me.Close()
                     Me.Dispose()
                 Else
                     cmdRFRun.Image = Image16.Images.Item(1)

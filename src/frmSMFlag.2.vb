@@ -338,6 +338,7 @@ Partial Public Class frmSMFlag
 
         ' A lost COM port closes the form instead of showing stale flags.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            Me.Close()
             Me.Dispose()
             Exit Sub
         End If
@@ -442,6 +443,7 @@ Partial Public Class frmSMFlag
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             MsgBox(LoadLangString("0914") & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Utility")
+            Me.Close()
             Me.Dispose()
 
             Exit Sub

@@ -58,6 +58,7 @@ Public Class frmSearchIP
     Private Sub frmSearchIP_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' KeyPreview is on, so Escape reaches the form even while the combo box has focus.
+            Me.Close()
             Me.Dispose()
         End If
     End Sub
@@ -213,10 +214,12 @@ Public Class frmSearchIP
             frmEthernet.txtIP3.Text = arrSplit(2)
             frmEthernet.txtIP4.Text = arrSplit(3)
         End If
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
     Private Sub cboSearchedIP_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSearchedIP.KeyDown

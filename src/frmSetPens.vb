@@ -60,6 +60,7 @@ Public Class frmSetPens
     End Sub
 
     Private Sub frmSetPens_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Close()
         If e.KeyCode = Keys.Escape Then Dispose()
     End Sub
 
@@ -165,6 +166,7 @@ Public Class frmSetPens
             Dim found() As Control = frmCaller.Controls.Find("lblPen" & i, True)
             If found.Length > 0 Then found(0).Text = sData(i)
         Next i
+        Close()
         Dispose()
     End Sub
 

@@ -10,6 +10,7 @@ Public Class frmSetRealTimePens
 
     Private Sub frmSetPens_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the dialog like Cancel and leaves the caller's f_flgCancel unchanged.
+        If e.KeyCode = Keys.Escape Then Close()
         If e.KeyCode = Keys.Escape Then Dispose()
 
     End Sub
@@ -231,10 +232,12 @@ Public Class frmSetRealTimePens
             frmAnalogInfo.LowValue = txtLow.Text
             frmAnalogInfo.f_flgCancel = False
         End If
+        Close()
         Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Close()
         Dispose()
     End Sub
 

@@ -684,12 +684,14 @@ Public Class frmSettingBasic
         ' f_flgCancel False marks the entry as accepted; every Escape or Cancel path sets it True.
         frmWTimer.f_flgCancel = False
         ' The dialog is disposed rather than hidden, so it cannot be shown again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' The same cancel signal is used as with Escape; nothing is copied back to frmWTimer.
         frmWTimer.f_flgCancel = True
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class

@@ -288,7 +288,8 @@ Public Class frmSettings
             End If
         End If
 
-        ' Disposing closes the dialog. Nothing further is returned to the caller.
+        ' Close ends the dialog and disposing frees it. Nothing further is returned to the caller.
+        Me.Close()
         Me.Dispose()
 
     End Sub
@@ -320,6 +321,7 @@ Public Class frmSettings
             End If
         End If
 
+        Me.Close()
         Me.Dispose()
 
     End Sub

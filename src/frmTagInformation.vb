@@ -28,6 +28,7 @@ Public Class frmTagInformation
         rs.Read()
 
         If rs.HasRows = False Then
+            Close()
             Dispose()
         Else
             ' Category holds the primary ID in characters 1-4 and the secondary ID in 5-8. For
@@ -130,6 +131,7 @@ Public Class frmTagInformation
 
     Private Sub frmTagInformation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Escape closes the dialog the same way Exit does.
+        If Asc(e.KeyChar) = System.Windows.Forms.Keys.Escape Then Close()
         If Asc(e.KeyChar) = System.Windows.Forms.Keys.Escape Then Dispose()
     End Sub
 
@@ -284,6 +286,7 @@ Public Class frmTagInformation
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        Close()
         Dispose()
     End Sub
 End Class

@@ -512,12 +512,14 @@ Partial Public Class frmWTimer
 
         ' A title ending in "*" marks unsaved changes. Without it the form is disposed at once.
         If Microsoft.VisualBasic.Right(Me.Text, 1) <> "*" Then
+            Me.Close()
             Me.Dispose()
         Else
             'Something has changed...prompt the user
             iResponse = MsgBox("The changes you made will be discarded." & Space(6) & vbCrLf & "Are you sure to exit?" & Space(6), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ATC")
             If iResponse = vbNo Then Exit Sub
             '' User chose Yes.
+            Me.Close()
             Me.Dispose()
         End If
 

@@ -235,6 +235,7 @@ Public Class frmWiFi
             ' KeyPreview is True, so ESC closes the form from any control without writing
             ' anything.
             Case 27
+                Me.Close()
                 Me.Dispose()
         End Select
     End Sub
@@ -503,6 +504,7 @@ CheckResult:
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             MsgBox(LoadLangString("0914") & Space(6), MsgBoxStyle.Exclamation, "Utility")
 
+            Me.Close()
             Me.Dispose()
         Else
             ' An empty reply counts as a failure. The form stays open so the operator can retry,
@@ -510,11 +512,13 @@ CheckResult:
             If (g_strErrMessage <> "OK") Or (sData = "") Then
                 MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Utility")
             Else
+                Me.Close()
                 Me.Dispose()
             End If
         End If
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
     Private Sub cboMode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMode.KeyPress

@@ -213,4 +213,18 @@ Public Class CoreTests
                           End Function)
         Assert.Equal(New Object() {1801, "0.033", "4.834", "13.591"}, rows)
     End Sub
+
+    <Fact>
+    Public Sub AboutOkEndsTheDialogAndGivesTheMainWindowBack()
+        Dim f = Ui.MainForm()
+        Dim bReturned As Boolean
+        Ui.Run(Sub() f.BeginInvoke(New Action(Sub()
+                                                  f.ToolbarAbout.PerformClick()
+                                                  bReturned = True
+                                              End Sub)))
+        Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of frmAbout)().Any(Function(d) d.Visible)))
+        Ui.Run(Sub() Application.OpenForms.OfType(Of frmAbout)().First().cmdOK.PerformClick())
+        Assert.True(Ui.WaitFor(Function() bReturned), "ShowDialog did not return")
+        Assert.True(Ui.WaitFor(Function() f.Enabled AndAlso WindowsApplication1.My.MyProject.Forms.frmTree.Enabled), "the main window stays disabled")
+    End Sub
 End Class
