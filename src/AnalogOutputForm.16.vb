@@ -164,12 +164,12 @@ Partial Public Class AnalogOutputForm
         Dim sRet As String = ""
         g_iSignalFrom = 1
         rc = -1
-        ' m_iMonitorCount drives the module check. A value of 0 runs the type and line-setting
-        ' check and sets 1. A value of 1 only advances to 2. Any value of 2 or more, or -1 and
-        ' below, goes straight to the coil display. So the check runs once until the count is set
-        ' back to 0.
+        ' m_iMonitorCount drives the module check. Any value of 2 or more, or -1 and below, is
+        ' set back to 0. A value of 0 runs the type and line-setting check and sets 1. A value of
+        ' 1 only advances to 2. So the check runs on the first tick and every second tick after
+        ' it; the ticks between reuse m_flgPass from the last check.
         If m_iMonitorCount <= -1 Or m_iMonitorCount >= 2 Then
-            GoTo Display2
+            m_iMonitorCount = 0
         End If
 
         If m_iMonitorCount <> 0 Then

@@ -62,6 +62,8 @@ Partial Public Class DigitalOutputForm4
             textIP(1) = txtIP1 : textIP(2) = txtIP2 : textIP(3) = txtIP3 : textIP(4) = txtIP4
             textMask(1) = txtMask1 : textMask(2) = txtMask2 : textMask(3) = txtMask3 : textMask(4) = txtMask4
             textGway(1) = txtGway1 : textGway(2) = txtGway2 : textGway(3) = txtGway3 : textGway(4) = txtGway4
+            ' One row per analog input, AI0 to AI3, as ReadGridAI fills them.
+            GridAI.RowCount = 4
 
             Label4.Text = LoadLangString("1000")
             Label3.Text = LoadLangString("1003")

@@ -61,8 +61,9 @@ Partial Public Class DigitalOutputForm6
         End If
 
         If g_strErrMessage = "OK" Then
-            ' Communication parameters and version are read only until the status shows "Polling",
-            ' which is set at the end of a successful pass.
+            ' Communication parameters, version, power-on outputs, fail-safe settings and the
+            ' Keep/Clear option are read only until the status shows "Polling", which is set at the
+            ' end of a successful pass, so later ticks keep what the user sets.
             If frmMainMDI.Status4.Text <> "Polling" Then
                 ' Thread.Sleep runs on the UI thread, so the form does not respond during each
                 ' delay.
@@ -72,19 +73,19 @@ Partial Public Class DigitalOutputForm6
                 If g_flgUpdate Then Exit Sub
                 Threading.Thread.Sleep(Delay(g_iBaudRate))
                 Call ReadVersion(txtVer)
-            End If
 
-            Threading.Thread.Sleep(Delay(g_iBaudRate))
-            Call ReadPODO(False)
+                Threading.Thread.Sleep(Delay(g_iBaudRate))
+                Call ReadPODO(False)
 
-            Threading.Thread.Sleep(Delay(g_iBaudRate))
-            Call ReadCFS(False)
+                Threading.Thread.Sleep(Delay(g_iBaudRate))
+                Call ReadCFS(False)
 
-            ' Values other than "00" and "01" leave both radio buttons as they are.
-            If m_sRFOutputOptions = "00" Then
-                optKeepRFValue.Checked = True
-            ElseIf m_sRFOutputOptions = "01" Then
-                optClearRFValue.Checked = True
+                ' Values other than "00" and "01" leave both radio buttons as they are.
+                If m_sRFOutputOptions = "00" Then
+                    optKeepRFValue.Checked = True
+                ElseIf m_sRFOutputOptions = "01" Then
+                    optClearRFValue.Checked = True
+                End If
             End If
             frmMainMDI.Status4.Text = "Polling"
         ElseIf g_strErrMessage = "Mismatched module" Then

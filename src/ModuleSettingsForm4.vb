@@ -16,19 +16,18 @@ Partial Public Class ModuleSettingsForm4
     ''' </summary>
     Dim m_Reader As OleDbDataReader
     ''' <summary>
-    ''' Array fields declared without bounds start as Nothing, so indexing one before it is assigned
-    ''' throws NullReferenceException. The two declaration styles, As RadioButton() and
-    ''' PwmCheckBoxes() As CheckBox, give the same array type.
+    ''' VB array bounds are upper indices, so (2) makes three elements, 0 to 2, and (5) makes six,
+    ''' 0 to 5.
     ''' </summary>
-    Dim ZeroStateRadios As RadioButton()
-    Dim optAQn1ABDCFS As RadioButton()
-    Dim _digitalOutputZeroOptions As RadioButton()
-    Dim optAQn1ABDPOAO As RadioButton()
-    Dim PwmCheckBoxes() As CheckBox
-    Dim chkABPhase() As CheckBox
-    Dim txtAQOffset() As TextBox
-    Dim txtAQOffset_10() As TextBox
-    Dim cmdDO() As Button
+    Dim ZeroStateRadios(2) As RadioButton
+    Dim optAQn1ABDCFS(2) As RadioButton
+    Dim _digitalOutputZeroOptions(2) As RadioButton
+    Dim optAQn1ABDPOAO(2) As RadioButton
+    Dim PwmCheckBoxes(5) As CheckBox
+    Dim chkABPhase(2) As CheckBox
+    Dim txtAQOffset(5) As TextBox
+    Dim txtAQOffset_10(5) As TextBox
+    Dim cmdDO(2) As Button
     ''' <summary>
     ''' Starts at 0. A loop For i = 0 To _digitalOutputCount - 1 therefore runs zero times until the
     ''' field is assigned.

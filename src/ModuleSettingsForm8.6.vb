@@ -443,8 +443,6 @@ Partial Public Class ModuleSettingsForm8
         Dim dBeginTime As Double
         Dim dDiff As Double
 
-        g_sModuleType = ""
-
         If g_sGartatiaKey = "GartatiaKey" Then
             Exit Sub
         End If

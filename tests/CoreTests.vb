@@ -97,6 +97,21 @@ Public Class CoreTests
         Return Ui.Run(Function() String.Join(",", node.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
     End Function
 
+    ''' <summary>Opens a module's screen as the user does: a search on COM3 at its station of the
+    ''' device stand-in, then a click on the node found (sNode, e.g. "(7)1038").</summary>
+    Friend Shared Sub OpenFromCom3(iStation As Integer, sNode As String)
+        Assert.Equal(0, m_Device.Value)
+        Ui.MainForm()
+        Dim com = Ui.Run(Function()
+                             Dim node = SelectNode("Ports", "COM3")
+                             Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
+                             frm.txtStation0.Text = CStr(iStation) : frm.txtStation1.Text = CStr(iStation)
+                             Return node
+                         End Function)
+        Assert.Equal(sNode, Search(com))
+        Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = com.Nodes(0))
+    End Sub
+
     <Theory>
     <InlineData("Modbus RTU Over TCP/IP", "TCP_RTU", "5021")>
     <InlineData("Modbus RTU Over UDP/IP", "UDP_RTU", "5021")>

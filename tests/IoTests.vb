@@ -187,6 +187,45 @@ Public Class IoTests
     End Sub
 
     <Fact>
+    Public Sub AnalogOutputScreenPollsTheOutputs()
+        CoreTests.OpenFromCom3(7, "(7)1038")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.AnalogOutputForm)
+        ' A value the module takes after the screen opened shows up by polling.
+        Ui.Run(Function() modModbusRTU.Modbus06H_RTU(7, 16, "1234"))
+        Assert.True(Ui.WaitFor(Function() f.txtAQ0.Text = "1234", 10000))
+    End Sub
+
+    <Fact>
+    Public Sub WiFiDioScreenShowsTheAnalogInputsInItsGrid()
+        CoreTests.OpenFromCom3(18, "(18)1255S")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.DigitalOutputForm4)
+        ' Register 96 is the second block of the grid (column 2), read after the first.
+        Ui.Run(Function() modModbusRTU.Modbus06H_RTU(18, 96, "321"))
+        Assert.True(Ui.WaitFor(Function() f.GridAI.RowCount = 4 AndAlso CStr(f.GridAI.Rows(0).Cells(2).Value) = "321", 10000))
+    End Sub
+
+    <Fact>
+    Public Sub RfScreenKeepsTheChosenOutputOptionThroughPollsAndUpdatesIt()
+        CoreTests.OpenFromCom3(28, "(28)3016U")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.DigitalOutputForm6)
+        Dim ticks = 0
+        ' The option the module does not hold now is chosen; polls go by before Update.
+        Dim clear = Ui.Run(Function()
+                               AddHandler f.TimerSearch.Tick, Sub() ticks += 1
+                               f.SSTabRFValue.SelectedTab = f.TabSC
+                               Dim o = If(f.optKeepRFValue.Checked, f.optClearRFValue, f.optKeepRFValue)
+                               o.PerformClick()
+                               Return o Is f.optClearRFValue
+                           End Function)
+        Assert.True(Ui.WaitFor(Function() ticks >= 2, 15000))
+        Ui.Messages.Clear()
+        Ui.Run(Sub() f.cmdRFUpdate.BeginInvoke(New Action(AddressOf f.cmdRFUpdate.PerformClick)))
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Count > 0, 10000))
+        ' Register 0: the option byte (00 keep, 01 clear), then the run byte.
+        Assert.Equal(If(clear, "01", "00"), Strings.Left(Ui.Run(Function() modModbusRTU.Modbus03H_RTU(28, 0, 1)), 2))
+    End Sub
+
+    <Fact>
     Public Sub DiDoScrollBarMovesTheInputGroupWithTheOthers()
         PlayModule("1055", "(1)1055S", True, 8, 8)
         g_sModuleType = "1055S"

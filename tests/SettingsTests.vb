@@ -268,6 +268,26 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub AnalogOutput1026ScreenOpensAndPollsTheOutputs()
+        CoreTests.OpenFromCom3(6, "(6)1026")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm4)
+        Ui.Run(Function() modModbusRTU.Modbus06H_RTU(6, 16, "1234"))
+        Assert.True(Ui.WaitFor(Function() f.txtAQ0.Text = "1234", 10000))
+    End Sub
+
+    <Fact>
+    Public Sub WiFiDioModuleScreenKeepsPollingTheInputs()
+        CoreTests.OpenFromCom3(17, "(17)1251")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm8)
+        ' Inputs the module takes after the screen opened show up by polling.
+        Ui.Run(Sub()
+                   modModbusRTU.Modbus05H_RTU(17, 0, "FF")
+                   modModbusRTU.Modbus05H_RTU(17, 2, "FF")
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() f.txtDI.Text = "0x0005", 10000))
+    End Sub
+
+    <Fact>
     Public Sub LogicModuleOpensAndShowsItsStoredPassword()
         Dim peer = PlayModule("1060", "(1)1060N", True, 8, 4)
         peer.Regs(211) = AscW("N"c) << 8
