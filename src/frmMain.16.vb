@@ -345,7 +345,8 @@ Partial Public Class frmMain
 
         ' RefreshTreeView reads this flag to leave the start-up selection alone. It rebuilds the
         ' shared port list g_arrCOMModule; opened from frmTree's time-switch node the list already
-        ' holds frmTree's ports and modules, so it is left to frmTree and Refresh fills this tree.
+        ' holds frmTree's ports and modules, so it is left to frmTree, whose time-switch case puts
+        ' that module's port in this tree (Refresh fills it with this window's own search).
         m_flgJustLoaded = True
         If g_arrCOMModule Is Nothing Then RefreshTreeView()
     End Sub

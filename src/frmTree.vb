@@ -1044,6 +1044,15 @@ Public Class frmTree
 
                                 g_sPreForm = "4848"
 
+                                ' frmMain shows a module through its own tree: its root gets this
+                                ' port, whose module nodes keep the order of the shared module list,
+                                ' and the module is selected there once this handler has cleared
+                                ' g_isTreeProcessing (frmMain's AfterSelect refuses it before).
+                                frmMain.TreeView1.Nodes(0).Text = g_SelectedNode.Parent.Parent.Text.Replace("Ports", "PC")
+                                frmMain.TreeView1.Nodes(0).Nodes.Clear()
+                                frmMain.TreeView1.Nodes(0).Nodes.Add(g_SelectedNode.Parent.Clone())
+                                frmMain.BeginInvoke(New MethodInvoker(Sub() frmMain.TreeView1.SelectedNode = frmMain.TreeView1.Nodes(0).Nodes(0).Nodes(g_SelectedNode.Index)))
+
                             Case "1188", "2188", "5188", "5190", "6188"
                                 gs_CloseActiveForm(ControllerRtcForm)
                                 If g_sPreForm = "1188" Then

@@ -253,4 +253,53 @@ Public Class FrmMainTests
                    f.Dispose()
                End Sub)
     End Sub
+
+    ''' <summary>Sets registers of a module of the device stand-in (Modbus TCP, 10H), as the module
+    ''' holds them.</summary>
+    Private Shared Sub DeviceHolds(iStation As Integer, iAddr As Integer, ParamArray values As Integer())
+        Dim pdu As New List(Of Byte) From {16, CByte(iAddr >> 8), CByte(iAddr And 255), 0, CByte(values.Length), CByte(2 * values.Length)}
+        For Each v In values : pdu.Add(CByte(v >> 8)) : pdu.Add(CByte(v And 255)) : Next
+        Dim frame = New Byte() {0, 1, 0, 0, 0, CByte(pdu.Count + 1), CByte(iStation)}.Concat(pdu).ToArray()
+        Using c As New TcpClient("127.0.0.1", 5020)
+            c.GetStream().Write(frame, 0, frame.Length)
+            c.GetStream().Read(New Byte(11) {}, 0, 12)
+        End Using
+    End Sub
+
+    ''' <summary>Searches COM3 over the stations in frmTree and selects its (33)4848 node, as a user
+    ''' does: frmTree opens frmMain (Case "4848"). Returns frmMain once it shows that 4848.</summary>
+    Private Shared Function OpenFromTreeAs4848(iFrom As Integer, iTo As Integer) As frmMain
+        Dim mdi = Ui.MainForm()
+        Dim com = Ui.Run(Function()
+                             Dim node = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
+                             node.TreeView.SelectedNode = node
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = CStr(iFrom)
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = CStr(iTo)
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.chkBaudRate9.Checked = False
+                             Ui.Messages.Clear()
+                             mdi.BeginInvoke(New Action(Sub() mdi.ToolbarSearch.PerformClick()))
+                             Return node
+                         End Function)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 120000), String.Join("|", Ui.Messages))
+        Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "(33)4848"))
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMain)
+        Assert.True(Ui.WaitFor(Function() f.TreeView1.SelectedNode IsNot Nothing AndAlso f.TreeView1.SelectedNode.Text = "(33)4848"))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub TreeOpens4848InOldMainWindowOnItsTimeSwitchPageAndPollsIt()
+        ' The 4848's next switching: circuit 1 at 12:30, circuit 2 at 18:00, 24-hour format.
+        DeviceHolds(33, 259, 1)
+        DeviceHolds(33, 281, 1)
+        DeviceHolds(33, 200, &HC1E, 0, &H1200)
+        Dim f = OpenFromTreeAs4848(33, 33)
+        Assert.True(Ui.WaitFor(Function() f.txtNextOpTime1.Text = "12:30" AndAlso f.txtNextOpTime2.Text = "18:00"), Ui.Run(Function() f.txtNextOpTime1.Text & " " & f.Status4.Text))
+        Assert.True(Ui.Run(Function() f.SSTabModule.SelectedTab Is f.TabTimeSwitch AndAlso f.Status4.Text = "Polling"))
+        ' Polling: a switching time the module moves shows up.
+        DeviceHolds(33, 202, &H1300)
+        Assert.True(Ui.WaitFor(Function() f.txtNextOpTime2.Text = "19:00"))
+        ' The shared module list stays frmTree's.
+        Assert.Equal("4848", g_arrCOMModule(g_iModuleIndex).arrModuleInfo(0).sModuleType)
+    End Sub
 End Class
