@@ -381,6 +381,18 @@ Partial Public Class frmAnalogInfo
         ' to them once this form is gone.
         frmMainMDI.MenuItemRefresh.Enabled = True
         frmMainMDI.ToolbarRefresh.Enabled = True
+        ' Opened by frmMain (its cmdAnaloInfoClick), what that disabled comes back there instead,
+        ' and AnalogIoForm is left alone.
+        If TypeOf g_frmActiveForm Is frmMain Then
+            frmMain.f_flgFormDBControllerIsOpen = False
+            frmMain.MenuItemRefresh.Enabled = True : frmMain.ToolbarRefresh.Enabled = True
+            frmMain.cmdAnaloInfo.Enabled = True : frmMain.cmdAnaloInfo2.Enabled = True
+            Threading.Thread.Sleep(Delay(f_iBaudRate))
+            frmMain.TreeView1.Enabled = True : frmMain.TimerSearch.Enabled = True : frmMain.TimerDisplay.Enabled = True
+            frmMain.SSTabModule.Enabled = True : frmMain.grpAO.Enabled = True : frmMain.grpDO.Enabled = True
+            g_cnAnalog.Close()
+            Exit Sub
+        End If
         AnalogIoForm.cmdAnaloInfo.Enabled = True
         ' This sleep blocks the UI thread for the delay that Delay returns for the current baud
         ' rate, before the tree and the search and display timers resume.

@@ -345,6 +345,8 @@ Validation:
         Me.TimerDisplay.Enabled = False
         Me.TimerSearch1188.Enabled = False
         frmWiFi.f_iStation = m_iStation
+        ' frmWiFi enables OK by g_flgUpdate; this window keeps the node's update mode in m_flgUpdate.
+        g_flgUpdate = m_flgUpdate
         frmWiFi.ShowDialog()
         Me.TimerDisplay.Enabled = True
         Me.TimerSearch1188.Enabled = True

@@ -456,6 +456,7 @@ Partial Public Class frmMain
         'cboPlayModeCFS
         '
         Me.cboPlayModeCFS.FormattingEnabled = True
+        Me.cboPlayModeCFS.Items.AddRange(New Object() {"Stop", "Direct", "Cycle"})
         Me.cboPlayModeCFS.Location = New System.Drawing.Point(127, 48)
         Me.cboPlayModeCFS.Margin = New System.Windows.Forms.Padding(2)
         Me.cboPlayModeCFS.Name = "cboPlayModeCFS"
@@ -566,6 +567,7 @@ Partial Public Class frmMain
         'cboPlayModePOAO
         '
         Me.cboPlayModePOAO.FormattingEnabled = True
+        Me.cboPlayModePOAO.Items.AddRange(New Object() {"Stop", "Direct", "Cycle"})
         Me.cboPlayModePOAO.Location = New System.Drawing.Point(127, 56)
         Me.cboPlayModePOAO.Margin = New System.Windows.Forms.Padding(2)
         Me.cboPlayModePOAO.Name = "cboPlayModePOAO"

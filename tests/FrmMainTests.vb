@@ -280,7 +280,8 @@ Public Class FrmMainTests
                              mdi.BeginInvoke(New Action(Sub() mdi.ToolbarSearch.PerformClick()))
                              Return node
                          End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 120000), String.Join("|", Ui.Messages))
+        ' The search has ended once its message is answered and it has cleared g_isInSearching.
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 120000), String.Join("|", Ui.Messages))
         Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "(33)4848"))
         Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMain)
         Assert.True(Ui.WaitFor(Function() f.TreeView1.SelectedNode IsNot Nothing AndAlso f.TreeView1.SelectedNode.Text = "(33)4848"))
@@ -301,5 +302,54 @@ Public Class FrmMainTests
         Assert.True(Ui.WaitFor(Function() f.txtNextOpTime2.Text = "19:00"))
         ' The shared module list stays frmTree's.
         Assert.Equal("4848", g_arrCOMModule(g_iModuleIndex).arrModuleInfo(0).sModuleType)
+    End Sub
+
+    ''' <summary>Selects a module node of frmMain's own tree, as a click there does.</summary>
+    Private Shared Sub SelectInOldMainWindow(f As frmMain, sText As String)
+        Ui.Run(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = sText))
+    End Sub
+
+    <Fact>
+    Public Sub AudioPlayModesOfTheOldMainWindowListStopDirectCycle()
+        ' The 3030 at station 29: fail-safe Direct (section 2), power-on Cycle (section 1).
+        DeviceHolds(29, 65, &H101, &H200)
+        Dim f = OpenFromTreeAs4848(29, 33)
+        SelectInOldMainWindow(f, "(29)3030")
+        Assert.Equal({"Stop", "Direct", "Cycle"}, Ui.Run(Function() f.cboPlayModeCFS.Items.Cast(Of String)().ToArray()))
+        Assert.Equal({"Stop", "Direct", "Cycle"}, Ui.Run(Function() f.cboPlayModePOAO.Items.Cast(Of String)().ToArray()))
+        Assert.Equal("Direct", Ui.Run(Function() CStr(f.cboPlayModeCFS.SelectedItem)))
+        Assert.Equal("Cycle", Ui.Run(Function() CStr(f.cboPlayModePOAO.SelectedItem)))
+    End Sub
+
+    <Fact>
+    Public Sub WiFiSettingsOfTheOldMainWindowOpenWritableForAControllerInUpdateMode()
+        ' A 5288 at the configuration address (station 0), which the search lists "(*)5288".
+        DeviceHolds(0, 210, &H5288)
+        Try
+            Dim f = OpenFromTreeAs4848(0, 33)
+            SelectInOldMainWindow(f, "(*)5288")
+            Ui.Run(Sub() f.BeginInvoke(New Action(Sub() f.cmdWiFiSettings.PerformClick())))
+            Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of frmWiFi)().Any(Function(w) w.Visible)), String.Join("|", Ui.Messages))
+            Dim wifi = Ui.Run(Function() Application.OpenForms.OfType(Of frmWiFi)().First())
+            Assert.True(Ui.Run(Function() wifi.cmdOK.Enabled))
+            Ui.Run(Sub() wifi.Close())
+        Finally
+            DeviceHolds(0, 210, &H1060)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnalogInfoOpenedFromTheOldMainWindowHandsBackToItWhenClosed()
+        Dim f = OpenFromTreeAs4848(1, 33)
+        SelectInOldMainWindow(f, "(1)1010")
+        Ui.Run(Sub()
+                   f.SSTabModule.SelectedTab = f.TabCFS
+                   f.cmdAnaloInfo.PerformClick()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of frmAnalogInfo)().Any(Function(w) w.Visible)), String.Join("|", Ui.Messages))
+        Assert.False(Ui.Run(Function() f.TreeView1.Enabled))
+        Ui.Run(Sub() Application.OpenForms.OfType(Of frmAnalogInfo)().First().Close())
+        Assert.True(Ui.Run(Function() f.TreeView1.Enabled AndAlso f.SSTabModule.Enabled AndAlso f.MenuItemRefresh.Enabled AndAlso f.TimerSearch.Enabled))
+        Assert.False(Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.AnalogIoForm.TimerSearch.Enabled))
     End Sub
 End Class
