@@ -478,7 +478,9 @@ LabelAboutDradeto:
         End If
 LabelOpenfrmTree:
         ' Both child forms are shown before they are sized, because their placement depends on
-        ' this form's client size and bar heights.
+        ' this form's client size and bar heights. The tree is made an MDI child before it is shown,
+        ' as gs_CloseActiveForm does: set only in its Load, Mono gives it the cascade position.
+        frmTree.MdiParent = Me
         Call frmTree.Show()
         Call frmInfo.Show()
 

@@ -658,6 +658,9 @@ L0:
     ''' <returns>Boolean</returns>
     Public Function HideTabPage(ByVal tc As TabControl, ByVal tp As TabPage) As Boolean
         If tc.TabPages.Contains(tp) Then
+            ' The next page is selected first: Mono keeps the index of a removed selected page
+            ' and leaves the page that moves into it undrawn.
+            tc.DeselectTab(tp)
             tc.TabPages.Remove(tp)
             Return True
         Else
@@ -674,22 +677,15 @@ L0:
     ''' <returns>Boolean</returns>
     Public Function ShowTabPage(ByVal tc As TabControl, ByVal tp As TabPage, _
                                 Optional ByVal Index As Integer = -1) As Boolean
-        Dim i As Integer
         If Not tc.TabPages.Contains(tp) Then
             If Index > -1 Then
-                ' arrTP has TabCount + 1 slots, and the re-add loop stops one short of the top.
-                Dim arrTP(tc.TabCount) As TabPage
-                ' The For bound is evaluated once, so the loop runs over the original page count
-                ' even though each pass removes a page.
-                For i = Index To tc.TabCount - 1
-                    arrTP(i) = tc.TabPages(Index)
-                    tc.TabPages.Remove(tc.TabPages(Index))
-                Next
-                tc.TabPages.Add(tp)
-                For i = Index To UBound(arrTP) - 1
-                    tc.TabPages.Add(arrTP(i))
-                Next
-                arrTP = Nothing
+                ' Inserted in place (at the end when Index is past the last page). Taking the later
+                ' pages out and adding them back made Mono select pages while they were out (index
+                ' -1). Mono's Insert leaves the selected index as it was, so the page selected
+                ' before is selected again.
+                Dim tpSelected As TabPage = tc.SelectedTab
+                tc.TabPages.Insert(Math.Min(Index, tc.TabCount), tp)
+                If tpSelected IsNot Nothing Then tc.SelectedTab = tpSelected
                 Return True
             Else
                 tc.TabPages.Add(tp)

@@ -137,6 +137,48 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub AfterAFullSerialSearchTheTreesLastNodeIsInsideTheMainWindow()
+        Assert.Equal(0, m_Device.Value)
+        Ui.MainForm()
+        Dim com = Ui.Run(Function()
+                             Dim node = SelectNode("Ports", "COM3")
+                             Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
+                             frm.txtStation0.Text = "1" : frm.txtStation1.Text = "37"
+                             Return node
+                         End Function)
+        Assert.Equal(37, Search(com).Split(","c).Length)
+        Dim inside = Ui.Run(Function()
+                                Dim tree = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1
+                                Dim last = tree.Nodes(tree.Nodes.Count - 1).LastNode
+                                last.EnsureVisible()
+                                Dim client = WindowsApplication1.My.MyProject.Forms.frmMainMDI.Controls.OfType(Of MdiClient)().First()
+                                Return client.RectangleToScreen(client.ClientRectangle).Contains(tree.RectangleToScreen(last.Bounds))
+                            End Function)
+        Assert.True(inside)
+    End Sub
+
+    <Fact>
+    Public Sub Module1051InSetUpShowsItsFailSafePage()
+        Ui.MainForm()
+        ' Reads get zeros, writes their echo.
+        Dim peer As New RtuPeer(Function(req) If(req(1) = 3, WithCrc(New Byte() {req(0), 3, CByte(2 * req(5))}.Concat(New Byte(2 * req(5) - 1) {}).ToArray()),
+                                              If(req(1) = 1, WithCrc(req(0), 1, 2, 0, 0), WithCrc(req.Take(6).ToArray()))))
+        g_iStation = 0 : g_sProtocol = "RTU" : g_sModuleType = "1051"
+        ReDim g_arrCOMModule(0)
+        g_arrCOMModule(0).arrModuleInfo = New ModuleInfoStruct(0) {}
+        g_arrCOMModule(0).arrModuleInfo(0).iDICh = 16
+        g_iModuleIndex = 0
+        Dim f = WindowsApplication1.My.MyProject.Forms.frm1051
+        ' "(*)" is how the search names a module in set-up; the tree then opens its screen so.
+        Ui.Run(Sub()
+                   g_SelectedNode = New TreeNode("COM3").Nodes.Add("(*)1051")
+                   gs_CloseActiveForm(f)
+               End Sub)
+        Assert.True(Ui.Run(Function() f.SSTabModule.SelectedTab Is f.TabCFS AndAlso f.txtTimeoutCFS.Visible))
+        peer.Close()
+    End Sub
+
+    <Fact>
     Public Sub EthernetRootShowsTheInfoPageWithTheSupportedSeries()
         Ui.MainForm()
         Assert.True(Ui.Run(Function()
