@@ -322,7 +322,7 @@ Process:
 
         ResetCategory()
         SetHistPens()
-        SetRealPens()
+        If m_flgTabRTTrendLoaded = True Then SetRealPens()
         btnQuery1_Click(eventSender, eventArgs)
         ' Commit runs the path for whatever action btnQuery1_Click leaves in m_sMainAction.
         btnCommit1_Click(eventSender, eventArgs)

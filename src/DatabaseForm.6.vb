@@ -217,21 +217,21 @@ Here:
                         If sHead = "I" Then
                             For k As Integer = 0 To GridTagDI.RowCount - 1
                                 ' Every tag row whose key matches, such as "I21", gets the value
-                                ' in column j*2+1, so j = 15 writes column 31.
+                                ' in column 1.
                                 If (sHead & m_iIndexDisplay = GridTagDI.Rows(k).Cells(0).Value) Then
-                                    GridTagDI.Rows(k).Cells(j * 2 + 1).Value = m_arrWord(j)
+                                    GridTagDI.Rows(k).Cells(1).Value = m_arrWord(j)
                                 End If
                             Next
                         ElseIf sHead = "Q" Then
                             For k As Integer = 0 To GridTagDQ.RowCount - 1
                                 If (sHead & m_iIndexDisplay = GridTagDQ.Rows(k).Cells(0).Value) Then
-                                    GridTagDQ.Rows(k).Cells(j * 2 + 1).Value = m_arrWord(j)
+                                    GridTagDQ.Rows(k).Cells(1).Value = m_arrWord(j)
                                 End If
                             Next
                         ElseIf sHead = "M" Then
                             For k As Integer = 0 To GridTagDFlag.RowCount - 1
                                 If (sHead & m_iIndexDisplay = GridTagDFlag.Rows(k).Cells(0).Value) Then
-                                    GridTagDFlag.Rows(k).Cells(j * 2 + 1).Value = m_arrWord(j)
+                                    GridTagDFlag.Rows(k).Cells(1).Value = m_arrWord(j)
                                 End If
                             Next
                         End If

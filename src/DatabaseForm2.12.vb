@@ -367,7 +367,7 @@ goto_B1:
 
         '//Refresh Pens
         SetHistPens()
-        SetRealPens()
+        If m_flgTabRTTrendLoaded Then SetRealPens()
 
         btnQuery1_Click(sender, e)
 

@@ -281,7 +281,7 @@ NormalQuery:
         'Redisplay category
         ResetCategory()
         SetHistPens()
-        SetRealPens()
+        If m_flgTabRTTrendLoaded = True Then SetRealPens()
         btnQuery1_Click(sender, e)
         btnCommit1_Click(sender, e)
 

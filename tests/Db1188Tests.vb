@@ -230,4 +230,65 @@ Public Class Db1188Tests
                                          End Function)
         Assert.Equal("19200,e,8,1", sSettings)
     End Sub
+
+    <Fact>
+    Public Sub ByCategoryShowsTheValueOfEachDigitalTag()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sValue As String = Ui.Run(Function()
+                                          ' I2 on: bit 2 of the first word, the third point of a poll.
+                                          modModbusRTU.Modbus05H_RTU(Station, 2, "FF")
+                                          f.SSTabMain.SelectedTab = f.TabController
+                                          f.SSTabController.SelectedTab = f.TabCateAllTags
+                                          f.f_arrTagDI(2).Tags = "I2" : f.f_arrTagDI(2).Category = "00010002" : f.f_arrTagDI(2).Index = 3
+                                          SetMember(f, "m_sCateAllTagsMainID", "0001")
+                                          SetMember(f, "m_sCateAllTagsSubID", "0002")
+                                          CallMember(f, "RefreshGridAllTags")
+                                          CallMember(f, "TimerMonitor_Tick", f.TimerMonitor, EventArgs.Empty)
+                                          Return CStr(f.GridTagDI.Rows(0).Cells(1).Value)
+                                      End Function)
+        Assert.Equal("1", sValue)
+    End Sub
+
+    <Fact>
+    Public Sub ImportCopiesTheCategoriesOfABackupBeforeTheRealtimeTrendsTabWasOpened()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim rows As List(Of String) = Ui.Run(Function()
+                                                 Dim sSNum As String = CStr(Member(f, "m_sSNum"))
+                                                 Dim tCmd As Type = GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbCommand")
+                                                 ' The backup: a copy of this database with one more category of this controller.
+                                                 Activator.CreateInstance(tCmd, "Insert Into CategoryPrimary Values ('" & sSNum & "','0002','Imported')", g_cnControl).ExecuteNonQuery()
+                                                 Dim sBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "db1188_" & Guid.NewGuid().ToString("N") & ".mdb")
+                                                 IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb"), sBackup)
+                                                 Activator.CreateInstance(tCmd, "Delete From CategoryPrimary Where SNum='" & sSNum & "'", g_cnControl).ExecuteNonQuery()
+                                                 f.SSTabMain.SelectedTab = f.TabController
+                                                 f.SSTabController.SelectedTab = f.TabTagName
+                                                 f.SSTabTagName.SelectedTab = f.TabCategory
+                                                 ' The user picks the backup in the file dialog, then the serial and OK in frmCategoryFile.
+                                                 f.BeginInvoke(Sub()
+                                                                   GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.OpenCategoryFile).Text = sBackup
+                                                                   CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.OpenCategoryFile), Button).PerformClick()
+                                                               End Sub)
+                                                 Dim dlg As frmCategoryFile = WindowsApplication1.My.MyProject.Forms.frmCategoryFile
+                                                 AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                                                                 dlg.cboSNum.Text = sSNum
+                                                                                                 dlg.cmdOK.PerformClick()
+                                                                                             End Sub)
+                                                 ' Its question "cannot be recovered, continue?" is answered Yes by a timer ticking in the modal loops.
+                                                 Dim t As New Timer With {.Interval = 200}
+                                                 AddHandler t.Tick, Sub()
+                                                                        For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                                                            m.DialogResult = DialogResult.Yes
+                                                                        Next
+                                                                    End Sub
+                                                 t.Start()
+                                                 Try
+                                                     f.btnImport.PerformClick()
+                                                     Return f.GridCategoryMain.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)).ToList()
+                                                 Finally
+                                                     t.Dispose()
+                                                     Activator.CreateInstance(tCmd, "Delete From CategoryPrimary Where SNum='" & sSNum & "'", g_cnControl).ExecuteNonQuery()
+                                                 End Try
+                                             End Function)
+        Assert.Equal(New List(Of String) From {"0002 Imported"}, rows)
+    End Sub
 End Class

@@ -283,4 +283,65 @@ Public Class Db5288Tests
                    Next
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ImportCopiesTheCategoriesOfABackupBeforeTheRealtimeTrendsTabWasOpened()
+        Ui.Run(Sub()
+                   Connect()
+                   For Each sType In {"5288", "5388"}
+                       Dim sMdb = If(sType = "5288", "ARController.mdb", "ARController_53.mdb")
+                       Dim f As Object = If(sType = "5288", CType(WindowsApplication1.My.MyProject.Forms.DatabaseForm2, Form), WindowsApplication1.My.MyProject.Forms.DatabaseForm3)
+                       OpenDb(sMdb)
+                       Dim sSNum As String = Nothing
+                       ' The screens' controls are Friend: reached through Member, as late binding sees only public members.
+                       Dim Ctl = Function(sName As String) Member(f, sName)
+                       Try
+                           If sType = "5388" Then f.UseTcp = False
+                           f.f_sProtocol = "RTU" : f.f_iStation = If(sType = "5288", 35, 36) : f.f_iBaudRate = 9600
+                           f.f_sSettings = "--" : f.f_sModuleType = sType : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "RTU"
+                           f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sMdb)
+                           g_sOpenDBForm = sType
+                           f.Show()
+                           sSNum = CStr(Member(f, "m_sSNum"))
+                           ' The backup: a copy of this database with one more category of this controller.
+                           Dim sBackup = IO.Path.Combine(IO.Path.GetTempPath(), "db" & sType & "_" & Guid.NewGuid().ToString("N") & ".mdb")
+                           IO.File.Copy(f.f_sDatabaseFile, sBackup)
+                           OpenDb(sBackup)
+                           Sql("Insert Into SerialNumber Values ('" & sSNum & "','2')")
+                           Sql("Insert Into CategoryPrimary Values ('" & sSNum & "','0002','Imported')")
+                           CloseDb()
+                           Ctl("SSTabMain").SelectedTab = Ctl("TabController")
+                           Ctl("SSTabController").SelectedTab = Ctl("TabTagName")
+                           Ctl("SSTabTagName").SelectedTab = Ctl("TabCategory")
+                           ' The user picks the backup in the file dialog, then the serial and OK in frmCategoryFile,
+                           ' and Yes to its question, answered by a timer ticking in the modal loops.
+                           f.BeginInvoke(Sub()
+                                             GetType(FileDialog).GetField("fileNameComboBox", ALL).GetValue(Ctl("OpenCategoryFile")).Text = sBackup
+                                             CType(GetType(FileDialog).GetField("openSaveButton", ALL).GetValue(Ctl("OpenCategoryFile")), Button).PerformClick()
+                                         End Sub)
+                           Dim dlg As frmCategoryFile = WindowsApplication1.My.MyProject.Forms.frmCategoryFile
+                           AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                                           dlg.cboSNum.Text = sSNum
+                                                                           dlg.cmdOK.PerformClick()
+                                                                       End Sub)
+                           Dim t As New Timer With {.Interval = 200}
+                           AddHandler t.Tick, Sub()
+                                                  For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                                      m.DialogResult = DialogResult.Yes
+                                                  Next
+                                              End Sub
+                           t.Start()
+                           Ctl("btnImport").PerformClick()
+                           t.Dispose()
+                           Dim grid As DataGridView = Ctl("GridCategoryMain")
+                           Assert.Equal({"0002 Imported"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)))
+                       Finally
+                           Ctl("TimerMonitor").Enabled = False
+                           Ctl("TimerDisplay").Enabled = False
+                           Sql("Delete From CategoryPrimary Where SNum='" & sSNum & "'")
+                           CloseDb()
+                       End Try
+                   Next
+               End Sub)
+    End Sub
 End Class
