@@ -283,4 +283,47 @@ Public Class Db5288Tests
                    Next
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DeletingAPrimaryCategoryTakesItsSecondaryCategoriesWithIt()
+        Dim f = Ui.Run(Function()
+                           Connect()
+                           ' A scratch copy of the database the build makes, with its relationships.
+                           Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), "db5288_" & Guid.NewGuid().ToString("N") & ".mdb")
+                           IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARControllerTemplate.mdb"), sFile)
+                           OpenDb(sFile)
+                           ' The serial number the stand-in's 5288 reports (214-219).
+                           Dim sSNum As New String("0"c, 24)
+                           Sql("Insert Into CategoryPrimary Values ('" & sSNum & "','0001','Pumps')")
+                           Sql("Insert Into CategorySecondary Values ('" & sSNum & "','0001','0001','Pump 1')")
+                           Sql("Insert Into CategoryPrimary Values ('" & sSNum & "','0002','Mixers')")
+                           Sql("Insert Into CategorySecondary Values ('" & sSNum & "','0002','0001','Mixer 1')")
+                           Dim db = WindowsApplication1.My.MyProject.Forms.DatabaseForm2
+                           db.f_sProtocol = "RTU" : db.f_iStation = 35 : db.f_iBaudRate = 9600
+                           db.f_sSettings = "--" : db.f_sModuleType = "5288" : db.f_sCOMPortWrite = "--" : db.f_sProtocolWrite = "TCP_RTU"
+                           db.f_sDatabaseFile = sFile
+                           g_sOpenDBForm = "5288"
+                           db.Show()
+                           db.TimerMonitor.Enabled = False
+                           db.SSTabMain.SelectedTab = db.TabController
+                           db.SSTabController.SelectedTab = db.TabTagName
+                           db.SSTabTagName.SelectedTab = db.TabCategory
+                           Return db
+                       End Function)
+        Try
+            ' Ordered by description, Mixers (0002) is the current row; the delete is confirmed.
+            Assert.Equal("0002", Ui.Run(Function() f.MainID.Text))
+            Ui.MsgBoxAnswer = DialogResult.Yes
+            Ui.Run(Sub() f.BeginInvoke(New Action(AddressOf CType(Member(f, "btnDel1"), Button).PerformClick)))
+            Assert.True(Ui.WaitFor(Function() CInt(Sql("Select Count(*) From CategoryPrimary")) = 1))
+            Assert.Equal(0, Ui.Run(Function() CInt(Sql("Select Count(*) From CategorySecondary Where MainID='0002'"))))
+            Assert.Equal("Pump 1", Ui.Run(Function() Sql("Select SDesc From CategorySecondary")))
+        Finally
+            Ui.Run(Sub()
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       CloseDb()
+                   End Sub)
+        End Try
+    End Sub
 End Class

@@ -297,4 +297,33 @@ Public Class SettingsTests
         Assert.Equal(Format(4700.0, "#,##0.00"), rows(1 + 35))
     End Sub
 
+    <Fact>
+    Public Sub ConverterUpdateReachesTheModuleWithItsMac()
+        ' The search on COM3 finds the device stand-in's 3289 (station 31); its node opens the screen.
+        Ui.MainForm()
+        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
+        Dim com = Ui.Run(Function()
+                             Dim node = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ports").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
+                             tree.SelectedNode = node
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = "31"
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = "31"
+                             Ui.Messages.Clear()
+                             Dim main = WindowsApplication1.My.MyProject.Forms.frmMainMDI
+                             main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
+                             Return node
+                         End Function)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Ui.Run(Sub() tree.SelectedNode = com.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "(31)3289"))
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm15)
+        Assert.True(Ui.WaitFor(Function() f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
+        Ui.Run(Sub()
+                   f.txtSSID.Text = "Plant7"
+                   f.txtOnTime.Text = "100" : f.txtOffTime.Text = "100"
+               End Sub)
+        Ui.Messages.Clear()
+        Click(f.cmdUpdate, Function() Ui.Messages.Any(Function(m) m.Trim() = "OK"))
+        Assert.Contains("OK", Ui.Messages.Select(Function(m) m.Trim()))
+        ' The screen reads the module again after the update: the SSID written is what it holds.
+        Assert.True(Ui.WaitFor(Function() f.txtSSID.Text = "Plant7" AndAlso f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
+    End Sub
 End Class

@@ -4,6 +4,7 @@
 -- Main: one row per poll of a controller, 38 columns in the order the inserts bind them
 -- (DatabaseForm.5.vb PollingController: mType '1'; DatabaseForm2.36.vb: mType '2').
 -- A column that either insert fills with '--' is text.
+-- Its key (Date, Time, SNum) is what the logged tables join on; their rows go with its delete.
 CREATE TABLE Main (
   [Date] TEXT(10) COLLATE NOCASE, [Time] TEXT(8) COLLATE NOCASE, COM TEXT(10) COLLATE NOCASE,
   Firmware TEXT(10) COLLATE NOCASE, SNum TEXT(30) COLLATE NOCASE, ID TEXT(5) COLLATE NOCASE,
@@ -16,6 +17,6 @@ CREATE TABLE Main (
   DownloadNum INT, Channel TEXT(20) COLLATE NOCASE, Encryption TEXT(20) COLLATE NOCASE,
   SSID TEXT(40) COLLATE NOCASE, WiFiIP TEXT(20) COLLATE NOCASE, DeviceID TEXT(20) COLLATE NOCASE,
   LPort TEXT(10) COLLATE NOCASE, RPort TEXT(10) COLLATE NOCASE, MAC TEXT(20) COLLATE NOCASE,
-  mType TEXT(1) COLLATE NOCASE
+  mType TEXT(1) COLLATE NOCASE, PRIMARY KEY ([Date], [Time], SNum)
 );
 -- The other tables are in ARControllerShared.sql.

@@ -94,13 +94,17 @@ Public Class Bus
         m.Registers(212) = (Convert.ToInt32(ver(0), 16) << 8) Or Convert.ToInt32(ver(ver.Length - 1), 16)
         ' Communication settings as the modules' screens read them: 299 station, 300 protocol
         ' (0 RTU), 301 baud code, 302 parity (0 n, 1 o, 2 e), 303 stop bits (0 one, 1 two). A 4848
-        ' keeps parity, data bits (0 seven, 1 eight) and stop bits at 222-224, so its 223 is not
-        ' the mode; on a controller 300-306 are its clock (weekday, year ... second).
+        ' keeps station, baud code, parity, data bits (0 seven, 1 eight) and stop bits at 220-224,
+        ' so its 223 is not the mode; on a controller 300-306 are its clock (weekday, year ...
+        ' second). The baud code is the one the module type's screen reads (a 3450 counts from 300).
         Dim iParity As Integer = "noe".IndexOf(m.Parity)
         If iParity < 0 Then Throw New FormatException("parity must be n, o or e")
-        Dim iBaudCode As Integer = Array.IndexOf(BaudCodes, m.Baud)
-        If iBaudCode < 0 Then Throw New FormatException("baud must be one of " & String.Join(" ", BaudCodes))
+        Dim codes() As Integer = If(m.Model = "3450", BaudCodes3450, BaudCodes)
+        Dim iBaudCode As Integer = Array.IndexOf(codes, m.Baud)
+        If iBaudCode < 0 Then Throw New FormatException("baud must be one of " & String.Join(" ", codes))
         If m.Model = "4848" Then
+            m.Registers(220) = m.Station
+            m.Registers(221) = iBaudCode
             m.Registers(222) = iParity
             m.Registers(223) = If(m.DataBits = 7, 0, 1)
             m.Registers(224) = m.StopBits - 1
@@ -125,8 +129,17 @@ Public Class Bus
         Return m
     End Function
 
-    ''' <summary>Baud rates by their code in register 301.</summary>
+    ''' <summary>Baud rates by their code in register 301 (221 on a 4848).</summary>
     Private Shared ReadOnly BaudCodes() As Integer = {1200, 2400, 4800, 9600, 14400, 19200, 28800, 38400, 57600, 115200, 230400, 460800, 921600}
+    ''' <summary>The 3450's baud rates by their code in register 301.</summary>
+    Private Shared ReadOnly BaudCodes3450() As Integer = {300, 600, 1200, 2400, 4800, 9600, 14400, 19200, 28800, 38400, 57600, 115200}
+
+    ''' <summary>A controller's clock keeps its weekday (300, Sunday 0) with its date (301-303).</summary>
+    Private Shared Sub KeepWeekday(ByVal m As DeviceModule)
+        Dim iYear As Integer = m.Registers(301), iMonth As Integer = m.Registers(302), iDay As Integer = m.Registers(303)
+        If iYear < 1 OrElse iYear > 9999 OrElse iMonth < 1 OrElse iMonth > 12 OrElse iDay < 1 OrElse iDay > Date.DaysInMonth(iYear, iMonth) Then Return
+        m.Registers(300) = New Date(iYear, iMonth, iDay).DayOfWeek
+    End Sub
 
     ''' <summary>The controllers, which the search adds without a line-setting check.</summary>
     Private Shared Function IsController(ByVal sModel As String) As Boolean
@@ -206,6 +219,7 @@ Public Class Bus
                     Dim iAddr As Integer = Word(pdu, 1)
                     If Not Within(m_RegisterRanges, iAddr, 1) Then Return Fault(fc, 2)
                     m.Registers(iAddr) = Word(pdu, 3)
+                    If IsController(m.Model) Then KeepWeekday(m)
                     Return pdu
 
                 Case &HF ' write coils; the reply is the start and the count
@@ -229,6 +243,7 @@ Public Class Bus
                     For i As Integer = 0 To n - 1
                         m.Registers(iTarget + i) = Word(pdu, 6 + 2 * i)
                     Next
+                    If IsController(m.Model) Then KeepWeekday(m)
                     Return Head(pdu, 5).ToArray()
 
                 Case &H50 ' ClearSection: erase every block; echo

@@ -60,6 +60,10 @@ Namespace Global.System.Data.OleDb
             Dim cn As New SqliteConnection("Data Source=" & sFile & ";Version=3;FailIfMissing=True;Default Timeout=30")
             cn.Open()
             Try
+                ' Jet honours an .mdb's relationships: the schema's foreign keys cascade deletes.
+                Using cmd As New SqliteCommand("Pragma foreign_keys=On", cn)
+                    cmd.ExecuteNonQuery()
+                End Using
                 ' Reads the table list, which fails on a file that is not a database, and notes the
                 ' text columns for the translation of +.
                 Dim cols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
