@@ -149,7 +149,7 @@ Partial Public Class AnalogInputForm
             strInReport += GetWriteValue(CSng(txtAIOffset(n).Text))
         Next
 
-		strOutReport = Modbus10H_RTU(0, 225, 8, strInReport)
+		strOutReport = Modbus10H_RTU(0, 225, 4, strInReport)
 		
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             RemoveModuleNodes(g_SelectedNode)

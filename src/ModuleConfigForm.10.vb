@@ -319,9 +319,9 @@ Partial Public Class ModuleConfigForm
         Next
 
         If _useTcp Then
-            strReadData = Modbus10H_TCP(0, 225, 8, strWriteData)
+            strReadData = Modbus10H_TCP(0, 225, 4, strWriteData)
         Else
-            strReadData = Modbus10H_RTU(0, 225, 8, strWriteData)
+            strReadData = Modbus10H_RTU(0, 225, 4, strWriteData)
         End If
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then

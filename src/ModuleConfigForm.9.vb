@@ -6,6 +6,14 @@ Imports System.Net.Sockets
 Partial Public Class ModuleConfigForm
     Inherits System.Windows.Forms.Form
 
+    Private Sub optDHCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDHCP.Click
+        SetIP()
+    End Sub
+
+    Private Sub optUseIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUseIP.Click
+        SetIP()
+    End Sub
+
     ''' <summary>
     ''' Static IP, mask and gateway fields are editable only when DHCP is off and g_flgUpdate is
     ''' True. In every other case they are disabled and their labels are greyed.

@@ -152,7 +152,7 @@ Partial Public Class ModuleSettingsForm
         For i = 0 To UBound(txtAIOffset)
             strCommand = strCommand & GetWriteValue(txtAIOffset(i).Text)
         Next i
-        strValue = Modbus10H_RTU(0, 225, 8, strCommand)
+        strValue = Modbus10H_RTU(0, 225, 4, strCommand)
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call RemoveModuleNodes(g_SelectedNode)

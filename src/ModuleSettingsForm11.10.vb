@@ -302,6 +302,14 @@ Partial Public Class ModuleSettingsForm11
         m_flgLoaded = True
     End Sub
 
+    Private Sub optDHCP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDHCP.Click
+        SetIP()
+    End Sub
+
+    Private Sub optUseIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUseIP.Click
+        SetIP()
+    End Sub
+
     ''' <summary>
     ''' Static IP, mask and gateway fields are editable only when DHCP is off and g_flgUpdate is
     ''' True. In every other case they are disabled and their labels are greyed.

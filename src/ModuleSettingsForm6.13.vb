@@ -310,9 +310,9 @@ Partial Public Class ModuleSettingsForm6
 			strWrite &= GetWriteValue(CSng(txtAIOffset(k).Text))
 		Next k
 		If _useTcp = True Then
-			strRet = Modbus10H_TCP(0, 225, 8, strWrite)
+			strRet = Modbus10H_TCP(0, 225, 4, strWrite)
 		Else
-			strRet = Modbus10H_RTU(0, 225, 8, strWrite)
+			strRet = Modbus10H_RTU(0, 225, 4, strWrite)
 		End If
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)

@@ -43,10 +43,10 @@ Partial Public Class ModuleSettingsForm9
                 strData(10) & strData(9)
         If _useTcp Then
             '----- 0x0F Force multiple Single Coils
-            strRt = Modbus0FH_TCP(0, Hex(32), m_iDO, strPODO)
+            strRt = Modbus0FH_TCP(0, 32, m_iDO, strPODO)
         Else
             '----- 0x0F Force multiple Single Coils
-            strRt = Modbus0FH_RTU(0, Hex(32), m_iDO, strPODO)
+            strRt = Modbus0FH_RTU(0, 32, m_iDO, strPODO)
         End If
         Threading.Thread.Sleep(50)
         ' This is the expected reply to 0x0F: start address and quantity, four hex digits each.

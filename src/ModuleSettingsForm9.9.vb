@@ -93,6 +93,14 @@ Partial Public Class ModuleSettingsForm9
         Call SetIP()
     End Sub
 
+    Private Sub DhcpOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DhcpOption.Click
+        SetIP()
+    End Sub
+
+    Private Sub optUseIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUseIP.Click
+        SetIP()
+    End Sub
+
     ''' <summary>
     ''' With DHCP, the mask and gateway boxes are hidden and the IP boxes stay visible but locked.
     ''' Otherwise the address fields are editable only when g_flgUpdate is set and cboMode reads

@@ -363,9 +363,9 @@ Partial Public Class WiFiSettingsForm
         If _useTcp Then
             ' sHex holds four 4-digit words, which is 8 bytes, starting at the same register 225
             ' that ReadMisc reads.
-            sResponse = Modbus10H_TCP(0, 225, 8, sHex)
+            sResponse = Modbus10H_TCP(0, 225, 4, sHex)
         Else
-            sResponse = Modbus10H_RTU(0, 225, 8, sHex)
+            sResponse = Modbus10H_RTU(0, 225, 4, sHex)
         End If
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then

@@ -13,7 +13,78 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    If g_frmActiveForm IsNot Nothing AndAlso Not g_frmActiveForm.IsDisposed Then g_frmActiveForm.Close()
                End Sub)
+        ' Station 0 of the device stand-in is a 1060 again for the tests that follow.
+        If m_flgRetyped Then Station0(6, 0, 210, &H10, &H60)
     End Sub
+
+    Private m_flgRetyped As Boolean
+
+    ''' <summary>Starts the device stand-in once (stubs/device-up.sh, idempotent: it renews the
+    ''' COM3 links), COM3 linked beside the tests.</summary>
+    Private Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
+                                                                 Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+                                                                 Do Until IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
+                                                                     d = d.Parent
+                                                                 Loop
+                                                                 Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(d.FullName, "stubs", "device-up.sh")) With {.UseShellExecute = False}
+                                                                 psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
+                                                                 Using p = Diagnostics.Process.Start(psi)
+                                                                     p.WaitForExit()
+                                                                     Return p.ExitCode
+                                                                 End Using
+                                                             End Function)
+
+    ''' <summary>Sends one request to station 0 of the device stand-in (the module in setup mode,
+    ''' stubs/device/modules.txt) on its Modbus TCP port and returns the reply's function code and data.</summary>
+    Private Shared Function Station0(ParamArray pdu() As Byte) As Byte()
+        Using c As New TcpClient("127.0.0.1", 5020)
+            Dim req = New Byte() {0, 1, 0, 0, 0, CByte(pdu.Length + 1), 0}.Concat(pdu).ToArray()
+            c.GetStream().Write(req, 0, req.Length)
+            Dim buf(260) As Byte
+            Dim n = c.GetStream().Read(buf, 0, buf.Length)
+            Return buf.Skip(7).Take(n - 7).ToArray()
+        End Using
+    End Function
+
+    ''' <summary>Makes the module in setup mode at station 0 of the device stand-in the given type,
+    ''' searches COM3 at station 0 and selects the "(*)" node found, as a user opens the screen to
+    ''' change the module's settings. Returns the screen the tree opened.</summary>
+    Private Function OpenInSetupMode(type As String) As Form
+        Assert.Equal(0, m_Device.Value)
+        m_flgRetyped = True
+        Station0(6, 0, 210, CByte(Convert.ToInt32(type.Substring(0, 2), 16)), CByte(Convert.ToInt32(type.Substring(2), 16)))
+        Ui.MainForm()
+        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
+        Dim com = Ui.Run(Function()
+                             tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ports").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = "0"
+                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = "0"
+                             Ui.Messages.Clear()
+                             Dim f = WindowsApplication1.My.MyProject.Forms.frmMainMDI
+                             f.BeginInvoke(New Action(Sub() f.ToolbarSearch.PerformClick()))
+                             Return tree.SelectedNode
+                         End Function)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Return Ui.Run(Function()
+                          Assert.Equal("(*)" & type, com.Nodes(0).Text)
+                          tree.SelectedNode = com.Nodes(0)
+                          Ui.Messages.Clear()
+                          Return g_frmActiveForm
+                      End Function)
+    End Function
+
+    ''' <summary>A control of the screen by its name, its tab page brought to the front.</summary>
+    Private Shared Function Shown(f As Form, name As String) As Control
+        Return Ui.Run(Function()
+                          Dim c = f.Controls.Find(name, True)(0)
+                          Dim p = c.Parent
+                          Do Until p Is Nothing OrElse TypeOf p Is TabPage
+                              p = p.Parent
+                          Loop
+                          If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+                          Return c
+                      End Function)
+    End Function
 
     ''' <summary>A one-client Modbus peer on 127.0.0.1 with registers and coils in memory: what is
     ''' written is read back. Speaks Modbus TCP (MBAP) or RTU frames over TCP.</summary>
@@ -295,6 +366,51 @@ Public Class SettingsTests
         ' -10 to 100 °C in whole degrees; 25 °C is row 35.
         Assert.Equal(111, rows.Count - 1)
         Assert.Equal(Format(4700.0, "#,##0.00"), rows(1 + 35))
+    End Sub
+
+    <Theory>
+    <InlineData("1012")>
+    <InlineData("1013")>
+    <InlineData("1212")>
+    <InlineData("1213")>
+    <InlineData("1812")>
+    Public Sub AnalogInputOffsetsUpdateWritesTheFourOffsets(type As String)
+        Dim f = OpenInSetupMode(type)
+        Station0(16, 0, 225, 0, 4, 8, 0, 0, 0, 0, 0, 0, 0, 0)
+        Ui.Run(Sub()
+                   For i = 0 To 3
+                       f.Controls.Find("txtAIOffset" & i, True)(0).Text = {"1.5", "-1", "0", "2"}(i)
+                   Next
+               End Sub)
+        Click(CType(Shown(f, "cmdUpdateMisc"), Button), Function() Ui.Messages.Count > 0)
+        ' Hundredths, two's complement: 150, -100, 0, 200 at 225-228.
+        Assert.Equal(New Byte() {3, 8, 0, &H96, &HFF, &H9C, 0, 0, 0, &HC8}, Station0(3, 0, 225, 0, 4))
+    End Sub
+
+    <Fact>
+    Public Sub WiFiDioPowerOnOutputsUpdateWritesTheCoilsFrom32()
+        Dim f = OpenInSetupMode("1260")
+        Station0(15, 0, 20, 0, 16, 2, 0, 0)
+        Click(CType(Shown(f, "cmdPowerOnDO0"), Button), Function() Ui.Run(Function() CStr(f.Controls.Find("cmdPowerOnDO0", True)(0).Tag) = "1"))
+        Click(CType(Shown(f, "cmdPowerOnDO2"), Button), Function() Ui.Run(Function() CStr(f.Controls.Find("cmdPowerOnDO2", True)(0).Tag) = "1"))
+        ' The one Update of the settings tab writes the fail-safe outputs, then the power-on ones.
+        Click(CType(Shown(f, "cmdUpdateCFS"), Button), Function() Ui.Messages.Count > 0)
+        ' DO0 and DO2 on power-up: coils 32 and 34; coils 20-23 stay off.
+        Assert.Equal(New Byte() {1, 1, 5}, Station0(1, 0, 32, 0, 4))
+        Assert.Equal(New Byte() {1, 1, 0}, Station0(1, 0, 20, 0, 4))
+    End Sub
+
+    <Theory>
+    <InlineData("1812")>
+    <InlineData("1819")>
+    <InlineData("1260")>
+    Public Sub ChoosingIpAddressOpensTheAddressBoxes(type As String)
+        Dim f = OpenInSetupMode(type)
+        ' A WiFi module's address is set in Remote mode (AP mode keeps its own).
+        Ui.Run(Sub() Array.ForEach(f.Controls.Find("cboMode", True), Sub(c) c.Text = "Remote"))
+        Dim opt = CType(Shown(f, "optUseIP"), RadioButton)
+        Ui.Run(Sub() opt.PerformClick())
+        Assert.True(Ui.Run(Function() f.Controls.Find("txtIP1", True)(0).Enabled AndAlso f.Controls.Find("txtGway4", True)(0).Enabled))
     End Sub
 
 End Class
