@@ -63,7 +63,7 @@ Public Class CoreTests
     End Function
 
     ''' <summary>Starts the device stand-in once (stubs/device-up.sh, idempotent), COM3 linked beside the tests.</summary>
-    Private Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
+    Friend Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
                                                                  Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
                                                                  Do Until d Is Nothing OrElse IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
                                                                      d = d.Parent

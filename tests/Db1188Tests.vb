@@ -263,32 +263,36 @@ Public Class Db1188Tests
                                                  f.SSTabMain.SelectedTab = f.TabController
                                                  f.SSTabController.SelectedTab = f.TabTagName
                                                  f.SSTabTagName.SelectedTab = f.TabCategory
-                                                 ' The user picks the backup in the file dialog, then the serial and OK in frmCategoryFile.
-                                                 f.BeginInvoke(Sub()
-                                                                   GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.OpenCategoryFile).Text = sBackup
-                                                                   CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.OpenCategoryFile), Button).PerformClick()
-                                                               End Sub)
-                                                 Dim dlg As frmCategoryFile = WindowsApplication1.My.MyProject.Forms.frmCategoryFile
-                                                 AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
-                                                                                                 dlg.cboSNum.Text = sSNum
-                                                                                                 dlg.cmdOK.PerformClick()
-                                                                                             End Sub)
-                                                 ' Its question "cannot be recovered, continue?" is answered Yes by a timer ticking in the modal loops.
-                                                 Dim t As New Timer With {.Interval = 200}
-                                                 AddHandler t.Tick, Sub()
-                                                                        For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                                                            m.DialogResult = DialogResult.Yes
-                                                                        Next
-                                                                    End Sub
-                                                 t.Start()
                                                  Try
-                                                     f.btnImport.PerformClick()
+                                                     Import(f, f.OpenCategoryFile, f.btnImport, sBackup, sSNum)
                                                      Return f.GridCategoryMain.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)).ToList()
                                                  Finally
-                                                     t.Dispose()
                                                      Activator.CreateInstance(tCmd, "Delete From CategoryPrimary Where SNum='" & sSNum & "'", g_cnControl).ExecuteNonQuery()
                                                  End Try
                                              End Function)
         Assert.Equal(New List(Of String) From {"0002 Imported"}, rows)
+    End Sub
+    ''' <summary>Import on a controller database screen as the user does it: the backup picked in
+    ''' the file dialog, then the serial and OK in frmCategoryFile, and Yes to its question
+    ''' ("cannot be recovered, continue?"), answered by a timer ticking in the modal loops.</summary>
+    Friend Shared Sub Import(f As Form, dlgFile As FileDialog, btnImport As Button, sBackup As String, sSNum As String)
+        f.BeginInvoke(Sub()
+                          GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFile).Text = sBackup
+                          CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFile), Button).PerformClick()
+                      End Sub)
+        Dim dlg As frmCategoryFile = WindowsApplication1.My.MyProject.Forms.frmCategoryFile
+        AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                        dlg.cboSNum.Text = sSNum
+                                                        dlg.cmdOK.PerformClick()
+                                                    End Sub)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                       m.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+            t.Start()
+            btnImport.PerformClick()
+        End Using
     End Sub
 End Class

@@ -315,26 +315,7 @@ Public Class Db5288Tests
                            Ctl("SSTabMain").SelectedTab = Ctl("TabController")
                            Ctl("SSTabController").SelectedTab = Ctl("TabTagName")
                            Ctl("SSTabTagName").SelectedTab = Ctl("TabCategory")
-                           ' The user picks the backup in the file dialog, then the serial and OK in frmCategoryFile,
-                           ' and Yes to its question, answered by a timer ticking in the modal loops.
-                           f.BeginInvoke(Sub()
-                                             GetType(FileDialog).GetField("fileNameComboBox", ALL).GetValue(Ctl("OpenCategoryFile")).Text = sBackup
-                                             CType(GetType(FileDialog).GetField("openSaveButton", ALL).GetValue(Ctl("OpenCategoryFile")), Button).PerformClick()
-                                         End Sub)
-                           Dim dlg As frmCategoryFile = WindowsApplication1.My.MyProject.Forms.frmCategoryFile
-                           AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
-                                                                           dlg.cboSNum.Text = sSNum
-                                                                           dlg.cmdOK.PerformClick()
-                                                                       End Sub)
-                           Dim t As New Timer With {.Interval = 200}
-                           AddHandler t.Tick, Sub()
-                                                  For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                                      m.DialogResult = DialogResult.Yes
-                                                  Next
-                                              End Sub
-                           t.Start()
-                           Ctl("btnImport").PerformClick()
-                           t.Dispose()
+                           Db1188Tests.Import(f, Ctl("OpenCategoryFile"), Ctl("btnImport"), sBackup, sSNum)
                            Dim grid As DataGridView = Ctl("GridCategoryMain")
                            Assert.Equal({"0002 Imported"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)))
                        Finally

@@ -19,21 +19,6 @@ Public Class SettingsTests
 
     Private m_flgRetyped As Boolean
 
-    ''' <summary>Starts the device stand-in once (stubs/device-up.sh, idempotent: it renews the
-    ''' COM3 links), COM3 linked beside the tests.</summary>
-    Private Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
-                                                                 Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-                                                                 Do Until IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
-                                                                     d = d.Parent
-                                                                 Loop
-                                                                 Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(d.FullName, "stubs", "device-up.sh")) With {.UseShellExecute = False}
-                                                                 psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
-                                                                 Using p = Diagnostics.Process.Start(psi)
-                                                                     p.WaitForExit()
-                                                                     Return p.ExitCode
-                                                                 End Using
-                                                             End Function)
-
     ''' <summary>Sends one request to station 0 of the device stand-in (the module in setup mode,
     ''' stubs/device/modules.txt) on its Modbus TCP port and returns the reply's function code and data.</summary>
     Private Shared Function Station0(ParamArray pdu() As Byte) As Byte()
@@ -50,7 +35,8 @@ Public Class SettingsTests
     ''' searches COM3 at station 0 and selects the "(*)" node found, as a user opens the screen to
     ''' change the module's settings. Returns the screen the tree opened.</summary>
     Private Function OpenInSetupMode(type As String) As Form
-        Assert.Equal(0, m_Device.Value)
+        ' The device side is up, with COM3 linked beside the tests (CoreTests starts it once).
+        Assert.Equal(0, CoreTests.m_Device.Value)
         m_flgRetyped = True
         Station0(6, 0, 210, CByte(Convert.ToInt32(type.Substring(0, 2), 16)), CByte(Convert.ToInt32(type.Substring(2), 16)))
         Ui.MainForm()
