@@ -893,16 +893,16 @@ CheckResult:
         End If
     End Sub
     ''' <summary>
-    ''' Unlike the rest of the form, this reads g_iStation and follows g_sProtocol.
+    ''' Reads register 223 of f_iStation and follows g_sProtocol.
     ''' </summary>
     Private Function isInNormalMode() As Boolean
         Dim sTemp As String
 
         '' Get current mode
         If g_sProtocol = "RTU" Then
-            sTemp = Modbus03H_RTU(g_iStation, 223, 1, False)
+            sTemp = Modbus03H_RTU(f_iStation, 223, 1, False)
         Else
-            sTemp = Modbus03H_ASCII(g_iStation, 223, 1, False)
+            sTemp = Modbus03H_ASCII(f_iStation, 223, 1, False)
         End If
 
         ' Only "0001" counts as normal mode. Any other reply, including an empty one, returns

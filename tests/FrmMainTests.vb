@@ -352,4 +352,69 @@ Public Class FrmMainTests
         Assert.True(Ui.Run(Function() f.TreeView1.Enabled AndAlso f.SSTabModule.Enabled AndAlso f.MenuItemRefresh.Enabled AndAlso f.TimerSearch.Enabled))
         Assert.False(Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.AnalogIoForm.TimerSearch.Enabled))
     End Sub
+
+    ''' <summary>A register of a module of the device stand-in (Modbus TCP, 03H).</summary>
+    Private Shared Function DeviceReads(iStation As Integer, iAddr As Integer) As Integer
+        Dim frame As Byte() = {0, 1, 0, 0, 0, 6, CByte(iStation), 3, CByte(iAddr >> 8), CByte(iAddr And 255), 0, 1}
+        Dim r(10) As Byte
+        Using c As New TcpClient("127.0.0.1", 5020)
+            c.GetStream().Write(frame, 0, frame.Length)
+            c.GetStream().Read(r, 0, r.Length)
+        End Using
+        Return r(9) * 256 + r(10)
+    End Function
+
+    ''' <summary>Opens frmWiFi with a screen's WiFi button, as a click there does.</summary>
+    Private Shared Function OpenWiFi(f As Form, cmd As Button) As frmWiFi
+        Ui.Run(Sub() f.BeginInvoke(New Action(Sub() cmd.PerformClick())))
+        Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of frmWiFi)().Any(Function(w) w.Visible)), String.Join("|", Ui.Messages))
+        Return Ui.Run(Function() Application.OpenForms.OfType(Of frmWiFi)().First())
+    End Function
+
+    ''' <summary>Types an SSID and clicks OK (posted, so its message boxes get answered).</summary>
+    Private Shared Sub WiFiOK(wifi As frmWiFi, sSSID As String)
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   wifi.txtSSID.Text = sSSID
+                   wifi.BeginInvoke(New Action(Sub() wifi.cmdOK.PerformClick()))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WiFiSettingsOfTheOldMainWindowWriteToTheControllerInSetupModeOnly()
+        ' A 5288 at the configuration address (station 0); the 4848 at 33 that frmTree opened
+        ' reads 0001 at its 223 (its data bits).
+        DeviceHolds(0, 210, &H5288)
+        Try
+            Dim f = OpenFromTreeAs4848(0, 33)
+            SelectInOldMainWindow(f, "(*)5288")
+            Dim wifi = OpenWiFi(f, f.cmdWiFiSettings)
+            DeviceHolds(0, 223, 1)
+            WiFiOK(wifi, "R")
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0922")))), String.Join("|", Ui.Messages))
+            DeviceHolds(0, 223, 0)
+            WiFiOK(wifi, "S")
+            Assert.True(Ui.WaitFor(Function() Not wifi.Visible), String.Join("|", Ui.Messages))
+            Assert.Equal(AscW("S"), DeviceReads(0, 9162))
+        Finally
+            DeviceHolds(0, 210, &H1060)
+            DeviceHolds(0, 223, 0)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WiFiSettingsOfThe5288PanelAcceptOkInServerModeWithThePortsTheModuleHolds()
+        DeviceHolds(0, 210, &H5288)
+        Try
+            CoreTests.OpenFromCom3(0, "(*)5288")
+            Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ControllerCalibrationForm)
+            Dim wifi = OpenWiFi(f, f.cmdWiFiSettings)
+            Assert.Equal("Server", Ui.Run(Function() wifi.cboMode.Text))
+            WiFiOK(wifi, "S")
+            Assert.True(Ui.WaitFor(Function() Not wifi.Visible), String.Join("|", Ui.Messages))
+            Assert.Equal(AscW("S"), DeviceReads(0, 9162))
+        Finally
+            DeviceHolds(0, 210, &H1060)
+        End Try
+    End Sub
 End Class
