@@ -38,6 +38,7 @@ Partial Public Class ModuleSettingsForm4
 
             '2020/11/19 Add, for __CFS
             picModule.Location = New System.Drawing.Point(3, 5)
+            _digitalOutputCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDOCh 'Pre-config DO channels
             ' These control arrays let later code reach each channel's option by index 0 to 2.
             ' They are filled only on the first load and persist across reloads.
             ZeroStateRadios(0) = optAQ0ABDCFS

@@ -85,6 +85,17 @@ Partial Public Class ModuleSettingsForm4
     ''' such as this one or directly.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
     Friend WithEvents PoaoLabel2 As System.Windows.Forms.Label
 
 #End Region

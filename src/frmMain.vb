@@ -34,6 +34,17 @@ Partial Public Class frmMain
     ''' it, not separately.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
     Friend WithEvents cmdDown As Button
     Friend WithEvents TopLabel As Label
     Friend WithEvents TopStatusLabel As Label

@@ -418,7 +418,7 @@ Partial Public Class frmMainMDI
             Case "1010" : m_iDI = 8 : m_iDO = 4 : m_iAI = 8 : m_iAO = 2
             Case "1012", "1013", "1212", "1213" : m_iDI = 2 : m_iDO = 2 : m_iAI = 4 : m_iAO = 2
             Case "1019", "1020", "1219", "1719", "1819" : m_iDI = 4 : m_iAI = 8
-            Case "1026", "1036" : m_iAO = 6
+            Case "1026", "1036" : m_iDO = 3 : m_iAO = 6
             Case "1038" : m_iDO = 4 : m_iAO = 8
             Case "1051", "1251", "1751", "1851", "1951" : m_iDI = 16
             Case "1055", "3016" : m_iDI = 8 : m_iDO = 8

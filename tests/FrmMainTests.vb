@@ -352,4 +352,17 @@ Public Class FrmMainTests
         Assert.True(Ui.Run(Function() f.TreeView1.Enabled AndAlso f.SSTabModule.Enabled AndAlso f.MenuItemRefresh.Enabled AndAlso f.TimerSearch.Enabled))
         Assert.False(Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.AnalogIoForm.TimerSearch.Enabled))
     End Sub
+
+    <Fact>
+    Public Sub Leaving4848ForAnotherNodeStopsItsPolling()
+        Dim f = OpenFromTreeAs4848(33, 33)
+        Assert.True(Ui.WaitFor(Function() f.TimerSearchWTimer.Enabled))
+        ' The COM3 node shows frmCOM; the tree disposes the screen it leaves.
+        Ui.Run(Sub()
+                   Dim tree = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1
+                   tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
+               End Sub)
+        Assert.True(Ui.Run(Function() f.IsDisposed))
+        Assert.False(Ui.Run(Function() f.TimerSearchWTimer.Enabled OrElse f.TimerDisplay.Enabled))
+    End Sub
 End Class

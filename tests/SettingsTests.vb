@@ -449,4 +449,27 @@ Public Class SettingsTests
         Assert.True(Ui.Run(Function() f.Controls.Find("txtIP1", True)(0).Enabled AndAlso f.Controls.Find("txtGway4", True)(0).Enabled))
     End Sub
 
+    <Fact>
+    Public Sub Leaving1026ForAnotherNodeStopsItsPolling()
+        Dim f = CType(OpenInSetupMode("1026"), ModuleSettingsForm4)
+        Assert.True(Ui.Run(Function() f.TimerSearch.Enabled))
+        ' The COM3 node shows frmCOM; the tree disposes the screen it leaves.
+        Ui.Run(Sub()
+                   Dim tree = WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1
+                   tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ports").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
+               End Sub)
+        Assert.False(Ui.Run(Function() f.TimerSearch.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub DirectionButton1026WritesItsCoilAndThePollShowsIt()
+        Dim f = OpenInSetupMode("1026")
+        Station0(15, 0, 112, 0, 3, 1, 0)
+        Dim b = CType(Shown(f, "cmdDO1"), Button)
+        ' The poll reads the three directions (coils 112-114): all CW.
+        Assert.True(Ui.WaitFor(Function() CStr(b.Tag) = "0", 10000))
+        Click(b, Function() Ui.Run(Function() b.Text = "CCW"))
+        ' Output 1's direction is coil 113; outputs 0 and 2 stay CW.
+        Assert.Equal(New Byte() {1, 1, 2}, Station0(1, 0, 112, 0, 3))
+    End Sub
 End Class
