@@ -25,7 +25,7 @@ Partial Public Class DigitalOutputForm5
         g_iDisconnectedCount = 0
 
         If g_isEthernetConnected = True Then
-            m_flgTCP = True
+            m_flgTCP = (g_strClientType = "TCP" Or g_strClientType = "UDP")
             m_sIP = g_arrCOMModule(g_iModuleIndex).sIP
             m_sServerIP = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sServerIP
             m_sPortTx = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sPortTx

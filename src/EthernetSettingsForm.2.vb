@@ -31,7 +31,7 @@ Partial Public Class EthernetSettingsForm
         modOperationMDI.g_iDisconnectedCount = 0
 
         If g_isEthernetConnected = True Then
-            m_flgTCP = True
+            m_flgTCP = (g_strClientType = "TCP" Or g_strClientType = "UDP")
 
             m_sIP = g_arrCOMModule(g_iModuleIndex).sIP
             m_sServerIP = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sServerIP

@@ -32,7 +32,7 @@ Partial Public Class EthernetSettingsForm2
         modOperationMDI.g_iDisconnectedCount = 0
 
         If g_isEthernetConnected = True Then
-            _usingTcp = True
+            _usingTcp = (g_strClientType = "TCP" Or g_strClientType = "UDP")
 
             m_sIP = g_arrCOMModule(g_iModuleIndex).sIP
             m_sServerIP = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sServerIP

@@ -449,4 +449,34 @@ Public Class SettingsTests
         Assert.True(Ui.Run(Function() f.Controls.Find("txtIP1", True)(0).Enabled AndAlso f.Controls.Find("txtGway4", True)(0).Enabled))
     End Sub
 
+    <Theory>
+    <InlineData("(24)1855S", "Modbus RTU Over TCP/IP")>
+    <InlineData("(25)1869", "Modbus RTU Over UDP/IP")>
+    <InlineData("(27)1955", "Modbus RTU Over TCP/IP")>
+    Public Sub EthernetScreensReadTheModuleOverRtuFrames(node As String, connection As String)
+        ' The search on the IP node, RTU frames over TCP or UDP on 5021, finds the module at its station.
+        Assert.Equal(0, CoreTests.m_Device.Value)
+        Ui.MainForm()
+        Dim station = node.Substring(1, 2)
+        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
+        Dim ip = Ui.Run(Function()
+                            tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ethernet").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "127.0.0.1")
+                            Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
+                            eth.cboConnection.Text = connection
+                            eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
+                            eth.txtPortTx.Text = "5021" : eth.txtPortRx.Text = "2000"
+                            eth.txtStationE0.Text = station : eth.txtStationE1.Text = station
+                            Ui.Messages.Clear()
+                            Dim main = WindowsApplication1.My.MyProject.Forms.frmMainMDI
+                            main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
+                            Return tree.SelectedNode
+                        End Function)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Ui.Run(Sub() tree.SelectedNode = ip.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = node))
+        ' Registers 214-219 of the stand-in hold zeros; the screen polls on.
+        Assert.True(Ui.WaitFor(Function() g_frmActiveForm.Controls.Find("lblSerialNumber", True).Any(Function(c) c.Text = "0000-0000-0000-0000-0000-0000"), 10000))
+        Thread.Sleep(3000)
+        Assert.Equal("Polling", Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text))
+    End Sub
+
 End Class
