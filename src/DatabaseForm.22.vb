@@ -183,7 +183,7 @@ ErrorBlock:
             Exit Sub
         End Try
         ' The current file name changes only after both probes succeed.
-        f_sDatabaseFile = OpenDatabaseFile.FileName
+        f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath + "/", Application.StartupPath + "\")
         Me.Text = "Database - " + f_sDatabaseFile
 
         ' g_cnControl is reopened only when the file differs from the last one opened. If that

@@ -195,7 +195,7 @@ ExportToExcelError_Handler:
             Exit Sub
         End Try
         ' The form switches to the new file only after the probe passes.
-        f_sDatabaseFile = OpenDatabaseFile.FileName
+        f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath & "/", Application.StartupPath & "\")
         Me.Text = "Database - " & f_sDatabaseFile
         ' The shared connection is reopened only when the file differs from the last one
         ' loaded. If that fails, the form is closed.

@@ -183,7 +183,7 @@ errP:
                     End Try
                     ' Only reached after both probes pass, so the current file changes only to a
                     ' readable database.
-                    f_sDatabaseFile = OpenDatabaseFile.FileName
+                    f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath & "/", Application.StartupPath & "\")
                     Me.Text = "Database - " & f_sDatabaseFile
                     ' The shared connection is reopened only when the file differs from the last
                     ' one used. If reopening fails, the form is closed.

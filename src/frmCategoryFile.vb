@@ -55,7 +55,6 @@ Public Class frmCategoryFile
         Catch ex As Exception
             MsgBox(LoadLangString("9002") + " " + s(UBound(s)) + Space(6), vbCritical, "ATC")
             Me.Close()
-            Me.Dispose()
             Exit Sub
         End Try
 
@@ -73,14 +72,12 @@ Public Class frmCategoryFile
             If m_BackupReader.HasRows = False Then
                 MsgBox(LoadLangString("9062") + " " + s(UBound(s)) + " " + LoadLangString("9063") + Space(6), vbInformation, "ATC")
                 Me.Close()
-                Me.Dispose()
                 Exit Sub
             End If
 
         Catch ex As Exception
             MsgBox(LoadLangString("9062") + " " + s(UBound(s)) + " " + LoadLangString("9064") + Space(6), vbCritical, "ATC")
             Me.Close()
-            Me.Dispose()
             Exit Sub
         End Try
 

@@ -336,10 +336,10 @@ Partial Public Class frmSMFlag
             strReceived = Modbus01H_ASCII(f_iStation, 200, iCount, False)
         End If
 
-        ' A lost COM port closes the form instead of showing stale flags.
+        ' A lost COM port closes the form instead of showing stale flags, once the dialog's loop runs:
+        ' FormClosing disposes the form, and a form disposed in Load makes ShowDialog throw.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
-            Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

@@ -24,12 +24,11 @@ Public Class frmTagInformation
         cmdTag.Parameters.AddWithValue("@Tags", If(f_strTag, ""))
 
         rs = cmdTag.ExecuteReader
-        ' If no row matches, the form disposes itself and the rest of the setup is skipped.
+        ' If no row matches, the form closes itself and the rest of the setup is skipped.
         rs.Read()
 
         If rs.HasRows = False Then
             Close()
-            Dispose()
         Else
             ' Category holds the primary ID in characters 1-4 and the secondary ID in 5-8. For
             ' example "12345678" gives MainID "1234" and SubID "5678". A shorter value gives

@@ -295,4 +295,61 @@ Public Class Db1188Tests
             btnImport.PerformClick()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ImportFromABackupWithNoSerialOfThisTypeGivesTheScreenBack()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sState As String = Ui.Run(Function()
+                                          ' The empty template as the backup: no serial number of any type.
+                                          Dim sBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "db1188_" & Guid.NewGuid().ToString("N") & ".mdb")
+                                          IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARControllerTemplate.mdb"), sBackup)
+                                          f.SSTabMain.SelectedTab = f.TabController
+                                          f.SSTabController.SelectedTab = f.TabTagName
+                                          f.SSTabTagName.SelectedTab = f.TabCategory
+                                          Dim sMessage As String = ""
+                                          ' frmCategoryFile's message, read and answered by a timer ticking in the modal loops.
+                                          Using t As New Timer With {.Interval = 200}
+                                              AddHandler t.Tick, Sub()
+                                                                     For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                                                         sMessage = CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m))
+                                                                         m.Close()
+                                                                     Next
+                                                                 End Sub
+                                              t.Start()
+                                              PickFile(f, f.OpenCategoryFile, sBackup)
+                                              f.btnImport.PerformClick()
+                                          End Using
+                                          Return sMessage.Trim() & "|" & WindowsApplication1.My.MyProject.Forms.frmCategoryFile.Visible & " " & f.Enabled & " " & f.TimerMonitor.Enabled
+                                      End Function)
+        Assert.Matches("^The contents of file \S*db1188_\w+\.mdb are empty\.\|False True True$", sState)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningTheLiveDatabaseAfterABackupBringsBackItsTabsAndPolling()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim states As List(Of String) = Ui.Run(Function()
+                                                   Dim sLive As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
+                                                   Dim sBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "db1188_" & Guid.NewGuid().ToString("N") & ".mdb")
+                                                   IO.File.Copy(sLive, sBackup)
+                                                   ' The Realtime Trends tab visited first: opening a backup resets its pens.
+                                                   f.SSTabMain.SelectedTab = f.TabRTTrend
+                                                   f.SSTabMain.SelectedTab = f.TabDatabase
+                                                   Dim l As New List(Of String)
+                                                   For Each sFile As String In {sBackup, sLive}
+                                                       PickFile(f, f.OpenDatabaseFile, sFile)
+                                                       CallMember(f, "cmdOpenDB_Click", f, EventArgs.Empty)
+                                                       l.Add(f.SSTabMain.TabPages.Contains(f.TabController) & " " & f.SSTabMain.TabPages.Contains(f.TabRTTrend) & " " & f.TimerMonitor.Enabled & " " & f.TimerDisplay.Enabled)
+                                                   Next
+                                                   Return l
+                                               End Function)
+        Assert.Equal(New List(Of String) From {"False False False False", "True True True True"}, states)
+    End Sub
+
+    ''' <summary>Picks sFile in the file dialog that the next click opens, as the user picks it there.</summary>
+    Private Shared Sub PickFile(f As Form, dlgFile As FileDialog, sFile As String)
+        f.BeginInvoke(Sub()
+                          GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFile).Text = sFile
+                          CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFile), Button).PerformClick()
+                      End Sub)
+    End Sub
 End Class
