@@ -269,6 +269,8 @@ ErrorBlock:
                         End If
                     Next i
                 End If
+                ' The pens' labels and switches exist once the Realtime Trends tab has been shown.
+                If m_flgTabRTTrendLoaded Then
                 For i = 1 To 8
                     If lblDataRight(i).Text = "None" Then
                         cmdSwitch(i).Image = Image16.Images(5)
@@ -280,6 +282,7 @@ ErrorBlock:
                         arrSwitch(i) = TimerRealTime.Enabled
                     End If
                 Next i
+                End If
             End If
         End If
 

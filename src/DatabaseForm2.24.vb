@@ -282,6 +282,8 @@ ExportToExcelError_Handler:
 
             ' TimerRealTime is always stopped by this point, so every unit ends switched off.
             ' Units showing "None" are also switched off.
+            ' The pens' labels and switches exist once the Realtime Trends tab has been shown.
+            If m_flgTabRTTrendLoaded Then
             For iUnit = 1 To 8
                 If lblDataRight(iUnit).Text = "None" Then
                     cmdSwitch(iUnit).Image = Image16.Images(5)
@@ -291,6 +293,7 @@ ExportToExcelError_Handler:
                     arrSwitch(iUnit) = TimerRealTime.Enabled
                 End If
             Next iUnit
+            End If
         End If
 
         ' This is remembered so the next open can tell whether the file changed.

@@ -274,6 +274,8 @@ errP:
                         End If
                         ' TimerRealTime is off by this point on every path, so each switch shows
                         ' image 5 and arrSwitch is False.
+                        ' The pens' labels and switches exist once the Realtime Trends tab has been shown.
+                        If m_flgTabRTTrendLoaded Then
                         For Tmp As Integer = 1 To 8
                             If lblDataRight(Tmp).Text = "None" Then
                                 cmdSwitch(Tmp).Image = Image16.Images(5)
@@ -283,6 +285,7 @@ errP:
                                 arrSwitch(Tmp) = TimerRealTime.Enabled
                             End If
                         Next Tmp
+                        End If
                     End If
                     ' Recorded last, so the next open compares against the file now in use.
                     m_sLastDBFile = f_sDatabaseFile

@@ -331,9 +331,6 @@ Public Class Db1188Tests
                                                    Dim sLive As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
                                                    Dim sBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "db1188_" & Guid.NewGuid().ToString("N") & ".mdb")
                                                    IO.File.Copy(sLive, sBackup)
-                                                   ' The Realtime Trends tab visited first: opening a backup resets its pens.
-                                                   f.SSTabMain.SelectedTab = f.TabRTTrend
-                                                   f.SSTabMain.SelectedTab = f.TabDatabase
                                                    Dim l As New List(Of String)
                                                    For Each sFile As String In {sBackup, sLive}
                                                        PickFile(f, f.OpenDatabaseFile, sFile)
