@@ -39,12 +39,18 @@ if [ "$1" = "stop" ]; then
     exit 0
 fi
 
-# Win32 stand-in: built when missing or older than its source; copied beside the program.
+# Win32 stand-in: built when missing or older than its source; copied beside the program when it
+# differs. A running program has both files mapped: each is renewed under a new inode (mv), never
+# rewritten in place.
 if [ ! -f "$NATIVE/libwin32.so" ] || [ "$NATIVE/win32.c" -nt "$NATIVE/libwin32.so" ]; then
-    gcc -shared -fPIC -O2 -Wall -Wl,-soname,libwin32.so -o "$NATIVE/libwin32.so" "$NATIVE/win32.c" -ldl
+    gcc -shared -fPIC -O2 -Wall -Wl,-soname,libwin32.so -o "$NATIVE/libwin32.so.$$" "$NATIVE/win32.c" -ldl
+    mv -f "$NATIVE/libwin32.so.$$" "$NATIVE/libwin32.so"
 fi
 for d in $LINK_DIRS; do
-    if [ -d "$d" ]; then cp -p "$NATIVE/libwin32.so" "$d/"; fi
+    if [ -d "$d" ] && ! cmp -s "$NATIVE/libwin32.so" "$d/libwin32.so"; then
+        cp -p "$NATIVE/libwin32.so" "$d/libwin32.so.$$"
+        mv -f "$d/libwin32.so.$$" "$d/libwin32.so"
+    fi
 done
 
 # Device stand-in: built when missing or older than any of its files.
