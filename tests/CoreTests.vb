@@ -93,7 +93,7 @@ Public Class CoreTests
                    Dim f = WindowsApplication1.My.MyProject.Forms.frmMainMDI
                    f.BeginInvoke(New Action(Sub() f.ToolbarSearch.PerformClick()))
                End Sub)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000), Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status2.Text & " " & g_strErrMessage & " " & String.Join("|", Ui.Messages)))
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000), Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status2.Text & " " & g_strErrMessage & " " & String.Join("|", Ui.Messages)))
         Return Ui.Run(Function() String.Join(",", node.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
     End Function
 

@@ -50,7 +50,7 @@ Public Class SettingsTests
                              f.BeginInvoke(New Action(Sub() f.ToolbarSearch.PerformClick()))
                              Return tree.SelectedNode
                          End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
         Return Ui.Run(Function()
                           Assert.Equal("(*)" & type, com.Nodes(0).Text)
                           tree.SelectedNode = com.Nodes(0)
@@ -389,7 +389,7 @@ Public Class SettingsTests
                              main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
                              Return node
                          End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
         Ui.Run(Sub() tree.SelectedNode = com.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "(31)3289"))
         Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm15)
         Assert.True(Ui.WaitFor(Function() f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
@@ -495,7 +495,7 @@ Public Class SettingsTests
                             main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
                             Return tree.SelectedNode
                         End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))), 60000))
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
         Ui.Run(Sub() tree.SelectedNode = ip.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = node))
         ' Registers 214-219 of the stand-in hold zeros; the screen polls on.
         Assert.True(Ui.WaitFor(Function() g_frmActiveForm.Controls.Find("lblSerialNumber", True).Any(Function(c) c.Text = "0000-0000-0000-0000-0000-0000"), 10000))
