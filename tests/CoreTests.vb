@@ -112,12 +112,9 @@ Public Class CoreTests
         Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = com.Nodes(0))
     End Sub
 
-    <Theory>
-    <InlineData("Modbus RTU Over TCP/IP", "TCP_RTU", "5021")>
-    <InlineData("Modbus RTU Over UDP/IP", "UDP_RTU", "5021")>
-    <InlineData("Modbus TCP/IP", "TCP", "5020")>
-    <InlineData("Modbus UDP/IP", "UDP", "5020")>
-    Public Sub EthernetSearchAddsTheFirstModuleFound(sConnection As String, sClientType As String, sPort As String)
+    ''' <summary>Searches the 127.0.0.1 node over the link set in frmEthernet, as the user sets it
+    ''' there, from station iFrom to iTo; returns the module nodes added.</summary>
+    Friend Shared Function SearchEthernet(sConnection As String, sPort As String, iFrom As Integer, iTo As Integer) As String
         Assert.Equal(0, m_Device.Value)
         Ui.MainForm()
         Dim ip = Ui.Run(Function()
@@ -126,10 +123,19 @@ Public Class CoreTests
                             eth.cboConnection.Text = sConnection
                             eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
                             eth.txtPortTx.Text = sPort : eth.txtPortRx.Text = "2000"
-                            eth.txtStationE0.Text = "0" : eth.txtStationE1.Text = "3"
+                            eth.txtStationE0.Text = CStr(iFrom) : eth.txtStationE1.Text = CStr(iTo)
                             Return node
                         End Function)
-        Dim sNodes = Search(ip)
+        Return Search(ip)
+    End Function
+
+    <Theory>
+    <InlineData("Modbus RTU Over TCP/IP", "TCP_RTU", "5021")>
+    <InlineData("Modbus RTU Over UDP/IP", "UDP_RTU", "5021")>
+    <InlineData("Modbus TCP/IP", "TCP", "5020")>
+    <InlineData("Modbus UDP/IP", "UDP", "5020")>
+    Public Sub EthernetSearchAddsTheFirstModuleFound(sConnection As String, sClientType As String, sPort As String)
+        Dim sNodes = SearchEthernet(sConnection, sPort, 0, 3)
         Assert.Equal(sClientType, g_strClientType)
         ' Station 0 of modules.txt is a 1060 in set-up mode; the search stops at the first module.
         Assert.Contains("1060", sNodes)

@@ -353,17 +353,6 @@ Public Class FrmMainTests
         Assert.False(Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.AnalogIoForm.TimerSearch.Enabled))
     End Sub
 
-    ''' <summary>A register of a module of the device stand-in (Modbus TCP, 03H).</summary>
-    Private Shared Function DeviceReads(iStation As Integer, iAddr As Integer) As Integer
-        Dim frame As Byte() = {0, 1, 0, 0, 0, 6, CByte(iStation), 3, CByte(iAddr >> 8), CByte(iAddr And 255), 0, 1}
-        Dim r(10) As Byte
-        Using c As New TcpClient("127.0.0.1", 5020)
-            c.GetStream().Write(frame, 0, frame.Length)
-            c.GetStream().Read(r, 0, r.Length)
-        End Using
-        Return r(9) * 256 + r(10)
-    End Function
-
     ''' <summary>Opens frmWiFi with a screen's WiFi button, as a click there does.</summary>
     Private Shared Function OpenWiFi(f As Form, cmd As Button) As frmWiFi
         Ui.Run(Sub() f.BeginInvoke(New Action(Sub() cmd.PerformClick())))
@@ -395,7 +384,7 @@ Public Class FrmMainTests
             DeviceHolds(0, 223, 0)
             WiFiOK(wifi, "S")
             Assert.True(Ui.WaitFor(Function() Not wifi.Visible), String.Join("|", Ui.Messages))
-            Assert.Equal(AscW("S"), DeviceReads(0, 9162))
+            Assert.Equal(New Byte() {3, 2, 0, AscW("S")}, SettingsTests.Station0(3, &H23, &HCA, 0, 1))
         Finally
             DeviceHolds(0, 210, &H1060)
             DeviceHolds(0, 223, 0)
@@ -412,7 +401,7 @@ Public Class FrmMainTests
             Assert.Equal("Server", Ui.Run(Function() wifi.cboMode.Text))
             WiFiOK(wifi, "S")
             Assert.True(Ui.WaitFor(Function() Not wifi.Visible), String.Join("|", Ui.Messages))
-            Assert.Equal(AscW("S"), DeviceReads(0, 9162))
+            Assert.Equal(New Byte() {3, 2, 0, AscW("S")}, SettingsTests.Station0(3, &H23, &HCA, 0, 1))
         Finally
             DeviceHolds(0, 210, &H1060)
         End Try

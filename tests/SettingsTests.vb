@@ -21,7 +21,7 @@ Public Class SettingsTests
 
     ''' <summary>Sends one request to station 0 of the device stand-in (the module in setup mode,
     ''' stubs/device/modules.txt) on its Modbus TCP port and returns the reply's function code and data.</summary>
-    Private Shared Function Station0(ParamArray pdu() As Byte) As Byte()
+    Friend Shared Function Station0(ParamArray pdu() As Byte) As Byte()
         Using c As New TcpClient("127.0.0.1", 5020)
             Dim req = New Byte() {0, 1, 0, 0, 0, CByte(pdu.Length + 1), 0}.Concat(pdu).ToArray()
             c.GetStream().Write(req, 0, req.Length)
@@ -39,21 +39,8 @@ Public Class SettingsTests
         Assert.Equal(0, CoreTests.m_Device.Value)
         m_flgRetyped = True
         Station0(6, 0, 210, CByte(Convert.ToInt32(type.Substring(0, 2), 16)), CByte(Convert.ToInt32(type.Substring(2), 16)))
-        Ui.MainForm()
-        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
-        Dim com = Ui.Run(Function()
-                             tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ports").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
-                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = "0"
-                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = "0"
-                             Ui.Messages.Clear()
-                             Dim f = WindowsApplication1.My.MyProject.Forms.frmMainMDI
-                             f.BeginInvoke(New Action(Sub() f.ToolbarSearch.PerformClick()))
-                             Return tree.SelectedNode
-                         End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
+        CoreTests.OpenFromCom3(0, "(*)" & type)
         Return Ui.Run(Function()
-                          Assert.Equal("(*)" & type, com.Nodes(0).Text)
-                          tree.SelectedNode = com.Nodes(0)
                           Ui.Messages.Clear()
                           Return g_frmActiveForm
                       End Function)
@@ -377,20 +364,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub ConverterUpdateReachesTheModuleWithItsMac()
         ' The search on COM3 finds the device stand-in's 3289 (station 31); its node opens the screen.
-        Ui.MainForm()
-        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
-        Dim com = Ui.Run(Function()
-                             Dim node = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ports").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3")
-                             tree.SelectedNode = node
-                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = "31"
-                             WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = "31"
-                             Ui.Messages.Clear()
-                             Dim main = WindowsApplication1.My.MyProject.Forms.frmMainMDI
-                             main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
-                             Return node
-                         End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
-        Ui.Run(Sub() tree.SelectedNode = com.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "(31)3289"))
+        CoreTests.OpenFromCom3(31, "(31)3289")
         Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm15)
         Assert.True(Ui.WaitFor(Function() f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
         Ui.Run(Sub()
@@ -479,24 +453,9 @@ Public Class SettingsTests
     <InlineData("(27)1955", "Modbus RTU Over TCP/IP")>
     Public Sub EthernetScreensReadTheModuleOverRtuFrames(node As String, connection As String)
         ' The search on the IP node, RTU frames over TCP or UDP on 5021, finds the module at its station.
-        Assert.Equal(0, CoreTests.m_Device.Value)
-        Ui.MainForm()
-        Dim station = node.Substring(1, 2)
-        Dim tree = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1)
-        Dim ip = Ui.Run(Function()
-                            tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Ethernet").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "127.0.0.1")
-                            Dim eth = WindowsApplication1.My.MyProject.Forms.frmEthernet
-                            eth.cboConnection.Text = connection
-                            eth.txtIP1.Text = "127" : eth.txtIP2.Text = "0" : eth.txtIP3.Text = "0" : eth.txtIP4.Text = "1"
-                            eth.txtPortTx.Text = "5021" : eth.txtPortRx.Text = "2000"
-                            eth.txtStationE0.Text = station : eth.txtStationE1.Text = station
-                            Ui.Messages.Clear()
-                            Dim main = WindowsApplication1.My.MyProject.Forms.frmMainMDI
-                            main.BeginInvoke(New Action(Sub() main.ToolbarSearch.PerformClick()))
-                            Return tree.SelectedNode
-                        End Function)
-        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0901"))) AndAlso Not g_isInSearching, 60000))
-        Ui.Run(Sub() tree.SelectedNode = ip.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = node))
+        Dim station = CInt(node.Substring(1, 2))
+        Assert.Equal(node, CoreTests.SearchEthernet(connection, "5021", station, station))
+        Ui.Run(Sub() g_SelectedNode.TreeView.SelectedNode = g_SelectedNode.Nodes(0))
         ' Registers 214-219 of the stand-in hold zeros; the screen polls on.
         Assert.True(Ui.WaitFor(Function() g_frmActiveForm.Controls.Find("lblSerialNumber", True).Any(Function(c) c.Text = "0000-0000-0000-0000-0000-0000"), 10000))
         Thread.Sleep(3000)
