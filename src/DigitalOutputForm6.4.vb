@@ -290,7 +290,7 @@ CheckDIDOSteady:
                 txtDI.Text = ""
             End If
             sReadDI = HexToBin(sReadDIDO)
-            sReadDI = Reverse(sReadDI)
+            sReadDIDO = Reverse(sReadDI)
         Else
             If sReadDIDO = "" Then
                 sReadDIDO = "0000"

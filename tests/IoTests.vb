@@ -281,4 +281,15 @@ Public Class IoTests
         Assert.Equal({"128", "RF Input(2)", "NOP"}, rows)
     End Sub
 
+    <Fact>
+    Public Sub RfScreenShowsEachInputInItsBulbAndGridRow()
+        CoreTests.OpenFromCom3(28, "(28)3016U")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.DigitalOutputForm6)
+        ' Inputs 0 and 7 on: the reply byte is 81. Per input: its grid value, then its bulb's Tag.
+        Ui.Run(Function() modModbusRTU.Modbus05H_RTU(28, 0, "FF") & modModbusRTU.Modbus05H_RTU(28, 7, "FF"))
+        Dim seen = Function() f.txtDI.Text & " " & String.Join(",", Enumerable.Range(0, 8).Select(Function(i) CStr(f.GridMapping.Rows(i).Cells(2).Value) & CStr(f.Controls.Find("picDI" & i, True)(0).Tag)))
+        Ui.WaitFor(Function() f.txtDI.Text = "0x81", 10000)
+        Assert.Equal("0x81 11,00,00,00,00,00,00,11", Ui.Run(seen))
+    End Sub
+
 End Class
