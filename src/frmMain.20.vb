@@ -274,7 +274,7 @@ Partial Public Class frmMain
 
         f_iModInfoIndex = m_SelectedNode.Index
 
-        iTemp = Val("&H" & m_iStation)
+        iTemp = m_iStation
         sTemp = Hex(iTemp)
 
         txtHex1188.Text = IIf(Len(sTemp) = 1, "0" & sTemp, sTemp)

@@ -419,4 +419,12 @@ Public Class FrmMainTests
         Assert.True(Ui.Run(Function() f.IsDisposed))
         Assert.False(Ui.Run(Function() f.TimerSearchWTimer.Enabled OrElse f.TimerDisplay.Enabled))
     End Sub
+
+    <Fact>
+    Public Sub ControllerPanelOfTheOldMainWindowShowsItsStationInHexAndDecimal()
+        Dim f = OpenFromTreeAs4848(33, 35)
+        SelectInOldMainWindow(f, "(35)5288")
+        Assert.True(Ui.WaitFor(Function() f.txtDec1188.Text <> ""), Ui.Run(Function() f.txtHex1188.Text))
+        Assert.Equal({"*23", "35"}, Ui.Run(Function() {f.txtHex1188.Text, f.txtDec1188.Text}))
+    End Sub
 End Class
