@@ -141,7 +141,7 @@ Partial Public Class ModuleSettingsForm11
         iTimeBeforeAction = dtNow.Ticks / 10000
 
         'Can't query DIDO and Value at the same time since the limitation by the spec of Modbus RTU protocol
-        If g_flgQueryDIDO Then DisplayDIDO() : Exit Sub
+        If g_flgQueryDIDO Then DisplayDIDO() : GoTo SetInterval
         'MODULE -D1415----------------------------------------------------------------------------
         Call DisplayDIDO()
         ' DisplayDIDO can switch the timer off; in that case the reads below are skipped.
@@ -178,6 +178,7 @@ Partial Public Class ModuleSettingsForm11
             Call ClearDIDOForTimeout("Disconnected")
         End If
         '-------------------------------------------------------------------------------------------------
+SetInterval:
         On Error Resume Next
         dtNow = Now 'Get current Date and Time
         iTimeAfterAction = dtNow.Ticks / 10000

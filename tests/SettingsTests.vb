@@ -462,4 +462,18 @@ Public Class SettingsTests
         Assert.Equal("Polling", Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text))
     End Sub
 
+    <Fact>
+    Public Sub Thermocouple1819ScreenIsDrawnWhileItPollsTheSerialLine()
+        CoreTests.OpenFromCom3(22, "(22)1819")
+        Dim f = Ui.Run(Function() CType(g_frmActiveForm, ModuleSettingsForm11))
+        ' A serial poll takes longer than the designer's 100 ms: the interval follows it, so the
+        ' message loop has time to paint the screen between ticks.
+        Dim painted As Boolean
+        Ui.Run(Sub()
+                   AddHandler f.grpARModules.Paint, Sub() painted = True
+                   f.grpARModules.Invalidate()
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() painted, 5000), "not painted; interval " & Ui.Run(Function() f.TimerSearch.Interval))
+    End Sub
+
 End Class
