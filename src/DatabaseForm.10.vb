@@ -295,7 +295,7 @@ Process:
                 End If
 
                 ' Importing from the database file this screen already uses is refused.
-                If .FileName = f_sDatabaseFile Then
+                If Replace(.FileName, Application.StartupPath & "/", Application.StartupPath & "\") = f_sDatabaseFile Then
                     MsgBox(LoadLangString("9050") & Space(6), MsgBoxStyle.Exclamation, "Control Monitor")
                     Exit Sub
                 End If

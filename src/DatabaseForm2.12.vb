@@ -339,7 +339,7 @@ goto_B1:
         dlgFile.FileName = m_sCategoryFile
         If dlgFile.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
-        If dlgFile.FileName = f_sDatabaseFile Then
+        If Replace(dlgFile.FileName, Application.StartupPath & "/", Application.StartupPath & "\") = f_sDatabaseFile Then
             MsgBox(LoadLangString("9050") & Space(6), MsgBoxStyle.Exclamation, "ATC")
             Exit Sub
         Else

@@ -252,7 +252,7 @@ NormalQuery:
             If .ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
-            If .FileName = f_sDatabaseFile Then
+            If Replace(.FileName, Application.StartupPath & "/", Application.StartupPath & "\") = f_sDatabaseFile Then
                 MsgBox(LoadLangString("9050") & Space(6), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "ATC")
                 Exit Sub
             Else

@@ -370,4 +370,46 @@ Public Class Db5288Tests
                    End Sub)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ImportRefusesTheLiveDatabaseOfEachControllerScreen()
+        Ui.Run(Sub()
+                   Connect()
+                   For Each sType In {"1188", "5288", "5388"}
+                       Dim sMdb = If(sType = "5388", "ARController_53.mdb", "ARController.mdb")
+                       Dim f As Object = If(sType = "1188", CType(WindowsApplication1.My.MyProject.Forms.DatabaseForm, Form), If(sType = "5288", CType(WindowsApplication1.My.MyProject.Forms.DatabaseForm2, Form), WindowsApplication1.My.MyProject.Forms.DatabaseForm3))
+                       OpenDb(sMdb)
+                       Dim sSNum As String = Nothing
+                       Dim sMessages As New List(Of String)
+                       Try
+                           If sType = "5388" Then f.UseTcp = False
+                           f.f_sProtocol = "RTU" : f.f_iStation = If(sType = "1188", 34, If(sType = "5288", 35, 36)) : f.f_iBaudRate = 9600
+                           f.f_sSettings = "--" : f.f_sModuleType = sType
+                           If sType <> "1188" Then f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "RTU"
+                           ' The live file's name as the controller panel gives it.
+                           f.f_sDatabaseFile = Application.StartupPath & "\" & sMdb
+                           g_sOpenDBForm = sType
+                           f.Show()
+                           sSNum = CStr(Member(f, "m_sSNum"))
+                           Sql("Insert Into CategoryPrimary Values ('" & sSNum & "','0001','Kept')")
+                           Member(f, "SSTabMain").SelectedTab = Member(f, "TabController")
+                           Member(f, "SSTabController").SelectedTab = Member(f, "TabTagName")
+                           Member(f, "SSTabTagName").SelectedTab = Member(f, "TabCategory")
+                           ' The messages shown, read by a timer that ticks before Import's answering one.
+                           Using t As New Timer With {.Interval = 1}
+                               AddHandler t.Tick, Sub() sMessages.AddRange(Application.OpenForms.Cast(Of Form)().Where(Function(m) m.GetType().Name = "MessageBoxForm").Select(Function(m) CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m)).Trim()))
+                               t.Start()
+                               Db1188Tests.Import(f, Member(f, "OpenCategoryFile"), Member(f, "btnImport"), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sMdb), sSNum)
+                           End Using
+                           Assert.Contains("You can not select the ARController.mdb file.", sMessages)
+                           Assert.Equal(1, gf_GetRowCount("Select Count(*) From CategoryPrimary Where SNum='" & sSNum & "'"))
+                       Finally
+                           Member(f, "TimerMonitor").Enabled = False
+                           Member(f, "TimerDisplay").Enabled = False
+                           Sql("Delete From CategoryPrimary Where SNum='" & sSNum & "'")
+                           CloseDb()
+                       End Try
+                   Next
+               End Sub)
+    End Sub
 End Class
