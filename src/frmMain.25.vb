@@ -32,7 +32,7 @@ Partial Public Class frmMain
         ' The root "PC" node has no module nodes under it, so nothing is cleared and no message is
         ' shown.
         If m_SelectedNode.Text = "PC" Then Exit Sub
-        Call modOperation.RemoveModuleNodes(m_SelectedNode)
+        Call modOperation.RemoveModuleNodes(g_SelectedNode)
         ReArrangePictureBox(Me.picNone)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.TimerInsertMonitor.Enabled = False

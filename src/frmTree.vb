@@ -37,9 +37,8 @@ Public Class frmTree
         End If
 
 
-        ' When this flag is set, it is consumed here and this one selection event is ignored.
+        ' While RemoveModuleNodes runs, every selection event its removals raise is ignored.
         If g_flgRemoveModuleNodes Then
-            g_flgRemoveModuleNodes = False
 
             Return
         End If
@@ -134,8 +133,7 @@ Public Class frmTree
             End If
         End If
 
-        ' Checked again after the prompts. Unlike the check at the top, this one leaves the flag
-        ' set.
+        ' Checked again after the prompts.
         If g_flgRemoveModuleNodes Then
             Return
         End If

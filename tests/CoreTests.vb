@@ -290,4 +290,40 @@ Public Class CoreTests
         Assert.True(Ui.WaitFor(Function() bReturned), "ShowDialog did not return")
         Assert.True(Ui.WaitFor(Function() f.Enabled AndAlso WindowsApplication1.My.MyProject.Forms.frmTree.Enabled), "the main window stays disabled")
     End Sub
+
+    ''' <summary>Runs stubs/device-up.sh with sArg: "stop" ends the device side, as pulling the line
+    ''' does (the program's open port loses its far end); "" starts it again on a new line.</summary>
+    Friend Shared Sub Device(sArg As String)
+        Assert.Equal(0, m_Device.Value)
+        Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "device-up.sh") & " " & sArg) With {.UseShellExecute = False}
+        psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
+        Using p = Diagnostics.Process.Start(psi)
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LostPortOnThe1060NScreenIsNamedAndTakesAllThePortsModuleNodes()
+        Assert.Equal(0, m_Device.Value)
+        Ui.MainForm()
+        Dim com = Ui.Run(Function()
+                             Dim node = SelectNode("Ports", "COM3")
+                             Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
+                             frm.txtStation0.Text = "12" : frm.txtStation1.Text = "13"
+                             Return node
+                         End Function)
+        Assert.Equal("(12)1060N,(13)1068", Search(com))
+        Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes(0))
+        Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
+        ' Removing the open node selects (13)1068, removing that one the Ethernet root.
+        Ui.Messages.Clear()
+        Device("stop")
+        Try
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
+            Assert.Equal("COM3 " & LoadLangString("0920"), Ui.Run(Function() Ui.Messages(0).Trim()))
+            Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
+        Finally
+            Device("")
+        End Try
+    End Sub
 End Class

@@ -419,4 +419,20 @@ Public Class FrmMainTests
         Assert.True(Ui.Run(Function() f.IsDisposed))
         Assert.False(Ui.Run(Function() f.TimerSearchWTimer.Enabled OrElse f.TimerDisplay.Enabled))
     End Sub
+
+    <Fact>
+    Public Sub LostPortOn4848TakesThePortsNodesFromTheMainTreeAndANewSearchListsThemOnce()
+        OpenFromTreeAs4848(32, 33)
+        Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
+        Ui.Messages.Clear()
+        CoreTests.Device("stop")
+        Try
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
+            Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
+        Finally
+            CoreTests.Device("")
+        End Try
+        OpenFromTreeAs4848(32, 33)
+        Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
+    End Sub
 End Class
