@@ -301,7 +301,7 @@ OutOfSub1:
             Call ClearWTimerForTimeout()
             ' Module nodes are removed from the tree only when the port itself is gone, not on a
             ' plain timeout.
-            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then Call RemoveModuleNodes(m_SelectedNode)
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then Call RemoveModuleNodes(g_SelectedNode)
             If flgAlarm = True Then VB.MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "Contoso")
             Return False
         End If

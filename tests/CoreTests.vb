@@ -315,9 +315,10 @@ Public Class CoreTests
         Assert.Equal("(12)1060N,(13)1068", Search(com))
         Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes(0))
         Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
-        ' Removing the open node selects (13)1068, removing that one the Ethernet root.
+        ' Removing the open node selects (13)1068, removing that one the Ethernet root. Stopped on
+        ' the UI thread, so between two polls of the screen.
         Ui.Messages.Clear()
-        Device("stop")
+        Ui.Run(Sub() Device("stop"))
         Try
             Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
             Assert.Equal("COM3 " & LoadLangString("0920"), Ui.Run(Function() Ui.Messages(0).Trim()))

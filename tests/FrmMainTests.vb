@@ -425,7 +425,8 @@ Public Class FrmMainTests
         OpenFromTreeAs4848(32, 33)
         Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
         Ui.Messages.Clear()
-        CoreTests.Device("stop")
+        ' Stopped on the UI thread, so between two polls of the screen.
+        Ui.Run(Sub() CoreTests.Device("stop"))
         Try
             Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
             Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
