@@ -427,4 +427,21 @@ Public Class FrmMainTests
         Assert.True(Ui.WaitFor(Function() f.txtDec1188.Text <> ""), Ui.Run(Function() f.txtHex1188.Text))
         Assert.Equal({"*23", "35"}, Ui.Run(Function() {f.txtHex1188.Text, f.txtDec1188.Text}))
     End Sub
+
+    <Fact>
+    Public Sub LostPortOn4848TakesThePortsNodesFromTheMainTreeAndANewSearchListsThemOnce()
+        OpenFromTreeAs4848(32, 33)
+        Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
+        Ui.Messages.Clear()
+        ' Stopped on the UI thread, so between two polls of the screen.
+        Ui.Run(Sub() CoreTests.Device("stop"))
+        Try
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
+            Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
+        Finally
+            CoreTests.Device("")
+        End Try
+        OpenFromTreeAs4848(32, 33)
+        Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
+    End Sub
 End Class
