@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ''' <summary>The 5288 (DatabaseForm2, WiFi) and 5388 (DatabaseForm3, Ethernet) controller database
 ''' screens and the historical pen picker frmSetPens: against the device stand-in's 5288 (station
-''' 35) and 5388 (station 36) over RTU frames on TCP 127.0.0.1, or against a scratch .mdb.</summary>
+''' 35) and 5388 (station 36) over RTU frames on TCP 127.0.0.1, or against a scratch .mdb. The
+''' Import refusal test also takes the 1188's DatabaseForm (station 34).</summary>
 Public Class Db5288Tests
     Private Const SNUM As String = "000100020003000400050006"
     Private Const ALL As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
