@@ -39,7 +39,6 @@ Public Class frmTree
 
         ' While RemoveModuleNodes runs, every selection event its removals raise is ignored.
         If g_flgRemoveModuleNodes Then
-
             Return
         End If
 

@@ -63,19 +63,22 @@ Public Class CoreTests
     End Function
 
     ''' <summary>Starts the device stand-in once (stubs/device-up.sh, idempotent), COM3 linked beside the tests.</summary>
-    Friend Shared ReadOnly m_Device As New Lazy(Of Integer)(Function()
-                                                                 Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-                                                                 Do Until d Is Nothing OrElse IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
-                                                                     d = d.Parent
-                                                                 Loop
-                                                                 Assert.True(d IsNot Nothing, "stubs/device-up.sh not found above the tests' folder")
-                                                                 Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(d.FullName, "stubs", "device-up.sh")) With {.UseShellExecute = False}
-                                                                 psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
-                                                                 Using p = Diagnostics.Process.Start(psi)
-                                                                     p.WaitForExit()
-                                                                     Return p.ExitCode
-                                                                 End Using
-                                                             End Function)
+    Friend Shared ReadOnly m_Device As New Lazy(Of Integer)(Function() DeviceUp(""))
+
+    ''' <summary>Runs stubs/device-up.sh with sArg, COM3 linked beside the tests; returns its exit code.</summary>
+    Private Shared Function DeviceUp(sArg As String) As Integer
+        Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until d Is Nothing OrElse IO.File.Exists(IO.Path.Combine(d.FullName, "stubs", "device-up.sh"))
+            d = d.Parent
+        Loop
+        Assert.True(d IsNot Nothing, "stubs/device-up.sh not found above the tests' folder")
+        Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(d.FullName, "stubs", "device-up.sh") & " " & sArg) With {.UseShellExecute = False}
+        psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
+        Using p = Diagnostics.Process.Start(psi)
+            p.WaitForExit()
+            Return p.ExitCode
+        End Using
+    End Function
 
     ''' <summary>Selects a root's child node by text, as a click in the tree does.</summary>
     Private Shared Function SelectNode(sRoot As String, sText As String) As TreeNode
@@ -98,19 +101,21 @@ Public Class CoreTests
     End Function
 
     ''' <summary>Opens a module's screen as the user does: a search on COM3 at its station of the
-    ''' device stand-in, then a click on the node found (sNode, e.g. "(7)1038").</summary>
-    Friend Shared Sub OpenFromCom3(iStation As Integer, sNode As String)
+    ''' device stand-in (or from it to iTo), then a click on the first node found (sNode, e.g.
+    ''' "(7)1038", or the nodes found, e.g. "(12)1060N,(13)1068"). Returns the COM3 node.</summary>
+    Friend Shared Function OpenFromCom3(iStation As Integer, sNode As String, Optional iTo As Integer = -1) As TreeNode
         Assert.Equal(0, m_Device.Value)
         Ui.MainForm()
         Dim com = Ui.Run(Function()
                              Dim node = SelectNode("Ports", "COM3")
                              Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
-                             frm.txtStation0.Text = CStr(iStation) : frm.txtStation1.Text = CStr(iStation)
+                             frm.txtStation0.Text = CStr(iStation) : frm.txtStation1.Text = CStr(If(iTo < 0, iStation, iTo))
                              Return node
                          End Function)
         Assert.Equal(sNode, Search(com))
         Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = com.Nodes(0))
-    End Sub
+        Return com
+    End Function
 
     ''' <summary>Searches the 127.0.0.1 node over the link set in frmEthernet, as the user sets it
     ''' there, from station iFrom to iTo; returns the module nodes added.</summary>
@@ -295,25 +300,12 @@ Public Class CoreTests
     ''' does (the program's open port loses its far end); "" starts it again on a new line.</summary>
     Friend Shared Sub Device(sArg As String)
         Assert.Equal(0, m_Device.Value)
-        Dim psi As New Diagnostics.ProcessStartInfo("sh", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "device-up.sh") & " " & sArg) With {.UseShellExecute = False}
-        psi.EnvironmentVariables("DEVICE_LINK_DIRS") = AppDomain.CurrentDomain.BaseDirectory
-        Using p = Diagnostics.Process.Start(psi)
-            p.WaitForExit()
-        End Using
+        DeviceUp(sArg)
     End Sub
 
     <Fact>
     Public Sub LostPortOnThe1060NScreenIsNamedAndTakesAllThePortsModuleNodes()
-        Assert.Equal(0, m_Device.Value)
-        Ui.MainForm()
-        Dim com = Ui.Run(Function()
-                             Dim node = SelectNode("Ports", "COM3")
-                             Dim frm = WindowsApplication1.My.MyProject.Forms.frmCOM
-                             frm.txtStation0.Text = "12" : frm.txtStation1.Text = "13"
-                             Return node
-                         End Function)
-        Assert.Equal("(12)1060N,(13)1068", Search(com))
-        Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes(0))
+        Dim com = OpenFromCom3(12, "(12)1060N,(13)1068", 13)
         Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
         ' Removing the open node selects (13)1068, removing that one the Ethernet root. Stopped on
         ' the UI thread, so between two polls of the screen.
