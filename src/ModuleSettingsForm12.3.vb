@@ -264,9 +264,7 @@ UpdateEthernet:
         If g_sGartatiaKey = "GartatiaKey" Then
             txtDec1188.Text = CStr(g_iStation)
         Else
-            ' The station's decimal digits are read as hex, so station 10 shows hex "10" and
-            ' decimal 16.
-            iDec = Val("&H" & CStr(g_iStation))
+            iDec = g_iStation
             sHex = Hex(iDec)
             txtHex1188.Text = IIf(Len(sHex) = 1, "0" & sHex, sHex)
             ' The leading "*" marks that the station was shown in update mode.

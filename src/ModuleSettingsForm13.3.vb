@@ -266,9 +266,7 @@ ErrHandler:
             txtDec1188.Text = CStr(g_iStation)
             '獨有項目
         Else
-            ' The station number's decimal digits are read as hex. Station 12 shows "12" in
-            ' the hex box and 18 in the decimal box.
-            iStation = Val("&H" & CStr(g_iStation))
+            iStation = g_iStation
             sHex = Hex(iStation)
             ' The hex text is padded to two digits, so 5 shows as "05".
             txtHex1188.Text = IIf(Len(sHex) = 1, "0" & sHex, sHex)

@@ -278,8 +278,8 @@ Partial Public Class frmMain
         sTemp = Hex(iTemp)
 
         txtHex1188.Text = IIf(Len(sTemp) = 1, "0" & sTemp, sTemp)
-        ' Here the "*" depends on m_iCtrlType, not on the station.
-        If m_iCtrlType = 0 Then txtHex1188.Text = "*" & txtHex1188.Text
+        ' The "*" marks a controller in set-up mode, as on the 1188 screen.
+        If m_flgUpdate Then txtHex1188.Text = "*" & txtHex1188.Text
         txtDec1188.Text = iTemp
 
         txtProtocol1188.Text = "Modbus-" & m_sProtocol

@@ -180,14 +180,21 @@ Module modOperation
 
 
     ''' <summary>
-    ''' SelectedNode is ByRef. On a serial connection, a module node is replaced by its parent COM
-    ''' node, and the caller sees that change.
+    ''' SelectedNode is ByRef. A module node is replaced by its parent COM or IP node, and the
+    ''' caller sees that change.
     ''' </summary>
     Public Sub RemoveModuleNodes(ByRef SelectedNode As TreeNode)
         On Error Resume Next
+        ' Only frmMain passes a node of its own tree: the main tree's port loses its module nodes too.
+        If SelectedNode IsNot g_SelectedNode Then
+            Dim iIndex As Integer = g_arrCOMModule(g_iModuleIndex).iarrModuleInfoIndex
+            RemoveModuleNodes(g_SelectedNode)
+            g_arrCOMModule(g_iModuleIndex).iarrModuleInfoIndex = iIndex
+        End If
         g_flgRemoveModuleNodes = True
 
         If g_isEthernetConnected Then
+            If InStr(SelectedNode.Text, ".") = 0 Then SelectedNode = SelectedNode.Parent
         Else
             If Left(SelectedNode.Text, 3) <> "COM" Then SelectedNode = SelectedNode.Parent
         End If

@@ -425,7 +425,7 @@ Public Class FrmMainTests
         Dim f = OpenFromTreeAs4848(33, 35)
         SelectInOldMainWindow(f, "(35)5288")
         Assert.True(Ui.WaitFor(Function() f.txtDec1188.Text <> ""), Ui.Run(Function() f.txtHex1188.Text))
-        Assert.Equal({"*23", "35"}, Ui.Run(Function() {f.txtHex1188.Text, f.txtDec1188.Text}))
+        Assert.Equal({"23", "35"}, Ui.Run(Function() {f.txtHex1188.Text, f.txtDec1188.Text}))
     End Sub
 
     <Fact>
