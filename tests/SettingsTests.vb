@@ -476,4 +476,14 @@ Public Class SettingsTests
         Assert.True(Ui.WaitFor(Function() painted, 5000), "not painted; interval " & Ui.Run(Function() f.TimerSearch.Interval))
     End Sub
 
+    <Fact>
+    Public Sub EthernetDiAndDioScreensShowTheirStationInHexAndDecimal()
+        ' The search on COM3 from 23 to 26 finds (23)1851 to (26)1951 and opens the first node.
+        Dim com = CoreTests.OpenFromCom3(23, "(23)1851,(24)1855S,(25)1869,(26)1951", 26)
+        Dim station = Function() Ui.Run(Function() {"txtHex1188", "txtDec1188"}.Select(Function(n) g_frmActiveForm.Controls.Find(n, True)(0).Text).ToArray())
+        Assert.Equal({"17", "23"}, station())
+        Ui.Run(Sub() com.TreeView.SelectedNode = com.Nodes(3))
+        Assert.Equal({"1A", "26"}, station())
+    End Sub
+
 End Class
