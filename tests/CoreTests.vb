@@ -319,4 +319,25 @@ Public Class CoreTests
             Device("")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LostLinkOnAnEthernetModuleTakesTheIpNodesModuleNodesAndANewSearchListsItOnce()
+        Assert.Equal("(2)1012", SearchEthernet("Modbus RTU Over TCP/IP", "5021", 2, 2))
+        Dim ip = Ui.Run(Function() SelectNode("Ethernet", "127.0.0.1"))
+        Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = ip.Nodes(0))
+        Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
+        ' The lost link ("COM1000 is disconnected") takes the IP node's module nodes as a COM port's.
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Device("stop"))
+        Try
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
+            Assert.Equal(0, Ui.Run(Function() ip.Nodes.Count))
+        Finally
+            Device("")
+        End Try
+        Assert.Equal("(2)1012", SearchEthernet("Modbus RTU Over TCP/IP", "5021", 2, 2))
+        Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = ip.Nodes(0))
+        Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
+        Assert.Empty(Ui.Errors)
+    End Sub
 End Class
