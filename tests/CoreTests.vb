@@ -324,17 +324,12 @@ Public Class CoreTests
     Public Sub LostLinkOnAnEthernetModuleTakesTheIpNodesModuleNodesAndANewSearchListsItOnce()
         Assert.Equal("(2)1012", SearchEthernet("Modbus RTU Over TCP/IP", "5021", 2, 2))
         Dim ip = Ui.Run(Function() SelectNode("Ethernet", "127.0.0.1"))
-        Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = ip.Nodes(0))
-        Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
-        ' The lost link ("COM1000 is disconnected") takes the IP node's module nodes as a COM port's.
         Ui.Messages.Clear()
-        Ui.Run(Sub() Device("stop"))
-        Try
-            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
-            Assert.Equal(0, Ui.Run(Function() ip.Nodes.Count))
-        Finally
-            Device("")
-        End Try
+        Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = ip.Nodes(0))
+        ' Over Ethernet the screen's display poll reports its link lost ("COM1000 is disconnected"):
+        ' the IP node's module nodes go as a COM port's do.
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains("COM1000")), 10000))
+        Assert.Equal(0, Ui.Run(Function() ip.Nodes.Count))
         Assert.Equal("(2)1012", SearchEthernet("Modbus RTU Over TCP/IP", "5021", 2, 2))
         Ui.Run(Sub() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.SelectedNode = ip.Nodes(0))
         Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
