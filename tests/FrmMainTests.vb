@@ -444,4 +444,15 @@ Public Class FrmMainTests
         OpenFromTreeAs4848(32, 33)
         Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
     End Sub
+
+    <Fact>
+    Public Sub DatabaseOpenedFromTheOldMainWindowsControllerPanelHandsBackToItWhenClosed()
+        Dim f = OpenFromTreeAs4848(33, 35)
+        SelectInOldMainWindow(f, "(35)5288")
+        Ui.Run(Sub() f.BeginInvoke(New Action(Sub() f.cmdDBController.PerformClick())))
+        Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of DatabaseForm3)().Any(Function(w) w.Visible)), String.Join("|", Ui.Messages))
+        Assert.False(Ui.Run(Function() f.TreeView1.Enabled OrElse f.TimerSearch1188.Enabled))
+        Ui.Run(Sub() Application.OpenForms.OfType(Of DatabaseForm3)().First().Close())
+        Assert.True(Ui.Run(Function() f.TreeView1.Enabled AndAlso f.TimerSearch1188.Enabled AndAlso f.cmdDBController.Enabled))
+    End Sub
 End Class
