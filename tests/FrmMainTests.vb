@@ -444,4 +444,23 @@ Public Class FrmMainTests
         OpenFromTreeAs4848(32, 33)
         Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
     End Sub
+
+    <Fact>
+    Public Sub LostPortFoundInTheOldMainWindowsOwnTreeTakesThePortsNodesFromTheMainTreeToo()
+        Dim f = OpenFromTreeAs4848(32, 33)
+        Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
+        ' frmMain's own COM3 closes the port; with the device gone, its (32)3450 cannot open it.
+        Ui.Run(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0))
+        CoreTests.Device("stop")
+        Try
+            ' Its (32)3450, posted, so the message box gets answered.
+            Ui.Run(Sub() f.BeginInvoke(New Action(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0))))
+            Assert.True(Ui.WaitFor(Function() f.TreeView1.Nodes(0).Nodes(0).Nodes.Count = 0, 10000), String.Join("|", Ui.Messages))
+            Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
+        Finally
+            CoreTests.Device("")
+        End Try
+        OpenFromTreeAs4848(32, 33)
+        Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
+    End Sub
 End Class
