@@ -477,7 +477,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub EthernetDiAndDioScreensShowTheirStationInHexAndDecimal()
+    Public Sub Screens1851And1951ShowTheirStationInHexAndDecimal()
         ' The search on COM3 from 23 to 26 finds (23)1851 to (26)1951 and opens the first node.
         Dim com = CoreTests.OpenFromCom3(23, "(23)1851,(24)1855S,(25)1869,(26)1951", 26)
         Dim station = Function() Ui.Run(Function() {"txtHex1188", "txtDec1188"}.Select(Function(n) g_frmActiveForm.Controls.Find(n, True)(0).Text).ToArray())
