@@ -76,13 +76,7 @@ Partial Public Class DatabaseForm
         ' Opened by frmMain (its cmdDBController_Click), what that disabled comes back there
         ' instead, and ControllerRtcForm is left alone.
         If TypeOf g_frmActiveForm Is frmMain Then
-            frmMain.f_flgFormDBControllerIsOpen = False
-            frmMain.MenuItemRefresh.Enabled = True : frmMain.ToolbarRefresh.Enabled = True
-            frmMain.cboControllerRTCYear.Enabled = True : frmMain.cboControllerRTCMonth.Enabled = True : frmMain.cboControllerRTCDay.Enabled = True
-            frmMain.txtControllerRTCHour.Enabled = True : frmMain.txtControllerRTCMin.Enabled = True : frmMain.txtControllerRTCSec.Enabled = True
-            frmMain.cmdControllerSyncRTC.Enabled = True : frmMain.cmdDBController.Enabled = True
-            System.Threading.Thread.Sleep(Delay(f_iBaudRate))
-            frmMain.TreeView1.Enabled = True : frmMain.TimerSearch1188.Enabled = True : frmMain.TimerDisplay.Enabled = True
+            frmMain.DBControllerClosed(f_iBaudRate)
             g_cnControl.Close()
             Exit Sub
         End If

@@ -84,14 +84,8 @@ Partial Public Class DatabaseForm3
         ' Opened by frmMain (its cmdDBController_Click), what that disabled comes back there
         ' instead, and ControllerCalibrationForm is left alone.
         If TypeOf g_frmActiveForm Is frmMain Then
-            frmMain.f_flgFormDBControllerIsOpen = False
-            frmMain.MenuItemRefresh.Enabled = True : frmMain.ToolbarRefresh.Enabled = True
-            frmMain.cboControllerRTCYear.Enabled = True : frmMain.cboControllerRTCMonth.Enabled = True : frmMain.cboControllerRTCDay.Enabled = True
-            frmMain.txtControllerRTCHour.Enabled = True : frmMain.txtControllerRTCMin.Enabled = True : frmMain.txtControllerRTCSec.Enabled = True
-            frmMain.cmdControllerSyncRTC.Enabled = True : frmMain.cmdDBController.Enabled = True
             frmMain.cmdWiFiSettings.Enabled = If(g_isEthernetConnected, g_strClientType = "TCP_RTU", f_iStation = 0)
-            System.Threading.Thread.Sleep(Delay(f_iBaudRate))
-            frmMain.TreeView1.Enabled = True : frmMain.TimerSearch1188.Enabled = True : frmMain.TimerDisplay.Enabled = True
+            frmMain.DBControllerClosed(f_iBaudRate)
             g_cnControl.Close()
             Exit Sub
         End If

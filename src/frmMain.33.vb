@@ -453,6 +453,20 @@ Validation:
         Cursor = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' Called by the database window that cmdDBController_Click opened, when it closes: what the
+    ''' button disabled comes back, after the same baud-dependent delay as the MDI screens.
+    ''' </summary>
+    Friend Sub DBControllerClosed(ByVal iBaudRate As Integer)
+        f_flgFormDBControllerIsOpen = False
+        MenuItemRefresh.Enabled = True : ToolbarRefresh.Enabled = True
+        cboControllerRTCYear.Enabled = True : cboControllerRTCMonth.Enabled = True : cboControllerRTCDay.Enabled = True
+        txtControllerRTCHour.Enabled = True : txtControllerRTCMin.Enabled = True : txtControllerRTCSec.Enabled = True
+        cmdControllerSyncRTC.Enabled = True : cmdDBController.Enabled = True
+        System.Threading.Thread.Sleep(Delay(iBaudRate))
+        TreeView1.Enabled = True : TimerSearch1188.Enabled = True : TimerDisplay.Enabled = True
+    End Sub
+
     Private Sub lbl_1057_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1057.Click
         Dim sHelpFile As String
 
