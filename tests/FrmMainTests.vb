@@ -428,21 +428,28 @@ Public Class FrmMainTests
         Assert.Equal({"23", "35"}, Ui.Run(Function() {f.txtHex1188.Text, f.txtDec1188.Text}))
     End Sub
 
-    <Fact>
-    Public Sub LostPortOn4848TakesThePortsNodesFromTheMainTreeAndANewSearchListsThemOnce()
-        OpenFromTreeAs4848(32, 33)
+    ''' <summary>Under the 4848 screen opened for stations 32-33, loseIt stops the device and makes the
+    ''' screen find its port lost, then lost tells when it has: the main tree's COM3 has no module
+    ''' node left, and with the device back a new search lists each module once.</summary>
+    Private Shared Sub LostPortTakesCom3sNodesAndANewSearchListsThemOnce(loseIt As Action(Of frmMain), lost As Func(Of frmMain, Boolean))
+        Dim f = OpenFromTreeAs4848(32, 33)
         Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
         Ui.Messages.Clear()
-        ' Stopped on the UI thread, so between two polls of the screen.
-        Ui.Run(Sub() CoreTests.Device("stop"))
         Try
-            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(), 10000))
+            loseIt(f)
+            Assert.True(Ui.WaitFor(Function() lost(f), 10000), String.Join("|", Ui.Messages))
             Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
         Finally
             CoreTests.Device("")
         End Try
         OpenFromTreeAs4848(32, 33)
         Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
+    End Sub
+
+    <Fact>
+    Public Sub LostPortOn4848TakesThePortsNodesFromTheMainTreeAndANewSearchListsThemOnce()
+        ' Stopped on the UI thread, so between two polls of the screen.
+        LostPortTakesCom3sNodesAndANewSearchListsThemOnce(Sub(f) Ui.Run(Sub() CoreTests.Device("stop")), Function(f) Ui.Messages.Any())
     End Sub
 
     <Fact>
@@ -458,20 +465,14 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub LostPortFoundInTheOldMainWindowsOwnTreeTakesThePortsNodesFromTheMainTreeToo()
-        Dim f = OpenFromTreeAs4848(32, 33)
-        Dim com = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.frmTree.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "COM3"))
-        ' frmMain's own COM3 closes the port; with the device gone, its (32)3450 cannot open it.
-        Ui.Run(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0))
-        CoreTests.Device("stop")
-        Try
-            ' Its (32)3450, posted, so the message box gets answered.
-            Ui.Run(Sub() f.BeginInvoke(New Action(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0))))
-            Assert.True(Ui.WaitFor(Function() f.TreeView1.Nodes(0).Nodes(0).Nodes.Count = 0, 10000), String.Join("|", Ui.Messages))
-            Assert.Equal(0, Ui.Run(Function() com.Nodes.Count))
-        Finally
-            CoreTests.Device("")
-        End Try
-        OpenFromTreeAs4848(32, 33)
-        Assert.Equal("(32)3450,(33)4848", Ui.Run(Function() String.Join(",", com.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))))
+        LostPortTakesCom3sNodesAndANewSearchListsThemOnce(
+            Sub(f)
+                ' frmMain's own COM3 closes the port; with the device gone, its (32)3450 cannot open it.
+                Ui.Run(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0))
+                CoreTests.Device("stop")
+                ' Its (32)3450, posted, so the message box gets answered.
+                Ui.Run(Sub() f.BeginInvoke(New Action(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0))))
+            End Sub,
+            Function(f) f.TreeView1.Nodes(0).Nodes(0).Nodes.Count = 0)
     End Sub
 End Class
