@@ -30,13 +30,13 @@ Partial Public Class AnalogInputForm
         ' These are the design-time tops of the scrolled groups. VScrollBar1_ValueChanged places
         ' each group at this value minus the scroll value, so they must be captured before any
         ' scrolling.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = grpBurnoutSignal.Top
-        iTop6 = grpAO.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = grpAO.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
 
         If g_flgReloadFrom = True Then
         Else
@@ -364,6 +364,8 @@ Partial Public Class AnalogInputForm
         cmdUpdatePODO.Enabled = g_flgUpdate
         cmdRestoreCode.Enabled = g_flgUpdate
         cmdUpdateCode.Enabled = g_flgUpdate
+        cmdRestoreCodeOutput.Enabled = g_flgUpdate
+        cmdUpdateCodeOutput.Enabled = g_flgUpdate
 
 
         txtAQ0CFS.Enabled = g_flgUpdate
