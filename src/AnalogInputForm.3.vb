@@ -339,8 +339,8 @@ Partial Public Class AnalogInputForm
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val keeps only the leading number, so pasted "12ab" becomes 12 and an empty box becomes
-        ' 0. Val reads only "." as a decimal point.
-        sender.Text = Val(sender.Text)
+        ' 0. Val reads only "." as a decimal point, so the locale separator is swapped for it first.
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub txtAQ0CFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0CFS.KeyPress
