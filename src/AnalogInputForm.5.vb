@@ -105,12 +105,18 @@ Partial Public Class AnalogInputForm
         txtAQ0POAO.Text = Val(txtAQ0POAO.Text)              'Add to avoid the letters
         txtAQ1POAO.Text = Val(txtAQ1POAO.Text)              'Add to avoid the letters
 
-        ' Values are capped at 4000; no lower bound is applied here.
+        ' Values are kept between 0 and 4000.
         If Val(txtAQ0POAO.Text) > 4000 Then
             txtAQ0POAO.Text = "4000"
         End If
+        If Val(txtAQ0POAO.Text) < 0 Then
+            txtAQ0POAO.Text = "0"
+        End If
         If Val(txtAQ1POAO.Text) > 4000 Then
             txtAQ1POAO.Text = "4000"
+        End If
+        If Val(txtAQ1POAO.Text) < 0 Then
+            txtAQ1POAO.Text = "0"
         End If
 
         ' CInt rounds fractions to even, so "12.5" is sent as 12.
@@ -316,7 +322,9 @@ Partial Public Class AnalogInputForm
 
         SettingParams(TimerSearch)                            'Mark the current page for re-starting search devices.
 
-        MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "Contoso")
+        If g_strErrMessage = "OK" Then
+            MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "Contoso")
+        End If
 
     End Sub
 
