@@ -437,6 +437,11 @@ Partial Public Class AnalogInputForm
         Else
             sbin0 = Mid(sTemp, 1, 2)
             sbin1 = Mid(sTemp, 3, 2)
+            If g_strErrMessage = "OK" Then
+                Me.txtBurnOut.Text = "0x" & sbin1 & sbin0
+            Else
+                Me.txtBurnOut.Text = ""
+            End If
 
             sbin0 = HexToBin(sbin0)
             sbin0 = Reverse(sbin0)
