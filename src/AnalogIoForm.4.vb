@@ -214,7 +214,7 @@ Partial Public Class AnalogIoForm
 	
 	Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
 		' The text is normalised to a number on leaving the box, and an empty box becomes 0.
-		sender.Text = Val(sender.Text)
+		sender.Text = If(IsNumeric(sender.Text), CStr(CDbl(sender.Text)), CStr(Val(sender.Text)))
 	End Sub
 	
 	Private Sub txtAQ0CFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0CFS.KeyPress
@@ -453,6 +453,7 @@ Partial Public Class AnalogIoForm
 		frmForceAOMDI.f_sTag = "AQ0"
 		frmForceAOMDI.f_iIndex = 0
 		frmForceAOMDI.f_iValue = CInt(Val(txtAQ0.Text))
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 1000
 		' AQ0 uses address &H10 and AQ1 uses &H11 in the force dialog.
 		frmForceAOMDI.f_iAddr = &H10
@@ -481,6 +482,7 @@ Partial Public Class AnalogIoForm
 		frmForceAOMDI.f_sTag = "AQ1"
 		frmForceAOMDI.f_iIndex = 1
 		frmForceAOMDI.f_iValue = CInt(Val(txtAQ1.Text))
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 1000
 		frmForceAOMDI.f_iAddr = &H11
 		frmForceAOMDI.f_iStation = g_iStation
