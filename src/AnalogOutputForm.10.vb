@@ -374,6 +374,7 @@ Partial Public Class AnalogOutputForm
         ' this channel.
         frmForceAOMDI.f_iIndex = 32
         frmForceAOMDI.f_iValue = Val(txtAQ0ABA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = 1456
         frmForceAOMDI.f_iStation = g_iStation
