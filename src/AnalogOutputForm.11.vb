@@ -29,8 +29,9 @@ Partial Public Class AnalogOutputForm
             ' Val takes the leading number of the text, so empty or non-numeric text gives 0 and
             ' "12abc" gives 12.
             frmForceAOMDI.f_iValue = Val(txtAQ1ABA.Text)
-            ' This handler never sets f_iMinValue, so the dialog keeps any minimum an earlier
-            ' force handler left in it, such as 10.
+            ' This handler sets f_iMinValue to 0, so no minimum left by an earlier force handler
+            ' is kept.
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1457
             frmForceAOMDI.f_iStation = g_iStation
@@ -61,6 +62,7 @@ Partial Public Class AnalogOutputForm
             frmForceAOMDI.f_sTag = "AB-Phase 2"
             frmForceAOMDI.f_iIndex = 34
             frmForceAOMDI.f_iValue = Val(txtAQ2ABA.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1458
             frmForceAOMDI.f_iStation = g_iStation
@@ -89,6 +91,7 @@ Partial Public Class AnalogOutputForm
             frmForceAOMDI.f_sTag = "AB-Phase 3"
             frmForceAOMDI.f_iIndex = 35
             frmForceAOMDI.f_iValue = Val(txtAQ3ABA.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1459
             frmForceAOMDI.f_iStation = g_iStation
