@@ -309,7 +309,21 @@ Partial Public Class AnalogOutputForm
         ElseIf g_sProtocol = "ASCII" Then
             strReceived = Modbus01H_ASCII(g_iStation, &H90, _coilCount, False)
         End If
-        ' The coil read has no error check. An empty reply becomes "00", which selects the zero
+
+        If g_flgStopQuerying Then ReadCFS = True : Exit Function
+        If g_strErrMessage = "OK" And strReceived <> "" Then
+        Else
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(g_SelectedNode)
+            End If
+            If flgAlarm Then
+                ClearFormForTimeout("Disconnected")
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")
+            End If
+            ReadCFS = False
+            Exit Function
+        End If
+        ' An empty reply would become "00", which selects the zero
         ' option for every channel.
         If strReceived = "" Then strReceived = "00"
 
@@ -323,9 +337,8 @@ Partial Public Class AnalogOutputForm
         ' indexing throws.
         For intCounter = 0 To _coilCount - 1
             strSignal(intCounter) = Mid(strReceived, intCounter + 1, 1)
-            ' Exiting here leaves the result unassigned, so a stop request at this point returns
-            ' False, unlike the other stop checks.
-            If g_flgStopQuerying Then Exit Function
+            ' A stop request at this point returns True, like the other stop checks.
+            If g_flgStopQuerying Then ReadCFS = True : Exit Function
             ' Any character other than "0" or "1" leaves both options as they were.
             If strSignal(intCounter) = "0" Then
                 _bitZeroOptions(intCounter).Checked = True
@@ -384,13 +397,15 @@ Partial Public Class AnalogOutputForm
         ' On Error Resume Next stays in effect for the rest of this handler, so a later run-time
         ' error is skipped rather than raised.
         On Error Resume Next
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        ' Any error while discarding the buffers is treated as a lost port.
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            ' Any error while discarding the buffers is treated as a lost port.
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         flgSuccess = ReadPOAO(True)
