@@ -276,10 +276,17 @@ Partial Public Class AnalogOutputForm
         'Read AQ ABD
         ReDim arrDO(_coilCount - 1)
         If g_sProtocol = "RTU" Then
-            ' This coil read has no error check and no stop check before its reply is parsed.
+            ' This coil read has no stop check before its reply is parsed.
             sPOAO = Modbus01H_RTU(g_iStation, 128, _coilCount, False)
         ElseIf g_sProtocol = "ASCII" Then
             sPOAO = Modbus01H_ASCII(g_iStation, 128, _coilCount, False)
+        End If
+
+        If Not g_flgStopQuerying AndAlso (g_strErrMessage <> "OK" OrElse sPOAO = "") Then
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then RemoveModuleNodes(g_SelectedNode)
+            If flgAlarm Then ClearFormForTimeout("Disconnected") : MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")
+            ReadPOAO = False
+            Exit Function
         End If
 
         ' An empty reply is replaced so the conversion always gets input.
@@ -293,9 +300,8 @@ Partial Public Class AnalogOutputForm
         For i = 0 To _coilCount - 1
             arrDO(i) = Mid(sPOAO, i + 1, 1)
 
-            ' A stop request here exits with the default False, not True as in the register
-            ' blocks.
-            If g_flgStopQuerying Then Exit Function
+            ' A stop request here returns True, as in the register blocks.
+            If g_flgStopQuerying Then ReadPOAO = True : Exit Function
             ' A "0" checks the off radio and a "1" checks the on radio. Both arrays must hold at
             ' least _coilCount entries, or indexing them fails.
             If arrDO(i) = "0" Then
