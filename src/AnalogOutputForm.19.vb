@@ -54,9 +54,9 @@ Partial Public Class AnalogOutputForm
             value = value * (-1)
         End If
 
-        ' CStr formats with the current culture, so the split uses the same decimal separator. The
+        ' ToString formats with the current culture, so the split uses the same decimal separator. The
         ' decimals are cut to three places, not rounded: 3.14159 shows as "3.141".
-        strResult = CStr(value)
+        strResult = value.ToString("0." & New String("#"c, 45))
         If InStr(strResult, g_sDecimalSeparator) > 0 Then
             arrFraction = Split(strResult, g_sDecimalSeparator)
             If Len(arrFraction(1)) > 3 Then
@@ -339,12 +339,14 @@ Partial Public Class AnalogOutputForm
         sCounter02 = ""
 
         On Error Resume Next
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         ' Each pulse output is written as its own single-coil write (05H) to coil 80 + i, where
