@@ -135,7 +135,7 @@ Partial Public Class AnalogOutputForm
 
         ' Does nothing while the form is still loading.
         If Not m_flgLoaded Then Exit Sub
-        If txtPass.Text = "" Then
+        If txtPass.Text = "" OrElse Not IsNumeric(txtPass.Text) Then
             ' The label to update is chosen from a part of the textbox name.
             If InStr(txtPass.Name, "PFCFS") > 0 Then
                 lblPFCFS.Text = "(0 Hz) [0.05ms/pulse]"
@@ -189,12 +189,14 @@ Partial Public Class AnalogOutputForm
         strCom = strCom & "00"
 
         On Error Resume Next
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
         ' Any protocol other than RTU or ASCII sends nothing, and the empty reply leads to the
         ' timeout path.
