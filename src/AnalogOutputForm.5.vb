@@ -63,19 +63,29 @@ Partial Public Class AnalogOutputForm
         m_flgExitUpdate = True
         ' Clearing both buffers first keeps stale bytes from being mixed into the echoes read
         ' after each write.
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            m_flgExitUpdate = False
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                m_flgExitUpdate = False
+                Exit Sub
+            End If
         End If
 
         sData = ""
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         sData = txtDec.Text
+        If Not IsNumeric(sData) Then
+            txtDec.Focus()
+            MsgBox(LoadLangString("9033") & Space(6), vbExclamation + vbOKOnly, "DRADETO")
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            TimerSearch.Enabled = True
+            m_flgExitUpdate = False
+            Exit Sub
+        End If
         ' The address text becomes a 4-digit hex string to compare with the echo. For example,
         ' "26" gives Hex "1A", then "0001A", and keeping the right 4 gives "001A".
         strHEX = Strings.Right("000" & Hex(sData), 4)
