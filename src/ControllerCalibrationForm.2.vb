@@ -421,6 +421,7 @@ Partial Public Class ControllerCalibrationForm
                 cmdDBController.Enabled = True
                 m_flgControllerRTCTextChanged = False
                 ReadVersion(txtVer)
+                GridControllerCOM.RowCount = 3
             End If
 
             frmMainMDI.Status4.Text = "Polling"
@@ -505,7 +506,9 @@ Partial Public Class ControllerCalibrationForm
         End If
 
         ' Both timers stop so polling does not run alongside the dialog's own traffic.
-        ' ShowDialog blocks, and both timers restart when it closes.
+        ' ShowDialog blocks. When it closes, the display timer restarts and this form's timer
+        ' returns to its earlier state.
+        Dim bSearchWasEnabled As Boolean = TimerSearch1188.Enabled
         frmMainMDI.TimerDisplay.Enabled = False
         TimerSearch1188.Enabled = False
 
@@ -514,7 +517,7 @@ Partial Public Class ControllerCalibrationForm
         frmWiFi.ShowDialog()
 
         frmMainMDI.TimerDisplay.Enabled = True
-        TimerSearch1188.Enabled = True
+        TimerSearch1188.Enabled = bSearchWasEnabled
     End Sub
 
 End Class
