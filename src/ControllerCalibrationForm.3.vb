@@ -172,13 +172,13 @@ Partial Public Class ControllerCalibrationForm
             If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down Then
                 Exit Sub
             End If
-            ' At 2000 with Up, and at 2050 with Down, tracking stays unarmed, as the text is
+            ' At 2010 with Up, and at 2036 with Down, tracking stays unarmed, as the text is
             ' not expected to move.
-            If cboYear.Text = "2000" And e.KeyCode = Keys.Up Then
+            If cboYear.Text = "2010" And e.KeyCode = Keys.Up Then
                 Exit Sub
             End If
 
-            If cboYear.Text = "2050" And e.KeyCode = Keys.Down Then
+            If cboYear.Text = "2036" And e.KeyCode = Keys.Down Then
                 Exit Sub
             End If
             m_flgControllerRTCTextChanged = True
@@ -240,7 +240,7 @@ Partial Public Class ControllerCalibrationForm
                 Exit Sub
             End If
 
-            If cboMonth.Text = "31" And e.KeyCode = Keys.Down Then
+            If cboMonth.Text = "12" And e.KeyCode = Keys.Down Then
                 Exit Sub
             End If
             m_flgControllerRTCTextChanged = True
