@@ -409,10 +409,11 @@ Label1:
     ''' when the client is already closed or gone.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim tcpWatched As TcpClient = g_TcpClient
         Thread.Sleep(g_iConnectTimeout)
         On Error Resume Next
-        If Not g_TcpClient.Connected Then
-            g_TcpClient.Close()
+        If Not tcpWatched.Connected Then
+            tcpWatched.Close()
         End If
 
     End Sub
@@ -437,10 +438,10 @@ Label1:
         End If
         Try
 
-            g_TcpClient = New TcpClient(addrClient)
             ' The timeout has to be set before the watchdog thread starts, because that thread
             ' reads it.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(addrClient)
             ' CheckConnect closes the client if it is still not connected after the timeout,
             ' so a blocking Connect fails into a Catch below instead of waiting indefinitely.
             thdConnectCheck = New Thread(New ThreadStart(AddressOf CheckConnect))
