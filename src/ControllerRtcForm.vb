@@ -385,6 +385,11 @@ Public Class ControllerRtcForm
                 cmdDBController.Enabled = True
                 m_flgControllerRTCTextChanged = False
                 ReadVersion(txtVer)
+                If (g_sModuleType = "2188") Or (g_sModuleType = "2189") Then
+                    GridControllerCOM.RowCount = 2
+                Else
+                    GridControllerCOM.RowCount = 3
+                End If
             End If
             frmMainMDI.Status4.Text = "Polling"
         Else
@@ -700,10 +705,10 @@ Public Class ControllerRtcForm
 
             If g_sProtocol = "RTU" Then
                 ' These models take seven registers, with a weekday word first. Update sends
-                ' "0000" in that position because the form has no weekday entry.
-                sTmpData = ModbusDCH5188_RTU(g_iStation, CStr(301), 7, "0000" & sData)
+                ' the weekday of the entered date in that position, Sunday = 0 to Saturday = 6.
+                sTmpData = ModbusDCH5188_RTU(g_iStation, CStr(301), 7, Microsoft.VisualBasic.Right("000" & Hex(CInt(bDateTime.DayOfWeek)), 4) & sData)
             ElseIf g_sProtocol = "ASCII" Then
-                sTmpData = ModbusDCH5188_ASCII(g_iStation, CStr(301), 7, "0000" & sData)
+                sTmpData = ModbusDCH5188_ASCII(g_iStation, CStr(301), 7, Microsoft.VisualBasic.Right("000" & Hex(CInt(bDateTime.DayOfWeek)), 4) & sData)
             End If
         End If
 
@@ -878,11 +883,11 @@ Public Class ControllerRtcForm
                 Exit Sub
             End If
 
-            If (cboYear.Text = "2000") And (e.KeyCode = Keys.Up) Then
+            If (cboYear.Text = "2010") And (e.KeyCode = Keys.Up) Then
                 Exit Sub
             End If
 
-            If (cboYear.Text = "2050") And (e.KeyCode = Keys.Down) Then
+            If (cboYear.Text = "2036") And (e.KeyCode = Keys.Down) Then
                 Exit Sub
             End If
 
@@ -948,7 +953,7 @@ Public Class ControllerRtcForm
                 Exit Sub
             End If
 
-            If (cboMonth.Text = "31") And (e.KeyCode = Keys.Down) Then
+            If (cboMonth.Text = "12") And (e.KeyCode = Keys.Down) Then
                 Exit Sub
             End If
 
@@ -1150,8 +1155,10 @@ Public Class ControllerRtcForm
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
 
         On Error Resume Next
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
+        If Not g_isEthernetConnected Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+        End If
         If Err.Number > 0 Then
             g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
             ComIsDisconnected()
@@ -1217,7 +1224,7 @@ Public Class ControllerRtcForm
                     .Rows(i).Cells(3).Value = Val("&H" & stringArray(3))
 
                     'Baud Rate
-                    intArray(4) = Mid(sRet, 13, 4)
+                    intArray(4) = Val("&H" & Mid(sRet, 13, 4))
                     ' Baud codes 0 to 12 map to 1200 through 921600.
                     Select Case (intArray(4))
                         Case 0
@@ -1324,7 +1331,7 @@ Ending1188:
 
     ''' <summary>
     ''' Empties the clock fields, removes all grid rows and shows sPassMsg with image 3. In this
-    ''' form, grid rows are re-created only by Load.
+    ''' form, grid rows are re-created by Load and on recovery in TimerSearch_Tick.
     ''' </summary>
     Private Sub Clear1188ForTimeout(ByVal sPassMsg As String)
         txtCalibration.Text = ""
