@@ -39,7 +39,7 @@ Partial Public Class DatabaseForm
             sTemp(0) = "Select * From " : sTemp(1) = m_sMainTableName : sTemp(2) = " Where SNum='" : sTemp(3) = m_sSNum
             ' Single quotes are doubled so that a description containing an apostrophe stays
             ' inside the SQL literal.
-            sTemp(4) = "' And MDesc ='" : sTemp(5) = Replace(MDesc.Text, "'", "''") : sTemp(6) = "'"
+            sTemp(4) = "' And MDesc ='" : sTemp(5) = Replace(Trim(MDesc.Text), "'", "''") : sTemp(6) = "'"
             sQuery = String.Concat(sTemp)
         ElseIf m_sMainAction = "Update" Then
             ReDim sTemp(8)
@@ -47,7 +47,7 @@ Partial Public Class DatabaseForm
             ' The record's own MainID is excluded, so saving an unchanged description is not
             ' flagged as a duplicate of itself.
             sTemp(4) = "' And MainID <> '" : sTemp(5) = Replace(MainID.Text, "'", "''") : sTemp(6) = "' And MDesc ='"
-            sTemp(7) = Replace(MDesc.Text, "'", "''") : sTemp(8) = "'"
+            sTemp(7) = Replace(Trim(MDesc.Text), "'", "''") : sTemp(8) = "'"
             sQuery = String.Concat(sTemp)
         ElseIf m_sMainAction = "Query" Then
             ' Query has no description to check, so it skips the duplicate test.
