@@ -45,6 +45,8 @@ Partial Public Class DatabaseForm
         Dim sSubDesc As String = ""
         Dim flgDataExit As Boolean = False
 
+        gs_TrimControls(grpSubClass)
+
         If m_sSubAction = "Add" Then
             sSQL = "Select * From " & m_sSubTableName & " Where SNum=? And MainID=? And SDesc=?"
         ElseIf m_sSubAction = "Update" Then
@@ -81,8 +83,6 @@ Partial Public Class DatabaseForm
             Exit Sub
         End If
 SkipCheckDataExit:
-
-        gs_TrimControls(grpSubClass)
 
         ' Add and Update need a non-empty description. This check runs after gs_TrimControls
         ' has run on the group.
