@@ -108,9 +108,27 @@ Partial Public Class DatabaseForm
             Exit Sub
         End If
 
+        ' OLE DB binds "?" parameters by position, so the SNum and Tags parameters must be added
+        ' in that order; their names are not used.
+        sCmd = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=? And Tags=?"
+        cmdUpdate = New OleDbCommand(sCmd, g_cnControl)
+        ' If passes an empty string when m_sSNum is Nothing.
+        cmdUpdate.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
+        cmdUpdate.Parameters.AddWithValue("@Tags", Tags.Text)
+        ' On failure nothing in memory has been cleared yet and the grid is not reloaded.
+        Try
+            ' iAnswer is reused here to hold the number of affected rows.
+            iAnswer = cmdUpdate.ExecuteNonQuery()
+        Catch ex As Exception
+            lblStatusTag.Text = LoadLangString("0153") & " : " & LoadLangString("0304")
+            m_sAction = ""
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+            Exit Sub
+        End Try
+
         ' A single-letter prefix (I, Q, M) never starts with "A", so testing these before the
         ' two-letter analog prefixes cannot misroute a tag. A tag with any other prefix clears
-        ' nothing in memory, but the database update below still runs.
+        ' nothing in memory, but the database update above has still run.
         If (Mid(sTag, 1, 1) = "I") Then 'DI
             For i = 0 To UBound(f_arrTagDI)
                 If (f_arrTagDI(i).Tags = sTag) Then
@@ -214,23 +232,6 @@ Partial Public Class DatabaseForm
 
         ' The row index is saved because the refill below reloads the grid and row count.
         iResult = m_iCurrentRow
-
-        ' OLE DB binds "?" parameters by position, so the SNum and Tags parameters must be added
-        ' in that order; their names are not used.
-        sCmd = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=? And Tags=?"
-        cmdUpdate = New OleDbCommand(sCmd, g_cnControl)
-        ' If passes an empty string when m_sSNum is Nothing.
-        cmdUpdate.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
-        cmdUpdate.Parameters.AddWithValue("@Tags", Tags.Text)
-        ' On failure the in-memory arrays stay cleared while the grid is not reloaded.
-        Try
-            ' iAnswer is reused here to hold the number of affected rows.
-            iAnswer = cmdUpdate.ExecuteNonQuery()
-        Catch ex As Exception
-            lblStatusTag.Text = LoadLangString("0153") & " : " & LoadLangString("0304")
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
-            Exit Sub
-        End Try
 
         gs_FillDataTable(Me.m_dtTable, Me.DataGridView1, m_sSelectFrom & m_sAnd & m_sOrderBy, Me.m_iRowCount, True)
         m_iCurrentRow = iResult
