@@ -31,7 +31,7 @@ Partial Public Class DatabaseForm
                 MsgBox(LoadLangString("0309") & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                 Exit Sub
             ElseIf Mid(Tags.Text, 1, 1) = "I" Then
-                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 255)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 255 And Val(Mid(Tags.Text, 2)) = Int(Val(Mid(Tags.Text, 2))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9052") & " 0 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class DatabaseForm
                     Tags.Text = "I" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 1) = "Q" Then
-                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 127)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 127 And Val(Mid(Tags.Text, 2)) = Int(Val(Mid(Tags.Text, 2))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9053") & " 0 ~ 127" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -47,7 +47,7 @@ Partial Public Class DatabaseForm
                     Tags.Text = "Q" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 1) = "M" Then
-                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 511)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 2)) And (Val(Mid(Tags.Text, 2)) >= 0 And Val(Mid(Tags.Text, 2)) <= 511 And Val(Mid(Tags.Text, 2)) = Int(Val(Mid(Tags.Text, 2))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9054") & " 0 ~ 511" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -55,7 +55,7 @@ Partial Public Class DatabaseForm
                     Tags.Text = "M" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AI" Then
-                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 63)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 63 And Val(Mid(Tags.Text, 3)) = Int(Val(Mid(Tags.Text, 3))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9055") & " 0 ~ 63" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -63,7 +63,7 @@ Partial Public Class DatabaseForm
                     Tags.Text = "AI" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AQ" Then
-                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 31)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 31 And Val(Mid(Tags.Text, 3)) = Int(Val(Mid(Tags.Text, 3))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9056") & " 0 ~ 31" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -71,7 +71,7 @@ Partial Public Class DatabaseForm
                     Tags.Text = "AQ" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AM" Then
-                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 511)) Then
+                If Not (IsNumeric(Mid(Tags.Text, 3)) And (Val(Mid(Tags.Text, 3)) >= 0 And Val(Mid(Tags.Text, 3)) <= 511 And Val(Mid(Tags.Text, 3)) = Int(Val(Mid(Tags.Text, 3))))) Then
                     Tags.Focus()
                     MsgBox(LoadLangString("9057") & " 0 ~ 511" & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                     Exit Sub
@@ -103,8 +103,8 @@ Partial Public Class DatabaseForm
             objTempCommand.Parameters.AddWithValue("@SNum", m_sSNum)
             objTempCommand.Parameters.AddWithValue("@Tags", Tags.Text)
             objTempDataReader = objTempCommand.ExecuteReader()
-            objTempDataReader.Read()
-            temp = objTempDataReader("Category").ToString
+            temp = ""
+            If objTempDataReader.Read() Then temp = objTempDataReader("Category").ToString
             If temp <> "" Then
                 objTempDataReader.Close()
                 'Modification Log
@@ -139,16 +139,16 @@ Partial Public Class DatabaseForm
             Case "Add"
                 iForeColor = 2
                 objSQLCommit = "Update " & m_sTableName & " Set " & _
-                                "Category=jAvICkYnE" & Category.Text & "jAvICkYnE," & _
-                                "sAlias=jAvICkYnE" & sAlias.Text & "jAvICkYnE " & _
-                                "Where SNum=jAvICkYnE" & m_sSNum & "jAvICkYnE And " & _
-                                "Tags=jAvICkYnE" & Tags.Text & "jAvICkYnE"
+                                "Category=?," & _
+                                "sAlias=? " & _
+                                "Where SNum=? And " & _
+                                "Tags=?"
             Case "Update"
                 iForeColor = 3
                 objSQLCommit = "Update " & m_sTableName & " Set " & _
-                                "sAlias=jAvICkYnE" & sAlias.Text & "jAvICkYnE " & _
-                                "Where SNum=jAvICkYnE" & m_sSNum & "jAvICkYnE And " & _
-                                "Tags=jAvICkYnE" & Tags.Text & "jAvICkYnE"
+                                "sAlias=? " & _
+                                "Where SNum=? And " & _
+                                "Tags=?"
                 objRow = m_iCurrentRow
                 MainID.ReadOnly = False
         End Select
@@ -158,6 +158,10 @@ Partial Public Class DatabaseForm
             objSQLCommit = Replace(objSQLCommit, "rOjeFfCk", "''")
 
             objTempCommand = New OleDb.OleDbCommand(objSQLCommit, g_cnControl)
+            If m_sAction = "Add" Then objTempCommand.Parameters.AddWithValue("@Category", Category.Text)
+            objTempCommand.Parameters.AddWithValue("@sAlias", sAlias.Text)
+            objTempCommand.Parameters.AddWithValue("@SNum", m_sSNum)
+            objTempCommand.Parameters.AddWithValue("@Tags", Tags.Text)
             Try
                 objTempCurrency = objTempCommand.ExecuteNonQuery()
                 gs_ReleaseLabelAlarm(TabTag)
