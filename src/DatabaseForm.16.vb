@@ -139,9 +139,9 @@ Partial Public Class DatabaseForm
 
     Private Sub SSTabController_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTabController.SelectedIndexChanged
         If m_sMainAction <> "" Or m_sAction <> "" Then
-            ' While an action is pending, index 1 is forced, and this branch releases the
-            ' redraw lock taken in SSTabController_Selected.
-            SSTabController.SelectedIndex = 1
+            ' While an action is pending, index 1 is forced unless TabSystemInfo is selected,
+            ' and this branch releases the redraw lock taken in SSTabController_Selected.
+            If SSTabController.SelectedTab IsNot TabSystemInfo Then SSTabController.SelectedIndex = 1
             LockWindowUpdate(0)
         Else
             ' Each switch between top-level pages resets the monitor timer to 500 ms.
