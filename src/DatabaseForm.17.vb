@@ -89,7 +89,7 @@ Partial Public Class DatabaseForm
                     End If
                     ' The bit value sits in the column to the right of the tag cell.
                     frmForceIO.f_bolValue = sender.Item(j + 1, i).Value
-                    frmForceIO.f_iPos = m_iDigitalAddr + j / 2 + i * 8
+                    frmForceIO.f_iPos = m_iDigitalAddr + j \ 2 + i * 8
                 Else
                     Exit Sub
                 End If
@@ -132,7 +132,7 @@ Partial Public Class DatabaseForm
         End If
 
 
-        If (iCol - 1) Mod 2 = 0 Then
+        If iCol > 0 AndAlso (iCol - 1) Mod 2 = 0 Then
             If m_iDigitalOption = 1 Then
                 StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iRow).Value & "." & ((iRow Mod 4) * 8 + (iCol + 1) / 2 - 1)
                 If cboDisplayDIO.Text = m_sAlias Then
