@@ -124,7 +124,7 @@ Partial Public Class DatabaseForm
 
         If m_iAnalogOption = 1 Then
             If iXTem < 8 Then
-                If (iXTem - 1) Mod 2 = 0 Then
+                If iXTem > 0 And (iXTem - 1) Mod 2 = 0 Then
                     ' This uses the same address formula as the double-click handler, so the
                     ' status bar matches the address passed to the dialog.
                     StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem + 1) / 2 - 1
