@@ -14,7 +14,7 @@ Partial Public Class DatabaseForm
         Dim iRow As Integer = e.RowIndex
 
         ' Odd columns are not tags, so double-clicking one opens nothing.
-        If iCol Mod 2 = 0 Then  'Tag Fields
+        If iCol Mod 2 = 0 AndAlso iRow >= 0 Then  'Tag Fields
             If cboDisplayAFlag.Text = m_sTag Then
                 frmTagInformation.f_strTag = sender.Item(iCol, iRow).Value
                 ' The address drops the first two characters of the cell text, so a cell
