@@ -57,7 +57,8 @@ Partial Public Class DatabaseForm
                         EscapeSqlText(cboDBYearFrom.Text) & "-" & EscapeSqlText(cboDBMonthFrom.Text) & "-" & EscapeSqlText(cboDBDayFrom.Text) & "'+'" & _
                         EscapeSqlText(cboDBHourFrom.Text) & ":" & EscapeSqlText(cboDBMinFrom.Text) & ":00' And '" & _
                         EscapeSqlText(cboDBYearTo.Text) & "-" & EscapeSqlText(cboDBMonthTo.Text) & "-" & EscapeSqlText(cboDBDayTo.Text) & "'+'" & _
-                        EscapeSqlText(cboDBHourTo.Text) & ":" & EscapeSqlText(cboDBMinTo.Text) & ":59' And A.SNum='" & EscapeSqlText(cboDBSNum.Text) & "' "
+                        EscapeSqlText(cboDBHourTo.Text) & ":" & EscapeSqlText(cboDBMinTo.Text) & ":59' And A.SNum='" & EscapeSqlText(cboDBSNum.Text) & "' " & _
+                        "And mType=" & "'1' "
 
         ' The same sWhere is appended to both the count query and the main query, so the row count
         ' and the shown rows use the same extra filter.
@@ -442,7 +443,7 @@ Partial Public Class DatabaseForm
                         EscapeSqlText(cboDBHourTo.Text) & ":" & EscapeSqlText(cboDBMinTo.Text) & ":59' And A.SNum='" & EscapeSqlText(cboDBSNum.Text) & "' "
 
         sSelect = arrSelect(1)
-        ' Only Main rows with mType '1' are shown. The count query does not apply this filter.
+        ' Only Main rows with mType '1' are shown. The count query applies the same filter.
         sSelect = sSelect & "And mType=" & "'1' "
 
         If lblSelection.Text <> sSysInfo Then
