@@ -65,11 +65,12 @@ Partial Public Class DatabaseForm
         SqlConditionstr = GetSqlCondition("Database")
         SqlExcuteStr = SqlExcuteStr & SqlConditionstr
         Command = New OleDb.OleDbCommand(SqlExcuteStr, g_cnControl)
-        ' The count reader is not closed before the delete runs on the same connection.
+        ' The count reader is closed before the delete runs on the same connection.
         DBGridReader = Command.ExecuteReader()
 
         DBGridReader.Read()
         i = MsgBox(LoadLangString("9041") & " " & DBGridReader(0) & " " & LoadLangString("9042") & Space(6) & vbCrLf & LoadLangString("9009"), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ATC")
+        DBGridReader.Close()
         ' Cancelling leaves the database untouched; the count reader has already run, but
         ' nothing has been deleted yet.
         If i = MsgBoxResult.No Then
