@@ -29,60 +29,60 @@ Partial Public Class DatabaseForm
             For i = 0 To .Columns.Count - 1
                 Select Case i
                     Case 0
-                        ' Widths are keyed by grid column index, while headers and data are
-                        ' packed by count of visible columns. Hiding a column therefore shifts
-                        ' data away from its width.
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        ' Widths are keyed by grid column index but applied to the sheet
+                        ' column packed by count of visible columns, so each width follows
+                        ' its data.
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 1
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 2
-                        xlApp.Cells(1, i + 1).ColumnWidth = 6
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 6
                     Case 3
-                        xlApp.Cells(1, i + 1).ColumnWidth = 8
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 8
                     Case 4
-                        xlApp.Cells(1, i + 1).ColumnWidth = 30
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 30
                     Case 5
-                        xlApp.Cells(1, i + 1).ColumnWidth = 6
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 6
                     Case 6
-                        xlApp.Cells(1, i + 1).ColumnWidth = 8
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 8
                     Case 7
-                        xlApp.Cells(1, i + 1).ColumnWidth = 13
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 13
                     Case 8
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 9
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 10
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 11
-                        xlApp.Cells(1, i + 1).ColumnWidth = 12
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 12
-                        xlApp.Cells(1, i + 1).ColumnWidth = 12
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 13
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 14
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 15
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 16
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 17
-                        xlApp.Cells(1, i + 1).ColumnWidth = 12
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 18
-                        xlApp.Cells(1, i + 1).ColumnWidth = 12
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 19
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 20
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 21
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 22
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 23
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 24
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 25
-                        xlApp.Cells(1, i + 1).ColumnWidth = 10
+                        xlApp.Cells(1, iCount + 1).ColumnWidth = 10
                 End Select
                 If .Columns(i).Visible = True Then
                     iCount = iCount + 1
@@ -91,7 +91,7 @@ Partial Public Class DatabaseForm
             Next
         End With
         ' Outside sSysInfo, columns 10 to 73 (j + 1) are set to width 7. This overrides the
-        ' widths set above for grid columns 9 to 25.
+        ' widths set above for those sheet columns.
         If lblSelection.Text <> sSysInfo Then
             Dim j As Integer
             For j = 9 To 72
@@ -124,8 +124,14 @@ Partial Public Class DatabaseForm
 ErrorBlock:
         m_flgExportingToExcel = False
         frmTree.TreeView1.Enabled = True
-        If Err.Number > 0 Then
+        If Err.Number <> 0 Then
             MsgBox(LoadLangString("9024") + Space(6), MsgBoxStyle.Exclamation, "ATC")
+            If Not xlApp Is Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+                xlBook = Nothing
+                xlApp = Nothing
+            End If
         Else
             MsgBox(LoadLangString("9025") + Space(6), MsgBoxStyle.OkOnly, "ATC")
         End If
@@ -174,6 +180,7 @@ ErrorBlock:
             sStatement = "Select SNum, mType From SerialNumber Where SNum='1'"
             Command2 = New OleDbCommand(sStatement, myConnection)
             reader = Command2.ExecuteReader()
+            reader.Close()
             sStatement = "Select Date, Time, COM, Firmware, SNum, Connect, Mode, IP From Main Where SNum='1'"
             Command2 = New OleDbCommand(sStatement, myConnection)
             reader = Command2.ExecuteReader()
@@ -181,6 +188,8 @@ ErrorBlock:
         Catch exp As Exception
             MsgBox(OpenDatabaseFile.FileName + " " + LoadLangString("9066") + Space(6), MsgBoxStyle.Critical, "ATC")
             Exit Sub
+        Finally
+            myConnection.Dispose()
         End Try
         ' The current file name changes only after both probes succeed.
         f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath + "/", Application.StartupPath + "\")
