@@ -225,9 +225,9 @@ Partial Public Class DatabaseForm
                 If CInt(txtInterval.Text) < 5 Then txtInterval.Text = 5
                 m_iIntervalSecond = CInt(txtInterval.Text)
             Else
-                ' In minutes mode, 0 becomes 1 minute. For example, "2" gives 2 * 60 = 120
+                ' In minutes mode, anything below 1 becomes 1 minute. For example, "2" gives 2 * 60 = 120
                 ' seconds.
-                If CInt(txtInterval.Text) = 0 Then txtInterval.Text = 1
+                If CInt(txtInterval.Text) < 1 Then txtInterval.Text = 1
                 m_iIntervalSecond = CInt(txtInterval.Text) * 60
             End If
 
