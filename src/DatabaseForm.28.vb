@@ -249,11 +249,12 @@ Partial Public Class DatabaseForm
 
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Alarm.txt", Application.StartupPath & "\Alarm.wav", False, System.Text.Encoding.Default)
             Catch ex As Exception
-                cmpVar = cmpVar
+                cmpVar = Application.StartupPath & "\Alarm.wav"
+                txtExist = True
             End Try
         End If
 
-        ' This is reached for a missing, empty or blank file. Trimming happens only on this path,
+        ' This is reached for an empty or blank file, or a missing one that could be created. Trimming happens only on this path,
         ' so a non-empty file is used exactly as read.
         If txtExist = False Then
             cmpVar = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
@@ -340,6 +341,7 @@ Partial Public Class DatabaseForm
         ' Concatenating with "" turns a Nothing m_sSNum into an empty string.
         cmdData.Parameters.AddWithValue("@SNum", "" & m_sSNum)
         rstData = cmdData.ExecuteReader
+        Try
 
         ' i counts rows from 1. The 1-based label arrays and limit buffers use i, while the
         ' 0-based name and index arrays use i - 1. A channel with no row keeps its earlier values.
@@ -372,7 +374,10 @@ Partial Public Class DatabaseForm
 
         Loop
 
-        rstData.Close()
+        Finally
+            rstData.Close()
+            cmdData.Dispose()
+        End Try
 
     End Sub
 
