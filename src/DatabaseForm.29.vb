@@ -55,6 +55,7 @@ Partial Public Class DatabaseForm
         ' VB "/" divides as floating point and the Integer assignment rounds half to even, so 35
         ' percent lights 4 cells and 25 percent lights 2.
         m_ilight = m_iPercent / 10
+        m_flgAlarmOnOff(iPen) = arrAlarm(iPen) AndAlso (CInt(lblValRight(iPen).Text) > CInt(lblHighRight(iPen).Text) OrElse CInt(lblValRight(iPen).Text) < CInt(lblLowRight(iPen).Text))
         For j = 0 To 9
             If j < m_ilight Then
                 ' Lit cells turn brown when the displayed value is above the high label or below
@@ -63,8 +64,8 @@ Partial Public Class DatabaseForm
                 If CInt(lblValRight(iPen).Text) > CInt(lblHighRight(iPen).Text) OrElse CInt(lblValRight(iPen).Text) < CInt(lblLowRight(iPen).Text) Then
                     arrLight(iPen)(j).BackColor = System.Drawing.Color.Brown
                     ' The pen's sounding flag is set only while its alarm switch is on and the
-                    ' value is out of range. It is written only inside the lit branch, so at zero
-                    ' lit cells it keeps its previous value.
+                    ' value is out of range. It is also set before the cells are painted, so it
+                    ' holds at zero lit cells too.
                     If arrAlarm(iPen) = False Then
                         m_flgAlarmOnOff(iPen) = False
                     Else
@@ -147,8 +148,9 @@ Partial Public Class DatabaseForm
     End Sub
     Private Sub cmdAudioFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAudioFile.Click
         Dim m_dlgOpen As OpenFileDialog
-        ' The main-switch flag is cleared while the dialog is open. It is set to True on both
-        ' exits, not restored to its earlier value.
+        ' The main-switch flag is cleared while the dialog is open. It is restored to its
+        ' earlier value on both exits.
+        Dim _MainSwitchOnOff As Boolean = m_flgMainSwitchOnOff
         m_flgMainSwitchOnOff = False
         m_dlgOpen = OpenAudioFile
         With m_dlgOpen
@@ -157,10 +159,10 @@ Partial Public Class DatabaseForm
             .Filter = "Audio Files(*.wav;*.mp3;*.wma;*.mid)|*.wav;*.mp3;*.wma;*.mid"
             .FileName = m_sAudioFile
             If .ShowDialog = Windows.Forms.DialogResult.Cancel Then
-                m_flgMainSwitchOnOff = True
+                m_flgMainSwitchOnOff = _MainSwitchOnOff
                 Exit Sub
             Else
-                m_flgMainSwitchOnOff = True
+                m_flgMainSwitchOnOff = _MainSwitchOnOff
                 m_sAudioFile = .FileName
                 ' The chosen path overwrites Alarm.txt in the startup folder, in the system
                 ' default encoding.
@@ -286,8 +288,12 @@ Partial Public Class DatabaseForm
         ' Any failure while loading or playing, such as a missing or unplayable file, is
         ' discarded. The tick then ends silently and the interval stays as it was.
         On Error GoTo errHandle
-        ' A new filter graph is created on every tick that plays, and it replaces the previous
-        ' reference.
+        ' A new filter graph is created on every tick that plays; the previous one is stopped and
+        ' released first.
+        If objControlPlay IsNot Nothing Then
+            objControlPlay.Stop()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objControlPlay) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objControlPlay)
+        End If
         objControlPlay = New QuartzTypeLib.FilgraphManagerClass
         objControlPlay.RenderFile(m_sAudioFile)
         objPositionPlay = objControlPlay
@@ -373,11 +379,11 @@ errHandle:
             m_iPenIndex(iPen - 1) = Strings.Right(f_sData, Len(f_sData) - 2)
         End If
 
-        If lblDataR1.Text <> "" Then
+        If lblData.Text <> "" Then
             For j = 1 To m_iRealTimeTrendLength - 1
                 m_arrRealTimeValue(iPen)(j - 1) = m_arrRealTimeValue(iPen)(j)
             Next
-            m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValR1.Text)
+            m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValRight(iPen).Text)
         End If
 
         ' The high and low limits are stored as flat lines across the whole trend length, so the
@@ -429,6 +435,7 @@ errHandle:
             ' stopped pen cannot keep sounding.
             cmdAlarm(iIndex).Image = Image16.Images(9)
             arrAlarm(iIndex) = False
+            m_flgAlarmOnOff(iIndex) = False
             For i = 0 To 9
                 lblPercentLeft(iIndex).Text = 0
                 arrLight(iIndex)(i).BackColor = System.Drawing.Color.FromArgb(230, 230, 230)
