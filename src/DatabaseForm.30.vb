@@ -99,6 +99,7 @@ Partial Public Class DatabaseForm
         cboSCateTag.Items.Clear()
         For I = 0 To UBound(m_arrCateMain)
             If cboMCateTag.Text = m_arrCateMain(I).sMDesc Then
+                m_sTagMainID = m_arrCateMain(I).sMainID
                 Exit For
             End If
         Next I
@@ -138,13 +139,14 @@ Partial Public Class DatabaseForm
             ' instead of looking up an empty description.
             m_iTagCalledCount = 10
             cboSCateTag.Text = ""
+            m_sTagSubID = ""
 
             ' During loading the combos are filled without querying the database.
             If m_isLoading Then Exit Sub
             ' Records are limited to the current SNum and the selected category, ordered by
             ' Index.
             m_sSelectFrom = "Select * From " & m_sTableName & " Where SNum='" & m_sSNum & "' "
-            m_sAnd = "And Category='" & m_sTagMainID & "-" & m_sTagSubID & "' "
+            m_sAnd = "And Category='" & m_sTagMainID & m_sTagSubID & "' "
             m_sOrderBy = "Order By Index"
 
             modDBFunction.gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom + m_sAnd + m_sOrderBy, m_iRowCount, True)
