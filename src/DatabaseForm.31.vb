@@ -231,6 +231,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 Try
                     For i = 0 To 127 ' 128
@@ -243,6 +244,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 Try
                     For i = 0 To 511 ' 512
@@ -255,6 +257,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 Try
                     For i = 0 To 63 ' 64
@@ -267,6 +270,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 Try
                     For i = 0 To 31  '32
@@ -279,6 +283,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 Try
                     For i = 0 To 511 ' 512
@@ -291,6 +296,7 @@ Partial Public Class DatabaseForm
                     Next i
                 Catch ex As Exception
                     strMain = strMain
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
             ' Every per-kind slot is cleared first, so entries from the previously selected
