@@ -268,6 +268,7 @@ Partial Public Class DatabaseForm
 					TimerMonitor.Enabled = False
 					MsgBox(LoadLangString("9043") & Space(6) & vbNewLine & LoadLangString("9045"), MsgBoxStyle.Exclamation, "ATC")
 					ForceToLeave()
+					Exit Sub
 				End If
 			End If
 		End If
@@ -416,13 +417,13 @@ Partial Public Class DatabaseForm
 		lTimer2 = Now.Ticks / (10 ^ 4)
 		
 		' Elapsed time plus 50 ms, capped at 5000. For example, a 300 ms cycle gives 350. If the
-		' current interval is 200, the gap of 150 exceeds 50, so the interval becomes 450. Gaps of
+		' current interval is 200 (set from 100), the gap of 250 exceeds 50, so the interval becomes 450. Gaps of
 		' 50 or less leave the interval alone, so it does not jitter every tick.
 		lInterval = lTimer2 - lTimer1 + 50
 		If lInterval > 5000 Then
 			lInterval = 5000
 		End If
-		If Math.Abs(TimerMonitor.Interval - lInterval) > 50 Then
+		If Math.Abs(TimerMonitor.Interval - 100 - lInterval) > 50 Then
 			TimerMonitor.Interval = lInterval + 100
 		End If
 		
