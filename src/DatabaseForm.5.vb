@@ -226,9 +226,9 @@ ContinueToGetData:
             '****************************************************************'
             ' Redundancy Status:
             WordPart1 = Mid(_responseText, 37, 4)
-            ' This field is parsed as decimal text without "&H": "0012" gives 12.
-            lblRedunStatus.Text = CType(Val(WordPart1), String)
-            m_iRedunStatus = Val(WordPart1)
+            ' This field is parsed as hex text like the other registers: "0012" gives 18.
+            lblRedunStatus.Text = CType(Val("&H" & WordPart1), String)
+            m_iRedunStatus = Val("&H" & WordPart1)
 
             ' Power On Hour:
             WordPart1 = Mid(_responseText, 41, 4)
