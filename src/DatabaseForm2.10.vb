@@ -419,6 +419,7 @@ Partial Public Class DatabaseForm2
                 ' On an insert failure the message is shown and the rest of the load is skipped.
                 ' The monitor timer is then never enabled and m_flgLoaded stays unset.
                 MsgBox(ex.Message)
+                rsTemp.Close()
                 Exit Sub
             End Try
         End If
@@ -442,6 +443,7 @@ Partial Public Class DatabaseForm2
                 Next lTemp1
             Catch ex As Exception
                 MsgBox(ex.Message)
+                rsTemp.Close()
                 Exit Sub
             End Try
         End If
