@@ -214,7 +214,7 @@ Partial Public Class DatabaseForm2
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 Me.Cursor = Windows.Forms.Cursors.WaitCursor    'Read Flash check sum
-                SSTabPageL1 = Me.TabSystemInfo
+                SSTabPageL1 = Me.TabWiFi
                 Status2.Text = ""
                 Call SetWiFi()
                 m_isWiFiSet = True
