@@ -84,8 +84,8 @@ Partial Public Class DatabaseForm2
         Dim iCol, iRow As Integer
         Dim strPrefix As String
 
-        ' Column 0 and header rows (negative index) never open a dialog.
-        If (e.ColumnIndex = 0) OrElse (e.RowIndex < 0) Then
+        ' Column 0, the row header column and header rows (negative index) never open a dialog.
+        If (e.ColumnIndex <= 0) OrElse (e.RowIndex < 0) Then
             Return
         End If
 
@@ -172,7 +172,7 @@ Partial Public Class DatabaseForm2
                 ' The point's current state is read from the value column just right of the
                 ' tag column.
                 frmForceIO.f_bolValue = sender.Item(iCol + 1, iRow).Value
-                frmForceIO.f_iPos = CStr(m_iDigitalAddr + ((iCol) / 2) + (iRow * 8))
+                frmForceIO.f_iPos = CStr(m_iDigitalAddr + ((iCol) \ 2) + (iRow * 8))
             Else
                 Return
             End If
