@@ -15,7 +15,7 @@ Partial Public Class DatabaseForm2
 
         ' Column 0 holds the row's base address, which is joined with the channel index to form
         ' the address text.
-        If e.ColumnIndex = 0 Then Exit Sub
+        If e.ColumnIndex = 0 OrElse e.RowIndex = -1 Then Exit Sub
 
         If m_iAnalogOption = 2 Then
             ' In the output layout, column 9 holds the base address for the right-hand channel
