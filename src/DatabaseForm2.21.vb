@@ -18,7 +18,7 @@ Partial Public Class DatabaseForm2
 
         ' Only even columns open the tag dialog. Odd columns are ignored, and the status hint
         ' in CellMouseMove uses the same even/odd rule.
-        If (iCol Mod 2 = 0) Then
+        If (iCol Mod 2 = 0) AndAlso iRow >= 0 Then
             If cboDisplayAFlag.Text = m_sTag Then
                 With frmTagInformation
                     .f_strTag = sender.Item(iCol, iRow).Value
