@@ -44,7 +44,8 @@ Partial Public Class DatabaseForm2
                  "Where Date + Time ", _
                  "Between '" & EscapeSqlText(cboDBYearFrom.Text) & "-" & EscapeSqlText(cboDBMonthFrom.Text) & "-" & EscapeSqlText(cboDBDayFrom.Text) & "'+'" & EscapeSqlText(cboDBHourFrom.Text) & ":" & EscapeSqlText(cboDBMinFrom.Text) & ":00' ", _
                  "And '" & EscapeSqlText(cboDBYearTo.Text) & "-" & EscapeSqlText(cboDBMonthTo.Text) & "-" & EscapeSqlText(cboDBDayTo.Text) & "'+'" & EscapeSqlText(cboDBHourTo.Text) & ":" & EscapeSqlText(cboDBMinTo.Text) & ":59' ", _
-                 "And A.SNum='" & EscapeSqlText(cboDBSNum.Text) & "' " _
+                 "And A.SNum='" & EscapeSqlText(cboDBSNum.Text) & "' ", _
+                 "And mType='2' " _
                 }
         ' The inner Top 3001 stops the count at 3001 rows. That is enough to show the range is
         ' over the 3000 limit without counting every matching record. The To bound ends at
