@@ -34,63 +34,62 @@ Partial Public Class DatabaseForm2
 
         xlApplication.cells(1, 1) = "Selection : " & lblSelection.Text
         With GridDatabase
-            ' Widths are keyed to the grid column index, not the visible position. When grid
-            ' columns are hidden, a width can land on a sheet column that holds a different
-            ' field.
+            ' Widths are chosen by grid column index and placed on the next visible sheet
+            ' column. A hidden column's width is overwritten by the next visible column.
             For iCol = 0 To .Columns.Count - 1
                 Select Case iCol
                     Case 0
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 1
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 2
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 6
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 6
                     Case 3
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 8
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 8
                     Case 4
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 30
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 30
                     Case 5
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 6
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 6
                     Case 6
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 8
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 8
                     Case 7
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 13
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 13
                     Case 8
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 9
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 10
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 11
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 12
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 12
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 12
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 13
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 14
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 15
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 16
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 17
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 12
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 18
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 12
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 12
                     Case 19
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 20
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 21
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 22
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 23
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 24
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                     Case 25
-                        xlApplication.Cells(1, iCol + 1).ColumnWidth = 10
+                        xlApplication.Cells(1, iCount + 1).ColumnWidth = 10
                 End Select
                 ' Headers use the same visibility test as the data loop, so each header stays
                 ' above its own data.
@@ -136,6 +135,7 @@ ExportToExcelError_Handler:
         m_flgExportingToExcel = False
         frmTree.TreeView1.Enabled = True
         If Err.Number > 0 Then
+            If Not xlApplication Is Nothing Then xlApplication.Visible = True
             MsgBox(LoadLangString("9024") & Space(6), MsgBoxStyle.Exclamation, "ATC")
         Else
             MsgBox(LoadLangString("9025") & Space(6), , "ATC")
@@ -186,14 +186,17 @@ ExportToExcelError_Handler:
             sSQL = "Select SNum, mType From SerialNumber Where SNum='1'"
             cmdDB = New OleDbCommand(sSQL, cnDatabase)
             rsMDB = cmdDB.ExecuteReader
+            rsMDB.Close()
             sSQL = "Select Date, Time, COM, Firmware, SNum, Connect, Mode, IP From Main Where SNum='1'"
             cmdDB = New OleDbCommand(sSQL, cnDatabase)
             rsMDB = cmdDB.ExecuteReader
             rsMDB.Close()
         Catch e
+            cnDatabase.Dispose()
             MsgBox(OpenDatabaseFile.FileName & " " & LoadLangString("9066") & Space(6), MsgBoxStyle.Critical, "ATC")
             Exit Sub
         End Try
+        cnDatabase.Dispose()
         ' The form switches to the new file only after the probe passes.
         f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath & "/", Application.StartupPath & "\")
         Me.Text = "Database - " & f_sDatabaseFile
