@@ -282,9 +282,9 @@ Partial Public Class DatabaseForm2
             End If
             m_iIntervalSecond = CInt(txtInterval.Text)
         Else
-            ' In minutes only an exact 0 is raised, to 1, so blank or non-numeric input still
+            ' In minutes 0 or less is raised to 1, so blank or non-numeric input still
             ' gives 60 seconds. For example, "abc" becomes 0, then 1, then 60.
-            If CInt(txtInterval.Text) = 0 Then
+            If CInt(txtInterval.Text) <= 0 Then
                 txtInterval.Text = 1
             End If
             ' m_iIntervalSecond is always stored in seconds. For example, "2" minutes gives
