@@ -463,7 +463,7 @@ Partial Public Class DatabaseForm2
             Status2.Text = ""
             m_iGridSelected = 0
             ' This block runs on every visit, before the early exit below.
-            If Not m_flgTabDatabaseLoaded OrElse m_flgDBRefresh Then '----when it is first time loaded DO or it is refresh
+            If Not m_flgTabDBLoaded OrElse m_flgDBRefresh Then '----when it is first time loaded DO or it is refresh
                 If GridCategoryMain.RowCount > 0 Then
                     m_iDBCalledCount = 1
                     Call HandleMCateDB()
