@@ -23,7 +23,7 @@ Partial Public Class DatabaseForm2
         cboDayFrom.SelectionLength = 0
 
         Label10.SetBounds(180, 21, 14, 15)
-        Label1.Font = g_fFontA9
+        Label10.Font = g_fFontA9
 
         cboHourFrom.SetBounds(197, 17, 51, 23)
         cboHourFrom.Font = g_fFontA9
@@ -295,6 +295,7 @@ Partial Public Class DatabaseForm2
         Dim rsHistTrend() As OleDbDataReader
         Dim iPen As Integer
         Dim iAddr As Integer
+        Dim sAddr As String
         Dim sCondition As String
 
         If Not g_flgARControllerFound Then
@@ -395,15 +396,17 @@ Partial Public Class DatabaseForm2
             ' Pens set to "None" get no query and their arrays are left as they were;
             ' PaintHistTrend skips the same pens.
             If sPenName = "None" Then GoTo CheckSelectedHistTrend
+            m_arrHistoricalX(iPen) = Nothing
 
             ' A pen name is a two-letter area followed by an address, e.g. "AM130" gives area "AM"
             ' and address 130.
             sArea = Strings.Left(sPenName, 2)
-            iAddr = Strings.Right(sPenName, Len(sPenName) - 2)
-            If Len(iAddr) = 0 Then GoTo CheckSelectedHistTrend
-            If Not IsNumeric(iAddr) Then
+            sAddr = Mid(sPenName, 3)
+            If Len(sAddr) = 0 Then GoTo CheckSelectedHistTrend
+            If Not IsNumeric(sAddr) Then
                 GoTo CheckSelectedHistTrend
             Else
+                iAddr = CInt(sAddr)
                 ' Rebuilding the name from the numeric address drops leading zeros, so "AI007"
                 ' becomes the column name "AI7".
                 sPenName = sArea & Val(iAddr)
@@ -454,6 +457,7 @@ Partial Public Class DatabaseForm2
             cmd.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
             cmd.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
             rsHistTrend(iPen) = cmd.ExecuteReader()
+            Try
 
             ' Every pen's arrays take the length of the count from the first query, so all pens
             ' share one scroll range.
@@ -476,7 +480,9 @@ Partial Public Class DatabaseForm2
                 Loop
             End If
 
-            rsHistTrend(iPen).Close()
+            Finally
+                rsHistTrend(iPen).Close()
+            End Try
 
 CheckSelectedHistTrend:
         Next iPen
@@ -486,14 +492,16 @@ CheckSelectedHistTrend:
         ' sample. Example: 100 samples with a window of 30 give Maximum 79, top value 70, window
         ' 71 ~ 100. The window is never longer than the count, so Maximum here is at least 9,
         ' which also clears the zero marker the handlers test.
+        m_flgExitDisplayValueChanged = True
         If m_iQueryCount + 9 - m_iHistTrendLength > 0 Then
             hscDisplay.Maximum = m_iQueryCount + 9 - m_iHistTrendLength
         Else
             hscDisplay.Maximum = m_iQueryCount
         End If
-        ' ValueChanged fires only when the value changes, so the explicit paint below is still
-        ' needed when the value was already 0.
+        ' ValueChanged is suppressed while the range is reset, so the explicit paint below draws
+        ' the first window.
         hscDisplay.Value = 0
+        m_flgExitDisplayValueChanged = False
 
         PaintHistTrend()
 
@@ -553,7 +561,7 @@ CheckSelectedHistTrend:
             ' Each slot is sized even for skipped pens, though only shown pens are read.
             ReDim arrHistoricalX(j)(m_iHistTrendLength - 1)
             ReDim arrHistoricalValue(j)(m_iHistTrendLength - 1)
-            If m_arrHistPen(j).Text = "None" Then
+            If m_arrHistPen(j).Text = "None" OrElse m_arrHistoricalX(j) Is Nothing Then
                 GoTo CheckSelectedHistTrend
             End If
 
