@@ -372,7 +372,8 @@ Partial Public Class DatabaseForm2
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Alarm.txt", Application.StartupPath + "\Alarm.wav", False, System.Text.Encoding.Default)
 
             Catch ex As Exception
-                sAlarmString = sAlarmString
+                sAlarmString = Application.StartupPath + "\Alarm.wav"
+                bOK1 = True
             End Try
         End If
 
@@ -491,6 +492,7 @@ Partial Public Class DatabaseForm2
         Cmd.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
         Reader = Cmd.ExecuteReader()
 
+        Try
         While Reader.Read()
             ' The pen number is 1-based for the label arrays and 0-based (i - 1) for m_sPenName
             ' and m_iPenIndex. Pens with no matching row keep whatever they held before.
@@ -524,7 +526,10 @@ Partial Public Class DatabaseForm2
             '=========================================================================
         End While
 
-        Reader.Close()
+        Finally
+            Reader.Close()
+            Cmd.Dispose()
+        End Try
 
     End Sub
 
