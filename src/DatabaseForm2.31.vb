@@ -64,9 +64,10 @@ Partial Public Class DatabaseForm2
         ' lights all ten, and zero or negative values light none.
         iLightOn = iPercent / 10
 
+        m_flgAlarmOnOff(iPen) = arrAlarm(iPen) AndAlso Not (CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text))
         For iLight = 0 To 9
-            ' The alarm flag is only written inside a lit segment. When no segment lights, the
-            ' pen's previous flag is left as it was.
+            ' The alarm flag is set before the loop, so it is written even when no segment
+            ' lights.
             If iLight < iLightOn Then
                 'On UDL,LDL Alarm
                 If CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text) Then
@@ -189,10 +190,10 @@ Partial Public Class DatabaseForm2
         fopen.Filter = "Audio Files(*.wav;*.mp3;*.wma;*.mid)|*.wav;*.mp3;*.wma;*.mid"
         fopen.FileName = m_sAudioFile
         If fopen.ShowDialog() = DialogResult.Cancel Then
-            m_flgMainSwitchOnOff = True
+            m_flgMainSwitchOnOff = TimerRealTime.Enabled
             Exit Sub
         Else
-            m_flgMainSwitchOnOff = True
+            m_flgMainSwitchOnOff = TimerRealTime.Enabled
             m_sAudioFile = fopen.FileName
         End If
         ' This is reached only after OK. It overwrites Alarm.txt next to the executable with the
@@ -430,11 +431,11 @@ ERR_SUB:
                 m_iPenIndex(iPen - 1) = Strings.Right(f_sData, Len(f_sData) - 2)
             End If
 
-            If lblDataR1.Text <> "" Then
+            If lblData.Text <> "" Then
                 For iRec = 1 To m_iRealTimeTrendLength - 1
                     m_arrRealTimeValue(iPen)(iRec - 1) = m_arrRealTimeValue(iPen)(iRec)
                 Next iRec
-                m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValR1.Text)
+                m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValRight(iPen).Text)
             End If
 
             ' Fills the whole window with the new limits so they draw as flat lines. Any earlier
@@ -494,6 +495,7 @@ ERR_SUB:
             arrSwitch(iIndex) = False
             cmdAlarm(iIndex).Image = Image16.Images(9)
             arrAlarm(iIndex) = False
+            m_flgAlarmOnOff(iIndex) = False
             For iIdx = 0 To 9
                 lblPercentLeft(iIndex).Text = 0
                 arrLight(iIndex)(iIdx).BackColor = Color.FromArgb(230, 230, 230)
