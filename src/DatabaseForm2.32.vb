@@ -112,6 +112,7 @@ Partial Public Class DatabaseForm2
         ' typing and the blocked Delete key keep the text to list entries.
         For i = 0 To UBound(m_arrCateMain)
             If cboMCateTag.Text = m_arrCateMain(i).sMDesc Then
+                m_sTagMainID = m_arrCateMain(i).sMainID
                 Exit For
             End If
         Next i
@@ -125,9 +126,8 @@ Partial Public Class DatabaseForm2
                     If m_arrCateMain(i).sMainID = m_arrCateSub(j).sMainID Then
                         If iIndex = -1 Then
                             iIndex = j
-                            ' The main ID is taken from the first matching sub entry, so
-                            ' m_sTagMainID changes only when the chosen main category has at
-                            ' least one sub category.
+                            ' The main ID is also taken from the first matching sub entry,
+                            ' which carries the same main ID as the chosen main category.
                             m_sTagMainID = m_arrCateSub(j).sMainID
                         End If
                         cboSCateTag.Items.Add(m_arrCateSub(j).sDesc)
@@ -148,6 +148,7 @@ Partial Public Class DatabaseForm2
         If iCount = 0 Then
             m_iTagCalledCount = 10
             cboSCateTag.Text = ""
+            m_sTagSubID = ""
             ' During loading the selection is only set up and no database read happens.
             If m_isLoading = True Then
                 Exit Sub
@@ -155,9 +156,9 @@ Partial Public Class DatabaseForm2
             ' Single quotes are doubled so a value with an apostrophe stays inside the SQL
             ' string literal. For example, ab'c becomes 'ab''c'.
             m_sSelectFrom = "Select * From " + m_sTableName + " Where SNum='" + Replace(m_sSNum, "'", "''") + "' "
-            ' The filter matches Category against the main ID, a hyphen, then the sub ID. For
-            ' example, main "A1" and sub "03" give Category='A1-03'.
-            m_sAnd = "And Category='" + Replace(m_sTagMainID, "'", "''") + "-" + Replace(m_sTagSubID, "'", "''") + "' "
+            ' The filter matches Category against the main ID followed by the sub ID, which is
+            ' empty here. For example, main "A1" gives Category='A1'.
+            m_sAnd = "And Category='" + Replace(m_sTagMainID, "'", "''") + Replace(m_sTagSubID, "'", "''") + "' "
             m_sOrderBy = "Order By Index"
             gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom + m_sAnd + m_sOrderBy, m_iRowCount, True)
             gs_DisplayRecord(TabTag, lblRecordTag, m_dtTable, DataGridView1, m_iCurrentRow, m_iRowCount)
