@@ -387,6 +387,7 @@ Partial Public Class DatabaseForm2
             cboSCateDB.Text = ""
             m_sDBSubID = ""
             If m_isLoading = True Then Exit Sub
+            f_flgDigitalRefresh = True
         End If
     End Sub
 
