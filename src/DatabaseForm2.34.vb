@@ -335,6 +335,7 @@ EndSub:
         Dim iServerPort As Integer
         Dim pEndPoint As IPEndPoint
         Dim oThread As Thread
+        Dim oClient As TcpClient
 
         ' This parse is outside the Try, so a non-numeric port throws to the caller instead of
         ' returning "Error".
@@ -350,7 +351,8 @@ EndSub:
             m_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
             ' Connect blocks. If the client is not connected after the timeout, the watchdog
             ' closes it, Connect then throws, and this function returns "Error".
-            oThread = New Thread(AddressOf CheckConnect)
+            oClient = g_TcpClient
+            oThread = New Thread(Sub() CheckConnect(oClient))
             oThread.Start()
             g_TcpClient.Connect(f_sServerIPEthernet, iServerPort)
             g_TcpClient.NoDelay = False
@@ -368,14 +370,14 @@ EndSub:
         Return "OK"
     End Function
 
-    Private Sub CheckConnect()
+    Private Sub CheckConnect(ByVal oClient As TcpClient)
         Thread.Sleep(m_iConnectTimeout)
 
         ' Errors from a client that is already closed or was replaced are ignored.
         On Error Resume Next
 
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If oClient.Connected = False Then
+            oClient.Close()
             Exit Sub
         End If
     End Sub
