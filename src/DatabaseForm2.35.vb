@@ -190,7 +190,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
             Try
 
@@ -205,7 +205,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
             Try
 
@@ -220,7 +220,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
             Try
 
@@ -235,7 +235,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
             Try
 
@@ -250,7 +250,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
             Try
 
@@ -265,7 +265,7 @@ Partial Public Class DatabaseForm2
 
 
             Catch ex As Exception
-                tmpSQL = tmpSQL
+                System.Windows.Forms.MessageBox.Show("Tag rows for station " & cboDBSNum.Text & " were not fully created: " & ex.Message)
             End Try
 
         End If
