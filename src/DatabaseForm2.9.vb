@@ -59,10 +59,20 @@ Partial Public Class DatabaseForm2
                     Thread.Sleep(Delay(f_iBaudRate))
                     If f_sProtocol = "RTU" Then
                         _response = Modbus03H_RTU(f_iStation, iStartAddr, iCount / 2, False)
-                        _response = _response & Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso _response <> "" Then
+                            _polledData = _polledData & _response
+                            _response = Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
                     ElseIf f_sProtocol = "ASCII" Then
                         _response = Modbus03H_ASCII(f_iStation, iStartAddr, iCount / 2, False)
-                        _response = _response & Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso _response <> "" Then
+                            _polledData = _polledData & _response
+                            _response = Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
+                    End If
+                    If g_strErrMessage <> "OK" OrElse _response = "" Then
+                        _polledData = ""
+                        Exit For
                     End If
                     _polledData = _polledData & _response
                 Next
