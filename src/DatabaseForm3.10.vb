@@ -170,11 +170,12 @@ Partial Public Class DatabaseForm3
                                 If GridTagDI.RowCount = 0 Then GoTo RefreshDone
                                 For iRow = 0 To (GridTagDI.RowCount - 1)
                                     ' A tag row matches when column 0 holds sHead followed by the
-                                    ' bit number, such as "Q12". The first match, or an empty tag
-                                    ' grid, ends the whole pass at RefreshDone.
+                                    ' bit number, such as "Q12". The first match ends the search
+                                    ' for this bit, and an empty tag grid ends the whole pass at
+                                    ' RefreshDone.
                                     If sHead & m_iIndexDisplay = GridTagDI.Rows(iRow).Cells(0).Value Then
                                         GridTagDI.Rows(iRow).Cells(1).Value = m_arrWord(j)
-                                        GoTo RefreshDone
+                                        Exit For
                                     End If
                                 Next iRow
                             Case "Q"
@@ -182,7 +183,7 @@ Partial Public Class DatabaseForm3
                                 For iRow = 0 To (GridTagDQ.RowCount - 1)
                                     If sHead & m_iIndexDisplay = GridTagDQ.Rows(iRow).Cells(0).Value Then
                                         GridTagDQ.Rows(iRow).Cells(1).Value = m_arrWord(j)
-                                        GoTo RefreshDone
+                                        Exit For
                                     End If
                                 Next iRow
                             Case "M"
@@ -190,7 +191,7 @@ Partial Public Class DatabaseForm3
                                 For iRow = 0 To (GridTagDFlag.RowCount - 1)
                                     If sHead & m_iIndexDisplay = GridTagDFlag.Rows(iRow).Cells(0).Value Then
                                         GridTagDFlag.Rows(iRow).Cells(1).Value = m_arrWord(j)
-                                        GoTo RefreshDone
+                                        Exit For
                                     End If
                                 Next iRow
                             Case "RM"
@@ -198,7 +199,7 @@ Partial Public Class DatabaseForm3
                                 For iRow = 0 To (GridTagDFlagRM.RowCount - 1)
                                     If sHead & m_iIndexDisplay = GridTagDFlagRM.Rows(iRow).Cells(0).Value Then
                                         GridTagDFlagRM.Rows(iRow).Cells(1).Value = m_arrWord(j)
-                                        GoTo RefreshDone
+                                        Exit For
                                     End If
                                 Next iRow
                         End Select
