@@ -173,13 +173,13 @@ Jump1:
 
                 Select Case sHead
                     Case "AI"
-                        ' In the all-tags view, an empty tag grid or the first matching tag ends
-                        ' the whole word loop through Jump7.
+                        ' In the all-tags view, an empty tag grid ends the whole word loop through
+                        ' Jump7, and the first matching tag moves on to the next word.
                         If GridTagAI.RowCount = 0 Then GoTo Jump7
                         For iAIRow = 0 To GridTagAI.RowCount - 1
                             If sHead & m_iIndexDisplay = GridTagAI.Rows(iAIRow).Cells(0).Value Then
                                 GridTagAI.Rows(iAIRow).Cells(1).Value = GetHexValue(m_sWord)
-                                GoTo Jump7
+                                Exit For
                             End If
                         Next
                     Case "AQ"
@@ -187,7 +187,7 @@ Jump1:
                         For iAQRow = 0 To GridTagAQ.RowCount - 1
                             If sHead & m_iIndexDisplay = GridTagAQ.Rows(iAQRow).Cells(0).Value Then
                                 GridTagAQ.Rows(iAQRow).Cells(1).Value = GetHexValue(m_sWord)
-                                GoTo Jump7
+                                Exit For
                             End If
                         Next
                     Case "AM"
@@ -195,7 +195,7 @@ Jump1:
                         For iAMRow = 0 To GridTagAFlag.RowCount - 1
                             If sHead & m_iIndexDisplay = GridTagAFlag.Rows(iAMRow).Cells(0).Value Then
                                 GridTagAFlag.Rows(iAMRow).Cells(1).Value = GetHexValue(m_sWord)
-                                GoTo Jump7
+                                Exit For
                             End If
                         Next
                     Case "RAM"
@@ -203,7 +203,7 @@ Jump1:
                         For iAMRowRAM = 0 To GridTagAFlagRAM.RowCount - 1
                             If sHead & m_iIndexDisplay = GridTagAFlagRAM.Rows(iAMRowRAM).Cells(0).Value Then
                                 GridTagAFlagRAM.Rows(iAMRowRAM).Cells(1).Value = GetHexValue(m_sWord)
-                                GoTo Jump7
+                                Exit For
                             End If
                         Next
                 End Select
