@@ -82,6 +82,8 @@ Partial Public Class DatabaseForm3
 
             MsgBox(ex.Message, vbExclamation, "ATC")
             Exit Sub
+        Finally
+            command.Dispose()
         End Try
 
         gs_FillDataTable(m_dtMainTable, Me.GridCategoryMain, m_sMainSelectFrom + m_sMainAnd + m_sMainOrderBy, m_iMainRowCount, True)
@@ -273,6 +275,8 @@ Partial Public Class DatabaseForm3
             iRecord = command.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, "ATC")
+        Finally
+            command.Dispose()
         End Try
 
 
