@@ -42,7 +42,7 @@ Partial Public Class DatabaseForm3
         If m_sMainAction = "Update" Then
             objCommand.Parameters.AddWithValue("@MainID", MainID.Text)
         End If
-        objCommand.Parameters.AddWithValue("@MDesc", MDesc.Text)
+        objCommand.Parameters.AddWithValue("@MDesc", Trim(MDesc.Text))
         objMainReader = objCommand.ExecuteReader()
         If objMainReader.HasRows() = True Then
             flgExist = True
