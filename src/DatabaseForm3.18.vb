@@ -33,6 +33,7 @@ Partial Public Class DatabaseForm3
             GoTo Jump_Sub_Query
         End If
 
+        Call gs_TrimControls(grpSubClass)
         l_cmdCommand = New OleDbCommand(l_sSQL, g_cnControl)
         l_cmdCommand.Parameters.AddWithValue("SNum", If(m_sSNum, String.Empty))
         l_cmdCommand.Parameters.AddWithValue("MainID", Me.MainID.Text)
