@@ -83,6 +83,24 @@ Partial Public Class DatabaseForm3
             Exit Sub
         End If
 
+        ' Only Category and sAlias are blanked. The row stays in the table, while the in-memory
+        ' entry also loses its Tags value.
+        sSql = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=?" & " And Tags=?"
+
+        Dim cmd As OleDbCommand = New OleDbCommand(sSql, modOperation.g_cnControl)
+        ' OleDb binds "?" placeholders by position, so these parameters must be added as SNum then
+        ' Tags. The names are ignored. A null m_sSNum is sent as an empty string.
+        cmd.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
+        cmd.Parameters.AddWithValue("@Tags", Tags.Text)
+        Try
+            iRet = cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            lblStatusTag.Text = modOperation.LoadLangString("0153") & " : " & modOperation.LoadLangString("0304")
+            m_sAction = ""
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+            Exit Sub
+        End Try
+
         ' The prefix chooses the array. Each branch's prefix is distinct at the length it checks:
         ' "M" never matches "AM" or "RM", and "RM" never matches "RAM", so the branch order does
         ' not change the result.
@@ -201,22 +219,6 @@ Partial Public Class DatabaseForm3
         ' Keep the row position, because gs_FillDataTable reloads the table and m_iRowCount before
         ' the position is restored.
         iCnt = m_iCurrentRow
-        ' Only Category and sAlias are blanked. The row stays in the table, while the in-memory
-        ' entry also loses its Tags value.
-        sSql = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=?" & " And Tags=?"
-
-        Dim cmd As OleDbCommand = New OleDbCommand(sSql, modOperation.g_cnControl)
-        ' OleDb binds "?" placeholders by position, so these parameters must be added as SNum then
-        ' Tags. The names are ignored. A null m_sSNum is sent as an empty string.
-        cmd.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
-        cmd.Parameters.AddWithValue("@Tags", Tags.Text)
-        Try
-            iRet = cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            lblStatusTag.Text = modOperation.LoadLangString("0153") & " : " & modOperation.LoadLangString("0304")
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
-            Exit Sub
-        End Try
 
         gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom & m_sAnd & m_sOrderBy, m_iRowCount, True)
         m_iCurrentRow = iCnt
