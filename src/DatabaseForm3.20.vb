@@ -33,7 +33,7 @@ Partial Public Class DatabaseForm3
                 Exit Sub
             ElseIf Mid(Tags.Text, 1, 1) = "I" Then
                 ' IsNumeric rejects trailing text such as I12x that Val would silently drop.
-                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 255 Then
+                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 255 OrElse Val(Mid(Tags.Text, 2)) <> Int(Val(Mid(Tags.Text, 2))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9052") & " 0 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "I" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 1) = "Q" Then
-                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 127 Then
+                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 127 OrElse Val(Mid(Tags.Text, 2)) <> Int(Val(Mid(Tags.Text, 2))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9053") & " 0 ~ 127" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -52,7 +52,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "Q" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 1) = "M" Then
-                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 511 Then
+                If Not IsNumeric(Mid(Tags.Text, 2)) OrElse Val(Mid(Tags.Text, 2)) < 0 OrElse Val(Mid(Tags.Text, 2)) > 511 OrElse Val(Mid(Tags.Text, 2)) <> Int(Val(Mid(Tags.Text, 2))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9054") & " 0 ~ 511" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -60,7 +60,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "M" & Val(Mid(Tags.Text, 2))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "RM" Then
-                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 255 Then
+                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 255 OrElse Val(Mid(Tags.Text, 3)) <> Int(Val(Mid(Tags.Text, 3))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9054") & " 0 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -68,7 +68,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "RM" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AI" Then
-                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 63 Then
+                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 63 OrElse Val(Mid(Tags.Text, 3)) <> Int(Val(Mid(Tags.Text, 3))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9055") & " 0 ~ 63" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -76,7 +76,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "AI" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AQ" Then
-                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 31 Then
+                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 31 OrElse Val(Mid(Tags.Text, 3)) <> Int(Val(Mid(Tags.Text, 3))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9056") & " 0 ~ 31" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -84,7 +84,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "AQ" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 2) = "AM" Then
-                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 511 Then
+                If Not IsNumeric(Mid(Tags.Text, 3)) OrElse Val(Mid(Tags.Text, 3)) < 0 OrElse Val(Mid(Tags.Text, 3)) > 511 OrElse Val(Mid(Tags.Text, 3)) <> Int(Val(Mid(Tags.Text, 3))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9057") & " 0 ~ 511" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
@@ -92,7 +92,7 @@ Partial Public Class DatabaseForm3
                     Tags.Text = "AM" & Val(Mid(Tags.Text, 3))
                 End If
             ElseIf Mid(Tags.Text, 1, 3) = "RAM" Then
-                If Not IsNumeric(Mid(Tags.Text, 4)) OrElse Val(Mid(Tags.Text, 4)) < 0 OrElse Val(Mid(Tags.Text, 4)) > 255 Then
+                If Not IsNumeric(Mid(Tags.Text, 4)) OrElse Val(Mid(Tags.Text, 4)) < 0 OrElse Val(Mid(Tags.Text, 4)) > 255 OrElse Val(Mid(Tags.Text, 4)) <> Int(Val(Mid(Tags.Text, 4))) Then
                     Tags.Focus()
                     Call MsgBox(LoadLangString("9057") & " 0 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                     Exit Sub
