@@ -315,6 +315,7 @@ Partial Public Class DatabaseForm3
                 ' assigns the same tab again, which ends the chain.
                 SSTabController.SelectedTab = TabTagName
             End If
+            LockWindowUpdate(0)
         ElseIf Me.Cursor = Cursors.WaitCursor Then
             ' SSTabPageL1 is only set by the digital-input handler in this file.
             SSTabController.SelectedTab = SSTabPageL1
