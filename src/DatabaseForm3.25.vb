@@ -79,7 +79,7 @@ Partial Public Class DatabaseForm3
 
                 ' The current on/off state comes from the value cell just right of the tag cell.
                 frmForceIO.f_bolValue = sender.Item(iTmpX + 1, iTmpY).Value
-                frmForceIO.f_iPos = m_iDigitalAddr + (iTmpX / 2) + (iTmpY * 8)
+                frmForceIO.f_iPos = m_iDigitalAddr + (iTmpX \ 2) + (iTmpY * 8)
             Else
                 Exit Sub
             End If
@@ -153,7 +153,7 @@ Partial Public Class DatabaseForm3
         iTmpX = e.ColumnIndex
         iTmpY = e.RowIndex
         ' In this grid tags sit in even columns, starting at column 0, with no address column.
-        If iTmpX Mod 2 = 0 Then
+        If iTmpX Mod 2 = 0 AndAlso iTmpY >= 0 Then
             If cboDisplayDFlag.Text = m_sTag Then
                 frmTagInformation.f_strTag = sender.Item(iTmpX, iTmpY).Value
                 sTmpAddress = sender.item(iTmpX, iTmpY).value
