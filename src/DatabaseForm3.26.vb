@@ -79,11 +79,11 @@ Partial Public Class DatabaseForm3
 				Else
 					Exit Sub
 				End If
-			ElseIf l_iColumnIndex Mod 2 = 0 Then
+			ElseIf l_iColumnIndex > 8 And l_iColumnIndex Mod 2 = 0 Then
 				If cboDisplayAIO.Text = m_sTag Then
 					frmTagInformation.f_strTag = sender.Item(l_iColumnIndex, l_iRowIndex).Value
 				Else
-					' From column 8 on, even columns are channels. Column 10 in row 1 gives
+					' After column 8, even columns are channels. Column 10 in row 1 gives
 					' AI12 and suffix 4.
 					l_iTagNo = CInt((l_iRowIndex) * 8 + ((l_iColumnIndex) / 2) - 1)
 					frmTagInformation.f_strTag = l_sTagName & CInt(l_iTagNo)
@@ -183,7 +183,7 @@ Partial Public Class DatabaseForm3
 					StatusMessage.Text = ""
 					Status2.Text = ""
 				End If
-			ElseIf l_iColumnIndex Mod 2 = 0 Then
+			ElseIf l_iColumnIndex > 8 And l_iColumnIndex Mod 2 = 0 Then
 				StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, l_iRowIndex).Value & "." & ((l_iColumnIndex) / 2 - 1)
 				Status2.Text = LoadLangString("0233")
 			Else
