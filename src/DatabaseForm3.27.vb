@@ -11,7 +11,7 @@ Partial Public Class DatabaseForm3
 
         ' Only even columns are handled here; odd columns are skipped. The mouse-move hint
         ' below uses the same even/odd rule.
-        If iColumnIndex Mod 2 <> 0 Then
+        If iColumnIndex Mod 2 <> 0 OrElse iRowIndex < 0 Then
             Exit Sub
         End If
 
