@@ -10,8 +10,8 @@ Partial Public Class DatabaseForm3
 #Region "Query Database"
 
     ''' <summary>
-    ''' Counts the matching rows first and stops if there are more than 3000, then builds one
-    ''' SELECT for the block named in lblSelection and hands it to the matching Query routine.
+    ''' Builds one SELECT for the block named in lblSelection, counts its rows and stops if there
+    ''' are more than 3000, then hands it to the matching Query routine.
     ''' </summary>
     Private Sub cmdQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuery.Click
         Dim rowCount As Integer
@@ -51,30 +51,9 @@ Partial Public Class DatabaseForm3
         strTimeTo = (cboDBHourTo.Text & ":" & cboDBMinTo.Text).Replace("'", "''")
         strSNum = cboDBSNum.Text.Replace("'", "''")
 
-        ' SQL String
-        sSQL = "Select Count(*) As RowCount From (Select Top 3001 Date From Main A Where Date + Time Between '" & _
-            strDateFrom & "'+'" & strTimeFrom & ":00' And '" & _
-            strDateTo & "'+'" & strTimeTo & ":59' And A.SNum='" & strSNum & "' "
-        ' strTemp is appended again to the data query below, so the count and the displayed
-        ' rows use the same extra condition. Change both or neither.
+        ' strTemp is appended to the data query below, and the row count is taken from that
+        ' same query, so both use the same extra condition.
         strTemp = GetSqlCondition("Database")
-        sSQL = sSQL & strTemp & ")"
-
-        oCmd = New OleDbCommand(sSQL, g_cnControl)
-        dr = oCmd.ExecuteReader
-        dr.Read()
-        ' Count(*) always returns exactly one row, so one Read is enough to reach RowCount.
-        rowCount = dr("RowCount")
-        ' The reader is closed here so the connection is free for the data query that runs
-        ' later.
-        dr.Close()
-
-        ' Limit to 3000 records
-        If rowCount > 3000 Then
-            MsgBox(LoadLangString("9039") & Space(6) & vbCrLf & LoadLangString("9040"), MsgBoxStyle.Exclamation, "ATC")
-            Cursor = Cursors.Default
-            Exit Sub
-        End If
 
         ' These are reset before the Select Case. System information sets only sSQL and leaves
         ' strPrefix empty.
@@ -474,8 +453,7 @@ Partial Public Class DatabaseForm3
         sSQL = sSQL & "Where A.Date + A.Time Between '" & _
             strDateFrom & "'+'" & strTimeFrom & ":00' And '" & _
             strDateTo & "'+'" & strTimeTo & ":59' And A.SNum='" & strSNum & "' "
-        ' Only the data query filters on mType. The count above includes rows of every mType,
-        ' so the 3000 limit can refuse a search that would show fewer rows.
+        ' Only rows of mType 2 are shown, and the count below uses the same filter.
         sSQL = sSQL & "And mType='2' "
 
         If lblSelection.Text <> sSysInfo Then
@@ -485,6 +463,22 @@ Partial Public Class DatabaseForm3
             sSQL = sSQL & "And A.Date=B.Date And A.Time=B.Time And A.SNum=B.Snum "
         End If
         sSQL = sSQL & strTemp
+
+        oCmd = New OleDbCommand("Select Count(*) As RowCount From (Select Top 3001 " & Mid(sSQL, 8) & ")", g_cnControl)
+        dr = oCmd.ExecuteReader
+        dr.Read()
+        ' Count(*) always returns exactly one row, so one Read is enough to reach RowCount.
+        rowCount = dr("RowCount")
+        ' The reader is closed here so the connection is free for the data query that runs
+        ' later.
+        dr.Close()
+
+        ' Limit to 3000 records
+        If rowCount > 3000 Then
+            MsgBox(LoadLangString("9039") & Space(6) & vbCrLf & LoadLangString("9040"), MsgBoxStyle.Exclamation, "ATC")
+            Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' Date and Time are bracketed in this clause.
         sSQL = sSQL & " Order By A.[Date] Desc, A.[Time] Desc, Protocol Desc, ID"
 
