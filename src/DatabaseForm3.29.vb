@@ -59,6 +59,9 @@ Partial Public Class DatabaseForm3
         iTemp = MsgBox(LoadLangString("9041") & " " & Reader(0) & " " & LoadLangString("9042") & _
                        Space(6) & vbNewLine & LoadLangString("9009"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, "ATC")
 
+        Reader.Close()
+        Command.Dispose()
+
         If iTemp = vbNo Then Exit Sub
 
         sSql = "Delete From Main " & _
