@@ -51,6 +51,8 @@ Partial Public Class DatabaseForm3
                 SSTabMain.SelectedTab = TabController
             End If
 
+            Call LockWindowUpdate(0)
+
         End If
 
     End Sub
