@@ -34,7 +34,7 @@ Partial Public Class DatabaseForm3
         End With
         With Label10
             .SetBounds(180, 21, 14, 15)
-            Label1.Font = g_fFontA9
+            .Font = g_fFontA9
         End With
         With cboHourFrom
             .SetBounds(197, 17, 51, 23)
@@ -386,7 +386,7 @@ Partial Public Class DatabaseForm3
         Dim strPen As String
         Dim strInfo() As String
         Dim strTag As String
-        Dim intAddress As Integer
+        Dim intAddress As String
         Dim strTagType As String
         Dim strTable As String
         Dim intBit As Integer
@@ -476,6 +476,8 @@ Partial Public Class DatabaseForm3
             strTable = ""
             ReDim rdoAnalog(8)
             For intPen = 1 To 8
+                m_arrHistoricalX(intPen) = Nothing
+                m_arrHistoricalValue(intPen) = Nothing
                 strPen = m_arrHistPen(intPen).Text
                 ' Pens labelled None get no query and are skipped when painting.
                 If strPen <> "None" Then
@@ -658,7 +660,7 @@ SkipComplete:
             ' than the window.
             ReDim myValueX(iCounter)(m_iHistTrendLength - 1)
             ReDim myValueY(iCounter)(m_iHistTrendLength - 1)
-            If m_arrHistPen(iCounter).Text <> "None" Then
+            If m_arrHistPen(iCounter).Text <> "None" AndAlso m_arrHistoricalX(iCounter) IsNot Nothing Then
                 intDeviceCount = intDeviceCount + 1
                 For iCounter1 = 0 To m_iHistTrendLength - 1
                     ' The index iCounter1 + hscDisplay.Value must stay below m_iQueryCount. This
