@@ -247,7 +247,8 @@ Partial Public Class DatabaseForm3
         End If
 
         ' bWriteAll is set only when Alarm.txt could be read, which means the file exists.
-        ' bReadAll is set only when that read returned text.
+        ' bReadAll is set when that read returned text, or when the file could not be created and
+        ' the default sound path is used instead.
         Dim sAlarm As String = ""
         Dim bWriteAll As Boolean = False
         Dim bReadAll As Boolean = False
@@ -271,7 +272,8 @@ Partial Public Class DatabaseForm3
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Alarm.txt", Application.StartupPath + "\Alarm.wav", False, System.Text.Encoding.Default)
 
             Catch ex As Exception
-                sAlarm = sAlarm
+                sAlarm = Application.StartupPath + "\Alarm.wav"
+                bReadAll = True
             End Try
         End If
 
@@ -352,6 +354,7 @@ Partial Public Class DatabaseForm3
         ' in as null.
         cmdT.Parameters.AddWithValue("?", m_sSNum & "")
         rdT = cmdT.ExecuteReader
+        Try
         While rdT.Read
             ' iCnt is 1-based for the label and limit arrays but is used as iCnt - 1 for
             ' m_sPenName and m_iPenIndex.
@@ -384,6 +387,9 @@ Partial Public Class DatabaseForm3
                 m_arrLowValue(iCnt)(i) = rdT("iLow").ToString
             Next i
         End While
-        rdT.Close()
+        Finally
+            rdT.Close()
+            cmdT.Dispose()
+        End Try
     End Sub
 End Class
