@@ -54,6 +54,7 @@ Partial Public Class DatabaseForm3
             ' Assigning the quotient to an Integer rounds it, halves to even: 75 gives 7.5 and so
             ' 8 lights. A value above Max lights all ten.
             iLightNum = iLightOn / 10
+            m_flgAlarmOnOff(iPen) = arrAlarm(iPen) AndAlso (CInt(lblValRight(iPen).Text) > CInt(lblHighRight(iPen).Text) OrElse CInt(lblValRight(iPen).Text) < CInt(lblLowRight(iPen).Text))
             For j = 0 To 9
                 If (j < iLightNum) Then
                     ' A value above High or below Low colours the lit lights brown, and raises the
@@ -154,6 +155,8 @@ Partial Public Class DatabaseForm3
     End Sub
     Private Sub cmdAudioFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAudioFile.Click
         Dim myDlg As OpenFileDialog
+        Dim flgPrevMainSwitchOnOff As Boolean
+        flgPrevMainSwitchOnOff = m_flgMainSwitchOnOff
         m_flgMainSwitchOnOff = False
         myDlg = OpenAudioFile
         myDlg.Title = LoadLangString("9017")
@@ -161,10 +164,10 @@ Partial Public Class DatabaseForm3
         myDlg.Filter = "Audio Files(*.wav;*.mp3;*.wma;*.mid)|*.wav;*.mp3;*.wma;*.mid"
         myDlg.FileName = m_sAudioFile
         If myDlg.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
-            m_flgMainSwitchOnOff = True
+            m_flgMainSwitchOnOff = flgPrevMainSwitchOnOff
             Exit Sub
         Else
-            m_flgMainSwitchOnOff = True
+            m_flgMainSwitchOnOff = flgPrevMainSwitchOnOff
             m_sAudioFile = myDlg.FileName
             ' The chosen path overwrites Alarm.txt in the startup folder in the system's default
             ' ANSI encoding. A cancelled dialog leaves both the file and m_sAudioFile unchanged.
