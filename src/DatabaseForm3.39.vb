@@ -163,14 +163,16 @@ Partial Public Class DatabaseForm3
         If iSCateCount = 0 Then
             m_iTagCalledCount = 10
             cboSCateTag.Text = ""
+            m_sTagMainID = m_arrCateMain(iIndex).sMainID
+            m_sTagSubID = ""
             ' While loading, the query is skipped so records are not fetched during setup.
             If m_isLoading = True Then
                 Exit Sub
             End If
 
             m_sSelectFrom = "Select * From " & m_sTableName & " Where SNum='" & m_sSNum & "' "
-            ' Here the category value joins the main and sub IDs with "-".
-            m_sAnd = "And Category='" & m_sTagMainID & "-" & m_sTagSubID & "' "
+            ' Here the category value is the main ID followed by the sub ID, which is empty.
+            m_sAnd = "And Category='" & m_sTagMainID & m_sTagSubID & "' "
             m_sOrderBy = "Order By Index"
 
             gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom & m_sAnd & m_sOrderBy, m_iRowCount, True)
