@@ -344,9 +344,11 @@ Partial Public Class DatabaseForm3
         cboMCateDB.Items.Clear()
         ' "All" always comes first and is selected, ahead of the main categories.
         cboMCateDB.Items.Add("All")
-        For iMain = 0 To UBound(m_arrCateMain)
-            cboMCateDB.Items.Add(m_arrCateMain(iMain).sMDesc)
-        Next iMain
+        If Not (m_arrDBCateMain Is Nothing) Then
+            For iMain = 0 To UBound(m_arrDBCateMain)
+                cboMCateDB.Items.Add(m_arrDBCateMain(iMain).sMDesc)
+            Next iMain
+        End If
         cboMCateDB.Text = "All"
 
     End Sub
