@@ -225,17 +225,17 @@ Partial Public Class DatabaseForm3
         Dim ipEnd As System.Net.IPEndPoint
         Dim th As System.Threading.Thread
 
-        iPort = Integer.Parse(frmEthernet.txtPortTx.Text)
-        ' Port 0 lets the OS choose the local port; only the local address is fixed, so traffic
-        ' leaves from the f_sIPEthernet adapter.
-        ipEnd = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(f_sIPEthernet), 0)
         Try
+            iPort = Integer.Parse(frmEthernet.txtPortTx.Text)
+            ' Port 0 lets the OS choose the local port; only the local address is fixed, so traffic
+            ' leaves from the f_sIPEthernet adapter.
+            ipEnd = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(f_sIPEthernet), 0)
             g_TcpClient = New System.Net.Sockets.TcpClient(ipEnd)
             ' The timeout must be set before the watchdog thread starts, because that thread reads
             ' it once.
             m_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
             th = New Threading.Thread(AddressOf CheckConnect)
-            th.Start()
+            th.Start(g_TcpClient)
             ' Connect blocks until it succeeds or fails; if the watchdog thread closes the client
             ' first, Connect throws and the function returns "Error".
             g_TcpClient.Connect(f_sServerIPEthernet, iPort)
@@ -259,11 +259,13 @@ Partial Public Class DatabaseForm3
     ''' if it is still not connected, which ends a pending Connect. A client that has connected is
     ''' left open.
     ''' </summary>
-    Private Sub CheckConnect()
+    Private Sub CheckConnect(ByVal oClient As Object)
+        Dim client As System.Net.Sockets.TcpClient
+        client = CType(oClient, System.Net.Sockets.TcpClient)
         Threading.Thread.Sleep(m_iConnectTimeout)
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
