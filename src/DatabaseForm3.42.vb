@@ -123,6 +123,7 @@ Partial Public Class DatabaseForm3
             ' opened before these inserts, so the new rows are not read in this call and the tag
             ' arrays stay erased.
             If Not dtrCategory.HasRows Then
+                iTagIndex = 0
                 ' Each group has its own Try. A failed insert ends the remaining rows of that
                 ' group, the error is dropped, and the next group still runs.
                 Try
@@ -171,6 +172,19 @@ Partial Public Class DatabaseForm3
                 End Try
 
                 Try
+                    For iDMFlagRM = 0 To 255
+                        iTagIndex = iTagIndex + 1
+                        sSQL = "Insert Into TagName Values(?," & CStr(iTagIndex) & _
+                               ",'RM" & CStr(iDMFlagRM) & "','','')"
+                        cmdSelect = New OleDbCommand(sSQL, g_cnControl)
+                        cmdSelect.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
+                        iCmd = cmdSelect.ExecuteNonQuery()
+                    Next
+                Catch ex As Exception
+                    sSQL = sSQL
+                End Try
+
+                Try
                     For iAI = 0 To 63
                         iTagIndex = iTagIndex + 1
                         sSQL = "Insert Into TagName Values(?," & CStr(iTagIndex) & _
@@ -202,6 +216,19 @@ Partial Public Class DatabaseForm3
                         iTagIndex = iTagIndex + 1
                         sSQL = "Insert Into TagName Values(?," & CStr(iTagIndex) & _
                                ",'AM" & CStr(iAMFlag) & "','','')"
+                        cmdSelect = New OleDbCommand(sSQL, g_cnControl)
+                        cmdSelect.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
+                        iCmd = cmdSelect.ExecuteNonQuery()
+                    Next
+                Catch ex As Exception
+                    sSQL = sSQL
+                End Try
+
+                Try
+                    For iAMFlagRAM = 0 To 255
+                        iTagIndex = iTagIndex + 1
+                        sSQL = "Insert Into TagName Values(?," & CStr(iTagIndex) & _
+                               ",'RAM" & CStr(iAMFlagRAM) & "','','')"
                         cmdSelect = New OleDbCommand(sSQL, g_cnControl)
                         cmdSelect.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                         iCmd = cmdSelect.ExecuteNonQuery()
