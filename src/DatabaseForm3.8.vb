@@ -254,13 +254,13 @@ Partial Public Class DatabaseForm3
         End With
 
         ' Cycle time is elapsed time plus 50 ms, capped at 5000 ms. Example: 300 ms elapsed gives
-        ' 350; with a 1000 ms interval the gap of 650 exceeds 50, so the interval becomes 450.
+        ' 350; with a 1000 ms interval the gap of 550 to 450 exceeds 50, so the interval becomes 450.
         lCycleInt = lEndTicks - lStartTicks + 50
         If lCycleInt > 5000 Then
             lCycleInt = 5000
         End If
         ' Gaps of 50 ms or less are ignored.
-        If Abs(TimerMonitor.Interval - lCycleInt) > 50 Then
+        If Abs(TimerMonitor.Interval - (lCycleInt + 100)) > 50 Then
             TimerMonitor.Interval = lCycleInt + 100
         End If
 
