@@ -232,15 +232,16 @@ L0:
             lblScanTimeFlag.ForeColor = Color.Red
         End If
 
-        ' Without TCP these reads always use RTU, whatever f_sProtocol is.
+        ' Without TCP these reads use ASCII when f_sProtocol is ASCII, otherwise RTU.
         If UseTcp = True Then
             strDBValue = Modbus03H_TCP(f_iStation, 7257, 10, False)
+        ElseIf f_sProtocol = "ASCII" Then
+            strDBValue = Modbus03H_ASCII(f_iStation, 7257, 10, False)
         Else
             strDBValue = Modbus03H_RTU(f_iStation, 7257, 10, False)
         End If
-        ' Response still holds the coil reply here, so only g_strErrMessage reflects this
-        ' read.
-        If g_strErrMessage <> "OK" Or Response = "" Then
+        ' Both g_strErrMessage and strDBValue reflect this read.
+        If g_strErrMessage <> "OK" Or strDBValue = "" Then
             GoTo L1
         End If
         s6 = Mid(strDBValue, 1, 4)
@@ -279,10 +280,12 @@ L0:
 
         If UseTcp = True Then
             strDBValue = Modbus03H_TCP(f_iStation, 7277, 27, False)
+        ElseIf f_sProtocol = "ASCII" Then
+            strDBValue = Modbus03H_ASCII(f_iStation, 7277, 27, False)
         Else
             strDBValue = Modbus03H_RTU(f_iStation, 7277, 27, False)
         End If
-        If g_strErrMessage <> "OK" Or Response = "" Then
+        If g_strErrMessage <> "OK" Or strDBValue = "" Then
             GoTo L1
         End If
 
