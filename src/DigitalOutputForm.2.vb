@@ -567,6 +567,10 @@ Load_Success:
                 cmdDO(7).Tag = 0
             End If
 
+            ' Leading zeros fill the top digit when the count is not a multiple of four.
+            k = (4 - _digitalOutputCount Mod 4) Mod 4
+            strCurrent = New String("0"c, k)
+
             ' Tags are read from the highest output down, four at a time, into one hex digit. With
             ' 8 outputs and outputs 5 and 0 on, "0010" and "0001" give "21".
             For ListIndex = _digitalOutputCount - 1 To 0 Step -1
