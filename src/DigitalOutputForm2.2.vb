@@ -274,6 +274,11 @@ Partial Public Class DigitalOutputForm2
         ' This is the echo expected for the station write: the decimal entry as four hex
         ' digits. For example, "18" becomes Hex "12", then "00012", then Right 4 gives "0012".
         strVal = Strings.Right("000" & (Hex(strHex)), 4)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            ErrHandle()
+            Exit Sub
+        End If
         ' Register 299 takes the station address. The write counts as accepted only when the
         ' reply equals strVal.
         strRcv = Modbus06H_RTU(0, 299, strHex, False)
