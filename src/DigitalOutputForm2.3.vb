@@ -240,7 +240,7 @@ Partial Public Class DigitalOutputForm2
     Private Sub txtTimeoutCFS_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val reads only up to the first character it cannot parse, with a period as the decimal
         ' point. For example, "12.5x" becomes "12.5".
-        eventSender.Text = Val(eventSender.Text)
+        eventSender.Text = Val(Replace(eventSender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub cmdRestoreCFS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRestoreCFS.Click
@@ -287,7 +287,7 @@ Partial Public Class DigitalOutputForm2
             'enable timer
             TimerSearch.Enabled = True
             Exit Sub
-        ElseIf Val(txtTimeoutCFS.Text) < 0 OrElse Val(txtTimeoutCFS.Text) > 6553.5 Then
+        ElseIf CSng(txtTimeoutCFS.Text) < 0 OrElse CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
             Cursor = System.Windows.Forms.Cursors.Default
