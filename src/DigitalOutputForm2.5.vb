@@ -377,9 +377,8 @@ CheckPass:
             sOneBit = Reverse(sOneBit)
 
             sTwoBit = HexToBin(sTwoBit)
-            ' Only four bits of the second byte are kept, so at most 12 output characters exist.
-            ' Higher channels get "" from Mid and keep their previous image.
-            sTwoBit = Strings.Left(Reverse(sTwoBit), 4)
+            ' All eight bits of the second byte are kept, so up to 16 output characters exist.
+            sTwoBit = Reverse(sTwoBit)
 
             sText = sOneBit & sTwoBit
         End If
