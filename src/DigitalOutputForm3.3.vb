@@ -125,7 +125,7 @@ Partial Public Class DigitalOutputForm3
         ' The baud codes are decimal text: "0010" to "0015" mean 10 to 15, while the echo
         ' comes back as hex, such as "000A". Both sides are turned into numbers before
         ' comparing, because a plain string compare would reject codes 10 to 15.
-        If Val("&H" & strCompare) = Val(strReadData) Then
+        If strCompare <> "" And Val("&H" & strCompare) = Val(strReadData) Then
 
         Else
             ErrHandle()
@@ -498,7 +498,7 @@ Partial Public Class DigitalOutputForm3
 
         ' The timeout is sent in tenths in a 16-bit register, so 6553.5 is the largest value,
         ' since times 10 it gives 65535.
-        If Val(txtTimeoutCFS.Text) < 0 Or Val(txtTimeoutCFS.Text) > 6553.5 Then
+        If CSng(txtTimeoutCFS.Text) < 0 Or CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), vbExclamation, "ATC") ',9034=The value is out of range.
             Me.Cursor = Cursors.Default
