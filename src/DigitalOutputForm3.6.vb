@@ -159,7 +159,7 @@ PASSED:
 
             strLo = HexToBin(strLo)
             'Reverse the binary string i.e. from 00000001 to '10000000'
-            strLo = Strings.Left(Reverse(strLo), 4)
+            strLo = Reverse(strLo)
 
             strDO = strHi & strLo
         End If
