@@ -224,7 +224,9 @@ Partial Public Class DigitalOutputForm4
         If cboChannel.Text = "Auto" Then
             lSend = 0
         Else
+            Err.Clear()
             lSend = CInt(cboChannel.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ExitRoutine
         End If
 
 
@@ -330,7 +332,9 @@ Partial Public Class DigitalOutputForm4
             GoTo ExitRoutine
             End If
 
+        Err.Clear()
         lSend = CInt(txtID.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ExitRoutine
 
         If cboMode.Text = "Remote" Then
             m_iID = lSend
@@ -348,7 +352,9 @@ Partial Public Class DigitalOutputForm4
             End If
 
 
+        Err.Clear()
         lSend = CInt(txtLPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ExitRoutine
 
         If cboMode.Text = "Remote" Then
             m_iLPort = lSend
@@ -364,7 +370,9 @@ Partial Public Class DigitalOutputForm4
             GoTo ExitRoutine
             End If
 
+        Err.Clear()
         lSend = CInt(txtRPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ExitRoutine
 
         If cboMode.Text = "Remote" Then
             m_iRPort = lSend
@@ -433,7 +441,9 @@ Partial Public Class DigitalOutputForm4
         If cboPower.Text = "Auto" Then
             lSend = 0
         Else
+            Err.Clear()
             lSend = CInt(cboPower.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ExitRoutine
         End If
 
         If _usesTcp Then
