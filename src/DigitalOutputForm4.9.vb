@@ -190,11 +190,12 @@ Partial Public Class DigitalOutputForm4
     ''' by the caller.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim tcpClient As System.Net.Sockets.TcpClient = g_TcpClient
         System.Threading.Thread.Sleep(g_iConnectTimeout)
         ' Any error while checking or closing the client is ignored, so this thread never raises.
         On Error Resume Next
-        If Not g_TcpClient.Connected Then
-            g_TcpClient.Close()
+        If Not tcpClient.Connected Then
+            tcpClient.Close()
         End If
     End Sub
 
@@ -277,9 +278,11 @@ Partial Public Class DigitalOutputForm4
     Private Sub lblSerialNumber_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSerialNumber.DoubleClick
         Dim sVsersion As String
         sVsersion = lblSerialNumber.Text
-        ' Removes the dashes before copying, so "12-34" becomes "1234". An empty label makes
-        ' Clipboard.SetText throw.
+        ' Removes the dashes before copying, so "12-34" becomes "1234". Nothing is copied when
+        ' the result is empty.
         sVsersion = Replace(sVsersion, "-", "")
-        Clipboard.SetText(sVsersion)
+        If sVsersion <> "" Then
+            Clipboard.SetText(sVsersion)
+        End If
     End Sub
 End Class
