@@ -200,6 +200,14 @@ Partial Public Class DigitalOutputForm5
             ps = Modbus03H_RTU(g_iStation, 523, 1, False)
 
         End If
+        If g_strErrMessage <> "OK" OrElse ps = "" Then
+            Call ClearDIDOForTimeout(g_strErrMessage)
+            If flgAlarm Then
+                MsgBox(g_strErrMessage & Space(6), vbExclamation, "DRADETO")
+            End If
+            ReadEthernet = False
+            Exit Function
+        End If
         ' Converting "&H" plus the reply parses it as hex, and assigning the quotient to the
         ' Integer rounds it. For example, 6000 (hex 1770) gives 60.
         i = "&H" & ps
@@ -269,7 +277,15 @@ Partial Public Class DigitalOutputForm5
         If Val(txtLPort.Text) < 1 Or Val(txtLPort.Text) > 65535 Then
             txtLPort.Focus()
             Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & Space(6), Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "DRADETO")
+            Exit Sub
+        End If
+        If Not IsNumeric(txtID.Text) Then
+            txtID.Focus()
+            Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & Space(6), Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "DRADETO")
             Exit Sub
         End If
 
