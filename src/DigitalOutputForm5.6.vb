@@ -19,10 +19,12 @@ Partial Public Class DigitalOutputForm5
     ' Ensure that the value is not greater that 255 
 
     If Val(sender.Text) > 255 Then
-      ' Assigning Text raises TextChanged, and "255" is three characters long. That handler
-      ' therefore moves focus on to the next box, even when the user left this one by clicking
-      ' elsewhere.
+      ' Assigning Text raises TextChanged, and "255" is three characters long. That handler is
+      ' detached for the assignment so focus stays where the user put it; its flag is set here.
+      RemoveHandler txtIP2.TextChanged, AddressOf txtIP2_TextChanged
       sender.Text = "255"
+      AddHandler txtIP2.TextChanged, AddressOf txtIP2_TextChanged
+      m_flgBypassScanIP = True
     End If
 
   End Sub
@@ -654,6 +656,7 @@ Partial Public Class DigitalOutputForm5
 #Region "Disconnect after connect timeout"
 
   Private Sub CheckConnect()
+    Dim tcpClient As Net.Sockets.TcpClient = modOperation.g_TcpClient
 
     ' Thread.Sleep blocks the calling thread for g_iConnectTimeout milliseconds. If this runs
     ' on the UI thread, the form stops painting and taking input until it returns; a value of
@@ -661,14 +664,14 @@ Partial Public Class DigitalOutputForm5
     Threading.Thread.Sleep(modOperationMDI.g_iConnectTimeout)
 
     ' From here to the end of the method, any runtime error is skipped instead of raised,
-    ' including the one from g_TcpClient being Nothing. The caller cannot tell whether Close
+    ' including the one from the client being Nothing. The caller cannot tell whether Close
     ' ran.
     On Error Resume Next
 
     ' The client is closed only if it is still not connected once the wait ends, so a
     ' connection made within the timeout stays open. Connected reports the state as of the
     ' socket's last operation, not a fresh check of the link.
-    If modOperation.g_TcpClient.Connected = False Then modOperation.g_TcpClient.Close()
+    If tcpClient.Connected = False Then tcpClient.Close()
 
   End Sub
 
