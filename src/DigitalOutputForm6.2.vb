@@ -250,9 +250,9 @@ Partial Public Class DigitalOutputForm6
     End Sub
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
-        ' Val reads only a period as the decimal point and stops at the first other character.
+        ' A number is read with the current decimal separator; anything else goes through Val.
         ' An empty box becomes "0".
-        sender.Text = Val(sender.Text)
+        If IsNumeric(sender.Text) Then sender.Text = CDbl(sender.Text) Else sender.Text = Val(sender.Text)
     End Sub
     Private Sub cmdRestoreCFS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestoreCFS.Click
         Dim flgOK As Boolean
@@ -308,7 +308,7 @@ Partial Public Class DigitalOutputForm6
             Me.Cursor = System.Windows.Forms.Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
-        ElseIf Val(txtTimeoutCFS.Text) < 0 Or Val(txtTimeoutCFS.Text) > 6553.5 Then
+        ElseIf CSng(txtTimeoutCFS.Text) < 0 Or CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), vbExclamation + vbOKOnly, "Contoso")
             Me.Cursor = System.Windows.Forms.Cursors.Default
