@@ -390,7 +390,7 @@ Partial Public Class DigitalOutputForm6
         End If
 
 
-        ' Control mode is register 65533: "0000" is logical gate, "3333" is special. The four
+        ' Control mode is register 65533: "0000" is logical gate, "3333" is special. The five
         ' more-info buttons are usable only in special mode. Any other reply leaves the radios and
         ' the flag as they were, but Restore and Update are still disabled below.
         If sResponse = "0000" Then
@@ -401,6 +401,7 @@ Partial Public Class DigitalOutputForm6
             Me.btnRFMoreInfo2.Enabled = False
             Me.btnRFMoreInfo3.Enabled = False
             Me.btnRFMoreInfo4.Enabled = False
+            Me.btnRFMoreInfo5.Enabled = False
 
         ElseIf sResponse = "3333" Then
             m_flgLogicalGateMode = False
@@ -410,6 +411,7 @@ Partial Public Class DigitalOutputForm6
             Me.btnRFMoreInfo2.Enabled = True
             Me.btnRFMoreInfo3.Enabled = True
             Me.btnRFMoreInfo4.Enabled = True
+            Me.btnRFMoreInfo5.Enabled = True
         End If
 
         cmdRFControlModeRestore.Enabled = False
