@@ -303,6 +303,7 @@ Partial Public Class EthernetSettingsForm
         If Val(txtLPort.Text) < 1 Or Val(txtLPort.Text) > 65535 Then
             txtLPort.Focus()
             Cursor = Cursors.Default
+            TimerSearch.Enabled = True
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & Space$(6), vbExclamation, "Fabrikam")
             Exit Sub
         End If
@@ -443,7 +444,13 @@ Partial Public Class EthernetSettingsForm
         End If
         If g_strErrMessage <> "OK" Then GoTo UpdateExit
 
+        Err.Clear()
         iRet = CInt(txtID.Text)
+        If Err.Number <> 0 Then
+            g_strErrMessage = Err.Description
+            txtID.Focus()
+            GoTo UpdateExit
+        End If
         If m_flgTCP Then
             strData = Modbus06H_TCP(g_iStation, 511, iRet, False) '寫入:ID
         Else
