@@ -76,7 +76,7 @@ Partial Public Class EthernetSettingsForm
             ' characters of the reply.
             sBuffer = Modbus03H_TCP(g_iStation, iAddr, iCount * 10, False)
             ' On a TCP error, the flag is cleared and the text boxes keep their old values.
-            If g_strErrMessage = "Error" AndAlso sBuffer <> "" Then
+            If g_strErrMessage = "Error" Then
                 If iText = 1 Then m_flgReadData1 = False Else m_flgReadData2 = False
                 Exit Sub
             End If
