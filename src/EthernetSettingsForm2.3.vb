@@ -287,6 +287,13 @@ Partial Public Class EthernetSettingsForm2
             MsgBox(LoadLangString("9034") + " 1 ~ 65535" + Space(6), vbExclamation, "ATC")
             Exit Sub
         End If
+        If Not IsNumeric(txtID.Text) Then
+            txtID.Focus()
+            Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") + Space(6), vbExclamation, "ATC")
+            Exit Sub
+        End If
 
         ' The range is checked only when auto push is enabled. When it is disabled, the fixed
         ' off value below is used instead.
