@@ -167,12 +167,13 @@ Partial Public Class EthernetSettingsForm2
     ''' milliseconds, then closes the client only if it has not connected by then.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As Net.Sockets.TcpClient = g_TcpClient
         Threading.Thread.Sleep(g_iConnectTimeout)
         ' Errors from here on are ignored, so a Close that fails on this background thread
         ' cannot raise out of it.
         On Error Resume Next
-        If Not g_TcpClient.Connected Then
-            g_TcpClient.Close()
+        If Not client.Connected Then
+            client.Close()
         End If
     End Sub
 
@@ -189,11 +190,11 @@ Partial Public Class EthernetSettingsForm2
         Dim localEndPoint As New Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New Net.Sockets.TcpClient(localEndPoint)
             ' Thread.Sleep takes milliseconds, so a timeout box reading "3000" lets Connect
             ' run for about 3 seconds. A non-numeric value is caught below and returned as a
             ' message.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New Net.Sockets.TcpClient(localEndPoint)
             ' The watchdog thread must start before Connect, because Connect blocks. If the
             ' client is still unconnected when the sleep ends, closing it makes the blocking
             ' Connect throw, and that gives the connect timeout.
