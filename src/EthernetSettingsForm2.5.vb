@@ -87,10 +87,10 @@ Partial Public Class EthernetSettingsForm2
         g_sLog = Mid(grpARModules.Text, 2, 4) & "ReadData" & iText
         If _usingTcp = True Then
             strTCPIPText = Modbus03H_TCP(g_iStation, iAddr, iCount * 10, False)
-            ' A TCP error with a non-empty reply clears the flag and keeps the text boxes; an
-            ' error with an empty reply falls through and blanks them.
+            ' A TCP error, with an empty reply or not, clears the flag and keeps the text
+            ' boxes.
             If g_strErrMessage = "Error" Then
-                If strTCPIPText = "" Then iCOMText = 0 Else iCOMText = 1
+                iCOMText = 1
             End If
 
             If iCOMText = 1 Then
