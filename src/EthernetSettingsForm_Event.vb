@@ -136,12 +136,13 @@ Partial Public Class EthernetSettingsForm
 	''' that point fails and is caught there. A connection made in time is left open.
 	''' </summary>
 	Private Sub CheckConnect()
+		Dim client As TcpClient = g_TcpClient
 		Call Thread.Sleep(g_iConnectTimeout)
-		' The client may already be Nothing, closed or replaced by a later call when the sleep
-		' ends, so errors from here on are ignored.
+		' The client may already be Nothing or closed when the sleep ends, so errors from here
+		' on are ignored.
 		On Error Resume Next
-		If g_TcpClient.Connected = False Then
-			g_TcpClient.Close()
+		If client.Connected = False Then
+			client.Close()
 		End If
 	End Sub
 
@@ -159,11 +160,11 @@ Partial Public Class EthernetSettingsForm
 		myIPEnd = New IPEndPoint(IPAddress.Parse(sIP), 0)
 		Try
 			g_TcpClient = Nothing
-			g_TcpClient = New TcpClient(myIPEnd)
 			g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+			g_TcpClient = New TcpClient(myIPEnd)
 			' The timeout must be read before the watchdog starts, because the thread reads
-			' g_iConnectTimeout only after its sleep. A non-numeric timeout box throws on the line
-			' above, inside the Try, and comes back as a message.
+			' g_iConnectTimeout only after its sleep. A non-numeric timeout box throws before the
+			' client is created, inside the Try, and comes back as a message.
 			Dim t As Thread = New Thread(AddressOf CheckConnect)
 			t.Start()
 			g_TcpClient.Connect(sServerIP, iServerPort)
