@@ -596,8 +596,6 @@ splRestart:
 
             End If
 
-            txtRFSyncTime.Text = GetHexValue(sRet)
-
             If g_strErrMessage = "OK" And sRet <> "" Then
 
                 Thread.Sleep(Delay(g_iBaudRate))
@@ -618,6 +616,8 @@ splRestart:
                 Exit Function
 
             End If
+
+            txtRFSyncTime.Text = GetHexValue(sRet)
 
             ReadRFSettings = True
 
