@@ -291,7 +291,7 @@ Partial Public Class ModuleConfigForm
 
         For j = 0 To UBound(txtAIOffset)
             ' ±327.67 is the signed 16-bit range in hundredths: 32767 / 100.
-            If Val(txtAIOffset(j).Text) < -327.67 OrElse Val(txtAIOffset(j).Text) > 327.67 Then
+            If CDbl(txtAIOffset(j).Text) < -327.67 OrElse CDbl(txtAIOffset(j).Text) > 327.67 Then
                 txtAIOffset(j).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), MsgBoxStyle.Exclamation, "Device Utility")
                 Me.Cursor = Cursors.Default
