@@ -441,6 +441,8 @@ Partial Public Class ModuleConfigForm
         ' own button, without the checks in cmdUpdateCFS_Click.
         If Val(txtAQ0POAO.Text) > 4000 Then txtAQ0POAO.Text = "4000"
         If Val(txtAQ1POAO.Text) > 4000 Then txtAQ1POAO.Text = "4000"
+        If Val(txtAQ0POAO.Text) < 0 Then txtAQ0POAO.Text = "0"
+        If Val(txtAQ1POAO.Text) < 0 Then txtAQ1POAO.Text = "0"
 
         iData = CInt(txtAQ0POAO.Text)
         strTemp = CStr(iData)
