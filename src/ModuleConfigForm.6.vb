@@ -9,11 +9,14 @@ Partial Public Class ModuleConfigForm
 
     ''' <summary>
     ''' The serial buffers are emptied first so that stale bytes don't mix into the reply. If that
-    ''' fails, the port is treated as disconnected. The input types are read silently and the output
-    ''' types with a message box. Because ReadAQType is skipped once g_strErrMessage isn't "OK", a
-    ''' failed input read shows no second message.
+    ''' fails, the port is treated as disconnected. The input and output types are both read with a
+    ''' message box on failure. Because ReadAQType is skipped once g_strErrMessage isn't "OK", a
+    ''' failed input read shows no second message. The success message is shown only when both
+    ''' reads succeeded.
     ''' </summary>
     Private Sub cmdRestoreCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestoreCode.Click
+        Dim flgOK As Boolean
+
 10:     If CommandButtonPreHandle(TimerSearch) = False Then Exit Sub
 20:     On Error Resume Next
 30:     If g_isEthernetConnected = False Then
@@ -26,9 +29,11 @@ Partial Public Class ModuleConfigForm
             End If
         End If
 
-100:    Call ReadAIType(False)
+100:    Call ReadAIType(True)
 110:    Call ReadAQType(True)
+115:    flgOK = (g_strErrMessage = "OK")
 120:    Call SettingParams(TimerSearch)
+125:    If flgOK = False Then Exit Sub
 130:    MsgBox(LoadLangString("0512") & Space(10), vbInformation, "Brightline")
 
     End Sub
