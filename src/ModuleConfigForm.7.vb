@@ -259,13 +259,31 @@ Partial Public Class ModuleConfigForm
         If Val(txtLPort.Text) < 1 Or Val(txtLPort.Text) > 65535 Then
             txtLPort.Focus()
             Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & Space(6), MsgBoxStyle.Exclamation, "Contoso")
+            Exit Sub
+        End If
+
+        If Not Integer.TryParse(txtID.Text, iReadVal) Then
+            txtID.Focus()
+            Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & Space(6), MsgBoxStyle.Exclamation, "Contoso")
+            Exit Sub
+        End If
+
+        If cboProtocolEthernet.Text <> "Modbus TCP/IP" And cboProtocolEthernet.Text <> "Modbus UDP/IP" And _
+           cboProtocolEthernet.Text <> "Modbus RTU Over TCP/IP" And cboProtocolEthernet.Text <> "Modbus RTU Over UDP/IP" Then
+            cboProtocolEthernet.Focus()
+            Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & Space(6), MsgBoxStyle.Exclamation, "Contoso")
             Exit Sub
         End If
 
 
         If m_flgAuto = True Then
-            If chkAuto.Checked = False Then
+            If chkAuto.Checked = True Then
                 If Val(txtAuto.Text) < 30 Or Val(txtAuto.Text) > 600 Then
                     txtAuto.Focus()
                     Me.Cursor = Cursors.Default
