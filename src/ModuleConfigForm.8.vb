@@ -413,7 +413,7 @@ Partial Public Class ModuleConfigForm
             sDecValue = CStr(dResult)
             ' The trim happens only if CStr used g_sDecimalSeparator. If it did not, InStr
             ' finds nothing and the full text is returned.
-            If InStr(sDecValue, g_sDecimalSeparator) > 0 Then
+            If InStr(sDecValue, g_sDecimalSeparator) > 0 And InStr(sDecValue, "E") = 0 Then
                 sTempStr = Split(sDecValue, g_sDecimalSeparator)
                 If Len(sTempStr(1)) > 3 Then
                     sDecValue = sTempStr(0) & g_sDecimalSeparator & Mid(sTempStr(1), 1, 3)
@@ -440,10 +440,10 @@ Partial Public Class ModuleConfigForm
     End Sub
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
-        ' Val reads only "." as a decimal point and stops at the first other character. So
-        ' "1.5.2" becomes 1.5, "1,5" becomes 1 and an empty box becomes 0. This also applies
-        ' to text that never passed through KeyPress.
-        sender.Text = Val(sender.Text)
+        ' Val reads only "." as a decimal point, so the locale separator is changed to "."
+        ' first. Val stops at the first other character. So "1.5.2" becomes 1.5 and an empty
+        ' box becomes 0. This also applies to text that never passed through KeyPress.
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     ''' <summary>
