@@ -100,13 +100,15 @@ Partial Public Class ModuleConfigForm
     ''' </summary>
     Private Sub CheckConnect()
         Dim iConnectTimeout As Integer
+        Dim tcpClient As TcpClient
 
         iConnectTimeout = g_iConnectTimeout
+        tcpClient = g_TcpClient
         System.Threading.Thread.Sleep(iConnectTimeout)
 
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If tcpClient.Connected = False Then
+            tcpClient.Close()
         End If
     End Sub
 
@@ -124,10 +126,10 @@ Partial Public Class ModuleConfigForm
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New TcpClient(ipLocalEndPoint)
             ' Must be set before the watchdog thread starts, because CheckConnect reads it on
             ' entry.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(ipLocalEndPoint)
             tThread = New Thread(AddressOf CheckConnect)
             tThread.Start()
             g_TcpClient.Connect(sServerIP, iPortTx)
