@@ -435,6 +435,9 @@ Partial Public Class ModuleSettingsForm
 
         cmdUpdateCode.Enabled = g_flgUpdate
 
+        cmdRestoreCodeOutput.Enabled = g_flgUpdate
+        cmdUpdateCodeOutput.Enabled = g_flgUpdate
+
         txtAQ0CFS.Enabled = g_flgUpdate
         txtAQ1CFS.Enabled = g_flgUpdate
         txtAQ0POAO.Enabled = g_flgUpdate
