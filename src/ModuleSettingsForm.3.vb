@@ -415,7 +415,7 @@ Partial Public Class ModuleSettingsForm
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val normalizes the text, so "007" becomes "7" and an empty box becomes "0".
-        sender.Text = Val(sender.Text)
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
 
