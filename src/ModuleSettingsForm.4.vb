@@ -273,7 +273,9 @@ Partial Public Class ModuleSettingsForm
         ' second.
         ReadAIType(False)
         ReadAQType(True)
+        Dim flgReadOK As Boolean = (g_strErrMessage = "OK")
         SettingParams(TimerSearch)
+        If flgReadOK = False Then Exit Sub
         MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "Norvex")
     End Sub
 
