@@ -35,7 +35,7 @@ Partial Public Class ModuleSettingsForm
         iStart = Now.Ticks / 10000
 
         If g_flgQueryDIDO = True Then
-            m_flgPass = False
+            If m_iMonitorCount < 0 Or m_iMonitorCount >= 2 Then m_flgPass = False
 
             ' DisplayDIDO may stop the timer, which the next check picks up.
             Call DisplayDIDO()
@@ -173,7 +173,7 @@ Partial Public Class ModuleSettingsForm
         iChIdx = (-1)
 
         ' The identity check runs when the count is 2 or out of range. Other passes reach QUIT
-        ' with m_flgPass still False, so nothing is shown on them.
+        ' with m_flgPass kept from the last check.
         If m_iMonitorCount > -1 And m_iMonitorCount < 2 Then
 
             m_iMonitorCount = m_iMonitorCount + 1
@@ -532,11 +532,24 @@ QUIT:
         ' Each register is 4 hex characters: the first is shown in AQ0 and the second in AQ1.
         sHi = Mid$(sDIModBus, 1, 4)
         iValue = Val("&H" + sHi)
-        txtAQ0.Text = iValue
+        If g_strErrMessage = "OK" Then
+            txtAQ0.Text = iValue
+        Else
+            txtAQ0.Text = ""
+        End If
 
         sHi = Mid$(sDIModBus, 5, 4)
         iValue = Val("&H" + sHi)
-        txtAQ1.Text = iValue
+        If g_strErrMessage = "OK" Then
+            txtAQ1.Text = iValue
+        Else
+            txtAQ1.Text = ""
+        End If
+
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            ComIsDisconnected()
+            Exit Sub
+        End If
 
         ' Only the grid for the selected tab (0 to 2) is refreshed. Any other index refreshes
         ' none.
