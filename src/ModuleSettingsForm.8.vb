@@ -391,7 +391,7 @@ Partial Public Class ModuleSettingsForm
 
         ' Works only if g_sDecimalSeparator matches the separator CStr uses in the current
         ' culture. Otherwise the text is returned untruncated.
-        If InStr(GetIEEE, g_sDecimalSeparator) > 0 Then
+        If InStr(GetIEEE, g_sDecimalSeparator) > 0 AndAlso InStr(GetIEEE, "E") = 0 Then
             sTmp1 = Split(GetIEEE, g_sDecimalSeparator)
             ' Cuts rather than rounds: "3.14159" becomes "3.141".
             If Len(sTmp1(1)) > 3 Then
