@@ -112,6 +112,15 @@ Partial Public Class ModuleSettingsForm10
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
             Exit Sub
         End If
+        Select Case cboProtocolWiFi.Text
+            Case "Modbus TCP/IP", "Modbus UDP/IP", "Modbus RTU Over TCP/IP", "Modbus RTU Over UDP/IP"
+            Case Else
+                cboProtocolWiFi.Focus()
+                Me.Cursor = Cursors.Default
+                TimerSearch.Enabled = True
+                MsgBox(LoadLangString("9034") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+                Exit Sub
+        End Select
 
         Select Case cboMode.Text
             Case "AP"
@@ -310,7 +319,7 @@ Partial Public Class ModuleSettingsForm10
                     GoTo ExitSub
                 End If
 
-                l_iData = txtID.Text
+                l_iData = Val(txtID.Text)
                 If cboMode.Text = "Remote" Then
                     m_iID = l_iData
                 End If
@@ -323,7 +332,7 @@ Partial Public Class ModuleSettingsForm10
                     GoTo ExitSub
                 End If
 
-                l_iData = txtLPort.Text
+                l_iData = Val(txtLPort.Text)
                 If cboMode.Text = "Remote" Then
                     m_iLPort = l_iData
                 End If
@@ -336,7 +345,7 @@ Partial Public Class ModuleSettingsForm10
                     GoTo ExitSub
                 End If
 
-                l_iData = txtRPort.Text
+                l_iData = Val(txtRPort.Text)
                 If cboMode.Text = "Remote" Then
                     m_iRPort = l_iData
                 End If
