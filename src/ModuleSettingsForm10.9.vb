@@ -471,7 +471,8 @@ Partial Public Class ModuleSettingsForm10
             arrFloat = Split(sFloat, g_sDecimalSeparator)
             ' Extra decimals are cut off, not rounded, so 1.23456 is shown as 1.234.
             If Len(arrFloat(1)) > 3 Then
-                sFloat = arrFloat(0) + g_sDecimalSeparator + Mid(arrFloat(1), 1, 3)
+                i = InStr(arrFloat(1) & "E", "E")
+                sFloat = arrFloat(0) + g_sDecimalSeparator + Mid(arrFloat(1), 1, Math.Min(3, i - 1)) + Mid(arrFloat(1), i)
             Else
                 sFloat = arrFloat(0) + g_sDecimalSeparator + arrFloat(1)
             End If
