@@ -488,6 +488,19 @@ Partial Public Class ModuleSettingsForm11
             sData = Modbus03H_RTU(g_iStation, 523, 1, False)
         End If
 
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            RemoveModuleNodes(g_SelectedNode)
+            ReadEthernet = False
+            Exit Function
+        ElseIf g_strErrMessage <> "OK" Or sData = "" Then
+            Call ClearDIDOForTimeout(g_strErrMessage)
+            If flgAlarm = True Then
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "Device Utility")
+            End If
+            ReadEthernet = False
+            Exit Function
+        End If
+
         ' The register holds the interval in hundredths of a second: 3000 (0x0BB8) becomes 30.
         ' Division yields a Double that is rounded into the Integer.
         iData = CInt("&H" & sData)
