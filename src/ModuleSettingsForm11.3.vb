@@ -74,6 +74,25 @@ Partial Public Class ModuleSettingsForm11
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
             Exit Sub
         End If
+        Err.Clear()
+        iTmp = CInt(txtID.Text)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            txtID.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Exit Sub
+        End If
+        Select Case cboProtocolEthernet.Text
+            Case "Modbus TCP/IP", "Modbus UDP/IP", "Modbus RTU Over TCP/IP", "Modbus RTU Over UDP/IP"
+            Case Else
+                cboProtocolEthernet.Focus()
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                TimerSearch.Enabled = True
+                MsgBox(LoadLangString("9034") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+                Exit Sub
+        End Select
         If m_flgAuto = True Then
             If chkAuto.Checked = True Then
                 ' The interval range is enforced only when m_flgAuto is set and the box is ticked.
@@ -203,7 +222,7 @@ Partial Public Class ModuleSettingsForm11
             GoTo DoExit_And_LoadStatus
         End If
         '512   Local Port
-        iTmp = CInt(txtLPort.Text)
+        iTmp = Val(txtLPort.Text)
         If _useTcp = True Then
             sTmp1 = Modbus06H_TCP(g_iStation, 512, CStr(iTmp), False)
         Else
