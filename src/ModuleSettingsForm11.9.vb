@@ -42,7 +42,7 @@ Partial Public Class ModuleSettingsForm11
         Next i
 
 
-        If Val(txtCJCOffset.Text) >= -20 AndAlso Val(txtCJCOffset.Text) <= 75 Then
+        If CDbl(txtCJCOffset.Text) >= -20 AndAlso CDbl(txtCJCOffset.Text) <= 75 Then
 
         Else
             txtCJCOffset.Focus()
@@ -55,7 +55,7 @@ Partial Public Class ModuleSettingsForm11
         For y = 0 To UBound(txtAIOffset)
             ' The limit 327.67 times 100 is 32767, the largest signed 16-bit value, so every
             ' accepted offset fits in one register.
-            If Val(txtAIOffset(y).Text) >= -327.67 AndAlso Val(txtAIOffset(y).Text) <= 327.67 Then
+            If CDbl(txtAIOffset(y).Text) >= -327.67 AndAlso CDbl(txtAIOffset(y).Text) <= 327.67 Then
 
             Else
                 txtAIOffset(y).Focus()
