@@ -18,6 +18,7 @@ Public Sub frm1851_Load(ByVal sender As System.Object, ByVal e As System.EventAr
     frmTree.Cursor = Cursors.WaitCursor
 
     LockWindowUpdate(CLng(frmMainMDI.Handle))
+    Try
     ' These are the top positions before any scrolling. VScrollBar1_ValueChanged offsets from
     ' them, so they must be saved before the scroll bar moves.
     iTop1 = grpARModules.Top
@@ -227,11 +228,13 @@ Public Sub frm1851_Load(ByVal sender As System.Object, ByVal e As System.EventAr
     TimerSearch.Enabled = True
 
     grpARModules.Text = " " & g_sCaption & " Modbus "
+    Finally
     LockWindowUpdate(0)
 
     Me.Cursor = Cursors.Default
     frmTree.Cursor = Cursors.Default
     g_isTreeProcessing = False
+    End Try
 
     m_flgLoaded = True
 End Sub
@@ -343,6 +346,7 @@ Private Sub cmdRestoreEthernet_Click(sender As Object, e As System.EventArgs) Ha
         End If
     End If
     ReturnValue = ReadEthernet(True)
+    If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Fabrikam")
 
     ' Runs whether or not the read succeeded. Only the success message depends on ReturnValue.
     SettingParams(TimerSearch)
@@ -503,6 +507,15 @@ Private Function ReadEthernet(ByVal flgAlarm As Boolean) As Boolean
         tmp = Modbus03H_TCP(g_iStation, 523, 1, False)
     Else
         tmp = Modbus03H_RTU(g_iStation, 523, 1, False)
+    End If
+    If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+        RemoveModuleNodes(g_SelectedNode)
+        Return False
+    End If
+    If g_strErrMessage <> "OK" OrElse tmp = "" Then
+        ClearDIDOForTimeout(g_strErrMessage)
+        If flgAlarm Then MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Fabrikam")
+        Return False
     End If
 
     ' The register holds hundredths. For example, "0BB8" is 3000, which gives 30. Assigning the
