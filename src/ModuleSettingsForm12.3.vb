@@ -54,6 +54,22 @@ Partial Public Class ModuleSettingsForm12
             MsgBox(LoadLangString("9034") & " 1 ~ 65535" & VB.Space(6), MsgBoxStyle.Exclamation, ATCText)
             Exit Sub
         End If
+        If Not IsNumeric(txtID.Text) Then ' The ID must be a number before anything is written
+            txtID.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & VB.Space(6), MsgBoxStyle.Exclamation, ATCText)
+            Exit Sub
+        End If
+        Select Case cboProtocolEthernet.Text
+            Case "Modbus TCP/IP", "Modbus UDP/IP", "Modbus RTU Over TCP/IP", "Modbus RTU Over UDP/IP"
+            Case Else
+                cboProtocolEthernet.Focus()
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                TimerSearch.Enabled = True
+                MsgBox(LoadLangString("9034") & VB.Space(6), MsgBoxStyle.Exclamation, ATCText)
+                Exit Sub
+        End Select
         '----------------------------------------------------------------
         If m_flgAuto = True Then
             If chkAuto.Checked = True Then
@@ -188,7 +204,7 @@ Partial Public Class ModuleSettingsForm12
             GoTo UpdateEthernet
         End If
         '------------------------------------------ Local Port
-        nData = CInt(txtLPort.Text)
+        nData = Val(txtLPort.Text)
         If _useTcp = True Then
             sResult = Modbus06H_TCP(g_iStation, 512, CStr(nData), False)
         Else
