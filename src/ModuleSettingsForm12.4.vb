@@ -297,6 +297,11 @@ NextStep:
                         sReturnFromModule = Modbus03H_RTU(g_iStation, 499, 12, False)
                     End If
 
+                    ' Twelve registers at four hex characters each. A shorter reply leaves the boxes as they are.
+                    If Len(sReturnFromModule) < 48 Then
+                        GoTo ResetDHCPCount
+                    End If
+
                     ' The reply is hex with four characters per register: registers 1-4 are the IP
                     ' octets, 5-8 the mask and 9-12 the gateway. For example, "00C0" becomes 192.
                     sAllString = Mid(sReturnFromModule, 1, 16)
