@@ -290,11 +290,12 @@ Partial Public Class ModuleSettingsForm12
         ' then closes the client if it is still not connected, which makes the blocking Connect
         ' call throw so ConnectTcpClient can return. If the connect already succeeded, the check
         ' does nothing.
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         Threading.Thread.Sleep(g_iConnectTimeout)
         ' Errors from Close here are ignored, because an exception on this thread would not reach
         ' the Connect caller.
         On Error Resume Next
-        If Not g_TcpClient.Connected Then g_TcpClient.Close()
+        If Not client.Connected Then client.Close()
     End Sub
     ''' <summary>
     ''' Returns "OK" on success or the exception message on failure. Every failure path sets
@@ -313,11 +314,11 @@ Partial Public Class ModuleSettingsForm12
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(Localaddr)
 
             ' The timeout must be stored before the watchdog thread starts, because CheckConnect
             ' reads g_iConnectTimeout as soon as it wakes.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(Localaddr)
             Dim tcnt As System.Threading.Thread = New System.Threading.Thread(AddressOf CheckConnect)
             ' The watchdog has to start before Connect, since Connect blocks this thread until it
             ' succeeds or the socket is closed.
