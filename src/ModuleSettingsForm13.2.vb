@@ -547,6 +547,15 @@ SKIP_INIT:
             sTempMask = Modbus03H_RTU(g_iStation, &H20B, 1, False)
         End If
 
+        If g_strErrMessage <> "OK" OrElse sTempMask = "" Then
+            ClearDIDOForTimeout(g_strErrMessage)
+            If flgAlarm = True Then
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "Contoso")
+            End If
+            bTemp = False
+            GoTo EXIT_READ_ETHERNET
+        End If
+
         ' The register holds hundredths. Assigning the result of / back to an Integer rounds it,
         ' so 0x0BB8 = 3000 gives 30. Only 30 to 600 turns on auto. Anything outside that range
         ' disables it and shows the dash placeholder.
