@@ -50,6 +50,23 @@ Partial Public Class ModuleSettingsForm13
             Exit Sub
         End If
 
+        If Not IsNumeric(txtID.Text) Then
+            txtID.Focus()
+            Me.Cursor = Cursors.Default
+            TimerSearch.Enabled = True
+            MsgBox(LoadLangString("9034") & Space(6), vbExclamation, "Module Utility")
+            Exit Sub
+        End If
+        Select Case cboProtocolEthernet.Text
+            Case "Modbus TCP/IP", "Modbus UDP/IP", "Modbus RTU Over TCP/IP", "Modbus RTU Over UDP/IP"
+            Case Else
+                cboProtocolEthernet.Focus()
+                Me.Cursor = Cursors.Default
+                TimerSearch.Enabled = True
+                MsgBox(LoadLangString("9034") & Space(6), vbExclamation, "Module Utility")
+                Exit Sub
+        End Select
+
         ' The 30 ~ 600 range is only enforced when auto-report is on. When it is off, the box
         ' content is ignored.
         If chkAuto.Checked Then
@@ -185,7 +202,7 @@ Partial Public Class ModuleSettingsForm13
         If g_strErrMessage <> "OK" Then GoTo ErrHandler
 
         '0512
-        l = CInt(txtLPort.Text)
+        l = Val(txtLPort.Text)
         If (_useTcp) Then
             sCmd = Modbus06H_TCP(g_iStation, 512, l, False)
         Else
