@@ -31,11 +31,12 @@ Partial Public Class ModuleSettingsForm13
                         g_TcpClient = Nothing
 
                         ' The short 200 ms timeout applies only to this reconnect attempt, so it
-                        ' must be set before the call. The user's value from the Ethernet form is
-                        ' restored right after.
+                        ' must be set before the call. The user's value from the Ethernet form, or
+                        ' the earlier value if that box holds no number, is restored right after.
+                        Dim iPrevTimeout As Integer = g_iConnectTimeout
                         g_iConnectTimeout = 200
                         sR = ConnectTcpClient(_ipAddress, m_sServerIP, False)
-                        g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+                        If Not Integer.TryParse(frmEthernet.txtTimeoutConnect.Text, g_iConnectTimeout) Then g_iConnectTimeout = iPrevTimeout
 
                         m_iErrCount = 0
                     Else
