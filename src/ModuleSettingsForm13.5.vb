@@ -270,13 +270,14 @@ Partial Public Class ModuleSettingsForm13
     ''' is left alone.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim tcpWatched As Net.Sockets.TcpClient = g_TcpClient
         System.Threading.Thread.Sleep(g_iConnectTimeout)
         ' Errors are ignored because g_TcpClient may already be Nothing or closed by the time the
         ' sleep ends.
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
-            g_TcpClient = Nothing
+        If tcpWatched.Connected = False Then
+            tcpWatched.Close()
+            If g_TcpClient Is tcpWatched Then g_TcpClient = Nothing
         End If
     End Sub
 
@@ -294,11 +295,11 @@ Partial Public Class ModuleSettingsForm13
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New Net.Sockets.TcpClient(remoteEP)
 
             ' Read before the watchdog starts, since CheckConnect sleeps on this value. A
             ' non-numeric timeout box is caught below and returned as the message.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New Net.Sockets.TcpClient(remoteEP)
             Dim CheckThreadConnect As New System.Threading.Thread(AddressOf CheckConnect)
             ' Started before Connect because Connect blocks until it succeeds or the socket is
             ' closed.
