@@ -201,7 +201,9 @@ Partial Public Class ModuleSettingsForm14
 
         grpStepMotor.Font = g_fFontA9
         cmdMotor0.Font = g_fFontA625
+        cmdMotor1.Font = g_fFontA625
         cmdMotor2.Font = g_fFontA625
+        cmdMotor3.Font = g_fFontA625
         StepMotorLabel1.Font = g_fFontA75
         StepMotorLabel2.Font = g_fFontA75
         StepMotorLabel3.Font = g_fFontA75
