@@ -120,7 +120,7 @@ Partial Public Class ModuleSettingsForm14
         Else
             ' This reply is parsed as hex and the code with Val, unlike the string comparisons in
             ' the other steps.
-            If Val("&H" & strResponse) <> Val(strCmdResult) Then
+            If strResponse = "" Or Val("&H" & strResponse) <> Val(strCmdResult) Then
                 ErrHandle()
                 Exit Sub
             End If
@@ -295,8 +295,8 @@ Partial Public Class ModuleSettingsForm14
         Dim strCmdResult, strCmdValue, strData As String
 
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
-        ' Motor outputs cannot be switched while in update mode.
-        If g_flgUpdate Then
+        ' Motor outputs can be switched only in update mode.
+        If Not g_flgUpdate Then
             MsgBox(LoadLangString("9031") & Space(6), vbInformation + vbOKOnly, "Config Utility")
             Exit Sub
         End If
@@ -471,8 +471,9 @@ Partial Public Class ModuleSettingsForm14
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
 
         ' Normalises text that bypassed the key filter, such as pasted text: "12abc" becomes 12
-        ' and empty becomes 0. Val reads only a period as the decimal point, so "1,5" becomes 1.
-        sender.Text = Val(sender.Text)
+        ' and empty becomes 0. The locale decimal separator is read as the decimal point, so the
+        ' fractional part is kept.
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
 
     End Sub
 
