@@ -12,6 +12,7 @@ Partial Public Class ModuleSettingsForm15
 		' Stops redrawing of the main window during setup. It must be paired with
 		' LockWindowUpdate(0) below.
 		LockWindowUpdate(frmMainMDI.Handle.ToInt64)
+		Try
 		' On a reload the form keeps its existing parent and panel position.
 		If g_flgReloadFrom = True Then
 			'Do nothing
@@ -62,10 +63,12 @@ Partial Public Class ModuleSettingsForm15
 		SetIP()
 		System.Threading.Thread.Sleep(100)
 		Me.TimerSearch.Enabled = True
+		Finally
 		LockWindowUpdate(0)
 		Me.Cursor = Cursors.Default
 		frmTree.Cursor = Cursors.Default
 		g_isTreeProcessing = False
+		End Try
 		' Set last, so resizing only takes effect once loading is complete.
 		m_flgLoaded = True
 	End Sub
