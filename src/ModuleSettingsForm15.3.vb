@@ -110,6 +110,14 @@ Partial Public Class ModuleSettingsForm15
                 MsgBox(LoadLangString("9034") + " 0 ~ 65535" + Space(6), MsgBoxStyle.Exclamation, "Converter Setup")
                 Exit Sub
             End If
+
+            For Each ctlIP As System.Windows.Forms.Control In New System.Windows.Forms.Control() {txtIPL1, txtIPL2, txtIPL3, txtIPL4, txtGway1, txtGway2, txtGway3, txtGway4, txtMask1, txtMask2, txtMask3, txtMask4}
+                If (Val(ctlIP.Text) <= 255) = False Then
+                    ctlIP.Focus()
+                    MsgBox(LoadLangString("9034") + " 0 ~ 255" + Space(6), MsgBoxStyle.Exclamation, "Converter Setup")
+                    Exit Sub
+                End If
+            Next
         End If
 
         ' Timers, menus, tree and buttons are locked for the duration of the write. No Exit Sub
@@ -199,8 +207,10 @@ Partial Public Class ModuleSettingsForm15
         sHexDataIO = sHexDataIO & "0100"
 
         'ON
-        sValue = Strings.Right("0" & Hex$(txtOnTime.Text), 2) + "00"
-        sTemp1 = Strings.Right("0" & Hex$(txtOffTime.Text), 2) + "00"
+        sTemp = Strings.Right("000" & Hex$(txtOnTime.Text), 4)
+        sValue = Mid$(sTemp, 3, 2) + Mid$(sTemp, 1, 2)
+        sTemp = Strings.Right("000" & Hex$(txtOffTime.Text), 4)
+        sTemp1 = Mid$(sTemp, 3, 2) + Mid$(sTemp, 1, 2)
         sHexDataIO = sHexDataIO & sValue & sTemp1
 
         ' Idle sleep
@@ -215,9 +225,9 @@ Partial Public Class ModuleSettingsForm15
         ElseIf sValue = "2 min" Then
             iTemp = 2 * 60 * 10
         ElseIf sValue = "5 min" Then
-            iTemp = 5 * 60 * 100
+            iTemp = 5 * 60 * 10
         ElseIf sValue = "10 min" Then
-            iTemp = 10 * 60 * 100
+            iTemp = 10 * 60 * 10
         End If
 
         'modbus command ,convert according Modbus manual
@@ -287,12 +297,12 @@ Partial Public Class ModuleSettingsForm15
 
             sHexDataRemote = sHexDataRemote + sTemp
 
-            iIP = txtRPort.Text
+            iIP = CInt(Val(txtRPort.Text))
 
             sTemp = Strings.Right("000" + Hex$(iIP), 4)
             sHexDataRemote = sHexDataRemote + sTemp
 
-            iIP = txtAddress2.Text
+            iIP = CInt(Val(txtAddress2.Text))
 
             sTemp = Strings.Right("000" + Hex$(iIP), 4)
             sHexDataRemote = sHexDataRemote + sTemp
@@ -305,7 +315,7 @@ Partial Public Class ModuleSettingsForm15
             End If
             sHexDataNet = sTemp
 
-            iIP = txtLPort.Text
+            iIP = CInt(Val(txtLPort.Text))
 
             sTemp = Strings.Right("000" + Hex$(iIP), 4)
             sHexDataNet = sHexDataNet + sTemp
