@@ -274,9 +274,9 @@ Partial Public Class ModuleSettingsForm15
                 cboSleep.Text = "1 min"
             Case 1200
                 cboSleep.Text = "2 min"
-            Case 30000
+            Case 3000
                 cboSleep.Text = "5 min"
-            Case 60000
+            Case 6000
                 cboSleep.Text = "10 min"
         End Select
 
@@ -285,7 +285,7 @@ Partial Public Class ModuleSettingsForm15
             iWifiStart = &H30
             iWiFiEnd = 6
         ElseIf m_sModuleType = "3290" Then
-            iWifiStart = &H31
+            iWifiStart = &H38
             iWiFiEnd = 7
         End If
         '-----------WiFi Channels
