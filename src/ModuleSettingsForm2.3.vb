@@ -476,14 +476,14 @@ Partial Public Class ModuleSettingsForm2
         End If
     End Sub
 
-    Private Sub TabAnalog2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog1.MouseMove
+    Private Sub TabAnalog2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog2.MouseMove
         If TimerSearch.Enabled = False And m_flgClick Then
             TimerSearch.Enabled = True
             m_flgClick = False
         End If
     End Sub
 
-    Private Sub TabAnalog3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog1.MouseMove
+    Private Sub TabAnalog3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog3.MouseMove
         If TimerSearch.Enabled = False And m_flgClick Then
             TimerSearch.Enabled = True
             m_flgClick = False
