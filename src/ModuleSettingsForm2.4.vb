@@ -487,6 +487,7 @@ OK:
         ElseIf g_sProtocol = "ASCII" Then
             sRet = Modbus01H_ASCII(g_iStation, 64, m_iBurnOut, False)
         End If
+        If g_flgStopQuerying Then Exit Sub '<---SR5
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call ComIsDisconnected()
