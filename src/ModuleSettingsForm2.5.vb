@@ -119,6 +119,7 @@ Partial Public Class ModuleSettingsForm2
         If TimerSearch.Enabled = False Then
             Exit Sub
         End If
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid3"
         If g_sProtocol = "RTU" Then
             sRet = Modbus03H_RTU(g_iStation, 112, 8, False)
         ElseIf g_sProtocol = "ASCII" Then
@@ -151,6 +152,7 @@ Partial Public Class ModuleSettingsForm2
         If TimerSearch.Enabled = False Then
             Exit Sub
         End If
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid4"
         If g_sProtocol = "RTU" Then
             sRet = Modbus03H_RTU(g_iStation, 128, 8, False)
         ElseIf g_sProtocol = "ASCII" Then
@@ -220,6 +222,7 @@ Partial Public Class ModuleSettingsForm2
         If TimerSearch.Enabled = False Then
             Exit Sub
         End If
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid5"
         If g_sProtocol = "RTU" Then
             sRet = Modbus03H_RTU(g_iStation, 144, 8, False)
         ElseIf g_sProtocol = "ASCII" Then
@@ -285,6 +288,7 @@ Partial Public Class ModuleSettingsForm2
         If TimerSearch.Enabled = False Then
             Exit Sub
         End If
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid6"
         If g_sProtocol = "RTU" Then
             sRet = Modbus03H_RTU(g_iStation, 160, 8, False)
         ElseIf g_sProtocol = "ASCII" Then
