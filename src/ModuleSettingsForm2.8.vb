@@ -59,7 +59,10 @@ Partial Public Class ModuleSettingsForm2
         If InStr(GetIEEE, g_sDecimalSeparator) > 0 Then
             Dim sArray() As String
             sArray = Split(GetIEEE, g_sDecimalSeparator)
-            If Len(sArray(1)) > 3 Then
+            Dim iExp As Integer = InStr(sArray(1), "E")
+            If iExp > 0 Then
+                GetIEEE = sArray(0) & g_sDecimalSeparator & Mid(sArray(1), 1, Min(iExp - 1, 3)) & Mid(sArray(1), iExp)
+            ElseIf Len(sArray(1)) > 3 Then
                 GetIEEE = sArray(0) & g_sDecimalSeparator & Mid(sArray(1), 1, 3)
             Else
                 GetIEEE = sArray(0) & g_sDecimalSeparator & sArray(1)
