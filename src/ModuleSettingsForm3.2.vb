@@ -125,7 +125,7 @@ Partial Public Class ModuleSettingsForm3
 
 		' The reply is read as hex but the code as decimal, so code "0010" matches a reply of
 		' "000A". Both equal 10.
-		If Val("&H" & strWriteCommand) <> Val(strData) Then
+		If strWriteCommand = "" Or Val("&H" & strWriteCommand) <> Val(strData) Then
 			ErrHandle()
 			Exit Sub
 		End If
