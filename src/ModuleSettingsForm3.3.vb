@@ -435,13 +435,13 @@ Partial Public Class ModuleSettingsForm3
             m_flgClick = False
         End If
     End Sub
-    Private Sub TabAnalog2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog1.MouseMove
+    Private Sub TabAnalog2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog2.MouseMove
         If Not TimerSearch.Enabled AndAlso m_flgClick Then
             TimerSearch.Enabled = True
             m_flgClick = False
         End If
     End Sub
-    Private Sub TabAnalog3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog1.MouseMove
+    Private Sub TabAnalog3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabAnalog3.MouseMove
         If Not TimerSearch.Enabled AndAlso m_flgClick Then
             TimerSearch.Enabled = True
             m_flgClick = False
