@@ -185,6 +185,7 @@ Partial Public Class ModuleSettingsForm3
                 Thread.Sleep(Delay(g_iBaudRate))
                 ReadAIType(False)
 
+                Thread.Sleep(Delay(g_iBaudRate))
                 ReadMisc(False)
             End If
             frmMainMDI.Status4.Text = "Polling"
@@ -423,6 +424,7 @@ Partial Public Class ModuleSettingsForm3
         ElseIf g_sProtocol = "ASCII" Then
             sR1 = Modbus01H_ASCII(g_iStation, 64, m_iBurnOut, False)
         End If
+        If g_flgStopQuerying Then Exit Sub
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             ComIsDisconnected()
             Exit Sub
@@ -442,6 +444,11 @@ Partial Public Class ModuleSettingsForm3
         Else
             sH = Mid(sR1, 1, 2)
             sL = Mid(sR1, 3, 2)
+            If g_strErrMessage = "OK" Then
+                txtBurnOut.Text = "0x" & sL & sH
+            Else
+                txtBurnOut.Text = ""
+            End If
             sH = HexToBin(sH)
             sH = Reverse(sH)
             sL = HexToBin(sL)
