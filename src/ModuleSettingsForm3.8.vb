@@ -47,7 +47,10 @@ Partial Public Class ModuleSettingsForm3
 
         If InStr(strValue, g_sDecimalSeparator) > 0 Then
             strSplit = Split(strValue, g_sDecimalSeparator)
-            If Len(strSplit(1)) > 3 Then
+            Dim iExp As Integer = InStr(strSplit(1), "E")
+            If iExp > 0 Then
+                strValue = strSplit(0) & g_sDecimalSeparator & Mid(strSplit(1), 1, Math.Min(iExp - 1, 3)) & Mid(strSplit(1), iExp)
+            ElseIf Len(strSplit(1)) > 3 Then
                 strValue = strSplit(0) & g_sDecimalSeparator & Mid(strSplit(1), 1, 3)
             Else
                 strValue = strSplit(0) & g_sDecimalSeparator & strSplit(1)
@@ -417,7 +420,7 @@ Partial Public Class ModuleSettingsForm3
 
         For iCount = 0 To UBound(txtAIOffset)
             ' ±327.67 is the span a signed 16-bit register holds in hundredths.
-            If Val(txtAIOffset(iCount).Text) < -327.67 Or Val(txtAIOffset(iCount).Text) > 327.67 Then
+            If CDbl(txtAIOffset(iCount).Text) < -327.67 Or CDbl(txtAIOffset(iCount).Text) > 327.67 Then
                 txtAIOffset(iCount).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), MsgBoxStyle.Exclamation, "ATC")
                 Cursor = Cursors.Default
