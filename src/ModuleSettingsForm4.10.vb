@@ -283,8 +283,20 @@ Partial Public Class ModuleSettingsForm4
         ElseIf g_sProtocol = "ASCII" Then
             strSentData = Modbus01H_ASCII(g_iStation, &H90, _digitalOutputCount, False)
         End If
-        ' This read does not check g_strErrMessage. An empty reply is treated as "00", so
-        ' every output shows as 0.
+        ' A failed read takes the error branch below. An empty reply left by a stop is
+        ' treated as "00", and the loop then returns at its stop check.
+        If (g_strErrMessage <> "OK" Or strSentData = "") And Not g_flgStopQuerying Then
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(g_SelectedNode)
+            End If
+
+            If flgAlarm = True Then
+                ClearFormForTimeout("Disconnected")
+                MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")
+            End If
+            ReadCFS = False
+            Exit Function
+        End If
         If strSentData = "" Then strSentData = "00"
         strSentData = HexToBin(strSentData)
         ' The loop below takes character j+1 as output j, so it relies on this reversed bit
@@ -292,8 +304,9 @@ Partial Public Class ModuleSettingsForm4
         strSentData = Reverse(strSentData)
         For j = 0 To _digitalOutputCount - 1
             str(j) = Mid$(strSentData, j + 1, 1)
-            ' Unlike the register reads, a stop here returns the default False.
+            ' As in the register reads, a stop here returns True.
             If g_flgStopQuerying Then
+                ReadCFS = True
                 Exit Function
             End If
             ' Any character other than "0" or "1", including the empty result past the end of
