@@ -276,9 +276,9 @@ Partial Public Class ModuleSettingsForm4
         For i = 0 To _digitalOutputCount - 1
             IsON(i) = Mid(strResponse, i + 1, 1)
 
-            ' Stopping here returns the default False, and outputs after i keep their old
+            ' Stopping here returns True, and outputs after i keep their old
             ' radio state.
-            If g_flgStopQuerying = True Then Exit Function
+            If g_flgStopQuerying = True Then ReadPOAO = True : Exit Function
 
             ' A character that is neither "0" nor "1" leaves both radio buttons of that pair
             ' unchanged.
