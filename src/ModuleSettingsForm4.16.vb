@@ -716,7 +716,7 @@ Partial Public Class ModuleSettingsForm4
             value = value * (-1)
         End If
         ' Cat Bo 2 So
-        sResult = value
+        sResult = value.ToString("0.##########")
         ' Single-to-string conversion follows the current culture, so the split uses
         ' g_sDecimalSeparator rather than a fixed ".".
         If (InStr(sResult, g_sDecimalSeparator) > 0) Then
