@@ -287,13 +287,15 @@ Partial Public Class ModuleSettingsForm4
 
         On Error Resume Next
 
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
+        If Not g_isEthernetConnected Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
 
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         ' Each coil gets its own Write Single Coil call, with "FF" for on and "00" for off.
@@ -312,10 +314,11 @@ Partial Public Class ModuleSettingsForm4
                 strResponse = Modbus05H_ASCII(g_iStation, 80 + i, b)
             End If
 
+            If g_strErrMessage <> "OK" Or strResponse = "" Then Exit For
         Next
 
-        ' Errors are checked only after all six writes. strResponse holds only the last reply, so
-        ' an earlier empty reply is not caught here.
+        ' The loop stops at the first failed write, so the check below sees that write's error
+        ' and reply.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call RemoveModuleNodes(g_SelectedNode)
             Exit Sub
@@ -340,6 +343,8 @@ Partial Public Class ModuleSettingsForm4
             ElseIf g_sProtocol = "ASCII" Then
                 strResponse = Modbus05H_ASCII(g_iStation, 96 + i, b)
             End If
+
+            If g_strErrMessage <> "OK" Or strResponse = "" Then Exit For
 
         Next
 
