@@ -21,10 +21,10 @@ Partial Public Class AnalogOutputForm
         LockWindowUpdate(frmMainMDI.Handle.ToInt64)
 
         ' These tops are captured on every load, before anything below can move the containers.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop6 = SSTabAQ.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop6 = SSTabAQ.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
 
         ' Control arrays, grid layout, captions and fonts are set only on a first load. Everything
         ' after End If (node parsing, enabling, and the reads from the module) runs on every load,
