@@ -12,12 +12,12 @@ Partial Public Class AnalogIoForm
         ' Design-time tops are captured before the scroll bar can move anything. The scroll
         ' handler places each group at its captured top minus the scroll value, so these must hold
         ' the unscrolled positions.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = AnalogOutputGroup.Top
-        iTop6 = AnalogInputGroup.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = AnalogOutputGroup.Top + VScrollBar1.Value
+        iTop6 = AnalogInputGroup.Top + VScrollBar1.Value
 
         ' On a reload, the one-time setup (MDI parent, control arrays, grid columns, captions and
         ' fonts) is skipped and only the state refresh from LabSkipReloadFrom2 runs.
