@@ -35,6 +35,7 @@ Partial Public Class AnalogOutputForm
         ' mA" gives 1500 and "abc" gives 0, and the dialog opens with that starting value instead
         ' of failing.
         frmForceAOMDI.f_iValue = Val(txtAQ0.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         ' Plain outputs sit at &H10 plus the channel number, so AQ0..AQ7 map to &H10..&H17 (16..23
         ' decimal). Index and address must change together when a channel is added or moved.
@@ -68,6 +69,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ1"
         frmForceAOMDI.f_iIndex = 1
         frmForceAOMDI.f_iValue = Val(txtAQ1.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H11
         frmForceAOMDI.f_iStation = g_iStation
@@ -92,6 +94,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ2"
         frmForceAOMDI.f_iIndex = 2
         frmForceAOMDI.f_iValue = Val(txtAQ2.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H12
         frmForceAOMDI.f_iStation = g_iStation
@@ -116,6 +119,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ3"
         frmForceAOMDI.f_iIndex = 3
         frmForceAOMDI.f_iValue = Val(txtAQ3.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H13
         frmForceAOMDI.f_iStation = g_iStation
@@ -140,6 +144,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ4"
         frmForceAOMDI.f_iIndex = 4
         frmForceAOMDI.f_iValue = Val(txtAQ4.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H14
         frmForceAOMDI.f_iStation = g_iStation
@@ -164,6 +169,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ5"
         frmForceAOMDI.f_iIndex = 5
         frmForceAOMDI.f_iValue = Val(txtAQ5.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H15
         frmForceAOMDI.f_iStation = g_iStation
@@ -188,6 +194,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ6"
         frmForceAOMDI.f_iIndex = 6
         frmForceAOMDI.f_iValue = Val(txtAQ6.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H16
         frmForceAOMDI.f_iStation = g_iStation
@@ -212,6 +219,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ7"
         frmForceAOMDI.f_iIndex = 7
         frmForceAOMDI.f_iValue = Val(txtAQ7.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H17
         frmForceAOMDI.f_iStation = g_iStation
@@ -240,6 +248,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ0"
         frmForceAOMDI.f_iIndex = 8
         frmForceAOMDI.f_iValue = Val(txtAQ0PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         ' The PA row sits at &H580 plus the channel number (1408..1415 decimal) and uses indices
         ' 8..15. Its tag repeats the plain row's "AQ0", so only f_iIndex and f_iAddr tell the two
@@ -267,6 +276,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ1"
         frmForceAOMDI.f_iIndex = 9
         frmForceAOMDI.f_iValue = Val(txtAQ1PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H581
         frmForceAOMDI.f_iStation = g_iStation
@@ -291,6 +301,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ2"
         frmForceAOMDI.f_iIndex = 10
         frmForceAOMDI.f_iValue = Val(txtAQ2PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H582
         frmForceAOMDI.f_iStation = g_iStation
@@ -315,6 +326,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ3"
         frmForceAOMDI.f_iIndex = 11
         frmForceAOMDI.f_iValue = Val(txtAQ3PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H583
         frmForceAOMDI.f_iStation = g_iStation
@@ -339,6 +351,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ4"
         frmForceAOMDI.f_iIndex = 12
         frmForceAOMDI.f_iValue = Val(txtAQ4PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H584
         frmForceAOMDI.f_iStation = g_iStation
@@ -363,6 +376,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ5"
         frmForceAOMDI.f_iIndex = 13
         frmForceAOMDI.f_iValue = Val(txtAQ5PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H585
         frmForceAOMDI.f_iStation = g_iStation
@@ -387,6 +401,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ6"
         frmForceAOMDI.f_iIndex = 14
         frmForceAOMDI.f_iValue = Val(txtAQ6PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H586
         frmForceAOMDI.f_iStation = g_iStation
@@ -411,6 +426,7 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ7"
         frmForceAOMDI.f_iIndex = 15
         frmForceAOMDI.f_iValue = Val(txtAQ7PA.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = &H587
         frmForceAOMDI.f_iStation = g_iStation
@@ -439,8 +455,8 @@ Partial Public Class AnalogOutputForm
         frmForceAOMDI.f_sTag = "AQ0"
         frmForceAOMDI.f_iIndex = 16
         frmForceAOMDI.f_iValue = Val(PfTextBox0.Text)
-        ' Only this handler sets f_iMinValue. Every other handler sets just the maximum, so when
-        ' the shared dialog instance is opened from them it keeps whatever minimum it last held.
+        ' This handler sets f_iMinValue to 10; the others set it to 0, so the shared dialog instance
+        ' keeps no minimum from an earlier open.
         frmForceAOMDI.f_iMinValue = 10
         ' The limits here are 10 to 10000, unlike the 4000 ceiling used by the sixteen AQ and PA
         ' channels.
