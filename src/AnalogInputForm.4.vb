@@ -492,6 +492,7 @@ Partial Public Class AnalogInputForm
         frmForceAOMDI.f_sTag = "AQ0"
         frmForceAOMDI.f_iIndex = 0
         frmForceAOMDI.f_iValue = Val(txtAQ0.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = 16
         frmForceAOMDI.f_iStation = g_iStation
@@ -516,6 +517,7 @@ Partial Public Class AnalogInputForm
         frmForceAOMDI.f_sTag = "AQ1"
         frmForceAOMDI.f_iIndex = 1
         frmForceAOMDI.f_iValue = Val(txtAQ1.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = 17
         frmForceAOMDI.f_iStation = g_iStation
