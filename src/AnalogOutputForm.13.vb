@@ -454,14 +454,16 @@ Partial Public Class AnalogOutputForm
         ' statement simply runs. Failures are therefore detected only through Err right below and
         ' through g_strErrMessage and the reply string after each write.
         On Error Resume Next
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        ' Discarding the buffers is the first call that touches the port, so an error here is
-        ' reported as a disconnected COM port before any data is built or sent.
-        If Err().Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected         'Globle variables
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            ' Discarding the buffers is the first call that touches the port, so an error here is
+            ' reported as a disconnected COM port before any data is built or sent.
+            If Err().Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected         'Globle variables
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         ' Assigning the normalized text to an Integer rounds any fraction left by Val. For
