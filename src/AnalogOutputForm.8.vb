@@ -309,14 +309,16 @@ Partial Public Class AnalogOutputForm
         On Error Resume Next
         ' Both buffers are cleared before the read so that leftover bytes from an earlier exchange
         ' are not taken as part of the reply.
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        ' A failed discard is treated as a lost port. The message names the COM number, and the
-        ' handler leaves before any read is tried.
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            ' A failed discard is treated as a lost port. The message names the COM number, and the
+            ' handler leaves before any read is tried.
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         bReadResult = ReadCFS(True)
