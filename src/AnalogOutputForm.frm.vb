@@ -447,12 +447,14 @@ Partial Public Class AnalogOutputForm
         ' read as the answer to the requests below. Under On Error Resume Next a failure here only
         ' sets Err, which the next check treats as a lost port. From here on a runtime error does
         ' not stop the method; only the status and reply checks decide whether to carry on.
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            Call ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                Call ComIsDisconnected()
+                Exit Sub
+            End If
         End If
         ' Assigning the text to an Integer rounds any fraction that passed the range check, e.g.
         ' 12.7 is sent as 13.
