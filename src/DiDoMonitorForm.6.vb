@@ -452,8 +452,13 @@ Partial Public Class DiDoMonitorForm
         End If
     End Sub
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
-        ' Val keeps only the leading numeric part, and an empty entry becomes 0.
-        sender.Text = Val(sender.Text)
+        ' A number in the current locale is kept whole. Otherwise Val keeps only the leading
+        ' numeric part, and an empty entry becomes 0.
+        If IsNumeric(sender.Text) Then
+            sender.Text = CDbl(sender.Text)
+        Else
+            sender.Text = Val(sender.Text)
+        End If
     End Sub
     Private Sub cmdRestoreCFS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRestoreCFS.Click
         Dim flgIsOK As Boolean
@@ -504,7 +509,7 @@ Partial Public Class DiDoMonitorForm
             Exit Sub
         End If
 
-        If Val(txtTimeoutCFS.Text) < 0 OrElse Val(txtTimeoutCFS.Text) > 6553.5 Then
+        If CSng(txtTimeoutCFS.Text) < 0 OrElse CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Module Utility")
             Me.Cursor = Cursors.Default
