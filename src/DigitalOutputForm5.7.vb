@@ -348,10 +348,11 @@ Partial Public Class DigitalOutputForm5
 
     Private Sub lblSerialNumber_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSerialNumber.DoubleClick
         Dim s As String = lblSerialNumber.Text
-        ' Dashes are removed before copying. Clipboard.SetText throws on an empty string, so
-        ' the label must have text.
+        ' Dashes are removed before copying. Nothing is copied when the result is empty.
         s = Replace(s, "-", "")
-        Clipboard.SetText(s)
+        If s <> "" Then
+            Clipboard.SetText(s)
+        End If
     End Sub
 
     Private Sub chkAuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAuto.Click
