@@ -238,7 +238,7 @@ Partial Public Class DiDoMonitorForm
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
 
         ' Stepping down wraps 1 around to 255.
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
