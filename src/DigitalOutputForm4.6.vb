@@ -281,7 +281,7 @@ Partial Public Class DigitalOutputForm4
 
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles cmdDown.Click
 
-        If Val(Me.txtDec.Text) = 1 Then
+        If Val(Me.txtDec.Text) <= 1 Then
             Me.txtDec.Text = 255
         Else
             Me.txtDec.Text = Val(Me.txtDec.Text) - 1
