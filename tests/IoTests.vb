@@ -226,6 +226,26 @@ Public Class IoTests
     End Sub
 
     <Fact>
+    Public Sub DoScreenWritesTheTimeoutTypedWithADecimalComma()
+        CoreTests.OpenFromCom3(0, "(*)1060")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.DigitalOutputForm2)
+        Ui.Messages.Clear()
+        ' On a locale with a decimal comma, 2,5 s is typed, the box is left and Update pressed.
+        Ui.Run(Sub()
+                   Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   g_sDecimalSeparator = ","
+                   f.txtTimeoutCFS.Text = "2,5"
+                   f.GetType().GetMethod("txtTimeoutCFS_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.txtTimeoutCFS, EventArgs.Empty})
+                   f.cmdUpdateCFS.BeginInvoke(New Action(AddressOf f.cmdUpdateCFS.PerformClick))
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Count > 0, 10000))
+        ' Register 64 holds the timeout in tenths: 25.
+        Dim written = Ui.Run(Function() modModbusRTU.Modbus03H_RTU(0, 64, 1))
+        SettingsTests.Station0(6, 0, 64, 0, 0)
+        Assert.Equal("0019", written)
+    End Sub
+
+    <Fact>
     Public Sub DiDoScrollBarMovesTheInputGroupWithTheOthers()
         PlayModule("1055", "(1)1055S", True, 8, 8)
         g_sModuleType = "1055S"
