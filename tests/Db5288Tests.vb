@@ -132,6 +132,40 @@ Public Class Db5288Tests
     End Sub
 
     <Fact>
+    Public Sub ForcingAnOutputFromTheGridWritesTheCoilOfItsCell()
+        Ui.Run(Sub()
+                   Connect()
+                   OpenDb("ARController.mdb")
+                   Dim f = WindowsApplication1.My.MyProject.Forms.DatabaseForm2
+                   Try
+                       f.f_sProtocol = "RTU" : f.f_iStation = 35 : f.f_iBaudRate = 9600
+                       f.f_sSettings = "--" : f.f_sModuleType = "5288" : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "TCP_RTU"
+                       f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb")
+                       g_sOpenDBForm = "5288"
+                       If Not f.Visible Then f.Show()
+                       f.TimerMonitor.Enabled = False
+                       modModbusRTU.Modbus0FH_RTU(35, 1536, 8, "00")
+                       f.optOutputForceOn.Checked = True
+                       CallPrivate(f, "optOutputForceOn_Click", f, EventArgs.Empty)
+                       f.GridDigitalDisplay.Item(4, 0).Value = False
+                       Dim dlg = WindowsApplication1.My.MyProject.Forms.frmForceIO
+                       AddHandler dlg.Shown, Sub() dlg.BeginInvoke(Sub()
+                                                                       dlg.optOn.Checked = True
+                                                                       dlg.cmdWrite.PerformClick()
+                                                                   End Sub)
+                       CallPrivate(f, "GridDigitalDisplay_CellDoubleClick", f.GridDigitalDisplay, New DataGridViewCellEventArgs(3, 0))
+                       ' Column 3 of row 0 is the second output (Q1): forced-on coil 1537, bit 1 of the byte read from 1536.
+                       Assert.Equal("02", modModbusRTU.Modbus01H_RTU(35, 1536, 8))
+                   Finally
+                       modModbusRTU.Modbus0FH_RTU(35, 1536, 8, "00")
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       CloseDb()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EthernetScreenIdentifiesTheControllerAndShowsItsEthernetSettings()
         Ui.Run(Sub()
                    Connect()
