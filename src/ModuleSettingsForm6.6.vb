@@ -243,8 +243,10 @@ Partial Public Class ModuleSettingsForm6
         ' When the first read fails, g_strErrMessage is no longer "OK", so this read returns at
         ' once.
         Call ReadAQType(True)
+        Dim flgReadOK As Boolean = (g_strErrMessage = "OK")
 
         Call SettingParams(TimerSearch)
+        If flgReadOK = False Then Exit Sub
 
         MsgBox(LoadLangString("0512") & Space(10), vbInformation, "ATC")
     End Sub
