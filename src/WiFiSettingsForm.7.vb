@@ -284,8 +284,10 @@ Partial Public Class WiFiSettingsForm
         ' g_strErrMessage other than "OK" and returns at once without a message.
         Call ReadAIType(False)
         Call ReadAQType(True)
+        Dim flgReadOK As Boolean = (g_strErrMessage = "OK")
 
         Call modOperation.SettingParams(TimerSearch)
+        If flgReadOK = False Then Exit Sub
 
         MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "ATC")
 
