@@ -446,7 +446,7 @@ Partial Public Class ModuleSettingsForm6
         ' CStr formats with the current culture, so the split only finds the decimals when
         ' g_sDecimalSeparator matches that culture's separator.
         GetIEEE = CStr(fltResult)
-        If InStr(GetIEEE, g_sDecimalSeparator) > 0 Then
+        If InStr(GetIEEE, g_sDecimalSeparator) > 0 AndAlso InStr(GetIEEE, "E") = 0 Then
             arrPt = Split(GetIEEE, g_sDecimalSeparator)
             ' Extra digits are cut, not rounded: 3.14159 becomes 3.141, and 2.5 stays 2.5.
             If Len(arrPt(1)) > 3 Then
