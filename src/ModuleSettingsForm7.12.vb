@@ -70,7 +70,7 @@ Partial Public Class ModuleSettingsForm7
 		
 		' The split relies on g_sDecimalSeparator matching the separator CStr produced. A whole
 		' number such as "3" contains no separator and is returned unchanged.
-		If InStr(sReturn, g_sDecimalSeparator) > 0 Then
+		If InStr(sReturn, g_sDecimalSeparator) > 0 AndAlso InStr(sReturn, "E") = 0 Then
 			sTmpSplit = Split(sReturn, g_sDecimalSeparator)
 			' Extra digits are cut, not rounded. For example, 1.23456 becomes "1.234" and -0.9999
 			' becomes "-0.999".
