@@ -411,7 +411,7 @@ Partial Public Class ModuleSettingsForm9
 
         ' The fraction is cut to 3 digits, not rounded: "1.23456" becomes "1.234". The split uses
         ' g_sDecimalSeparator because CStr formats with the current culture.
-        If InStr(sTemp5, g_sDecimalSeparator) > 0 Then
+        If InStr(sTemp5, g_sDecimalSeparator) > 0 AndAlso InStr(sTemp5, "E") = 0 Then
 
             Dim tokens As String() = Split(sTemp5, g_sDecimalSeparator)
 
