@@ -57,7 +57,7 @@ Partial Public Class ModuleSettingsForm11
             ' CStr formats with the current culture's decimal separator. The trimming below only
             ' happens when g_sDecimalSeparator matches that separator.
             sNumber = CStr(fNumber)
-            If InStr(sNumber, g_sDecimalSeparator) > 0 Then
+            If InStr(sNumber, g_sDecimalSeparator) > 0 AndAlso InStr(sNumber, "E") = 0 Then
                 arrNumberAfter = Split(sNumber, g_sDecimalSeparator)
                 ' The fraction is cut to three digits, not rounded. For example, "3.14159" becomes
                 ' "3.141".
