@@ -399,7 +399,7 @@ Partial Public Class WiFiSettingsForm
 
         'The decimal of the Float Value should not be more than 3 digits
         'Because if the float value is appear in the HIM, it will easy to see
-        If InStr(GetIEEE, g_sDecimalSeparator) > 0 Then
+        If InStr(GetIEEE, g_sDecimalSeparator) > 0 AndAlso InStr(GetIEEE, "E") = 0 Then
             w = Split(GetIEEE, g_sDecimalSeparator)
             ' The extra digits are cut off, not rounded. For example, "12.34567" becomes "12.345",
             ' and "-0.9999" becomes "-0.999".
