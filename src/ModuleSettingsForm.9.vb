@@ -124,10 +124,10 @@ Partial Public Class ModuleSettingsForm
             End If
         Next
 
-        ' This runs only after the numeric pass, so Val here sees numeric text only.
+        ' This runs only after the numeric pass, so CDbl here sees numeric text only.
         For iOffset = 0 To UBound(txtAIOffset)
             ' ±327.67 is the signed 16-bit range 32767 in hundredths.
-            If Val(txtAIOffset(iOffset).Text) < -327.67 OrElse Val(txtAIOffset(iOffset).Text) > 327.67 Then
+            If CDbl(txtAIOffset(iOffset).Text) < -327.67 OrElse CDbl(txtAIOffset(iOffset).Text) > 327.67 Then
                 txtAIOffset(iOffset).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton1, "ATC")
                 Me.Cursor = System.Windows.Forms.Cursors.Default
