@@ -281,7 +281,7 @@ Partial Public Class ModuleSettingsForm6
 		Next i
 		For j = 0 To UBound(txtAIOffset)
 			' The range is the largest signed 16-bit register (32767) divided by 100.
-			If Val(txtAIOffset(j).Text) < -327.67 Or Val(txtAIOffset(j).Text) > 327.67 Then
+			If CDbl(txtAIOffset(j).Text) < -327.67 Or CDbl(txtAIOffset(j).Text) > 327.67 Then
 				txtAIOffset(j).Focus()
 				MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), MsgBoxStyle.Exclamation, "ModuleTool")
 				Me.Cursor = Cursors.Default
