@@ -285,7 +285,7 @@ Partial Public Class ModuleSettingsForm7
         Next i
 
         'Check if the data input are out of range -20~75,-327.67~327.67
-        If Val(txtCJCOffset.Text) < -20 OrElse Val(txtCJCOffset.Text) > 75 Then
+        If CDbl(txtCJCOffset.Text) < -20 OrElse CDbl(txtCJCOffset.Text) > 75 Then
             txtCJCOffset.Focus()
             MsgBox(LoadLangString("9034") & " -20 ~ 75" & Space(6), vbExclamation, "DRADETO")
             Cursor = System.Windows.Forms.Cursors.Default
@@ -294,7 +294,7 @@ Partial Public Class ModuleSettingsForm7
         End If
 
         For i = 0 To UBound(txtAIOffset, 1)
-            If Val(txtAIOffset(i).Text) < -327.67 OrElse Val(txtAIOffset(i).Text) > 327.67 Then
+            If CDbl(txtAIOffset(i).Text) < -327.67 OrElse CDbl(txtAIOffset(i).Text) > 327.67 Then
                 txtAIOffset(i).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), vbExclamation, "DRADETO")
                 Cursor = System.Windows.Forms.Cursors.Default
