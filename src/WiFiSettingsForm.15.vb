@@ -335,7 +335,7 @@ Partial Public Class WiFiSettingsForm
         Next i
         For i As Integer = 0 To UBound(txtAIOffset)
             ' The limits are the span of a signed 16-bit word in hundredths, from -32767 to 32767.
-            If Val(txtAIOffset(i).Text) < -327.67 OrElse Val(txtAIOffset(i).Text) > 327.67 Then
+            If CDbl(txtAIOffset(i).Text) < -327.67 OrElse CDbl(txtAIOffset(i).Text) > 327.67 Then
                 txtAIOffset(i).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator _
                        & "67" & Space(6), MsgBoxStyle.Exclamation, "ATC")
