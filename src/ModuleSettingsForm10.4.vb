@@ -209,7 +209,7 @@ Partial Public Class ModuleSettingsForm10
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val stops at the first character it cannot read, so "12abc" becomes 12 and an empty box
         ' becomes 0.
-        sender.Text = Val(sender.Text)
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub cmdRestoreCFS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestoreCFS.Click
