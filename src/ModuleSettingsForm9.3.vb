@@ -185,7 +185,7 @@ Partial Public Class ModuleSettingsForm9
     '--------------------------------------------------------------------------------
     Private Sub txtTimeoutCFS_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val keeps only a leading number, so "007" becomes "7" and an empty box becomes "0".
-        eventSender.Text = Val(eventSender.Text)
+        eventSender.Text = Val(Replace(eventSender.Text, g_sDecimalSeparator, "."))
     End Sub
     '--------------------------------------------------------------------------------
     Private Sub cmdRestoreCFS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRestoreCFS.Click
