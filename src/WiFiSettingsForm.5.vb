@@ -408,7 +408,7 @@ Partial Public Class WiFiSettingsForm
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Normalises the text through Val, so "007" becomes "7" and an empty box becomes "0".
-        sender.Text = Val(sender.Text)
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 #End Region
 
