@@ -99,6 +99,7 @@ Partial Public Class ModuleSettingsForm3
         End With
 
         If TimerSearch.Enabled = False Then Exit Sub
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid3"
 
         If g_sProtocol = "RTU" Then
             sData = Modbus03H_RTU(g_iStation, &H70, 8, False)
@@ -128,6 +129,7 @@ Partial Public Class ModuleSettingsForm3
         End With
 
         If TimerSearch.Enabled = False Then Exit Sub
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid4"
 
         If g_sProtocol = "RTU" Then
             sData = Modbus03H_RTU(g_iStation, &H80, 8, False)
@@ -177,6 +179,7 @@ Partial Public Class ModuleSettingsForm3
         End With
 
         If TimerSearch.Enabled = False Then Exit Sub
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid5"
 
         If g_sProtocol = "RTU" Then
             sData = Modbus03H_RTU(g_iStation, &H90, 8, False)
@@ -224,6 +227,7 @@ Partial Public Class ModuleSettingsForm3
         End With
 
         If TimerSearch.Enabled = False Then Exit Sub
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid6"
 
         If g_sProtocol = "RTU" Then
             sData = Modbus03H_RTU(g_iStation, &HA0, 8, False)
