@@ -141,7 +141,7 @@ Partial Public Class ModuleSettingsForm2
 
         ' The echo is parsed as hex but sData as decimal, so the codes from "0010" up still match.
         ' For example, 230400 writes "0010", and the reply "000A" gives 10 on both sides.
-        If Val("&H" & sDataOld) <> Val(sData) Then
+        If sDataOld = "" Or Val("&H" & sDataOld) <> Val(sData) Then
             ErrHandle()
             Exit Sub
         End If
