@@ -48,7 +48,7 @@ Partial Public Class ModuleSettingsForm2
 
         For I = 0 To UBound(txtAIOffset)
             ' At ×100 scaling, ±327.67 becomes ±32767, which fits in one signed 16-bit register.
-            If Val(txtAIOffset(I).Text) < -327.67 OrElse Val(txtAIOffset(I).Text) > 327.67 Then
+            If CDbl(txtAIOffset(I).Text) < -327.67 OrElse CDbl(txtAIOffset(I).Text) > 327.67 Then
                 txtAIOffset(I).Focus()
                 ' The range text uses the local decimal separator to match what the user types.
                 MsgBox(LoadLangString("9034") + " -327" + g_sDecimalSeparator + "67 ~ 327" + g_sDecimalSeparator + "67" + Space(6), MsgBoxStyle.Exclamation, "Fabrikam")
