@@ -378,6 +378,21 @@ Public Class SettingsTests
         Assert.True(Ui.WaitFor(Function() f.txtSSID.Text = "Plant7" AndAlso f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
     End Sub
 
+    <Fact>
+    Public Sub ConverterUpdateWritesAnOnTimeAbove255()
+        CoreTests.OpenFromCom3(31, "(31)3289")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm15)
+        Assert.True(Ui.WaitFor(Function() f.txtMAC.Text = "02-00-00-00-00-1F", 10000))
+        Ui.Run(Sub()
+                   f.txtSSID.Text = "Plant7"
+                   f.txtOnTime.Text = "300" : f.txtOffTime.Text = "1000"
+               End Sub)
+        Ui.Messages.Clear()
+        Click(f.cmdUpdate, Function() Ui.Messages.Any(Function(m) m.Trim() = "OK"))
+        ' On and off time take a whole register each (up to 9999): read back as written.
+        Assert.True(Ui.WaitFor(Function() f.txtOnTime.Text = "300" AndAlso f.txtOffTime.Text = "1000", 10000))
+    End Sub
+
     <Theory>
     <InlineData("1012")>
     <InlineData("1013")>
