@@ -195,6 +195,44 @@ Public Class Db5288Tests
     End Sub
 
     <Fact>
+    Public Sub ForceDialogOfTheDigitalGridGetsTheCoilOfTheClickedBit()
+        Ui.Run(Sub()
+                   Connect()
+                   OpenDb("ARController_53.mdb")
+                   Dim f = WindowsApplication1.My.MyProject.Forms.DatabaseForm3
+                   Dim sPos As String = Nothing
+                   Dim h As EventHandler = Sub(s, e)
+                                               sPos = WindowsApplication1.My.MyProject.Forms.frmForceIO.f_iPos
+                                               CType(s, Form).Close()
+                                           End Sub
+                   Try
+                       f.UseTcp = False
+                       f.f_sProtocol = "RTU" : f.f_iStation = 36 : f.f_iBaudRate = 9600
+                       f.f_sSettings = "--" : f.f_sModuleType = "5388" : f.f_sCOMPortWrite = "--" : f.f_sProtocolWrite = "RTU"
+                       f.f_sDatabaseFile = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController_53.mdb")
+                       g_sOpenDBForm = "5388"
+                       If Not f.Visible Then f.Show()
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       ' Output force on, coils from 1280: row 1, column 3 is the second bit of the row, Q9.
+                       SetMember(f, "m_iDigitalOption", 5)
+                       SetMember(f, "m_iDigitalAddr", 1280)
+                       f.optOutputForceOn.Checked = True
+                       If f.GridDigitalDisplay.ColumnCount < 17 Then f.GridDigitalDisplay.ColumnCount = 17
+                       If f.GridDigitalDisplay.RowCount < 2 Then f.GridDigitalDisplay.RowCount = 2
+                       AddHandler WindowsApplication1.My.MyProject.Forms.frmForceIO.Shown, h
+                       CallPrivate(f, "GridDigitalDisplay_CellDoubleClick", f.GridDigitalDisplay, New DataGridViewCellEventArgs(3, 1))
+                       Assert.Equal("1289", sPos)
+                   Finally
+                       RemoveHandler WindowsApplication1.My.MyProject.Forms.frmForceIO.Shown, h
+                       f.TimerMonitor.Enabled = False
+                       f.TimerDisplay.Enabled = False
+                       CloseDb()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SetPensSavesTheEightHistoricalPensAndShowsThemOnTheCallingScreen()
         Ui.Run(Sub()
                    OpenDb()
