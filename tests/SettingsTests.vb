@@ -413,6 +413,24 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub EthernetUpdate1812WithAutoReportOffWritesTheOffPeriod()
+        ' Firmware C3.22 shows the auto report; it is off (523 = 0) and the local port is 502.
+        Station0(6, 0, 212, &HC3, &H22)
+        Station0(6, 2, 0, 1, &HF6)
+        Station0(6, 2, 11, 0, 0)
+        Try
+            Dim f = OpenInSetupMode("1812")
+            Assert.False(Ui.Run(Function() CType(f.Controls.Find("chkAuto", True)(0), CheckBox).Checked))
+            Click(CType(Shown(f, "cmdUpdateEthernet"), Button), Function() Ui.Messages.Count > 0)
+            ' Unchecked writes 3 s as 300 (012C) to 523.
+            Assert.Equal(New Byte() {3, 2, 1, &H2C}, Station0(3, 2, 11, 0, 1))
+        Finally
+            Station0(6, 0, 212, 1, 0)
+            Station0(6, 2, 0, 0, 0)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WiFiDioPowerOnOutputsUpdateWritesTheCoilsFrom32()
         Dim f = OpenInSetupMode("1260")
         Station0(15, 0, 20, 0, 16, 2, 0, 0)
