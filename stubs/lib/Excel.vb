@@ -66,6 +66,13 @@ Namespace Global.ExcelStandIn
             End Set
         End Property
 
+        ''' <summary>Whether Excel asks before closing unsaved books; kept only.</summary>
+        Public Property DisplayAlerts() As Boolean = True
+
+        ''' <summary>Quitting ends the application; unsaved books are dropped unwritten.</summary>
+        Public Sub Quit()
+        End Sub
+
         Friend Shared Function NextBookName() As String
             s_iBookCount += 1
             Return IO.Path.Combine(IO.Path.GetTempPath(), "Book" & s_iBookCount & ".csv")
