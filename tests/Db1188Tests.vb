@@ -185,6 +185,31 @@ Public Class Db1188Tests
     End Sub
 
     <Fact>
+    Public Sub ForceOnFromTheDigitalGridWritesTheCoilOfTheClickedTag()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sCoils As String = Ui.Run(Function()
+                                          modModbusRTU.Modbus05H_RTU(Station, 1537, "00")
+                                          modModbusRTU.Modbus05H_RTU(Station, 1538, "00")
+                                          Dim g As DataGridView = f.GridDigitalDisplay
+                                          If g.ColumnCount < 5 Then g.ColumnCount = 17
+                                          If g.RowCount = 0 Then g.RowCount = 1
+                                          ' Output force on starts at coil 1536; column 3 of row 0 is the tag cell of its second bit.
+                                          SetMember(f, "m_iDigitalOption", 5)
+                                          SetMember(f, "m_iDigitalAddr", 1536)
+                                          ' The user picks On and writes in the dialog the double click opens.
+                                          Dim dlg As frmForceIO = WindowsApplication1.My.MyProject.Forms.frmForceIO
+                                          AddHandler dlg.Shown, Sub() dlg.BeginInvoke(New Action(Sub()
+                                                                                                 dlg.optOn.Checked = True
+                                                                                                 CallMember(dlg, "cmdWrite_Click", dlg.cmdWrite, EventArgs.Empty)
+                                                                                             End Sub))
+                                          CallMember(f, "GridDigitalDisplay_CellDoubleClick", g, New DataGridViewCellEventArgs(3, 0))
+                                          Return modModbusRTU.Modbus01H_RTU(Station, 1536, 8)
+                                      End Function)
+        ' Coil 1537 is bit 1 of the byte read from 1536.
+        Assert.Equal("02", sCoils)
+    End Sub
+
+    <Fact>
     Public Sub LoggingWritesOnePollOfTheControllerPerInterval()
         Dim f As DatabaseForm = OpenDatabaseForm()
         Dim rows As Integer() = Ui.Run(Function()
