@@ -18,10 +18,10 @@ Partial Public Class DiDoMonitorForm
         Call LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' Taken on every load, reloads included, before any control is moved.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
 
         ' On a reload, control arrays, grid, captions and fonts are kept as they are. Everything
         ' after End If runs on both paths.
