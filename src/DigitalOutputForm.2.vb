@@ -25,9 +25,9 @@ Partial Public Class DigitalOutputForm
 		
 		' The original tops are saved so the scroll handler can offset from them. It does not
 		' accumulate moves.
-		iTop1 = grpARModules.Top
-		iTop2 = SSTabModule.Top
-		iTop3 = grpDO.Top
+		iTop1 = grpARModules.Top + VScrollBar1.Value
+		iTop2 = SSTabModule.Top + VScrollBar1.Value
+		iTop3 = grpDO.Top + VScrollBar1.Value
 		
 		' On a reload the form already has its parent, control arrays, grid columns and fonts.
 		' Only the per-node state below Load_Success is refreshed.
