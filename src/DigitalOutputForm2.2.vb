@@ -15,12 +15,12 @@ Partial Public Class DigitalOutputForm2
         ' This freezes redrawing of the MDI frame until LockWindowUpdate(0) near the end. Load
         ' has no early exit, so the unlock is always reached.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
-        ' These are the designer positions, used as scroll origins. They must be captured
-        ' before VScrollBar1 moves anything.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = doGroup.Top
-        iTop4 = diGroup.Top
+        ' These are the designer positions, used as scroll origins. On a reload the scroll
+        ' value is added back, as the groups may already be scrolled.
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = doGroup.Top + VScrollBar1.Value
+        iTop4 = diGroup.Top + VScrollBar1.Value
         ' Control arrays, captions and fonts are set only on a first load. On a reload, the
         ' arrays filled the first time are reused.
         If g_flgReloadFrom = False Then
