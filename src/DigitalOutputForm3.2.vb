@@ -29,11 +29,11 @@ Partial Public Class DigitalOutputForm3
         ' released by the LockWindowUpdate(0) near the end, so any new early exit from this
         ' routine must release it too.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
-        ' The design-time tops are captured before any scrolling, because the scroll handler
-        ' positions the three panels as offsets from these values.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DigitalOutputGroup.Top
+        ' The design-time tops are taken (the scroll value added back, as a reload may find the
+        ' panels scrolled), because the scroll handler positions the three panels as offsets from them.
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DigitalOutputGroup.Top + VScrollBar1.Value
 
         ' The DO8-HID and 1080 variants have no mapping, fail-safe or power-on pages, so the tab
         ' control is hidden for them and _is1080Module later skips reading those values.
