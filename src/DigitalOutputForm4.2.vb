@@ -23,11 +23,11 @@ Partial Public Class DigitalOutputForm4
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' Unscrolled positions; VScrollBar1_ValueChanged offsets the panels from them.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = grpAI.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = grpAI.Top + VScrollBar1.Value
         g_iDisconnectedCount = 0
         If g_isEthernetConnected = True Then
             _ipAddress = g_arrCOMModule(g_iModuleIndex).sIP
