@@ -17,11 +17,11 @@ Partial Public Class DigitalOutputForm5
         ' controls are filled.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
-        ' These are the unscrolled positions. VScrollBar1_ValueChanged offsets the controls from
-        ' them, so they must be read before any scrolling.
-        iTop1 = Me.grpARModules.Top
-        iTop2 = Me.SSTabModule.Top
-        iTop3 = Me.grpDO.Top
+        ' These are the unscrolled positions (a reload may find the controls scrolled).
+        ' VScrollBar1_ValueChanged offsets the controls from them.
+        iTop1 = Me.grpARModules.Top + VScrollBar1.Value
+        iTop2 = Me.SSTabModule.Top + VScrollBar1.Value
+        iTop3 = Me.grpDO.Top + VScrollBar1.Value
         g_iDisconnectedCount = 0
 
         If g_isEthernetConnected = True Then
