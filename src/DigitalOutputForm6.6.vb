@@ -23,11 +23,11 @@ Partial Public Class DigitalOutputForm6
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' Unscrolled positions; VScrollBar1_ValueChanged offsets the panels from them.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = SSTabRFValue.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = SSTabRFValue.Top + VScrollBar1.Value
 
         ' On a reload the parent, control arrays and grid columns are already set.
         If g_flgReloadFrom = False Then
