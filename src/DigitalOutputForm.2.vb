@@ -403,7 +403,7 @@ Load_Success:
         ' The response is read as hex but the code as decimal: "000A" gives 10, which equals
         ' Val("0010") = 10, so the codes from 10 up still match. The other steps compare the
         ' strings as they are.
-        If Val("&H" & RespondData) <> Val(BaudRate) Then
+        If RespondData = "" Or Val("&H" & RespondData) <> Val(BaudRate) Then
             ErrHandle()
             Exit Sub
         End If
