@@ -354,7 +354,7 @@ Partial Public Class DigitalOutputForm2
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
             Exit Sub
-        ElseIf Val("&H" & strRcv) <> Val(strHex) Then
+        ElseIf strRcv = "" Or Val("&H" & strRcv) <> Val(strHex) Then
             ErrHandle()
             Exit Sub
         End If
