@@ -243,7 +243,7 @@ Partial Public Class DigitalOutputForm6
             Exit Sub
         End If
         ' The echo is hex, the code decimal text: "000A" and "0010" are both 10.
-        If Val("&H" & RespondData) <> Val(sCode) Then
+        If RespondData = "" Or Val("&H" & RespondData) <> Val(sCode) Then
             ErrHandle()
             Exit Sub
         End If
