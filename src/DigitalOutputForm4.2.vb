@@ -298,7 +298,7 @@ Partial Public Class DigitalOutputForm4
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call DisconnectedHandle()
             Exit Sub
-        ElseIf Val("&H" & sRtnValue) <> Val(m_chStart) Then
+        ElseIf sRtnValue = "" Or Val("&H" & sRtnValue) <> Val(m_chStart) Then
             Call ErrHandle()
             Exit Sub
         End If
@@ -353,7 +353,7 @@ Partial Public Class DigitalOutputForm4
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call DisconnectedHandle()
             Exit Sub
-        ElseIf Val("&H" & sRtnValue) <> Val(m_chStart) Then
+        ElseIf sRtnValue = "" Or Val("&H" & sRtnValue) <> Val(m_chStart) Then
             Call ErrHandle()
             Exit Sub
         End If
