@@ -450,7 +450,7 @@ Partial Public Class DigitalOutputForm4
         ' The number is turned into text with the current culture, so splitting on
         ' g_sDecimalSeparator only works while that separator matches the culture's.
         strReturn = d
-        If InStr(strReturn, g_sDecimalSeparator) > 0 Then
+        If InStr(strReturn, g_sDecimalSeparator) > 0 AndAlso InStr(strReturn, "E") = 0 Then
             strTmp = Split(strReturn, g_sDecimalSeparator)
             ' Extra decimals are cut off, not rounded, so 3.14159 is shown as 3.141.
             If Len(strTmp(1)) > 3 Then
