@@ -174,8 +174,8 @@ Partial Public Class DigitalOutputForm4
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
         ' Val keeps only the leading number and always reads "." as the decimal point, so ""
-        ' becomes "0" and "12a" becomes "12".
-        sender.Text = Val(sender.Text)
+        ' becomes "0" and "12a" becomes "12"; the locale separator is swapped for "." first.
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub cmdRestoreCFS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRestoreCFS.Click
