@@ -200,6 +200,9 @@ Partial Public Class DigitalOutputForm5
             ps = Modbus03H_RTU(g_iStation, 523, 1, False)
 
         End If
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            RemoveModuleNodes(g_SelectedNode) : ReadEthernet = False : Exit Function
+        End If
         If g_strErrMessage <> "OK" OrElse ps = "" Then
             Call ClearDIDOForTimeout(g_strErrMessage)
             If flgAlarm Then
