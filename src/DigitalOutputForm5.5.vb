@@ -463,6 +463,8 @@ Partial Public Class DigitalOutputForm5
                         sDO = Modbus03H_RTU(g_iStation, 499, 12, False)
                     End If
                     '************************************************************************************************
+                    ' Twelve registers at four hex characters each. A shorter reply leaves the boxes as they are.
+                    If Len(sDO) < 48 Then m_iDHCPcount = 0 : Exit Sub
                     sDO1 = Mid(sDO, 1, 16)
                     sDO2 = Mid(sDO1, 1, 4)
                     sHi = Mid(sDO1, 5, 4)
