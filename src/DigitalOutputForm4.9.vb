@@ -215,10 +215,10 @@ Partial Public Class DigitalOutputForm4
             ' Returns "OK" on success or the exception message on failure; every failure sets
             ' g_iDisconnectedCount to 10.
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(TcpIP)
             ' Must be set before the thread starts, because CheckConnect reads it once after the
-            ' sleep.
+            ' sleep; parsed before the client is bound, so a bad box leaves no bound socket.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(TcpIP)
             Dim TcpThread As New System.Threading.Thread(AddressOf CheckConnect)
             ' Started before Connect because Connect blocks until it succeeds or the socket is
             ' closed.
