@@ -22,11 +22,11 @@ Partial Public Class DigitalOutputForm5
             Dim thdStateMonitor As System.Threading.Thread
 
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(ip)
 
             ' Set before the monitor thread starts, so CheckConnect sees this timeout while
-            ' Connect blocks.
+            ' Connect blocks, and before the client is bound, so a bad box leaves no bound socket.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(ip)
             thdStateMonitor = New System.Threading.Thread(AddressOf CheckConnect)
             thdStateMonitor.Start()
 
