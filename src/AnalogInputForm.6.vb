@@ -373,7 +373,7 @@ Partial Public Class AnalogInputForm
         End If
     End Sub
     Private Sub cmdDown_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = CStr(255)
         Else
             txtDec.Text = CStr(Val(txtDec.Text) - 1)
