@@ -255,7 +255,7 @@ Partial Public Class AnalogIoForm
     ''' The value wraps from 1 to 255.
     ''' </summary>
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
