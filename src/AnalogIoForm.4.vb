@@ -317,7 +317,7 @@ Partial Public Class AnalogIoForm
 			Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
-		ElseIf Val(txtTimeoutCFS.Text) < 0 OrElse Val(txtTimeoutCFS.Text) > 6553.5 Then 
+		ElseIf CSng(txtTimeoutCFS.Text) < 0 OrElse CSng(txtTimeoutCFS.Text) > 6553.5 Then 
 			txtTimeoutCFS.Focus()
 			MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), MsgBoxStyle.Exclamation, "ATC")
 			Cursor = System.Windows.Forms.Cursors.Default
