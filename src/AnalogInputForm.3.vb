@@ -114,7 +114,7 @@ Partial Public Class AnalogInputForm
         End If
         ' The reply is read as hex but the code as decimal. So a code of "0010" matches a reply of
         ' "000A", and both give 10.
-        If Val("&H" & strReadValue) <> Val(strTemp) Then    '<--[Modification 2007/03/21 For Communication Timeout]
+        If strReadValue = "" Or Val("&H" & strReadValue) <> Val(strTemp) Then    '<--[Modification 2007/03/21 For Communication Timeout]
             Call ErrHandle()
             Exit Sub
         End If
