@@ -494,7 +494,7 @@ LabSkipReloadFrom2:
             Exit Sub
         End If
 
-        If Val("&H" & sTempOut) <> Val(sTempHex) Then
+        If sTempOut = "" Or Val("&H" & sTempOut) <> Val(sTempHex) Then
             ' On a baud mismatch, g_iPreBaudRate is reset to the current baud before the error is
             ' reported.
             g_iPreBaudRate = g_iBaudRate
