@@ -172,7 +172,7 @@ Partial Public Class AnalogOutputForm
         End If
         ' This compares numerically, not as text. The echo is read as hex and the code as decimal.
         ' For 230400 the code "0010" is 10, so the echo must be "000A".
-        If Val("&H" & sTmp) <> Val(sData) Then
+        If sTmp = "" Or Val("&H" & sTmp) <> Val(sData) Then
             ErrHandle()
             Exit Sub
         End If
