@@ -119,7 +119,7 @@ Partial Public Class AnalogInputForm
 		
 		For j = 0 To UBound(txtAIOffset)
             ' ±327.67 is ±32767 hundredths, the signed 16-bit limit that GetWriteValue encodes.
-            If Val(txtAIOffset(j).Text) < -327.67 Or Val(txtAIOffset(j).Text) > 327.67 Then
+            If CDbl(txtAIOffset(j).Text) < -327.67 Or CDbl(txtAIOffset(j).Text) > 327.67 Then
                 txtAIOffset(j).Focus()
                 MsgBox(LoadLangString("9034") & " -327" & g_sDecimalSeparator & "67 ~ 327" & g_sDecimalSeparator & "67" & Space(6), vbExclamation, "DRADETO")
                 Cursor = System.Windows.Forms.Cursors.Default
