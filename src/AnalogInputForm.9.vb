@@ -474,8 +474,8 @@ Partial Public Class AnalogInputForm
         strConvert = CStr(tempFloat)
 
         ' Digits past the third decimal are cut, not rounded: 2.71828 gives "2.718" and -1.9999
-        ' gives "-1.999". Text without the separator is returned unchanged.
-        If InStr(strConvert, g_sDecimalSeparator) > 0 Then
+        ' gives "-1.999". Text without the separator or with an exponent is returned unchanged.
+        If InStr(strConvert, g_sDecimalSeparator) > 0 AndAlso InStr(strConvert, "E") = 0 Then
             arrStr = Split(strConvert, g_sDecimalSeparator)
             If Len(arrStr(1)) > 3 Then
                 strConvert = arrStr(0) & g_sDecimalSeparator & Mid(arrStr(1), 1, 3)
