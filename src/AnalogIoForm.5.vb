@@ -431,9 +431,9 @@ Partial Public Class AnalogIoForm
 
         iEndTickCount = Now.Ticks / 10000
         ' The interval follows the measured tick time plus margin. Example: a 300 ms tick gives
-        ' iDiff 350; an interval of 100 differs by 250, so it becomes 450.
+        ' iDiff 350; an interval of 100 differs from 450 by 350, so it becomes 450.
         iDiff = iEndTickCount - iBeginTickCount + 50
-        If Math.Abs(TimerSearch.Interval - iDiff) > 50 Then
+        If Math.Abs(TimerSearch.Interval - (iDiff + 100)) > 50 Then
             TimerSearch.Interval = iDiff + 100
         End If
     End Sub
