@@ -87,10 +87,10 @@ Partial Public Class AnalogOutputForm
         ' padding. Example: a tick whose reads took 300 ms gives lTime = 350.
         lTime = lTestTimeEnd - lTestTimeBegin + 50
 
-        ' The interval only moves when it is more than 50 ms off, and then becomes lTime + 100.
-        ' With lTime = 350 and an interval of 200, the new interval is 450; an interval of 380 is
+        ' The interval only moves when it is more than 50 ms off lTime + 100, and then becomes that.
+        ' With lTime = 350 and an interval of 200, the new interval is 450; an interval of 420 is
         ' left alone.
-        If (Math.Abs(TimerSearch.Interval - lTime) > 50) Then
+        If (Math.Abs(TimerSearch.Interval - (lTime + 100)) > 50) Then
             TimerSearch.Interval = lTime + 100
         End If
 
