@@ -86,9 +86,9 @@ Partial Public Class AnalogInputForm
         t002 = d.Ticks / 10000
         t001 = t002 - t000 + 50
         ' t001 is the tick's run time plus 50 ms; the interval is only reset when it is more
-        ' than 50 ms off, to run time plus 150. Example: a 400 ms tick gives 450, and a 1000
-        ' ms interval becomes 550.
-        If Math.Abs(TimerSearch.Interval - t001) > 50 Then
+        ' than 50 ms off run time plus 150, to that. Example: a 400 ms tick gives 450, and a
+        ' 1000 ms interval becomes 550.
+        If Math.Abs(TimerSearch.Interval - (t001 + 100)) > 50 Then
             TimerSearch.Interval = t001 + 100
         End If
     End Sub
