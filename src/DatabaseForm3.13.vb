@@ -125,13 +125,26 @@ Partial Public Class DatabaseForm3
                     iStartAddr = iStartAddr + 64
                     If UseTcp = True Then
                         HighBits = Modbus03H_TCP(f_iStation, iStartAddr, iCount / 2, False)
-                        HighBits = HighBits & Modbus03H_TCP(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso HighBits <> "" Then
+                            Response = Response & HighBits
+                            HighBits = Modbus03H_TCP(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
                     ElseIf f_sProtocol = "RTU" Then
                         HighBits = Modbus03H_RTU(f_iStation, iStartAddr, iCount / 2, False)
-                        HighBits = HighBits & Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso HighBits <> "" Then
+                            Response = Response & HighBits
+                            HighBits = Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
                     ElseIf f_sProtocol = "ASCII" Then
                         HighBits = Modbus03H_ASCII(f_iStation, iStartAddr, iCount / 2, False)
-                        HighBits = HighBits & Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso HighBits <> "" Then
+                            Response = Response & HighBits
+                            HighBits = Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
+                    End If
+                    If g_strErrMessage <> "OK" OrElse HighBits = "" Then
+                        Response = ""
+                        Exit For
                     End If
                     '放置64个int的数据进去
                     Response = Response & HighBits
