@@ -493,6 +493,7 @@ Partial Public Class DatabaseForm3
                 ' A failure here shows the message and leaves Load. The rest of the setup,
                 ' including starting TimerMonitor and setting m_flgLoaded, is skipped.
                 MsgBox(ExceptionErr.Message)
+                dr.Close()
                 Exit Sub
             End Try
         End If
@@ -526,6 +527,7 @@ Partial Public Class DatabaseForm3
                 MsgBox(ExceptionErr.Message)
                 ' As with the history trend, a failure ends Load before the timer starts and
                 ' before the form is marked loaded.
+                dr.Close()
                 Exit Sub
             End Try
         End If
