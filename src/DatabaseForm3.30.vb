@@ -23,62 +23,62 @@ Partial Public Class DatabaseForm3
 		xlsSheet = xlsWBk.Add(True)
 		xlsApp.Cells(1, 1) = "Selection : " & lblSelection.Text
 		With GridDatabase
-			' Widths are set by grid column index i, while headers and data are placed by nCount,
-			' which counts visible columns only.
+			' Widths are chosen by grid column index i and set on the sheet column nCount + 1 that
+			' its header and data take, nCount counting visible columns only.
 			For i = 0 To .Columns.Count - 1
                 Select Case i
                     Case 0
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  ' Connect
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  ' Connect
                     Case 1
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  ' Com Port
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  ' Com Port
                     Case 2
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 6   ' Speed
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 6   ' Speed
                     Case 3
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 8   ' Serial No
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 8   ' Serial No
                     Case 4
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 30  ' DB File
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 30  ' DB File
                     Case 5
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 6   ' DB Stations
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 6   ' DB Stations
                     Case 6
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 8   ' DB Stations
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 8   ' DB Stations
                     Case 7
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 13  ' Last Updated
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 13  ' Last Updated
                     Case 8
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  ' Station Config
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  ' Station Config
                     Case 9
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  ' Light Group
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  ' Light Group
                     Case 10
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  ' Power Monitoring
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  ' Power Monitoring
                     Case 11
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 12  ' 10 Years
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 12  ' 10 Years
                     Case 12
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 12  ' 10 Years
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 12  ' 10 Years
                     Case 13
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10  'Holiday
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10  'Holiday
                     Case 14
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 15
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 16
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 17
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 12   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 12   ' Lighing
                     Case 18
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 12   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 12   ' Lighing
                     Case 19
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 20
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 21
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 22
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 23
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 24
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                     Case 25
-                        xlsApp.Cells(1, i + 1).ColumnWidth = 10   ' Lighing
+                        xlsApp.Cells(1, nCount + 1).ColumnWidth = 10   ' Lighing
                 End Select
 				If .Columns(i).Visible Then
 					nCount = nCount + 1
@@ -126,8 +126,14 @@ errP:
 		m_flgExportingToExcel = False
 		frmTree.TreeView1.Enabled = True
         
-		If Err.Number > 0 Then
+		If Err.Number <> 0 Then
 			MsgBox(LoadLangString("9024") & Space(6), MsgBoxStyle.Exclamation, "ATC")
+			If Not xlsApp Is Nothing Then
+				xlsApp.DisplayAlerts = False
+				xlsApp.Quit()
+				xlsSheet = Nothing
+				xlsApp = Nothing
+			End If
 		Else
             MsgBox(LoadLangString("9025") & Space(6), MsgBoxStyle.OkOnly, "ATC")
 		End If
@@ -171,6 +177,7 @@ errP:
                         l_sqlOpen = "Select SNum, mType From SerialNumber Where SNum='1'"
                         l_cmdOpen = New OleDbCommand(l_sqlOpen, l_cnOpen)
                         l_rsOpen = l_cmdOpen.ExecuteReader
+                        l_rsOpen.Close()
 
                         l_sqlOpen = "Select Date, Time, COM, Firmware, SNum, Connect, Mode, IP From Main Where SNum='1'"
                         l_cmdOpen = New OleDbCommand(l_sqlOpen, l_cnOpen)
@@ -178,9 +185,11 @@ errP:
 
                         l_rsOpen.Close()
                     Catch Ex As Exception
+                        l_cnOpen.Dispose()
                         MsgBox(OpenDatabaseFile.FileName & " " & LoadLangString("9066") & Space(6), vbCritical, "ATC")
                         Exit Sub
                     End Try
+                    l_cnOpen.Dispose()
                     ' Only reached after both probes pass, so the current file changes only to a
                     ' readable database.
                     f_sDatabaseFile = Replace(OpenDatabaseFile.FileName, Application.StartupPath & "/", Application.StartupPath & "\")
