@@ -518,7 +518,7 @@ Partial Public Class DatabaseForm3
                 m_iGridSelected = 0
                 ' Same load-once-or-refresh rule as the controller sub pages, except that an
                 ' empty category grid still leaves "All" selectable in the main combo.
-                If m_flgTabDatabaseLoaded = False Or m_flgDBRefresh = True Then
+                If m_flgTabDBLoaded = False Or m_flgDBRefresh = True Then
                     If GridCategoryMain.RowCount > 0 Then
                         m_iDBCalledCount = 1
                         Call HandleMCateDB()
