@@ -253,9 +253,9 @@ Partial Public Class DatabaseForm3
 				End If
 				m_iIntervalSecond = CInt(txtInterval.Text)
 			Else
-				' In minutes, 0 becomes 1, so an empty box gives 60 seconds and "2 min" gives
-				' 120.
-				If CInt(txtInterval.Text) = 0 Then
+				' In minutes, 0 or less becomes 1, so an empty box gives 60 seconds and "2 min"
+				' gives 120.
+				If CInt(txtInterval.Text) <= 0 Then
 					txtInterval.Text = CStr(1)
 				End If
 				' m_iIntervalSecond is always in seconds, whichever unit was chosen.
