@@ -579,6 +579,7 @@ SkipComplete:
             Next intPen
 
 
+            m_flgExitDisplayValueChanged = True
             If m_iQueryCount + 9 - m_iHistTrendLength > 0 Then
                 ' The +9 offsets the scroll bar's large step. A scroll bar's Value can only reach
                 ' Maximum - LargeChange + 1, so with a large step of 10 the last window starts at
@@ -588,10 +589,10 @@ SkipComplete:
             Else
                 hscDisplay.Maximum = m_iQueryCount
             End If
-            ' Setting Value raises ValueChanged only when the value actually changes. The explicit
-            ' PaintHistTrend call below makes sure the chart is drawn even when Value was already
-            ' 0.
+            ' ValueChanged is suppressed while the range is reset, so the explicit PaintHistTrend
+            ' call below draws the first window.
             hscDisplay.Value = 0
+            m_flgExitDisplayValueChanged = False
 
             Call PaintHistTrend()
             ' The label shows 1-based row numbers, so the first window reads 1 ~ 30 for a length
