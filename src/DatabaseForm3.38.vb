@@ -291,6 +291,11 @@ Partial Public Class DatabaseForm3
         ' Any failure from here on, such as a missing or unplayable audio file, is cleared and the
         ' tick ends with no sound; the timer stays enabled, so the next tick tries again.
         On Error GoTo Error_Trap
+        ' The previous tick's filter graph is stopped and released before a new one is created.
+        If objControlPlay IsNot Nothing Then
+            objControlPlay.Stop()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objControlPlay) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objControlPlay)
+        End If
         objControlPlay = New QuartzTypeLib.FilgraphManagerClass
         objControlPlay.RenderFile(m_sAudioFile)
         objPositionPlay = objControlPlay
@@ -435,6 +440,7 @@ Error_Trap:
             arrSwitch(iIndex) = False
             cmdAlarm(iIndex).Image = Image16.Images(9)
             arrAlarm(iIndex) = False
+            m_flgAlarmOnOff(iIndex) = False
             For i = 0 To 9
                 lblPercentLeft(iIndex).Text = 0
                 arrLight(iIndex)(i).BackColor = System.Drawing.Color.FromArgb(230, 230, 230) '230
