@@ -444,6 +444,7 @@ Partial Public Class DatabaseForm3
 
                 '   If we are in initialization and do not have sub-category, no need to populate the groups
                 If m_isLoading = True Then Exit Sub
+                f_flgDigitalRefresh = True
 
             End If
         End If
