@@ -147,10 +147,10 @@ Partial Public Class DatabaseForm3
             End If
         Else
             ' A mode is still running (m_sMainAction or m_sAction not empty), so the switch is
-            ' refused and the control goes back to index 1. Setting SelectedIndex fires this
-            ' handler again, but it lands here again and sets the same index, so nothing more
-            ' changes.
-            SSTabController.SelectedIndex = 1
+            ' refused and the control goes back to index 1, unless TabSystemInfo is selected.
+            ' Setting SelectedIndex fires this handler again, but it lands here again and sets
+            ' the same index, so nothing more changes.
+            If SSTabController.SelectedTab IsNot TabSystemInfo Then SSTabController.SelectedIndex = 1
             LockWindowUpdate(0)
         End If
 
