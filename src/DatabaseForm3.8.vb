@@ -94,6 +94,7 @@ Partial Public Class DatabaseForm3
                 MsgBox(LoadLangString("9043") & Space(6) & ControlChars.NewLine & _
                        LoadLangString("9045"), vbExclamation, "ATC")
                 Call ForceToLeave()
+                Exit Sub
             End If
         End If
 
