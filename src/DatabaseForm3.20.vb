@@ -173,15 +173,13 @@ Partial Public Class DatabaseForm3
             Case "Add"
                 i_Temp = 2
                 ' Add does not insert a row. It sets Category and sAlias on the row that
-                ' already exists for this SNum and tag. The marker token stands for the
-                ' statement's own quotes, so the escaping step below can tell them apart from
-                ' quotes in the user's text.
-                s_SQLCmd = "Update " & m_sTableName & " Set Category=jAvICkYnE" & Category.Text & "jAvICkYnE,sAlias=jAvICkYnE" & sAlias.Text & "jAvICkYnE Where SNum=jAvICkYnE" & m_sSNum & "jAvICkYnE And Tags=jAvICkYnE" & Tags.Text & "jAvICkYnE"
+                ' already exists for this SNum and tag. The values are passed as parameters.
+                s_SQLCmd = "Update " & m_sTableName & " Set Category=?,sAlias=? Where SNum=? And Tags=?"
 
             Case "Update"
                 i_Temp = 3
 
-                s_SQLCmd = "Update " & m_sTableName & " Set sAlias=jAvICkYnE" & sAlias.Text & "jAvICkYnE Where SNum=jAvICkYnE" & m_sSNum & "jAvICkYnE And Tags=jAvICkYnE" & Tags.Text & "jAvICkYnE"
+                s_SQLCmd = "Update " & m_sTableName & " Set sAlias=? Where SNum=? And Tags=?"
 
                 ' Remembered so the same row can be reselected after the save.
                 i_RowNo = m_iCurrentRow
@@ -196,6 +194,10 @@ Partial Public Class DatabaseForm3
             s_SQLCmd = Replace(s_SQLCmd, "rOjeFfCk", "''")
 
             cmd = New OleDb.OleDbCommand(s_SQLCmd, g_cnControl)
+            If m_sAction = "Add" Then cmd.Parameters.AddWithValue("@Category", Category.Text)
+            cmd.Parameters.AddWithValue("@sAlias", sAlias.Text)
+            cmd.Parameters.AddWithValue("@SNum", m_sSNum)
+            cmd.Parameters.AddWithValue("@Tags", Tags.Text)
             Try
                 iReturn = cmd.ExecuteNonQuery
                 Call gs_ReleaseLabelAlarm(TabTag)
