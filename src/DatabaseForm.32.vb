@@ -503,6 +503,7 @@ Partial Public Class DatabaseForm
                 ' On an insert failure the message is shown and the rest of the load is skipped.
                 ' The monitor timer is then never enabled and m_flgLoaded stays unset.
                 MsgBox(ex.Message)
+                rsTemp.Close()
                 Exit Sub
             End Try
         End If
@@ -526,6 +527,7 @@ Partial Public Class DatabaseForm
                 Next lTemp1
             Catch ex As Exception
                 MsgBox(ex.Message)
+                rsTemp.Close()
                 Exit Sub
             End Try
         End If
@@ -1265,10 +1267,20 @@ Partial Public Class DatabaseForm
                     Thread.Sleep(Delay(f_iBaudRate))
                     If f_sProtocol = "RTU" Then
                         _response = Modbus03H_RTU(f_iStation, iStartAddr, iCount / 2, False)
-                        _response = _response & Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso _response <> "" Then
+                            _polledData = _polledData & _response
+                            _response = Modbus03H_RTU(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
                     ElseIf f_sProtocol = "ASCII" Then
                         _response = Modbus03H_ASCII(f_iStation, iStartAddr, iCount / 2, False)
-                        _response = _response & Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        If g_strErrMessage = "OK" AndAlso _response <> "" Then
+                            _polledData = _polledData & _response
+                            _response = Modbus03H_ASCII(f_iStation, iStartAddr + iCount / 2, iCount / 2, False)
+                        End If
+                    End If
+                    If g_strErrMessage <> "OK" OrElse _response = "" Then
+                        _polledData = ""
+                        Exit For
                     End If
                     _polledData = _polledData & _response
                 Next
@@ -2003,9 +2015,11 @@ SKIPMAKEZERODI:
         cboMCateDB.Items.Add("All")
 
         ' follow it up by the rest of the main categories
-        For iCategory = 0 To UBound(m_arrCateMain)
-            cboMCateDB.Items.Add(m_arrCateMain(iCategory).sMDesc)
-        Next
+        If Not (m_arrDBCateMain Is Nothing) Then
+            For iCategory = 0 To UBound(m_arrDBCateMain)
+                cboMCateDB.Items.Add(m_arrDBCateMain(iCategory).sMDesc)
+            Next
+        End If
 
         cboMCateDB.Text = "All"
 
@@ -2094,6 +2108,7 @@ SKIPMAKEZERODI:
             cboSCateDB.Text = ""
             m_sDBSubID = ""
             If m_isLoading = True Then Exit Sub
+            f_flgDigitalRefresh = True
         End If
     End Sub
 
