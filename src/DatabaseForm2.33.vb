@@ -296,9 +296,11 @@ Partial Public Class DatabaseForm2
         cboMCateDB.Items.Add("All")
 
         ' follow it up by the rest of the main categories
-        For iCategory = 0 To UBound(m_arrCateMain)
-            cboMCateDB.Items.Add(m_arrCateMain(iCategory).sMDesc)
-        Next
+        If Not (m_arrDBCateMain Is Nothing) Then
+            For iCategory = 0 To UBound(m_arrDBCateMain)
+                cboMCateDB.Items.Add(m_arrDBCateMain(iCategory).sMDesc)
+            Next
+        End If
 
         cboMCateDB.Text = "All"
 
