@@ -499,9 +499,9 @@ Partial Public Class DatabaseForm
                 m_flgTabCateAllTagsOnTop = False
                 Status2.Text = ""
                 m_iGridSelected = 0
-                ' The combos are rebuilt until m_flgTabDatabaseLoaded is set by the full load
-                ' below, and after that only when m_flgDBRefresh is set.
-                If Not m_flgTabDatabaseLoaded Or m_flgDBRefresh = True Then
+                ' The combos are rebuilt until m_flgTabDBLoaded is set by a build with
+                ' categories, and after that only when m_flgDBRefresh is set.
+                If Not m_flgTabDBLoaded Or m_flgDBRefresh = True Then
                     If GridCategoryMain.RowCount > 0 Then
                         m_iDBCalledCount = 1
                         HandleMCateDB()
