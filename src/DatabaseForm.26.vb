@@ -494,15 +494,17 @@ NextForPenCursor:
             ' the +9 matches a LargeChange of 10. It lets the window stop with its last row on
             ' the last loaded row. For example, 100 rows with 30 shown gives Maximum 79 and a
             ' last start of 70, which displays rows 71 ~ 100.
+            m_flgExitDisplayValueChanged = True
             If m_iQueryCount + 9 - m_iHistTrendLength > 0 Then
                 hscDisplay.Maximum = m_iQueryCount + 9 - m_iHistTrendLength
             Else
                 hscDisplay.Maximum = m_iQueryCount
             End If
 
-            ' ValueChanged fires only when the value actually changes, so the chart is painted
+            ' ValueChanged is suppressed while the range is reset, so the chart is painted
             ' explicitly after the offset is reset.
             hscDisplay.Value = 0
+            m_flgExitDisplayValueChanged = False
             PaintHistTrend()
             ' The first paint always starts at offset 0, so the range starts at row 1.
             lblDisplay.Text = LoadLangString("0255") & " 1 ~ " & m_iHistTrendLength ' Display 
