@@ -49,7 +49,7 @@ Partial Public Class DatabaseForm2
         cmd = New OleDbCommand(sSql, g_cnControl)
         cmd.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
         If m_sMainAction = "Update" Then cmd.Parameters.AddWithValue("@MainID", MainID.Text)
-        cmd.Parameters.AddWithValue("@MDesc", MDesc.Text)
+        cmd.Parameters.AddWithValue("@MDesc", Trim(MDesc.Text))
         drCheck = cmd.ExecuteReader
         If drCheck.HasRows = True Then
             flgRecordExisted = True
