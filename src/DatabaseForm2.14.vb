@@ -57,7 +57,7 @@ Partial Public Class DatabaseForm2
         If m_sSubAction = "Update" Then
             cmdTemp.Parameters.AddWithValue("@SubID", SubID.Text)
         End If
-        cmdTemp.Parameters.AddWithValue("@SDesc", SDesc.Text)
+        cmdTemp.Parameters.AddWithValue("@SDesc", Trim(SDesc.Text))
         drTemp = cmdTemp.ExecuteReader
         If drTemp.HasRows Then
             flgRecordExist = True
