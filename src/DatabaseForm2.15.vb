@@ -111,12 +111,30 @@ Partial Public Class DatabaseForm2
             Exit Sub
         End If
 
+        ' OLE DB matches "?" markers by position, not by name, so the parameters must be added in
+        ' the same order as the markers: SNum first, then Tags.
+        sSQL = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=? And Tags=?"
+        Dim CmdDB As New OleDb.OleDbCommand(sSQL, g_cnControl)
+        ' A Nothing serial number is sent as an empty string, so the parameter always carries a
+        ' value.
+        CmdDB.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
+        CmdDB.Parameters.AddWithValue("@Tags", Tags.Text)
+
+        Try
+            Dim RecordsAffected = CmdDB.ExecuteNonQuery()
+        Catch ex As Exception
+            lblStatusTag.Text = LoadLangString("0153") & " : " & LoadLangString("0304")
+            m_sAction = ""
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+            Exit Sub
+        End Try
+
         If Mid(sTags, 1, 1) = "I" Then
 
             ' Digital tags are told apart by their first letter (I, Q, M) and analog tags by their
             ' first two (AI, AQ, AM). Every analog tag starts with "A", so the one-letter checks
             ' never catch them. A tag with any other prefix clears no array and sets no refresh
-            ' flag, but the database update below still runs.
+            ' flag, but the database update above has still run.
             For iIndex = 0 To UBound(f_arrTagDI)
                 If f_arrTagDI(iIndex).Tags = sTags Then
                     f_arrTagDI(iIndex).Tags = ""
@@ -217,23 +235,6 @@ Partial Public Class DatabaseForm2
         End If
 
         iRecord = m_iCurrentRow
-
-        ' OLE DB matches "?" markers by position, not by name, so the parameters must be added in
-        ' the same order as the markers: SNum first, then Tags.
-        sSQL = "Update " & m_sTableName & " Set Category='',sAlias='' Where SNum=? And Tags=?"
-        Dim CmdDB As New OleDb.OleDbCommand(sSQL, g_cnControl)
-        ' A Nothing serial number is sent as an empty string, so the parameter always carries a
-        ' value.
-        CmdDB.Parameters.AddWithValue("@SNum", If(m_sSNum, ""))
-        CmdDB.Parameters.AddWithValue("@Tags", Tags.Text)
-
-        Try
-            Dim RecordsAffected = CmdDB.ExecuteNonQuery()
-        Catch ex As Exception
-            lblStatusTag.Text = LoadLangString("0153") & " : " & LoadLangString("0304")
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
-            Exit Sub
-        End Try
 
         gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom & m_sAnd & m_sOrderBy, m_iRowCount, True)
 
