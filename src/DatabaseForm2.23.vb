@@ -89,6 +89,7 @@ Partial Public Class DatabaseForm2
         oData.Read()
 
         iAns = MsgBox(LoadLangString("9041") & " " & oData.Item(0) & " " & LoadLangString("9042") & Space(6) & vbCrLf & LoadLangString("9009"), MsgBoxStyle.YesNo + MsgBoxStyle.Question, "ATC")
+        oData.Close()
 
         If iAns = MsgBoxResult.No Then
             Exit Sub
