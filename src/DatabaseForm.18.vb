@@ -43,7 +43,7 @@ Partial Public Class DatabaseForm
                     Exit Sub
                 End If
             Else
-                If iX Mod 2 = 0 Then
+                If iX > 8 And iX Mod 2 = 0 Then
                     If cboDisplayAIO.Text = m_sTag Then
                         frmTagInformation.f_strTag = sender.Item(iX, iY).Value
                     Else
@@ -134,7 +134,7 @@ Partial Public Class DatabaseForm
                     Status2.Text = ""
                 End If
             Else
-                If iXTem Mod 2 = 0 Then
+                If iXTem > 8 And iXTem Mod 2 = 0 Then
                     StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & iXTem / 2 - 1
                     Status2.Text = LoadLangString("0233")
                 Else
