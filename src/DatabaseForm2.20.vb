@@ -52,7 +52,7 @@ Partial Public Class DatabaseForm2
                     Exit Sub
                 End If
             Else
-                If iCol Mod 2 = 0 Then
+                If iCol > 8 And iCol Mod 2 = 0 Then
                     If cboDisplayAIO.Text = m_sTag Then
                         frmTagInformation.f_strTag = CStr(sender.Item(iCol, iRow).Value)
                     Else
@@ -142,7 +142,7 @@ Partial Public Class DatabaseForm2
                     Status2.Text = ""
                 End If
             Else
-                If iCol Mod 2 = 0 Then
+                If iCol > 8 And iCol Mod 2 = 0 Then
                     StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iRow).Value & "." & iCol / 2 - 1
                     Status2.Text = LoadLangString("0233")
                 Else
