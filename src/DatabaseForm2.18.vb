@@ -179,11 +179,11 @@ Partial Public Class DatabaseForm2
     '*********************************************************************************************
     'Handle Reset of System Information Tab Controler
     Private Sub SSTabController_SelectedIndexChanged(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTabController.SelectedIndexChanged
-        ' While busy, the tab is forced back to index 1 and the window lock taken in
-        ' SSTabController_Selected is released. Leaving this branch without
-        ' LockWindowUpdate(0&) would keep the form from redrawing.
+        ' While busy, the tab is forced back to index 1 unless TabSystemInfo is selected, and
+        ' the window lock taken in SSTabController_Selected is released. Leaving this branch
+        ' without LockWindowUpdate(0&) would keep the form from redrawing.
         If m_sMainAction <> "" OrElse m_sAction <> "" Then   'Busy...
-            SSTabController.SelectedIndex = 1
+            If SSTabController.SelectedTab IsNot TabSystemInfo Then SSTabController.SelectedIndex = 1
             LockWindowUpdate(0&)
             Exit Sub
         End If
