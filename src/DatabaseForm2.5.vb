@@ -99,6 +99,7 @@ Partial Public Class DatabaseForm2
                 TimerMonitor.Enabled = False
                 MsgBox(LoadLangString("9043") & Space(6) & vbNewLine & LoadLangString("9045"), MsgBoxStyle.Exclamation, "ATC")
                 ForceToLeave()
+                Exit Sub
             End If
         End If
 
@@ -234,7 +235,7 @@ Partial Public Class DatabaseForm2
                 lInterval = 5000
             End If
             '
-            If System.Math.Abs(TimerMonitor.Interval - lInterval) > 50 Then
+            If System.Math.Abs(TimerMonitor.Interval - (lInterval + 100)) > 50 Then
                 TimerMonitor.Interval = CInt(lInterval + 100)
             End If
 
