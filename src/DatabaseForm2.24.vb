@@ -134,7 +134,7 @@ Next_Step:
 ExportToExcelError_Handler:
         m_flgExportingToExcel = False
         frmTree.TreeView1.Enabled = True
-        If Err.Number > 0 Then
+        If Err.Number <> 0 Then
             If Not xlApplication Is Nothing Then xlApplication.Visible = True
             MsgBox(LoadLangString("9024") & Space(6), MsgBoxStyle.Exclamation, "ATC")
         Else
