@@ -330,6 +330,11 @@ Partial Public Class DatabaseForm2
         ' jumps to ERR_SUB, and the tick ends without sound. The Interval keeps whatever value it
         ' held before the failing step.
         On Error GoTo ERR_SUB
+        ' The previous tick's filter graph is stopped and released before a new one is built.
+        If objControlPlay IsNot Nothing Then
+            objControlPlay.Stop()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objControlPlay) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objControlPlay)
+        End If
         objControlPlay = New QuartzTypeLib.FilgraphManager
         objControlPlay.RenderFile(m_sAudioFile)
         objPositionPlay = objControlPlay
