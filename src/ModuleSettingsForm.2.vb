@@ -13,13 +13,13 @@ Partial Public Class ModuleSettingsForm
 
         ' These tops are the positions the scroll handler subtracts from, so they must be read
         ' before any scrolling and before layout code moves the panels.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DigitalOutputGroup.Top
-        iTop4 = DigitalInputGroup.Top
-        iTop5 = grpBurnoutSignal.Top
-        iTop6 = AnalogOutputGroup.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DigitalOutputGroup.Top + VScrollBar1.Value
+        iTop4 = DigitalInputGroup.Top + VScrollBar1.Value
+        iTop5 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = AnalogOutputGroup.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
 
         Dim a As Integer
         Dim sMAC1 As String, sMAC2 As String, sMAC3 As String
