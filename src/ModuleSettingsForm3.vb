@@ -28,12 +28,12 @@ Partial Public Class ModuleSettingsForm3
 
         ' Records the starting Top of each panel that scrolls. VScrollBar1_ValueChanged offsets
         ' from these values, so they must be set before the scroll bar can move.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = cmdQuickManual.Top
-        iTop4 = grpDI.Top
-        iTop5 = grpBurnoutSignal.Top
-        iTop6 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = cmdQuickManual.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = SSTabAnalog.Top + VScrollBar1.Value
 
         ' The control arrays, grid layout, captions and fonts are built only once per form
         ' instance.
