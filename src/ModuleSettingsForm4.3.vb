@@ -24,10 +24,10 @@ Partial Public Class ModuleSettingsForm4
 
         ' These are the original Top positions of the group and tab controls. They are recorded on
         ' every load, including reloads.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop6 = SSTabAQ.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop6 = SSTabAQ.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
 
         ' When g_flgReloadFrom is True, all one-time setup is skipped: MDI parent, control arrays,
         ' grid layout, fonts and captions. Everything after End If still runs on both paths, so
