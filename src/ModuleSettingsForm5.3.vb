@@ -20,11 +20,11 @@ Partial Public Class ModuleSettingsForm5
         Call LockWindowUpdate(CLng(frmMainMDI.Handle))
         ' Record the designed Top of each scrollable block. VScrollBar1_ValueChanged offsets from
         ' these saved values, so they must be taken before any scrolling happens.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = SSTab.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = SSTab.Top + VScrollBar1.Value
 
         ' On reload, the MDI parent, control arrays, grid columns, captions and fonts from the
         ' first load are kept as they are.
