@@ -27,13 +27,13 @@ Partial Public Class ModuleSettingsForm6
         LockWindowUpdate(frmMainMDI.Handle.ToInt64)
         ' These are the design-time Top positions, recorded before SetLayout runs at the end of
         ' this method.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DigitalOutputGroup.Top
-        iTop4 = DigitalInputGroup.Top
-        iTop5 = grpBurnoutSignal.Top
-        iTop6 = AnalogOutputGroup.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DigitalOutputGroup.Top + VScrollBar1.Value
+        iTop4 = DigitalInputGroup.Top + VScrollBar1.Value
+        iTop5 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = AnalogOutputGroup.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
         ' The disconnect counter starts at zero each time the form opens.
         g_iDisconnectedCount = 0
 
