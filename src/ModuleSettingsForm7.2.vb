@@ -29,11 +29,11 @@ Partial Public Class ModuleSettingsForm7
 
         ' These positions are recorded on every load, reloads included, before SetLayout runs
         ' further down.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDI.Top
-        iTop4 = grpBurnoutSignal.Top
-        iTop5 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDI.Top + VScrollBar1.Value
+        iTop4 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop5 = SSTabAnalog.Top + VScrollBar1.Value
 
         g_iDisconnectedCount = 0
         If g_isEthernetConnected Then
