@@ -18,9 +18,9 @@ Partial Public Class ModuleSettingsForm8
         ' handler, so the controls are not repainted while they are being filled.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
         'WiFi
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = InputGroupBox.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = InputGroupBox.Top + VScrollBar1.Value
         g_iDisconnectedCount = 0
         If g_isEthernetConnected = True Then
             m_sIP = g_arrCOMModule(g_iModuleIndex).sIP
