@@ -28,8 +28,9 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ0"
 		frmForceAOMDI.f_iIndex = 0
 23270:    frmForceAOMDI.f_iValue = Val(txtAQ0.Text)
-		' Value and pulse width handlers assign only a maximum of 4000; none of them assigns
-		' f_iMinValue.
+		' Value and pulse width handlers assign a minimum of 0 and a maximum of 4000, so no
+		' minimum left by a frequency handler is kept.
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 16
 		frmForceAOMDI.f_iStation = g_iStation
@@ -55,6 +56,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ1"
 		frmForceAOMDI.f_iIndex = 1
 23310:    frmForceAOMDI.f_iValue = Val(txtAQ1.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 17
 		frmForceAOMDI.f_iStation = g_iStation
@@ -81,6 +83,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ2"
 		frmForceAOMDI.f_iIndex = 2
 23350:    frmForceAOMDI.f_iValue = Val(txtAQ2.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 18
 		frmForceAOMDI.f_iStation = g_iStation
@@ -107,6 +110,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ3"
 		frmForceAOMDI.f_iIndex = 3
 23390:    frmForceAOMDI.f_iValue = Val(txtAQ3.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 19
 		frmForceAOMDI.f_iStation = g_iStation
@@ -133,6 +137,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ4"
 		frmForceAOMDI.f_iIndex = 4
 23430:    frmForceAOMDI.f_iValue = Val(txtAQ4.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 20
 		frmForceAOMDI.f_iStation = g_iStation
@@ -159,6 +164,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ5"
 		frmForceAOMDI.f_iIndex = 5
 23470:    frmForceAOMDI.f_iValue = Val(txtAQ5.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 21
 		frmForceAOMDI.f_iStation = g_iStation
@@ -185,6 +191,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ0"
 		frmForceAOMDI.f_iIndex = 8
 23510:    frmForceAOMDI.f_iValue = Val(txtAQ0PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1408
 		frmForceAOMDI.f_iStation = g_iStation
@@ -210,6 +217,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ1"
 		frmForceAOMDI.f_iIndex = 9
 23550:    frmForceAOMDI.f_iValue = Val(txtAQ1PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1409
 		frmForceAOMDI.f_iStation = g_iStation
@@ -235,6 +243,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ2"
 		frmForceAOMDI.f_iIndex = 10
 23590:    frmForceAOMDI.f_iValue = Val(txtAQ2PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1410
 		frmForceAOMDI.f_iStation = g_iStation
@@ -260,6 +269,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ3"
 		frmForceAOMDI.f_iIndex = 11
 23630:    frmForceAOMDI.f_iValue = Val(txtAQ3PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1411
 		frmForceAOMDI.f_iStation = g_iStation
@@ -285,6 +295,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ4"
 		frmForceAOMDI.f_iIndex = 12
 23670:    frmForceAOMDI.f_iValue = Val(txtAQ4PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1412
 		frmForceAOMDI.f_iStation = g_iStation
@@ -310,6 +321,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ5"
 		frmForceAOMDI.f_iIndex = 13
 23710:    frmForceAOMDI.f_iValue = Val(txtAQ5PA.Text)
+		frmForceAOMDI.f_iMinValue = 0
 		frmForceAOMDI.f_iMaxValue = 4000
 		frmForceAOMDI.f_iAddr = 1413
 		frmForceAOMDI.f_iStation = g_iStation
