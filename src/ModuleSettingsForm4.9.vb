@@ -230,6 +230,7 @@ Partial Public Class ModuleSettingsForm4
             ' with a maximum of 4000.
             frmForceAOMDI.f_iIndex = 32
             frmForceAOMDI.f_iValue = Val(txtAQ0ABA.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1456
             frmForceAOMDI.f_iStation = g_iStation
@@ -253,6 +254,7 @@ Partial Public Class ModuleSettingsForm4
             frmForceAOMDI.f_sTag = "AB-Phase 1"
             frmForceAOMDI.f_iIndex = 33
             frmForceAOMDI.f_iValue = Val(txtAQ1ABA.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1457
             frmForceAOMDI.f_iStation = g_iStation
@@ -276,6 +278,7 @@ Partial Public Class ModuleSettingsForm4
             frmForceAOMDI.f_sTag = "AB-Phase 2"
             frmForceAOMDI.f_iIndex = 34
             frmForceAOMDI.f_iValue = Val(txtAQ2ABA.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 1458
             frmForceAOMDI.f_iStation = g_iStation
