@@ -222,6 +222,7 @@ Partial Public Class ModuleSettingsForm6
             frmForceAOMDI.f_sTag = "AQ0"
             frmForceAOMDI.f_iIndex = 0
             frmForceAOMDI.f_iValue = Val(txtAQ0.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             ' AQ0 is forced through address 16 and AQ1 through 17. Both are limited to 4000, the
             ' same range used for the fail-safe values.
@@ -247,6 +248,7 @@ Partial Public Class ModuleSettingsForm6
             frmForceAOMDI.f_sTag = "AQ1"
             frmForceAOMDI.f_iIndex = 1
             frmForceAOMDI.f_iValue = Val(txtAQ1.Text)
+            frmForceAOMDI.f_iMinValue = 0
             frmForceAOMDI.f_iMaxValue = 4000
             frmForceAOMDI.f_iAddr = 17
             frmForceAOMDI.f_iStation = modOperationMDI.g_iStation
