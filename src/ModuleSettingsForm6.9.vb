@@ -318,7 +318,7 @@ Partial Public Class ModuleSettingsForm6
     End Sub
 
     Private Sub cmdDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then txtDec.Text = 255 Else txtDec.Text = Val(txtDec.Text) - 1
+        If Val(txtDec.Text) <= 1 Then txtDec.Text = 255 Else txtDec.Text = Val(txtDec.Text) - 1
     End Sub
 
     Private Sub txtDec_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtDec.Leave
