@@ -284,7 +284,7 @@ Partial Public Class ModuleSettingsForm7
     Private Sub cmdDown_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles cmdDown.Click
 
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
