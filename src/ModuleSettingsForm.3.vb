@@ -149,7 +149,7 @@ Partial Public Class ModuleSettingsForm
 
         ' The reply is read as hex but the selection code as decimal, so "0010" (230400)
         ' passes only when the module answers "000A", and "0015" only with "000F".
-        If Val("&H" & strGCL) <> Val(strValue) Then
+        If strGCL = "" Or Val("&H" & strGCL) <> Val(strValue) Then
             ErrHandle()
             Exit Sub
         End If
