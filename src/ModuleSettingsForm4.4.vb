@@ -180,7 +180,7 @@ Partial Public Class ModuleSettingsForm4
         ' The reply is read as hex but the code is read as decimal, so baud code "0010"
         ' (230400) matches a reply of "000A" because both give 10. A direct string compare
         ' would fail for codes 0010 to 0015.
-        If Val("&H" & strTempData) <> Val(strTemp) Then
+        If strTempData = "" Or Val("&H" & strTempData) <> Val(strTemp) Then
             ErrHandle()
             Exit Sub
         End If
