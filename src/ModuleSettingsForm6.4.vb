@@ -154,7 +154,7 @@ Partial Public Class ModuleSettingsForm6
             strResult = Modbus06H_RTU(0, 301, strCommand, False)
         End If
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If Val("&H" & strResult) <> Val(strCommand) Then ErrHandle() : Exit Sub
+        If strResult = "" Or Val("&H" & strResult) <> Val(strCommand) Then ErrHandle() : Exit Sub
         Thread.Sleep(50)
         '---[Parity]  none (0), odd (1), even (2)
         If Me.cboParity.Text = "None" Then
