@@ -173,7 +173,7 @@ Partial Public Class ModuleSettingsForm7
         End If
         ' The echo is parsed as hex but the selected code as decimal. So "0010" is accepted when
         ' the echo reads "000A" (both are 10), while "0009" matches "0009".
-        If Val("&H" & strRet) <> Val(strVal) Then
+        If strRet = "" Or Val("&H" & strRet) <> Val(strVal) Then
             ErrHandle()
             Exit Sub
         End If
