@@ -137,7 +137,7 @@ Partial Public Class ModuleSettingsForm8
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             Call DisconnectedHandle()
             Exit Sub
-        ElseIf Val("&H" & sRtnValue) <> Val(m_chStart) Then
+        ElseIf sRtnValue = "" Or Val("&H" & sRtnValue) <> Val(m_chStart) Then
             Call ErrHandle()
             Exit Sub
         End If
