@@ -32,7 +32,7 @@ Partial Public Class ModuleSettingsForm5
 
         ' The timeout is stored in tenths in one 16-bit register, so 6553.5 × 10 = 65535 is the
         ' largest value.
-        If Val(txtTimeoutCFS.Text) < 0 Or Val(txtTimeoutCFS.Text) > 6553.5 Then
+        If CSng(txtTimeoutCFS.Text) < 0 Or CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), MsgBoxStyle.Exclamation, "Module Setup")
             Me.Cursor = System.Windows.Forms.Cursors.Default
