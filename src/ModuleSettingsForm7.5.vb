@@ -226,7 +226,9 @@ Partial Public Class ModuleSettingsForm7
         If cboChannel.Text = "Auto" Then
             X = 0
         Else
+            Err.Clear()
             X = CInt(cboChannel.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo UpdatePart13NotOK
         End If
 
         If _useTcp Then
@@ -337,7 +339,9 @@ Partial Public Class ModuleSettingsForm7
         End If
 
         'WiFi ID
+        Err.Clear()
         X = CInt(txtID.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo UpdatePart13NotOK
         If cboMode.Text = "Remote" Then
             m_iID = X
         End If
@@ -351,7 +355,9 @@ Partial Public Class ModuleSettingsForm7
         End If
 
         'Local port
+        Err.Clear()
         X = CInt(txtLPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo UpdatePart13NotOK
         If cboMode.Text = "Remote" Then
             m_iLPort = X
         End If
@@ -365,7 +371,9 @@ Partial Public Class ModuleSettingsForm7
         End If
 
         'Port of Remote Unit
+        Err.Clear()
         X = CInt(txtRPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo UpdatePart13NotOK
         If cboMode.Text = "Remote" Then
             m_iRPort = X
         End If
@@ -426,7 +434,9 @@ Partial Public Class ModuleSettingsForm7
         If cboPower.Text = "Auto" Then
             X = 0
         Else
+            Err.Clear()
             X = CInt(cboPower.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo UpdatePart13NotOK
         End If
 
         If _useTcp Then
@@ -435,8 +445,8 @@ Partial Public Class ModuleSettingsForm7
             strSendBuffer = Modbus06H_RTU(g_iStation, 516, X, False)
         End If
 
-' This point is reached either by a jump after a failed write or by falling through after the
-' power write. In both cases g_strErrMessage alone decides which message is shown.
+' This point is reached either by a jump after a failed write or conversion or by falling
+' through after the power write. In both cases g_strErrMessage alone decides which message is shown.
 UpdatePart13NotOK:
         If g_strErrMessage <> "OK" Then
             SettingParams(TimerSearch)
