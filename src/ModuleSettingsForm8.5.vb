@@ -229,7 +229,9 @@ Partial Public Class ModuleSettingsForm8
         If cboChannel.Text = "Auto" Then
             iValue = 0
         Else
+            Err.Clear()
             iValue = CInt(cboChannel.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ShowResult
         End If
         If _useTcp = True Then
             strResponse = Modbus06H_TCP(g_iStation, 498, CStr(iValue), False)
@@ -326,7 +328,9 @@ Partial Public Class ModuleSettingsForm8
 
         '============================================================================================
 
+        Err.Clear()
         iValue = CInt(txtID.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ShowResult
         If cboMode.Text = "Remote" Then
             m_iID = iValue
         End If
@@ -341,7 +345,9 @@ Partial Public Class ModuleSettingsForm8
         End If
 
         '============================================================================================
+        Err.Clear()
         iValue = CInt(txtLPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ShowResult
         If cboMode.Text = "Remote" Then
             m_iLPort = iValue
         End If
@@ -356,7 +362,9 @@ Partial Public Class ModuleSettingsForm8
         End If
 
         '============================================================================================
+        Err.Clear()
         iValue = CInt(txtRPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ShowResult
         If cboMode.Text = "Remote" Then
             m_iRPort = iValue
         End If
@@ -416,7 +424,9 @@ Partial Public Class ModuleSettingsForm8
         If cboPower.Text = "Auto" Then
             iValue = 0
         Else
+            Err.Clear()
             iValue = CInt(cboPower.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo ShowResult
         End If
         ' This is the last write and needs no jump, because ShowResult follows directly and
         ' checks g_strErrMessage from this call.
@@ -426,8 +436,8 @@ Partial Public Class ModuleSettingsForm8
             strResponse = Modbus06H_RTU(g_iStation, 516, CStr(iValue), False)
         End If
 
-' Reached either from a failed write or after all writes. g_strErrMessage therefore holds the
-' result of the last write attempted.
+' Reached either from a failed write or conversion or after all writes. g_strErrMessage
+' therefore holds that failure or the result of the last write.
 ShowResult:
         If g_strErrMessage <> "OK" Then
             SettingParams(TimerSearch)
