@@ -287,6 +287,8 @@ GoNext:
                             sDIAllInBin = Modbus03H_ASCII(g_iStation, 499, 12, False)
                         End If
                     End If
+                    ' Twelve registers at four hex characters each. A shorter reply leaves the boxes as they are.
+                    If Len(sDIAllInBin) < 48 Then GoTo ResetDHCPCount
                     '******** Display IP ********
                     sIP = Mid(sDIAllInBin, 1, 16)
                     sTemp1 = Mid(sIP, 1, 4)
@@ -327,6 +329,7 @@ GoNext:
         End If
 #End Region
 
+ResetDHCPCount:
         ' Any poll that reaches this point without reading addresses also restarts the DHCP count.
         m_iDHCPcount = 0
 
