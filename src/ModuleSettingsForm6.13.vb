@@ -356,10 +356,11 @@ Partial Public Class ModuleSettingsForm6
 	''' closes the client, which ends the blocking Connect below with an exception.
 	''' </summary>
 	Private Sub CheckConnect()
+		Dim client As Net.Sockets.TcpClient = g_TcpClient
 		Threading.Thread.Sleep(g_iConnectTimeout)
 		On Error Resume Next
-		If g_TcpClient.Connected = False Then
-			g_TcpClient.Close()
+		If client.Connected = False Then
+			client.Close()
 		End If
 	End Sub
 
@@ -373,8 +374,8 @@ Partial Public Class ModuleSettingsForm6
 		ipe = New Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
 		Try
 			g_TcpClient = Nothing
-			g_TcpClient = New Net.Sockets.TcpClient(ipe)
 			g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+			g_TcpClient = New Net.Sockets.TcpClient(ipe)
 			sThreadE = New Threading.Thread(AddressOf CheckConnect)
 			sThreadE.Start()
 			g_TcpClient.Connect(sServerIP, iSPort)
