@@ -309,13 +309,14 @@ Partial Public Class ModuleSettingsForm7
     ''' falls into one of its Catch blocks. If the link is already up, nothing happens.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         System.Threading.Thread.Sleep(g_iConnectTimeout)
 
         ' Errors here are ignored so that closing a client that has already failed or been closed
         ' cannot raise on this thread.
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
@@ -332,10 +333,10 @@ Partial Public Class ModuleSettingsForm7
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(epLocal)
             ' Must be set before the watchdog thread starts, because CheckConnect reads it.
             ' Thread.Sleep takes the value as milliseconds, for example 3000 waits three seconds.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(epLocal)
 
             ' The watchdog starts before Connect so that it times the blocking call itself.
             Dim bgThread As System.Threading.Thread = New Threading.Thread(New Threading.ThreadStart(AddressOf CheckConnect))
