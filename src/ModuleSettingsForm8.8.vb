@@ -409,15 +409,16 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         ' Thread.Sleep takes milliseconds, so the timeout box holds milliseconds ("3000" waits 3
         ' seconds). The wait always runs in full, even when the connect finished early.
         Threading.Thread.Sleep(g_iConnectTimeout)
         ' Any error from here on is ignored, including Close on a client that is already closed or
         ' Nothing.
         On Error Resume Next
-        ' g_TcpClient is read only after the wait. If another ConnectTcpClient call replaced it
-        ' meanwhile, this check applies to the newer client. A connected client is left open.
-        If g_TcpClient.Connected = False Then g_TcpClient.Close()
+        ' The client is taken before the wait, so a newer one from a later ConnectTcpClient call
+        ' is left alone. A connected client is left open.
+        If client.Connected = False Then client.Close()
 
     End Sub
     ''' <summary>
@@ -438,8 +439,8 @@ Partial Public Class ModuleSettingsForm8
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(l)
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(l)
             ' Watchdog for the blocking Connect below. If the connection is not up when the
             ' timeout ends, CheckConnect closes the client, and Connect then fails into one of the
             ' Catch blocks.
