@@ -348,8 +348,9 @@ Partial Public Class ModuleSettingsForm6
     Private Sub txtTimeoutCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
 
         ' Val turns empty or partial text into a number, e.g. "" becomes "0" and "012" becomes
-        ' "12". Val reads only a period as the decimal point, so "1,5" becomes "1".
-        sender.Text = Val(sender.Text)
+        ' "12". Val reads only a period as the decimal point, so the locale separator is swapped
+        ' for it first: "1,5" becomes "1.5".
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
 
     End Sub
     Private Sub txtAQ0CFS_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0CFS.KeyPress
