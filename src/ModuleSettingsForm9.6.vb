@@ -290,7 +290,7 @@ Partial Public Class ModuleSettingsForm9
     End Sub
 
     Private Sub cmdDown_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown.Click
-        If Val(Me.txtDec.Text) = 1 Then
+        If Val(Me.txtDec.Text) <= 1 Then
             Me.txtDec.Text = 255
         Else
             Me.txtDec.Text = Val(Me.txtDec.Text) - 1
