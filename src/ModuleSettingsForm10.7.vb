@@ -305,7 +305,7 @@ Partial Public Class ModuleSettingsForm10
     End Sub
 
     Private Sub cmdDown_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
