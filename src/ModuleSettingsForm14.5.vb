@@ -308,7 +308,7 @@ Partial Public Class ModuleSettingsForm14
     End Sub
 
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
