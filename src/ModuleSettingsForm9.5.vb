@@ -212,7 +212,9 @@ Partial Public Class ModuleSettingsForm9
         If cboChannel.Text = "Auto" Then
             iTmp = 0
         Else
+            Err.Clear()
             iTmp = CInt(cboChannel.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo L0
         End If
         If _useTcp = True Then
             strResult = Modbus06H_TCP(g_iStation, 498, iTmp, False)
@@ -317,7 +319,9 @@ Partial Public Class ModuleSettingsForm9
 
         ' From here on the single registers follow each other: 511 station, 512 local port, 513
         ' remote port, 514 DHCP, 515 protocol, 516 power.
+        Err.Clear()
         iTmp = CInt(txtID.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo L0
         If cboMode.Text = "Remote" Then
             _stationId = iTmp
         End If
@@ -332,7 +336,9 @@ Partial Public Class ModuleSettingsForm9
             GoTo L0
         End If
 
+        Err.Clear()
         iTmp = CInt(txtLPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo L0
         If cboMode.Text = "Remote" Then
             m_iLPort = iTmp
         End If
@@ -347,7 +353,9 @@ Partial Public Class ModuleSettingsForm9
             GoTo L0
         End If
 
+        Err.Clear()
         iTmp = CInt(txtRPort.Text)
+        If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo L0
         If cboMode.Text = "Remote" Then
             m_iRPort = iTmp
         End If
@@ -407,7 +415,9 @@ Partial Public Class ModuleSettingsForm9
         If cboPower.Text = "Auto" Then
             iTmp = 0
         Else
+            Err.Clear()
             iTmp = CInt(cboPower.Text)
+            If Err.Number <> 0 Then g_strErrMessage = Err.Description : GoTo L0
         End If
         If _useTcp = True Then
             strResult = Modbus06H_TCP(g_iStation, 516, iTmp, False)
