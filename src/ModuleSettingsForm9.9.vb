@@ -219,11 +219,12 @@ Partial Public Class ModuleSettingsForm9
     ''' a client that is still unconnected, which makes the blocking Connect call fail.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As TcpClient = g_TcpClient
         Thread.Sleep(g_iConnectTimeout)
 
         ' Errors while checking or closing the client are ignored here.
         On Error Resume Next
-        If g_TcpClient.Connected = False Then g_TcpClient.Close()
+        If client.Connected = False Then client.Close()
     End Sub
 
     ''' <summary>
@@ -242,9 +243,9 @@ Partial Public Class ModuleSettingsForm9
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New TcpClient(localEndPoint)
             ' Read before the watcher thread starts, because CheckConnect uses this value.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(localEndPoint)
             ' The watcher must start before Connect, because Connect blocks until it succeeds or
             ' the socket is closed.
             Dim SubThread As Thread = New Thread(AddressOf CheckConnect)
