@@ -202,13 +202,14 @@ Partial Public Class ModuleSettingsForm10
         ' g_iConnectTimeout is in milliseconds, as Thread.Sleep expects. A client still
         ' unconnected after that wait is closed, which ends the pending Connect on the other
         ' thread.
+        Dim client As TcpClient = g_TcpClient
         Thread.Sleep(g_iConnectTimeout)
-        ' Any error in this check, such as g_TcpClient being Nothing, is ignored so the watcher
+        ' Any error in this check, such as the client being Nothing, is ignored so the watcher
         ' thread never throws.
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
+        If client.Connected = False Then
 
-            g_TcpClient.Close()
+            client.Close()
         End If
     End Sub
 
@@ -229,10 +230,10 @@ Partial Public Class ModuleSettingsForm10
         ' Create the TcpClient.
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New TcpClient(portForClient)
             ' A non-numeric timeout entry lands in the general handler and returns that message
-            ' without connecting.
+            ' before the client is created.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(portForClient)
             ' The watcher thread starts just before the blocking Connect, so the timeout is
             ' measured from this point. If it closes the client, Connect fails and one of the
             ' handlers below returns its message.
