@@ -27,10 +27,10 @@ Partial Public Class ModuleSettingsForm11
         ' Redraw of the main window is held until LockWindowUpdate(0) at the end.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop4 = grpBurnoutSignal.Top
-        iTop6 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop4 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = SSTabAnalog.Top + VScrollBar1.Value
 
         g_iDisconnectedCount = 0
         If g_isEthernetConnected Then
@@ -396,13 +396,14 @@ Partial Public Class ModuleSettingsForm11
     ''' </summary>
     Private Sub CheckConnect()
         Dim iConnectTimeout As Integer
+        Dim client As TcpClient = g_TcpClient
 
         iConnectTimeout = g_iConnectTimeout
         System.Threading.Thread.Sleep(iConnectTimeout)
 
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
@@ -420,10 +421,10 @@ Partial Public Class ModuleSettingsForm11
 
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New TcpClient(ipLocalEndPoint)
             ' Must be set before the watchdog thread starts, because CheckConnect reads it on
             ' entry.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(ipLocalEndPoint)
             tThread = New Thread(AddressOf CheckConnect)
             tThread.Start()
             g_TcpClient.Connect(sServerIP, iPortTx)
