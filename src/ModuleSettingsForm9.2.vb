@@ -16,13 +16,13 @@ Partial Public Class ModuleSettingsForm9
         ' Main window redraw stays suspended until LockWindowUpdate(0) near the end of this
         ' handler.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
-        ' These tops are the base positions the scroll handler subtracts from. They must be
-        ' taken before any scrolling moves the panels.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
-        iTop5 = grpAI.Top
+        ' These tops are the base positions the scroll handler subtracts from. A reload keeps
+        ' the bar where it was, so its value is added back.
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
+        iTop5 = grpAI.Top + VScrollBar1.Value
         g_iDisconnectedCount = 0
 
         If g_isEthernetConnected Then
@@ -444,7 +444,7 @@ Partial Public Class ModuleSettingsForm9
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
             Exit Sub
-        ElseIf Not Val("&H" & chkM) = Val(wrData) Then
+        ElseIf chkM = "" Or Not Val("&H" & chkM) = Val(wrData) Then
             ErrHandle()
             Exit Sub
         End If
