@@ -26,12 +26,12 @@ Partial Public Class ModuleSettingsForm10
         ' path through this handler must reach that call.
         LockWindowUpdate(CLng(frmMainMDI.Handle))
         ' These are the load-time tops of the scrolled groups. VScrollBar1_ValueChanged places
-        ' each group at its saved top minus the scroll value, so they must be read before any
-        ' scrolling.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = AiGroupBox.Top
+        ' each group at its saved top minus the scroll value, so a reload with the bar moved
+        ' adds its value back.
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = AiGroupBox.Top + VScrollBar1.Value
         g_iDisconnectedCount = 0
         If g_isEthernetConnected Then
             'check if TCP or UDP
@@ -484,7 +484,7 @@ Partial Public Class ModuleSettingsForm10
         End If
         ' Codes above "0009" are decimal strings, so the reply is read as hex and compared by
         ' value: code "0012" matches a reply of "000C".
-        If Not Val("&H" & sRecvTemp) = Val(sTemp) Then
+        If sRecvTemp = "" Or Not Val("&H" & sRecvTemp) = Val(sTemp) Then
             ErrHandle()
             Exit Sub
         End If
