@@ -20,10 +20,10 @@ Public Sub frm1851_Load(ByVal sender As System.Object, ByVal e As System.EventAr
     LockWindowUpdate(CLng(frmMainMDI.Handle))
     Try
     ' These are the top positions before any scrolling. VScrollBar1_ValueChanged offsets from
-    ' them, so they must be saved before the scroll bar moves.
-    iTop1 = grpARModules.Top
-    iTop2 = SSTabModule.Top
-    iTop3 = DiGroup.Top
+    ' them, so a reload with the bar moved adds its value back.
+    iTop1 = grpARModules.Top + VScrollBar1.Value
+    iTop2 = SSTabModule.Top + VScrollBar1.Value
+    iTop3 = DiGroup.Top + VScrollBar1.Value
 
     ' Reset before any read, so the empty-reply branch below is the only place that changes it
     ' during load.
