@@ -18,10 +18,10 @@ Partial Public Class ModuleSettingsForm13
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' These original tops are the baseline that VScrollBar1_ValueChanged subtracts the scroll
-        ' value from. They must be taken before any scrolling happens.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDI.Top
+        ' value from. A reload with the bar moved adds its value back.
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDI.Top + VScrollBar1.Value
 
         g_iDisconnectedCount = 0
 
