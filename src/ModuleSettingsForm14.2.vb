@@ -16,13 +16,13 @@ Partial Public Class ModuleSettingsForm14
         ' The design-time Top of each scrolling panel is saved here, and VScrollBar1_ValueChanged
         ' positions panels relative to these values. This runs before the reload jump, so a reload
         ' also resets the baseline.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DOGroup.Top
-        iTop4 = DIGroup.Top
-        iTop5 = cmdMoreInfo.Top
-        iTop6 = grpStepMotor.Top
-        iTop7 = grpDCMotor.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DOGroup.Top + VScrollBar1.Value
+        iTop4 = DIGroup.Top + VScrollBar1.Value
+        iTop5 = cmdMoreInfo.Top + VScrollBar1.Value
+        iTop6 = grpStepMotor.Top + VScrollBar1.Value
+        iTop7 = grpDCMotor.Top + VScrollBar1.Value
 
         ' On a reload the one-time setup (MDI parent, control arrays, captions and fonts) has
         ' already run, so only the connection state and the device reads are refreshed.
