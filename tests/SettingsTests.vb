@@ -431,6 +431,24 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub EthernetUpdate1819WithTheIdBoxEmptiedLeavesTheId()
+        ' The module's ID is 7 (511) and its local port 502; the user empties the ID box.
+        Dim id = Station0(3, 1, &HFF, 0, 1)
+        Station0(6, 1, &HFF, 0, 7)
+        Station0(6, 2, 0, 1, &HF6)
+        Try
+            Dim f = OpenInSetupMode("1819")
+            Ui.Run(Sub() f.Controls.Find("txtID", True)(0).Text = "")
+            Click(CType(Shown(f, "cmdUpdateEthernet"), Button), Function() Ui.Messages.Count > 0)
+            ' Refused: no leftover value (the gateway's first octet) is written as the ID.
+            Assert.Equal(New Byte() {3, 2, 0, 7}, Station0(3, 1, &HFF, 0, 1))
+        Finally
+            Station0(6, 1, &HFF, id(2), id(3))
+            Station0(6, 2, 0, 0, 0)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WiFiDioPowerOnOutputsUpdateWritesTheCoilsFrom32()
         Dim f = OpenInSetupMode("1260")
         Station0(15, 0, 20, 0, 16, 2, 0, 0)
