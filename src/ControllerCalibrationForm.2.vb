@@ -15,9 +15,9 @@ Partial Public Class ControllerCalibrationForm
 
         ' These are the unscrolled positions. The scroll bar handler offsets all three panels
         ' from them.
-        iTop1 = grpARController.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = GridControllerCOM.Top
+        iTop1 = grpARController.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = GridControllerCOM.Top + VScrollBar1.Value
 
         g_iDisconnectedCount = 0
 
