@@ -42,10 +42,10 @@ Public Class ControllerRtcForm
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         '用於調整邊緣
-        iTop1 = grpARController.Top
+        iTop1 = grpARController.Top + VScrollBar1.Value
         ' VScrollBar1_ValueChanged measures its offsets from these captured tops.
-        iTop2 = SSTabModule.Top
-        iTop3 = GridControllerCOM.Top
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = GridControllerCOM.Top + VScrollBar1.Value
 
         ' On a reload, the MDI parent, combo items, texts and fonts are already in place. Running
         ' this block again would add a second set of year, month and day items.
