@@ -23,10 +23,10 @@ Partial Public Class EthernetSettingsForm
 
         ' The original tops are stored so the scroll handler can offset each group from where it
         ' started.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDO.Top
-        iTop4 = grpDI.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDO.Top + VScrollBar1.Value
+        iTop4 = grpDI.Top + VScrollBar1.Value
 
         modOperationMDI.g_iDisconnectedCount = 0
 
