@@ -21,12 +21,12 @@ Partial Public Class ModuleConfigForm
         LockWindowUpdate(frmMainMDI.Handle)
 
         '=== Save top positions
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DiGroup.Top
-        iTop4 = grpBurnoutSignal.Top
-        iTop5 = AoGroup.Top
-        iTop6 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DiGroup.Top + VScrollBar1.Value
+        iTop4 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop5 = AoGroup.Top + VScrollBar1.Value
+        iTop6 = SSTabAnalog.Top + VScrollBar1.Value
         ' Reset on every load, including a reload, so a count from an earlier session never
         ' carries over.
         g_iDisconnectedCount = 0
