@@ -247,6 +247,7 @@ Partial Public Class ModuleConfigForm
         frmForceAOMDI.f_sTag = "AQ0"
         frmForceAOMDI.f_iIndex = 0
         frmForceAOMDI.f_iValue = Val(txtAQ0.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         ' Forced AQ0 goes to register 16 and AQ1 to register 17, with the same 0 to 4000 limit
         ' used by the fail-safe and power-on values.
@@ -273,6 +274,7 @@ Partial Public Class ModuleConfigForm
         frmForceAOMDI.f_sTag = "AQ1"
         frmForceAOMDI.f_iIndex = 1
         frmForceAOMDI.f_iValue = Val(txtAQ1.Text)
+        frmForceAOMDI.f_iMinValue = 0
         frmForceAOMDI.f_iMaxValue = 4000
         frmForceAOMDI.f_iAddr = 17
         frmForceAOMDI.f_iStation = g_iStation
