@@ -155,7 +155,9 @@ Partial Public Class EthernetSettingsForm
         strSerial = lblSerialNumber.Text
         strSerial = Replace(strSerial, "-", "")
 
-        Clipboard.SetText(strSerial)
+        If strSerial <> "" Then
+            Clipboard.SetText(strSerial)
+        End If
     End Sub
 
     Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
