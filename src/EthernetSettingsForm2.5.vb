@@ -178,7 +178,9 @@ ReadDataExit:
         strTemp = lblSerialNumber.Text
         ' Dashes are removed so the pasted serial is digits only.
         strTemp = Replace(strTemp, "-", "")
-        Clipboard.SetText(strTemp)
+        If strTemp <> "" Then
+            Clipboard.SetText(strTemp)
+        End If
     End Sub
 
     Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
