@@ -390,7 +390,9 @@ Partial Public Class ModuleConfigForm
         s = lblSerialNumber.Text
         ' Start position 1 with no count removes every dash before copying.
         s = Replace(s, "-", "", 1)
-        Clipboard.SetText(s)
+        If s <> "" Then
+            Clipboard.SetText(s)
+        End If
     End Sub
 
     Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
