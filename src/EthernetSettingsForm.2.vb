@@ -540,7 +540,8 @@ Retry:
     Private Sub txtTimeoutCFS_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTimeoutCFS.Leave
 
         ' Val reads only the leading number, so "12abc" becomes 12 and an empty box becomes 0.
-        eventSender.Text = Val(eventSender.Text)
+        ' Val reads only "." as a decimal point, so the locale separator is swapped for it first.
+        eventSender.Text = Val(Replace(eventSender.Text, g_sDecimalSeparator, "."))
 
     End Sub
     Private Sub cmdRestoreCFS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRestoreCFS.Click
