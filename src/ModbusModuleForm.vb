@@ -220,7 +220,7 @@ splRestart:
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
         ' Compared by numeric value so that a hex echo matches the decimal-text code. For
         ' 57600 the echo "000A" gives 10, and Val("0010") is also 10.
-        If Val("&H" & sSend) <> Val(sTemp) Then ErrHandle() : Exit Sub
+        If sSend = "" Or Val("&H" & sSend) <> Val(sTemp) Then ErrHandle() : Exit Sub
 
         If cboParity.Text = "None" Then
             sTemp = "0000"
