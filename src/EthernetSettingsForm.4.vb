@@ -220,6 +220,16 @@ Partial Public Class EthernetSettingsForm
             Else
                 strData = Modbus03H_RTU(g_iStation, 523, 1, False) '讀取: Auto Report
             End If
+            If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+                RemoveModuleNodes(g_SelectedNode)
+                Return False
+            ElseIf g_strErrMessage <> "OK" Or strData = "" Then
+                ClearDIDOForTimeout(g_strErrMessage)
+                If flgAlarm = True Then
+                    MsgBox(g_strErrMessage & Space$(6), vbExclamation, "Fabrikam")
+                End If
+                Return False
+            End If
 
             ' Register 523 holds seconds times 100. The quotient is rounded into an Integer:
             ' 6000 gives 60, 6050 gives 60 and 6150 gives 62 by banker's rounding.
