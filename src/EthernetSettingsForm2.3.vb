@@ -208,7 +208,15 @@ Partial Public Class EthernetSettingsForm2
         Else
             sOut = Modbus03H_RTU(g_iStation, 523, 1, False)
         End If
-        ' A failed conversion leaves iOut at 0, which falls into the "off" branch below.
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            RemoveModuleNodes(g_SelectedNode)
+            Return False
+        End If
+        If g_strErrMessage <> "OK" Or sOut = "" Then
+            ClearDIDOForTimeout(g_strErrMessage)
+            If flgAlarm Then MsgBox(g_strErrMessage + Space(6), vbExclamation + vbOKOnly, "ATC")
+            Return False
+        End If
         iOut = CInt("&H" & sOut)
         ' The device stores the interval multiplied by 100. For example, 6000 shows as 60.
         ' Assigning the division result to Integer rounds it rather than truncating.
