@@ -507,6 +507,14 @@ Partial Public Class ModuleConfigForm
 1120:   Else
 1130:       sMac = Modbus03H_RTU(g_iStation, 523, 1, False)
         End If
+1132:   If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+1134:       Call RemoveModuleNodes(g_SelectedNode)
+1136:       Exit Function
+1137:   ElseIf g_strErrMessage <> "OK" Or sMac = "" Then
+1138:       Call ClearDIDOForTimeout(g_strErrMessage)
+1139:       If flgAlarm Then MsgBox(g_strErrMessage & Space(6), vbExclamation, "Brightline")
+            Exit Function
+        End If
 1140:   i = "&H" & sMac
 1150:   i = Round(i / 100, 0)
 1160:   If i < 30 Or i > 600 Then
