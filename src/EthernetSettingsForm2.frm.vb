@@ -563,6 +563,8 @@ L500:
                 Else
                     sRetEthernet = Modbus03H_RTU(g_iStation, 499, 12)
                 End If
+                ' A shorter reply than 48 characters leaves the boxes as they are.
+                If Len(sRetEthernet) < 48 Then m_iDHCPcount = 0 : Exit Sub
 
                 sHighPort = Mid(sRetEthernet, 1, 16)
                 sLowDI = Mid(sHighPort, 1, 4)
