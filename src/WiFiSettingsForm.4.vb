@@ -39,13 +39,13 @@ Partial Public Class WiFiSettingsForm
         LockWindowUpdate(CLng(frmMainMDI.Handle))
 
         ' The design-time Top positions are stored before anything below can move these controls.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = DigitalOutputGroup.Top
-        iTop4 = DigitalInputGroup.Top
-        iTop5 = grpBurnoutSignal.Top
-        iTop6 = AOGroupBox.Top
-        iTop7 = SSTabAnalog.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = DigitalOutputGroup.Top + VScrollBar1.Value
+        iTop4 = DigitalInputGroup.Top + VScrollBar1.Value
+        iTop5 = grpBurnoutSignal.Top + VScrollBar1.Value
+        iTop6 = AOGroupBox.Top + VScrollBar1.Value
+        iTop7 = SSTabAnalog.Top + VScrollBar1.Value
 
         g_iDisconnectedCount = 0
 
