@@ -49,9 +49,9 @@ Public Class frm1051
         LockWindowUpdate(frmMainMDI.Handle.ToInt64)
         ' Starting tops of the three panels, which VScrollBar1_ValueChanged offsets by the scroll
         ' value.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpDI.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpDI.Top + VScrollBar1.Value
 
         ' The one-time setup below (MDI parent, bulb array, grid columns, captions, fonts) is
         ' skipped when TimerSearch_Tick reruns Load for a reload.
@@ -430,9 +430,10 @@ Public Class frm1051
     End Sub
 
     Private Sub txtTimeoutCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTimeoutCFS.Leave
-        ' Val stops at the first character it cannot read and takes only "." as a decimal point.
-        ' So "12.30" becomes "12.3" and an empty box becomes "0".
-        sender.Text = Val(sender.Text)
+        ' Val stops at the first character it cannot read and takes only "." as a decimal point,
+        ' so the locale separator is swapped for it first. "12.30" becomes "12.3" and an empty box
+        ' becomes "0".
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub cmdRestoreCFS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestoreCFS.Click
@@ -483,7 +484,7 @@ Public Class frm1051
         End If
         ' The timeout is held as a 16-bit count of tenths of a second, so 6553.5 s (65535) is the
         ' largest value.
-        If Val(txtTimeoutCFS.Text) < 0 OrElse Val(txtTimeoutCFS.Text) > 6553.5 Then
+        If CSng(txtTimeoutCFS.Text) < 0 OrElse CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             MsgBox(LoadLangString(9034) & " 0 ~ 6553" & g_sDecimalSeparator & "5" & Space(6), MsgBoxStyle.Exclamation, "Modbus Utility")
             Me.Cursor = Cursors.Default
@@ -796,7 +797,7 @@ Public Class frm1051
     End Sub
 
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
