@@ -175,7 +175,7 @@ Partial Public Class WiFiSettingsForm
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
         ' The reply is read as hex but the sent code as decimal, so code "0012" matches a reply of
         ' "000C", both being 12.
-        If Val("&H" & respon) <> Val(sValue) Then ErrHandle() : Exit Sub
+        If respon = "" Or Val("&H" & respon) <> Val(sValue) Then ErrHandle() : Exit Sub
 
         Threading.Thread.Sleep(50)
         If cboParity.Text = "None" Then
