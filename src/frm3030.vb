@@ -19,9 +19,9 @@ Public Class frm3030
 
         ' Original tops taken before any scrolling. VScrollBar1_ValueChanged offsets from these
         ' values.
-        iTop1 = grpARModules.Top
-        iTop2 = SSTabModule.Top
-        iTop3 = grpAudio.Top
+        iTop1 = grpARModules.Top + VScrollBar1.Value
+        iTop2 = SSTabModule.Top + VScrollBar1.Value
+        iTop3 = grpAudio.Top + VScrollBar1.Value
 
         If g_flgReloadFrom = True Then
 
@@ -248,7 +248,7 @@ Public Class frm3030
         ' decimal-looking text "0010".."0015", while ReadModuleCommParameters maps the same
         ' settings from the hex words "000A".."000F". Example: 230400 is sent as "0010", and
         ' Val("&H000A") = Val("0010") = 10.
-        If Val("&H" & sReadVal) <> Val(sTemp2) Then
+        If sReadVal = "" Or Val("&H" & sReadVal) <> Val(sTemp2) Then
             Call ErrHandle()
             Exit Sub
         End If
@@ -717,7 +717,7 @@ Public Class frm3030
     End Sub
 
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
-        If Val(txtDec.Text) = 1 Then
+        If Val(txtDec.Text) <= 1 Then
             txtDec.Text = 255
         Else
             txtDec.Text = Val(txtDec.Text) - 1
