@@ -303,7 +303,7 @@ Partial Public Class frmMain
             Me.Cursor = System.Windows.Forms.Cursors.Default
             m_flgExitUpdate = False
             Exit Sub
-        ElseIf Val("&H" & sMsgReturn) <> Val(sOriginalData) Then
+        ElseIf sMsgReturn = "" Or Val("&H" & sMsgReturn) <> Val(sOriginalData) Then
 
             ClearDIDOForTimeout()
             SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerToUse)
@@ -331,7 +331,7 @@ Partial Public Class frmMain
 
             ' The same mixed parse applies to the read-back. Codes 0000 to 0009 compare the same
             ' either way; only 0010 and up depend on the hex echo form.
-            If Val("&H" & sWriteBack) <> Val(sOriginalData) Then
+            If sWriteBack = "" Or Val("&H" & sWriteBack) <> Val(sOriginalData) Then
                 If i < 3 Then
                     i = i + 1
                 Else
