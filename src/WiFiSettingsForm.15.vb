@@ -385,9 +385,10 @@ Partial Public Class WiFiSettingsForm
     End Sub
 
     Private Sub CheckConnect()
+        Dim client As Net.Sockets.TcpClient = g_TcpClient
         Thread.Sleep(g_iConnectTimeout)
         On Error Resume Next
-        If Not g_TcpClient.Connected Then g_TcpClient.Close()
+        If Not client.Connected Then client.Close()
     End Sub
 
     Private Function ConnectTcpClient(ByVal sIP As String, ByVal sServerIP As String, ByVal flgAction As Boolean) As String
@@ -397,8 +398,8 @@ Partial Public Class WiFiSettingsForm
         Dim localEP As Net.IPEndPoint = New Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(localEP)
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(localEP)
             ' A watchdog thread waits for the connect timeout, then closes the client if it has
             ' not connected. This ends the blocking Connect below with an exception.
             Dim plsConnect As Thread = New Thread(AddressOf CheckConnect)
