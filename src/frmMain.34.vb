@@ -521,10 +521,11 @@ Partial Public Class frmMain
         ' Runs on its own thread while Connect blocks. Closing the client after the wait ends a
         ' Connect still in progress with an exception, which ConnectTcpClient reports as a
         ' failure.
+        Dim client As TcpClient = g_TcpClient
         Threading.Thread.Sleep(m_iConnectTimeout)
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
@@ -541,9 +542,9 @@ Partial Public Class frmMain
         Dim l_eLocalEP As New IPEndPoint(IPAddress.Parse(sIP), 0)
         If flgAction Then Me.ToolStrip1.Enabled = False : Me.TreeView1.Enabled = False
         Try
-            g_TcpClient = New TcpClient(l_eLocalEP)
             ' This is parsed inside the Try, so bad timeout text ends as a connect failure.
             m_iConnectTimeout = Integer.Parse(Me.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(l_eLocalEP)
             ' The thread starts before Connect so that the timeout runs while Connect blocks.
             Dim CheckingThread As New Threading.Thread(AddressOf CheckConnect)
             CheckingThread.Start()
