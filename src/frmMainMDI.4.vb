@@ -444,12 +444,13 @@ NextModule:
     ''' throw and so acts as a connect timeout.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         System.Threading.Thread.Sleep(g_iConnectTimeout)
-        ' The client may already have been closed or replaced by the time the sleep ends, so
-        ' errors here are ignored.
+        ' The client may already have been closed by the time the sleep ends, so errors here are
+        ' ignored.
         On Error Resume Next
-        If g_TcpClient.Connected() = False Then
-            g_TcpClient.Close()
+        If client.Connected() = False Then
+            client.Close()
         End If
     End Sub
     Private Function ConnectTcpClient(ByVal sIP As String, ByVal sServerIP As String, ByVal flgAction As Boolean) As String
@@ -466,9 +467,9 @@ NextModule:
         End If
         Try
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(myEndPoint)
             ' This must be set before the thread starts, because CheckConnect reads it.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(myEndPoint)
             oThread = New Threading.Thread(AddressOf CheckConnect)
             oThread.Start()
             g_TcpClient.Connect(sServerIP, iPort)
