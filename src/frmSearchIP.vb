@@ -266,14 +266,15 @@ Public Class frmSearchIP
     End Class
     ''' <summary>
     ''' Runs on its own thread as a connect timeout. After g_iConnectTimeout milliseconds it closes
-    ''' g_TcpClient if it is still not connected, which makes the blocking Connect throw so
-    ''' ConnectTcpClient returns "". Errors from Close are ignored.
+    ''' the client it started with if that is still not connected, which makes the blocking
+    ''' Connect throw so ConnectTcpClient returns "". Errors from Close are ignored.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         Thread.Sleep(g_iConnectTimeout)
         On Error Resume Next
-        If Not g_TcpClient.Connected Then
-            g_TcpClient.Close()
+        If Not client.Connected Then
+            client.Close()
         End If
     End Sub
     Private Function ConnectTcpClient(ByVal sIP As String, ByVal sServerIP As String) As String
@@ -283,11 +284,11 @@ Public Class frmSearchIP
         ' Port 0 lets the OS pick the local port while binding to the chosen local address.
         Dim sTcpClientIPEndPoint As System.Net.IPEndPoint = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(sIP), 0)
         Try
-            ' CheckConnect reads the shared g_TcpClient when it wakes, so the new client must be
+            ' CheckConnect takes the shared g_TcpClient when it starts, so the new client must be
             ' assigned before the thread starts.
             g_TcpClient = Nothing
-            g_TcpClient = New System.Net.Sockets.TcpClient(sTcpClientIPEndPoint)
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(sTcpClientIPEndPoint)
             p = New Thread(AddressOf CheckConnect)
             p.Start()
 
