@@ -1217,11 +1217,12 @@ ExitTree:
     ''' Runs on its own thread, started by ConnectTcpClient just before Connect.
     ''' </summary>
     Private Sub CheckConnect()
+        Dim client As Net.Sockets.TcpClient = g_TcpClient
         Threading.Thread.Sleep(g_iConnectTimeout)
 
         On Error Resume Next
-        If g_TcpClient.Connected = False Then
-            g_TcpClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
@@ -1246,14 +1247,14 @@ ExitTree:
             frmMainMDI.Cursor = Cursors.WaitCursor
             Cursor = Cursors.WaitCursor
             g_TcpClient = Nothing
+            ' Timeout in milliseconds, taken from the Ethernet form. Text that does not parse ends
+            ' in the generic failure message.
+            g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+
             ' Binds the client to the IP node's address; port 0 lets the system pick the local
             ' port. An address this PC does not own makes the constructor throw, and that becomes
             ' the failure message.
             g_TcpClient = New System.Net.Sockets.TcpClient(IpClient)
-
-            ' Timeout in milliseconds, taken from the Ethernet form. Text that does not parse ends
-            ' in the generic failure message.
-            g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
 
             ' The watchdog must start before Connect, which blocks this thread. After
             ' g_iConnectTimeout milliseconds it closes a client that has not connected, so a
