@@ -121,8 +121,14 @@ ExitSub:
         ' The combo DropDown handlers check this flag.
         m_flgExportingToExcel = False
         frmTree.TreeView1.Enabled = True
-        If Err.Number > 0 Then
+        If Err.Number <> 0 Then
             MsgBox(LoadLangString("9024") & Space(6), MsgBoxStyle.Exclamation, "ATC")
+            If Not m_xlApp Is Nothing Then
+                m_xlApp.DisplayAlerts = False
+                m_xlApp.Quit()
+                m_xlBook = Nothing
+                m_xlApp = Nothing
+            End If
         Else
             MsgBox(LoadLangString("9025") & Space(6), MsgBoxStyle.OkOnly, "ATC")
         End If
