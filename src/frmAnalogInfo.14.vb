@@ -419,8 +419,12 @@ Partial Public Class frmAnalogInfo
         ' playback without a message.
         On Error GoTo PlayFinish
 
-        ' A new filter graph is built on each tick, and the reference to the previous one is
-        ' replaced.
+        ' A new filter graph is built on each tick; the previous one is stopped and released
+        ' first.
+        If objControlPlay IsNot Nothing Then
+            objControlPlay.Stop()
+            If System.Runtime.InteropServices.Marshal.IsComObject(objControlPlay) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objControlPlay)
+        End If
         objControlPlay = New QuartzTypeLib.FilgraphManager
         objControlPlay.RenderFile(m_sAudioFile)
         objPositionPlay = CType(objControlPlay, QuartzTypeLib.IMediaPosition)
