@@ -39,7 +39,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        If VB.Val(txtTimeoutCFS.Text) < 0 OrElse VB.Val(txtTimeoutCFS.Text) > 6553.5 Then
+        If CSng(txtTimeoutCFS.Text) < 0 OrElse CSng(txtTimeoutCFS.Text) > 6553.5 Then
             txtTimeoutCFS.Focus()
             VB.MsgBox(LoadLangString("9034") & " 0 ~ 6553" & g_sDecimalSeparator & "5" & VB.Space(6), MsgBoxStyle.Exclamation, "DRADETO")
             Me.Cursor = System.Windows.Forms.Cursors.Default
