@@ -335,7 +335,6 @@ EndSub:
         Dim iServerPort As Integer
         Dim pEndPoint As IPEndPoint
         Dim oThread As Thread
-        Dim oClient As TcpClient
 
         ' This parse is outside the Try, so a non-numeric port throws to the caller instead of
         ' returning "Error".
@@ -345,14 +344,14 @@ EndSub:
         pEndPoint = New IPEndPoint(IPAddress.Parse(f_sIPEthernet), 0)
 
         Try
-            g_TcpClient = New TcpClient(pEndPoint)
             ' The timeout must be stored before the watchdog starts, because CheckConnect
-            ' reads it after sleeping.
+            ' reads it after sleeping. It is parsed before the client is bound, so a
+            ' non-numeric box leaves no bound client behind.
             m_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New TcpClient(pEndPoint)
             ' Connect blocks. If the client is not connected after the timeout, the watchdog
             ' closes it, Connect then throws, and this function returns "Error".
-            oClient = g_TcpClient
-            oThread = New Thread(Sub() CheckConnect(oClient))
+            oThread = New Thread(AddressOf CheckConnect)
             oThread.Start()
             g_TcpClient.Connect(f_sServerIPEthernet, iServerPort)
             g_TcpClient.NoDelay = False
@@ -370,7 +369,8 @@ EndSub:
         Return "OK"
     End Function
 
-    Private Sub CheckConnect(ByVal oClient As TcpClient)
+    Private Sub CheckConnect()
+        Dim oClient As TcpClient = g_TcpClient
         Thread.Sleep(m_iConnectTimeout)
 
         ' Errors from a client that is already closed or was replaced are ignored.

@@ -230,12 +230,13 @@ Partial Public Class DatabaseForm3
             ' Port 0 lets the OS choose the local port; only the local address is fixed, so traffic
             ' leaves from the f_sIPEthernet adapter.
             ipEnd = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(f_sIPEthernet), 0)
-            g_TcpClient = New System.Net.Sockets.TcpClient(ipEnd)
             ' The timeout must be set before the watchdog thread starts, because that thread reads
-            ' it once.
+            ' it once. It is parsed before the client is bound, so a non-numeric box leaves no
+            ' bound client behind.
             m_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
+            g_TcpClient = New System.Net.Sockets.TcpClient(ipEnd)
             th = New Threading.Thread(AddressOf CheckConnect)
-            th.Start(g_TcpClient)
+            th.Start()
             ' Connect blocks until it succeeds or fails; if the watchdog thread closes the client
             ' first, Connect throws and the function returns "Error".
             g_TcpClient.Connect(f_sServerIPEthernet, iPort)
@@ -259,9 +260,8 @@ Partial Public Class DatabaseForm3
     ''' if it is still not connected, which ends a pending Connect. A client that has connected is
     ''' left open.
     ''' </summary>
-    Private Sub CheckConnect(ByVal oClient As Object)
-        Dim client As System.Net.Sockets.TcpClient
-        client = CType(oClient, System.Net.Sockets.TcpClient)
+    Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
         Threading.Thread.Sleep(m_iConnectTimeout)
         On Error Resume Next
         If client.Connected = False Then
