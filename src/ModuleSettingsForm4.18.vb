@@ -361,12 +361,14 @@ Partial Public Class ModuleSettingsForm4
 		
 		On Error Resume Next
 		
-		SerialPort1.DiscardInBuffer()
-		SerialPort1.DiscardOutBuffer()
-		If Err.Number > 0 Then
-			g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-			ComIsDisconnected()
-			Exit Sub
+		If g_isEthernetConnected = False Then
+			SerialPort1.DiscardInBuffer()
+			SerialPort1.DiscardOutBuffer()
+			If Err.Number > 0 Then
+				g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+				ComIsDisconnected()
+				Exit Sub
+			End If
 		End If
 		
 		Select Case g_sProtocol
