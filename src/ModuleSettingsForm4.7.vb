@@ -556,10 +556,12 @@ Partial Public Class ModuleSettingsForm4
 		g_iSignalFrom = 2
 		' Reads register 176 back with function 03H to confirm what the module actually stored.
 		sReportFG = Modbus03H_RTU(g_iStation, 176, 1, False)
-		If g_strErrMessage <> "OK" Or sReportFG = "" Then
-			Exit Sub
-		ElseIf g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then 
+		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)
+			Exit Sub
+		ElseIf g_strErrMessage <> "OK" Or sReportFG = "" Then 
+			ClearFormForTimeout("Disconnected")
+			SettingForTimeout(g_strErrMessage, 48, TimerSearch, True)
 			Exit Sub
 		ElseIf CStr(CDbl("&H" & sReportFG)) <> txtTimeoutCFS.Text Then 
 			ClearFormForTimeout("Disconnected")
