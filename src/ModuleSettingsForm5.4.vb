@@ -158,10 +158,14 @@ Partial Public Class ModuleSettingsForm5
         ' g_strIsDisconnected.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             RemoveModuleNodes(g_SelectedNode)
+            Me.Cursor = Cursors.Default
+            m_flgExitUpdate = False
             Exit Sub
         ElseIf g_strErrMessage <> "OK" Then
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, vbExclamation + vbOKOnly, TimerSearch, True)
+            Me.Cursor = Cursors.Default
+            m_flgExitUpdate = False
             Exit Sub
         End If
         Me.Cursor = Cursors.Default
