@@ -397,11 +397,13 @@ Partial Public Class ModuleSettingsForm6
 	End Function
 
 	''' <summary>
-	''' Register 223 reads "0001" in normal mode. This check uses only the serial protocols.
+	''' Register 223 reads "0001" in normal mode. This check uses TCP or the serial protocol in use.
 	''' </summary>
 	Private Function isInNormalMode() As Boolean
 		Dim sTmp As String
-		If g_sProtocol = "RTU" Then
+		If _useTcp = True Then
+			sTmp = Modbus03H_TCP(g_iStation, 223, 1, False)
+		ElseIf g_sProtocol = "RTU" Then
 			sTmp = Modbus03H_RTU(g_iStation, 223, 1, False)
 		Else
 			sTmp = Modbus03H_ASCII(g_iStation, 223, 1, False)
