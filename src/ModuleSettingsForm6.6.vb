@@ -238,7 +238,7 @@ Partial Public Class ModuleSettingsForm6
         End If
 
         'Restore
-        Call ReadAIType(False)
+        Call ReadAIType(True)
 
         ' When the first read fails, g_strErrMessage is no longer "OK", so this read returns at
         ' once.
