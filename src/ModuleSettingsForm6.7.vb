@@ -29,6 +29,11 @@ Partial Public Class ModuleSettingsForm6
         '<== Check for COM
 
         flgReadWiFi = ReadWiFi(True)
+        If Err.Number <> 0 Then
+            flgReadWiFi = False
+            MsgBox(Err.Description & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Err.Clear()
+        End If
         ' SettingParams runs whether or not the read succeeded.
         SettingParams(TimerSearch)
         If flgReadWiFi = False Then Exit Sub
