@@ -266,7 +266,7 @@ Partial Public Class ModuleSettingsForm6
             If g_strErrMessage <> "OK" Then
                 Exit Do
             End If
-            intDecimal = CInt(txtID.Text)
+            intDecimal = Val(txtID.Text)
             If Me.cboMode.Text = "Remote" Then
                 _deviceId = intDecimal
             End If
