@@ -71,7 +71,15 @@ Partial Public Class ModuleSettingsForm7
 
         ' The echo is compared with the typed decimal as four hex digits. For example, "26" gives
         ' Hex "1A", which is padded to "0001A" and cut to "001A".
+        Err.Clear()
         strOrg = Strings.Right("000" & Hex(strVal), 4)
+        If Err.Number <> 0 Then
+            Me.Cursor = Cursors.Default
+            m_flgExitUpdate = False
+            MsgBox(Err.Description & Space(6), vbExclamation, "Contoso")
+            modOperation.SettingParams(TimerSearch)
+            Exit Sub
+        End If
 
         ' Communication parameters go to station 0 in registers 299 to 304, in that order. The
         ' first failed echo stops the run and leaves the later registers unwritten.
