@@ -105,6 +105,7 @@ Partial Public Class ModuleSettingsForm7
             End With
             ' Stop here if polling was switched off during the previous read.
             If Me.TimerSearch.Enabled = False Then Exit Sub
+            g_sLog = Mid(Me.grpARModules.Text, 2, 4) & "Grid3"
             If _useTcp Then
                 sReceiveMessage = Modbus03H_TCP(g_iStation, 112, 8, False)
             Else
@@ -137,6 +138,7 @@ Partial Public Class ModuleSettingsForm7
             End With
             ' Stop here if polling was switched off during the previous read.
             If Me.TimerSearch.Enabled = False Then Exit Sub
+            g_sLog = Mid(Me.grpARModules.Text, 2, 4) & "Grid4"
             If _useTcp Then
                 sReceiveMessage = Modbus03H_TCP(g_iStation, 128, 8, False)
             Else
@@ -206,6 +208,7 @@ Partial Public Class ModuleSettingsForm7
             End With
             ' Stop here if polling was switched off during the previous read.
             If Me.TimerSearch.Enabled = False Then Exit Sub
+            g_sLog = Mid(Me.grpARModules.Text, 2, 4) & "Grid5"
             If _useTcp Then
                 sReceiveMessage = Modbus03H_TCP(g_iStation, 144, 8, False)
             Else
@@ -272,6 +275,7 @@ Partial Public Class ModuleSettingsForm7
             End With
             ' Stop here if polling was switched off during the previous read.
             If Me.TimerSearch.Enabled = False Then Exit Sub
+            g_sLog = Mid(Me.grpARModules.Text, 2, 4) & "Grid6"
             If _useTcp Then
                 sReceiveMessage = Modbus03H_TCP(g_iStation, 160, 8, False)
             Else
