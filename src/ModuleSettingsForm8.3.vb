@@ -44,7 +44,14 @@ Partial Public Class ModuleSettingsForm8
         m_chStart = txtDec.Text
         ' This is the expected echo of the address write: the decimal text becomes four hex
         ' digits, e.g. "26" gives "001A". Values above 65535 keep only the low four digits.
+        Err.Clear()
         sModbusAddr = Strings.Right("000" & Hex(m_chStart), 4)
+        If Err.Number <> 0 Then
+            Me.Cursor = Cursors.Default
+            m_flgExitUpdate = False
+            Call SettingParams(TimerSearch)
+            Exit Sub
+        End If
 
         ' Registers 299 to 304 are written in this order: address, protocol, baud rate,
         ' parity, stop bits, timeout. Each write must echo its value before the next starts.
