@@ -304,7 +304,7 @@ Partial Public Class ModuleSettingsForm8
         strTemp = Mid$(strTemps, 461, 4)
         ' The value picks an item by position, so the item order in the combo must follow the
         ' module's numbering. A value past the last item throws.
-        Me.cboProtocolWiFi.Text = Me.cboProtocolWiFi.Items(Val(strTemp))
+        Me.cboProtocolWiFi.Text = Me.cboProtocolWiFi.Items(Val("&H" & strTemp))
 
         '*** Power ***'
         strTemp = Mid$(strTemps, 465, 4)
