@@ -11,6 +11,8 @@ Imports WindowsApplication1.modMath
 Partial Public Class ModuleSettingsForm8
     Inherits System.Windows.Forms.Form
 
+    Private m_flgWritingIP As Boolean
+
     Private Sub DisplayDIDO()
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
 
@@ -296,6 +298,7 @@ GoNext:
                     sTemp3 = Mid(sIP, 9, 4)
                     sTemp4 = Mid(sIP, 13, 4)
 
+                    m_flgWritingIP = True
                     txtIP1.Text = Val("&H" & sTemp1)
                     txtIP2.Text = Val("&H" & sTemp2)
                     txtIP3.Text = Val("&H" & sTemp3)
@@ -324,6 +327,7 @@ GoNext:
                     txtGway2.Text = Val("&H" & sTemp2)
                     txtGway3.Text = Val("&H" & sTemp3)
                     txtGway4.Text = Val("&H" & sTemp4)
+                    m_flgWritingIP = False
                 End If
             End If
         End If
@@ -476,6 +480,7 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP1.TextChanged
+        If m_flgWritingIP Then Exit Sub
         ' Any change to an IP box stops the DHCP readback from overwriting what is typed.
         m_flgBypassScanIP = True
         ' Three digits fill an octet and move focus to the next box. The fourth IP box moves on to
@@ -484,16 +489,19 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then txtIP3.Focus()
     End Sub
 
     Private Sub txtIP3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then txtIP4.Focus()
     End Sub
 
     Private Sub txtIP4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then txtMask1.Focus()
     End Sub
