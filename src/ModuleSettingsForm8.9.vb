@@ -43,7 +43,9 @@ Partial Public Class ModuleSettingsForm8
         Dim strSN As String = lblSerialNumber.Text
         strSN = Replace(strSN, "-", "")
         ' Clipboard.SetText throws on an empty string, such as a label of only dashes.
-        Clipboard.SetText(strSN)
+        If Not String.IsNullOrEmpty(strSN) Then
+            Clipboard.SetText(strSN)
+        End If
     End Sub
 
 End Class
