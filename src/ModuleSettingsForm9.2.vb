@@ -358,6 +358,11 @@ Partial Public Class ModuleSettingsForm9
         ' gives "000A". Right keeps only the last four digits, so a value above 65535 cannot
         ' match.
         strHex = Microsoft.VisualBasic.Right("000" & Hex(wrData), 4)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            ErrHandle()
+            Exit Sub
+        End If
         If _useTcp = True Then
             chkM = Modbus06H_TCP(0, 299, wrData, False)
         Else
