@@ -10,6 +10,7 @@ Partial Public Class RuleForm
         Dim g As Graphics = Me.CreateGraphics
         ' Only the horizontal DPI is read, and it is kept as a whole number.
         Dim fact As Integer = g.DpiX
+        g.Dispose()
         ' Height grows by 0.172 px per DPI step above 96, rounded up. 96 gives 543, 120 gives
         ' 543 + Ceiling(4.128) = 548, and 144 gives 552. Below 96 it shrinks, so 72 gives 539.
         ' Width stays 836 at every DPI.
@@ -345,13 +346,13 @@ Partial Public Class RuleForm
         lblInput2.SetBounds(121, 124, 140, 19)
         lblInput2.Font = g_fFontA9
 
-        picLGLeft.SetBounds(263, f_iMFlagMaxIndex, 65, 101)
+        picLGLeft.SetBounds(263, 31, 65, 101)
         ' The x values chain: 263 + 65 = 328 and 328 + 85 = 413, so the left picture, the gate
         ' and the right picture touch edge to edge. Change a width and the next x together.
         ' The gate's vertical centre, 52 + 59 / 2 = 81.5, matches the middle input's, 72 + 19
         ' / 2 = 81.5.
         picLogicGate.SetBounds(328, 52, 85, 59)
-        picLGRight.SetBounds(413, f_iMFlagMaxIndex, 65, 101)
+        picLGRight.SetBounds(413, 31, 65, 101)
         SetPos(lblLogicGate, 343, 117, 9)
 
         ' Starts 3 px right of picLGRight's edge at 413 + 65 = 478.
