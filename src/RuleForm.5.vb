@@ -970,6 +970,9 @@ Partial Public Class RuleForm
             Case "Timer"
                 m_sModifiedLogiGate = "Timer"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iTimerIndex
+            Case "M Flag"
+                m_sModifiedLogiGate = "M Flag"
+                m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iMFlagIndex
             Case "Entity Output"
                 m_sModifiedLogiGate = "Entity Output"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iEntityIndex
