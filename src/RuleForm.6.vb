@@ -185,7 +185,7 @@ Partial Public Class RuleForm
         Else
             lblInput2.Text = f_structRule(iIndex).sInput2 + "(" + CStr(f_structRule(iIndex).iIndex2) + ")"
         End If
-        picLGLeft.SetBounds(263, f_iMFlagMaxIndex, 65, 101)
+        picLGLeft.SetBounds(263, picLGLeft.Top, 65, 101)
         lblOutput.Text = f_structRule(iIndex).sOutput
     End Sub
     Private Sub lblInput0_Click(ByVal sender As System.Object, _
