@@ -26,6 +26,7 @@ Partial Public Class RuleForm
         ' Keeps the current path so it can be put back when the chosen file is rejected.
         Dim sFilePath As String
         sFilePath = f_sRulFName
+        Dim sTitle As String = Me.Text
 
         With Me.OpenFileDialog1
             .Title = LoadLangString("9018")
@@ -89,7 +90,7 @@ Partial Public Class RuleForm
 
         If bIsFail = True Then
             f_sRulFName = sFilePath
-            Me.Text = f_sRulFName
+            Me.Text = sTitle
             MsgBox(LoadLangString("1551") + Space(6), MsgBoxStyle.Exclamation, "ATC")
         Else
             ' Setting the title to the bare path drops the trailing "*" that marks unsaved
@@ -459,6 +460,7 @@ ERR_VerifyInput:
     Private Sub ToolbarSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarSave.Click
         ' Only an unsaved table asks for a path. m_flgCancel tells ToolbarOpen whether the
         ' user cancelled that dialog.
+        m_flgCancel = False
         If f_sRulFName = m_sNewFile Then
             With Me.SaveFileDialog1
                 .Title = LoadLangString("9019")
