@@ -577,6 +577,7 @@ Partial Public Class RuleForm
                 PictureBox2.Visible = False
                 PictureBox1.Dispose()
                 PictureBox2.Dispose()
+                m_isLoadedOK = False
                 m_IsLoading = False
             End If
 
