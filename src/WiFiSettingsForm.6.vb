@@ -155,6 +155,7 @@ Partial Public Class WiFiSettingsForm
         End If
 
         iLng = CInt(txtAQ1CFS.Text)
+        strResp = ""
         strTmp = CStr(iLng)
         strSend = Microsoft.VisualBasic.Right("000" & Hex$(CStr(strTmp)), 4)
 
@@ -174,6 +175,7 @@ Partial Public Class WiFiSettingsForm
         End If
 
         iLng = CInt(txtTimeoutCFS.Text)
+        strResp = ""
         strTmp = CStr(iLng)
         strSend = Microsoft.VisualBasic.Right("000" & Hex$(CStr(strTmp)), 4)
 
