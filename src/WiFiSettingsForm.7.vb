@@ -280,9 +280,9 @@ Partial Public Class WiFiSettingsForm
             End If
         End If
 
-        ' Only the output read reports failures. If the input read fails, ReadAQType sees
+        ' Both reads report failures. If the input read fails, ReadAQType sees
         ' g_strErrMessage other than "OK" and returns at once without a message.
-        Call ReadAIType(False)
+        Call ReadAIType(True)
         Call ReadAQType(True)
         Dim flgReadOK As Boolean = (g_strErrMessage = "OK")
 
