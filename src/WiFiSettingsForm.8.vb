@@ -34,9 +34,11 @@ Partial Public Class WiFiSettingsForm
             End If
         End If
 
+        Err.Clear()
         flgOK = ReadWiFi(True)
         ' This runs whether or not the read succeeded, and before the early exit.
         SettingParams(TimerSearch)
+        If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), vbExclamation, cstrCaption)
         If flgOK = False Then Exit Sub
 
         strMsg = LoadLangString("0512") & Space(10)
