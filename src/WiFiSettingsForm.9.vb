@@ -255,7 +255,9 @@ Partial Public Class WiFiSettingsForm
         If g_strErrMessage <> "OK" Then GoTo EXIT_HERE
 
         'ID
+        Err.Clear()
         iData1 = CInt(txtID.Text)
+        If Err.Number <> 0 Then SettingParams(TimerSearch) : MsgBox(Err.Description & (Space(10)), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "DRADETO") : Exit Sub
         If cboMode.Text = "Remote" Then _moduleId = iData1
         If _useTcp = True Then
             sData1 = Modbus06H_TCP(g_iStation, 511, iData1, False)
