@@ -1058,7 +1058,7 @@ DISPLAY_RETURN:
             g_flgCmdPressing = False
             TimerSearch.Enabled = True
             Exit Sub
-        Else
+        ElseIf flgIsOK = True And g_strErrMessage = "OK" Then
             ' Register 214 is the comm-safety enable word and register 215 the flag word. Enable
             ' "0000" clears the stored time.
             g_sCSEnable = Mid(sTemp2, 1, 4)
@@ -1246,7 +1246,7 @@ DISPLAY_RETURN:
 
     Private Sub txtTimeoutAudio_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutAudio.TextChanged
         ' 6553.5 seconds is the largest value whose tenths fit the 16-bit register.
-        If Val(txtTimeoutAudio.Text) > 6553.5 Then txtTimeoutAudio.Text = "6553.5"
+        If Val(Replace(txtTimeoutAudio.Text, g_sDecimalSeparator, ".")) > 6553.5 Then txtTimeoutAudio.Text = "6553.5"
     End Sub
 
     Private Sub txtTimeoutAudio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTimeoutAudio.KeyPress
@@ -1257,7 +1257,7 @@ DISPLAY_RETURN:
     End Sub
 
     Private Sub txtTimeoutAudio_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTimeoutAudio.Leave
-        sender.Text = Val(sender.Text)
+        sender.Text = Val(Replace(sender.Text, g_sDecimalSeparator, "."))
     End Sub
 
     Private Sub cboPlayModeCFS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPlayModeCFS.KeyDown
