@@ -78,7 +78,7 @@ Partial Public Class frmAnalogInfo
         GroupBox15.SetBounds(672, 58, 72, 46)
         GroupBox15.Font = g_fFontA8
         cboDBModule.SetBounds(6, 17, 60, 23)
-        cboDBID.Font = g_fFontA9
+        cboDBModule.Font = g_fFontA9
 
         GroupBox5.SetBounds(749, 58, 116, 46)
         GroupBox5.Font = g_fFontA8
@@ -176,7 +176,7 @@ Partial Public Class frmAnalogInfo
         cboDayFrom.Font = g_fFontA9
         cboDayFrom.SelectionLength = 0
         Label10.SetBounds(180, 21, 14, 15)
-        Label1.Font = g_fFontA9
+        Label10.Font = g_fFontA9
         cboHourFrom.SetBounds(197, 17, 51, 23)
         cboHourFrom.Font = g_fFontA9
         cboHourFrom.SelectionLength = 0
