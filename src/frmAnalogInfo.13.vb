@@ -155,14 +155,14 @@ Partial Public Class frmAnalogInfo
 
         ' For module "1011", the user's chkAI7 state is saved in m_flgAI7 before the box is hidden
         ' and cleared. The save must come before the clear, or the later restore brings back
-        ' False. Any other module shows the box again with the saved state.
+        ' False. Any other module shows the box again, restoring the saved state only if it was hidden.
         If sender.Text = "1011" Then
             m_flgAI7 = chkAI7.Checked
             chkAI7.Visible = False
             chkAI7.Checked = False
         Else
+            If Not chkAI7.Visible Then chkAI7.Checked = m_flgAI7
             chkAI7.Visible = True
-            chkAI7.Checked = m_flgAI7
         End If
     End Sub
 
@@ -326,6 +326,7 @@ Partial Public Class frmAnalogInfo
         ' Redraw of the form is suspended until LockWindowUpdate(0&) at the end. Every exit from
         ' this method must reach that call, or the form stays frozen.
         LockWindowUpdate(CLng(Me.Handle))
+        Try
 
         ' ==========  Real-Time ============
         grpPen1.SetBounds(6, 4, 439, 125)
@@ -523,12 +524,16 @@ Partial Public Class frmAnalogInfo
         ' If the first read failed or returned nothing, the file is read again and trimmed. A
         ' blank result writes and uses Alarm.wav in the startup folder.
         If flgHaveData = False Then
+            Try
             strAlarm = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
             strAlarm = Trim(strAlarm)
             If strAlarm = "" Then
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Alarm.txt", Application.StartupPath & "\Alarm.wav", False, System.Text.Encoding.Default)
                 strAlarm = Application.StartupPath & "\Alarm.wav"
             End If
+            Catch ex As Exception
+                strAlarm = Application.StartupPath & "\Alarm.wav"
+            End Try
         End If
 
         ' Only the part after the last backslash is kept, so "C:\App\Alarm.wav" becomes
@@ -539,7 +544,9 @@ Partial Public Class frmAnalogInfo
 
         OpenAudioFile.InitialDirectory = Application.StartupPath
 
-        LockWindowUpdate(0&)
+        Finally
+            LockWindowUpdate(0&)
+        End Try
 
     End Sub
 
