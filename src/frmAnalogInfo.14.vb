@@ -80,8 +80,8 @@ Partial Public Class frmAnalogInfo
         ' lights all ten.
         iLight = iPercentL / 10
 
-        ' m_flgAlarmOnOff(iPen) is only written for lit lights. When iLight is 0 or less, it keeps
-        ' the value from the previous tick.
+        ' m_flgAlarmOnOff(iPen) is written in the loop for lit lights. When iLight is 0 or less, it
+        ' is written after the loop.
         For j = 0 To 9
             If j < iLight Then
                 ' The in-range test uses the value label, not the array sample, and includes both
@@ -103,6 +103,14 @@ Partial Public Class frmAnalogInfo
                 arrLight(iPen)(j).BackColor = Color.FromArgb(230, 230, 230)
             End If
         Next
+
+        If iLight <= 0 Then
+            If CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text) Then
+                m_flgAlarmOnOff(iPen) = False
+            Else
+                m_flgAlarmOnOff(iPen) = arrAlarm(iPen)
+            End If
+        End If
 
 
         '------------------------------------------------------------------------------
@@ -213,9 +221,11 @@ Partial Public Class frmAnalogInfo
     Private Sub cmdAudioFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAudioFile.Click
 
         Dim fd As OpenFileDialog
+        Dim flgMainSwitch As Boolean
 
     ' While this flag is False, cmdMainAlarm_Click shows a message and does not toggle. The flag
-    ' is set to True again on both exits from the dialog.
+    ' is restored to its earlier value on both exits from the dialog.
+    flgMainSwitch = m_flgMainSwitchOnOff
     m_flgMainSwitchOnOff = False
 
         fd = OpenAudioFile
@@ -224,11 +234,11 @@ Partial Public Class frmAnalogInfo
         fd.Filter = "Audio Files(*.wav;*.mp3;*.wma;*.mid)|*.wav;*.mp3;*.wma;*.mid"
         fd.FileName = m_sAudioFile
         If fd.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
-            m_flgMainSwitchOnOff = True
+            m_flgMainSwitchOnOff = flgMainSwitch
             Exit Sub
         End If
 
-        m_flgMainSwitchOnOff = True
+        m_flgMainSwitchOnOff = flgMainSwitch
         m_sAudioFile = fd.FileName
     ' Overwrites Alarm.txt in the startup folder with the bare path, using the system default code
     ' page. Any reader must use the same encoding.
