@@ -576,6 +576,7 @@ Partial Public Class frmAnalogInfo
         ' grid's 16 rows of 8 values.
         If m_flgPollingErr = True OrElse g_strErrMessage <> "OK" OrElse strResult = "" Then
             m_flgPollingErr = True
+            strResult = ""
             For i = 1 To 512 '16*32
                 strResult &= "0"
             Next
@@ -777,6 +778,7 @@ Partial Public Class frmAnalogInfo
             m_flgPollingErr = True
             ' 256 characters are 8 groups of 32 hex digits, which is 64 zero words for 8 rows of
             ' 8.
+            strResult = ""
             For i = 1 To 256 '8*32
                 strResult &= "0"
             Next
