@@ -12,6 +12,9 @@ Partial Public Class frmAnalogInfo
         iAddr = &H17A0
         ColFrom = e.ColumnIndex
         RowFrom = e.RowIndex
+        If (ColFrom < 0 Or RowFrom < 0) Then
+            Exit Sub
+        End If
         ' An even column is the name cell and its value sits to the right. An odd column is the
         ' value cell and its name sits to the left. Both cells of a pair map to the same address.
         If (ColFrom Mod 2 = 0) Then
@@ -48,6 +51,9 @@ Partial Public Class frmAnalogInfo
         iAddr = 408
         ColFrom = e.ColumnIndex
         RowFrom = e.RowIndex
+        If (ColFrom < 0 Or RowFrom < 0) Then
+            Exit Sub
+        End If
         If (ColFrom Mod 2 = 0) Then
             frmForceAMData.f_sItem = sender.Item(ColFrom, RowFrom).Value
             frmForceAMData.f_ulngValue = sender.Item(ColFrom + 1, RowFrom).Value
@@ -77,6 +83,9 @@ Partial Public Class frmAnalogInfo
         iAddr = 424
         ColFrom = e.ColumnIndex
         RowFrom = e.RowIndex
+        If (ColFrom < 0 Or RowFrom < 0) Then
+            Exit Sub
+        End If
         If (ColFrom Mod 2 = 0) Then
             frmForceAMData.f_sItem = sender.Item(ColFrom, RowFrom).Value
             frmForceAMData.f_ulngValue = sender.Item(ColFrom + 1, RowFrom).Value
@@ -113,6 +122,9 @@ Partial Public Class frmAnalogInfo
         iAddr = 456
         ColFrom = e.ColumnIndex
         RowFrom = e.RowIndex
+        If (ColFrom < 0 Or RowFrom < 0) Then
+            Exit Sub
+        End If
         If (ColFrom Mod 2 = 0) Then
             frmForceAMData.f_sItem = sender.Item(ColFrom, RowFrom).Value
             frmForceAMData.f_ulngValue = sender.Item(ColFrom + 1, RowFrom).Value
@@ -151,6 +163,9 @@ Partial Public Class frmAnalogInfo
         iAddr = 520
         ColFrom = e.ColumnIndex
         RowFrom = e.RowIndex
+        If (ColFrom < 0 Or RowFrom < 0) Then
+            Exit Sub
+        End If
         If (ColFrom Mod 2 = 0) Then
             frmForceAMData.f_sItem = sender.Item(ColFrom, RowFrom).Value
             frmForceAMData.f_ulngValue = sender.Item(ColFrom + 1, RowFrom).Value
