@@ -122,11 +122,11 @@ Partial Public Class frmAnalogInfo
         ' Shifts the buffer one place left, dropping the oldest sample, then stores the current
         ' reading last. With length 4, [a,b,c,d] becomes [b,c,d,new]. The reading must be numeric
         ' text.
-        If Not lblDataR1.Text = "" Then
+        If Not lblData.Text = "" Then
             For t As Integer = 1 To m_iRealTimeTrendLength - 1
                 m_arrRealTimeValue(iPen)(t - 1) = m_arrRealTimeValue(iPen)(t)
             Next t
-            m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValR1.Text)
+            m_arrRealTimeValue(iPen)(m_iRealTimeTrendLength - 1) = CInt(lblValRight(iPen).Text)
         End If
 
         ' The whole buffer is filled with the new limits, so the high and low lines draw flat
