@@ -201,14 +201,14 @@ Partial Public Class frmAnalogInfo
 
         lStartTime = CLng(Now.Ticks / LNG_FACTOR)
 
-        myMonth = Now.Month
+        dtNow = Now
+        myMonth = dtNow.Month
         ' Each part is zero-padded to two digits: month 3 becomes "03", hour 9 becomes "09",
         ' giving yyyy-MM-dd and HH:mm:ss.
         myMonth = IIf(Len(myMonth) = 2, myMonth, "0" & myMonth)
-        myDay = Now.Day
+        myDay = dtNow.Day
         myDay = IIf(Len(myDay) = 2, myDay, "0" & myDay)
-        sDateSaveToDB = CStr(Now.Year) & "-" & myMonth & "-" & myDay
-        dtNow = Now
+        sDateSaveToDB = CStr(dtNow.Year) & "-" & myMonth & "-" & myDay
         sTmp1 = Hour(dtNow)
         sTmp1 = IIf(Len(sTmp1) = 2, sTmp1, "0" & sTmp1)
         sTmp2 = Minute(dtNow)
