@@ -268,6 +268,7 @@ Partial Public Class frmAnalogInfo
                 ' Rows inserted before the error stay. Because SNum then exists, later loads skip
                 ' seeding. Exiting here also leaves the timers off and m_flgLoaded False.
                 MsgBox(ExSC.Message)
+                rsDS.Close()
                 Exit Sub
             End Try
 
