@@ -25,7 +25,7 @@ Partial Public Class frmAnalogInfo
             + SqlText(cboDBMonthFrom.Text) + "-" + SqlText(cboDBDayFrom.Text) + "'+'" + SqlText(cboDBHourFrom.Text) _
             + ":" + SqlText(cboDBMinFrom.Text) + ":00' And '" + SqlText(cboDBYearTo.Text) + "-" + SqlText(cboDBMonthTo.Text) _
             + "-" + SqlText(cboDBDayTo.Text) + "'+'" + SqlText(cboDBHourTo.Text) + ":" + SqlText(cboDBMinTo.Text) _
-            + ":59' And SNum='" + SqlText(cboDBSNum.Text) + "' "
+            + ":59' "
         strCondition = GetSqlCondition("Database")
         strQuery = strQuery + strCondition + ")"
 
@@ -50,7 +50,7 @@ Partial Public Class frmAnalogInfo
             + SqlText(cboDBMonthFrom.Text) + "-" + SqlText(cboDBDayFrom.Text) + "'+'" + SqlText(cboDBHourFrom.Text) _
             + ":" + SqlText(cboDBMinFrom.Text) + ":00' And '" + SqlText(cboDBYearTo.Text) + "-" + SqlText(cboDBMonthTo.Text) _
             + "-" + SqlText(cboDBDayTo.Text) + "'+'" + SqlText(cboDBHourTo.Text) + ":" + SqlText(cboDBMinTo.Text) _
-            + ":59' And SNum='" + SqlText(cboDBSNum.Text) + "' "
+            + ":59' "
         strQuery = strQuery + strFirstPart
         strCondition = GetSqlCondition("Database")
         strQuery = strQuery + strCondition
