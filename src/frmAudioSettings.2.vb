@@ -147,6 +147,7 @@ Partial Public Class frmAudioSettings
 
         tmpGraphics = CreateGraphics()             ' Attributes of the screen.
         dpiX = tmpGraphics.DpiX
+        tmpGraphics.Dispose()
         ' Only the height follows the screen DPI: 608 at 96 dpi, and 613 at 120 dpi, since (120 -
         ' 96) * 0.172 = 4.128 rounds up to 5.
         Me.Height = 608 + Math.Ceiling((dpiX - 96) * 0.172)     ' Math.Ceiling: the smallest integer value.
