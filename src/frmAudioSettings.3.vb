@@ -98,8 +98,16 @@ L0:
                 GridSection.Rows(intR).Cells(intC + 1).Value = arrFields(intC)
             Next
         Next
+L1:
+        If Err.Number > 0 Then
+            For intR = 0 To 49
+                For intC = 1 To 32
+                    GridSection.Rows(intR).Cells(intC).Value = ""
+                Next
+            Next
+        End If
         ' With an empty list there is no first file to preview, so leave before the duration and
-        ' selection steps below.
+        ' selection steps below. A failed .aux read comes here too.
         If m_iRowCount = 0 Then
             Me.Text = m_sFormTitle & m_sTabFName
             Me.txtFile.Text = ""
@@ -108,14 +116,6 @@ L0:
             GridSection.Rows(0).Cells(0).Selected = True
             m_iSelectedIndex = 0
             Exit Sub
-        End If
-L1:
-        If Err.Number > 0 Then
-            For intR = 0 To 49
-                For intC = 1 To 32
-                    GridSection.Rows(intR).Cells(intC).Value = ""
-                Next
-            Next
         End If
         'Calculate Total Duration
         Call CalcTotalDuration()
@@ -143,6 +143,7 @@ L1:
     Private Sub ToolbarSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarSave.Click
         Dim intr As Integer
         Dim strContents As String
+        m_flgCancel = False
         ' Only a list still carrying the new-file name needs a path. Otherwise the current file is
         ' overwritten.
         If m_sTabFName = f_sNewFName Then
@@ -264,13 +265,14 @@ L1:
                 Exit Sub
             End If
         End With
-        strDuration = GetDuration(OpenFileDialog1.FileName)
-        ' m_iDuration is the rounded-up length in seconds from GetDuration. Files over 3600 s are
-        ' refused before the grid changes.
-        If m_iDuration > 3600 Then
+        strDuration = IsAudioFileOK(OpenFileDialog1.FileName)
+        ' The rounded-up length in seconds is read through the separate Temp objects. Files over
+        ' 3600 s are refused before the grid and the playback graph change.
+        If strDuration <> "" AndAlso Int(objPositionTemp.Duration) + 1 > 3600 Then
             MsgBox("The duration of the audio file is too long." & Space(6), vbExclamation + vbOKOnly, "ATC")
             Exit Sub
         End If
+        strDuration = GetDuration(OpenFileDialog1.FileName)
         ' The trackbar range is in whole seconds.
         Me.TBarDuration.Maximum = m_iDuration
         Me.lblDuration.Text = strDuration
@@ -340,11 +342,12 @@ L1:
                 Exit Sub
             End If
         End With
-        strDuration = GetDuration(OpenFileDialog1.FileName)
-        If m_iDuration > 3600 Then
+        strDuration = IsAudioFileOK(OpenFileDialog1.FileName)
+        If strDuration <> "" AndAlso Int(objPositionTemp.Duration) + 1 > 3600 Then
             MsgBox("The duration of the audio file is too long." & Space(6), vbExclamation + vbOKOnly, "ATC")
             Exit Sub
         End If
+        strDuration = GetDuration(OpenFileDialog1.FileName)
         Me.TBarDuration.Maximum = m_iDuration
         Me.lblDuration.Text = strDuration
         If m_iRowCount = 0 Then
