@@ -253,6 +253,7 @@ Partial Public Class frmAudioSettings
 
 
 PlayExit:
+        TimerRecord.Enabled = False
         m_isRecording = False
         m_flgPlaying = False
         m_flgExitDo = True
