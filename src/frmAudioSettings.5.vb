@@ -63,8 +63,8 @@ Partial Public Class frmAudioSettings
                     m_flgExitValueChanged = False
                     Exit Sub
                 End If
-                If CDbl(sT) < 1 OrElse CDbl(sT) > 80 Then
-                    MsgBox("The value in cell(" & iSEnum + 1 & "," & j & ") must be between 1 and 80." & Space(6), Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, "ATC")
+                If CDbl(sT) < 1 OrElse CDbl(sT) > 80 OrElse CDbl(sT) <> Fix(CDbl(sT)) Then
+                    MsgBox("The value in cell(" & iSEnum + 1 & "," & j & ") must be a whole number between 1 and 80." & Space(6), Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, "ATC")
                     m_flgExitValueChanged = False
                     Exit Sub
                 End If
