@@ -299,8 +299,9 @@ Public Class frmCOM
         ' Val keeps only the leading number, so the box is rewritten as plain decimal without
         ' leading zeros, e.g. 007 becomes 7.
         iStation = Val(txtStation0.Text)
-        If Len(iStation) = 0 Then
+        If Len(txtStation0.Text) = 0 Then
             txtStation0.Text = "1"
+            iStation = "1"
         ElseIf Val(iStation) > 255 Then
             txtStation0.Text = 255
             iStation = 255
@@ -361,8 +362,9 @@ Public Class frmCOM
         txtStation1.Text = Trim(txtStation1.Text)
         iStation = Val(txtStation1.Text)
 
-        If Len(iStation) = 0 Then
+        If Len(txtStation1.Text) = 0 Then
             txtStation1.Text = "1"
+            iStation = "1"
         ElseIf Val(iStation) > 255 Then
             txtStation1.Text = 255
             iStation = 255
