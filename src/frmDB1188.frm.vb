@@ -19,8 +19,7 @@ Partial Public Class ControllerCalibrationForm
 
         strTemp = ""
         strDatabaseFileName = ""
-        ' Only the 5288 and 5388 families get a connection string here. For any other type the
-        ' string stays empty and Open is left to fail into the Catch.
+        ' The 5388 family uses ARController_53.mdb, and every other type uses ARController.mdb.
         If g_sModuleType = "5288" OrElse _
            g_sModuleType = "5289" OrElse _
            g_sModuleType = "5290" Then
@@ -31,6 +30,9 @@ Partial Public Class ControllerCalibrationForm
                g_sModuleType = "5390" Then
             strTemp = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\ARController_53.mdb"
             strDatabaseFileName = "\ARController_53.mdb"
+        Else
+            strTemp = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\ARController.mdb"
+            strDatabaseFileName = "\ARController.mdb"
         End If
 
         Try
@@ -318,10 +320,10 @@ Partial Public Class ControllerCalibrationForm
             Exit Sub
         End If
 
-        strYear = CStr(Now.DayOfWeek)
+        strYear = CStr(dateRTCTime.DayOfWeek)
         ' Each field is packed as four hex digits, day of week first, giving 28 characters. For
         ' example day 3, year 2024 and month 5 give "0003", "07E8" and "0005". The day of week is
-        ' taken from the PC clock at the moment of writing.
+        ' taken from the entered date.
         strDOW = Microsoft.VisualBasic.Right("000" & Hex(strYear), 4)
 
         strYear = cboYear.Text
