@@ -158,8 +158,9 @@ Public Class frmEthernet
         Dim strTemp As String
 
         strTemp = Trim(Val(txtStationE0.Text))
-        If Len(strTemp) = 0 Then
+        If Len(Trim(txtStationE0.Text)) = 0 Then
             txtStationE0.Text = "1"
+            strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             ' strTemp is set too so that the hex label shows FF for the clamped value.
             txtStationE0.Text = 255
@@ -203,8 +204,9 @@ Public Class frmEthernet
         Dim strTemp As String
 
         strTemp = Trim(Val(txtStationE1.Text))
-        If Len(strTemp) = 0 Then
+        If Len(Trim(txtStationE1.Text)) = 0 Then
             txtStationE1.Text = "1"
+            strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             txtStationE1.Text = 255
             strTemp = 255
