@@ -92,9 +92,9 @@ Public Class frmForceAOMDI
             m_strValue = txtValue.Text
             ' The value counts 0.05 ms steps, and one period is two of them, so Hz = 1000 ms /
             ' period. For example, 100 gives 1000 / (100 * 0.05 * 2) = 100 Hz, and 1 gives 10000
-            ' Hz, matching the designer text. The text converts to a number implicitly because
-            ' Option Strict is Off.
-            FrequencyVal = (1000 / ((m_strValue) * 0.05 * 2))
+            ' Hz, matching the designer text. Val converts the text to a number, reading leading
+            ' digits and giving 0 for text that has none.
+            FrequencyVal = (1000 / (Val(m_strValue) * 0.05 * 2))
             m_strValue1 = ""
             m_strValue1 = Format(FrequencyVal, "##0.00")
             lblShowFrequency.Text = "(" & m_strValue1 & " Hz) [0.05ms/pulse]"
