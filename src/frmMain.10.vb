@@ -34,8 +34,8 @@ Partial Public Class frmMain
         ' A False result means the pre-handle refused the command, and nothing is written.
         If CommandButtonPreHandle(TimerToUse) = False Then Exit Sub
 
-        ' From here on, runtime errors do not raise. A failing port call only sets Err, which is
-        ' tested right after the buffer discard.
+        ' Up to the buffer discard, runtime errors do not raise. A failing port call only sets Err,
+        ' which is tested right after the buffer discard.
         On Error Resume Next
         ' Re-entrancy guard. Once it is set, every Exit Sub below must clear m_flgExitUpdate
         ' first, or later clicks are ignored until it is cleared.
@@ -52,6 +52,9 @@ Partial Public Class frmMain
             m_flgExitUpdate = False
             Exit Sub
         End If
+
+        ' From here on, a runtime error ends the sequence through UpdateFailed.
+        On Error GoTo UpdateFailed
 
         sOriginalData = ""
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -584,6 +587,14 @@ Partial Public Class frmMain
         m_dwTimeOutTick = Int(Now.Ticks / 10000)
 
         SettingForUpdateOK_Main(g_strUpdateSuccess, MsgBoxStyle.Information, TimerToUse)
+        Exit Sub
+
+UpdateFailed:
+        g_strErrMessage = Err.Description
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        m_flgExitUpdate = False
+        ClearDIDOForTimeout()
+        SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerToUse)
 
     End Sub
 
