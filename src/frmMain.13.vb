@@ -511,6 +511,12 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        strTemp1 = Hex(txtControllerRTCHour.Text) & Hex(txtControllerRTCMin.Text) & Hex(txtControllerRTCSec.Text)
+        If Err.Number > 0 Then
+            MsgBox(Chr(34) & txtControllerRTCHour.Text & ":" & txtControllerRTCMin.Text & ":" & txtControllerRTCSec.Text & Chr(34) & "  " & LoadLangString("9014") & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Exit Sub
+        End If
+
         ' Runs only after the date is accepted, so a rejected date leaves the buttons and the
         ' connection untouched.
         If CommandButtonPreHandle(TimerSearch1188) = False Then Exit Sub
