@@ -142,7 +142,7 @@ Partial Public Class frmMain
                         sDI0DO(3) = Mid(sRxMessage, 9, 4) 'Station Address
                         ' The four characters are parsed as hex, so "000A" gives 10.
                         .Rows(i).Cells(3).Value = Val("&H" & sDI0DO(3))
-                        iDI0DO(4) = Mid(sRxMessage, 13, 4) 'Baud Rate
+                        iDI0DO(4) = CInt(Val("&H" & Mid(sRxMessage, 13, 4))) 'Baud Rate
                         Select Case iDI0DO(4)
                             Case 0
                                 sDI0DO(4) = "1200"
