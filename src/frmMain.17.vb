@@ -229,7 +229,7 @@ Partial Public Class frmMain
         ' Close the serial port before the loop below assigns its PortName.
         SerialPort1.Close()
 
-        For nIx = LBound(Num) To UBound(Num)
+        For nIx = LBound(Num) To iTempArray - 1
             SerialPort1.PortName = "COM" & Num(nIx)
             nodKey = "COM" & Num(nIx)
             rootCOM.Nodes.Add("KyeRoot1", nodKey, 1, 2)
@@ -270,7 +270,7 @@ Partial Public Class frmMain
             g_arrCOMModule(m_iArrCOMIndex).iComPort = CInt(Mid$(nodKey, 4, Len(nodKey) - 3))
             g_arrCOMModule(m_iArrCOMIndex).iarrModuleInfoIndex = -1
 
-            m_SelectedNode = Me.TreeView1.Nodes.Item(0).Nodes.Item(m_iArrCOMIndex)
+            m_SelectedNode = Me.TreeView1.Nodes.Item(0).Nodes.Item(Me.TreeView1.Nodes.Item(0).Nodes.Count - 1)
 
             SearchVirtualModules()
 
