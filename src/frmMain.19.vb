@@ -22,8 +22,8 @@ Partial Public Class frmMain
 		g_arrCOMModule(iIPIndex).iarrModuleInfoIndex = -1
 		m_iSearchedModules = 0
 		
-		' Any runtime error from here on ends the scan silently, with no message and no status
-		' update.
+		' Any runtime error from here on ends the scan, clears the searching flag and shows the
+		' error message.
 		On Error GoTo NoModule
 		
 		
@@ -138,6 +138,8 @@ Partial Public Class frmMain
 		
 		Exit Sub
 NoModule: 
+		g_isInSearching = False
+		MsgBox(Err.Description)
 		
 	End Sub
 	''' <summary>
