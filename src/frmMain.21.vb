@@ -89,7 +89,7 @@ Partial Public Class frmMain
             Call ComIsDisconnected()
             Exit Sub
         Else
-            sRegValue = CStr(m_iStation)
+            sRegValue = Hex(m_iStation)
         End If
         'Convert HEX to DEC
         iStation = CInt(Val("&H" & sRegValue))
