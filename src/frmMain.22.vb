@@ -27,7 +27,7 @@ Partial Public Class frmMain
 
 		iNoOfModules = 0
 		strSettingsBk = ""
-		iMaxModules = UBound(g_arrCOMModule(g_iModuleIndex).arrModuleInfo)
+		iMaxModules = UBound(g_arrCOMModule(g_iModuleIndex).arrModuleInfo) + 1
 		For iModuleIndex = LBound(g_arrCOMModule(g_iModuleIndex).arrModuleInfo) To UBound(g_arrCOMModule(g_iModuleIndex).arrModuleInfo)
 			If g_arrCOMModule(g_iModuleIndex).arrModuleInfo(iModuleIndex).isARModule Then
 				With GridMonitorAll
@@ -509,7 +509,7 @@ UpdateGrid:
 			' The interval is in milliseconds unless seconds or minutes is selected; for example,
 			' 5 with seconds gives 5000. If the cycle took longer, the timer uses cycle + 200, so
 			' a 1300 ms cycle against 1000 gives 1500.
-			If Len(txtInterval.Text) > 0 Then
+			If Len(txtInterval.Text) > 0 AndAlso Integer.TryParse(txtInterval.Text, iInterval) Then
 				iInterval = CInt(txtInterval.Text)
 				If optSec.Checked Then
 					iInterval = iInterval * 1000
