@@ -120,14 +120,15 @@ Partial Public Class frmMain
                     m_Command.Parameters.AddWithValue("?", "" & sLowerThresh)
                     m_Command.Parameters.AddWithValue("?", "" & sThreshValue)
 
-                    ' A failed insert is dropped silently and the loop goes on to the next checked
-                    ' row.
+                    ' A failed insert stops writing to the database and reports the error.
                     Try
 
                         iRet = m_Command.ExecuteNonQuery()
 
                     Catch ex
-
+                        cmdDBStop_Click(cmdDBStop, EventArgs.Empty)
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                        Exit Sub
                     End Try
 
 
