@@ -438,6 +438,7 @@ EndDisplayDOs:
         If m_sModuleType = "3016" Or m_sModuleType = "3016U" Then
             g_flgRedo = True
         End If
+        strThirdTemp = ""
         If m_sProtocol = "RTU" And strSupport And g_strErrMessage = "OK" Then
             strThirdTemp = Modbus03H_RTU(m_iStation, &HD6, 2, False)
         ElseIf m_sProtocol = "ASCII" And strSupport And g_strErrMessage = "OK" Then
@@ -467,7 +468,7 @@ EndDisplayDOs:
         m_sCSEnable = Mid(strThirdTemp, 1, 4)
         m_sCSFlag = Mid(strThirdTemp, 5, 4)
 
-        If m_sCSEnable = "0000" Then
+        If m_sCSEnable = "0000" Or m_sCSEnable = "" Then
             m_sCSEnable = "Disabled"
             g_arrCOMModule(g_iModuleIndex).arrModuleInfo(f_iModInfoIndex).sCSEnable = m_sCSEnable
             g_arrCOMModule(g_iModuleIndex).arrModuleInfo(f_iModInfoIndex).sCSFlag = ""
@@ -582,6 +583,7 @@ EndDisplayDOs:
 
         'Special case for 1011. Display 3 special signals.
         If m_sModuleType = "1011" Then
+            strTemp3 = ""
             If m_sProtocol = "RTU" And strSupport And g_strErrMessage = "OK" Then
                 ' Reads three coils from 0x44. After reversing, characters 1-3 hold coils
                 ' 0x44-0x46 for Signal4-Signal6.
@@ -591,6 +593,9 @@ EndDisplayDOs:
             End If
             System.Threading.Thread.Sleep(g_iDelay)
 
+            If strTemp3 = "" Then
+                strTemp3 = "00"
+            End If
             strTemp3 = HexToBin(strTemp3)
             strTemp3 = Reverse(strTemp3)
 
