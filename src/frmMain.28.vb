@@ -42,7 +42,7 @@ Partial Public Class frmMain
 
         ' Module type 1011 has no digital outputs; it reads only the fail-safe analog outputs and
         ' then the timeout.
-        If m_sModuleType = "1011" Then
+        If m_sModuleType = "1011" AndAlso g_iCOMPort <> 99 Then
             GoTo SkipReadDO
         End If
 
@@ -50,7 +50,7 @@ Partial Public Class frmMain
 
         ' With no digital outputs there are no coils to read, and the analog-output block is
         ' skipped as well; only the timeout is read.
-        If iDOCH = 0 AndAlso g_iCOMPort > 0 Then
+        If iDOCH = 0 AndAlso g_iCOMPort > 0 AndAlso g_iCOMPort <> 99 Then
             GoTo SkipReadCFS
         End If
 
