@@ -444,6 +444,9 @@ Partial Public Class frmMain
             g_flgCmdPressing = False
             TimerSearchAudio.Enabled = True
             Exit Sub
+        ElseIf strTemp = "" Then
+            m_sCSEnable = ""
+            m_sCSFlag = ""
         Else
             m_sCSEnable = Mid(strTemp, 1, 4)
             m_sCSFlag = Mid(strTemp, 5, 4)
