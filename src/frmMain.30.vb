@@ -149,7 +149,12 @@ Partial Public Class frmMain
         End If
         Thread.Sleep(Delay(m_iBaudRate))
 
-        ' Success here is judged only by the echo.
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            ComIsDisconnected()
+            Exit Sub
+        End If
+
+        ' Once the port check passes, success here is judged only by the echo.
         If sTxData <> sRxData Then
             SettingForTimeout_Main("The audio module is disconnected", 48, TimerSearchAudio)
             Exit Sub
