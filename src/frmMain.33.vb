@@ -10,6 +10,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     ' RF module settings
+    Private m_flgIDCodeWriteFailed As Boolean
 #Region "Event handle... buttons, textBox"
     ''' <summary>
     ''' Writes a four-hex-digit-per-box ID code to four consecutive registers, then reads it back.
@@ -107,18 +108,22 @@ Validation:
         '  R - IDCode bit0 to bit11
         sByte1 = sHex(2) & sHex(1)   'Temporary High byte first, Low byte later on
         UpdateIDCode(sByte1, 399)   'R _ID10
+        If m_flgIDCodeWriteFailed Then Exit Sub
         System.Threading.Thread.Sleep(200)
         '  R - IDCode bit12 to bit23
         sByte2 = sHex(4) & sHex(3)   '   Temporary High byte first, Low byte later on
         UpdateIDCode(sByte2, 400)   'R _ID20
+        If m_flgIDCodeWriteFailed Then Exit Sub
         System.Threading.Thread.Sleep(200)
         '  R - IDCode bit24 to bit35
         sByte3 = sHex(6) & sHex(5)   '    Temporary High byte first, Low byte later on
         UpdateIDCode(sByte3, 401)   'R _ID30
+        If m_flgIDCodeWriteFailed Then Exit Sub
         System.Threading.Thread.Sleep(200)
         '  R - IDCode bit36 to bit47
         sByte4 = sHex(8) & sHex(7)   '  Temporary High byte first, Low byte later on
         UpdateIDCode(sByte4, 402)   'R _ID40
+        If m_flgIDCodeWriteFailed Then Exit Sub
         System.Threading.Thread.Sleep(200)
 
         ' With the sleeps in UpdateIDCode, the UI thread is blocked for about 4 × (100 + 200 +
@@ -143,6 +148,7 @@ Validation:
         Dim sSettings As String
         Dim iFileNum As Integer
 
+        m_flgIDCodeWriteFailed = False
         Thread.Sleep(100)
         If m_sProtocol = "RTU" Then
             sResult = modModbusRTU.Modbus06H_RTU(m_iStation, iAddr, sUpdate, True)
@@ -153,6 +159,7 @@ Validation:
         ' A disconnected port is detected only by this exact message text. If that text changes,
         ' this branch falls through to the timeout path.
         If g_strErrMessage = ("COM" & g_iCOMPort) & " " & g_strIsDisconnected Then
+            m_flgIDCodeWriteFailed = True
             RemoveModuleNodes(m_SelectedNode)
             Cursor = Cursors.Default
             MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")
@@ -161,6 +168,7 @@ Validation:
 
         '   Update fail
         If sResult <> sUpdate Then
+            m_flgIDCodeWriteFailed = True
             ClearDIDOForTimeout()
             SettingForTimeout_Main(modOperation.g_strErrMessage, 16 + 32, Me.TimerSearch)
             Exit Sub
@@ -441,7 +449,8 @@ Validation:
             m_sOpenDBForm = "5288"
             DatabaseForm3.Show()
         Else
-            If m_sModuleType = "5288" Or m_sModuleType = "5289" Or m_sModuleType = "5290" Then
+            If m_sModuleType = "5288" Or m_sModuleType = "5289" Or m_sModuleType = "5290" _
+                Or m_sModuleType = "5388" Or m_sModuleType = "5389" Or m_sModuleType = "5390" Then
                 cmdWiFiSettings.Enabled = False
                 m_sOpenDBForm = "5288"
                 DatabaseForm3.Show()
