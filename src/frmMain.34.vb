@@ -287,7 +287,7 @@ Partial Public Class frmMain
         ' gives "05", 26 gives "1A", and 300 gives "12C".
         strTemp = Trim(Val(txtStationE0.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHexE0.Text = "(Hex : " & strTemp & ")"
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class frmMain
         ' Shows the hex value the same way as station E0.
         strTemp = Trim(Val(txtStationE1.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHexE1.Text = "(Hex : " & strTemp & ")"
     End Sub
 
@@ -365,7 +365,7 @@ Partial Public Class frmMain
         ' Shows the start station in hex, padded to two digits: 5 gives "05", 26 gives "1A".
         strTemp = Trim(Val(txtStation0.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHex0.Text = "(Hex : " & strTemp & ")"
     End Sub
 
@@ -405,7 +405,7 @@ Partial Public Class frmMain
         ' Shows the end station in hex the same way as the start station.
         strTemp = Trim(Val(txtStation1.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHex1.Text = "(Hex : " & strTemp & ")"
     End Sub
 
