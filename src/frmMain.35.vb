@@ -31,7 +31,12 @@ Partial Public Class frmMain
             ' The send socket targets the server on the Tx port, and the receive socket listens on
             ' the local Rx port.
             g_UdpSendClient = New UdpClient(sServerIP, iClientPort)
-            g_UdpReceClient = New UdpClient(iServerPort)
+            Try
+                g_UdpReceClient = New UdpClient(iServerPort)
+            Catch
+                g_UdpSendClient.Close()
+                Throw
+            End Try
         Catch ex As ThreadAbortException
             lblMessage.Text = LoadLangString("1201") & " " & sServerIP
             Return lblMessage.Text
