@@ -103,14 +103,14 @@ Partial Public Class frmMain
             txtRFWait.Visible = False
             lblMS.Visible = False
 
-            ' The version row sits at fixed coordinates and does not shift with iMove.
-            SetPos(Label25, 16, 191, 9)
+            ' The version row is row 6 here and shifts with iMove like the rows above it.
+            SetPos(Label25, 16, 191 + iMove * 6, 9)
             Label25.Text = LoadLangString("1008")
 
-            txtVer.SetBounds(88, 188, 50, 21)
+            txtVer.SetBounds(88, 188 + iMove * 6, 50, 21)
             txtVer.Font = g_fFontA9
 
-            cmdUpdateModuleCommParameter.SetBounds(142, 185, 60, 28)
+            cmdUpdateModuleCommParameter.SetBounds(142, 185 + iMove * 6, 60, 28)
             cmdUpdateModuleCommParameter.Font = g_fFontA9
             cmdUpdateModuleCommParameter.Text = g_strCmdUpdate
 
