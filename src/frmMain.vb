@@ -12,11 +12,11 @@ Partial Public Class frmMain
     ''' <summary>
     ''' A Declare with no Ansi, Unicode or Auto modifier marshals strings as ANSI, and the alias
     ''' names the ANSI entry point, so a path or argument with characters outside the system code
-    ''' page cannot reach shell32 intact. SW_SHOWNORMAL is an Integer and widens to the Long
+    ''' page cannot reach shell32 intact. SW_SHOWNORMAL is an Integer and matches the Integer
     ''' nShowCmd without a cast.
     ''' </summary>
-    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Long, ByVal lpOperation As String, ByVal lpFile As String, _
-               ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Long) As Long
+    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, _
+               ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Long
 
     ' Windows APIs
     Private Declare Function SetLocaleInfo Lib "kernel32" Alias "SetLocaleInfoA" (ByVal Locale As Int32, ByVal LCType As Int32, ByVal lpLCData As String) As Boolean
