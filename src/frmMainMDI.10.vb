@@ -116,6 +116,7 @@ Partial Public Class frmMainMDI
                 ElseIf g_sProtocol = "ASCII" Then
                     sRet = Modbus03H_ASCII(g_iStation, &HD6, 2, False) '修改寄存器地址为0xD6 2018.02.24
                 End If
+                If g_strErrMessage <> "OK" OrElse Len(sRet) < 8 Then sRet = "00000000"
 
             End If
 
