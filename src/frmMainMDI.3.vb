@@ -316,6 +316,7 @@ ReCalSize:
         g = Me.CreateGraphics()
         ' DpiX is a Single and is rounded into an Integer here.
         iCHS_0804 = g.DpiX
+        g.Dispose()
 
         ' Each size is the target point size times 96, divided by DPI. At 96 DPI they are 6, 6.25,
         ' 6.75, 7.5, 8, 8.25 and 9 points; at 120 DPI, 576/120 gives 4.8. Fonts shrink as DPI
