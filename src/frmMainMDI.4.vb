@@ -100,6 +100,7 @@ Partial Public Class frmMainMDI
         Dim sModType As String
         Dim iPreCOMPort As Integer
         Dim sRtnMsg As String
+        Dim iCOMIdx As Integer
         With SaveFileDialog1
             .Title = LoadLangString("9015")
             .AddExtension = True
@@ -110,8 +111,8 @@ Partial Public Class frmMainMDI
                 Exit Sub
             End If
         End With
-        ' From here on, a failed read or write skips only that statement and the report continues
-        ' without an error message.
+        ' From here on, a failed read skips only that statement and the report continues
+        ' without an error message. A failed write stops the report with a message.
         On Error Resume Next
         sPreSettings = ""
         sResponse = ""
@@ -120,7 +121,7 @@ Partial Public Class frmMainMDI
         uModule = frmTree.TreeView1.Nodes(0)
         sBuffer = uModule.Text & vbCrLf
         ' This first write replaces any existing file. Every later write appends.
-        My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, sBuffer, False, System.Text.Encoding.Default)
+        If AppendReport(SaveFileDialog1.FileName, sBuffer, False) = False Then GoTo SaveFailed
         Me.Cursor = Cursors.WaitCursor
         For I = 0 To uModule.Nodes.Count - 1
             udtModuleInfo = uModule.Nodes(I)
@@ -129,12 +130,13 @@ Partial Public Class frmMainMDI
             ' example, "COM12" gives "12", which becomes 12 under Option Strict Off.
             J = VB.Right(sModType, Len(sModType) - 3)
             sBuffer = Space(3) & udtModuleInfo.Text & vbCrLf
-            My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, sBuffer, True, System.Text.Encoding.Default)
+            If AppendReport(SaveFileDialog1.FileName, sBuffer, True) = False Then GoTo SaveFailed
             If udtModuleInfo.Nodes.Count <= 0 Then GoTo NextModule
             ' Attempt to connect to the module.
             For K = LBound(g_arrCOMModule) To UBound(g_arrCOMModule)
                 If g_arrCOMModule(K).iComPort = J Then Exit For
             Next
+            iCOMIdx = K
             ' PortName cannot be changed while the port is open, so the port is closed first.
             If SerialPort1.IsOpen Then SerialPort1.Close()
             SerialPort1.PortName = "COM" & J
@@ -151,14 +153,14 @@ Partial Public Class frmMainMDI
                 iModuleAddr = Val(Mid(sModType, 2, iTemp - 2))
                 sModType &= Space(14 - Len(sModType))
                 sBuffer = Space(6) & sModType
-                sLine = g_arrCOMModule(I).arrModuleInfo(K).sModuleType
+                sLine = g_arrCOMModule(iCOMIdx).arrModuleInfo(K).sModuleType
                 If IsModuleTypeFounded(sLine) = False Then
                     sBuffer &= Space(3) & "The module is not supported"
                     GoTo NextChild
                 End If
-                sProtocol = g_arrCOMModule(I).arrModuleInfo(K).sProtocol
-                iBaudRate = g_arrCOMModule(I).arrModuleInfo(K).iBaudRate
-                sSettings = g_arrCOMModule(I).arrModuleInfo(K).sSettings
+                sProtocol = g_arrCOMModule(iCOMIdx).arrModuleInfo(K).sProtocol
+                iBaudRate = g_arrCOMModule(iCOMIdx).arrModuleInfo(K).iBaudRate
+                sSettings = g_arrCOMModule(iCOMIdx).arrModuleInfo(K).sSettings
                 ' The port is reconfigured only when line settings change between modules.
                 ' iPreBaudRate starts at 0 and sPreSettings at "", so the first module always sets
                 ' them.
@@ -272,12 +274,14 @@ Partial Public Class frmMainMDI
 ' exactly one line.
 NextChild:
                 sBuffer &= vbCrLf
-                My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, sBuffer, True, System.Text.Encoding.Default)
+                If AppendReport(SaveFileDialog1.FileName, sBuffer, True) = False Then GoTo SaveFailed
             Next
 NextModule:
         Next
         Me.Cursor = Cursors.Default
         MsgBox(LoadLangString("0512") & Space(10), vbInformation, "Fabrikam")
+SaveFailed:
+        Me.Cursor = Cursors.Default
         ' The port used before saving is reopened. If there was none, the port is left closed.
         SerialPort1.Close()
         If iPreCOMPort <= 0 Then Exit Sub
@@ -285,6 +289,15 @@ NextModule:
         SerialPort1.PortName = "COM" & g_iCOMPort
         SerialPort1.Open()
     End Sub
+    Private Function AppendReport(ByVal sFile As String, ByVal sText As String, ByVal flgAppend As Boolean) As Boolean
+        Try
+            My.Computer.FileSystem.WriteAllText(sFile, sText, flgAppend, System.Text.Encoding.Default)
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message & Space(6), vbExclamation, "Fabrikam")
+            Return False
+        End Try
+    End Function
     Private Sub ToolbarSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarSearch.Click
         g_sJasonKey = ""
         If g_isEthernetConnected Then
@@ -439,26 +452,22 @@ NextModule:
         End If
     End Sub
     ''' <summary>
-    ''' Runs on its own thread while Connect blocks the UI thread. After g_iConnectTimeout
-    ''' milliseconds it closes a client that is still unconnected, which makes the pending Connect
+    ''' Runs on its own thread while Connect blocks the UI thread. After iTimeout milliseconds it
+    ''' closes the client it was given if that is still unconnected, which makes the pending Connect
     ''' throw and so acts as a connect timeout.
     ''' </summary>
-    Private Sub CheckConnect()
-        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
-        System.Threading.Thread.Sleep(g_iConnectTimeout)
+    Private Sub CheckConnectClient(ByVal oClient As System.Net.Sockets.TcpClient, ByVal iTimeout As Integer)
+        System.Threading.Thread.Sleep(iTimeout)
         ' The client may already have been closed by the time the sleep ends, so errors here are
         ' ignored.
         On Error Resume Next
-        If client.Connected() = False Then
-            client.Close()
+        If oClient.Connected() = False Then
+            oClient.Close()
         End If
     End Sub
     Private Function ConnectTcpClient(ByVal sIP As String, ByVal sServerIP As String, ByVal flgAction As Boolean) As String
         Dim iPort As Integer
-        iPort = Integer.Parse(frmEthernet.txtPortTx.Text)
-        ' Port 0 lets the system choose the local port. The client is bound to the address in the
-        ' selected node's text.
-        Dim myEndPoint As New System.Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
+        Dim myEndPoint As System.Net.IPEndPoint
         Dim oThread As Threading.Thread
         If flgAction Then
             ToolStrip1.Enabled = False
@@ -466,11 +475,17 @@ NextModule:
             Me.Cursor = Cursors.WaitCursor
         End If
         Try
+            iPort = Integer.Parse(frmEthernet.txtPortTx.Text)
+            ' Port 0 lets the system choose the local port. The client is bound to the address in the
+            ' selected node's text.
+            myEndPoint = New System.Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
             g_TcpClient = Nothing
-            ' This must be set before the thread starts, because CheckConnect reads it.
+            ' This must be set before the thread starts, because the timeout thread uses it.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
             g_TcpClient = New System.Net.Sockets.TcpClient(myEndPoint)
-            oThread = New Threading.Thread(AddressOf CheckConnect)
+            Dim oClient As System.Net.Sockets.TcpClient = g_TcpClient
+            Dim iTimeout As Integer = g_iConnectTimeout
+            oThread = New Threading.Thread(Sub() CheckConnectClient(oClient, iTimeout))
             oThread.Start()
             g_TcpClient.Connect(sServerIP, iPort)
             g_TcpClient.NoDelay = False
