@@ -24,7 +24,12 @@ Partial Public Class frmMainMDI
         ' text instead of "OK".
         Try
             g_UdpSendClient = New System.Net.Sockets.UdpClient(sServerIP, iTx)
-            g_UdpReceClient = New System.Net.Sockets.UdpClient(iRx)
+            Try
+                g_UdpReceClient = New System.Net.Sockets.UdpClient(iRx)
+            Catch
+                g_UdpSendClient.Close()
+                Throw
+            End Try
 
 
 
@@ -109,7 +114,7 @@ Partial Public Class frmMainMDI
         Dim i As Integer
         Dim j As Integer
         Dim w As Integer
-        ReDim iArr(0)
+        ReDim iArr(-1)
         iArrIndex = 0
 
 
@@ -207,7 +212,8 @@ Partial Public Class frmMainMDI
 
             objMOS = New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration")
             Node2 = frmTree.TreeView1.Nodes.Add("KeyRoot2", "Ethernet", 19, 19)
-            For Each objMO In objMOS.Get()
+            Dim colMO As System.Management.ManagementObjectCollection = objMOS.Get()
+            For Each objMO In colMO
                 If CBool(objMO("IPEnabled")) = True Then
                     If objMO("IPAddress")(0) <> "0.0.0.0" Then
 
@@ -224,6 +230,8 @@ Partial Public Class frmMainMDI
                     End If
                 End If
             Next
+            colMO.Dispose()
+            objMOS.Dispose()
         End If
 
         If g_sGartatiaKey = "GartatiaKey" Then

@@ -36,6 +36,9 @@ Namespace Global.System.Management
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return m_List.GetEnumerator()
         End Function
+        ''' <summary>Nothing to release here: the list is plain memory.</summary>
+        Public Sub Dispose()
+        End Sub
     End Class
 
     Public Class ManagementException
@@ -49,6 +52,9 @@ Namespace Global.System.Management
         Private ReadOnly m_sQuery As String
         Public Sub New(ByVal queryString As String)
             m_sQuery = queryString
+        End Sub
+        ''' <summary>Nothing to release here: no query handle is held.</summary>
+        Public Sub Dispose()
         End Sub
 
         ''' <summary>Runs the query; only the class Win32_NetworkAdapterConfiguration is known here.</summary>
