@@ -154,6 +154,7 @@ Partial Public Class frmMainMDI
         ' The port is reopened with fixed settings, whatever baud rates were checked for the
         ' search.
         SetSerialPortMDI(9600, "n", 8, 1)
+        Err.Clear()
         SerialPort1.Open()
         If Err.Number > 0 Then
             Return False
