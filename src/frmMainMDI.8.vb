@@ -64,6 +64,7 @@ Partial Public Class frmMainMDI
             Application.DoEvents()
 
             '清空接收缓冲区（串口缓冲区里的数据）
+            Err.Clear()
             If modOperationMDI.SerialPort1.IsOpen Then
                 modOperationMDI.SerialPort1.DiscardInBuffer()
                 modOperationMDI.SerialPort1.DiscardOutBuffer()
@@ -91,6 +92,7 @@ Partial Public Class frmMainMDI
                 If frmCOM.chkBaudRate(iBaudRateIndex_chkBaudRate).Checked Then
 
                     '清空接收缓冲区（串口缓冲区里的数据）
+                    Err.Clear()
                     If modOperationMDI.SerialPort1.IsOpen Then
                         modOperationMDI.SerialPort1.DiscardOutBuffer()
                     End If
@@ -119,6 +121,7 @@ Partial Public Class frmMainMDI
                         Application.DoEvents()
                         If frmCOM.radSettings(iSettingsIndex_radSettings).Checked Then
                             '清空接收缓冲区（串口缓冲区里的数据）
+                            Err.Clear()
                             If modOperationMDI.SerialPort1.IsOpen Then
                                 modOperationMDI.SerialPort1.DiscardOutBuffer()
                             End If
