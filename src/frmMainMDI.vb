@@ -27,12 +27,12 @@ Partial Public Class frmMainMDI
     ''' point named in Alias.
     ''' </summary>
     Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" ( _
-                    ByVal hwnd As Long, _
+                    ByVal hwnd As IntPtr, _
                     ByVal lpOperation As String, _
                     ByVal lpFile As String, _
                     ByVal lpParameters As String, _
                     ByVal lpDirectory As String, _
-                    ByVal nShowCmd As Long) As Long
+                    ByVal nShowCmd As Integer) As Integer
     '#####################################################################################################
 
     'Declare SetLocaleInfo API

@@ -82,8 +82,8 @@ int SetLocaleInfoA(int Locale, int LCType, const char *lpLCData)
 
 /* shell32: HINSTANCE ShellExecuteA(HWND, LPCSTR op, LPCSTR file, LPCSTR params, LPCSTR dir, INT).
  * Returns a value above 32 on success, SE_ERR_FNF (2) or SE_ERR_NOASSOC (31) otherwise. */
-long ShellExecuteA(long hwnd, const char *lpOperation, const char *lpFile,
-                   const char *lpParameters, const char *lpDirectory, long nShowCmd)
+long ShellExecuteA(void *hwnd, const char *lpOperation, const char *lpFile,
+                   const char *lpParameters, const char *lpDirectory, int nShowCmd)
 {
     char *argv[3];
     pid_t pid;
