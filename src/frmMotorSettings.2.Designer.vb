@@ -160,7 +160,7 @@ Partial Class frmMotorSettings
         Me.SSTabMain.SelectedIndex = 0
         Me.SSTabMain.Size = New System.Drawing.Size(700, 600)
         Me.SSTabMain.TabIndex = 82
-        Me.ToolTip1.SetToolTip(Me.SSTabMain, "20 ~ 80")
+        Me.ToolTip1.SetToolTip(Me.txtButtonMode3, "20 ~ 80")
         '
         'TabStepC1
         '
