@@ -26,7 +26,7 @@ Partial Public Class frmMotorSettings
 		Dim strResponse As String = ""
 		Dim strBuffer As String = ""
 		'--- Check input range
-		On Error Resume Next
+		On Error GoTo InputOverflow
 
 		Select Case iIndex
 			Case 1
@@ -280,6 +280,7 @@ Partial Public Class frmMotorSettings
 					optButtonMode = optButtonMode6 : optTableMode = optTableMode6
 				End With
 		End Select
+		On Error Resume Next
 		'--- Update Control Mode
 		intRegAddress = iIndex
 		' Control mode is written to the register whose number equals the channel number: 0 for
@@ -482,6 +483,13 @@ SkipFrequency:
 
 		' Reached only after every write above has succeeded.
 		MsgBox(g_strUpdateSuccess & Space(6), MsgBoxStyle.Information, "DRADETO")
+		Exit Sub
+
+InputOverflow:
+		' A grid value that does not fit in an Integer is marked out of range, so the range
+		' check that follows rejects the row.
+		Value = -1
+		Resume Next
 	End Sub
 
 	''' <summary>
