@@ -133,12 +133,12 @@ Partial Public Class frmMotorSettings
                 Next
             End With
             cmdRestoreCh1.Text = g_strCmdRestore
-            cmdRestoreCh3.Text = g_strCmdRestore
-            cmdRestoreCh4.Text = g_strCmdRestore
+            cmdRestoreCh5.Text = g_strCmdRestore
+            cmdRestoreCh6.Text = g_strCmdRestore
 
             cmdUpdateCh1.Text = g_strCmdUpdate
-            cmdUpdateCh3.Text = g_strCmdUpdate
-            cmdUpdateCh4.Text = g_strCmdUpdate
+            cmdUpdateCh5.Text = g_strCmdUpdate
+            cmdUpdateCh6.Text = g_strCmdUpdate
 
             TabStepC1.Text = LoadLangString("1067") + LoadLangString("1069") + "1"
             TabDCC3.Text = LoadLangString("1068") + LoadLangString("1069") + "3"
