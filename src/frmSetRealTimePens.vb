@@ -187,7 +187,7 @@ Public Class frmSetRealTimePens
         End If
         ' OleDb binds the ? placeholders by position, not by name, so these parameters must be
         ' added in the same order as the columns in the SQL text.
-        objCmd.Parameters.AddWithValue("@sData", cboPen.Text & Val(txtPen.Text))
+        objCmd.Parameters.AddWithValue("@sData", If(cboPen.Text = "None", "None", cboPen.Text & Val(txtPen.Text)))
         objCmd.Parameters.AddWithValue("@iMax", Val(txtMax.Text))
         objCmd.Parameters.AddWithValue("@iHigh", Val(txtHigh.Text))
         objCmd.Parameters.AddWithValue("@iLow", Val(txtLow.Text))
