@@ -9,10 +9,10 @@ Partial Public Class frmSettingAdvTimer
 #Region "FORM PROPERTIES"
 
     ''' <summary>
-    ''' Activated fires on every activation, not just the first show, so focus returns to txtHourOn
-    ''' each time.
+    ''' Shown fires only on the first show, so focus is put on txtHourOn once and is not moved
+    ''' again when the form is reactivated.
     ''' </summary>
-    Private Sub frmSettingAdvTimer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSettingAdvTimer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         txtHourOn.Focus()
 
