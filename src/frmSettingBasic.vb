@@ -476,10 +476,10 @@ Public Class frmSettingBasic
             intMinFromSetting = CInt(txtMinOn.Text)
             intMinToSetting = CInt(txtMinOff.Text)
 
-            ' Midnight crossing is decided from the hours. When the start hour is later, the stop
-            ' moves to the next day. For example, 22:30-02:15 gives start 1350 and finish 26*60+15
+            ' Midnight crossing is decided from the start and stop times. When the start is later,
+            ' the stop moves to the next day. For example, 22:30-02:15 gives start 1350 and finish 26*60+15
             ' = 1575.
-            If intHourFromSetting > intHourToSetting Then
+            If intHourFromSetting > intHourToSetting Or (intHourFromSetting = intHourToSetting And intMinFromSetting > intMinToSetting) Then
                 intHourToSetting = intHourToSetting + 24
                 flgMidnight = True
             End If
@@ -501,7 +501,9 @@ Public Class frmSettingBasic
             frmWTimer.f_sMinStop = ""
 
             frmWTimer.f_sDurationHourOn = ""
+            frmWTimer.f_sDurationMinOn = ""
             frmWTimer.f_sDurationHourOff = ""
+            frmWTimer.f_sDurationMinOff = ""
 
             frmWTimer.f_sEditAction = "Timer"
 
@@ -541,7 +543,7 @@ Public Class frmSettingBasic
             intMinToSetting = CInt(txtMinTo.Text)
 
             ' The same next-day rule applies as for the timer: 23:00-01:00 gives 1380-1500.
-            If intHourFromSetting > intHourToSetting Then
+            If intHourFromSetting > intHourToSetting Or (intHourFromSetting = intHourToSetting And intMinFromSetting > intMinToSetting) Then
                 intHourToSetting = intHourToSetting + 24
                 flgMidnight = True
             End If
@@ -611,7 +613,7 @@ Public Class frmSettingBasic
                     intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinTo)
                     ' The record passes midnight, so its end is moved into the next day. For
                     ' example, 23:00-01:30 becomes 1380-1530.
-                    If intHourFromRec > intHourToRec Then
+                    If intMinFromRec > intMinToRec Then
                         intHourToRec = intHourToRec + 24
                         intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinTo)
 
