@@ -474,9 +474,19 @@ Public Class frmTree
 
                             Dim sResult As String = ""
 
-                            ' g_strClientType is not set in this branch. It keeps the value from
-                            ' the last Ethernet node handled above, taken from that node's
-                            ' connection type.
+                            ' g_strClientType is set here from the connection type stored for
+                            ' the module's IP node.
+                            Select Case g_arrCOMModule(g_iModuleIndex).sConnection
+                                Case "Modbus TCP/IP"
+                                    g_strClientType = "TCP"
+                                Case "Modbus UDP/IP"
+                                    g_strClientType = "UDP"
+                                Case "Modbus RTU Over TCP/IP"
+                                    g_strClientType = "TCP_RTU"
+                                Case "Modbus RTU Over UDP/IP"
+                                    g_strClientType = "UDP_RTU"
+                            End Select
+
                             If (g_strClientType = "TCP") Or (g_strClientType = "TCP_RTU") Then
                                 ' The IP node's text is passed as the local address; the module's
                                 ' server IP is the remote end.
@@ -1214,15 +1224,15 @@ ExitTree:
     End Sub
 
     ''' <summary>
-    ''' Runs on its own thread, started by ConnectTcpClient just before Connect.
+    ''' Closes the client given to it if it has not connected after the timeout. Runs on its own
+    ''' thread, started by ConnectTcpClient just before Connect.
     ''' </summary>
-    Private Sub CheckConnect()
-        Dim client As Net.Sockets.TcpClient = g_TcpClient
-        Threading.Thread.Sleep(g_iConnectTimeout)
+    Private Sub CheckConnectClient(ByVal oClient As System.Net.Sockets.TcpClient, ByVal iTimeout As Integer)
+        Threading.Thread.Sleep(iTimeout)
 
         On Error Resume Next
-        If client.Connected = False Then
-            client.Close()
+        If oClient.Connected = False Then
+            oClient.Close()
         End If
     End Sub
 
@@ -1259,7 +1269,9 @@ ExitTree:
             ' The watchdog must start before Connect, which blocks this thread. After
             ' g_iConnectTimeout milliseconds it closes a client that has not connected, so a
             ' Connect still waiting ends in an exception and the failure text is returned.
-            Dim CheckConnectThread As New Threading.Thread(AddressOf CheckConnect)
+            Dim oWatchClient As System.Net.Sockets.TcpClient = g_TcpClient
+            Dim iWatchTimeout As Integer = g_iConnectTimeout
+            Dim CheckConnectThread As New Threading.Thread(Sub() CheckConnectClient(oWatchClient, iWatchTimeout))
             CheckConnectThread.Start()
 
             g_TcpClient.Connect(sServerIP, iPortTx)
@@ -1325,7 +1337,12 @@ ExitTree:
             g_UdpSendClient = New System.Net.Sockets.UdpClient(sServerIP, iPortTx)
             ' UdpClient(port) listens on that port on every local address. A port already in use
             ' throws and gives the failure message.
-            g_UdpReceClient = New System.Net.Sockets.UdpClient(iPortRx)
+            Try
+                g_UdpReceClient = New System.Net.Sockets.UdpClient(iPortRx)
+            Catch exRx As Exception
+                g_UdpSendClient.Close()
+                Throw
+            End Try
 
         Catch ex As Threading.ThreadAbortException
             frmNone.lblMessage.Text = LoadLangString("1201") & " " & sServerIP
