@@ -213,6 +213,7 @@ Partial Public Class frmWTimer
 
         'Invalid file / corrupted template ?
         If UBound(arrFileLines) < 50 Then
+            m_sTmrFName = sFileHold   'to restore back the previous value
             MsgBox("The file is corrupted.", MsgBoxStyle.Exclamation, "ATC")
             Exit Sub
         End If
