@@ -169,6 +169,18 @@ Partial Public Class frmWTimer
 					Exit Function
 				End If
 
+				'Verify off time column-----------------------------------------------------
+				sTmpVal = arrFileRows(iRowSt).sCol(9)
+				If VB.Len(sTmpVal) = 5 Then
+					If Not VerifyTime(sTmpVal, 23, 59) Then
+						VerifyLoadingTimer = False
+						Exit Function
+					End If
+				ElseIf Not VB.Len(sTmpVal) = 0 Then
+					VerifyLoadingTimer = False
+					Exit Function
+				End If
+
 			End If
 
 			' Columns 2 to 8 are the seven flags after the time in column 1. Each must be "0" or
