@@ -378,7 +378,11 @@ Partial Public Class frmWTimer
                     iTemp += 64
                 End If
 
-                sTimerStarthr = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
+                If iTemp = 0 Then
+                    sTimerStarthr = "FF00"
+                Else
+                    sTimerStarthr = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
+                End If
 
                 If optTimer2.Checked = True Then
                     '' Timer option
@@ -428,7 +432,11 @@ Partial Public Class frmWTimer
                         iTemp += 64
                     End If
 
-                    sTimerStopthr = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
+                    If iTemp = 0 Then
+                        sTimerStopthr = "FF00"
+                    Else
+                        sTimerStopthr = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
+                    End If
 
                     sRegisterValue = sRegisterValue & sHour & sMin & sTimerStopthr
 
