@@ -206,10 +206,10 @@ Partial Public Class frmWTimer
                 If optTimer1.Checked = True Then Call SetPositionAdvanceTimer1()
                 If optTimer1.Checked = True Then f_iSelectedIndex1 = GridAdvTimer1.CurrentRow.Index
                 If optPulse1.Checked = True Then Call SetPositionAdvancePulse1()
-                If optPulse1.Checked = True Then f_iSelectedIndex2 = GridAdvPulse1.CurrentRow.Index
+                If optPulse1.Checked = True Then f_iSelectedIndex1 = GridAdvPulse1.CurrentRow.Index
 
                 If optTimer2.Checked = True Then Call SetPositionAdvanceTimer2()
-                If optTimer2.Checked = True Then f_iSelectedIndex1 = GridAdvTimer2.CurrentRow.Index
+                If optTimer2.Checked = True Then f_iSelectedIndex2 = GridAdvTimer2.CurrentRow.Index
                 If optPulse2.Checked = True Then Call SetPositionAdvancePulse2()
                 If optPulse2.Checked = True Then f_iSelectedIndex2 = GridAdvPulse2.CurrentRow.Index
             End If
