@@ -192,9 +192,12 @@ Partial Public Class frmWTimer
                     k = Val("&H" & sPart)
 
                     .Rows(i).Cells(1).Value = sTimerInfo
+                    For iDay As Integer = 2 To 16
+                        If iDay <> 9 Then .Rows(i).Cells(iDay).Value = False
+                    Next iDay
 
                     ' Day flags are bits 64 down to 1 of the register, mapped in that order to
-                    ' columns 2 to 8. In this branch cells are only set to True, never to False.
+                    ' columns 2 to 8. In this branch day cells are cleared first, then set to True.
                     If (j And 64) = 64 Then
                         .Rows(i).Cells(2).Value = True
                     End If
@@ -263,6 +266,9 @@ Partial Public Class frmWTimer
                     j = Val("&H" & sPart)
 
                     .Rows(i).Cells(1).Value = sTimerInfo
+                    For iDay As Integer = 2 To 8
+                        .Rows(i).Cells(iDay).Value = False
+                    Next iDay
                     If (j And 64) = 64 Then
                         .Rows(i).Cells(2).Value = True
                     End If
@@ -377,6 +383,7 @@ Partial Public Class frmWTimer
             cmdDown(GridAdvPulse1, f_iSelectedIndex1, 8)
             SortHeaderNo(GridAdvPulse1)
         End If
+        Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
     Private Sub cmdDown2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDown2.Click
@@ -390,6 +397,7 @@ Partial Public Class frmWTimer
             cmdDown(GridAdvPulse2, f_iSelectedIndex2, 8)
             SortHeaderNo(GridAdvPulse2)
         End If
+        Me.Text = m_sFormTitle & m_sTmrFName & "*"
     End Sub
 
     ''' <summary>
