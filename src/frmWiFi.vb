@@ -40,6 +40,7 @@ Public Class frmWiFi
             cboPower.Text = ""
             cboChannel.Text = ""
             MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")
+            cmdOK.Enabled = False
             Exit Sub
         Else
             ' The reply holds 119 registers from 9160 as 4 hex digits each, so register 9160+n
@@ -394,6 +395,7 @@ Public Class frmWiFi
         sStr = Mid(sTemp, 1, 128)
         sMask = Mid(sTemp, 129, 128)
         sData = Modbus10H_RTU(f_iStation, 9194, 32, sStr)
+        If g_strErrMessage <> "OK" Then GoTo CheckResult
         System.Threading.Thread.Sleep(100)
         sData = Modbus10H_RTU(f_iStation, 9226, 32, sMask)
         If g_strErrMessage <> "OK" Then GoTo CheckResult
