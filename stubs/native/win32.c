@@ -35,17 +35,17 @@
 
 extern char **environ;
 
-/* user32: BOOL LockWindowUpdate(HWND). The Declare passes and returns a Long (64-bit). */
-long LockWindowUpdate(long hwndLock)
+/* user32: BOOL LockWindowUpdate(HWND). The Declare passes an IntPtr and returns an Integer. */
+int LockWindowUpdate(void *hwndLock)
 {
     (void)hwndLock;
     return 1;
 }
 
-/* kernel32: void Sleep(DWORD). The Declare passes a Long; only the DWORD part counts. */
-void Sleep(long dwMilliseconds)
+/* kernel32: void Sleep(DWORD). The Declare passes an Integer. */
+void Sleep(unsigned int dwMilliseconds)
 {
-    unsigned int ms = (unsigned int)dwMilliseconds;
+    unsigned int ms = dwMilliseconds;
     struct timespec ts;
     ts.tv_sec = ms / 1000;
     ts.tv_nsec = (long)(ms % 1000) * 1000000L;
