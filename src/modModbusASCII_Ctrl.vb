@@ -115,14 +115,14 @@ SUS_Ret:
         sSta = Right$("0" & Hex(iStation), 2)
         sStartCoil = Right$("000" & Hex(sStartCoil), 4)
         sCoilCount = Right$("000" & Hex(iCoilCount), 4)
-        sData = sSta & "01" & sStartCoil & sCoilCount
+        sData = sSta & "02" & sStartCoil & sCoilCount
         'calculate LRC
         sLRC = LRC(sData)
 
         sSendData = ":" & sData & sLRC & vbCrLf
         iTxDataLen = 17
         iRetDataLen = 11 + Ceil(iCoilCount, 8) * 2
-        sRetData = BinaryMode_Transceiver("01H", sSendData, iRetDataLen)
+        sRetData = BinaryMode_Transceiver("02H", sSendData, iRetDataLen)
         If g_strErrMessage = "Stop polling" Or g_strErrMessage = "Timeout" Then
             Modbus02H_ASCII_Ctrl = ""
             Exit Function
@@ -360,8 +360,9 @@ SUS_Ret:
         sSendData = ":" & sData & sLRC & vbCrLf
         iTxDataLen = Len(sSendData) / 2
         iRetDataLen = 17
-        ' g_flgForcedLeave is not cleared here, so a True left by an earlier call makes the
+        ' g_flgForcedLeave is cleared here, so a True left by an earlier call does not make the
         ' transceiver stop before reading.
+        g_flgForcedLeave = False
         m_iCount = 0
         Do While (1)
             sRetData = BinaryMode_Transceiver("10H", sSendData, iRetDataLen)
@@ -390,7 +391,7 @@ SUS_Ret:
         Modbus10H_ASCII_Ctrl = ""
         Exit Function
 SUS_Ret:
-        Modbus10H_ASCII_Ctrl = Mid(sRetData, 7, 4 * iRegisterCount)
+        Modbus10H_ASCII_Ctrl = Mid(sRetData, 9, 4)
     End Function
     Public Function ModbusDCH_ASCII_Ctrl(ByVal iStation As Integer, ByVal sStartRegister As String, ByVal iRegisterCount As Integer, ByVal sSetData As String) As String
         Dim sSendData As String
@@ -415,6 +416,7 @@ SUS_Ret:
         sSendData = ":" & sData & sLRC & vbCrLf
         iTxDataLen = Len(sSendData) / 2
         iRetDataLen = 17
+        g_flgForcedLeave = False
         m_iCount = 0
         Do While (1)
             sRetData = BinaryMode_Transceiver("DCH", sSendData, iRetDataLen)
@@ -636,15 +638,16 @@ SUS_Ret:
             sStream = sStream & Chr(b(i))
         Next
         ' The reply is accepted only when the byte count read equals iRetDataLen exactly, counting
-        ' ':' and CR LF. A longer or shorter reply never passes.
-        If ErrCode = iRetDataLen Then
+        ' ':' and CR LF, or when it is an 11-char exception reply. Any other length never passes.
+        If ErrCode = iRetDataLen Or (ErrCode = 11 And Val("&H" & Mid$(sStream, 4, 2)) = Val("&H" & sFunCode) + Val("&H" & "80")) Then
             'ok!!
         Else
             ' Inside the timeout window (e.g. g_iTimeout 500 on retry 1 gives 510 ms) and before
-            ' the fourth retry, this returns "" without touching g_strErrMessage. Callers see the
-            ' empty reply and retry. From m_iCount = 3 on, a short reply is always logged as
-            ' Timeout.
+            ' the fourth retry, this returns "" with g_strErrMessage set to Timeout, unlogged.
+            ' Callers see the empty reply and retry. From m_iCount = 3 on, a short reply is always
+            ' logged as Timeout.
             If curTickCount - lastTickCount < g_iTimeout + m_iCount * 10 And m_iCount < 3 Then
+                g_strErrMessage = "Timeout"
                 BinaryMode_Transceiver = ""
                 Exit Function
             Else
@@ -663,7 +666,7 @@ SUS_Ret:
             ' An exception reply carries the request function code plus &H80 in the function
             ' field.
             If Val("&H" & sRet_Code) = Val("&H" & sFunCode) + Val("&H" & "80") Then
-                iExcCode = CInt(Val("&H" & Mid$(sStream, 5, 2)))
+                iExcCode = CInt(Val("&H" & Mid$(sStream, 6, 2)))
                 If iExcCode = 1 Then
                     g_strErrMessage = "Illegal Function - " & sFunCode
                 ElseIf iExcCode = 2 Then
