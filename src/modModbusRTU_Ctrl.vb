@@ -186,7 +186,7 @@ Module modModbusRTU_Ctrl
         sStation = Microsoft.VisualBasic.Right("0" & (Hex(iStation)), 2)
         sStartCoil = Microsoft.VisualBasic.Right("000" & (Hex(sStartCoil)), 4)
         sCoilCount = Microsoft.VisualBasic.Right("000" & (Hex(iCoilCount)), 4)
-        sFunCode = "01"
+        sFunCode = "02"
 
         sTx = sStation & sFunCode & sStartCoil & sCoilCount
         sCRC16 = CRC16(sTx)
@@ -393,6 +393,7 @@ Module modModbusRTU_Ctrl
         ' The reply is a fixed 8 bytes, whatever the register count.
         iRetDataLen = 8 '20130808 Add
         Dim sRx As String
+        g_flgForcedLeave = False
         m_iCount = 0
         Do
             sRx = BinaryMode_Transceiver("10H", sTxCRC16, iRetDataLen)
@@ -435,6 +436,7 @@ Module modModbusRTU_Ctrl
         iTxLen = Microsoft.VisualBasic.Len(sTxCRC16) / 2
         iRetDataLen = 8 '20130808 Add
         Dim sRx As String
+        g_flgForcedLeave = False
         m_iCount = 0
         Do
             sRx = BinaryMode_Transceiver("DCH", sTxCRC16, iRetDataLen)
@@ -647,18 +649,21 @@ Module modModbusRTU_Ctrl
             For i = 0 To iRxBufSize - 1
                 sRxCRC16 = sRxCRC16 & Right("00" & Hex(bRx(i)), 2) '20130725
             Next
-            If iTxBufSize <> iRetDataLen Then '20130312 Mod
-                ' Below the time limit and before the fourth attempt, a short reply returns ""
-                ' without setting g_strErrMessage, and the caller retries. The limit grows 10 ms
+            If iTxBufSize <> iRetDataLen And Not (iTxBufSize = 5 And Val("&H" & Mid(sRxCRC16, 3, 2)) = Val("&H" & sFunCode) + Val("&H80")) Then '20130312 Mod
+                ' Below the time limit and before the fourth attempt, a short reply sets
+                ' g_strErrMessage to "Timeout" and returns "", and the caller retries. The limit grows 10 ms
                 ' per retry, e.g. g_iTimeout 200 with m_iCount 2 gives 220 ms.
-                If ((dblTimeMax - dblTimeMin) >= g_iTimeout + (m_iCount * 10) Or m_iCount >= 3) = False Then Return "" '20130304 modify m_iCount * 20 to * 10
+                If ((dblTimeMax - dblTimeMin) >= g_iTimeout + (m_iCount * 10) Or m_iCount >= 3) = False Then
+                    g_strErrMessage = "Timeout"
+                    Return "" '20130304 modify m_iCount * 20 to * 10
+                End If
                 g_strErrMessage = "Timeout" '20130304 add
                 sCombineErrMsg = Now & VB.Space(1) & g_iLogNumber & ", " & m_iCount & ",  RTU-08, " & frmMain.SerialPort1.BaudRate & ", " & sFunCode & ", " & g_strErrMessage & ", " & sTx & ", " & sRxCRC16 & vbCrLf
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\ErrMsg.log", sCombineErrMsg, True, System.Text.Encoding.Default)
                 Return ""
             End If
 
-            ' Reached only when the received byte count equalled iRetDataLen.
+            ' Reached only when the received byte count equalled iRetDataLen, or was a 5-byte exception reply.
             Dim sRxFunCode As String = Mid(sRxCRC16, 3, 2) '20130603
             If Len(sRxCRC16) > 0 Then
                 ' A reply whose function code is the sent code plus 80 hex is an exception reply;
