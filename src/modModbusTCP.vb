@@ -103,12 +103,14 @@ Module modModbusTCP
         Dim sStationID As String = Right("0" & Hex(iStation), 2)
         Dim sStartRegister As String = Right("000" & Hex(sStartCoil), 4)
         Dim sCoilCount As String = Right("000" & Hex(iCoilCount), 4)
+        Dim THeaderTCP As String = "00000000"
+        Dim HeaderHi As String = Mid(THeaderTCP, 1, 4), HeaderLo As String = Mid(THeaderTCP, 5, 4)
 
         '02H transmit
-        Dim sTransmit As String = sStationID & "01" & sStartRegister & sCoilCount
+        Dim sTransmit As String = HeaderLo & HeaderHi & "0006" & sStationID & "02" & sStartRegister & sCoilCount
         Dim s As String = sTransmit
         iRetDataLen = CInt(Len(s) / 2) '2 Byte Checksum
-        iRetDataLen = 5 + Ceil(iCoilCount, 8)
+        iRetDataLen = 9 + Ceil(iCoilCount, 8)
 
         ' It is sent once with no retry. Cancel, timeout or disconnect returns "".
         Dim sData As String = BinaryMode_Transceiver("02H", s, iRetDataLen)
@@ -123,7 +125,7 @@ Module modModbusTCP
             Return ""
         End If
         '解析資料
-        Modbus02H_TCP = Mid(sData, 7, (iCoilCount + 7) \ 8 * 2)
+        Modbus02H_TCP = Mid(sData, 19, (iCoilCount + 7) \ 8 * 2)
 
     End Function
 
@@ -400,7 +402,7 @@ Module modModbusTCP
         sBytesCount = Right("00" & Hex(iRetDataLen), 2)
 
         '0FH transmit
-        Dim sTransmit As String = HeaderLo & HeaderHi & "0008" & sStationID & "0F" & sContactCoil & sCoilCount & _
+        Dim sTransmit As String = HeaderLo & HeaderHi & Right("000" & Hex(7 + iRetDataLen), 4) & sStationID & "0F" & sContactCoil & sCoilCount & _
                                   sBytesCount & sData
         ' The reply is a 7-byte header plus function code, start coil and coil count, which make
         ' 12 bytes.
@@ -463,6 +465,7 @@ Module modModbusTCP
         Dim sTransmit As String = HeaderLo & HeaderHi & sCmdLen & sStationID & "10" & sStartValue & sRegCount & sByteCount & sSetData
         ' The reply echoes the start address and register count: 12 bytes in all.
         iRetDataLen = 12
+        g_flgForcedLeave = False
         While (True)
             s = BinaryMode_Transceiver("10H", sTransmit, iRetDataLen)
             If g_strErrMessage = g_str0921 Then
@@ -490,7 +493,7 @@ Module modModbusTCP
             End If
         End While
         '解析資料
-        Modbus10H_TCP = Mid(s, 9, 4 * iRegisterCount)
+        Modbus10H_TCP = Mid(s, 17, 4 * iRegisterCount)
 
     End Function
 
@@ -509,6 +512,7 @@ Module modModbusTCP
         Dim s As String = sTransmit
         iRetDataLen = CInt(Len(s) / 2) '2 Byte Checksum
         iRetDataLen = 4 + 4
+        g_flgForcedLeave = False
         sData = BinaryMode_Transceiver("DCH", s, iRetDataLen)
         If g_strErrMessage = g_str0921 Then
             Return ""
@@ -543,6 +547,7 @@ Module modModbusTCP
         sTx = sTransmit
         iRetDataLen = CInt(Len(sTx) / 2)
         iRetDataLen = 8
+        g_flgForcedLeave = False
         While (True)
             sRecData = BinaryMode_Transceiver("DCH", sTx, iRetDataLen)
             If g_strErrMessage = g_str0921 Then
@@ -713,6 +718,7 @@ Module modModbusTCP
                 End If
                 Do
                     j = Int(Now.Ticks / 10000)
+                    iNBytesRead = 0
                     If g_strClientType = "TCP" Then
                         If rx.DataAvailable AndAlso rx.CanRead Then
                             ' The buffer holds iRetDataLen + 1 bytes, but at most iRetDataLen are
