@@ -163,7 +163,7 @@ ErrHandler:
                     ' copy of the template.
                     g_cnControl.Close()
                     sTemplate = Application.StartupPath & "\ARAnalogTemplate.mdb"
-                    Rename(sPath, sBackupFileName & ".mdb")
+                    Rename(sPath, Application.StartupPath & "\" & sBackupFileName & ".mdb")
                     FileCopy(sTemplate, sPath)
 
                     Dim sConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\" & sFileName & ".mdb"
@@ -173,7 +173,7 @@ ErrHandler:
                 Case "ARController"
                     g_cnControl.Close()
                     sTemplate = Application.StartupPath & "\ARControllerTemplate.mdb"
-                    Rename(sPath, sBackupFileName & ".mdb")
+                    Rename(sPath, Application.StartupPath & "\" & sBackupFileName & ".mdb")
                     FileCopy(sTemplate, sPath)
 
                     Dim sConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\" & sFileName & ".mdb"
@@ -183,7 +183,7 @@ ErrHandler:
                 Case "ARController_53"
                     g_cnControl.Close()
                     sTemplate = Application.StartupPath & "\ARControllerTemplate_53.mdb"
-                    Rename(sPath, sBackupFileName & ".mdb")
+                    Rename(sPath, Application.StartupPath & "\" & sBackupFileName & ".mdb")
                     FileCopy(sTemplate, sPath)
 
                     Dim sConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\" & sFileName & ".mdb"
