@@ -565,9 +565,9 @@ Partial Public Class frmMain
         Thread.Sleep(1)
 
         ' The 1188/1189/2188/2189 family takes six registers from address 301. The 5188-style
-        ' family takes seven, with a leading "0000" word before the same six. Any other module
-        ' type, or a protocol other than RTU or ASCII, leaves strFunctionCode empty and ends in
-        ' the timeout branch.
+        ' family takes seven, with a leading word for the weekday of the entered date (Sunday 0)
+        ' before the same six. Any other module type, or a protocol other than RTU or ASCII,
+        ' leaves strFunctionCode empty and ends in the timeout branch.
         If m_sModuleType = "1188" Or m_sModuleType = "1189" Or m_sModuleType = "2188" Or m_sModuleType = "2189" Then
             If m_sProtocol = "RTU" Then
                 strFunctionCode = ModbusDCH_RTU(m_iStation, 301, 6, strYear)
@@ -576,9 +576,9 @@ Partial Public Class frmMain
             End If
         ElseIf m_sModuleType = "5188" Or m_sModuleType = "5189" Or m_sModuleType = "5190" Or m_sModuleType = "5191" Or m_sModuleType = "5288" Or m_sModuleType = "5289" Or m_sModuleType = "5290" Or m_sModuleType = "5388" Or m_sModuleType = "5389" Or m_sModuleType = "5390" Or m_sModuleType = "6188" Or m_sModuleType = "6189" Then
             If m_sProtocol = "RTU" Then
-                strFunctionCode = ModbusDCH5188_RTU(m_iStation, 301, 7, "0000" & strYear)
+                strFunctionCode = ModbusDCH5188_RTU(m_iStation, 301, 7, Strings.Right("000" & Hex(CInt(udtDate.DayOfWeek)), 4) & strYear)
             ElseIf m_sProtocol = "ASCII" Then
-                strFunctionCode = ModbusDCH5188_ASCII(m_iStation, 301, 7, "0000" & strYear)
+                strFunctionCode = ModbusDCH5188_ASCII(m_iStation, 301, 7, Strings.Right("000" & Hex(CInt(udtDate.DayOfWeek)), 4) & strYear)
             End If
         End If
 
