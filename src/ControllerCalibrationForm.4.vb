@@ -489,7 +489,12 @@ Label1:
         Try
 
             g_UdpSendClient = New UdpClient(sServerIP, iPortTx)
-            g_UdpReceClient = New UdpClient(iPortRx)
+            Try
+                g_UdpReceClient = New UdpClient(iPortRx)
+            Catch
+                g_UdpSendClient.Close()
+                Throw
+            End Try
 
 
         Catch eax As System.Threading.ThreadAbortException
