@@ -475,4 +475,22 @@ Public Class FrmMainTests
             End Sub,
             Function(f) f.TreeView1.Nodes(0).Nodes(0).Nodes.Count = 0)
     End Sub
+
+    <Fact>
+    Public Sub ClockUpdateOfTheOldMainWindowWithItsTimeLeftEmptyAsksForAValidTime()
+        Dim f = OpenFromTreeAs4848(33, 35)
+        SelectInOldMainWindow(f, "(35)5288")
+        Assert.True(Ui.WaitFor(Function() f.txtDec1188.Text <> ""))
+        Ui.Messages.Clear()
+        ' A date picked from the lists (which enables Update) after a timeout has cleared the boxes.
+        Ui.Run(Sub()
+                   f.TimerSearch1188.Enabled = False
+                   f.cboControllerRTCYear.Text = "2025" : f.cboControllerRTCMonth.Text = "6" : f.cboControllerRTCDay.Text = "15"
+                   f.txtControllerRTCHour.Text = "" : f.txtControllerRTCMin.Text = "" : f.txtControllerRTCSec.Text = ""
+                   f.cmdControllerUpdateRTC.Enabled = True
+                   f.BeginInvoke(New Action(Sub() f.cmdControllerUpdateRTC.PerformClick()))
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Any()))
+        Assert.Contains(LoadLangString("9014"), Ui.Messages(0))
+    End Sub
 End Class
