@@ -349,8 +349,8 @@ Partial Public Class ModuleSettingsForm4
 		' Index 0+16, address 1424+0. Channel 3 gives 19 and 1427.
 		frmForceAOMDI.f_iIndex = 16
 23760:    frmForceAOMDI.f_iValue = Val(FilterTextBox0.Text)
-		' Only the frequency handlers assign a minimum, giving the range 10 to 10000 instead of
-		' the 4000 maximum used for value and pulse width.
+		' The frequency handlers assign the range 10 to 10000 instead of
+		' the 0 to 4000 used for value and pulse width.
 		frmForceAOMDI.f_iMinValue = 10
 		frmForceAOMDI.f_iMaxValue = 10000
 		frmForceAOMDI.f_iAddr = 1424
