@@ -19,7 +19,7 @@ Partial Public Class ModuleSettingsForm5
         ' path that leaves this Sub before that call leaves the main window frozen.
         Call LockWindowUpdate(CLng(frmMainMDI.Handle))
         ' Record the designed Top of each scrollable block. VScrollBar1_ValueChanged offsets from
-        ' these saved values, so they must be taken before any scrolling happens.
+        ' these saved values, so the current scroll value is added back to each Top.
         iTop1 = grpARModules.Top + VScrollBar1.Value
         iTop2 = SSTabModule.Top + VScrollBar1.Value
         iTop3 = grpDO.Top + VScrollBar1.Value
