@@ -267,12 +267,14 @@ Partial Public Class ModuleSettingsForm5
         On Error Resume Next
 
         '清除 SerialPort1 輸出與輸入緩衝區 (在傳送指令之前)
-        SerialPort1.DiscardInBuffer()
-        SerialPort1.DiscardOutBuffer()
-        If Err.Number > 0 Then
-            g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
-            ComIsDisconnected()
-            Exit Sub
+        If g_isEthernetConnected = False Then
+            SerialPort1.DiscardInBuffer()
+            SerialPort1.DiscardOutBuffer()
+            If Err.Number > 0 Then
+                g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected
+                ComIsDisconnected()
+                Exit Sub
+            End If
         End If
 
         ' Station 0 always goes out with RTU framing, whatever g_sProtocol is.
