@@ -537,4 +537,16 @@ Public Class SettingsTests
         Assert.Equal({"1A", "26"}, station())
     End Sub
 
+    <Fact>
+    Public Sub EthernetDirectionButton1026WritesItsCoil()
+        ' Over Ethernet (RTU frames over TCP) the serial port is closed; the button still writes.
+        Dim peer = PlayModule("1026", "(1)1026", True)
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm4
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        Dim b = CType(Shown(f, "cmdDO1"), Button)
+        Ui.Run(Sub() b.Tag = "0")
+        Click(b, Function() peer.Coils.ContainsKey(113))
+        Assert.True(peer.Coils.ContainsKey(113) AndAlso peer.Coils(113))
+    End Sub
+
 End Class
