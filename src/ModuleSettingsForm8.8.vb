@@ -75,8 +75,9 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtMask1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask1.TextChanged
-        ' Any edit, including the assignments in SetLayout (TextChanged fires on programmatic
-        ' changes too), sets this flag.
+        If m_flgWritingIP Then Exit Sub
+        ' Any edit but the DHCP readback's, including the assignments in SetLayout (TextChanged
+        ' fires on programmatic changes too), sets this flag.
         m_flgBypassScanIP = True
         ' Three digits complete an octet, so focus jumps to the next box. Because this also fires
         ' from SetLayout, a three-digit value written there can move focus as well.
@@ -86,6 +87,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtMask2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask3.Focus()
@@ -93,6 +95,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtMask3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask4.Focus()
@@ -100,6 +103,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtMask4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway1.Focus()
@@ -195,6 +199,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtGway1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway1.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway2.Focus()
@@ -202,6 +207,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtGway2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway3.Focus()
@@ -209,6 +215,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtGway3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway4.Focus()
@@ -216,6 +223,7 @@ Partial Public Class ModuleSettingsForm8
     End Sub
 
     Private Sub txtGway4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         ' Last gateway box, so there is no next box to jump to; only the flag is set.
         m_flgBypassScanIP = True
     End Sub
