@@ -57,6 +57,7 @@ Partial Public Class ModuleSettingsForm9
             ' still sent to register 511 later.
             If Val(txtID.Text) < 1 Or Val(txtID.Text) > 255 Then
                 txtID.Focus()
+                Me.Cursor = Cursors.Default
                 MsgBox(LoadLangString("9034") & " 1 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
                 Exit Sub
             End If
