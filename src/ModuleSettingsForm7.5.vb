@@ -65,6 +65,7 @@ Partial Public Class ModuleSettingsForm7
             ' mode.
             If Val(txtID.Text) < 1 Or Val(txtID.Text) > 255 Then
                 txtID.Focus()
+                Me.Cursor = Cursors.Default
                 MsgBox(LoadLangString("9034") & " 1 ~ 255" _
                        & Space(6), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "DRADETO")
                 Exit Sub
