@@ -73,6 +73,7 @@ Partial Public Class ModuleSettingsForm8
             ' The ID range 1-255 is checked only in Remote mode.
             If Val(txtID.Text) < 1 Or Val(txtID.Text) > 255 Then
                 txtID.Focus()
+                Me.Cursor = Cursors.Default
                 MsgBox(LoadLangString("9034") & " 1 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "Fabrikam")
                 Exit Sub
             End If
