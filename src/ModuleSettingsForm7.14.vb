@@ -206,6 +206,10 @@ Partial Public Class ModuleSettingsForm7
             End If
         End If
 
+        If g_strErrMessage <> "OK" OrElse sData = "" Then
+            Exit Sub
+        End If
+
         ' Only one register is read, so the whole reply is a single four-digit value.
         txtCJC.Text = GetReadValue(sData)
     End Sub
