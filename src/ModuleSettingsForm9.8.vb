@@ -96,6 +96,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid3"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 128, 4, False)
         Else
@@ -131,6 +132,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid4"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 160, 4, False)
         Else
@@ -156,6 +158,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid5"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 608, 8, False)
         Else
@@ -207,6 +210,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid6"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 704, 8, False)
         Else
@@ -256,6 +260,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid7"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 800, 8, False)
         Else
@@ -313,6 +318,7 @@ Partial Public Class ModuleSettingsForm9
 
         If TimerSearch.Enabled = False Then Exit Sub
 
+        g_sLog = Mid(grpARModules.Text, 2, 4) & "Grid8"
         If _useTcp Then
             sBuffer = Modbus03H_TCP(g_iStation, 896, 8, False)
         Else
