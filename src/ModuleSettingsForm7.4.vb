@@ -215,9 +215,9 @@ Partial Public Class ModuleSettingsForm7
         SetIP()
 
         strTmp = Mid(strData, 461, 4)
-        ' The register is parsed as decimal digits, not hex. The result is used as an index into
+        ' The register is parsed as hex, like the others. The result is used as an index into
         ' the list, so it must be less than the item count.
-        cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val(strTmp))
+        cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val("&H" + strTmp))
 
         strTmp = Mid(strData, 465, 4)
         If strTmp = "0000" Then cboPower.Text = "Auto" Else cboPower.Text = Val("&H" + strTmp)
