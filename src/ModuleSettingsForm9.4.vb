@@ -392,7 +392,7 @@ Partial Public Class ModuleSettingsForm9
         strData1 = Mid(strData, 461, 4)
         ' The register value is used as an index into the list, so the list order must follow the
         ' module's numbering. An index beyond the list throws.
-        cboProtocolWiFi.Text = cboProtocolWiFi.Items.Item(Val(strData1))
+        cboProtocolWiFi.Text = cboProtocolWiFi.Items.Item(Val("&H" & strData1))
         '----- 0x03 Read Power
         strData1 = Mid(strData, 465, 4)
         If strData1 = "0000" Then
