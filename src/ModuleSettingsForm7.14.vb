@@ -403,7 +403,9 @@ Partial Public Class ModuleSettingsForm7
         str = lblSerialNumber.Text
         ' Hyphens are dropped before copying, so "AB-12" becomes "AB12".
         str = Replace(str, "-", "")
-        Clipboard.SetText(str)
+        If Not String.IsNullOrEmpty(str) Then
+            Clipboard.SetText(str)
+        End If
     End Sub
 
 End Class
