@@ -307,6 +307,8 @@ Partial Public Class ModuleSettingsForm9
         strSN = lblSerialNumber.Text
         ' Copies the serial without hyphens, so "AB-12-34" becomes "AB1234".
         strSN = Replace(strSN, "-", "")
-        Call Clipboard.SetText(strSN)
+        If Not String.IsNullOrEmpty(strSN) Then
+            Call Clipboard.SetText(strSN)
+        End If
     End Sub
 End Class
