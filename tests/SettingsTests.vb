@@ -549,4 +549,39 @@ Public Class SettingsTests
         Assert.True(peer.Coils.ContainsKey(113) AndAlso peer.Coils(113))
     End Sub
 
+    <Fact>
+    Public Sub WiFiDioDhcpAddressesKeepBeingReadBackInRemoteMode()
+        ' Remote mode (400 = 1) with DHCP (514 = 0): the poll reads the addresses the module got.
+        Dim peer = PlayModule("1251", "(1)1251", False)
+        peer.Regs(400) = 1
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm8
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        ' The module gets a new address, then a new mask, then another address: each shows up.
+        SyncLock peer.Regs
+            peer.Regs(499) = 10
+        End SyncLock
+        Assert.True(Ui.WaitFor(Function() f.txtIP1.Text = "10", 10000))
+        SyncLock peer.Regs
+            peer.Regs(503) = 255
+        End SyncLock
+        Assert.True(Ui.WaitFor(Function() f.txtMask1.Text = "255", 10000))
+        SyncLock peer.Regs
+            peer.Regs(499) = 11
+        End SyncLock
+        Assert.True(Ui.WaitFor(Function() f.txtIP1.Text = "11", 10000))
+    End Sub
+
+    <Fact>
+    Public Sub WiFiDioSerialNumberDoubleClickWithAnEmptyLabelThrowsNothing()
+        Dim peer = PlayModule("1251", "(1)1251", False)
+        Dim f = WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm8
+        Ui.Run(Sub() gs_CloseActiveForm(f))
+        ' A serial-number read that gets no reply leaves the label empty.
+        Ui.Run(Sub()
+                   f.lblSerialNumber.Text = ""
+                   GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lblSerialNumber, {EventArgs.Empty})
+               End Sub)
+        Assert.True(Ui.Run(Function() f.Visible))
+    End Sub
+
 End Class
