@@ -427,7 +427,9 @@ Partial Public Class WiFiSettingsForm
     Private Function isInNormalMode() As Boolean
         Dim sResponse As String
 
-        If g_sProtocol = "RTU" Then
+        If _useTcp Then
+            sResponse = Modbus03H_TCP(g_iStation, 223, 1, False)
+        ElseIf g_sProtocol = "RTU" Then
             sResponse = Modbus03H_RTU(g_iStation, 223, 1, False)
         Else
             sResponse = Modbus03H_ASCII(g_iStation, 223, 1, False)
