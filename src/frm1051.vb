@@ -513,6 +513,7 @@ Public Class frm1051
             Exit Sub
         End If
         If sPass <> sHex Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearch, True)
             Exit Sub
