@@ -415,6 +415,7 @@ Public Class frm3030
         sReadVal = Modbus06H_RTU(0, 64, sRegValue, False)
         Thread.Sleep(750)
         If sReadVal <> strWriteValue Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             Call ClearDIDOForTimeout("Disconnected")
             Call SettingForTimeout(g_strErrMessage, vbExclamation, TimerSearch, True)
             Exit Sub
