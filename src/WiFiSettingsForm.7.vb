@@ -108,6 +108,7 @@ Partial Public Class WiFiSettingsForm
         End If
 
         iPOAOD1V = CInt(txtAQ1POAO.Text)
+        strModbus = ""
         strPOAORead = iPOAOD1V
         strCheckData = Strings.Right("000" & Hex(strPOAORead), 4)
 
