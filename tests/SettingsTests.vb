@@ -584,4 +584,28 @@ Public Class SettingsTests
         Assert.True(Ui.Run(Function() f.Visible))
     End Sub
 
+    <Fact>
+    Public Sub WiFiUpdate1213WithTheIdBoxEmptiedLeavesTheId()
+        ' The module's ID is 7 (511), its ports 502 (512, 513) and its SSID "A" (402); the user
+        ' empties the ID box once the screen polls.
+        Dim id = Station0(3, 1, &HFF, 0, 1)
+        Station0(6, 1, &HFF, 0, 7)
+        Station0(6, 2, 0, 1, &HF6)
+        Station0(6, 2, 1, 1, &HF6)
+        Station0(6, 1, &H92, 0, &H41)
+        Try
+            Dim f = OpenInSetupMode("1213")
+            Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling", 10000))
+            Ui.Run(Sub() f.Controls.Find("txtID", True)(0).Text = "")
+            Click(CType(Shown(f, "cmdUpdateWiFi"), Button), Function() Ui.Messages.Count > 0)
+            ' Refused: no leftover value (the gateway's first octet) is written as the ID.
+            Assert.Equal(New Byte() {3, 2, 0, 7}, Station0(3, 1, &HFF, 0, 1))
+        Finally
+            Station0(6, 1, &HFF, id(2), id(3))
+            Station0(6, 2, 0, 0, 0)
+            Station0(6, 2, 1, 0, 0)
+            Station0(6, 1, &H92, 0, 0)
+        End Try
+    End Sub
+
 End Class
