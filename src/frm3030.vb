@@ -1441,7 +1441,12 @@ DISPLAY_RETURN:
         End If
 
         Thread.Sleep(Delay(g_iBaudRate))
-        ' No disconnect check here: any echo that differs from the request, including an empty
+        If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
+            Call ComIsDisconnected()
+            Exit Sub
+        End If
+
+        ' Once the port check passes, any echo that differs from the request, including an empty
         ' one, is reported as the audio module being disconnected.
         If sSendBuffer <> sReadVal Then
             Call SettingForTimeout("The audio module is disconnected", vbExclamation, TimerSearch, True)
