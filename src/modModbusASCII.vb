@@ -90,14 +90,14 @@ Module modModbusASCII
         Dim sStationAddress As String = Right("0" & Hex(iStation), 2)
         Dim sStartCoilAddress As String = Right("000" & Hex(sStartCoil), 4)
         Dim sCoilCount As String = Right("000" & Hex(iCoilCount), 4)
-        Dim sInputString As String = sStationAddress & "01" & sStartCoilAddress & sCoilCount
+        Dim sInputString As String = sStationAddress & "02" & sStartCoilAddress & sCoilCount
         sLRCString = LRC(sInputString)
 
         sTx = ":" & sInputString & sLRCString & vbNewLine
         iTxLen = 17
         iRetDataLen = 11 + Ceil(iCoilCount, 8) * 2
         ' Single attempt with no retry, so a timeout returns "".
-        sRetData = BinaryMode_Transceiver("01H", sTx, iRetDataLen)
+        sRetData = BinaryMode_Transceiver("02H", sTx, iRetDataLen)
         If g_strErrMessage = g_str0921 OrElse g_strErrMessage = g_strTimeout Then
             Return ""
         ElseIf g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
@@ -280,6 +280,7 @@ Module modModbusASCII
         sTx = ":" & sInputString & sLRCString & vbNewLine
         iTxLen = CInt(Len(sTx) / 2)
         iRetDataLen = 17
+        g_flgForcedLeave = False
         Do
             sRetData = BinaryMode_Transceiver("10H", sTx, iRetDataLen)
             If g_strErrMessage = g_str0921 Then
@@ -324,6 +325,7 @@ Module modModbusASCII
         sTx = ":" & sInputString & sLRCString & vbNewLine
         iTxLen = CInt(Len(sTx) / 2)
         iRetDataLen = 17
+        g_flgForcedLeave = False
         ' Single attempt. Any failure other than the two checked above also sets g_flgForcedLeave.
         sRetData = BinaryMode_Transceiver("DCH", sTx, iRetDataLen)
         If g_strErrMessage = g_str0921 Then
@@ -352,6 +354,7 @@ Module modModbusASCII
         sTx = ":" & sInputString & sLRCString & vbNewLine
         iTxLen = CInt(Len(sTx) / 2)
         iRetDataLen = 17
+        g_flgForcedLeave = False
         sRetData = BinaryMode_Transceiver("DCH", sTx, iRetDataLen)
         If g_strErrMessage = g_str0921 Then
             Return ""
