@@ -335,4 +335,18 @@ Public Class CoreTests
         Assert.True(Ui.WaitFor(Function() WindowsApplication1.My.MyProject.Forms.frmMainMDI.Status4.Text = "Polling"))
         Assert.Empty(Ui.Errors)
     End Sub
+
+    <Fact>
+    Public Sub AModbusTcpWriteAfterAFailedReadIsSent()
+        Ui.MainForm()
+        ' Station 1 answers 10H with its echo; a read gets no answer.
+        Dim peer As New RtuPeer(Function(req) If(req(7) = &H10, New Byte() {req(0), req(1), 0, 0, 0, 6, req(6), req(7), req(8), req(9), req(10), req(11)}, Nothing))
+        g_strClientType = "TCP"
+        Assert.Equal("", Ui.Run(Function() modModbusTCP.Modbus03H_TCP(1, 64, 1)))
+        Assert.Equal("OK", Ui.Run(Function()
+                                      modModbusTCP.Modbus10H_TCP(1, 64, 2, "00010002")
+                                      Return g_strErrMessage
+                                  End Function))
+        peer.Close()
+    End Sub
 End Class
