@@ -349,4 +349,17 @@ Public Class CoreTests
                                   End Function))
         peer.Close()
     End Sub
+
+    <Fact>
+    Public Sub AModbusTcpCoilWriteCountsAllItsDataBytesInTheHeader()
+        Ui.MainForm()
+        Dim peer As New RtuPeer(Function(req) New Byte() {req(0), req(1), 0, 0, 0, 6, req(6), req(7), req(8), req(9), req(10), req(11)})
+        g_strClientType = "TCP"
+        Ui.Run(Function() modModbusTCP.Modbus0FH_TCP(1, 0, 16, "FF01"))
+        Assert.Equal("OK", g_strErrMessage)
+        ' 16 coils are 2 data bytes: the length is unit, function, start, count, byte count and
+        ' data, 7 + 2 = 9.
+        Assert.Equal("000000000009010F0000001002FF01", peer.Frames(0))
+        peer.Close()
+    End Sub
 End Class
