@@ -362,4 +362,18 @@ Public Class CoreTests
         Assert.Equal("000000000009010F0000001002FF01", peer.Frames(0))
         peer.Close()
     End Sub
+
+    <Fact>
+    Public Sub TypeSTableGivesThePublishedVoltages()
+        Ui.MainForm()
+        Dim rows = Ui.Run(Function()
+                              Dim f = WindowsApplication1.My.MyProject.Forms.frmHelpWide
+                              f.f_sPass = "TypeS"
+                              f.Show()
+                              Dim r = {f.GridT1.Rows(94).Cells(2).Value, f.GridT1.Rows(104).Cells(2).Value, f.GridT1.Rows(124).Cells(2).Value}
+                              f.Dispose()
+                              Return r
+                          End Function)
+        Assert.Equal(New Object() {"0.602", "0.676", "0.826"}, rows)
+    End Sub
 End Class
