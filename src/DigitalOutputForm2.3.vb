@@ -369,6 +369,7 @@ Partial Public Class DigitalOutputForm2
             Exit Sub
         ElseIf strValue1 <> strWait Then
             '-- Happen Timeout;
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearch, True)
             Exit Sub
