@@ -593,6 +593,7 @@ Partial Public Class DigitalOutputForm3
         End If
 
         If strReadDataBin <> strCompare Then '20110718 Modify from (strCompare , strReadData) to (strCompare , strReadDataBin)
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, vbExclamation, TimerSearch, True)
             Exit Sub
