@@ -378,6 +378,7 @@ Partial Public Class DigitalOutputForm6
             RemoveModuleNodes(g_SelectedNode)
             Exit Sub
         ElseIf strDORecv <> strSend Then 'Error handle
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, vbExclamation + vbOKOnly, TimerSearch, True)
             Exit Sub
