@@ -590,6 +590,7 @@ Partial Public Class DiDoMonitorForm
             RemoveModuleNodes(g_SelectedNode)
             Exit Sub
         ElseIf sReceive <> sTemp Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, TimerSearch, True)
             Exit Sub
