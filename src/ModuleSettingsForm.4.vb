@@ -268,10 +268,9 @@ Partial Public Class ModuleSettingsForm
             Exit Sub
         End If
 
-        ' Only the second read raises a message box, so a failure shows one alarm. Each read
-        ' exits when g_strErrMessage is not "OK", so an error in the first read also skips the
-        ' second.
-        ReadAIType(False)
+        ' Both reads raise a message box on failure. Each read exits when g_strErrMessage is not
+        ' "OK", so an error in the first read also skips the second and shows one alarm.
+        ReadAIType(True)
         ReadAQType(True)
         Dim flgReadOK As Boolean = (g_strErrMessage = "OK")
         SettingParams(TimerSearch)
