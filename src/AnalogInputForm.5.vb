@@ -314,9 +314,8 @@ Partial Public Class AnalogInputForm
             Exit Sub
         End If
 
-        ' The input types are read without a message box; the alarm flag is set only on the output
-        ' read.
-        ReadAIType(False)
+        ' Both reads report a failure; a failed input read makes the output read return at once.
+        ReadAIType(True)
 
         ReadAQType(True)
 
