@@ -338,9 +338,8 @@ Partial Public Class ModuleSettingsForm7
         End If
 
 
-        ' False suppresses the failure message inside the read, so only success produces a message
-        ' here.
-        bIsOK = ReadAIType(False)
+        ' The read shows its own failure message, so only success produces a message here.
+        bIsOK = ReadAIType(True)
 
         modOperation.SettingParams(TimerSearch)
 
