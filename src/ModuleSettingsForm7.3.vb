@@ -550,9 +550,11 @@ Partial Public Class ModuleSettingsForm7
             End If
         End If
 
+        Err.Clear()
         bIsOK = ReadWiFi(True)
 
         modOperation.SettingParams(TimerSearch)
+        If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), vbExclamation, "Contoso")
 
         If bIsOK = True Then
             MsgBox(LoadLangString("0512") & Space(10), vbInformation, "Contoso")
