@@ -311,10 +311,12 @@ Partial Public Class ModuleSettingsForm8
             End If
         End If
 
+        Err.Clear()
         flgSuccess = ReadWiFi(True)
         ' SettingParams runs whether or not the restore succeeded. Only the confirmation
         ' message depends on the result.
         Call SettingParams(TimerSearch)
+        If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
         If flgSuccess = False Then Exit Sub
         MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "DRADETO")
 
