@@ -146,9 +146,11 @@ Partial Public Class ModuleSettingsForm9
                 Exit Sub
             End If
         End If
+        Err.Clear()
         flgRt = ReadWiFi(True)
         ' Parameters are reset even when the read failed, before the early exit.
         Call SettingParams(TimerSearch)
+        If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), vbExclamation, "DRADETO")
         If flgRt = False Then Exit Sub
         MsgBox(LoadLangString("0512") & Space(10), vbInformation, "DRADETO")
     End Sub
