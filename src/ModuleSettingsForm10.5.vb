@@ -195,10 +195,12 @@ Partial Public Class ModuleSettingsForm10
             End If
         End If
 
+        Err.Clear()
         flgOK = ReadWiFi(True)
 
         ' Runs whether or not the read succeeded. The success message follows only on success.
         SettingParams(TimerSearch)
+        If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), MsgBoxStyle.Exclamation, "Module Setup")
 
         If Not flgOK Then
             Exit Sub
