@@ -137,8 +137,10 @@ Partial Public Class DigitalOutputForm4
         Exit Sub
       End If
     End If
+    Err.Clear()
     flgAlarm = ReadWiFi(True)
     SettingParams(TimerSearch)
+    If Err.Number <> 0 Then MsgBox(Err.Description & Space(6), vbOKOnly + vbExclamation, "Module Utility")
     ' The confirmation is shown only when the read succeeded; SettingParams runs either way.
     If Not flgAlarm Then Exit Sub
     MsgBox(LoadLangString("0512") & Space(10), vbOKOnly + vbInformation, "Module Utility")
