@@ -457,9 +457,10 @@ Partial Public Class EthernetSettingsForm
         Err.Clear()
         iRet = CInt(txtID.Text)
         If Err.Number <> 0 Then
-            g_strErrMessage = Err.Description
             txtID.Focus()
-            GoTo UpdateExit
+            Call SettingParams(TimerSearch)
+            MsgBox(Err.Description & Space$(10), vbInformation, "Fabrikam")
+            Exit Sub
         End If
         If m_flgTCP Then
             strData = Modbus06H_TCP(g_iStation, 511, iRet, False) '寫入:ID
