@@ -117,7 +117,7 @@ Partial Public Class ModuleSettingsForm11
 
         ' SettingParams runs on both paths, so the controls are reset whether or not the read
         ' succeeded.
-        If ReadAIType(False) = False Then
+        If ReadAIType(True) = False Then
             Call SettingParams(TimerSearch)
             Exit Sub
         End If
