@@ -316,8 +316,8 @@ Partial Public Class ModuleSettingsForm2
             Exit Sub
         End If
 
-        ' With flgAlarm False, a failed read shows no message box from ReadAIType.
-        flg = ReadAIType(False)
+        ' With flgAlarm True, a failed read shows its message box from ReadAIType.
+        flg = ReadAIType(True)
 
         ' Runs whether or not the read succeeded; only the confirmation message depends on flg.
         Call SettingParams(TimerSearch)
