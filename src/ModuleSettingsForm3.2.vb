@@ -279,7 +279,7 @@ Partial Public Class ModuleSettingsForm3
 			Exit Sub
 		End If
 
-		flgGoodData = ReadAIType(False)
+		flgGoodData = ReadAIType(True)
 
 		' Restores the screen state whether or not the read succeeded. The success message
 		' appears only when it did.
