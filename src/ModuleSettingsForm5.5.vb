@@ -159,6 +159,7 @@ Partial Public Class ModuleSettingsForm5
             RemoveModuleNodes(g_SelectedNode)
             Exit Sub
         ElseIf sModbusRsp <> sTmp Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout("Disconnected")
             SettingForTimeout(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearch, True)
             Exit Sub
