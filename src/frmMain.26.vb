@@ -165,6 +165,7 @@ Partial Public Class frmMain
             Call RemoveModuleNodes(m_SelectedNode)
             Exit Sub
         ElseIf ReplyValue <> ReplyHexValue Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearDIDOForTimeout()
             SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearch)
             Exit Sub
