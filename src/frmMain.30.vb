@@ -880,6 +880,7 @@ Partial Public Class frmMain
         sReadVal = Modbus06H_RTU(0, 64, sRegValue, False)
         Thread.Sleep(750)
         If sReadVal <> strWriteValue Then
+            If g_strErrMessage = "OK" Then g_strErrMessage = g_strTimeout
             ClearForTimeoutAudio()
             SettingForTimeout_Main(g_strErrMessage, MsgBoxStyle.Exclamation, TimerSearchAudio)
             Exit Sub
