@@ -342,6 +342,7 @@ Partial Public Class frmWTimer
 
 		' A name equal to m_sNewFile marks an untitled schedule, so the user is asked for a file
 		' name. A named file is written again without asking.
+		m_flgCancel = False
 		If m_sTmrFName = m_sNewFile Then
 			With SaveFileDialog1
 				.Title = LoadLangString("9019") 'Save a Timer file
