@@ -255,7 +255,6 @@ Partial Public Class frmWTimer
 
         If flgError = True Then
             m_sTmrFName = sFileHold   'to restore back the previous value
-            Me.Text = m_sFormTitle & m_sTmrFName
             MsgBox("The file is corrupted.", MsgBoxStyle.Exclamation, "ATC")
             Exit Sub
         Else
