@@ -493,4 +493,22 @@ Public Class FrmMainTests
         Assert.True(Ui.WaitFor(Function() Ui.Messages.Any()))
         Assert.Contains(LoadLangString("9014"), Ui.Messages(0))
     End Sub
+
+    <Fact>
+    Public Sub TimeSwitchWritesOutput2sSlotWithNoStartDayBackAsOutput1Does()
+        Dim peer As New Peer()
+        ' Slot 1 of output 2: timer, on 12:30 with no start day (FF00), off 18:00 Fri.
+        peer.Regs(544) = 0 : peer.Regs(545) = &HC1E : peer.Regs(546) = &HFF00 : peer.Regs(547) = &H1200 : peer.Regs(548) = 2
+        Ui.Run(Sub()
+                   Dim f = WindowsApplication1.My.MyProject.Forms.frmWTimer
+                   f.f_sProtocol = "RTU" : f.f_iStation = 1
+                   g_flgRedo = True
+                   f.Show()
+                   Assert.True(CBool(Invoke(f, "UpdateAdvance")))
+                   f.Dispose()
+               End Sub)
+        Assert.Equal(&HFF00, peer.Regs(386))
+        Assert.Equal(&HFF00, peer.Regs(546))
+    End Sub
+
 End Class
