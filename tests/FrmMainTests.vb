@@ -511,4 +511,23 @@ Public Class FrmMainTests
         Assert.Equal(&HFF00, peer.Regs(546))
     End Sub
 
+    <Fact>
+    Public Sub TimeSwitchReadAgainShowsADayClearedOnTheModule()
+        Dim peer As New Peer()
+        ' Slot 1 of output 1: timer, on 12:30 Sun+Sat, off 18:00 Fri.
+        peer.Regs(384) = 0 : peer.Regs(385) = &HC1E : peer.Regs(386) = &H41 : peer.Regs(387) = &H1200 : peer.Regs(388) = 2
+        Ui.Run(Sub()
+                   Dim f = WindowsApplication1.My.MyProject.Forms.frmWTimer
+                   f.f_sProtocol = "RTU" : f.f_iStation = 1
+                   g_flgRedo = True
+                   f.Show()
+                   Assert.True(CBool(f.GridAdvTimer1.Rows(0).Cells(8).Value))
+                   ' Saturday is cleared on the module, then the schedule is read again.
+                   peer.Regs(386) = &H40
+                   Invoke(f, "ReadAdvance", f.GridAdvTimer1, f.txtTimer1, f.txtCycle1, "Timer", 384)
+                   Assert.True(CBool(f.GridAdvTimer1.Rows(0).Cells(2).Value))
+                   Assert.False(CBool(f.GridAdvTimer1.Rows(0).Cells(8).Value))
+                   f.Dispose()
+               End Sub)
+    End Sub
 End Class
