@@ -312,4 +312,31 @@ Public Class IoTests
         Assert.Equal("0x81 11,00,00,00,00,00,00,11", Ui.Run(seen))
     End Sub
 
+    <Fact>
+    Public Sub RuleGateEditorClosedOnAnMFlagRuleKeepsTheInputsThatReadTheFlag()
+        Ui.MainForm()
+        Dim rf = Ui.Run(Function()
+                            Dim f = WindowsApplication1.My.MyProject.Forms.RuleForm
+                            f.f_sProtocol = "" : f.f_iBaudRate = 9600
+                            f.Show()
+                            Return f
+                        End Function)
+        ' Without a protocol the upload on opening fails at once and says so.
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Count > 0, 10000))
+        Ui.Run(Sub()
+                   rf.f_structRule(0).sLogicGate = "M Flag" : rf.f_structRule(0).iMFlagIndex = 2 : rf.f_structRule(0).iLogicIndex = -1
+                   rf.f_structRule(1).sLogicGate = "AND"
+                   rf.f_structRule(1).sInput0 = "M Flag" : rf.f_structRule(1).iIndex0 = 2
+                   rf.f_arrMFlagIndex(2) = True
+                   rf.f_iRuleIndex = 0
+                   rf.grpRule.Text = ""
+                   rf.BeginInvoke(New Action(Sub() rf.GetType().GetMethod("picLogicGate_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rf, {rf.picLogicGate, EventArgs.Empty})))
+               End Sub)
+        Assert.True(Ui.WaitFor(Function() Application.OpenForms.OfType(Of frmRFLogicGate)().Any(Function(w) w.Visible)))
+        Ui.Run(Sub() Application.OpenForms.OfType(Of frmRFLogicGate)().First().cmdCancel.PerformClick())
+        ' The rule is selected again once the editor has closed.
+        Assert.True(Ui.WaitFor(Function() rf.grpRule.Text <> ""))
+        Assert.Equal(New Object() {"M Flag", 2}, Ui.Run(Function() New Object() {rf.f_structRule(1).sInput0, rf.f_structRule(1).iIndex0}))
+    End Sub
+
 End Class
