@@ -183,6 +183,7 @@ ExitSub:
             tmpSQL = "Select SNum From SerialNumber Where SNum='1'"
             Device_CommandAlarmHist = New OleDbCommand(tmpSQL, Device_ConnAlarmHist)
             Device_DataReaderAlarmHist = Device_CommandAlarmHist.ExecuteReader()
+            Device_DataReaderAlarmHist.Close()
             tmpSQL = "Select Date, Time, COM, Firmware, SNum, AQ0, AQ1, AI0, AI1, AI2, AI3, AI4, AI5, AI6, AI7 From Main Where SNum='1'"
             Device_CommandAlarmHist = New OleDbCommand(tmpSQL, Device_ConnAlarmHist)
             Device_DataReaderAlarmHist = Device_CommandAlarmHist.ExecuteReader()
@@ -191,6 +192,8 @@ ExitSub:
         Catch ex As Exception
             MsgBox(OpenDatabaseFile.FileName & " " & LoadLangString("9066") & Space(6), MsgBoxStyle.Critical, "ATC")
             Exit Sub
+        Finally
+            Device_ConnAlarmHist.Dispose()
         End Try
 
         ' From here the new file is accepted.
