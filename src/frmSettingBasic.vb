@@ -2,7 +2,8 @@ Public Class frmSettingBasic
     Public f_sPageName As String
     Private m_sAction As String
 
-    Private Sub frmSettingBasic_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmSettingBasic_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Shown fires once per show, so a warning box that closes does not move the focus here again.
         ' Focus goes to the first box of the current mode. If f_sEditAction held none of the three
         ' values, m_sAction stays unset and no box is focused.
         If m_sAction = "New" Or m_sAction = "Timer" Then
