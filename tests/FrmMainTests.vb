@@ -530,4 +530,25 @@ Public Class FrmMainTests
                    f.Dispose()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub MotorSettingsRefuseATableValueTooLargeForAnInteger()
+        Dim peer As New Peer()
+        Dim f As frmMotorSettings = Ui.Run(Function()
+                                               WindowsApplication1.My.MyProject.Forms.ModuleSettingsForm14.f_iMotorSettings = 1
+                                               g_flgUpdate = True
+                                               Dim m As New frmMotorSettings()
+                                               m.Show()
+                                               m.txtButtonMode1.Text = "500"
+                                               m.Grid1.Rows(0).Cells(2).Value = "99999999999"
+                                               Ui.Messages.Clear()
+                                               ' Posted, so its message box gets answered.
+                                               m.BeginInvoke(New Action(Sub() m.cmdUpdateCh1.PerformClick()))
+                                               Return m
+                                           End Function)
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Count > 0))
+        Assert.Contains("0 ~ 65535", Ui.Messages(0))
+        Assert.False(peer.Regs.ContainsKey(7))
+        Ui.Run(Sub() f.Dispose())
+    End Sub
 End Class
