@@ -374,4 +374,26 @@ Public Class Db1188Tests
                           CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFile), Button).PerformClick()
                       End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PenSetToNoneIsStoredAsNone()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim counts As String = Ui.Run(Function()
+                                          Dim sSNum As String = CStr(Member(f, "m_sSNum"))
+                                          Dim sCount As String = ""
+                                          For Each sPen As String In {"AI3", "None"}
+                                              Dim p As New frmSetRealTimePens()
+                                              p.f_sFormName = f.Name : p.f_sSNum = sSNum : p.f_iPen = 2 : p.f_sData = "None"
+                                              p.f_iMax = 100 : p.f_iHigh = 80 : p.f_iLow = 20
+                                              p.Show()
+                                              p.cboPen.Text = If(sPen = "None", "None", "AI")
+                                              If sPen <> "None" Then p.txtPen.Text = "3"
+                                              p.cmdOK.PerformClick()
+                                              sCount &= gf_GetRowCount("Select Count(*) From TrendRealTime Where SNum='" & sSNum & "' And Pen='Pen2' And sData='" & sPen & "'")
+                                          Next
+                                          Return sCount
+                                      End Function)
+        ' The screen's reload and the seeded rows take "None" for an unused pen.
+        Assert.Equal("11", counts)
+    End Sub
 End Class
