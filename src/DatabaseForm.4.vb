@@ -292,20 +292,21 @@ Partial Public Class DatabaseForm
 		' Ticks are 100 ns units, so dividing by 10^4 gives milliseconds.
 		lTimer1 = Now.Ticks / (10 ^ 4)
 		
-		sMonth = Now.Month
+		Dim dtNow As Date = Now
+		sMonth = dtNow.Month
 		' Pads to two digits, for example month 3 becomes "03". This overwrites sDate, which held
 		' the controller field.
 		sMonth = IIf(Len(sMonth) = 2, sMonth, "0" & sMonth)
 		
-		sDay = Now.Day
+		sDay = dtNow.Day
 		sDay = IIf(Len(sDay) = 2, sDay, "0" & sDay)
-		sDate = Now.Year & "-" & sMonth & "-" & sDay
+		sDate = dtNow.Year & "-" & sMonth & "-" & sDay
 		
-		sHour = Hour(Now)
+		sHour = Hour(dtNow)
 		sHour = IIf(Len(sHour) = 2, sHour, "0" & sHour)
-		sMinute = Minute(Now)
+		sMinute = Minute(dtNow)
 		sMinute = IIf(Len(sMinute) = 2, sMinute, "0" & sMinute)
-		sSecond = Second(Now)
+		sSecond = Second(dtNow)
 		sSecond = IIf(Len(sSecond) = 2, sSecond, "0" & sSecond)
 		sTime = sHour & ":" & sMinute & ":" & sSecond
 		
