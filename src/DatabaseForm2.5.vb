@@ -121,13 +121,13 @@ Partial Public Class DatabaseForm2
 
         lStart = Now.Ticks / 10000
 
-		strMonth = CStr(Now.Month)
+        dtNow = Now
+		strMonth = CStr(dtNow.Month)
         ' A single-digit value gets a leading zero, so 7 becomes "07".
         strMonth = IIf(Len(strMonth) = 2, strMonth, "0" & strMonth)
-        strDay = CStr(Now.Day)
+        strDay = CStr(dtNow.Day)
         strDay = IIf(Len(strDay) = 2, strDay, "0" & strDay)
-        strSysDate = CStr(Now.Year) & "-" & strMonth & "-" & strDay
-        dtNow = Now
+        strSysDate = CStr(dtNow.Year) & "-" & strMonth & "-" & strDay
         strHour = CStr(Hour(dtNow))
 		strHour = IIf(Len(strHour) = 2, strHour, "0" & strHour)
 		strMinute = CStr(Minute(dtNow))
