@@ -118,16 +118,16 @@ Partial Public Class DatabaseForm3
             lStartTicks = .Ticks / 10000
         End With
 
-        sMONTH = Now.Month
+        dtNow = Now
+        sMONTH = dtNow.Month
         ' Pad to two digits, for example 7 becomes "07".
         sMONTH = IIf(Len(sMONTH) = 2, sMONTH, "0" & sMONTH)
 
-        sDAY = Now.Day
+        sDAY = dtNow.Day
         sDAY = IIf(Len(sDAY) = 2, sDAY, "0" & sDAY)
-        sYYYYMMDD = Now.Year & "-" & sMONTH & "-" & sDAY
+        sYYYYMMDD = dtNow.Year & "-" & sMONTH & "-" & sDAY
 
-        ' Hour, minute and second come from one snapshot so the time string stays consistent.
-        dtNow = Now
+        ' Hour, minute and second come from the same snapshot as the date.
         sHR = Hour(dtNow)
         sHR = IIf(Len(sHR) = 2, sHR, "0" & sHR)
 
