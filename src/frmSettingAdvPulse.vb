@@ -11,8 +11,8 @@ Partial Public Class frmSettingAdvPulse
 
 #Region "FORM PROPERTIES"
 
-    Private Sub frmSettingAdvPulse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-
+    Private Sub frmSettingAdvPulse_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Shown fires once per show, so a warning box that closes does not move the focus here again.
         txtHourOn.Focus()
 
     End Sub
