@@ -134,11 +134,11 @@ Public Class frmEthernet
 
         ' Val drops non-digits and leading zeros, and Trim turns the number back into a string.
         ' Examples: "26" gives "1A"; "5" gives "5", which is padded to "05". While typing, a value
-        ' above 255 such as 300 gives "12C", which becomes "012C". The clamp on LostFocus later
+        ' above 255 such as 300 gives "12C", which is shown as it is. The clamp on LostFocus later
         ' brings it back to FF.
         strTemp = Trim(Val(txtStationE0.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHexE0.Text = "(Hex : " & strTemp & ")"
     End Sub
 
@@ -184,7 +184,7 @@ Public Class frmEthernet
 
         strTemp = Trim(Val(txtStationE1.Text))
         strTemp = Hex(strTemp)
-        strTemp = IIf(Len(strTemp) = 2, strTemp, "0" & strTemp)
+        strTemp = IIf(Len(strTemp) >= 2, strTemp, "0" & strTemp)
         lblHexE1.Text = "(Hex : " & strTemp & ")"
     End Sub
 
