@@ -264,15 +264,15 @@ Public Class frmCOM
 
     ''' <summary>
     ''' Preview only, so the box may still hold more than 255 here. Example: 10 gives A, padded to
-    ''' 0A, and a blank box gives 00. Any hex result that is not two digits gets a leading 0, so 999
-    ''' shows 03E7 until LostFocus clamps it.
+    ''' 0A, and a blank box gives 00. A longer hex result is shown as it is, so 999 shows 3E7
+    ''' until LostFocus clamps it.
     ''' </summary>
     Private Sub txtStation0_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStation0.TextChanged
         Dim strHex As String
 
         strHex = Val(Trim(txtStation0.Text))
         strHex = Hex$(strHex)
-        strHex = IIf(Len(strHex) = 2, strHex, "0" & strHex)
+        strHex = IIf(Len(strHex) >= 2, strHex, "0" & strHex)
 
         lblHex0.Text = "(Hex : " & strHex & ")"
     End Sub
@@ -336,7 +336,7 @@ Public Class frmCOM
 
         strHex = Val(Trim(txtStation1.Text))
         strHex = Hex$(strHex)
-        strHex = IIf(Len(strHex) = 2, strHex, "0" & strHex)
+        strHex = IIf(Len(strHex) >= 2, strHex, "0" & strHex)
 
         lblHex1.Text = "(Hex : " & strHex & ")"
     End Sub
