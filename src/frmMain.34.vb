@@ -308,8 +308,8 @@ Partial Public Class frmMain
         ' "7".
         strTemp = Trim(Val(txtStationE0.Text))
 
-        If Len(strTemp) = 0 Then
-            txtStationE0.Text = "1"
+        If Len(Trim(txtStationE0.Text)) = 0 Then
+            txtStationE0.Text = "1" : strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             txtStationE0.Text = 255 : strTemp = 255
         Else
@@ -346,8 +346,8 @@ Partial Public Class frmMain
         ' Clamps the value the same way as station E0.
         strTemp = Trim(Val(txtStationE1.Text))
 
-        If Len(strTemp) = 0 Then
-            txtStationE1.Text = "1"
+        If Len(Trim(txtStationE1.Text)) = 0 Then
+            txtStationE1.Text = "1" : strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             txtStationE1.Text = 255 : strTemp = 255
         Else
@@ -386,8 +386,8 @@ Partial Public Class frmMain
         ' "7".
         strTemp = Trim(Val(txtStation0.Text))
 
-        If Len(strTemp) = 0 Then
-            txtStation0.Text = "1"
+        If Len(Trim(txtStation0.Text)) = 0 Then
+            txtStation0.Text = "1" : strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             txtStation0.Text = 255 : strTemp = 255
         Else
@@ -421,8 +421,8 @@ Partial Public Class frmMain
         ' Clamps the value the same way as the start station.
         strTemp = Trim(Val(txtStation1.Text))
 
-        If Len(strTemp) = 0 Then
-            txtStation1.Text = "1"
+        If Len(Trim(txtStation1.Text)) = 0 Then
+            txtStation1.Text = "1" : strTemp = "1"
         ElseIf Val(strTemp) > 255 Then
             txtStation1.Text = 255 : strTemp = 255
         Else
