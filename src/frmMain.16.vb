@@ -498,7 +498,8 @@ Partial Public Class frmMain
         End With
 
         ' From here a failing statement is skipped and the report goes on. For example, a port
-        ' that fails to open still gets its module lines.
+        ' that fails to open still gets its module lines. A failed write stops the report with a
+        ' message.
         On Error Resume Next
 
         old_strSettings = ""
@@ -513,7 +514,7 @@ Partial Public Class frmMain
 
         ' The first write replaces the file, and every later write appends. Encoding.Default is
         ' the system ANSI code page.
-        My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, strTitle, False, System.Text.Encoding.Default)
+        If AppendReport(SaveFileDialog1.FileName, strTitle, False) = False Then GoTo SaveFailed
 
         Me.Cursor = Windows.Forms.Cursors.WaitCursor
 
@@ -524,7 +525,7 @@ Partial Public Class frmMain
             l_iComPort = CInt(Strings.Right(l_strResult, Len(l_strResult) - 3))
 
             strTitle = Space(3) & oTreeNode.Text & vbNewLine
-            My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, strTitle, True, System.Text.Encoding.Default)
+            If AppendReport(SaveFileDialog1.FileName, strTitle, True) = False Then GoTo SaveFailed
 
             If oTreeNode.Nodes.Count > 0 Then
                 For l_iCount1 = LBound(g_arrCOMModule) To UBound(g_arrCOMModule)
@@ -710,12 +711,14 @@ Partial Public Class frmMain
 Skip:
                     ' Every module line ends here, including unsupported and disconnected ones.
                     strTitle = strTitle & vbNewLine
-                    My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, strTitle, True, System.Text.Encoding.Default)
+                    If AppendReport(SaveFileDialog1.FileName, strTitle, True) = False Then GoTo SaveFailed
                 Next
             End If
         Next
         Me.Cursor = Cursors.Default
         MsgBox(LoadLangString("0512") & Space(10), MsgBoxStyle.Information, "DRADETO")
+SaveFailed:
+        Me.Cursor = Cursors.Default
 
         SerialPort1.Close()
         ' The saved port is reopened only if it was greater than zero.
@@ -725,6 +728,16 @@ Skip:
             SerialPort1.Open()
         End If
     End Sub
+
+    Private Function AppendReport(ByVal sFile As String, ByVal sText As String, ByVal flgAppend As Boolean) As Boolean
+        Try
+            My.Computer.FileSystem.WriteAllText(sFile, sText, flgAppend, System.Text.Encoding.Default)
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
+            Return False
+        End Try
+    End Function
 
     Private Sub ToolbarSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarSearch.Click
         g_iLimitPolling = eLimitPolling.eInit
