@@ -473,7 +473,7 @@ Partial Public Class frmMain
         Dim strReadData As String, strTitle As String
         Dim strPhysicalAddr As String
         Dim strProtocol As String, strFormatString As String
-        Dim l_iCount As Integer, l_iCount1 As Integer
+        Dim l_iCount As Integer, l_iCount1 As Integer, l_iCOMIdx As Integer
         Dim l_iComPort As Integer, l_iRow As Integer
         Dim l_iInStr As Integer, l_iDO As Integer
         Dim l_sModuleType As String
@@ -531,6 +531,7 @@ Partial Public Class frmMain
                 For l_iCount1 = LBound(g_arrCOMModule) To UBound(g_arrCOMModule)
                     If g_arrCOMModule(l_iCount1).iComPort = l_iComPort Then Exit For
                 Next
+                l_iCOMIdx = l_iCount1
                 If SerialPort1.IsOpen Then SerialPort1.Close()
                 SerialPort1.PortName = "COM" & l_iComPort
                 SerialPort1.Open()
@@ -554,18 +555,18 @@ Partial Public Class frmMain
 
                     strTitle = Space(6) & l_strResult
 
-                    ' The module entry is indexed by the port node's position and the child's
-                    ' position, so g_arrCOMModule must be in the same order as the tree, including
-                    ' skipped placeholder children.
-                    l_sModuleType = g_arrCOMModule(l_iCount).arrModuleInfo(l_iCount1).sModuleType
+                    ' The module entry is indexed by the port found above and the child's
+                    ' position, so each port's module list must be in the same order as its
+                    ' children, including skipped placeholder children.
+                    l_sModuleType = g_arrCOMModule(l_iCOMIdx).arrModuleInfo(l_iCount1).sModuleType
                     If Not IsModuleTypeFounded(l_sModuleType) Then
                         strTitle = strTitle & Space(3) & "The module is not supported"
                         GoTo Skip
                     End If
 
-                    strProtocol = g_arrCOMModule(l_iCount).arrModuleInfo(l_iCount1).sProtocol
-                    iBaudrate = g_arrCOMModule(l_iCount).arrModuleInfo(l_iCount1).iBaudRate
-                    strSettings = g_arrCOMModule(l_iCount).arrModuleInfo(l_iCount1).sSettings
+                    strProtocol = g_arrCOMModule(l_iCOMIdx).arrModuleInfo(l_iCount1).sProtocol
+                    iBaudrate = g_arrCOMModule(l_iCOMIdx).arrModuleInfo(l_iCount1).iBaudRate
+                    strSettings = g_arrCOMModule(l_iCOMIdx).arrModuleInfo(l_iCount1).sSettings
 
                     ' The port is reconfigured only when baud or framing changes from the previous
                     ' module. For "N,8,1", characters 1, 3 and 5 give parity "N", 8 data bits and
