@@ -574,10 +574,11 @@ Partial Public Class frmMain
         ' Reopen the selected port at 9600, n,8,1 so it is ready after the search.
         SerialPort1.PortName = "COM" & g_iCOMPort
         SetSerialPort(9600, "n", 8, 1)
+        Err.Clear()
         SerialPort1.Open()
 
-        ' With On Error Resume Next, the result depends on Err. An error still recorded there, for
-        ' example from a failed Open, makes this return False.
+        ' With On Error Resume Next, the result depends on Err. Err is cleared just before the
+        ' Open, so only a failed Open makes this return False.
         If Err.Number > 0 Then
             Return False
         Else
