@@ -900,8 +900,8 @@ CheckResult:
     Private Function isInNormalMode() As Boolean
         Dim sTemp As String
 
-        '' Get current mode
-        If g_sProtocol = "RTU" Then
+        '' Get current mode (over Ethernet in RTU frames through the open link, as the rest of this form)
+        If g_isEthernetConnected OrElse g_sProtocol = "RTU" Then
             sTemp = Modbus03H_RTU(f_iStation, 223, 1, False)
         Else
             sTemp = Modbus03H_ASCII(f_iStation, 223, 1, False)
