@@ -551,4 +551,16 @@ Public Class FrmMainTests
         Assert.False(peer.Regs.ContainsKey(7))
         Ui.Run(Sub() f.Dispose())
     End Sub
+
+    <Fact>
+    Public Sub AnEmptyStationBoxOfTheOldMainWindowGivesStationOne()
+        Ui.Run(Sub()
+                   Dim f As New frmMain()
+                   f.txtStation0.Text = ""
+                   Invoke(f, "txtStation0_LostFocus", f.txtStation0, EventArgs.Empty)
+                   Assert.Equal("1", f.txtStation0.Text)
+                   Assert.Equal("(Hex : 01)", f.lblHex0.Text)
+                   f.Dispose()
+               End Sub)
+    End Sub
 End Class
