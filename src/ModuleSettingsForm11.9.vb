@@ -173,7 +173,9 @@ Partial Public Class ModuleSettingsForm11
         Dim sSerial As String = lblSerialNumber.Text
         ' Hyphens are removed before the serial number is copied.
         sSerial = Replace(sSerial, "-", "")
-        Clipboard.SetText(sSerial)
+        If Not String.IsNullOrEmpty(sSerial) Then
+            Clipboard.SetText(sSerial)
+        End If
     End Sub
 
     Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
