@@ -355,7 +355,9 @@ Partial Public Class ModuleSettingsForm13
         ' Hyphens are removed before copying. For example, "12-34-56" is copied as "123456".
         strSerialNumber = Replace(strSerialNumber, "-", "")
 
-        System.Windows.Forms.Clipboard.SetText(strSerialNumber)
+        If Not String.IsNullOrEmpty(strSerialNumber) Then
+            System.Windows.Forms.Clipboard.SetText(strSerialNumber)
+        End If
     End Sub
 	
     Private Sub chkAuto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.Click
