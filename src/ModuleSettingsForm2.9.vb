@@ -154,7 +154,9 @@ Partial Public Class ModuleSettingsForm2
         clip = Me.lblSerialNumber.Text
         ' Hyphens are removed before copying the serial number.
         clip = Replace(clip, "-", "")
-        Clipboard.SetText(clip)
+        If Not String.IsNullOrEmpty(clip) Then
+            Clipboard.SetText(clip)
+        End If
 
     End Sub
 End Class
