@@ -529,6 +529,8 @@ Partial Public Class ModuleSettingsForm3
         ' Hyphens are removed, so the clipboard gets the bare serial number.
         sSerialNumber = Replace(sSerialNumber, "-", "")
 
-        Clipboard.SetText(sSerialNumber)
+        If Not String.IsNullOrEmpty(sSerialNumber) Then
+            Clipboard.SetText(sSerialNumber)
+        End If
     End Sub
 End Class
