@@ -423,6 +423,10 @@ Partial Public Class ModuleSettingsForm2
             sRead = Modbus03H_ASCII(g_iStation, 221, 1, False)
         End If
 
+        If g_strErrMessage <> "OK" OrElse sRead = "" Then
+            Exit Sub
+        End If
+
         ' This reads one register only, so the whole reply is a single four-character word.
         txtCJC.Text = GetReadValue(sRead)
     End Sub
