@@ -333,6 +333,10 @@ Partial Public Class ModuleSettingsForm3
             strReturn = Modbus03H_ASCII(g_iStation, 221, 1, False)
         End If
 
+        If g_strErrMessage <> "OK" OrElse strReturn = "" Then
+            Exit Sub
+        End If
+
         txtCJC.Text = CStr(GetReadValue(strReturn))
 
     End Sub
