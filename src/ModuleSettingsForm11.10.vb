@@ -701,6 +701,10 @@ Partial Public Class ModuleSettingsForm11
             End If
         End If
 
+        If g_strErrMessage <> "OK" OrElse sData = "" Then
+            Exit Sub
+        End If
+
         ' Only one register is read, so the whole reply is a single four-digit value.
         CjcTextBox.Text = GetReadValue(sData)
     End Sub
