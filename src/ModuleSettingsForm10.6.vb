@@ -70,6 +70,7 @@ Partial Public Class ModuleSettingsForm10
         If cboMode.Text = "Remote" Then
             If Val(txtID.Text) < 1 Or Val(txtID.Text) > 255 Then
                 txtID.Focus()
+                Me.Cursor = Cursors.Default
                 MsgBox(LoadLangString("9034") & " 1 ~ 255" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
                 Exit Sub
             End If
