@@ -433,9 +433,8 @@ Partial Public Class ModuleSettingsForm10
 
         'Type 488, 2 bytes
         ch1 = Mid(sData, 461, 4)
-        ' The digits are read without the &H prefix, so they are used as a decimal index into
-        ' cboProtocolWiFi.Items.
-        cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val(ch1))
+        ' The four hex digits are used as an index into cboProtocolWiFi.Items.
+        cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val("&H" & ch1))
 
         'Power   490, 2 bytes
         ch1 = Mid(sData, 465, 4)
