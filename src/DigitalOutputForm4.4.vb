@@ -358,7 +358,7 @@ Partial Public Class DigitalOutputForm4
     strTemp = Mid(strHex, 461, 4)
     ' The register value is used as an index into the combo's items, so the list order must match
     ' the module's numbering.
-    cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val(strTemp))
+    cboProtocolWiFi.Text = cboProtocolWiFi.Items(Val("&H" & strTemp))
 
     strTemp = Mid(strHex, 465, 4)
     If strTemp = "0000" Then
