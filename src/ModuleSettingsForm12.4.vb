@@ -5,6 +5,8 @@ Imports System.Management
 Partial Public Class ModuleSettingsForm12
     Inherits System.Windows.Forms.Form
 
+    Private m_flgWritingIP As Boolean
+
     ''' <summary>
     ''' Called once per poll. It reconnects TCP after repeated errors, checks the module every fifth
     ''' pass, reads the digital inputs into the lamp images and hex box, and reads back the IP, mask
@@ -269,8 +271,8 @@ NextStep:
 
         If g_isEthernetConnected Then
 
-            ' Assigning the IP boxes below raises their TextChanged handlers, which set this flag
-            ' as well. While it is set, the readback is skipped and the counter is simply zeroed.
+            ' An edit of the address boxes sets this flag. While it is set, the readback is skipped
+            ' and the counter is simply zeroed.
             If m_flgBypassScanIP = True Then
                 GoTo ResetDHCPCount
             End If
@@ -310,6 +312,7 @@ NextStep:
                     sLab3 = Mid(sAllString, 9, 4)
                     sLab4 = Mid(sAllString, 13, 4)
 
+                    m_flgWritingIP = True
                     txtIP1.Text = Val("&H" & sLab1)
                     txtIP2.Text = Val("&H" & sLab2)
                     txtIP3.Text = Val("&H" & sLab3)
@@ -336,6 +339,7 @@ NextStep:
                     txtGway2.Text = Val("&H" & sLab2)
                     txtGway3.Text = Val("&H" & sLab3)
                     txtGway4.Text = Val("&H" & sLab4)
+                    m_flgWritingIP = False
 
                 End If
 
@@ -499,6 +503,7 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP1.TextChanged
+        If m_flgWritingIP Then Exit Sub
         ' Marks the address as user-edited, so the periodic readback does not overwrite it.
         m_flgBypassScanIP = True
         ' Focus jumps on once three digits are typed. From the last IP box it moves to the first
@@ -509,6 +514,7 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtIP3.Focus()
@@ -516,6 +522,7 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtIP4.Focus()
@@ -523,6 +530,7 @@ ResetDHCPCount:
     End Sub
 
     Private Sub txtIP4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask1.Focus()
