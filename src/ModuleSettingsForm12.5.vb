@@ -20,28 +20,32 @@ Partial Public Class ModuleSettingsForm12
 
 
     ''' <summary>
-    ''' Any edit sets m_flgBypassScanIP, including text set from code. Three digits fill an octet,
-    ''' so focus moves to the next box.
+    ''' Any edit but the DHCP readback's sets m_flgBypassScanIP, including text set from code.
+    ''' Three digits fill an octet, so focus moves to the next box.
     ''' </summary>
     Private Sub txtMask1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask1.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask2.Focus()
         End If
     End Sub
     Private Sub txtMask2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask3.Focus()
         End If
     End Sub
     Private Sub txtMask3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtMask4.Focus()
         End If
     End Sub
     Private Sub txtMask4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             ' The last mask box moves on to the first gateway box, so typing carries straight from
@@ -147,18 +151,21 @@ Partial Public Class ModuleSettingsForm12
     End Sub
 
     Private Sub txtGway1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway1.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway2.Focus()
         End If
     End Sub
     Private Sub txtGway2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway2.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway3.Focus()
         End If
     End Sub
     Private Sub txtGway3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         If Len(sender.Text) = 3 Then
             txtGway4.Focus()
@@ -168,6 +175,7 @@ Partial Public Class ModuleSettingsForm12
     ''' The last gateway box has no next box, so it only sets the flag.
     ''' </summary>
     Private Sub txtGway4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
     End Sub
 
