@@ -6,6 +6,8 @@ Imports System.Management
 Partial Public Class DigitalOutputForm5
     Inherits System.Windows.Forms.Form
 
+    Private m_flgWritingIP As Boolean
+
 #Region "ReadModuleCommParameters"
     ''' <summary>
     ''' Fills the station and communication boxes from the module's tree text and the global
@@ -470,6 +472,7 @@ Partial Public Class DigitalOutputForm5
                     sHi = Mid(sDO1, 5, 4)
                     sLo = Mid(sDO1, 9, 4)
                     sWmask = Mid(sDO1, 13, 4)
+                    m_flgWritingIP = True
                     txtIP1.Text = Val("&H" & sDO2)
                     txtIP2.Text = Val("&H" & sHi)
                     txtIP3.Text = Val("&H" & sLo)
@@ -494,6 +497,7 @@ Partial Public Class DigitalOutputForm5
                     txtGway2.Text = Val("&H" & sHi)
                     txtGway3.Text = Val("&H" & sLo)
                     txtGway4.Text = Val("&H" & sWmask)
+                    m_flgWritingIP = False
                 End If
             End If
         End If
