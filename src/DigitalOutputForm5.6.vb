@@ -51,9 +51,10 @@ Partial Public Class DigitalOutputForm5
 
   ''' <summary>
   ''' Runs on every change, typed or assigned by code, so the clamp in the Leave handlers also
-  ''' sets the flag.
+  ''' sets the flag. Only the DHCP readback's own writes leave it alone.
   ''' </summary>
   Private Sub txtIP1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP1.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -72,6 +73,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtIP2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP2.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -88,6 +90,7 @@ Partial Public Class DigitalOutputForm5
 
 
   Private Sub txtIP3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP3.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -103,6 +106,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtIP4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP4.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -259,6 +263,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtMask1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask1.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -274,6 +279,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtMask2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask2.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -289,6 +295,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtMask3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask3.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -304,6 +311,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtMask4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMask4.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -450,6 +458,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtGway1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway1.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -465,6 +474,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtGway2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway2.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -480,6 +490,7 @@ Partial Public Class DigitalOutputForm5
   End Sub
 
   Private Sub txtGway3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway3.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     ' When 3 characters are reached in the IP Address area, 
     ' move the focus to next field.
@@ -498,6 +509,7 @@ Partial Public Class DigitalOutputForm5
   ''' Last box of the run, so there is no next box to move to and only the flag is set.
   ''' </summary>
   Private Sub txtGway4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGway4.TextChanged
+    If m_flgWritingIP Then Exit Sub
 
     m_flgBypassScanIP = True
 
