@@ -6,7 +6,8 @@ Partial Public Class EthernetSettingsForm
 	Inherits System.Windows.Forms.Form
 
 	Private Sub txtGway3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGway3.TextChanged
-		' Set on every edit of this box, even a partial one.
+		If m_flgWritingIP Then Exit Sub
+		' Set on every edit of this box but the DHCP readback's, even a partial one.
 		m_flgBypassScanIP = True
 		' Moves focus to the next octet once three characters are typed.
 		If Len(sender.Text) = 3 Then
@@ -15,6 +16,7 @@ Partial Public Class EthernetSettingsForm
 	End Sub
 
 	Private Sub txtGway4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGway4.TextChanged
+		If m_flgWritingIP Then Exit Sub
 		m_flgBypassScanIP = True
 	End Sub
 
