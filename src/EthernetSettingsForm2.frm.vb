@@ -4,6 +4,8 @@ Imports System.Net.Sockets
 Partial Public Class EthernetSettingsForm2
     Inherits Form
 
+    Private m_flgWritingIP As Boolean
+
     Private Sub ReadModuleCommParameters(ByVal sWholeModuleType As String)
         Dim bPos As Integer
         Dim sHex As String
@@ -571,6 +573,7 @@ L500:
                 sLowDO = Mid(sHighPort, 5, 4)
                 sRetDI = Mid(sHighPort, 9, 4)
                 sRetDO = Mid(sHighPort, 13, 4)
+                m_flgWritingIP = True
                 txtIP1.Text = Val("&H" & sLowDI)
                 txtIP2.Text = Val("&H" & sLowDO)
                 txtIP3.Text = Val("&H" & sRetDI)
@@ -593,6 +596,7 @@ L500:
                 txtGway2.Text = Val("&H" & sLowDO)
                 txtGway3.Text = Val("&H" & sRetDI)
                 txtGway4.Text = Val("&H" & sRetDO)
+                m_flgWritingIP = False
             End If
         End If
 
