@@ -7,10 +7,11 @@ Partial Public Class EthernetSettingsForm2
 #Region "Procedures for Initialize IP"
 
     ''' <summary>
-    ''' Any edit of the gateway sets m_flgBypassScanIP. Once three characters are typed, a full
-    ''' octet such as "254", focus moves on to the next box.
+    ''' Any edit of the gateway but the DHCP readback's sets m_flgBypassScanIP. Once three
+    ''' characters are typed, a full octet such as "254", focus moves on to the next box.
     ''' </summary>
     Private Sub txtGway3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGway3.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
         ' sender is late-bound here, which Option Strict Off allows.
         If Len(sender.Text) = 3 Then
@@ -19,6 +20,7 @@ Partial Public Class EthernetSettingsForm2
     End Sub
 
     Private Sub txtGway4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGway4.TextChanged
+        If m_flgWritingIP Then Exit Sub
         m_flgBypassScanIP = True
     End Sub
 
