@@ -452,17 +452,18 @@ SaveFailed:
         End If
     End Sub
     ''' <summary>
-    ''' Runs on its own thread while Connect blocks the UI thread. After iTimeout milliseconds it
-    ''' closes the client it was given if that is still unconnected, which makes the pending Connect
+    ''' Runs on its own thread while Connect blocks the UI thread. After g_iConnectTimeout
+    ''' milliseconds it closes a client that is still unconnected, which makes the pending Connect
     ''' throw and so acts as a connect timeout.
     ''' </summary>
-    Private Sub CheckConnectClient(ByVal oClient As System.Net.Sockets.TcpClient, ByVal iTimeout As Integer)
-        System.Threading.Thread.Sleep(iTimeout)
+    Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
+        System.Threading.Thread.Sleep(g_iConnectTimeout)
         ' The client may already have been closed by the time the sleep ends, so errors here are
         ' ignored.
         On Error Resume Next
-        If oClient.Connected() = False Then
-            oClient.Close()
+        If client.Connected() = False Then
+            client.Close()
         End If
     End Sub
     Private Function ConnectTcpClient(ByVal sIP As String, ByVal sServerIP As String, ByVal flgAction As Boolean) As String
@@ -480,12 +481,10 @@ SaveFailed:
             ' selected node's text.
             myEndPoint = New System.Net.IPEndPoint(Net.IPAddress.Parse(sIP), 0)
             g_TcpClient = Nothing
-            ' This must be set before the thread starts, because the timeout thread uses it.
+            ' This must be set before the thread starts, because CheckConnect reads it.
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
             g_TcpClient = New System.Net.Sockets.TcpClient(myEndPoint)
-            Dim oClient As System.Net.Sockets.TcpClient = g_TcpClient
-            Dim iTimeout As Integer = g_iConnectTimeout
-            oThread = New Threading.Thread(Sub() CheckConnectClient(oClient, iTimeout))
+            oThread = New Threading.Thread(AddressOf CheckConnect)
             oThread.Start()
             g_TcpClient.Connect(sServerIP, iPort)
             g_TcpClient.NoDelay = False

@@ -265,12 +265,13 @@ Public Class frmSearchIP
 
     End Class
     ''' <summary>
-    ''' Runs on its own thread as a connect timeout. After iTimeout milliseconds it closes the
-    ''' client it was given if that is still not connected, which makes the blocking Connect throw
-    ''' so ConnectTcpClient returns "". Errors from Close are ignored.
+    ''' Runs on its own thread as a connect timeout. After g_iConnectTimeout milliseconds it closes
+    ''' the client it started with if that is still not connected, which makes the blocking
+    ''' Connect throw so ConnectTcpClient returns "". Errors from Close are ignored.
     ''' </summary>
-    Private Sub CheckConnect(ByVal client As System.Net.Sockets.TcpClient, ByVal iTimeout As Integer)
-        Thread.Sleep(iTimeout)
+    Private Sub CheckConnect()
+        Dim client As System.Net.Sockets.TcpClient = g_TcpClient
+        Thread.Sleep(g_iConnectTimeout)
         On Error Resume Next
         If Not client.Connected Then
             client.Close()
@@ -283,15 +284,13 @@ Public Class frmSearchIP
         ' Port 0 lets the OS pick the local port while binding to the chosen local address.
         Dim sTcpClientIPEndPoint As System.Net.IPEndPoint = New System.Net.IPEndPoint(System.Net.IPAddress.Parse(sIP), 0)
         Try
-            ' CheckConnect is given the client made here, so a later address's client is never
-            ' closed by this one's timeout. The previous address's client is closed first.
+            ' CheckConnect takes the shared g_TcpClient when it starts, so the new client must be
+            ' assigned before the thread starts. The previous address's client is closed first.
             If g_TcpClient IsNot Nothing Then g_TcpClient.Close()
             g_TcpClient = Nothing
             g_iConnectTimeout = Integer.Parse(frmEthernet.txtTimeoutConnect.Text)
             g_TcpClient = New System.Net.Sockets.TcpClient(sTcpClientIPEndPoint)
-            Dim client As System.Net.Sockets.TcpClient = g_TcpClient
-            Dim iTimeout As Integer = g_iConnectTimeout
-            p = New Thread(Sub() CheckConnect(client, iTimeout))
+            p = New Thread(AddressOf CheckConnect)
             p.Start()
 
             g_TcpClient.Connect(sServerIP, iPort)

@@ -1224,15 +1224,15 @@ ExitTree:
     End Sub
 
     ''' <summary>
-    ''' Closes the client given to it if it has not connected after the timeout. Runs on its own
-    ''' thread, started by ConnectTcpClient just before Connect.
+    ''' Runs on its own thread, started by ConnectTcpClient just before Connect.
     ''' </summary>
-    Private Sub CheckConnectClient(ByVal oClient As System.Net.Sockets.TcpClient, ByVal iTimeout As Integer)
-        Threading.Thread.Sleep(iTimeout)
+    Private Sub CheckConnect()
+        Dim client As Net.Sockets.TcpClient = g_TcpClient
+        Threading.Thread.Sleep(g_iConnectTimeout)
 
         On Error Resume Next
-        If oClient.Connected = False Then
-            oClient.Close()
+        If client.Connected = False Then
+            client.Close()
         End If
     End Sub
 
@@ -1269,9 +1269,7 @@ ExitTree:
             ' The watchdog must start before Connect, which blocks this thread. After
             ' g_iConnectTimeout milliseconds it closes a client that has not connected, so a
             ' Connect still waiting ends in an exception and the failure text is returned.
-            Dim oWatchClient As System.Net.Sockets.TcpClient = g_TcpClient
-            Dim iWatchTimeout As Integer = g_iConnectTimeout
-            Dim CheckConnectThread As New Threading.Thread(Sub() CheckConnectClient(oWatchClient, iWatchTimeout))
+            Dim CheckConnectThread As New Threading.Thread(AddressOf CheckConnect)
             CheckConnectThread.Start()
 
             g_TcpClient.Connect(sServerIP, iPortTx)
