@@ -379,23 +379,17 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         Dim ret As Boolean
-        Dim readFailed As Boolean = False
-        Dim readErrText As String = ""
 
         Err.Clear()
         ret = ReadCFS(True)
-        If Err.Number <> 0 Then
-            readFailed = True
-            readErrText = Err.Description
-        End If
         ' SettingParams runs before the ret check, so it follows CommandButtonPreHandle whether
         ' ReadCFS succeeded or failed.
         SettingParams(TimerSearch)
 
         ' The confirmation appears only when ReadCFS returned True. An error raised by ReadCFS is
         ' reported to the user here.
-        If readFailed Then
-            MsgBox(readErrText, MsgBoxStyle.Critical, "ATC")
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "ATC")
             Exit Sub
         End If
         If ret = False Then Exit Sub
