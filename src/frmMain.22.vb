@@ -510,7 +510,6 @@ UpdateGrid:
 			' 5 with seconds gives 5000. If the cycle took longer, the timer uses cycle + 200, so
 			' a 1300 ms cycle against 1000 gives 1500.
 			If Len(txtInterval.Text) > 0 AndAlso Integer.TryParse(txtInterval.Text, iInterval) Then
-				iInterval = CInt(txtInterval.Text)
 				If optSec.Checked Then
 					iInterval = iInterval * 1000
 				ElseIf optMin.Checked 
