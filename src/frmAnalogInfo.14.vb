@@ -80,37 +80,22 @@ Partial Public Class frmAnalogInfo
         ' lights all ten.
         iLight = iPercentL / 10
 
-        ' m_flgAlarmOnOff(iPen) is written in the loop for lit lights. When iLight is 0 or less, it
-        ' is written after the loop.
+        ' The in-range test uses the value label, not the array sample, and includes both the high
+        ' and the low limit. An out-of-range unit raises the flag that TimerAlarm_Tick polls, but
+        ' only if that unit's own alarm is armed, whether or not any light is lit.
+        Dim flgInRange As Boolean = CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text)
+        m_flgAlarmOnOff(iPen) = arrAlarm(iPen) AndAlso Not flgInRange
         For j = 0 To 9
             If j < iLight Then
-                ' The in-range test uses the value label, not the array sample, and includes both
-                ' the high and the low limit.
-                If CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text) Then
-                    m_flgAlarmOnOff(iPen) = False
+                If flgInRange Then
                     arrLight(iPen)(j).BackColor = Color.LightGreen
                 Else
                     arrLight(iPen)(j).BackColor = Color.Brown
-                    ' An out-of-range unit raises the flag that TimerAlarm_Tick polls, but only if
-                    ' that unit's own alarm is armed.
-                    If arrAlarm(iPen) = False Then
-                        m_flgAlarmOnOff(iPen) = False
-                    Else
-                        m_flgAlarmOnOff(iPen) = True
-                    End If
                 End If
             Else
                 arrLight(iPen)(j).BackColor = Color.FromArgb(230, 230, 230)
             End If
         Next
-
-        If iLight <= 0 Then
-            If CInt(lblValRight(iPen).Text) <= CInt(lblHighRight(iPen).Text) AndAlso CInt(lblValRight(iPen).Text) >= CInt(lblLowRight(iPen).Text) Then
-                m_flgAlarmOnOff(iPen) = False
-            Else
-                m_flgAlarmOnOff(iPen) = arrAlarm(iPen)
-            End If
-        End If
 
 
         '------------------------------------------------------------------------------
