@@ -43,16 +43,16 @@ Partial Public Class DatabaseForm2
     ''' station that has none, and loads categorised tags for the station in cboDBSNum.
     ''' </summary>
     Private Sub ResetCategory()
-        Dim Ltot As Integer
-        Dim Jtot As Integer
+        Dim iTagNum As Integer
+        Dim iTagIndex As Integer
 
         Dim Kstme As Integer
         Dim Lstme As Integer
-        Dim Mstme As Integer
+        Dim iDFlagSlot As Integer
 
-        Dim AImme As Integer
-        Dim AQmme As Integer
-        Dim AFlagme As Integer
+        Dim iAISlot As Integer
+        Dim iAQSlot As Integer
+        Dim iAFlagSlot As Integer
 
         Dim tmpCom As OleDbCommand
         Dim tmpDR As OleDbDataReader
@@ -91,53 +91,53 @@ Partial Public Class DatabaseForm2
         ' Table layout in 1-based Index order: I0-255 = 1..256, Q0-127 = 257..384, M0-511 =
         ' 385..896, AI0-63 = 897..960, AQ0-31 = 961..992, AM0-511 = 993..1504. The mapping
         ' array must hold 1504 entries (UBound at least 1503).
-        Jtot = -1       '<<<---- for control index statrt from 0
+        iTagIndex = -1       '<<<---- for control index statrt from 0
 
-        For Ltot = 0 To 255
-            Jtot += 1
+        For iTagNum = 0 To 255
+            iTagIndex += 1
 
-            m_arrDBTagIndexMapping(Jtot).Tags = "I" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
-
-        Next
-
-        For Ltot = 0 To 127
-            Jtot += 1
-
-            m_arrDBTagIndexMapping(Jtot).Tags = "Q" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "I" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
 
         Next
 
-        For Ltot = 0 To 511
-            Jtot += 1
+        For iTagNum = 0 To 127
+            iTagIndex += 1
 
-            m_arrDBTagIndexMapping(Jtot).Tags = "M" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
-
-        Next
-
-        For Ltot = 0 To 63
-            Jtot += 1
-
-            m_arrDBTagIndexMapping(Jtot).Tags = "AI" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "Q" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
 
         Next
 
-        For Ltot = 0 To 31
-            Jtot += 1
+        For iTagNum = 0 To 511
+            iTagIndex += 1
 
-            m_arrDBTagIndexMapping(Jtot).Tags = "AQ" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "M" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
 
         Next
 
-        For Ltot = 0 To 511
-            Jtot += 1
+        For iTagNum = 0 To 63
+            iTagIndex += 1
 
-            m_arrDBTagIndexMapping(Jtot).Tags = "AM" & Ltot
-            m_arrDBTagIndexMapping(Jtot).Index = Jtot + 1
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "AI" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
+
+        Next
+
+        For iTagNum = 0 To 31
+            iTagIndex += 1
+
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "AQ" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
+
+        Next
+
+        For iTagNum = 0 To 511
+            iTagIndex += 1
+
+            m_arrDBTagIndexMapping(iTagIndex).Tags = "AM" & iTagNum
+            m_arrDBTagIndexMapping(iTagIndex).Index = iTagIndex + 1
 
         Next
 
@@ -171,17 +171,17 @@ Partial Public Class DatabaseForm2
         ' inserts, so this call reads nothing back, and the new rows have an empty Category
         ' anyway.
         If tmpDR.HasRows = False Then
-            Jtot = 0
+            iTagIndex = 0
             ' Each tag group has its own Try, so a failed insert ends only the rest of that
             ' group and the next group is still tried.
             Try
 
                 For tmpI = 0 To 255
-                    Jtot += 1
+                    iTagIndex += 1
                     ' Values are positional (SNum, Index, Tags, Category, sAlias), so this
                     ' relies on the column order of TagName. The Index numbering matches the
                     ' mapping table above.
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'I" & tmpI & "','','')"
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'I" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -195,8 +195,8 @@ Partial Public Class DatabaseForm2
             Try
 
                 For tmpI = 0 To 127
-                    Jtot += 1
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'Q" & tmpI & "','','')"
+                    iTagIndex += 1
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'Q" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -210,8 +210,8 @@ Partial Public Class DatabaseForm2
             Try
 
                 For tmpI = 0 To 511
-                    Jtot += 1
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'M" & tmpI & "','','')"
+                    iTagIndex += 1
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'M" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -225,8 +225,8 @@ Partial Public Class DatabaseForm2
             Try
 
                 For tmpI = 0 To 63
-                    Jtot += 1
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'AI" & tmpI & "','','')"
+                    iTagIndex += 1
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'AI" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -240,8 +240,8 @@ Partial Public Class DatabaseForm2
             Try
 
                 For tmpI = 0 To 31
-                    Jtot += 1
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'AQ" & tmpI & "','','')"
+                    iTagIndex += 1
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'AQ" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -255,8 +255,8 @@ Partial Public Class DatabaseForm2
             Try
 
                 For tmpI = 0 To 511
-                    Jtot += 1
-                    tmpSQL = "Insert Into TagName Values(?," & Jtot & ",'AM" & tmpI & "','','')"
+                    iTagIndex += 1
+                    tmpSQL = "Insert Into TagName Values(?," & iTagIndex & ",'AM" & tmpI & "','','')"
                     tmpCom = New OleDbCommand(tmpSQL, g_cnControl)
                     tmpCom.Parameters.AddWithValue("@SNum", cboDBSNum.Text)
                     Lstme = tmpCom.ExecuteNonQuery()
@@ -299,41 +299,41 @@ Partial Public Class DatabaseForm2
 
                 ElseIf Mid(tmpDR("Tags").ToString(), 1, 1) = "M" Then
                     ' 385 is the first M index, so M0 (Index 385) lands in slot 0.
-                    Mstme = CInt(CDbl(tmpDR("Index").ToString()) - 385)
+                    iDFlagSlot = CInt(CDbl(tmpDR("Index").ToString()) - 385)
 
-                    m_arrDBTagDFlag(Mstme).Index = CInt(tmpDR("Index").ToString())
-                    m_arrDBTagDFlag(Mstme).Tags = tmpDR("Tags").ToString()
-                    m_arrDBTagDFlag(Mstme).Category = tmpDR("Category").ToString()
-                    m_arrDBTagDFlag(Mstme).sAlias = tmpDR("sAlias").ToString()
+                    m_arrDBTagDFlag(iDFlagSlot).Index = CInt(tmpDR("Index").ToString())
+                    m_arrDBTagDFlag(iDFlagSlot).Tags = tmpDR("Tags").ToString()
+                    m_arrDBTagDFlag(iDFlagSlot).Category = tmpDR("Category").ToString()
+                    m_arrDBTagDFlag(iDFlagSlot).sAlias = tmpDR("sAlias").ToString()
 
                 ElseIf Mid(tmpDR("Tags").ToString(), 1, 2) = "AI" Then
                     ' 897 is the first AI index. Single-letter checks come first, but "AI"
                     ' tags start with "A", so they never match "I", "Q" or "M".
-                    AImme = CInt(CDbl(tmpDR("Index").ToString()) - 897)
+                    iAISlot = CInt(CDbl(tmpDR("Index").ToString()) - 897)
 
-                    m_arrDBTagAI(AImme).Index = CInt(tmpDR("Index").ToString())
-                    m_arrDBTagAI(AImme).Tags = tmpDR("Tags").ToString()
-                    m_arrDBTagAI(AImme).Category = tmpDR("Category").ToString()
-                    m_arrDBTagAI(AImme).sAlias = tmpDR("sAlias").ToString()
+                    m_arrDBTagAI(iAISlot).Index = CInt(tmpDR("Index").ToString())
+                    m_arrDBTagAI(iAISlot).Tags = tmpDR("Tags").ToString()
+                    m_arrDBTagAI(iAISlot).Category = tmpDR("Category").ToString()
+                    m_arrDBTagAI(iAISlot).sAlias = tmpDR("sAlias").ToString()
 
                 ElseIf Mid(tmpDR("Tags").ToString(), 1, 2) = "AQ" Then
                     ' 961 is the first AQ index, so AQ31 (Index 992) lands in slot 31.
-                    AQmme = CInt(CDbl(tmpDR("Index").ToString()) - 961)
+                    iAQSlot = CInt(CDbl(tmpDR("Index").ToString()) - 961)
 
-                    m_arrDBTagAQ(AQmme).Index = CInt(tmpDR("Index").ToString())
-                    m_arrDBTagAQ(AQmme).Tags = tmpDR("Tags").ToString()
-                    m_arrDBTagAQ(AQmme).Category = tmpDR("Category").ToString()
-                    m_arrDBTagAQ(AQmme).sAlias = tmpDR("sAlias").ToString()
+                    m_arrDBTagAQ(iAQSlot).Index = CInt(tmpDR("Index").ToString())
+                    m_arrDBTagAQ(iAQSlot).Tags = tmpDR("Tags").ToString()
+                    m_arrDBTagAQ(iAQSlot).Category = tmpDR("Category").ToString()
+                    m_arrDBTagAQ(iAQSlot).sAlias = tmpDR("sAlias").ToString()
 
                 ElseIf Mid(tmpDR("Tags").ToString(), 1, 2) = "AM" Then
                     ' 993 is the first AM index. "AM" tags start with "A", so they are not
                     ' taken by the "M" branch above.
-                    AFlagme = CInt(CDbl(tmpDR("Index").ToString()) - 993)
+                    iAFlagSlot = CInt(CDbl(tmpDR("Index").ToString()) - 993)
 
-                    m_arrDBTagAFlag(AFlagme).Index = CInt(tmpDR("Index").ToString())
-                    m_arrDBTagAFlag(AFlagme).Tags = tmpDR("Tags").ToString()
-                    m_arrDBTagAFlag(AFlagme).Category = tmpDR("Category").ToString()
-                    m_arrDBTagAFlag(AFlagme).sAlias = tmpDR("sAlias").ToString()
+                    m_arrDBTagAFlag(iAFlagSlot).Index = CInt(tmpDR("Index").ToString())
+                    m_arrDBTagAFlag(iAFlagSlot).Tags = tmpDR("Tags").ToString()
+                    m_arrDBTagAFlag(iAFlagSlot).Category = tmpDR("Category").ToString()
+                    m_arrDBTagAFlag(iAFlagSlot).sAlias = tmpDR("sAlias").ToString()
                 End If
 
             End If
