@@ -349,57 +349,57 @@ Partial Public Class DatabaseForm2
     ''' UBound fails.
     ''' </summary>
     Private Sub EraseTagInfo()
-        Dim tmp_D As Integer
-        Dim tmp_Q As Integer
-        Dim tmp_Flag As Integer
+        Dim iDI As Integer
+        Dim iDQ As Integer
+        Dim iDFlag As Integer
 
-        Dim ttmp_D As Integer
-        Dim ttmp_Q As Integer
-        Dim ttmp_Flag As Integer
+        Dim iAI As Integer
+        Dim iAQ As Integer
+        Dim iAFlag As Integer
 
-        For tmp_D = 0 To UBound(m_arrDBTagDI)
-            m_arrDBTagDI(tmp_D).Index = 0
-            m_arrDBTagDI(tmp_D).Tags = ""
-            m_arrDBTagDI(tmp_D).Category = ""
-            m_arrDBTagDI(tmp_D).sAlias = ""
-
-        Next
-
-        For tmp_Q = 0 To UBound(m_arrDBTagDQ)
-            m_arrDBTagDQ(tmp_Q).Index = 0
-            m_arrDBTagDQ(tmp_Q).Tags = ""
-            m_arrDBTagDQ(tmp_Q).Category = ""
-            m_arrDBTagDQ(tmp_Q).sAlias = ""
+        For iDI = 0 To UBound(m_arrDBTagDI)
+            m_arrDBTagDI(iDI).Index = 0
+            m_arrDBTagDI(iDI).Tags = ""
+            m_arrDBTagDI(iDI).Category = ""
+            m_arrDBTagDI(iDI).sAlias = ""
 
         Next
 
-        For tmp_Flag = 0 To UBound(m_arrDBTagDFlag)
-            m_arrDBTagDFlag(tmp_Flag).Index = 0
-            m_arrDBTagDFlag(tmp_Flag).Tags = ""
-            m_arrDBTagDFlag(tmp_Flag).Category = ""
-            m_arrDBTagDFlag(tmp_Flag).sAlias = ""
+        For iDQ = 0 To UBound(m_arrDBTagDQ)
+            m_arrDBTagDQ(iDQ).Index = 0
+            m_arrDBTagDQ(iDQ).Tags = ""
+            m_arrDBTagDQ(iDQ).Category = ""
+            m_arrDBTagDQ(iDQ).sAlias = ""
 
         Next
 
-        For ttmp_D = 0 To UBound(m_arrDBTagAI)
-            m_arrDBTagAI(ttmp_D).Index = 0
-            m_arrDBTagAI(ttmp_D).Tags = ""
-            m_arrDBTagAI(ttmp_D).Category = ""
-            m_arrDBTagAI(ttmp_D).sAlias = ""
+        For iDFlag = 0 To UBound(m_arrDBTagDFlag)
+            m_arrDBTagDFlag(iDFlag).Index = 0
+            m_arrDBTagDFlag(iDFlag).Tags = ""
+            m_arrDBTagDFlag(iDFlag).Category = ""
+            m_arrDBTagDFlag(iDFlag).sAlias = ""
+
         Next
 
-        For ttmp_Q = 0 To UBound(m_arrDBTagAQ)
-            m_arrDBTagAQ(ttmp_Q).Index = 0
-            m_arrDBTagAQ(ttmp_Q).Tags = ""
-            m_arrDBTagAQ(ttmp_Q).Category = ""
-            m_arrDBTagAQ(ttmp_Q).sAlias = ""
+        For iAI = 0 To UBound(m_arrDBTagAI)
+            m_arrDBTagAI(iAI).Index = 0
+            m_arrDBTagAI(iAI).Tags = ""
+            m_arrDBTagAI(iAI).Category = ""
+            m_arrDBTagAI(iAI).sAlias = ""
         Next
 
-        For ttmp_Flag = 0 To UBound(m_arrDBTagAFlag)
-            m_arrDBTagAFlag(ttmp_Flag).Index = 0
-            m_arrDBTagAFlag(ttmp_Flag).Tags = ""
-            m_arrDBTagAFlag(ttmp_Flag).Category = ""
-            m_arrDBTagAFlag(ttmp_Flag).sAlias = ""
+        For iAQ = 0 To UBound(m_arrDBTagAQ)
+            m_arrDBTagAQ(iAQ).Index = 0
+            m_arrDBTagAQ(iAQ).Tags = ""
+            m_arrDBTagAQ(iAQ).Category = ""
+            m_arrDBTagAQ(iAQ).sAlias = ""
+        Next
+
+        For iAFlag = 0 To UBound(m_arrDBTagAFlag)
+            m_arrDBTagAFlag(iAFlag).Index = 0
+            m_arrDBTagAFlag(iAFlag).Tags = ""
+            m_arrDBTagAFlag(iAFlag).Category = ""
+            m_arrDBTagAFlag(iAFlag).sAlias = ""
         Next
 
     End Sub
