@@ -563,8 +563,8 @@ L1:
         Dim cmdTemp As OleDbCommand
         Dim drMain As OleDbDataReader
         Dim strMainID As String = ""
-        Dim iIdxTerm As Integer = 1
-        Dim flgIsDigit As Boolean = True
+        Dim iExpectedID As Integer = 1
+        Dim flgNoGap As Boolean = True
 
         gs_SetActionLayout(grpMainClass, lblMainStatus, m_objMainKey, btnCommit1, btnRollBack1, m_sMainAction, "Add", m_sMainStatus, "Add", GridCategoryMain)
         grpSubClass.Enabled = False
@@ -578,14 +578,14 @@ L1:
         If drMain.HasRows Then
             Do While drMain.Read
                 strMainID = drMain("MainID").ToString
-                If Val(strMainID) > iIdxTerm Then
+                If Val(strMainID) > iExpectedID Then
                     strMainID = CStr(Val(strMainID) - 1)
-                    flgIsDigit = False
+                    flgNoGap = False
                     Exit Do
                 End If
-                iIdxTerm = iIdxTerm + 1
+                iExpectedID = iExpectedID + 1
             Loop
-            If flgIsDigit Then strMainID = CStr(Val(strMainID) + 1)
+            If flgNoGap Then strMainID = CStr(Val(strMainID) + 1)
         Else
             strMainID = CStr(1)
         End If

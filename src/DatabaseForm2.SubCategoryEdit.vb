@@ -31,8 +31,8 @@ Partial Public Class DatabaseForm2
         Me.grpMainClass.Enabled = False
         m_iGridSelected = 2
         Dim strSubID As String = ""
-        Dim iIdxTerm As Integer = 1
-        Dim flgIsDigit As Boolean = True
+        Dim iExpectedID As Integer = 1
+        Dim flgNoGap As Boolean = True
         'Find the first free # of subclass and assign it as default value
         strSQL = "Select SubID From " & m_sSubTableName & " Where SNum=? " & _
         "And MainID=? Order By  SubID"
@@ -46,15 +46,15 @@ Partial Public Class DatabaseForm2
                 ' Rows arrive in SubID order, so the first code larger than its 1-based position
                 ' marks a gap, and the code just below it is proposed. For example, 0001, 0002,
                 ' 0004 gives 0003.
-                If Val(strSubID) > iIdxTerm Then
+                If Val(strSubID) > iExpectedID Then
                     strSubID = CStr(Val(strSubID) - 1)
-                    flgIsDigit = False
+                    flgNoGap = False
                     Exit Do
                 End If
-                iIdxTerm = iIdxTerm + 1
+                iExpectedID = iExpectedID + 1
             Loop
             ' No gap found: propose the last code plus one, so 0001, 0002 gives 0003.
-            If flgIsDigit Then strSubID = CStr(CDbl(strSubID) + 1)
+            If flgNoGap Then strSubID = CStr(CDbl(strSubID) + 1)
         Else
             ' A main category with no sub-categories yet starts at 1.
             strSubID = CStr(1)
