@@ -101,7 +101,7 @@ Partial Public Class DatabaseForm2
         Dim iMCateIndex As Integer
         Dim iSCateIndex As Integer
         Dim iCounter As Integer
-        Dim iFirstFew As Integer = -1
+        Dim iFirstMatch As Integer = -1
         Dim iSCateIndexMatches As Integer = 0
         cboSCateAllTags.Items.Clear()
 
@@ -120,10 +120,10 @@ Partial Public Class DatabaseForm2
             If m_arrCateMain(iMCateIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
                 ' The outer loop only checks that at least one sub exists. This inner pass lists
                 ' all of them from index 0. For example, sub main IDs "A","B","A" with main "A"
-                ' selected add subs 0 and 2, give iFirstFew = 0 and 2 matches.
+                ' selected add subs 0 and 2, give iFirstMatch = 0 and 2 matches.
                 For iCounter = 0 To UBound(m_arrCateSub)
                     If m_arrCateMain(iMCateIndex).sMainID = m_arrCateSub(iCounter).sMainID Then
-                        If iFirstFew = -1 Then iFirstFew = iCounter
+                        If iFirstMatch = -1 Then iFirstMatch = iCounter
                         cboSCateAllTags.Items.Add(m_arrCateSub(iCounter).sDesc)
                         iSCateIndexMatches = iSCateIndexMatches + 1
                     End If
@@ -131,8 +131,8 @@ Partial Public Class DatabaseForm2
                 ' Setting Text raises cbosCateAllTags_TextChanged. While the counter is still 1,
                 ' this resolves the sub ID and refreshes the grids, so a main-category change ends
                 ' in one grid refresh.
-                cboSCateAllTags.Text = m_arrCateSub(iFirstFew).sDesc
-                m_sCateAllTagsSubID = m_arrCateSub(iFirstFew).sSubID
+                cboSCateAllTags.Text = m_arrCateSub(iFirstMatch).sDesc
+                m_sCateAllTagsSubID = m_arrCateSub(iFirstMatch).sSubID
                 Exit For                                                    ' don't need to know how many thereafter
             End If
         Next
@@ -339,7 +339,7 @@ Partial Public Class DatabaseForm2
         Dim iMCateIndex As Integer
         Dim iSCateIndex As Integer
         Dim iCounter As Integer
-        Dim iFirstFew As Integer = -1
+        Dim iFirstMatch As Integer = -1
         Dim iSCateIndexMatches As Integer = 0
         cboSCateDB.Items.Clear()
 
@@ -370,13 +370,13 @@ Partial Public Class DatabaseForm2
             If m_arrDBCateMain(iMCateIndex).sMainID = m_arrDBCateSub(iSCateIndex).sMainID Then
                 For iCounter = 0 To UBound(m_arrDBCateSub)
                     If m_arrDBCateMain(iMCateIndex).sMainID = m_arrDBCateSub(iCounter).sMainID Then
-                        If iFirstFew = -1 Then iFirstFew = iCounter
+                        If iFirstMatch = -1 Then iFirstMatch = iCounter
                         cboSCateDB.Items.Add(m_arrDBCateSub(iCounter).sDesc)
                         iSCateIndexMatches = iSCateIndexMatches + 1
                     End If
                 Next
-                cboSCateDB.Text = m_arrDBCateSub(iFirstFew).sDesc
-                m_sDBSubID = m_arrDBCateSub(iFirstFew).sSubID
+                cboSCateDB.Text = m_arrDBCateSub(iFirstMatch).sDesc
+                m_sDBSubID = m_arrDBCateSub(iFirstMatch).sSubID
                 Exit For                                                    ' don't need to know how many thereafter
             End If
         Next

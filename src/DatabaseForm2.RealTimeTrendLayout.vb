@@ -366,8 +366,8 @@ Partial Public Class DatabaseForm2
             'create file and fill text "Alarm.wav"
             Try
                 ' The stream is closed straight away so the write below can open the file.
-                Dim Scale2 As FileStream = File.Create(Application.StartupPath + "\Alarm.txt")
-                Scale2.Close()
+                Dim fsAlarm As FileStream = File.Create(Application.StartupPath + "\Alarm.txt")
+                fsAlarm.Close()
 
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Alarm.txt", Application.StartupPath + "\Alarm.wav", False, System.Text.Encoding.Default)
 
