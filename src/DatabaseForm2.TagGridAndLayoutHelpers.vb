@@ -72,7 +72,6 @@ Partial Public Class DatabaseForm2
     End Sub
     Private Function GetSubQuery(ByVal strAndLike As String) As String
 
-        Dim sSub As String
         Dim flgExists As Boolean
 
         ' A clause is rebuilt only when its head is set. With an empty head, the matching
@@ -96,9 +95,7 @@ Partial Public Class DatabaseForm2
 
         ' strAndLike is inserted as given between the AND clauses and ORDER BY, so the caller
         ' supplies its own leading keyword.
-        sSub = m_sSubSelectFrom & m_sSubWhere & m_sSubAnd1 & m_sSubAnd2 & m_sSubAnd3 & m_sSubAnd4 & m_sSubAnd5 & strAndLike & " " & m_sSubOrderBy
-
-        GetSubQuery = sSub
+        GetSubQuery = m_sSubSelectFrom & m_sSubWhere & m_sSubAnd1 & m_sSubAnd2 & m_sSubAnd3 & m_sSubAnd4 & m_sSubAnd5 & strAndLike & " " & m_sSubOrderBy
 
     End Function
     ''' <summary>
