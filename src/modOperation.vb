@@ -510,8 +510,7 @@ L0:
         sByte3 = BinToHex(Mid(sBin, 1, 4))
         sByte2 = BinToHex(Mid(sBin, 5, 4))
         sByte1 = BinToHex(Mid(sBin, 9, 4))
-        ' g_iTreeIndexTSASC is 13, so this reads bits 13 to 16, the last nibble of four digits.
-        sByte0 = BinToHex(Mid(sBin, g_iTreeIndexTSASC, 4))
+        sByte0 = BinToHex(Mid(sBin, 13, 4))
 
         iTemp = Val("&H" & sByte3 & sByte2 & sByte1 & sByte0)
 
@@ -609,7 +608,7 @@ L0:
             g_isTreeProcessing = False
             ' The timer stays off while the modal box is open and is then turned back on.
             TimerPass.Enabled = False
-            Threading.Thread.Sleep(g_iTreeIndexALL_Selected)
+            Threading.Thread.Sleep(10)
             ' The timeout box is skipped while Status4 reads "Polling".
             If frmMainMDI.Status4.Text <> "Polling" Then MsgBox(g_strTimeout & Space(6), MsgBoxStyle.Exclamation, g_strCompanyName)
             TimerPass.Enabled = True
