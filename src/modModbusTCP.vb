@@ -108,12 +108,11 @@ Module modModbusTCP
 
         '02H transmit
         Dim sTransmit As String = HeaderLo & HeaderHi & "0006" & sStationID & "02" & sStartRegister & sCoilCount
-        Dim s As String = sTransmit
-        iRetDataLen = CInt(Len(s) / 2) '2 Byte Checksum
+        iRetDataLen = CInt(Len(sTransmit) / 2) '2 Byte Checksum
         iRetDataLen = 9 + Ceil(iCoilCount, 8)
 
         ' It is sent once with no retry. Cancel, timeout or disconnect returns "".
-        Dim sData As String = BinaryMode_Transceiver("02H", s, iRetDataLen)
+        Dim sData As String = BinaryMode_Transceiver("02H", sTransmit, iRetDataLen)
 
         If g_strErrMessage = g_str0921 OrElse _
            g_strErrMessage = g_strTimeout Then
@@ -206,14 +205,13 @@ Module modModbusTCP
         Dim THeaderTCP As String = "00000000"
         Dim HeaderHi As String = Mid(THeaderTCP, 1, 4), HeaderLo As String = Mid(THeaderTCP, 5, 4)
 
-        Dim sData As String, s As String
+        Dim sData As String
         Dim sStationID As String = Right("0" & Hex(iStation), 2)
         ' sSetData supplies only the first byte of the coil value; "00" is appended as the second.
         Dim sContactCoil As String = Right("000" & Hex(iContactCoil), 4)
 
         '05H transmit
         Dim sTransmit As String = HeaderLo & HeaderHi & "0006" & sStationID & "05" & sContactCoil & sSetData & "00"
-        s = sTransmit
         ' A 05H reply echoes the request in 12 bytes: a 7-byte header, function code, coil address
         ' and value.
         iRetDataLen = 12
@@ -267,7 +265,7 @@ Module modModbusTCP
         Dim THeaderTCP As String = "00000000"
         Dim HeaderHi As String = Mid(THeaderTCP, 1, 4), HeaderLo As String = Mid(THeaderTCP, 5, 4)
 
-        Dim sStartRegister As String, s As String, sData As String
+        Dim sStartRegister As String, sData As String
         Dim sStationID As String = Right("0" & Hex(iStation), 2)
         sStartRegister = Right("000" & Hex(iStartRegister), 4)
 
@@ -280,7 +278,6 @@ Module modModbusTCP
         ' "0006" is the MBAP length: unit ID, function code, register address and value make 6
         ' bytes.
         Dim sTransmit As String = HeaderLo & HeaderHi & "0006" & sStationID & "06" & sStartRegister & sSetData
-        s = sTransmit
         ' A 06H reply echoes the request: a 7-byte header plus function code, address and value
         ' make 12 bytes.
         iRetDataLen = 12
@@ -336,7 +333,6 @@ Module modModbusTCP
 
         ' The frame is the station ID followed by sSetData as given; no header is added here.
         Dim sTransmit As String = sStationID & sSetData
-        Dim s As String = sTransmit
         iRetDataLen = 9
         iRetDataLen = 21 'Added on 101206 for TCP
         g_flgForcedLeave = False
@@ -364,7 +360,6 @@ Module modModbusTCP
         Dim sStationID As String = Right("0" & Hex(iStation), 2)
 
         Dim sTransmit As String = sStationID & sSetData
-        Dim s As String = sTransmit
         iRetDataLen = 16
         iRetDataLen = 16 'Added on 101206 for TCP
         g_flgForcedLeave = False
@@ -509,11 +504,10 @@ Module modModbusTCP
         Dim sByteCount As String = Right("0" & Hex(iRegisterCount * 2), 2)
 
         Dim sTransmit As String = sStationID & "DC" & sStartValue & sRegCount & sByteCount & sSetData
-        Dim s As String = sTransmit
-        iRetDataLen = CInt(Len(s) / 2) '2 Byte Checksum
+        iRetDataLen = CInt(Len(sTransmit) / 2) '2 Byte Checksum
         iRetDataLen = 4 + 4
         g_flgForcedLeave = False
-        sData = BinaryMode_Transceiver("DCH", s, iRetDataLen)
+        sData = BinaryMode_Transceiver("DCH", sTransmit, iRetDataLen)
         If g_strErrMessage = g_str0921 Then
             Return ""
         ElseIf g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
