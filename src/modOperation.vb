@@ -466,28 +466,28 @@ L0:
     ''' <returns>Zoom table HEX means the result of X table HEX (values from all tables add up)</returns>
     Public Function GetHexValue(ByVal strParam As String) As ULong
         Dim i As Integer
-        Dim a As String
-        Dim b As ULong
+        Dim sDigit As String
+        Dim ulDigitValue As ULong
         If strParam = "" Then Return 0
         For i = 1 To Len(strParam)
-            a = Mid(strParam, i, 1)
-            Select Case a
+            sDigit = Mid(strParam, i, 1)
+            Select Case sDigit
                 Case "A"
-                    b = CULng(10UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(10UL * Pow(16, Len(strParam) - i))
                 Case "B"
-                    b = CULng(11UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(11UL * Pow(16, Len(strParam) - i))
                 Case "C"
-                    b = CULng(12UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(12UL * Pow(16, Len(strParam) - i))
                 Case "D"
-                    b = CULng(13UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(13UL * Pow(16, Len(strParam) - i))
                 Case "E"
-                    b = CULng(14UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(14UL * Pow(16, Len(strParam) - i))
                 Case "F"
-                    b = CULng(15UL * Pow(16, Len(strParam) - i))
+                    ulDigitValue = CULng(15UL * Pow(16, Len(strParam) - i))
                 Case Else
-                    b = Mid(strParam, i, 1) * Pow(16, Len(strParam) - i)
+                    ulDigitValue = Mid(strParam, i, 1) * Pow(16, Len(strParam) - i)
             End Select
-            GetHexValue = GetHexValue + b
+            GetHexValue = GetHexValue + ulDigitValue
         Next
     End Function
 
