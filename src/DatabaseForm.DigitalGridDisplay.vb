@@ -39,11 +39,9 @@ Partial Public Class DatabaseForm
 #Region "Digital monitor procedures"
 
     Private Sub DisplayDigitalGrid(ByVal sDate As String, ByVal sTime As String, ByVal iStartAddr As Integer, ByVal iCount As Integer, ByVal sTableName As String, ByVal iLoopCount As Integer, ByVal iDigitalOption As Integer, ByVal sHead As String)
-        'Issue 29-DO4000 3th time phase updateto detect series issue email
         If TimerMonitor.Enabled = False Then
             Exit Sub
         End If
-        'issue 35
         If m_flgTabCateAllTagsOnTop = False And m_flgWriteToDB = False Then
 
             ' Without all-tags mode or database logging, only the option on screen is polled.
@@ -51,7 +49,6 @@ Partial Public Class DatabaseForm
                 Exit Sub
             End If
         End If
-        'Issue 29-DO4000 3th time phase updateto detect series issue email - active this section
         If m_iDigitalOption = 9 Then
             Exit Sub
         End If
@@ -197,7 +194,7 @@ Here:
             m_sWord = WordPart1 & WordPart2
 
             For j As Integer = 0 To 15
-                Dim flgAlarmTagFound As Boolean = False
+                Dim flgTagMatch As Boolean = False
                 ''convert digital point to string and save to array
                 m_arrWord(j) = Mid(m_sWord, j + 1, 1)
                 If m_flgTabCateAllTagsOnTop = True Then
@@ -260,7 +257,6 @@ Here:
                             m_iIndexDisplay = m_iIndexDisplay + 256
                         End If
 
-                        'Issue 29-DO4000 2nd time phase updateto detect series issue email(2011.08.02)
                         If f_flgDigitalRefresh = True Then
                             ' Address labels, tag lookups and backgrounds are rewritten only on a
                             ' refresh pass. The flag is cleared after the loop, so later polls
@@ -278,10 +274,8 @@ Here:
                                     ' alias.
                                     If f_arrTagDI(iCount).Category = m_sDIQMainID & m_sDIQSubID Then
                                         If (f_arrTagDI(iCount).Tags = .Rows(m_iRow).Cells(m_iIndex).Value) Then
-                                            ''Issue 29-DO4000 3rd time phase update to detect series issue email
-                                            flgAlarmTagFound = True
+                                            flgTagMatch = True
 
-                                            'Issue 25
                                             If cboDisplayDIO.Text = m_sAlias Then
                                                 ' Inputs and outputs both follow cboDisplayDIO,
                                                 ' while flags follow cboDisplayDFlag.
@@ -297,10 +291,8 @@ Here:
                                 For iCount = 0 To UBound(f_arrTagDQ)
                                     If f_arrTagDQ(iCount).Category = m_sDIQMainID & m_sDIQSubID Then
                                         If (f_arrTagDQ(iCount).Tags = .Rows(m_iRow).Cells(m_iIndex).Value) Then
-                                            ''Issue 29-DO4000 3rd time phase update to detect series issue email
-                                            flgAlarmTagFound = True
+                                            flgTagMatch = True
 
-                                            'Issue 25
                                             If cboDisplayDIO.Text = m_sAlias Then
                                                 .Rows(m_iRow).Cells(m_iIndex).Value = f_arrTagDQ(iCount).sAlias
                                             End If
@@ -313,10 +305,8 @@ Here:
                                 For iCount = 0 To UBound(f_arrTagDFlag)
                                     If f_arrTagDFlag(iCount).Category = m_sDFlagMainID & m_sDFlagSubID Then
                                         If (f_arrTagDFlag(iCount).Tags = .Rows(m_iRow).Cells(m_iIndex).Value) Then
-                                            ''Issue 29-DO4000 3rd time phase update to detect series issue email
-                                            flgAlarmTagFound = True
+                                            flgTagMatch = True
 
-                                            'Issue 25
                                             If cboDisplayDFlag.Text = m_sAlias Then
                                                 .Rows(m_iRow).Cells(m_iIndex).Value = f_arrTagDFlag(iCount).sAlias
                                             End If
@@ -326,7 +316,7 @@ Here:
                                 Next
                             End If
 
-                            If flgAlarmTagFound = True Then
+                            If flgTagMatch = True Then
                                 .Rows(m_iRow).Cells(m_iIndex).Style.BackColor = m_TagMatchBgColor
                                 .Rows(m_iRow).Cells(m_iIndex + 1).Style.BackColor = m_TagMatchBgColor
                             Else
@@ -366,12 +356,10 @@ Here:
 
             Next
         Next 'For Loop to loop up to 4 times of reading 16 digital points
-        'Issue 29-DO4000 2nd time phase update to detect series issue email
         If f_flgDigitalRefresh = True Then
             f_flgDigitalRefresh = False
         End If
 WriteDB:
-        'Issue 29-DO4000 3th time phase updateto detect series issue email - active this section
         If m_flgWriteToDB = False Then
             Exit Sub
         End If
