@@ -5,16 +5,15 @@ Partial Public Class DatabaseForm
         Dim Index As Integer
         Dim Index1 As Integer
         Dim objRow As Integer
-        Dim objTempCurrency As Integer
+        Dim iKeyRows As Integer
         Dim objTempCommand As OleDb.OleDbCommand
         Dim objTempDataReader As OleDb.OleDbDataReader
         Dim objFileName As String
         Dim objSQLQuery As String
         Dim objSQLCommit As String
-        Dim temp As String
-        Dim Length1 As Integer
+        Dim sCategory As String
         Dim strMsg As String
-        Dim aa As Exception
+        Dim ex As Exception
         Dim iForeColor As Integer
 
 
@@ -25,7 +24,6 @@ Partial Public Class DatabaseForm
             'Date: 2004/11/10
             'To solve the screen picture and I/O Driver Tagname Validation mismatch problem
             '**************************************************************
-            Length1 = Len(Tags.Text)
             If Tags.Text = "" Then
                 Tags.Focus()
                 MsgBox(LoadLangString("0309") & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
@@ -103,9 +101,9 @@ Partial Public Class DatabaseForm
             objTempCommand.Parameters.AddWithValue("@SNum", m_sSNum)
             objTempCommand.Parameters.AddWithValue("@Tags", Tags.Text)
             objTempDataReader = objTempCommand.ExecuteReader()
-            temp = ""
-            If objTempDataReader.Read() Then temp = objTempDataReader("Category").ToString
-            If temp <> "" Then
+            sCategory = ""
+            If objTempDataReader.Read() Then sCategory = objTempDataReader("Category").ToString
+            If sCategory <> "" Then
                 objTempDataReader.Close()
                 'Modification Log
                 'For standardising Register Tag Number
@@ -117,8 +115,8 @@ Partial Public Class DatabaseForm
                 objTempCommand = New OleDb.OleDbCommand(objSQLQuery, g_cnControl)
                 objTempCommand.Parameters.AddWithValue("@PrimarySNum", m_sSNum)
                 objTempCommand.Parameters.AddWithValue("@SecondarySNum", m_sSNum)
-                objTempCommand.Parameters.AddWithValue("@MainID", Mid(temp, 1, 4))
-                objTempCommand.Parameters.AddWithValue("@SubID", Mid(temp, 5, 4))
+                objTempCommand.Parameters.AddWithValue("@MainID", Mid(sCategory, 1, 4))
+                objTempCommand.Parameters.AddWithValue("@SubID", Mid(sCategory, 5, 4))
                 objTempDataReader = objTempCommand.ExecuteReader()
                 objTempDataReader.Read()
                 MsgBox(Tags.Text & " " & LoadLangString("9058") & " " & objTempDataReader("MDesc").ToString & " - " & _
@@ -163,16 +161,16 @@ Partial Public Class DatabaseForm
             objTempCommand.Parameters.AddWithValue("@SNum", m_sSNum)
             objTempCommand.Parameters.AddWithValue("@Tags", Tags.Text)
             Try
-                objTempCurrency = objTempCommand.ExecuteNonQuery()
+                iKeyRows = objTempCommand.ExecuteNonQuery()
                 gs_ReleaseLabelAlarm(TabTag)
                 objFileName = m_objKey.Text
-                objTempCurrency = gf_GetRowCount("Select Count(*) From " & m_sTableName _
+                iKeyRows = gf_GetRowCount("Select Count(*) From " & m_sTableName _
                     & " Where " & m_objKey.Name & "='" & Replace(objFileName, "'", "''") & "' " & m_sAnd _
                     & " And SNum='" & m_sSNum & "'")
 
-            Catch aa
+            Catch ex
                 m_objKey.Focus()
-                MsgBox(aa.Message & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
+                MsgBox(ex.Message & Space(6), MsgBoxStyle.Exclamation, "Tag Database")
                 Exit Sub
             End Try
         End If
@@ -182,7 +180,7 @@ Partial Public Class DatabaseForm
             m_iCurrentRow = 0
             gs_DisplayRecord(TabTag, lblRecordTag, m_dtTable, DataGridView1, m_iCurrentRow, m_iRowCount)
         ElseIf m_sAction = "Add" Then
-            If objTempCurrency > 0 Then
+            If iKeyRows > 0 Then
                 gs_FillDataTable(m_dtTable, DataGridView1, m_sSelectFrom & m_sAnd & m_sOrderBy, m_iRowCount, True)
                 Index = gf_GetSelectedRow(DataGridView1, m_objKey, objFileName)
                 g_flgExitRowEnter = True
@@ -202,7 +200,7 @@ Partial Public Class DatabaseForm
                 lblRecordTag.Text = LoadLangString("0215") & " : 1 / 1"
             End If
         ElseIf m_sAction = "Update" Then
-            If objTempCurrency > 0 Then
+            If iKeyRows > 0 Then
                 gs_UpdateDataTable(TabTag, m_dtTable, m_objKey)
                 g_flgExitRowEnter = True
                 DataGridView1.Focus()
