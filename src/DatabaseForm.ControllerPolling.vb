@@ -57,16 +57,16 @@ Partial Public Class DatabaseForm
     ''' timestamp, not the controller clock read below.
     ''' </summary>
     Private Sub PollingController(ByVal sDate As String, ByVal sTime As String)
-        Dim s08 As String
-        Dim s09 As String
-        Dim s10 As String
-        Dim s11 As String
-        Dim s12 As String
-        Dim s13 As String
-        Dim s14 As String
+        Dim sSerialReply As String
+        Dim sSNumPart6 As String
+        Dim sSNumPart1 As String
+        Dim sSNumPart2 As String
+        Dim sSNumPart3 As String
+        Dim sSNumPart4 As String
+        Dim sSNumPart5 As String
 
         Dim lngNow As Long
-        Dim ErrorA As Exception
+        Dim ex As Exception
 
         Dim i As Integer
 
@@ -138,24 +138,24 @@ ContinueToGetData:
             '***************************************************************'
             ' Read Serial Number (for the 1st time or reconnected after disconnected):
             If m_flgReadSerialNum = True Then
-                s08 = ""
+                sSerialReply = ""
                 ' RTU Mode:
                 If f_sProtocol = "RTU" Then
-                    s08 = Modbus03H_RTU(f_iStation, 214, 6, False)
+                    sSerialReply = Modbus03H_RTU(f_iStation, 214, 6, False)
                 ElseIf f_sProtocol = "ASCII" Then
-                    s08 = Modbus03H_ASCII(f_iStation, 214, 6, False)
+                    sSerialReply = Modbus03H_ASCII(f_iStation, 214, 6, False)
                 End If
 
-                s10 = Mid(s08, 1, 4)
-                s11 = Mid(s08, 5, 4)
-                s12 = Mid(s08, 9, 4)
-                s13 = Mid(s08, 13, 4)
-                s14 = Mid(s08, 17, 4)
-                s09 = Mid(s08, 21, 4)
+                sSNumPart1 = Mid(sSerialReply, 1, 4)
+                sSNumPart2 = Mid(sSerialReply, 5, 4)
+                sSNumPart3 = Mid(sSerialReply, 9, 4)
+                sSNumPart4 = Mid(sSerialReply, 13, 4)
+                sSNumPart5 = Mid(sSerialReply, 17, 4)
+                sSNumPart6 = Mid(sSerialReply, 21, 4)
                 ' The six pieces rejoin in their original order, so this is the first 24
                 ' characters of the reply. A short or empty reply gives a shorter or empty serial
                 ' number without an error.
-                m_sSNum = s10 & s11 & s12 & s13 & s14 & s09
+                m_sSNum = sSNumPart1 & sSNumPart2 & sSNumPart3 & sSNumPart4 & sSNumPart5 & sSNumPart6
                 lblSerialNumber.Text = m_sSNum
                 m_flgReadSerialNum = False
             End If
@@ -494,7 +494,7 @@ L03_Writing:
                 Next
                 _rowsAffected = m_Command.ExecuteNonQuery
 
-            Catch ErrorA
+            Catch ex
                 Status2.Text = "DB - SystemInfo"
             End Try
 
