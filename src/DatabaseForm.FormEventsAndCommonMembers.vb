@@ -1032,7 +1032,7 @@ Partial Public Class DatabaseForm
 
     Private Sub SetSystemInfo()
 
-        Dim mmm As Integer = 0
+        Dim iShrink As Integer = 0
 
         StatusStrip1.Size = New System.Drawing.Size(200, 17)
         StatusPolling.Size = New System.Drawing.Size(200, 17)
@@ -1060,13 +1060,13 @@ Partial Public Class DatabaseForm
         ' example, FirmwareVersionLabel becomes 67 wide ending at 83, and lblFirmware starts at 86, which keeps
         ' the 3-pixel gap.
         If Not frmMainMDI.f_sLanguage = "Eng" Then
-            mmm = 20
-            FirmwareVersionLabel.Width = FirmwareVersionLabel.Width - mmm
-            SerialNoLabel.Width = SerialNoLabel.Width - mmm
-            lblTemp.Width = lblTemp.Width - mmm
-            lblFirmware.Left = lblFirmware.Left - mmm
-            lblSerialNumber.Left = lblSerialNumber.Left - mmm
-            lblInterTemp.Left = lblInterTemp.Left - mmm
+            iShrink = 20
+            FirmwareVersionLabel.Width = FirmwareVersionLabel.Width - iShrink
+            SerialNoLabel.Width = SerialNoLabel.Width - iShrink
+            lblTemp.Width = lblTemp.Width - iShrink
+            lblFirmware.Left = lblFirmware.Left - iShrink
+            lblSerialNumber.Left = lblSerialNumber.Left - iShrink
+            lblInterTemp.Left = lblInterTemp.Left - iShrink
         End If
 
         grpMisc.SetBounds(30, 140, 344, 243)
@@ -1103,23 +1103,23 @@ Partial Public Class DatabaseForm
 
         ' Same shift of 40 here: captions become 139 wide ending at 168, and values start at 171.
         If Not frmMainMDI.f_sLanguage = "Eng" Then
-            mmm = 40
-            LcmShortLabel.Width = LcmShortLabel.Width - mmm
-            ControllerFaultShortLabel.Width = ControllerFaultShortLabel.Width - mmm
-            ScanTimeFlagShortLabel.Width = ScanTimeFlagShortLabel.Width - mmm
-            ScanCycleTimeShortLabel.Width = ScanCycleTimeShortLabel.Width - mmm
-            PowerOnHourShortLabel.Width = PowerOnHourShortLabel.Width - mmm
-            PowerOnCountShortLabel.Width = PowerOnCountShortLabel.Width - mmm
-            DownloadNumShortLabel.Width = DownloadNumShortLabel.Width - mmm
+            iShrink = 40
+            LcmShortLabel.Width = LcmShortLabel.Width - iShrink
+            ControllerFaultShortLabel.Width = ControllerFaultShortLabel.Width - iShrink
+            ScanTimeFlagShortLabel.Width = ScanTimeFlagShortLabel.Width - iShrink
+            ScanCycleTimeShortLabel.Width = ScanCycleTimeShortLabel.Width - iShrink
+            PowerOnHourShortLabel.Width = PowerOnHourShortLabel.Width - iShrink
+            PowerOnCountShortLabel.Width = PowerOnCountShortLabel.Width - iShrink
+            DownloadNumShortLabel.Width = DownloadNumShortLabel.Width - iShrink
 
 
-            lblLCMCtrol.Left = lblLCMCtrol.Left - mmm
-            lblControllerFault.Left = lblControllerFault.Left - mmm
-            lblScanTimeFlag.Left = lblScanTimeFlag.Left - mmm
-            lblScanCycleTime.Left = lblScanCycleTime.Left - mmm
-            lblPowerOnHour.Left = lblPowerOnHour.Left - mmm
-            lblPowerOnCount.Left = lblPowerOnCount.Left - mmm
-            lblDownloadNum.Left = lblDownloadNum.Left - mmm
+            lblLCMCtrol.Left = lblLCMCtrol.Left - iShrink
+            lblControllerFault.Left = lblControllerFault.Left - iShrink
+            lblScanTimeFlag.Left = lblScanTimeFlag.Left - iShrink
+            lblScanCycleTime.Left = lblScanCycleTime.Left - iShrink
+            lblPowerOnHour.Left = lblPowerOnHour.Left - iShrink
+            lblPowerOnCount.Left = lblPowerOnCount.Left - iShrink
+            lblDownloadNum.Left = lblDownloadNum.Left - iShrink
         End If
 
         grpSysStatus.SetBounds(395, 30, 217, 71)
