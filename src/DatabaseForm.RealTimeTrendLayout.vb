@@ -224,24 +224,24 @@ Partial Public Class DatabaseForm
             SetRealPens()
         End If
 
-        Dim cmpVar As String = ""
-        Dim cmpBool As Boolean = False
+        Dim sAudioPath As String = ""
+        Dim flgAlarmTxtRead As Boolean = False
         Dim txtExist As Boolean = False
 
         'Deklarasi String pada Alarm.Txt
         Try
-            cmpVar = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
-            cmpBool = True
-            If Not cmpVar = "" Then
+            sAudioPath = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
+            flgAlarmTxtRead = True
+            If Not sAudioPath = "" Then
                 txtExist = True
             End If
         Catch ex As Exception
-            cmpVar = cmpVar
+            sAudioPath = sAudioPath
         End Try
 
-        ' cmpBool stays False only when the read above threw, for example because Alarm.txt does
+        ' flgAlarmTxtRead stays False only when the read above threw, for example because Alarm.txt does
         ' not exist. The file is then created and given the default sound path.
-        If cmpBool = False Then
+        If flgAlarmTxtRead = False Then
             Try
                 Dim configFile As System.IO.FileStream
                 configFile = System.IO.File.Create(Application.StartupPath & "\Alarm.txt")
@@ -249,7 +249,7 @@ Partial Public Class DatabaseForm
 
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Alarm.txt", Application.StartupPath & "\Alarm.wav", False, System.Text.Encoding.Default)
             Catch ex As Exception
-                cmpVar = Application.StartupPath & "\Alarm.wav"
+                sAudioPath = Application.StartupPath & "\Alarm.wav"
                 txtExist = True
             End Try
         End If
@@ -257,11 +257,11 @@ Partial Public Class DatabaseForm
         ' This is reached for an empty or blank file, or a missing one that could be created. Trimming happens only on this path,
         ' so a non-empty file is used exactly as read.
         If txtExist = False Then
-            cmpVar = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
-            cmpVar = Trim(cmpVar)
-            If cmpVar = "" Then
+            sAudioPath = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\Alarm.txt", System.Text.Encoding.Default)
+            sAudioPath = Trim(sAudioPath)
+            If sAudioPath = "" Then
                 My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Alarm.txt", Application.StartupPath & "\Alarm.wav", False, System.Text.Encoding.Default)
-                cmpVar = Application.StartupPath & "\Alarm.wav"
+                sAudioPath = Application.StartupPath & "\Alarm.wav"
             End If
         End If
 
@@ -269,7 +269,7 @@ Partial Public Class DatabaseForm
         ' Only the text after the last backslash is kept, so "C:\App\Alarm.wav" gives "Alarm.wav".
         ' The dialog below then always opens in the startup folder, not in the folder named in
         ' Alarm.txt.
-        arrAudiofile = Split(cmpVar, "\")
+        arrAudiofile = Split(sAudioPath, "\")
         m_sAudioFile = arrAudiofile(UBound(arrAudiofile))
         OpenAudioFile.FileName = m_sAudioFile
         OpenAudioFile.InitialDirectory = Application.StartupPath
