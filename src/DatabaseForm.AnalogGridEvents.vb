@@ -5,8 +5,8 @@ Partial Public Class DatabaseForm
 
         Dim iX As Integer
         Dim iY As Integer
-        Dim iTem As Integer
-        Dim sTem As String
+        Dim iChannel As Integer
+        Dim sPrefix As String
 
         If e.ColumnIndex = 0 Then Exit Sub
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
@@ -21,7 +21,7 @@ Partial Public Class DatabaseForm
         ' For any other m_iAnalogOption value, no tag or address is set, yet the dialog still
         ' opens with whatever they held before.
         If m_iAnalogOption = 1 Then
-            sTem = "AI"
+            sPrefix = "AI"
             If iX < 8 Then
                 If (iX - 1) Mod 2 = 0 Then
                     ' When the combo text equals m_sTag, the cell already shows the tag and it is
@@ -32,8 +32,8 @@ Partial Public Class DatabaseForm
                     Else
                         ' Row 2, column 5 gives 2 * 8 + 3 - 1 = 18, so the tag is AI18. Each row
                         ' covers eight inputs.
-                        iTem = iY * 8 + (iX + 1) / 2 - 1
-                        frmTagInformation.f_strTag = sTem & iTem
+                        iChannel = iY * 8 + (iX + 1) / 2 - 1
+                        frmTagInformation.f_strTag = sPrefix & iChannel
                     End If
                     ' & binds more loosely than + and -, so the channel number is worked out
                     ' before it is appended. iX is odd here, so the / result is whole and no
@@ -49,8 +49,8 @@ Partial Public Class DatabaseForm
                     Else
                         ' Row 2, column 10 gives 16 + 5 - 1 = 20, so the tag is AI20 and the
                         ' address suffix is .4.
-                        iTem = iY * 8 + iX / 2 - 1
-                        frmTagInformation.f_strTag = sTem & iTem
+                        iChannel = iY * 8 + iX / 2 - 1
+                        frmTagInformation.f_strTag = sPrefix & iChannel
                     End If
                     frmTagInformation.txtAddress.Text = sender.Item(0, iY).Value & "." & iX / 2 - 1
                 Else
@@ -58,7 +58,7 @@ Partial Public Class DatabaseForm
                 End If
             End If
         ElseIf m_iAnalogOption = 2 Then
-            sTem = "AQ"
+            sPrefix = "AQ"
             Select Case iX
                 Case 1, 3, 5, 7
                     If cboDisplayAIO.Text = m_sTag Then
@@ -66,8 +66,8 @@ Partial Public Class DatabaseForm
                     Else
                         ' Row 1, column 3 gives 8 + 2 - 1 = 9, so the tag is AQ9 and the suffix
                         ' from column 0 is .1.
-                        iTem = iY * 8 + (iX + 1) / 2 - 1
-                        frmTagInformation.f_strTag = sTem & iTem
+                        iChannel = iY * 8 + (iX + 1) / 2 - 1
+                        frmTagInformation.f_strTag = sPrefix & iChannel
                     End If
                     frmTagInformation.txtAddress.Text = sender.Item(0, iY).Value & "." & (iX - 1) / 2
                 Case 10, 12, 14, 16
@@ -77,8 +77,8 @@ Partial Public Class DatabaseForm
                         ' The second block holds channels 4–7 of the row. Row 1, column 12 gives 8
                         ' + 6 - 1 = 13, so the tag is AQ13. The address suffix restarts at (12 -
                         ' 10) / 2 = 1 from column 9's base.
-                        iTem = iY * 8 + iX / 2 - 1
-                        frmTagInformation.f_strTag = sTem & iTem
+                        iChannel = iY * 8 + iX / 2 - 1
+                        frmTagInformation.f_strTag = sPrefix & iChannel
                     End If
                     frmTagInformation.txtAddress.Text = sender.Item(9, iY).Value & "." & (iX - 10) / 2
                 Case Else
@@ -109,33 +109,33 @@ Partial Public Class DatabaseForm
 
     Private Sub GridAnalogDisplay_CellMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles GridAnalogDisplay.CellMouseMove
 
-        Dim iYTem As Integer
-        Dim iXTem As Integer
+        Dim iY As Integer
+        Dim iX As Integer
 
-        iXTem = e.ColumnIndex
-        iYTem = e.RowIndex
+        iX = e.ColumnIndex
+        iY = e.RowIndex
 
         ' Row -1 is the column header, which has no address.
-        If iYTem = -1 Then
+        If iY = -1 Then
             StatusMessage.Text = ""
             Status2.Text = ""
             Exit Sub
         End If
 
         If m_iAnalogOption = 1 Then
-            If iXTem < 8 Then
-                If iXTem > 0 And (iXTem - 1) Mod 2 = 0 Then
+            If iX < 8 Then
+                If iX > 0 And (iX - 1) Mod 2 = 0 Then
                     ' This uses the same address formula as the double-click handler, so the
                     ' status bar matches the address passed to the dialog.
-                    StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem + 1) / 2 - 1
+                    StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & (iX + 1) / 2 - 1
                     Status2.Text = LoadLangString("0233")
                 Else
                     StatusMessage.Text = ""
                     Status2.Text = ""
                 End If
             Else
-                If iXTem > 8 And iXTem Mod 2 = 0 Then
-                    StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & iXTem / 2 - 1
+                If iX > 8 And iX Mod 2 = 0 Then
+                    StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & iX / 2 - 1
                     Status2.Text = LoadLangString("0233")
                 Else
                     StatusMessage.Text = ""
@@ -144,50 +144,50 @@ Partial Public Class DatabaseForm
             End If
         ElseIf m_iAnalogOption = 2 Then
             ' Rows 0–3 are handled the same way. Any other row leaves the status text as it was.
-            Select Case iYTem
+            Select Case iY
                 Case 0
-                    Select Case iXTem
+                    Select Case iX
                         Case 1, 3, 5, 7
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem - 1) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & (iX - 1) / 2
                             Status2.Text = LoadLangString("0233")
                         Case 10, 12, 14, 16
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iYTem).Value & "." & (iXTem - 10) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iY).Value & "." & (iX - 10) / 2
                             Status2.Text = LoadLangString("0233")
                         Case Else
                             StatusMessage.Text = ""
                             Status2.Text = ""
                     End Select
                 Case 1
-                    Select Case iXTem
+                    Select Case iX
                         Case 1, 3, 5, 7
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem - 1) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & (iX - 1) / 2
                             Status2.Text = LoadLangString("0233")
                         Case 10, 12, 14, 16
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iYTem).Value & "." & (iXTem - 10) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iY).Value & "." & (iX - 10) / 2
                             Status2.Text = LoadLangString("0233")
                         Case Else
                             StatusMessage.Text = ""
                             Status2.Text = ""
                     End Select
                 Case 2
-                    Select Case iXTem
+                    Select Case iX
                         Case 1, 3, 5, 7
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem - 1) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & (iX - 1) / 2
                             Status2.Text = LoadLangString("0233")
                         Case 10, 12, 14, 16
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iYTem).Value & "." & (iXTem - 10) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iY).Value & "." & (iX - 10) / 2
                             Status2.Text = LoadLangString("0233")
                         Case Else
                             StatusMessage.Text = ""
                             Status2.Text = ""
                     End Select
                 Case 3
-                    Select Case iXTem
+                    Select Case iX
                         Case 1, 3, 5, 7
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iYTem).Value & "." & (iXTem - 1) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iY).Value & "." & (iX - 1) / 2
                             Status2.Text = LoadLangString("0233")
                         Case 10, 12, 14, 16
-                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iYTem).Value & "." & (iXTem - 10) / 2
+                            StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(9, iY).Value & "." & (iX - 10) / 2
                             Status2.Text = LoadLangString("0233")
                         Case Else
                             StatusMessage.Text = ""
