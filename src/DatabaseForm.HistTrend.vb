@@ -223,15 +223,15 @@ Partial Public Class DatabaseForm
     Private Sub SetHistPens()
         Dim i As Integer
         Dim strSQL As String
-        Dim cmdTemp8 As OleDb.OleDbCommand
-        Dim rdoTemp8 As OleDb.OleDbDataReader
+        Dim cmdPens As OleDb.OleDbCommand
+        Dim rdoPens As OleDb.OleDbDataReader
 
         i = 0
 
         strSQL = "Select * From TrendHist Where SNum=? Order By Pen"
-        cmdTemp8 = New OleDb.OleDbCommand(strSQL, g_cnControl)
-        cmdTemp8.Parameters.AddWithValue("@SNum", cboSNum.Text)
-        rdoTemp8 = cmdTemp8.ExecuteReader()
+        cmdPens = New OleDb.OleDbCommand(strSQL, g_cnControl)
+        cmdPens.Parameters.AddWithValue("@SNum", cboSNum.Text)
+        rdoPens = cmdPens.ExecuteReader()
         ' The label array is 1-based and is mapped only once, on the first call.
         If m_arrHistPen(1) Is Nothing = True Then
             m_arrHistPen(1) = lblPen1
@@ -244,11 +244,11 @@ Partial Public Class DatabaseForm
             m_arrHistPen(8) = lblPen8
         End If
 
-        Do While rdoTemp8.Read
+        Do While rdoPens.Read
             i = i + 1
-            m_arrHistPen(i).Text = rdoTemp8.Item("sData").ToString
+            m_arrHistPen(i).Text = rdoPens.Item("sData").ToString
         Loop
-        rdoTemp8.Close()
+        rdoPens.Close()
         AxChartSpace1.Clear()
         PictureBox1.Visible = True
 
@@ -281,10 +281,10 @@ Partial Public Class DatabaseForm
     Private Sub cmdPaint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPaint.Click
         Dim i As Integer
         Dim intTemp As Integer
-        Dim cmdTemp9 As OleDb.OleDbCommand
-        Dim rdoTemp9 As OleDb.OleDbDataReader, m_rdoTemp1() As OleDb.OleDbDataReader
-        Dim m_strCondition, strPen, strType, strSQL, strTemp As String
-        Dim m_intPenCursor As Integer
+        Dim cmdQuery As OleDb.OleDbCommand
+        Dim rdoCount As OleDb.OleDbDataReader, arrPenReaders() As OleDb.OleDbDataReader
+        Dim strCondition, strPen, strType, strSQL, strTemp As String
+        Dim iPen As Integer
 
         ' No query runs until a controller has been found.
         If g_flgARControllerFound = False Then
@@ -303,22 +303,22 @@ Partial Public Class DatabaseForm
 
         ' The same condition is appended to this count query and to every pen query below, and
         ' those queries fill arrays sized from this count.
-        m_strCondition = GetSqlCondition("HistTrend")
-        strSQL = strSQL & m_strCondition & ")"
+        strCondition = GetSqlCondition("HistTrend")
+        strSQL = strSQL & strCondition & ")"
 
-        cmdTemp9 = New OleDb.OleDbCommand(strSQL, g_cnControl)
-        cmdTemp9.Parameters.AddWithValue("@DateFrom", cboYearFrom.Text & "-" & cboMonthFrom.Text & "-" & cboDayFrom.Text)
-        cmdTemp9.Parameters.AddWithValue("@TimeFrom", cboHourFrom.Text & ":" & cboMinFrom.Text & ":00")
-        cmdTemp9.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
+        cmdQuery = New OleDb.OleDbCommand(strSQL, g_cnControl)
+        cmdQuery.Parameters.AddWithValue("@DateFrom", cboYearFrom.Text & "-" & cboMonthFrom.Text & "-" & cboDayFrom.Text)
+        cmdQuery.Parameters.AddWithValue("@TimeFrom", cboHourFrom.Text & ":" & cboMinFrom.Text & ":00")
+        cmdQuery.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
         ' The upper bound ends at second 59 and the lower bound at second 00, so both end
         ' minutes are included in full.
-        cmdTemp9.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
-        cmdTemp9.Parameters.AddWithValue("@SNum", cboSNum.Text)
-        rdoTemp9 = cmdTemp9.ExecuteReader()
-        rdoTemp9.Read()
+        cmdQuery.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
+        cmdQuery.Parameters.AddWithValue("@SNum", cboSNum.Text)
+        rdoCount = cmdQuery.ExecuteReader()
+        rdoCount.Read()
         ' This is at most 3001 because of the Top clause in the subquery.
-        m_iQueryCount = rdoTemp9.Item("RowCount")
-        rdoTemp9.Close()
+        m_iQueryCount = rdoCount.Item("RowCount")
+        rdoCount.Close()
 
         ' More than 3000 rows is refused and the current chart is left as it is. Zero rows
         ' clears the chart and resets the size controls and the scroll bar.
@@ -393,10 +393,10 @@ Partial Public Class DatabaseForm
 
             ' Slot 0 is left unused, so reader, label and array indexes all match the pen
             ' number 1-8.
-            ReDim m_rdoTemp1(8)
-            For m_intPenCursor = 1 To 8
+            ReDim arrPenReaders(8)
+            For iPen = 1 To 8
 
-                strPen = m_arrHistPen(m_intPenCursor).Text
+                strPen = m_arrHistPen(iPen).Text
 
                 ' "None" marks an unused pen. Names whose prefix is not AI, AQ or AM, or whose
                 ' part after the two-letter prefix is not a number, are skipped as well.
@@ -454,41 +454,41 @@ Partial Public Class DatabaseForm
                     ' them.
                     strSQL = "Select A.Date,B.Time," & strPen & " From Main A, " & strType _
                             & " B Where A.Date + A.Time Between ?+? And ?+? And A.Date=B.Date And A.Time=B.Time And A.SNum=B.Snum "
-                    strSQL = strSQL & m_strCondition
+                    strSQL = strSQL & strCondition
                     strSQL = strSQL & " Order By A.Date, A.Time"
 
-                    cmdTemp9 = New OleDb.OleDbCommand(strSQL, g_cnControl)
-                    cmdTemp9.Parameters.AddWithValue("@DateFrom", cboYearFrom.Text & "-" & cboMonthFrom.Text & "-" & cboDayFrom.Text)
-                    cmdTemp9.Parameters.AddWithValue("@TimeFrom", cboHourFrom.Text & ":" & cboMinFrom.Text & ":00")
-                    cmdTemp9.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
-                    cmdTemp9.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
-                    m_rdoTemp1(m_intPenCursor) = cmdTemp9.ExecuteReader()
+                    cmdQuery = New OleDb.OleDbCommand(strSQL, g_cnControl)
+                    cmdQuery.Parameters.AddWithValue("@DateFrom", cboYearFrom.Text & "-" & cboMonthFrom.Text & "-" & cboDayFrom.Text)
+                    cmdQuery.Parameters.AddWithValue("@TimeFrom", cboHourFrom.Text & ":" & cboMinFrom.Text & ":00")
+                    cmdQuery.Parameters.AddWithValue("@DateTo", cboYearTo.Text & "-" & cboMonthTo.Text & "-" & cboDayTo.Text)
+                    cmdQuery.Parameters.AddWithValue("@TimeTo", cboHourTo.Text & ":" & cboMinTo.Text & ":59")
+                    arrPenReaders(iPen) = cmdQuery.ExecuteReader()
 
                     ' Each pen's arrays are sized to m_iQueryCount, so all pens share one row
                     ' index and one scroll offset.
-                    ReDim m_arrHistoricalX(m_intPenCursor)(m_iQueryCount - 1)
-                    ReDim m_arrHistoricalValue(m_intPenCursor)(m_iQueryCount - 1)
+                    ReDim m_arrHistoricalX(iPen)(m_iQueryCount - 1)
+                    ReDim m_arrHistoricalValue(iPen)(m_iQueryCount - 1)
                     i = 0
-                    If m_rdoTemp1(m_intPenCursor).HasRows = True Then
-                        Do While m_rdoTemp1(m_intPenCursor).Read
+                    If arrPenReaders(iPen).HasRows = True Then
+                        Do While arrPenReaders(iPen).Read
                             ' Date and time are joined with a line break, so each category
                             ' label on the chart is two lines high.
-                            m_arrHistoricalX(m_intPenCursor)(i) = m_rdoTemp1(m_intPenCursor).Item("Date") & vbNewLine & m_rdoTemp1(m_intPenCursor).Item("Time")
+                            m_arrHistoricalX(iPen)(i) = arrPenReaders(iPen).Item("Date") & vbNewLine & arrPenReaders(iPen).Item("Time")
                             ' Readings are stored as hexadecimal text, and the "&H" prefix
                             ' makes Val read them in base 16, so "1F" becomes 31.
-                            If IsNumeric(Val("&H" & m_rdoTemp1(m_intPenCursor).Item(strPen).ToString)) = True Then
-                                m_arrHistoricalValue(m_intPenCursor)(i) = Val("&H" & m_rdoTemp1(m_intPenCursor).Item(strPen).ToString)
+                            If IsNumeric(Val("&H" & arrPenReaders(iPen).Item(strPen).ToString)) = True Then
+                                m_arrHistoricalValue(iPen)(i) = Val("&H" & arrPenReaders(iPen).Item(strPen).ToString)
                             Else
-                                m_arrHistoricalValue(m_intPenCursor)(i) = 0
+                                m_arrHistoricalValue(iPen)(i) = 0
                             End If
                             i = i + 1
                         Loop
                     End If
-                    m_rdoTemp1(m_intPenCursor).Close()
+                    arrPenReaders(iPen).Close()
 
                 End If
 NextForPenCursor:
-            Next m_intPenCursor
+            Next iPen
 
             ' The scroll bar's highest value a user can reach is Maximum - LargeChange + 1, so
             ' the +9 matches a LargeChange of 10. It lets the window stop with its last row on
@@ -535,12 +535,12 @@ NextForPenCursor:
         End If
     End Sub
     Private Sub PaintHistTrend()
-        Dim m_arrHistoricalTemp1()() As Object, m_arrHistoricalTemp2()() As Object
+        Dim arrWindowX()() As Object, arrWindowValue()() As Object
         Dim c1 As Microsoft.Office.Interop.Owc11.ChChart
-        Dim s1 As Integer
+        Dim iSeries As Integer
         Dim z As Integer
         Dim c1_Series As Microsoft.Office.Interop.Owc11.ChSeries
-        Dim m_intPenCounter As Integer
+        Dim iPen As Integer
         Dim arrColor() As String
         Dim intStart, intEnd As Integer
 
@@ -554,20 +554,20 @@ NextForPenCursor:
         End If
 
         ' Index 0 is unused so that indexes match pen numbers 1-8.
-        ReDim m_arrHistoricalTemp1(8)
-        ReDim m_arrHistoricalTemp2(8)
-        s1 = -1
+        ReDim arrWindowX(8)
+        ReDim arrWindowValue(8)
+        iSeries = -1
 
         ' Colours are picked by pen number rather than series index, so a pen keeps its colour
         ' when other pens are switched off.
         arrColor = New String(7) {"Blue", "DarkRed", "Red", "DarkOliveGreen", "BlueViolet", "Orange", "Magenta", "SteelBlue"}
-        For m_intPenCounter = 1 To 8
-            ReDim m_arrHistoricalTemp1(m_intPenCounter)(m_iHistTrendLength - 1)
-            ReDim m_arrHistoricalTemp2(m_intPenCounter)(m_iHistTrendLength - 1)
-            If m_arrHistPen(m_intPenCounter).Text <> "None" Then
-                ' s1 counts only the pens that are drawn, so series indexes stay contiguous
+        For iPen = 1 To 8
+            ReDim arrWindowX(iPen)(m_iHistTrendLength - 1)
+            ReDim arrWindowValue(iPen)(m_iHistTrendLength - 1)
+            If m_arrHistPen(iPen).Text <> "None" Then
+                ' iSeries counts only the pens that are drawn, so series indexes stay contiguous
                 ' from 0 even when pens in between are "None".
-                s1 = s1 + 1
+                iSeries = iSeries + 1
                 intStart = 0
                 intEnd = m_iHistTrendLength - 1
                 ' The window copies rows Value through Value + length - 1. It stays inside the
@@ -575,17 +575,17 @@ NextForPenCursor:
                 ' m_iHistTrendLength, which is the limit the scroll bar Maximum in
                 ' cmdPaint_Click is sized for.
                 For z = intStart To intEnd
-                    m_arrHistoricalTemp1(m_intPenCounter)(z) = m_arrHistoricalX(m_intPenCounter)(z + hscDisplay.Value)
-                    m_arrHistoricalTemp2(m_intPenCounter)(z) = m_arrHistoricalValue(m_intPenCounter)(z + hscDisplay.Value)
+                    arrWindowX(iPen)(z) = m_arrHistoricalX(iPen)(z + hscDisplay.Value)
+                    arrWindowValue(iPen)(z) = m_arrHistoricalValue(iPen)(z + hscDisplay.Value)
                 Next
-                c1_Series = c1.SeriesCollection.Add(s1)
-                c1.SeriesCollection(s1).Line.Color = arrColor(m_intPenCounter - 1)
-                c1.SeriesCollection(s1).Interior.Color = arrColor(m_intPenCounter - 1)
-                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimSeriesNames, -1, "Pen" & m_intPenCounter)  'Set Legend Text
-                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimCategories, -1, m_arrHistoricalTemp1(m_intPenCounter))
-                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimValues, -1, m_arrHistoricalTemp2(m_intPenCounter))
+                c1_Series = c1.SeriesCollection.Add(iSeries)
+                c1.SeriesCollection(iSeries).Line.Color = arrColor(iPen - 1)
+                c1.SeriesCollection(iSeries).Interior.Color = arrColor(iPen - 1)
+                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimSeriesNames, -1, "Pen" & iPen)  'Set Legend Text
+                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimCategories, -1, arrWindowX(iPen))
+                c1_Series.SetData(Microsoft.Office.Interop.Owc11.ChartDimensionsEnum.chDimValues, -1, arrWindowValue(iPen))
             End If
-        Next m_intPenCounter
+        Next iPen
         ' The shown range is 1-based, so an offset of 40 with 30 rows reads "41 ~ 70".
         lblDisplay.Text = LoadLangString("0255") & " " & hscDisplay.Value + 1 & " ~ " & hscDisplay.Value + m_iHistTrendLength 'Display
 
