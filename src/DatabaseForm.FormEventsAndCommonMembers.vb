@@ -96,7 +96,7 @@ Partial Public Class DatabaseForm
         Dim lIndex1, i As Integer
         Dim cmd As System.Data.OleDb.OleDbCommand
         Dim rsTemp As System.Data.OleDb.OleDbDataReader
-        Dim lTemp1 As Integer
+        Dim lTagNum As Integer
         Dim sCommand As String
         Dim rows As Integer
         Dim sModbusResponse As String = ""
@@ -218,98 +218,98 @@ Partial Public Class DatabaseForm
         If Not rsTemp.HasRows Then
 
             Try
-                lTemp1 = 0
+                lTagNum = 0
                 ' The six blocks create 256 I, 128 Q, 512 M, 64 AI, 32 AQ and 512 AM tags, 1504
                 ' rows in all. lStart starts at 0 and is incremented before each insert, so Index
                 ' runs 1..1504 in this block order. The offsets used when reading rows back rely
                 ' on that order.
-                Do While lTemp1 <= 255
+                Do While lTagNum <= 255
                     lStart = lStart + 1
                     ' The insert has no column list, so the values must follow the table's column
                     ' order. The first value is the SNum parameter, then Index, the tag name, and
                     ' two empty strings. OleDb binds "?" by position, so the parameter name passed
                     ' to AddWithValue is not used for matching.
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'I" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'I" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
             End Try
 
             Try
-                lTemp1 = 0
-                Do While lTemp1 <= 127
+                lTagNum = 0
+                Do While lTagNum <= 127
                     lStart = lStart + 1
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'Q" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'Q" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
             End Try
 
             Try
-                lTemp1 = 0
-                Do While lTemp1 <= 511
+                lTagNum = 0
+                Do While lTagNum <= 511
                     lStart = lStart + 1
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'M" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'M" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
             End Try
 
             Try
-                lTemp1 = 0
-                Do While lTemp1 <= 63
+                lTagNum = 0
+                Do While lTagNum <= 63
                     lStart = lStart + 1
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AI" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AI" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
             End Try
 
             Try
-                lTemp1 = 0
-                Do While lTemp1 <= 31
+                lTagNum = 0
+                Do While lTagNum <= 31
                     lStart = lStart + 1
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AQ" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AQ" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
             End Try
 
             Try
-                lTemp1 = 0
-                Do While lTemp1 <= 511
+                lTagNum = 0
+                Do While lTagNum <= 511
                     lStart = lStart + 1
-                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AM" & lTemp1 & "','','')"
+                    sCommand = "Insert Into TagName Values(?," & lStart & ",'AM" & lTagNum & "','','')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
 
                     rows = cmd.ExecuteNonQuery()
-                    lTemp1 = lTemp1 + 1
+                    lTagNum = lTagNum + 1
                 Loop
             Catch ex As Exception
                 sCommand = sCommand
@@ -323,81 +323,81 @@ Partial Public Class DatabaseForm
         ' the entries up with the Index values inserted above: position 0 holds I0 with Index 1,
         ' and position 1503 holds AM511 with Index 1504. Both mapping arrays get identical entries
         ' and must hold at least 1504 elements.
-        lTemp1 = 0
-        Do While lTemp1 <= 255
+        lTagNum = 0
+        Do While lTagNum <= 255
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "I" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "I" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "I" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "I" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         '256
-        lTemp1 = 0
-        Do While lTemp1 <= 127
+        lTagNum = 0
+        Do While lTagNum <= 127
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "Q" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "Q" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "Q" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "Q" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         '384
-        lTemp1 = 0
-        Do While lTemp1 <= 511
+        lTagNum = 0
+        Do While lTagNum <= 511
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "M" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "M" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "M" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "M" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         '896
-        lTemp1 = 0
-        Do While lTemp1 <= 63
+        lTagNum = 0
+        Do While lTagNum <= 63
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "AI" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "AI" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "AI" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "AI" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         '960
-        lTemp1 = 0
-        Do While lTemp1 <= 31
+        lTagNum = 0
+        Do While lTagNum <= 31
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "AQ" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "AQ" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "AQ" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "AQ" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         '992
-        lTemp1 = 0
-        Do While lTemp1 <= 511
+        lTagNum = 0
+        Do While lTagNum <= 511
             lStart = lStart + 1
-            f_arrTagIndexMapping(lStart).Tags = "AM" & lTemp1
+            f_arrTagIndexMapping(lStart).Tags = "AM" & lTagNum
             f_arrTagIndexMapping(lStart).Index = lStart + 1
 
-            m_arrDBTagIndexMapping(lStart).Tags = "AM" & lTemp1
+            m_arrDBTagIndexMapping(lStart).Tags = "AM" & lTagNum
             m_arrDBTagIndexMapping(lStart).Index = lStart + 1
 
-            lTemp1 = lTemp1 + 1
+            lTagNum = lTagNum + 1
         Loop
 
         ' This reader was opened before any seeding. When the tags were just inserted it has no
@@ -493,12 +493,12 @@ Partial Public Class DatabaseForm
         ' TrendHist rows yet.
         If Not rsTemp.HasRows Then
             Try
-                For lTemp1 = 1 To 8
-                    sCommand = "Insert Into TrendHist Values(?,'Pen" & lTemp1 & "','None')"
+                For lTagNum = 1 To 8
+                    sCommand = "Insert Into TrendHist Values(?,'Pen" & lTagNum & "','None')"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
                     rows = cmd.ExecuteNonQuery()
-                Next lTemp1
+                Next lTagNum
             Catch ex As Exception
                 ' On an insert failure the message is shown and the rest of the load is skipped.
                 ' The monitor timer is then never enabled and m_flgLoaded stays unset.
@@ -517,14 +517,14 @@ Partial Public Class DatabaseForm
 
         If Not rsTemp.HasRows Then
             Try
-                For lTemp1 = 1 To 8
+                For lTagNum = 1 To 8
                     ' Only SNum is a parameter. The pen name, 'None' and the three numbers are
                     ' written into the SQL as literals, in table column order.
-                    sCommand = "Insert Into TrendRealTime Values(?,'Pen" & lTemp1 & "','None'," & 100 & "," & 100 & "," & 0 & ")"
+                    sCommand = "Insert Into TrendRealTime Values(?,'Pen" & lTagNum & "','None'," & 100 & "," & 100 & "," & 0 & ")"
                     cmd = New System.Data.OleDb.OleDbCommand(sCommand, g_cnControl)
                     cmd.Parameters.AddWithValue("SNum", m_sSNum)
                     rows = cmd.ExecuteNonQuery()
-                Next lTemp1
+                Next lTagNum
             Catch ex As Exception
                 MsgBox(ex.Message)
                 rsTemp.Close()

@@ -35,8 +35,8 @@ Partial Public Class DatabaseForm
         Dim iNewSubID As Integer = 1
         Dim flgCheck As Boolean = True
 
-        Dim SQLTmp As String
-        SQLTmp = ""
+        Dim sSubID As String
+        sSubID = ""
         sMyCommand = "Select SubID From " & m_sSubTableName & " Where SNum=? And MainID=? Order By SubID"
         ' OLE DB parameters are bound by position, so the values must be added in the same
         ' order as the ? marks.
@@ -48,12 +48,12 @@ Partial Public Class DatabaseForm
 
         If dtrTmp.HasRows Then
             Do While dtrTmp.Read
-                SQLTmp = dtrTmp.Item("SubID").ToString
+                sSubID = dtrTmp.Item("SubID").ToString
                 ' Rows arrive in ascending SubID order, so the first ID above the running
                 ' counter marks a gap and the ID one below it is free; for 0001, 0002, 0005
                 ' this gives 0004.
-                If Val(SQLTmp) > iNewSubID Then
-                    SQLTmp = Val(SQLTmp) - 1
+                If Val(sSubID) > iNewSubID Then
+                    sSubID = Val(sSubID) - 1
                     flgCheck = False
                     Exit Do
                 End If
@@ -62,16 +62,16 @@ Partial Public Class DatabaseForm
             If flgCheck = True Then
                 ' No gap was found, so the number after the last ID is used; for 0001 to 0003,
                 ' "0003" + 1 gives 4. Option Strict Off makes this numeric addition.
-                SQLTmp = SQLTmp + 1
+                sSubID = sSubID + 1
             End If
         Else
-            SQLTmp = 1
+            sSubID = 1
         End If
         ' Closed before anything else runs on g_cnControl, since an OLE DB connection allows
         ' only one open reader at a time.
         dtrTmp.Close()
         ' Pads to four digits: 4 becomes "0004" and 12 becomes "0012".
-        SubID.Text = Strings.Right("000" & SQLTmp, 4)
+        SubID.Text = Strings.Right("000" & sSubID, 4)
         SubID.ReadOnly = True
         SDesc.Focus()
 
