@@ -120,14 +120,14 @@ Process:
         If m_sMainAction = "Add" Or m_sMainAction = "Update" Then
             cmdDatabase = New OleDbCommand(sSqlCmd, g_cnControl)
             If m_sMainAction = "Add" Then
-                cmdDatabase.Parameters.AddWithValue("?", CStr(m_sSNum))
+                cmdDatabase.Parameters.AddWithValue("?", m_sSNum)
                 cmdDatabase.Parameters.AddWithValue("?", MainID.Text)
                 cmdDatabase.Parameters.AddWithValue("?", MDesc.Text)
             Else
                 ' The order here matches the Update placeholders: MDesc, then SNum, then
                 ' MainID.
                 cmdDatabase.Parameters.AddWithValue("?", MDesc.Text)
-                cmdDatabase.Parameters.AddWithValue("?", CStr(m_sSNum))
+                cmdDatabase.Parameters.AddWithValue("?", m_sSNum)
                 cmdDatabase.Parameters.AddWithValue("?", MainID.Text)
             End If
             Try
