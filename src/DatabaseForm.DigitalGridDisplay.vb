@@ -86,13 +86,13 @@ Partial Public Class DatabaseForm
         m_flgPollingErr = True
         ''No response mean error in polling, display gird cell value of 0
         Select Case m_iDigitalOption
-            Case eDigitalOption.DigitalInput, eDigitalOption.DigitalFlag, eDigitalOption.DigitalFlagExt, eDigitalOption.DigitalFlag0_255, eDigitalOption.DigitalFlag256_511
+            Case eDigitalOption.DigitalInput, eDigitalOption.InputForceOn, eDigitalOption.InputForceOff, eDigitalOption.DigitalFlag0_255, eDigitalOption.DigitalFlag256_511
                 _responseText = "0000000000000000" & _
                         "0000000000000000" & _
                         "0000000000000000" & _
                         "0000000000000000"
 
-            Case eDigitalOption.DigitalOutput0_31, eDigitalOption.DigitalOutputExt, eDigitalOption.DigitalOutput256_287
+            Case eDigitalOption.DigitalOutput, eDigitalOption.OutputForceOn, eDigitalOption.OutputForceOff
                 _responseText = "00000000" & _
                          "00000000" & _
                          "00000000" & _
@@ -113,31 +113,31 @@ Here:
                     End If
                     m_DigitalGridPass = GridDigitalDisplay
 
-                Case eDigitalOption.DigitalOutput0_31
+                Case eDigitalOption.DigitalOutput
                     If m_iDigitalOption <> iDigitalOption Then
                         GoTo WriteDB
                     End If
                     m_DigitalGridPass = GridDigitalDisplay
 
-                Case eDigitalOption.DigitalFlag
+                Case eDigitalOption.InputForceOn
                     If m_iDigitalOption <> iDigitalOption Then
                         GoTo WriteDB
                     End If
                     m_DigitalGridPass = GridDigitalDisplay
 
-                Case eDigitalOption.DigitalFlagExt
+                Case eDigitalOption.InputForceOff
                     If m_iDigitalOption <> iDigitalOption Then
                         GoTo WriteDB
                     End If
                     m_DigitalGridPass = GridDigitalDisplay
 
-                Case eDigitalOption.DigitalOutputExt
+                Case eDigitalOption.OutputForceOn
                     If m_iDigitalOption <> iDigitalOption Then
                         GoTo WriteDB
                     End If
                     m_DigitalGridPass = GridDigitalDisplay
 
-                Case eDigitalOption.DigitalOutput256_287
+                Case eDigitalOption.OutputForceOff
                     If m_iDigitalOption <> iDigitalOption Then
                         GoTo WriteDB
                     End If
@@ -168,10 +168,10 @@ Here:
             ' set it.
             If m_flgSetGridDigitalDisplay = False Then
                 Select Case m_iDigitalOption
-                    Case eDigitalOption.DigitalInput, eDigitalOption.DigitalFlag, eDigitalOption.DigitalFlagExt
+                    Case eDigitalOption.DigitalInput, eDigitalOption.InputForceOn, eDigitalOption.InputForceOff
 
                         SetGridDigitalDisplay_32()
-                    Case eDigitalOption.DigitalOutput0_31, eDigitalOption.DigitalOutputExt, eDigitalOption.DigitalOutput256_287
+                    Case eDigitalOption.DigitalOutput, eDigitalOption.OutputForceOn, eDigitalOption.OutputForceOff
                         SetGridDigitalDisplay_16()
 
                 End Select
@@ -200,7 +200,7 @@ Here:
                 If m_flgTabCateAllTagsOnTop = True Then
                     ' Only these four requested options update the tag grids. Any other option
                     ' changes nothing per point.
-                    If iDigitalOption = eDigitalOption.DigitalInput OrElse iDigitalOption = eDigitalOption.DigitalOutput0_31 OrElse iDigitalOption = eDigitalOption.DigitalFlag0_255 OrElse iDigitalOption = eDigitalOption.DigitalFlag256_511 Then
+                    If iDigitalOption = eDigitalOption.DigitalInput OrElse iDigitalOption = eDigitalOption.DigitalOutput OrElse iDigitalOption = eDigitalOption.DigitalFlag0_255 OrElse iDigitalOption = eDigitalOption.DigitalFlag256_511 Then
                         If j <= 7 Then
                             m_iIndex = (j * 2) + iStartAddrRef
                         Else
@@ -383,7 +383,7 @@ WriteDB:
                 Else
 
                 End If
-            Case eDigitalOption.DigitalOutput0_31
+            Case eDigitalOption.DigitalOutput
                 InsertDigital(sDate, sTime, 256, 128, "DigitalOutput_", 2)
                 If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
                     USBIsDisconnected()
@@ -392,10 +392,10 @@ WriteDB:
 
                 End If
             ' VB Select Case does not fall through, so these four options log nothing.
-            Case eDigitalOption.DigitalFlag
-            Case eDigitalOption.DigitalFlagExt
-            Case eDigitalOption.DigitalOutputExt
-            Case eDigitalOption.DigitalOutput256_287
+            Case eDigitalOption.InputForceOn
+            Case eDigitalOption.InputForceOff
+            Case eDigitalOption.OutputForceOn
+            Case eDigitalOption.OutputForceOff
             Case eDigitalOption.DigitalFlag0_255
                 InsertDigital(sDate, sTime, 384, 256, "DigitalFlag_", 4)
                 If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then

@@ -17,11 +17,11 @@ Partial Public Class DatabaseForm
     Private Enum eDigitalOption
         None = 0
         DigitalInput = 1            'I0-I255, coil 0
-        DigitalOutput0_31 = 2       'Q0-Q127, coil 256
-        DigitalFlag = 3             'input force on, coil 1024
-        DigitalFlagExt = 4          'input force off, coil 1280
-        DigitalOutputExt = 5        'output force on, coil 1536
-        DigitalOutput256_287 = 6    'output force off, coil 1664
+        DigitalOutput = 2           'Q0-Q127, coil 256
+        InputForceOn = 3            'input force on, coil 1024
+        InputForceOff = 4           'input force off, coil 1280
+        OutputForceOn = 5           'output force on, coil 1536
+        OutputForceOff = 6          'output force off, coil 1664
         DigitalFlag0_255 = 7        'M0-M255, coil 384
         DigitalFlag256_511 = 8      'M256-M511, coil 640
     End Enum
