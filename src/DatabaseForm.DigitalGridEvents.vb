@@ -29,7 +29,7 @@ Partial Public Class DatabaseForm
                     If cboDisplayDIO.Text = m_sTag Then
                         frmTagInformation.f_strTag = sender.Item(j, i).Value
                     Else
-                        If m_iDigitalOption = 1 Then
+                        If m_iDigitalOption = eDigitalOption.DigitalInput Then
                             strCategory = "I"
                         Else
                             strCategory = "Q"
@@ -42,7 +42,7 @@ Partial Public Class DatabaseForm
                 Else
                     Exit Sub
                 End If
-                If m_iDigitalOption = 1 Then
+                If m_iDigitalOption = eDigitalOption.DigitalInput Then
                     ' Inputs span four rows (32 bits) per address and outputs span two rows
                     ' (16 bits). For example, row 5, column 3 on inputs gives 5 Mod 4 = 1,
                     ' then 8 + 2 - 1 = 9, so "<addr>.9".
@@ -80,7 +80,7 @@ Partial Public Class DatabaseForm
                     If cboDisplayDIO.Text = m_sTag Then
                         frmForceIO.f_strTag = sender.Item(j, i).Value
                     Else
-                        If m_iDigitalOption = 3 OrElse m_iDigitalOption = 4 Then
+                        If m_iDigitalOption = eDigitalOption.InputForceOn OrElse m_iDigitalOption = eDigitalOption.InputForceOff Then
                             strCategory = "I"
                         Else
                             strCategory = "Q"
@@ -94,7 +94,7 @@ Partial Public Class DatabaseForm
                     Exit Sub
                 End If
 
-                If m_iDigitalOption = 3 OrElse m_iDigitalOption = 4 Then
+                If m_iDigitalOption = eDigitalOption.InputForceOn OrElse m_iDigitalOption = eDigitalOption.InputForceOff Then
                     frmForceIO.txtAddress.Text = sender.Item(0, i).Value & "." & ((i Mod 4) * 8 + (j + 1) / 2 - 1)
                 Else
                     frmForceIO.txtAddress.Text = sender.Item(0, i).Value & "." & ((i Mod 2) * 8 + (j + 1) / 2 - 1)
@@ -110,7 +110,7 @@ Partial Public Class DatabaseForm
     Private Sub GridDigitalDisplay_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridDigitalDisplay.CellMouseLeave
         ' Status text is cleared here only for row 15 in option 2. Elsewhere, the next
         ' CellMouseMove overwrites it.
-        If m_iDigitalOption = 2 AndAlso e.RowIndex = 15 Then
+        If m_iDigitalOption = eDigitalOption.DigitalOutput AndAlso e.RowIndex = 15 Then
             StatusMessage.Text = ""
             Status2.Text = ""
         End If
@@ -133,7 +133,7 @@ Partial Public Class DatabaseForm
 
 
         If iCol > 0 AndAlso (iCol - 1) Mod 2 = 0 Then
-            If m_iDigitalOption = 1 Then
+            If m_iDigitalOption = eDigitalOption.DigitalInput Then
                 StatusMessage.Text = LoadLangString("0232") & " : " & sender.Item(0, iRow).Value & "." & ((iRow Mod 4) * 8 + (iCol + 1) / 2 - 1)
                 If cboDisplayDIO.Text = m_sAlias Then
                     Status2.Text = LoadLangString("0233")

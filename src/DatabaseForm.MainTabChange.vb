@@ -52,7 +52,7 @@ Partial Public Class DatabaseForm
                 If m_flgTabControllerLoaded = True Then
                     If SSTabController.TabPages(SSTabController.SelectedIndex).Name = "TabSystemInfo" Then
                         m_iSystemOption = 1
-                        m_iDigitalOption = 0
+                        m_iDigitalOption = eDigitalOption.None
                         m_iAnalogOption = 0
                         m_iFunBlockOption = 0
                         Me.Cursor = Cursors.WaitCursor
@@ -90,22 +90,22 @@ Partial Public Class DatabaseForm
                             ' Codes 1 to 6 follow the checked button. The click handler is then
                             ' called directly, with the sub-tab control as sender.
                             If (optInput.Checked = True) Then
-                                m_iDigitalOption = 1
+                                m_iDigitalOption = eDigitalOption.DigitalInput
                                 optInput_Click(SSTabDigital, e)
                             ElseIf (optOutput.Checked = True) Then
-                                m_iDigitalOption = 2
+                                m_iDigitalOption = eDigitalOption.DigitalOutput
                                 optOutput_Click(SSTabDigital, e)
                             ElseIf (optInputForceOn.Checked = True) Then
-                                m_iDigitalOption = 3
+                                m_iDigitalOption = eDigitalOption.InputForceOn
                                 optInputForceOn_Click(SSTabDigital, e)
                             ElseIf (optInputForceOff.Checked = True) Then
-                                m_iDigitalOption = 4
+                                m_iDigitalOption = eDigitalOption.InputForceOff
                                 optInputForceOff_Click(SSTabDigital, e)
                             ElseIf (optOutputForceOn.Checked = True) Then
-                                m_iDigitalOption = 5
+                                m_iDigitalOption = eDigitalOption.OutputForceOn
                                 optOutputForceOn_Click(SSTabDigital, e)
                             ElseIf (optOutputForceOff.Checked = True) Then
-                                m_iDigitalOption = 6
+                                m_iDigitalOption = eDigitalOption.OutputForceOff
                                 optOutputForceOff_Click(SSTabDigital, e)
                             End If
                         ElseIf SSTabDigital.TabPages(SSTabDigital.SelectedIndex).Name = "TabFlag" Then
@@ -129,10 +129,10 @@ Partial Public Class DatabaseForm
                             End If
 
                             If (optFlagTop.Checked = True) Then
-                                m_iDigitalOption = 7
+                                m_iDigitalOption = eDigitalOption.DigitalFlag0_255
                                 optFlagTop_Click(SSTabDigital, e)
                             ElseIf (optFlagBottom.Checked = True) Then
-                                m_iDigitalOption = 8
+                                m_iDigitalOption = eDigitalOption.DigitalFlag256_511
                                 optFlagBottom_Click(SSTabDigital, e)
                             End If
                         ElseIf SSTabDigital.TabPages(SSTabDigital.SelectedIndex).Name = "TabMisc" Then
@@ -150,7 +150,7 @@ Partial Public Class DatabaseForm
                         SSTabPageL1 = TabAnalog
                         Status2.Text = ""
                         m_iSystemOption = 0
-                        m_iDigitalOption = 0
+                        m_iDigitalOption = eDigitalOption.None
                         m_iFunBlockOption = 0
 
                         If SSTabAnalog.TabPages(SSTabAnalog.SelectedIndex).Name = "TabAnalogIO" Then
@@ -232,7 +232,7 @@ Partial Public Class DatabaseForm
                         ' m_iFunBlockOption is not assigned here, so it keeps whatever value it
                         ' already held.
                         m_iSystemOption = 0
-                        m_iDigitalOption = 0
+                        m_iDigitalOption = eDigitalOption.None
                         m_iAnalogOption = 0
                         Me.Cursor = Cursors.WaitCursor
                         SSTabPageL1 = TabFunBlock
@@ -323,7 +323,7 @@ Partial Public Class DatabaseForm
 
                 ' Initialise all variables
                 m_iSystemOption = 1
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 ' This starts at -1 because each row is advanced before it is first used, so the
@@ -520,7 +520,7 @@ Partial Public Class DatabaseForm
                     End If
                 End If
                 m_iSystemOption = 0
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 If m_flgTabDatabaseLoaded = True Then Exit Sub
@@ -559,7 +559,7 @@ Partial Public Class DatabaseForm
                 m_iGridSelected = 0
                 Status2.Text = ""
                 m_iSystemOption = 0
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 If m_flgTabHistTrendLoaded = True Then Exit Sub
@@ -596,7 +596,7 @@ Partial Public Class DatabaseForm
 
                 Status2.Text = ""
                 m_iSystemOption = 0
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 If m_flgTabRTTrendLoaded = True Then Exit Sub

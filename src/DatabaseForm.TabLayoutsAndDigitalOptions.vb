@@ -526,7 +526,7 @@ Partial Public Class DatabaseForm
 		SSTabPageL2 = TabIO
 		StatusMessage.Text = ""
 		Status2.Text = ""
-		Call SetDigitalParams(1, 256, 0, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.DigitalInput, 256, 0, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			' Column 16 is 43 wide for 256-point input views and 61 for 128-point output views;
 			' each handler resets it because the views share one grid.
@@ -541,7 +541,7 @@ Partial Public Class DatabaseForm
 		StatusMessage.Text = ""
 		Status2.Text = ""
 		' Outputs cover 128 points from 256, which ends just before the top flags at 384.
-		Call SetDigitalParams(2, 128, 256, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.DigitalOutput, 128, 256, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			.Columns(16).Width = 61
 		End With
@@ -551,7 +551,7 @@ Partial Public Class DatabaseForm
     Private Sub optInputForceOn_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optInputForceOn.Click
 		StatusMessage.Text = ""
 		Status2.Text = ""
-		Call SetDigitalParams(3, 256, 1024, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.InputForceOn, 256, 1024, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			.Columns(16).Width = 43
 		End With
@@ -561,7 +561,7 @@ Partial Public Class DatabaseForm
     Private Sub optInputForceOff_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optInputForceOff.Click
 		StatusMessage.Text = ""
 		Status2.Text = ""
-		Call SetDigitalParams(4, 256, 1280, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.InputForceOff, 256, 1280, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			.Columns(16).Width = 43
 		End With
@@ -571,7 +571,7 @@ Partial Public Class DatabaseForm
     Private Sub optOutputForceOn_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optOutputForceOn.Click
 		StatusMessage.Text = ""
 		Status2.Text = ""
-		Call SetDigitalParams(5, 128, 1536, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.OutputForceOn, 128, 1536, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			.Columns(16).Width = 61
 		End With
@@ -581,7 +581,7 @@ Partial Public Class DatabaseForm
     Private Sub optOutputForceOff_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optOutputForceOff.Click
 		StatusMessage.Text = ""
 		Status2.Text = ""
-		Call SetDigitalParams(6, 128, 1664, GridDigitalDisplay)
+		Call SetDigitalParams(eDigitalOption.OutputForceOff, 128, 1664, GridDigitalDisplay)
 		With GridDigitalDisplay 
 			.Columns(16).Width = 61
 		End With
@@ -590,11 +590,11 @@ Partial Public Class DatabaseForm
 	
     Private Sub optFlagTop_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optFlagTop.Click
 		' Flag views refresh GridDigitalFlagDisplay, not GridDigitalDisplay.
-		Call SetDigitalParams(7, 256, 384, GridDigitalFlagDisplay)
+		Call SetDigitalParams(eDigitalOption.DigitalFlag0_255, 256, 384, GridDigitalFlagDisplay)
 	End Sub
 	
     Private Sub optFlagBottom_Click(ByVal sender As System.Object, ByVal eventArgs As System.EventArgs) Handles optFlagBottom.Click
-		Call SetDigitalParams(8, 256, 640, GridDigitalFlagDisplay)
+		Call SetDigitalParams(eDigitalOption.DigitalFlag256_511, 256, 640, GridDigitalFlagDisplay)
 	End Sub
 	
 	''' <summary>

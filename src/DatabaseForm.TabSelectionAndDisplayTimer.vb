@@ -151,7 +151,7 @@ Partial Public Class DatabaseForm
             ' error.
             If eventSender.TabPages(eventSender.SelectedIndex).Name = "TabSystemInfo" Then
                 m_iSystemOption = 1
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 m_iFunBlockOption = 0
                 Me.Cursor = Cursors.WaitCursor
@@ -194,7 +194,7 @@ Partial Public Class DatabaseForm
                 Call RefreshGridAllTags()
             ElseIf eventSender.TabPages(eventSender.SelectedIndex).Name = "TabFunBlock" Then
                 m_iSystemOption = 0
-                m_iDigitalOption = 0
+                m_iDigitalOption = eDigitalOption.None
                 m_iAnalogOption = 0
                 Me.Cursor = Cursors.WaitCursor
                 SSTabPageL1 = TabFunBlock
@@ -275,22 +275,22 @@ Partial Public Class DatabaseForm
                 End If
             End If
             If optInput.Checked = True Then
-                m_iDigitalOption = 1
+                m_iDigitalOption = eDigitalOption.DigitalInput
                 Call optInput_Click(eventSender, eventArgs)
             ElseIf optOutput.Checked = True Then
-                m_iDigitalOption = 2
+                m_iDigitalOption = eDigitalOption.DigitalOutput
                 Call optOutput_Click(eventSender, eventArgs)
             ElseIf optInputForceOn.Checked = True Then
-                m_iDigitalOption = 3
+                m_iDigitalOption = eDigitalOption.InputForceOn
                 Call optInputForceOn_Click(eventSender, eventArgs)
             ElseIf optInputForceOff.Checked = True Then
-                m_iDigitalOption = 4
+                m_iDigitalOption = eDigitalOption.InputForceOff
                 Call optInputForceOff_Click(eventSender, eventArgs)
             ElseIf optOutputForceOn.Checked = True Then
-                m_iDigitalOption = 5
+                m_iDigitalOption = eDigitalOption.OutputForceOn
                 Call optOutputForceOn_Click(eventSender, eventArgs)
             ElseIf optOutputForceOff.Checked = True Then
-                m_iDigitalOption = 6
+                m_iDigitalOption = eDigitalOption.OutputForceOff
                 Call optOutputForceOff_Click(eventSender, eventArgs)
             End If
         ElseIf SSTabDigital.TabPages(SSTabDigital.SelectedIndex).Name = "TabFlag" Then
@@ -313,10 +313,10 @@ Partial Public Class DatabaseForm
                 End If
             End If
             If optFlagTop.Checked = True Then
-                m_iDigitalOption = 7
+                m_iDigitalOption = eDigitalOption.DigitalFlag0_255
                 Call optFlagTop_Click(eventSender, eventArgs)
             ElseIf optFlagBottom.Checked = True Then
-                m_iDigitalOption = 8
+                m_iDigitalOption = eDigitalOption.DigitalFlag256_511
                 Call optFlagBottom_Click(eventSender, eventArgs)
             End If
         ElseIf SSTabDigital.TabPages(SSTabDigital.SelectedIndex).Name = "TabMisc" Then
@@ -341,7 +341,7 @@ Partial Public Class DatabaseForm
     ''' </summary>
     Private Sub SSTabAnalog_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTabAnalog.SelectedIndexChanged
         m_iSystemOption = 0
-        m_iDigitalOption = 0
+        m_iDigitalOption = eDigitalOption.None
         m_iFunBlockOption = 0
         If SSTabAnalog.TabPages(SSTabAnalog.SelectedIndex).Name = "TabAnalogIO" Then
             SSTabPageL2 = TabAnalogIO
