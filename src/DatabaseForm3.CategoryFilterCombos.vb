@@ -120,7 +120,7 @@ Partial Public Class DatabaseForm3
         Dim iCount As Integer
         Dim iIndex As Integer
         Dim iUBound As Integer
-        Dim iMCateIndex As Integer = -1
+        Dim iFirstSCateIndex As Integer = -1
         Dim iSCateIndex As Integer
         Dim iSCateCount As Integer = 0
 
@@ -142,8 +142,8 @@ Partial Public Class DatabaseForm3
                     If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
                         ' Only the first matching subcategory sets the default index and
                         ' m_sTagMainID.
-                        If iMCateIndex = -1 Then
-                            iMCateIndex = iSCateIndex
+                        If iFirstSCateIndex = -1 Then
+                            iFirstSCateIndex = iSCateIndex
                             m_sTagMainID = m_arrCateSub(iSCateIndex).sMainID
                         End If
                         cboSCateTag.Items.Add(m_arrCateSub(iSCateIndex).sDesc)
@@ -152,8 +152,8 @@ Partial Public Class DatabaseForm3
                 Next iSCateIndex
                 ' Setting the text here can raise the sub TextChanged while the counter is
                 ' still 1. That handler then runs once and advances the counter.
-                cboSCateTag.Text = m_arrCateSub(iMCateIndex).sDesc
-                m_sTagSubID = m_arrCateSub(iMCateIndex).sSubID
+                cboSCateTag.Text = m_arrCateSub(iFirstSCateIndex).sDesc
+                m_sTagSubID = m_arrCateSub(iFirstSCateIndex).sSubID
                 Exit For
             End If
         Next
@@ -301,7 +301,7 @@ Partial Public Class DatabaseForm3
         Dim iCount As Integer
         Dim iIndex As Integer
         Dim iUBound As Integer
-        Dim iMCateIndex As Integer = -1
+        Dim iFirstSCateIndex As Integer = -1
         Dim iSCateIndex As Integer
         Dim iSCateCount As Integer = 0
 
@@ -321,15 +321,15 @@ Partial Public Class DatabaseForm3
             If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iCount).sMainID Then
                 For iSCateIndex = 0 To UBound(m_arrCateSub)
                     If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
-                        If iMCateIndex = -1 Then
-                            iMCateIndex = iSCateIndex
+                        If iFirstSCateIndex = -1 Then
+                            iFirstSCateIndex = iSCateIndex
                         End If
                         cboSCateDIO.Items.Add(m_arrCateSub(iSCateIndex).sDesc)
                         iSCateCount = iSCateCount + 1
                     End If
                 Next iSCateIndex
-                cboSCateDIO.Text = m_arrCateSub(iMCateIndex).sDesc
-                m_sDIQSubID = m_arrCateSub(iMCateIndex).sSubID
+                cboSCateDIO.Text = m_arrCateSub(iFirstSCateIndex).sDesc
+                m_sDIQSubID = m_arrCateSub(iFirstSCateIndex).sSubID
                 Exit For
             End If
         Next
@@ -471,7 +471,7 @@ Partial Public Class DatabaseForm3
         Dim iCount As Integer
         Dim iIndex As Integer
         Dim iUBound As Integer
-        Dim iMCateIndex As Integer = -1
+        Dim iFirstSCateIndex As Integer = -1
         Dim iSCateIndex As Integer
         Dim iSCateCount As Integer = 0
 
@@ -488,15 +488,15 @@ Partial Public Class DatabaseForm3
             If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iCount).sMainID Then
                 For iSCateIndex = 0 To UBound(m_arrCateSub)
                     If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
-                        If iMCateIndex = -1 Then
-                            iMCateIndex = iSCateIndex
+                        If iFirstSCateIndex = -1 Then
+                            iFirstSCateIndex = iSCateIndex
                         End If
                         cboSCateDFlag.Items.Add(m_arrCateSub(iSCateIndex).sDesc)
                         iSCateCount = iSCateCount + 1
                     End If
                 Next iSCateIndex
-                cboSCateDFlag.Text = m_arrCateSub(iMCateIndex).sDesc
-                m_sDFlagSubID = m_arrCateSub(iMCateIndex).sSubID
+                cboSCateDFlag.Text = m_arrCateSub(iFirstSCateIndex).sDesc
+                m_sDFlagSubID = m_arrCateSub(iFirstSCateIndex).sSubID
                 Exit For
             End If
         Next
@@ -635,7 +635,7 @@ Partial Public Class DatabaseForm3
         Dim iCount As Integer
         Dim iIndex As Integer
         Dim iUBound As Integer
-        Dim iMCateIndex As Integer = -1
+        Dim iFirstSCateIndex As Integer = -1
         Dim iSCateIndex As Integer
         Dim iSCateCount As Integer = 0
 
@@ -652,15 +652,15 @@ Partial Public Class DatabaseForm3
             If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iCount).sMainID Then
                 For iSCateIndex = 0 To UBound(m_arrCateSub)
                     If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
-                        If iMCateIndex = -1 Then
-                            iMCateIndex = iSCateIndex
+                        If iFirstSCateIndex = -1 Then
+                            iFirstSCateIndex = iSCateIndex
                         End If
                         cboSCateAIO.Items.Add(m_arrCateSub(iSCateIndex).sDesc)
                         iSCateCount = iSCateCount + 1
                     End If
                 Next iSCateIndex
-                cboSCateAIO.Text = m_arrCateSub(iMCateIndex).sDesc
-                m_sAIQSubID = m_arrCateSub(iMCateIndex).sSubID
+                cboSCateAIO.Text = m_arrCateSub(iFirstSCateIndex).sDesc
+                m_sAIQSubID = m_arrCateSub(iFirstSCateIndex).sSubID
                 Exit For
             End If
         Next
@@ -799,7 +799,7 @@ Partial Public Class DatabaseForm3
         Dim iCount As Integer
         Dim iIndex As Integer
         Dim iUBound As Integer
-        Dim iMCateIndex As Integer = -1
+        Dim iFirstSCateIndex As Integer = -1
         Dim iSCateIndex As Integer
         Dim iSCateCount As Integer = 0
 
@@ -816,15 +816,15 @@ Partial Public Class DatabaseForm3
             If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iCount).sMainID Then
                 For iSCateIndex = 0 To UBound(m_arrCateSub)
                     If m_arrCateMain(iIndex).sMainID = m_arrCateSub(iSCateIndex).sMainID Then
-                        If iMCateIndex = -1 Then
-                            iMCateIndex = iSCateIndex
+                        If iFirstSCateIndex = -1 Then
+                            iFirstSCateIndex = iSCateIndex
                         End If
                         cboSCateAFlag.Items.Add(m_arrCateSub(iSCateIndex).sDesc)
                         iSCateCount = iSCateCount + 1
                     End If
                 Next iSCateIndex
-                cboSCateAFlag.Text = m_arrCateSub(iMCateIndex).sDesc
-                m_sAFlagSubID = m_arrCateSub(iMCateIndex).sSubID
+                cboSCateAFlag.Text = m_arrCateSub(iFirstSCateIndex).sDesc
+                m_sAFlagSubID = m_arrCateSub(iFirstSCateIndex).sSubID
                 Exit For
             End If
         Next
