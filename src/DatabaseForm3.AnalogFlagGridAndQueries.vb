@@ -124,7 +124,7 @@ Partial Public Class DatabaseForm3
         Dim dsData As New DataSet
         Dim cmdX As OleDb.OleDbCommand
         Dim daX As OleDb.OleDbDataAdapter
-        Dim ta As OleDb.OleDbDataReader
+        Dim drCheck As OleDb.OleDbDataReader
         Dim GridView As System.Windows.Forms.DataGridView
         Dim i As Integer
         Dim bColor As Color
@@ -134,13 +134,13 @@ Partial Public Class DatabaseForm3
         ' The reader only tests whether the query returns rows, which sets the grid line
         ' color. It must be closed before the adapter runs the same query on the shared
         ' connection.
-        ta = cmdX.ExecuteReader
-        If ta.HasRows = False Then
+        drCheck = cmdX.ExecuteReader
+        If drCheck.HasRows = False Then
             bColor = Color.White
         Else
             bColor = Color.LightGray
         End If
-        ta.Close()
+        drCheck.Close()
 
         daX = New OleDb.OleDbDataAdapter(sSql, g_cnControl)
         Call daX.Fill(dsData, "Rock")
@@ -197,7 +197,7 @@ Partial Public Class DatabaseForm3
         Dim dsData As New DataSet
         Dim cmdX As OleDb.OleDbCommand
         Dim daX As OleDb.OleDbDataAdapter
-        Dim ta As OleDb.OleDbDataReader
+        Dim drCheck As OleDb.OleDbDataReader
         Dim GridView As System.Windows.Forms.DataGridView
         Dim i As Integer, ii As Integer, iCount As Integer, iColumn As Integer, iHeadTextIndex As Integer
         Dim bColor As Color
@@ -206,13 +206,13 @@ Partial Public Class DatabaseForm3
         cmdX = New OleDb.OleDbCommand(sSql, g_cnControl)
         ' Opened only to test for rows; it is closed before the adapter reuses the shared
         ' connection.
-        ta = cmdX.ExecuteReader
-        If ta.HasRows = False Then
+        drCheck = cmdX.ExecuteReader
+        If drCheck.HasRows = False Then
             bColor = Color.White
         Else
             bColor = Color.LightGray
         End If
-        ta.Close()
+        drCheck.Close()
 
         daX = New OleDb.OleDbDataAdapter(sSql, g_cnControl)
         Call daX.Fill(dsData, "Rock")
@@ -373,7 +373,7 @@ Partial Public Class DatabaseForm3
         Dim dsData As New DataSet
         Dim cmdX As OleDb.OleDbCommand
         Dim daX As OleDb.OleDbDataAdapter
-        Dim ta As OleDb.OleDbDataReader
+        Dim drCheck As OleDb.OleDbDataReader
         Dim GridView As System.Windows.Forms.DataGridView
         Dim i As Integer, ii As Integer, iCount As Integer, iColumn As Integer, iHeadTextIndex As Integer
         Dim bColor As Color
@@ -382,13 +382,13 @@ Partial Public Class DatabaseForm3
         cmdX = New OleDb.OleDbCommand(sSql, g_cnControl)
         ' Opened only to test for rows; it is closed before the adapter reuses the shared
         ' connection.
-        ta = cmdX.ExecuteReader
-        If ta.HasRows = False Then
+        drCheck = cmdX.ExecuteReader
+        If drCheck.HasRows = False Then
             bColor = Color.White
         Else
             bColor = Color.LightGray
         End If
-        ta.Close()
+        drCheck.Close()
 
         daX = New OleDb.OleDbDataAdapter(sSql, g_cnControl)
         Call daX.Fill(dsData, "Rock")
