@@ -366,12 +366,12 @@ ConvertBits:
                 ' Each block spans four registers. The "4" and "0" prefixes with the +1 give
                 ' one-based holding-register and coil references, so the second block at base 0
                 ' shows 45 and 05.
-                _m_sValueThree = "4" & (m_iFunBlockAddr + (iRow - 1) * 4 + 1)
-                _endLabel = "0" & (m_iFunBlockAddr + (iRow - 1) * 4 + 1)
+                m_sRegisterText = "4" & (m_iFunBlockAddr + (iRow - 1) * 4 + 1)
+                m_sCoilReference = "0" & (m_iFunBlockAddr + (iRow - 1) * 4 + 1)
                 ' Block numbers continue across options, so option 2 starts at B64.
                 .Rows(m_iRow).Cells(0).Value = "B" & iRow - 1 + (m_iFunBlockOption - 1) * 64
-                .Rows(m_iRow).Cells(1).Value = _m_sValueThree
-                .Rows(m_iRow).Cells(6).Value = _endLabel
+                .Rows(m_iRow).Cells(1).Value = m_sRegisterText
+                .Rows(m_iRow).Cells(6).Value = m_sCoilReference
                 For iCount = 1 To 4
                     sTemp(iCount - 1) = Mid(sLinkBit(iRow - 1), (iCount - 1) * 4 + 1, 4)
                     If cboFormat3.Text = "Hex" Then

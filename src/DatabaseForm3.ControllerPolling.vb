@@ -145,9 +145,9 @@ L0:
 
         ' LowBits is the word at char 133, so that word becomes the upper 16 bits. Example:
         ' 129 = "0005" and 133 = "0001" give "00010005", which is 65541.
-        _m_sValueThree = LowBits & HighBits
-        lblPowerOnCount.Text = Val("&H" & _m_sValueThree)
-        m_iPowerOnCount = Val("&H" & _m_sValueThree)
+        m_sRegisterText = LowBits & HighBits
+        lblPowerOnCount.Text = Val("&H" & m_sRegisterText)
+        m_iPowerOnCount = Val("&H" & m_sRegisterText)
 
         HighBits = Mid(Response, 141, 4)
         ' Codes 0–6 start at Sunday. Any other code leaves the previous m_sWeekday in place.

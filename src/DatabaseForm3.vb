@@ -315,8 +315,8 @@ Partial Public Class DatabaseForm3
     Private m_sWord As String
     Private HighBits As String
     Private LowBits As String
-    Private _m_sValueThree As String
-    Private _endLabel As String
+    Private m_sRegisterText As String
+    Private m_sCoilReference As String
     Private _m_sValueFive As String
     Private _m_sValueSix As String
     Private m_Color As Color
