@@ -317,8 +317,6 @@ Partial Public Class DatabaseForm3
     Private LowBits As String
     Private m_sRegisterText As String
     Private m_sCoilReference As String
-    Private _m_sValueFive As String
-    Private _m_sValueSix As String
     Private m_Color As Color
 
     Private m_sConnect As String
