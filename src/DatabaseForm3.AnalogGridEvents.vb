@@ -71,7 +71,7 @@ Partial Public Class DatabaseForm3
 					Else
 						'Without record in database
 						l_iTagNo = CInt((l_iRowIndex) * 8 + ((l_iColumnIndex + 1) / 2) - 1)
-						frmTagInformation.f_strTag = l_sTagName & CInt(l_iTagNo)
+						frmTagInformation.f_strTag = l_sTagName & l_iTagNo
 					End If
 					
 					'set the tag address
@@ -86,7 +86,7 @@ Partial Public Class DatabaseForm3
 					' After column 8, even columns are channels. Column 10 in row 1 gives
 					' AI12 and suffix 4.
 					l_iTagNo = CInt((l_iRowIndex) * 8 + ((l_iColumnIndex) / 2) - 1)
-					frmTagInformation.f_strTag = l_sTagName & CInt(l_iTagNo)
+					frmTagInformation.f_strTag = l_sTagName & l_iTagNo
 				End If
 				
 				'set the tag address
@@ -108,7 +108,7 @@ Partial Public Class DatabaseForm3
 						'Without Record in database
 						l_iTagNo = CInt((l_iRowIndex) * 8 + ((l_iColumnIndex + 1) / 2) - 1)
 						' Column 7 in row 1 gives AQ11 and suffix (7-1)/2 = 3.
-						frmTagInformation.f_strTag = l_sTagName & CInt(l_iTagNo)
+						frmTagInformation.f_strTag = l_sTagName & l_iTagNo
 					End If
 					frmTagInformation.txtAddress.Text = sender.Item(0, l_iRowIndex).Value & "." & ((l_iColumnIndex - 1) / 2)
 				Case 9, 11, 13, 15
@@ -118,7 +118,7 @@ Partial Public Class DatabaseForm3
 						'Without Record in database
 						l_iTagNo = CInt((l_iRowIndex) * 8 + ((l_iColumnIndex) / 2) - 1)
 						' Column 16 in row 1 gives AQ15 and suffix (16-10)/2 = 3.
-						frmTagInformation.f_strTag = l_sTagName & CInt(l_iTagNo)
+						frmTagInformation.f_strTag = l_sTagName & l_iTagNo
 					End If
 					frmTagInformation.txtAddress.Text = sender.Item(9, l_iRowIndex).Value & "." & ((l_iColumnIndex - 10) / 2)
 				Case Else

@@ -291,7 +291,7 @@ Partial Public Class DatabaseForm3
         End If
         ' Rounds to two decimals; the round trip through Single then drops trailing zeros, so
         ' 167.00 is returned as "167" and 0.50 as "0.5".
-        GetConversion = CStr(Format(sngTemp, "###.00"))
+        GetConversion = Format(sngTemp, "###.00")
         sngTemp = GetConversion
         GetConversion = CStr(sngTemp)
     End Function
