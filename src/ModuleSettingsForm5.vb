@@ -24,12 +24,11 @@ Partial Public Class ModuleSettingsForm5
     Dim m_sPreCboText As String
     Dim m_flgPressDel As Boolean
 
-    ' Bug 601
+    ' The module's channel counts: digital inputs, digital outputs, analog inputs, analog outputs.
     Dim m_iDI As Integer
     Dim m_iDO As Integer
     Dim m_iAI As Integer
     Dim m_iAO As Integer
-    ' End Bug 601
 
     Dim iTop1 As Integer
     Dim iTop2 As Integer
