@@ -305,14 +305,14 @@ Partial Public Class ModuleSettingsForm3
         ' are register 221 (temperature reference) and 13-16 are register 224 (its offset).
         ' Registers 222 and 223 are skipped.
         strAddress = Mid(strReturn, 1, 4)
-        txtCJC.Text = CStr(GetReadValue(strAddress))
+        txtCJC.Text = GetReadValue(strAddress)
         strAddress = Mid(strReturn, 13, 4)
-        txtCJCOffset.Text = CStr(GetReadValue(strAddress))
+        txtCJCOffset.Text = GetReadValue(strAddress)
 
         ' Input offsets come from registers 225 to 232. Channel 7 starts at character 7*4+17 = 45.
         For iCount = 0 To UBound(txtAIOffset)
             strAddress = Mid(strReturn, iCount * 4 + 17, 4)
-            txtAIOffset(iCount).Text = CStr(GetReadValue(strAddress))
+            txtAIOffset(iCount).Text = GetReadValue(strAddress)
         Next
 
         ReadMisc = True
@@ -337,7 +337,7 @@ Partial Public Class ModuleSettingsForm3
             Exit Sub
         End If
 
-        txtCJC.Text = CStr(GetReadValue(strReturn))
+        txtCJC.Text = GetReadValue(strReturn)
 
     End Sub
 
@@ -496,7 +496,6 @@ Partial Public Class ModuleSettingsForm3
     ''' </summary>
     Private Function GetWriteValue(ByVal sngWrite As Single) As String
         Dim iTemp As Integer
-        Dim strTemp As String
 
         If sngWrite >= 0 And sngWrite <= 327.67 Then
             iTemp = CInt(sngWrite * 100)
@@ -506,8 +505,7 @@ Partial Public Class ModuleSettingsForm3
             iTemp = 65536 - iTemp
         End If
 
-        strTemp = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
-        GetWriteValue = strTemp
+        GetWriteValue = Microsoft.VisualBasic.Right("000" & Hex(iTemp), 4)
     End Function
 
     Private Sub cmdQuickManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuickManual.Click

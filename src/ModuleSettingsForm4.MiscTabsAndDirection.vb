@@ -228,15 +228,11 @@ Partial Public Class ModuleSettingsForm4
 	''' to 1000.
 	''' </summary>
 	Private Function GetWriteValue(ByVal iWrite As Integer) As String
-		Dim strValue As String
-		
 		If iWrite < 0 Then
 			iWrite = iWrite * -1
 			iWrite = 65536 - iWrite
 		End If
-		strValue = VB.Right("000" & VB.Hex(iWrite), 4)
-		
-		GetWriteValue = strValue
+		GetWriteValue = VB.Right("000" & VB.Hex(iWrite), 4)
 		
 	End Function
 	

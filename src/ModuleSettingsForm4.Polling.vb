@@ -94,7 +94,7 @@ Partial Public Class ModuleSettingsForm4
 			' based delay first.
 			If frmMainMDI.Status4.Text <> "Polling" Then
 				System.Threading.Thread.Sleep(Delay(g_iBaudRate))
-				Call ReadModuleCommParameters(CStr(g_SelectedNode.Text))
+				Call ReadModuleCommParameters(g_SelectedNode.Text)
 				
 				' The version read is skipped while g_flgUpdate is set.
 				If g_flgUpdate Then

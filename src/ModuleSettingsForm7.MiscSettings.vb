@@ -349,9 +349,9 @@ Partial Public Class ModuleSettingsForm7
 
         'write Ai Offset
         If _useTcp Then
-            str = Modbus10H_TCP(0, CInt(225), 8, CStr(sData))
+            str = Modbus10H_TCP(0, 225, 8, sData)
         Else
-            str = Modbus10H_RTU(0, CInt(225), 8, CStr(sData))
+            str = Modbus10H_RTU(0, 225, 8, sData)
         End If
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
@@ -374,7 +374,6 @@ Partial Public Class ModuleSettingsForm7
     'Get the correct value to write
     Private Function GetWriteValue(ByVal sngWrite As Single) As String
         Dim iData As Integer
-        Dim sHex As String
 
         If sngWrite >= 0 AndAlso sngWrite <= 327.67 Then
             iData = CInt(sngWrite * 100)
@@ -385,9 +384,7 @@ Partial Public Class ModuleSettingsForm7
         End If
 
         ' Pads to exactly four hex digits, so 0 becomes "0000" and 255 becomes "00FF".
-        sHex = Strings.Right("000" & Hex(iData), 4)
-
-        GetWriteValue = sHex
+        GetWriteValue = Strings.Right("000" & Hex(iData), 4)
 
     End Function
 
