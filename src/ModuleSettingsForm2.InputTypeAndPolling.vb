@@ -113,53 +113,53 @@ Partial Public Class ModuleSettingsForm2
     ''' enabled.
     ''' </summary>
     Private Sub ChangeGridAIUnit(ByVal iRow As Integer)
-        Dim sTF As Boolean
+        Dim isCurrentInput As Boolean
 
         With GridAI1
             If Microsoft.VisualBasic.Right(cboInputCode(iRow).Text, 2) = "mA" Then
-                sTF = True
+                isCurrentInput = True
                 cmdHelp(iRow).Enabled = False
             Else
-                sTF = False
+                isCurrentInput = False
                 cmdHelp(iRow).Enabled = True
             End If
 
             ' GridAI1 uses columns 3, 5, 7 and 9, while GridAI2 and GridAI3 use 3, 5, 9 and 11.
             ' These must follow each grid's column layout.
-            .Rows(iRow).Cells(3).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(5).Value = IIf(sTF, "mA", "°F")
-            .Rows(iRow).Cells(7).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(9).Value = IIf(sTF, "mA", "°F")
+            .Rows(iRow).Cells(3).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(5).Value = IIf(isCurrentInput, "mA", "°F")
+            .Rows(iRow).Cells(7).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(9).Value = IIf(isCurrentInput, "mA", "°F")
         End With
 
         With GridAI2
             If Microsoft.VisualBasic.Right(cboInputCode(iRow).Text, 2) = "mA" Then
-                sTF = True
+                isCurrentInput = True
                 cmdHelp(iRow).Enabled = False
             Else
-                sTF = False
+                isCurrentInput = False
                 cmdHelp(iRow).Enabled = True
             End If
 
-            .Rows(iRow).Cells(3).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(5).Value = IIf(sTF, "mA", "°F")
-            .Rows(iRow).Cells(9).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(11).Value = IIf(sTF, "mA", "°F")
+            .Rows(iRow).Cells(3).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(5).Value = IIf(isCurrentInput, "mA", "°F")
+            .Rows(iRow).Cells(9).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(11).Value = IIf(isCurrentInput, "mA", "°F")
         End With
 
         With GridAI3
             If Microsoft.VisualBasic.Right(cboInputCode(iRow).Text, 2) = "mA" Then
-                sTF = True
+                isCurrentInput = True
                 cmdHelp(iRow).Enabled = False
             Else
-                sTF = False
+                isCurrentInput = False
                 cmdHelp(iRow).Enabled = True
             End If
 
-            .Rows(iRow).Cells(3).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(5).Value = IIf(sTF, "mA", "°F")
-            .Rows(iRow).Cells(9).Value = IIf(sTF, "mA", "°C")
-            .Rows(iRow).Cells(11).Value = IIf(sTF, "mA", "°F")
+            .Rows(iRow).Cells(3).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(5).Value = IIf(isCurrentInput, "mA", "°F")
+            .Rows(iRow).Cells(9).Value = IIf(isCurrentInput, "mA", "°C")
+            .Rows(iRow).Cells(11).Value = IIf(isCurrentInput, "mA", "°F")
         End With
     End Sub
 #End Region
