@@ -87,7 +87,7 @@ Partial Public Class ModuleSettingsForm3
     Dim m_iOutputTypeCode0 As Integer = -1
     Dim m_iOutputTypeCode1 As Integer = -1
     Dim m_iDisconnectedCount As Integer = 0
-    Dim _diIndex As Integer
+    Dim _diCount As Integer
     Dim m_iBurnOut As Integer = 8
     ''' <summary>
     ''' Color is a structure, so anything assigned from this field keeps its own copy. Changing

@@ -338,8 +338,8 @@ Partial Public Class ModuleSettingsForm3
 
         If m_flgPass = False Then Exit Sub
 
-        ' With _diIndex at 0 the array is empty and the loop below never runs.
-        Dim sDI(_diIndex - 1) As String
+        ' With _diCount at 0 the array is empty and the loop below never runs.
+        Dim sDI(_diCount - 1) As String
         If TimerSearch.Enabled = False Then Exit Sub
 
         ' The log tag is characters 2-5 of the group box caption followed by the step name.
@@ -347,9 +347,9 @@ Partial Public Class ModuleSettingsForm3
         'Read DI (Read Coil Status, 01 H) - x bits
 
         If g_sProtocol = "RTU" Then
-            sR1 = Modbus01H_RTU(g_iStation, 0, _diIndex, False)
+            sR1 = Modbus01H_RTU(g_iStation, 0, _diCount, False)
         ElseIf g_sProtocol = "ASCII" Then
-            sR1 = Modbus01H_ASCII(g_iStation, 0, _diIndex, False)
+            sR1 = Modbus01H_ASCII(g_iStation, 0, _diCount, False)
         End If
 
         If g_flgStopQuerying Then Exit Sub
@@ -363,7 +363,7 @@ Partial Public Class ModuleSettingsForm3
         End If
         ' Up to 8 inputs fit in one reply byte. More inputs come as two bytes, which the text
         ' box shows in swapped order. For example, "0501" shows as "0x0105".
-        If _diIndex <= 8 Then
+        If _diCount <= 8 Then
             ' An empty reply is treated as all inputs off, so the lamps clear. The text box
             ' stays blank unless the message is "OK".
             If sR1 = "" Then sR1 = "00"
@@ -391,7 +391,7 @@ Partial Public Class ModuleSettingsForm3
             sL = Reverse(sL)
             sR1 = sH & sL
         End If
-        For iIndex = 0 To _diIndex - 1
+        For iIndex = 0 To _diCount - 1
             sDI(iIndex) = Mid(sR1, iIndex + 1, 1)
             If g_flgStopQuerying Then Exit Sub
             ' Image 1 marks an off input and image 0 an on input, and Tag mirrors the bit. Any

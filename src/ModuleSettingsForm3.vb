@@ -42,7 +42,7 @@ Partial Public Class ModuleSettingsForm3
             Me.MdiParent = frmMainMDI
             picModule.Location = New System.Drawing.Point(3, 5)
 
-            _diIndex = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
+            _diCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
 
             ' Maps the designer controls into arrays so later loops can use UBound instead of
             ' naming each control.
