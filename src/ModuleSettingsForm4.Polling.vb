@@ -38,11 +38,11 @@ Partial Public Class ModuleSettingsForm4
 	End Sub
 	
 	Private Sub TimerSearch_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerSearch.Tick
-		Dim ll As Long
+		Dim lTickStart As Long
 		
-		Dim ll2 As Long
+		Dim lTickEnd As Long
 		
-		Dim e1 As Long
+		Dim lNewInterval As Long
 		
 		Dim tNow As Date
 		
@@ -68,7 +68,7 @@ Partial Public Class ModuleSettingsForm4
 		End If
 		
 		tNow = Now
-		ll = CLng(tNow.Ticks / 10000)
+		lTickStart = CLng(tNow.Ticks / 10000)
 		
 		If g_flgQueryDIDO Then
 			DisplayDIDO()
@@ -126,14 +126,14 @@ Partial Public Class ModuleSettingsForm4
 		On Error Resume Next
 		
 		tNow = Now
-		ll2 = CLng(tNow.Ticks / 10000)
+		lTickEnd = CLng(tNow.Ticks / 10000)
 		' Ticks are 100 ns units, so dividing by 10000 gives milliseconds. The interval follows
 		' the measured tick time plus a margin, and changes only when it is more than 50 ms off.
-		' For example, a 300 ms tick gives e1 = 350; with the interval at 1000 that differs by
+		' For example, a 300 ms tick gives lNewInterval = 350; with the interval at 1000 that differs by
 		' 650, so the interval becomes 450.
-		e1 = ll2 - ll + 50
-		If Math.Abs(Me.TimerSearch.Interval - e1) > 50 Then
-			Me.TimerSearch.Interval = CInt(e1 + 100)
+		lNewInterval = lTickEnd - lTickStart + 50
+		If Math.Abs(Me.TimerSearch.Interval - lNewInterval) > 50 Then
+			Me.TimerSearch.Interval = CInt(lNewInterval + 100)
 		End If
 		Exit Sub
 	End Sub
@@ -145,31 +145,31 @@ Partial Public Class ModuleSettingsForm4
 	Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
 		Dim iChar1 As Integer
 		Dim iChar2 As Integer
-		Dim t1 As String
-		Dim t2 As String
-		Dim t3 As String
+		Dim sModelType As String
+		Dim sSuffix1 As String
+		Dim sSuffix2 As String
 		
-		t1 = VB.Left(sRet, 4)
-		t2 = VB.Mid(sRet, 5, 2)
-		t3 = VB.Mid(sRet, 7, 2)
+		sModelType = VB.Left(sRet, 4)
+		sSuffix1 = VB.Mid(sRet, 5, 2)
+		sSuffix2 = VB.Mid(sRet, 7, 2)
 		
-		iChar1 = Val("&H" & t2)
-		iChar2 = Val("&H" & t3)
+		iChar1 = Val("&H" & sSuffix1)
+		iChar2 = Val("&H" & sSuffix2)
 		If iChar1 = 0 Then
-			t2 = ""
+			sSuffix1 = ""
 		Else
-			t2 = Chr(iChar1)
+			sSuffix1 = Chr(iChar1)
 		End If
 		
 		If iChar2 = 0 Then
-			t3 = ""
+			sSuffix2 = ""
 		Else
-			t3 = Chr(iChar2)
+			sSuffix2 = Chr(iChar2)
 		End If
 		
-		t1 = t1 & t2 & t3
+		sModelType = sModelType & sSuffix1 & sSuffix2
 		
-		If g_sModuleType = t1 Then
+		If g_sModuleType = sModelType Then
 			IsMoudleMatched = True
 		Else
 			IsMoudleMatched = False
