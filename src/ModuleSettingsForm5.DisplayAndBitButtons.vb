@@ -380,7 +380,7 @@ passed:
         txtCSFlag.Text = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag
     End Sub
 
-    Private Sub bb_Click(ByVal Index As Integer)
+    Private Sub BitButton_Click(ByVal Index As Integer)
         ' When g_sGartatiaKey equals this literal, no bit is written.
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
 
@@ -457,132 +457,132 @@ passed:
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub bb0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton0.Click
-        Call bb_Click(0)
+    Private Sub BitButton0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton0.Click
+        Call BitButton_Click(0)
     End Sub
 
-    Private Sub bb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton1.Click
-        Call bb_Click(1)
+    Private Sub BitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton1.Click
+        Call BitButton_Click(1)
     End Sub
 
-    Private Sub bb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton2.Click
-        Call bb_Click(2)
+    Private Sub BitButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton2.Click
+        Call BitButton_Click(2)
     End Sub
 
-    Private Sub bb3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton3.Click
-        Call bb_Click(3)
+    Private Sub BitButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton3.Click
+        Call BitButton_Click(3)
     End Sub
 
-    Private Sub bb4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton4.Click
-        Call bb_Click(4)
+    Private Sub BitButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton4.Click
+        Call BitButton_Click(4)
     End Sub
 
-    Private Sub bb5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton5.Click
-        Call bb_Click(5)
+    Private Sub BitButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton5.Click
+        Call BitButton_Click(5)
     End Sub
 
-    Private Sub bb6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton6.Click
-        Call bb_Click(6)
+    Private Sub BitButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton6.Click
+        Call BitButton_Click(6)
     End Sub
 
-    Private Sub bb7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton7.Click
-        Call bb_Click(7)
+    Private Sub BitButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton7.Click
+        Call BitButton_Click(7)
     End Sub
 
-    Private Sub bb8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton8.Click
-        Call bb_Click(8)
+    Private Sub BitButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton8.Click
+        Call BitButton_Click(8)
     End Sub
 
-    Private Sub bb9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton9.Click
-        Call bb_Click(9)
+    Private Sub BitButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton9.Click
+        Call BitButton_Click(9)
     End Sub
 
-    Private Sub bb10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton10.Click
-        Call bb_Click(10)
+    Private Sub BitButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton10.Click
+        Call BitButton_Click(10)
     End Sub
 
-    Private Sub bb11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton11.Click
-        Call bb_Click(11)
+    Private Sub BitButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton11.Click
+        Call BitButton_Click(11)
     End Sub
 
-    Private Sub bb12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton12.Click
-        Call bb_Click(12)
+    Private Sub BitButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton12.Click
+        Call BitButton_Click(12)
     End Sub
 
-    Private Sub bb13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton13.Click
-        Call bb_Click(13)
+    Private Sub BitButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton13.Click
+        Call BitButton_Click(13)
     End Sub
 
-    Private Sub bb14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton14.Click
-        Call bb_Click(14)
+    Private Sub BitButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton14.Click
+        Call BitButton_Click(14)
     End Sub
 
-    Private Sub bb15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton15.Click
-        Call bb_Click(15)
+    Private Sub BitButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton15.Click
+        Call BitButton_Click(15)
     End Sub
 
-    Private Sub bb16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton16.Click
-        Call bb_Click(16)
+    Private Sub BitButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton16.Click
+        Call BitButton_Click(16)
     End Sub
 
-    Private Sub bb17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton17.Click
-        Call bb_Click(17)
+    Private Sub BitButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton17.Click
+        Call BitButton_Click(17)
     End Sub
 
-    Private Sub bb18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton18.Click
-        Call bb_Click(18)
+    Private Sub BitButton18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton18.Click
+        Call BitButton_Click(18)
     End Sub
 
-    Private Sub bb19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton19.Click
-        Call bb_Click(19)
+    Private Sub BitButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton19.Click
+        Call BitButton_Click(19)
     End Sub
 
-    Private Sub bb20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton20.Click
-        Call bb_Click(20)
+    Private Sub BitButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton20.Click
+        Call BitButton_Click(20)
     End Sub
 
-    Private Sub bb21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton21.Click
-        Call bb_Click(21)
+    Private Sub BitButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton21.Click
+        Call BitButton_Click(21)
     End Sub
 
-    Private Sub bb22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton22.Click
-        Call bb_Click(22)
+    Private Sub BitButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton22.Click
+        Call BitButton_Click(22)
     End Sub
 
-    Private Sub bb23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton23.Click
-        Call bb_Click(23)
+    Private Sub BitButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton23.Click
+        Call BitButton_Click(23)
     End Sub
 
-    Private Sub bb24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton24.Click
-        Call bb_Click(24)
+    Private Sub BitButton24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton24.Click
+        Call BitButton_Click(24)
     End Sub
 
-    Private Sub bb25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton25.Click
-        Call bb_Click(25)
+    Private Sub BitButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton25.Click
+        Call BitButton_Click(25)
     End Sub
 
-    Private Sub bb26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton26.Click
-        Call bb_Click(26)
+    Private Sub BitButton26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton26.Click
+        Call BitButton_Click(26)
     End Sub
 
-    Private Sub bb27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton27.Click
-        Call bb_Click(27)
+    Private Sub BitButton27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton27.Click
+        Call BitButton_Click(27)
     End Sub
 
-    Private Sub bb28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton28.Click
-        Call bb_Click(28)
+    Private Sub BitButton28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton28.Click
+        Call BitButton_Click(28)
     End Sub
 
-    Private Sub bb29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton29.Click
-        Call bb_Click(29)
+    Private Sub BitButton29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton29.Click
+        Call BitButton_Click(29)
     End Sub
 
-    Private Sub bb30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton30.Click
-        Call bb_Click(30)
+    Private Sub BitButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton30.Click
+        Call BitButton_Click(30)
     End Sub
 
-    Private Sub bb31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton31.Click
-        Call bb_Click(31)
+    Private Sub BitButton31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton31.Click
+        Call BitButton_Click(31)
     End Sub
 
     Private Sub btnSMFlag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSMFlag.Click
