@@ -125,7 +125,7 @@ Partial Public Class ModuleSettingsForm2
             writeValue = CInt(CSng(sngWrite * 100))
         Else
             sngWrite *= -1
-            writeValue = CInt(CSng(sngWrite) * 100)
+            writeValue = CInt(sngWrite * 100)
             writeValue = 65536 - writeValue
         End If
 

@@ -54,7 +54,7 @@ Partial Public Class ModuleSettingsForm4
 			frm1026_Load(eventSender, eventArgs)
 			g_flgReloadFrom = False
 			If g_strErrMessage <> "OK" Then
-				Call ClearFormForTimeout(CStr("Disconnected"))
+				Call ClearFormForTimeout("Disconnected")
 				Exit Sub
 			End If
 			
