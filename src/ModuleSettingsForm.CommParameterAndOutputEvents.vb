@@ -47,7 +47,7 @@ Partial Public Class ModuleSettingsForm
 
         'Update settings to device
         Dim strValue As String
-        Dim strGCL As String
+        Dim strEcho As String
         Dim strCheckValue As String
         strValue = ""
         Cursor = Cursors.WaitCursor
@@ -61,9 +61,9 @@ Partial Public Class ModuleSettingsForm
         ' is built by hand: "18" gives Hex "12", padded to "00012", and the right four give
         ' "0012". Values above 65535 keep only their low four hex digits.
         strCheckValue = Microsoft.VisualBasic.Right(("000" & Hex(strValue)), 4)
-        strGCL = Modbus06H_RTU(0, 299, strValue, False)
+        strEcho = Modbus06H_RTU(0, 299, strValue, False)
         Thread.Sleep(10)
-        ' A lost port is reported only through g_strErrMessage, not through strGCL, so this
+        ' A lost port is reported only through g_strErrMessage, not through strEcho, so this
         ' test must run before the reply is compared.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
@@ -72,13 +72,13 @@ Partial Public Class ModuleSettingsForm
 
         ' This is a plain string compare, so the reply must be exactly four uppercase hex
         ' digits.
-        If strGCL <> strCheckValue Then
+        If strEcho <> strCheckValue Then
             ErrHandle()
             Exit Sub
         End If
 
         ' Shows only the low byte of the echoed ID, e.g. "0012" becomes "*12".
-        txtHex.Text = "*" & Microsoft.VisualBasic.Right(strGCL, 2)
+        txtHex.Text = "*" & Microsoft.VisualBasic.Right(strEcho, 2)
 
         '-----------------------------------------
         'Protocol
@@ -91,14 +91,14 @@ Partial Public Class ModuleSettingsForm
             strValue = "0002"
         End If
 
-        strGCL = Modbus06H_RTU(0, 300, strValue, False)
+        strEcho = Modbus06H_RTU(0, 300, strValue, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
             Exit Sub
         End If
 
-        If strGCL <> strValue Then
+        If strEcho <> strValue Then
             ErrHandle()
             Exit Sub
         End If
@@ -140,7 +140,7 @@ Partial Public Class ModuleSettingsForm
             strValue = "0015"
         End If
 
-        strGCL = Modbus06H_RTU(0, 301, strValue, False)
+        strEcho = Modbus06H_RTU(0, 301, strValue, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
@@ -149,7 +149,7 @@ Partial Public Class ModuleSettingsForm
 
         ' The reply is read as hex but the selection code as decimal, so "0010" (230400)
         ' passes only when the module answers "000A", and "0015" only with "000F".
-        If strGCL = "" Or Val("&H" & strGCL) <> Val(strValue) Then
+        If strEcho = "" Or Val("&H" & strEcho) <> Val(strValue) Then
             ErrHandle()
             Exit Sub
         End If
@@ -165,14 +165,14 @@ Partial Public Class ModuleSettingsForm
             strValue = "0002"
         End If
 
-        strGCL = Modbus06H_RTU(0, 302, strValue, False)
+        strEcho = Modbus06H_RTU(0, 302, strValue, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
             Exit Sub
         End If
 
-        If strGCL <> strValue Then
+        If strEcho <> strValue Then
             ErrHandle()
             Exit Sub
         End If
@@ -187,21 +187,21 @@ Partial Public Class ModuleSettingsForm
             strValue = "0001"
         End If
 
-        strGCL = Modbus06H_RTU(0, 303, strValue, False)
+        strEcho = Modbus06H_RTU(0, 303, strValue, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
             Exit Sub
         End If
 
-        If strGCL <> strValue Then
+        If strEcho <> strValue Then
             ErrHandle()
             Exit Sub
         End If
 
         'Write timeout
         strValue = txtTimeout.Text
-        strGCL = Modbus06H_RTU(0, 304, strValue, False)
+        strEcho = Modbus06H_RTU(0, 304, strValue, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             DisconnectedHandle()
@@ -210,7 +210,7 @@ Partial Public Class ModuleSettingsForm
 
         ' The timeout is typed in decimal and echoed in hex, so 100 passes only when the reply
         ' is "0064".
-        If Val("&H" & strGCL) <> CDbl(strValue) Then
+        If Val("&H" & strEcho) <> CDbl(strValue) Then
             ErrHandle()
             Exit Sub
         End If
@@ -256,7 +256,7 @@ Partial Public Class ModuleSettingsForm
         If CommandButtonPreHandle(TimerSearch) = False Then Exit Sub
 
         Dim i As Integer
-        Dim strGCL As String
+        Dim strDOHex As String
         Dim strBit As String
         Dim strValue As String
         Dim strCheckValue As String
@@ -326,8 +326,8 @@ Partial Public Class ModuleSettingsForm
             strBit = strBit & cmdDO(i).Tag
         Next
         ' The "00" pad gives a full four bits only when m_iDO is 2.
-        strGCL = "0" & BinToHex("00" & strBit)
-        txtDO.Text = "0x" & strGCL
+        strDOHex = "0" & BinToHex("00" & strBit)
+        txtDO.Text = "0x" & strDOHex
         Cursor = Cursors.Default
 
         g_iSignalFrom = 1
