@@ -16,7 +16,7 @@ Partial Public Class ModuleSettingsForm2
             Exit Sub
         End If
 
-        Dim sDataOld As String
+        Dim sEcho As String
         Dim sData As String
         ' This stays active for the rest of the method. A failing statement is skipped, and the
         ' reply checks below decide the outcome.
@@ -42,14 +42,14 @@ Partial Public Class ModuleSettingsForm2
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim sTimeout As String
+        Dim sStation As String
 
-        sTimeout = txtDec.Text
+        sStation = txtDec.Text
         ' Expected echo for register 299 is txtDec's value as four uppercase hex digits. For
         ' example, "255" gives "FF", which is padded to "00FF".
-        sAdr = Microsoft.VisualBasic.Right("000" & Hex(sTimeout), 4)
+        sAdr = Microsoft.VisualBasic.Right("000" & Hex(sStation), 4)
 
-        sDataOld = Modbus06H_RTU(0, 299, sTimeout, False)
+        sEcho = Modbus06H_RTU(0, 299, sStation, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -60,12 +60,12 @@ Partial Public Class ModuleSettingsForm2
 
         ' This is a text comparison, so the echo must match sAdr exactly, including its leading
         ' zeros.
-        If sDataOld <> sAdr Then
+        If sEcho <> sAdr Then
             ErrHandle()
             Exit Sub
         End If
         ' Shows the low byte of the echo, so "00FF" displays as "*FF".
-        txtHex.Text = "*" & Microsoft.VisualBasic.Right(sDataOld, 2)
+        txtHex.Text = "*" & Microsoft.VisualBasic.Right(sEcho, 2)
 
 
         '============================================================
@@ -79,7 +79,7 @@ Partial Public Class ModuleSettingsForm2
             sData = "0002"
         End If
 
-        sDataOld = Modbus06H_RTU(0, 300, sData, False)
+        sEcho = Modbus06H_RTU(0, 300, sData, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -88,7 +88,7 @@ Partial Public Class ModuleSettingsForm2
             Exit Sub
         End If
 
-        If sDataOld <> sData Then
+        If sEcho <> sData Then
             ErrHandle()
             Exit Sub
         End If
@@ -130,7 +130,7 @@ Partial Public Class ModuleSettingsForm2
         ElseIf cboBaudRate.Text = "4500000" Then
             sData = "0015"
         End If
-        sDataOld = Modbus06H_RTU(0, 301, sData, False)
+        sEcho = Modbus06H_RTU(0, 301, sData, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -141,7 +141,7 @@ Partial Public Class ModuleSettingsForm2
 
         ' The echo is parsed as hex but sData as decimal, so the codes from "0010" up still match.
         ' For example, 230400 writes "0010", and the reply "000A" gives 10 on both sides.
-        If sDataOld = "" Or Val("&H" & sDataOld) <> Val(sData) Then
+        If sEcho = "" Or Val("&H" & sEcho) <> Val(sData) Then
             ErrHandle()
             Exit Sub
         End If
@@ -157,7 +157,7 @@ Partial Public Class ModuleSettingsForm2
         ElseIf cboParity.Text = "Even" Then
             sData = "0002"
         End If
-        sDataOld = Modbus06H_RTU(0, 302, sData, False)
+        sEcho = Modbus06H_RTU(0, 302, sData, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -166,7 +166,7 @@ Partial Public Class ModuleSettingsForm2
             Exit Sub
         End If
 
-        If sDataOld <> sData Then
+        If sEcho <> sData Then
             ErrHandle()
             Exit Sub
         End If
@@ -179,7 +179,7 @@ Partial Public Class ModuleSettingsForm2
         ElseIf cboStopBits.Text = "2" Then
             sData = "0001"
         End If
-        sDataOld = Modbus06H_RTU(0, 303, sData, False)
+        sEcho = Modbus06H_RTU(0, 303, sData, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -188,7 +188,7 @@ Partial Public Class ModuleSettingsForm2
             Exit Sub
         End If
 
-        If sDataOld <> sData Then
+        If sEcho <> sData Then
             ErrHandle()
             Exit Sub
         End If
@@ -198,7 +198,7 @@ Partial Public Class ModuleSettingsForm2
         'Timeout
         '============================================================
         sData = txtTimeout.Text
-        sDataOld = Modbus06H_RTU(0, 304, sData, False)
+        sEcho = Modbus06H_RTU(0, 304, sData, False)
 
         System.Threading.Thread.Sleep(10)
 
@@ -208,7 +208,7 @@ Partial Public Class ModuleSettingsForm2
         End If
 
         ' This is a numeric comparison, so a timeout of "100" matches the hex echo "0064".
-        If Val("&H" & sDataOld) <> CDbl(sData) Then
+        If Val("&H" & sEcho) <> CDbl(sData) Then
             ErrHandle()
             Exit Sub
         End If
