@@ -14,8 +14,8 @@ Partial Public Class ModuleSettingsForm3
 
 #Region "CommandButton Click Event"
 	Private Sub cmdUpdateModuleCommParameter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateModuleCommParameter.Click
-		Dim strReadCommand As String
-		Dim strWriteCommand As String
+		Dim strExpectedEcho As String
+		Dim strEcho As String
 		Dim strCheckData As String
 
 		If CommandButtonPreHandle(TimerSearch) = False Then
@@ -55,10 +55,10 @@ Partial Public Class ModuleSettingsForm3
 		strData = txtDec.Text
 		' The expected reply is the address as four hex digits, e.g. 5 gives "0005" and 300
 		' gives "012C".
-		strReadCommand = Strings.Right("000" & Hex(strData), 4)
+		strExpectedEcho = Strings.Right("000" & Hex(strData), 4)
 		' Registers 299 to 304 are written one at a time, in order. A failed step stops the
 		' sequence, so earlier registers keep their new values and later ones are not written.
-		strWriteCommand = Modbus06H_RTU(0, 299, strData, False)
+		strEcho = Modbus06H_RTU(0, 299, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -67,12 +67,12 @@ Partial Public Class ModuleSettingsForm3
 			Exit Sub
 		End If
 
-		If strWriteCommand <> strReadCommand Then
+		If strEcho <> strExpectedEcho Then
 			ErrHandle()
 			Exit Sub
 		Else
 			' Shows the low byte of the reply, e.g. "0005" gives "*05".
-			txtHex.Text = "*" & Strings.Right(strWriteCommand, 2)
+			txtHex.Text = "*" & Strings.Right(strEcho, 2)
 		End If
 
 		'Protocol
@@ -83,7 +83,7 @@ Partial Public Class ModuleSettingsForm3
 		Else
 			strData = "0002"
 		End If
-		strWriteCommand = Modbus06H_RTU(0, 300, strData, False)
+		strEcho = Modbus06H_RTU(0, 300, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -92,7 +92,7 @@ Partial Public Class ModuleSettingsForm3
 			Exit Sub
 		End If
 
-		If strWriteCommand <> strData Then
+		If strEcho <> strData Then
 			ErrHandle()
 			Exit Sub
 		End If
@@ -114,7 +114,7 @@ Partial Public Class ModuleSettingsForm3
 		If cboBaudRate.Text = "1843200" Then strData = "0013"
 		If cboBaudRate.Text = "3686400" Then strData = "0014"
 		If cboBaudRate.Text = "4500000" Then strData = "0015"
-		strWriteCommand = Modbus06H_RTU(0, 301, strData, False)
+		strEcho = Modbus06H_RTU(0, 301, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -125,7 +125,7 @@ Partial Public Class ModuleSettingsForm3
 
 		' The reply is read as hex but the code as decimal, so code "0010" matches a reply of
 		' "000A". Both equal 10.
-		If strWriteCommand = "" Or Val("&H" & strWriteCommand) <> Val(strData) Then
+		If strEcho = "" Or Val("&H" & strEcho) <> Val(strData) Then
 			ErrHandle()
 			Exit Sub
 		End If
@@ -138,7 +138,7 @@ Partial Public Class ModuleSettingsForm3
 		ElseIf cboParity.Text = "Even" Then
 			strData = "0002"
 		End If
-		strWriteCommand = Modbus06H_RTU(0, 302, strData, False)
+		strEcho = Modbus06H_RTU(0, 302, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -147,7 +147,7 @@ Partial Public Class ModuleSettingsForm3
 			Exit Sub
 		End If
 
-		If strWriteCommand <> strData Then
+		If strEcho <> strData Then
 			ErrHandle()
 			Exit Sub
 		End If
@@ -158,7 +158,7 @@ Partial Public Class ModuleSettingsForm3
 		ElseIf cboStopBits.Text = "2" Then
 			strData = "0001"
 		End If
-		strWriteCommand = Modbus06H_RTU(0, 303, strData, False)
+		strEcho = Modbus06H_RTU(0, 303, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -167,14 +167,14 @@ Partial Public Class ModuleSettingsForm3
 			Exit Sub
 		End If
 
-		If strWriteCommand <> strData Then
+		If strEcho <> strData Then
 			ErrHandle()
 			Exit Sub
 		End If
 
 		'Time Out
 		strData = txtTimeout.Text
-		strWriteCommand = Modbus06H_RTU(0, 304, strData, False)
+		strEcho = Modbus06H_RTU(0, 304, strData, False)
 
 		System.Threading.Thread.Sleep(10)
 
@@ -185,7 +185,7 @@ Partial Public Class ModuleSettingsForm3
 
 		' The reply is compared as a number with the typed timeout, e.g. a timeout of "100"
 		' matches a reply of "0064".
-		If Val("&H" & strWriteCommand) <> strData Then
+		If Val("&H" & strEcho) <> strData Then
 			ErrHandle()
 			Exit Sub
 		End If
