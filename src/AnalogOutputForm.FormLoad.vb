@@ -39,22 +39,22 @@ Partial Public Class AnalogOutputForm
             '**************************************
 
             'tab 1
-            Me._bitZeroOptions(0) = Me.optAQ0ABDCFS
+            Me.optAQnABDCFS(0) = Me.optAQ0ABDCFS
             ' Option buttons are gathered into index arrays so that channels 0 to 3 can be handled
             ' by index. The "n1" arrays hold the matching second option of each channel.
-            Me._bitZeroOptions(1) = Me.optAQ1ABDCFS
-            Me._bitZeroOptions(2) = Me.optAQ2ABDCFS
-            Me._bitZeroOptions(3) = Me.optAQ3ABDCFS
+            Me.optAQnABDCFS(1) = Me.optAQ1ABDCFS
+            Me.optAQnABDCFS(2) = Me.optAQ2ABDCFS
+            Me.optAQnABDCFS(3) = Me.optAQ3ABDCFS
             Me.optAQn1ABDCFS(0) = Me.optAQ01ABDCFS
             Me.optAQn1ABDCFS(1) = Me.optAQ11ABDCFS
             Me.optAQn1ABDCFS(2) = Me.optAQ21ABDCFS
             Me.optAQn1ABDCFS(3) = Me.optAQ31ABDCFS
 
             'tab 2
-            Me._outputOffRadios(0) = Me.optAQ0ABDPOAO
-            Me._outputOffRadios(1) = Me.optAQ1ABDPOAO
-            Me._outputOffRadios(2) = Me.optAQ2ABDPOAO
-            Me._outputOffRadios(3) = Me.optAQ3ABDPOAO
+            Me.optAQnABDPOAO(0) = Me.optAQ0ABDPOAO
+            Me.optAQnABDPOAO(1) = Me.optAQ1ABDPOAO
+            Me.optAQnABDPOAO(2) = Me.optAQ2ABDPOAO
+            Me.optAQnABDPOAO(3) = Me.optAQ3ABDPOAO
             Me.optAQn1ABDPOAO(0) = Me.optAQ01ABDPOAO
             Me.optAQn1ABDPOAO(1) = Me.optAQ11ABDPOAO
             Me.optAQn1ABDPOAO(2) = Me.optAQ21ABDPOAO

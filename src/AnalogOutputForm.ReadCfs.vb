@@ -333,7 +333,7 @@ Partial Public Class AnalogOutputForm
         strReceived = Reverse(strReceived)
 
 
-        ' _bitZeroOptions and optAQn1ABDCFS must each hold at least _coilCount buttons, or
+        ' optAQnABDCFS and optAQn1ABDCFS must each hold at least _coilCount buttons, or
         ' indexing throws.
         For intCounter = 0 To _coilCount - 1
             strSignal(intCounter) = Mid(strReceived, intCounter + 1, 1)
@@ -341,7 +341,7 @@ Partial Public Class AnalogOutputForm
             If g_flgStopQuerying Then ReadCFS = True : Exit Function
             ' Any character other than "0" or "1" leaves both options as they were.
             If strSignal(intCounter) = "0" Then
-                _bitZeroOptions(intCounter).Checked = True
+                optAQnABDCFS(intCounter).Checked = True
             ElseIf strSignal(intCounter) = "1" Then
                 optAQn1ABDCFS(intCounter).Checked = True
             End If

@@ -302,10 +302,10 @@ Partial Public Class AnalogOutputForm
 
             ' A stop request here returns True, as in the register blocks.
             If g_flgStopQuerying Then ReadPOAO = True : Exit Function
-            ' A "0" checks the off radio and a "1" checks the on radio. Both arrays must hold at
+            ' A "0" checks the CW option and a "1" checks the CCW option. Both arrays must hold at
             ' least _coilCount entries, or indexing them fails.
             If arrDO(i) = "0" Then
-                _outputOffRadios(i).Checked = True
+                optAQnABDPOAO(i).Checked = True
             ElseIf arrDO(i) = "1" Then
                 optAQn1ABDPOAO(i).Checked = True
             End If

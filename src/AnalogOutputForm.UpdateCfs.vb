@@ -679,7 +679,7 @@ Partial Public Class AnalogOutputForm
             ' value, or its initial value for channel 0. "FF" and "00" are the high byte of the
             ' 05H coil value, where FF00 switches a coil on and 0000 off; channels 0 to 3 map to
             ' coils 144 to 147.
-            If _bitZeroOptions(intN).Checked = True Then
+            If optAQnABDCFS(intN).Checked = True Then
                 strBit = "00"
             ElseIf optAQn1ABDCFS(intN).Checked = True Then
                 strBit = "FF"

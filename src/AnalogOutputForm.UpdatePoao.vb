@@ -711,12 +711,12 @@ Partial Public Class AnalogOutputForm
             Exit Sub
         End If
 
-        ' Coils 128 to 131 are written one at a time, one per output-off pair. An off radio sends
-        ' "00", and the other radio of the pair sends "FF".
+        ' Coils 128 to 131 are written one at a time, one per direction pair. The CW option sends
+        ' "00", and the CCW option of the pair sends "FF".
         For ii = 0 To 3
             ' If neither radio of a pair is checked, sBitSendString keeps the value from the
             ' previous pass, or the empty string set above on the first pass.
-            If _outputOffRadios(ii).Checked = True Then
+            If optAQnABDPOAO(ii).Checked = True Then
                 sBitSendString = "00"
             ElseIf optAQn1ABDPOAO(ii).Checked Then
                 sBitSendString = "FF"

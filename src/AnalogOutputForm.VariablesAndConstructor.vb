@@ -11,9 +11,9 @@ Partial Public Class AnalogOutputForm
     ''' VB array bounds are upper indices, so (3) makes four elements, 0 to 3, and (7) makes eight,
     ''' 0 to 7.
     ''' </summary>
-    Private _bitZeroOptions(3) As System.Windows.Forms.RadioButton
+    Private optAQnABDCFS(3) As System.Windows.Forms.RadioButton
     Private optAQn1ABDCFS(3) As System.Windows.Forms.RadioButton
-    Private _outputOffRadios(3) As System.Windows.Forms.RadioButton
+    Private optAQnABDPOAO(3) As System.Windows.Forms.RadioButton
     Private optAQn1ABDPOAO(3) As System.Windows.Forms.RadioButton
     Private _pmwCheckBoxes(7) As System.Windows.Forms.CheckBox
     Private chkABPhase(3) As System.Windows.Forms.CheckBox
