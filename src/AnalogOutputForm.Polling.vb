@@ -214,7 +214,7 @@ Partial Public Class AnalogOutputForm
         End If
 
         ' Station 0 passes on the type check alone and skips the line-setting comparison.
-        If g_iStation = CInt(0) Then
+        If g_iStation = 0 Then
             m_flgPass = True
             GoTo DisplayEndOfMonitor
         End If
