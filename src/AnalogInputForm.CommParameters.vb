@@ -115,7 +115,7 @@ Partial Public Class AnalogInputForm
             ' station, protocol, baud code, parity code, stop-bit code, data timeout.
             Dim iStartingAddress As Integer = 299 '&H12B
             Dim iQuantityOfRegisters As Integer = 6
-            Dim sStationBin As String
+            Dim sHexStation As String
 
             g_isInSearching = True
             g_sLog = Mid(grpARModules.Text, 2, 4) & "ReadModule"
@@ -137,14 +137,14 @@ Partial Public Class AnalogInputForm
                 ' timeout; for example "000C" gives 12, which shows as "0C" in txtHex and "12" in
                 ' txtDec.
                 iTimeOut = CInt(Val("&H" & sData01))
-                sStationBin = CStr(Hex(iTimeOut))
-                txtHex.Text = IIf(Len(sStationBin) = 1, "0" & sStationBin, sStationBin)
+                sHexStation = Hex(iTimeOut)
+                txtHex.Text = IIf(Len(sHexStation) = 1, "0" & sHexStation, sHexStation)
                 ' The cache is written before the "*" marker is added below, so sStationHex never
                 ' carries the marker.
                 g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sStationDec = CStr(iTimeOut)
                 g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sStationHex = txtHex.Text
                 If g_flgUpdate = True Then
-                    txtHex.Text = "*" & CStr(txtHex.Text)
+                    txtHex.Text = "*" & txtHex.Text
                 End If
                 txtDec.Text = CStr(iTimeOut)
             Else
@@ -155,7 +155,7 @@ Partial Public Class AnalogInputForm
                 txtDec.Text = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sStationDec
                 txtHex.Text = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sStationHex
                 If g_flgUpdate = True Then
-                    txtHex.Text = "*" & CStr(txtHex.Text)
+                    txtHex.Text = "*" & txtHex.Text
                 End If
             End If
 
