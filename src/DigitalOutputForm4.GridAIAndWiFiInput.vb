@@ -13,8 +13,8 @@ Partial Public Class DigitalOutputForm4
         Dim str3rdByte As String
         Dim str4thByte As String
         Dim strValue As String
-        Dim ff As Integer
-        Dim gg As Integer
+        Dim iRow As Integer
+        Dim iCol As Integer
 
         'Verify if the protocol is supported
         If g_sGartatiaKey = "GartatiaKey" Then
@@ -26,13 +26,13 @@ Partial Public Class DigitalOutputForm4
             ' After a failed exchange only the even, value-holding columns are blanked, so the odd
             ' columns keep their contents.
             With GridAI
-                For ff = 0 To .RowCount - 1
-                    For gg = 0 To .ColumnCount - 1
-                        If gg Mod 2 = 0 Then
-                            .Rows(ff).Cells(gg).Value = ""
+                For iRow = 0 To .RowCount - 1
+                    For iCol = 0 To .ColumnCount - 1
+                        If iCol Mod 2 = 0 Then
+                            .Rows(iRow).Cells(iCol).Value = ""
                         End If
-                    Next gg
-                Next ff
+                    Next iCol
+                Next iRow
             End With
             Exit Sub
         End If
