@@ -14,7 +14,7 @@ Partial Public Class DiDoMonitorForm
         Dim sMSB As String
         Dim sCaption As String
         Dim i As Integer
-        Dim m_iK As Integer = -1
+        Dim iRow As Integer = -1
         Dim h As Integer
         ' With On Error Resume Next, failures do not throw. A failed discard on the port is
         ' detected only through Err.Number below.
@@ -29,7 +29,7 @@ Partial Public Class DiDoMonitorForm
         End If
         sTemp = ""
         g_iSignalFrom = 1
-        m_iK = -1
+        iRow = -1
         ' The link check runs only when the count is outside 0..1. It then resets to 1, and the
         ' next call raises it to 2, so the check runs on every second call. Between checks,
         ' m_flgPass carries the last result.
@@ -160,7 +160,7 @@ Disconnect:
             sMSB = Reverse(sMSB)
             sTemp = sLSB & sMSB
         End If
-        ' m_iK numbers grid rows in sequence. DI rows come first and DO rows follow, so the grid
+        ' iRow numbers grid rows in sequence. DI rows come first and DO rows follow, so the grid
         ' needs at least _diCount + _digitalOutputCount rows.
         For i = 0 To _diCount - 1
             sDI(i) = Mid$(sTemp, i + 1, 1)
@@ -184,13 +184,13 @@ Disconnect:
             sCaption = CStr(i)
             sCaption = IIf(Len(sCaption) = 2, sCaption, "0" & sCaption)
             With GridMapping
-                m_iK = m_iK + 1
+                iRow = iRow + 1
                 ' The address is "000" plus the 1-based index padded to two digits: channel 0
                 ' gives "00001" and channel 9 gives "00010".
-                .Rows(m_iK).Cells(0).Value = "000" & IIf(Len(CStr(h)) = 2, h, "0" & CStr(h))
-                .Rows(m_iK).Cells(1).Value = "Bit"
-                .Rows(m_iK).Cells(2).Value = sDI(i)
-                .Rows(m_iK).Cells(3).Value = "DI CH:" & sCaption
+                .Rows(iRow).Cells(0).Value = "000" & IIf(Len(CStr(h)) = 2, h, "0" & CStr(h))
+                .Rows(iRow).Cells(1).Value = "Bit"
+                .Rows(iRow).Cells(2).Value = sDI(i)
+                .Rows(iRow).Cells(3).Value = "DI CH:" & sCaption
             End With
         Next
         ReDim sDO(0 To _digitalOutputCount - 1)
@@ -259,11 +259,11 @@ Disconnect:
             sCaption = IIf(Len(sCaption) = 2, sCaption, "0" & sCaption)
 
             With GridMapping
-                m_iK = m_iK + 1
-                .Rows(m_iK).Cells(0).Value = "000" & CStr(h)
-                .Rows(m_iK).Cells(1).Value = "Bit"
-                .Rows(m_iK).Cells(2).Value = sDO(i)
-                .Rows(m_iK).Cells(3).Value = "DO CH:" & sCaption
+                iRow = iRow + 1
+                .Rows(iRow).Cells(0).Value = "000" & CStr(h)
+                .Rows(iRow).Cells(1).Value = "Bit"
+                .Rows(iRow).Cells(2).Value = sDO(i)
+                .Rows(iRow).Cells(3).Value = "DO CH:" & sCaption
             End With
         Next
         ' Checksum settings come from the module table at the current indices, not from the
