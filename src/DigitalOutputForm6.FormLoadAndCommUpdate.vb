@@ -34,7 +34,7 @@ Partial Public Class DigitalOutputForm6
             Me.MdiParent = frmMainMDI
             picModule.Location = New System.Drawing.Point(3, 5)
 
-            DiRowOffset = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
+            _diCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
             DoCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDOCh
 
             cmdDO(0) = cmdDO0 : cmdDO(1) = cmdDO1 : cmdDO(2) = cmdDO2 : cmdDO(3) = cmdDO3
@@ -70,7 +70,7 @@ Partial Public Class DigitalOutputForm6
                 .Columns(3).HeaderText = "Description"
                 .Columns(3).SortMode = DataGridViewColumnSortMode.NotSortable
                 ' One row per DI channel, then one per DO channel (DisplayDIDO fills them).
-                .RowCount = DiRowOffset + DoCount
+                .RowCount = _diCount + DoCount
                 For j = 0 To .RowCount - 1
                     For m = 0 To .ColumnCount - 1
                         .Rows(j).Cells(m).Style.Font = g_fFontA9

@@ -79,12 +79,12 @@ Partial Public Class DigitalOutputForm6
         If cmdDO(Index).Tag = "0" Then
             cmdDO(Index).Image = frmMainMDI.Image16.Images(4)
             cmdDO(Index).Tag = "1"
-            GridMapping.Rows(DiRowOffset + Index).Cells(2).Value = 1
+            GridMapping.Rows(_diCount + Index).Cells(2).Value = 1
             GridMapping.Text = 11
         ElseIf cmdDO(Index).Tag = "1" Then
             cmdDO(Index).Image = frmMainMDI.Image16.Images(5)
             cmdDO(Index).Tag = "0"
-            GridMapping.Rows(DiRowOffset + Index).Cells(2).Value = 0
+            GridMapping.Rows(_diCount + Index).Cells(2).Value = 0
             GridMapping.Text = 0
         End If
 

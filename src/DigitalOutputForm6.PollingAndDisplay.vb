@@ -254,13 +254,13 @@ Partial Public Class DigitalOutputForm6
             Exit Sub
         End If
 CheckDIDOSteady:
-        ReDim sRet(DiRowOffset - 1)
+        ReDim sRet(_diCount - 1)
 
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display2"
         If g_sProtocol = "RTU" And flgOK = True Then
-            sReadDIDO = Modbus01H_RTU(g_iStation, 0, DiRowOffset, False)
+            sReadDIDO = Modbus01H_RTU(g_iStation, 0, _diCount, False)
         ElseIf g_sProtocol = "ASCII" And flgOK = True Then
-            sReadDIDO = Modbus01H_ASCII(g_iStation, 0, DiRowOffset, False)
+            sReadDIDO = Modbus01H_ASCII(g_iStation, 0, _diCount, False)
         End If
 
         Threading.Thread.Sleep(g_iDelay)
@@ -280,7 +280,7 @@ CheckDIDOSteady:
 
         ' Up to 8 channels come back in one byte, more in two. An empty reply defaults to all
         ' zeros, so every channel shows as off.
-        If DiRowOffset <= 8 Then
+        If _diCount <= 8 Then
             If sReadDIDO = "" Then
                 sReadDIDO = "00"
             End If
@@ -315,9 +315,9 @@ CheckDIDOSteady:
         End If
 
         ' iMapIndex runs on from the DI rows into the DO rows, so GridMapping needs at least
-        ' DiRowOffset + DoCount rows. Addresses are padded to two digits: i = 0 gives "00001".
+        ' _diCount + DoCount rows. Addresses are padded to two digits: i = 0 gives "00001".
         ' Channel labels are zero-based: "DI CH:00".
-        For i = 0 To DiRowOffset - 1
+        For i = 0 To _diCount - 1
             ReDim Preserve iSBDI(i)
             iSBDI(i) = Mid(sReadDIDO, i + 1, 1)
             If g_flgStopQuerying Then Exit Sub

@@ -467,7 +467,7 @@ Partial Public Class DigitalOutputForm6
         Dim j As Integer
         Dim k As Integer
 
-        ' Images are reset for DoCount outputs and DiRowOffset inputs, and sPassMsg goes to
+        ' Images are reset for DoCount outputs and _diCount inputs, and sPassMsg goes to
         ' the status bar.
         For k = 0 To DoCount - 1
             cmdDO(k).Image = frmMainMDI.Image16.Images(5)
@@ -475,7 +475,7 @@ Partial Public Class DigitalOutputForm6
             cmdPowerOnDO(k).Image = frmMainMDI.Image16.Images(5)
         Next k
 
-        For j = 0 To DiRowOffset - 1
+        For j = 0 To _diCount - 1
             picDI(j).Image = ImageBulb.Images(1)
         Next j
         ClearRFValue()

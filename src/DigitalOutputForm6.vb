@@ -88,7 +88,7 @@ Partial Public Class DigitalOutputForm6
     Private m_iRock As Integer
 
     Private m_flgExitUpdate As Boolean = False
-    Private DiRowOffset As Integer
+    Private _diCount As Integer
     Private DoCount As Integer
     Private _aiIndex As Integer
     Private _aoIndex As Integer
