@@ -5,7 +5,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Resize/scroll, comm-parameter update, DO toggle and comm-fail-safe handlers of the 1055 screen,
-''' brought over from its twin DigitalOutputForm (1057), 8 channels here.
+''' for its 8 output channels.
 ''' </summary>
 Partial Public Class DiDoMonitorForm
     Inherits System.Windows.Forms.Form
