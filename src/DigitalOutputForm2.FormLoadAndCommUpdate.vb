@@ -26,10 +26,10 @@ Partial Public Class DigitalOutputForm2
         If g_flgReloadFrom = False Then
             Me.MdiParent = frmMainMDI
             picModule.Location = New Point(3, 5)
-            _diIndex = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
-            _doIndex = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDOCh
-            _aiIndex = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iAICh
-            _aoIndex = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iAOCh
+            _diCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDICh
+            _doCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iDOCh
+            _aiCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iAICh
+            _aoCount = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).iAOCh
             cmdDO(0) = cmdDO0
             cmdDO(1) = cmdDO1
             cmdDO(2) = cmdDO2
@@ -121,7 +121,7 @@ Partial Public Class DigitalOutputForm2
             With GridMapping
                 ' There is one row per DI and DO channel. With 8 DI and 4 DO that gives 12
                 ' rows, and the font loop below walks exactly those rows.
-                .RowCount = _diIndex + _doIndex
+                .RowCount = _diCount + _doCount
                 Dim i, j As Integer
                 For i = 0 To .RowCount - 1
                     For j = 0 To .ColumnCount - 1

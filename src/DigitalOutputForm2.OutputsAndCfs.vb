@@ -101,30 +101,30 @@ Partial Public Class DigitalOutputForm2
         If cmdDO(Index).Tag = "0" Then
             cmdDO(Index).Image = frmMainMDI.Image16.Images.Item(4)
             cmdDO(Index).Tag = "1"
-            ' Output rows in the grid follow the input rows, so output n is row _diIndex + n.
-            GridMapping.Rows(_diIndex + Index).Cells(2).Value = 1
+            ' Output rows in the grid follow the input rows, so output n is row _diCount + n.
+            GridMapping.Rows(_diCount + Index).Cells(2).Value = 1
             GridMapping.Text = 11
         ElseIf cmdDO(Index).Tag = "1" Then
             cmdDO(Index).Image = frmMainMDI.Image16.Images.Item(5)
             cmdDO(Index).Tag = "0"
-            GridMapping.Rows(_diIndex + Index).Cells(2).Value = 0
+            GridMapping.Rows(_diCount + Index).Cells(2).Value = 0
             GridMapping.Text = 0
         End If
 
         strData = ""
         strDO = ""
         strDOH = ""
-        If _doIndex <= 8 Then
+        If _doCount <= 8 Then
             ' A 7-output module is widened to 8 with the eighth tag cleared, so the loop reads
-            ' whole groups of four. _doIndex stays 8 afterwards, and cmdDO must hold at least 8
+            ' whole groups of four. _doCount stays 8 afterwards, and cmdDO must hold at least 8
             ' buttons.
-            If _doIndex = 7 Then
-                _doIndex = 8
+            If _doCount = 7 Then
+                _doCount = 8
                 cmdDO(7).Tag = 0
             End If
             ' The highest output comes first, four tags per hex digit. For example, DO3..DO0 =
             ' 1,0,0,1 gives "1001", then "9", shown as "0x09".
-            For i As Integer = _doIndex - 1 To 0 Step -1
+            For i As Integer = _doCount - 1 To 0 Step -1
                 iCnt05H = iCnt05H + 1
                 strData = strData & (cmdDO(i).Tag)
                 If iCnt05H = 4 Then
@@ -140,7 +140,7 @@ Partial Public Class DigitalOutputForm2
         Else
             ' A digit is emitted only at counts 4, 8 and 12. The first group (highest outputs)
             ' becomes a leading "0X" pair, and the next two groups follow.
-            For i As Integer = _doIndex - 1 To 0 Step -1
+            For i As Integer = _doCount - 1 To 0 Step -1
                 iCnt05H = iCnt05H + 1
                 strData = strData & (cmdDO(i).Tag)
                 If iCnt05H = 4 Then
@@ -314,7 +314,7 @@ Partial Public Class DigitalOutputForm2
         ' group is flushed at the last output. For example, outputs 0..3 = 1,0,0,0 gives "0001",
         ' which is "1".
         iLen = 0
-        For i = 0 To _doIndex - 1
+        For i = 0 To _doCount - 1
             If cmdCommFailSafe(i).Tag = "0" Then
                 strValue = "0" & strValue
             ElseIf cmdCommFailSafe(i).Tag = "1" Then
@@ -325,7 +325,7 @@ Partial Public Class DigitalOutputForm2
                 iLen = iLen + 1
                 strFS(iLen) = BinToHex(strValue)
                 strValue = ""
-            ElseIf i = _doIndex - 1 Then
+            ElseIf i = _doCount - 1 Then
                 iLen = iLen + 1
                 strFS(iLen) = BinToHex(strValue)
             End If
@@ -341,12 +341,12 @@ Partial Public Class DigitalOutputForm2
         strValue = strFS(2) & strFS(1) & strFS(4) & strFS(3) & strFS(6) & strFS(5) & strFS(8) & strFS(7) & strFS(10) & strFS(9)
 
         'Send command string;
-        strValue1 = Modbus0FH_RTU(0, 48, _doIndex, strValue)
+        strValue1 = Modbus0FH_RTU(0, 48, _doCount, strValue)
 
         System.Threading.Thread.Sleep(10)
         ' A 0FH reply echoes the start address (48 = 0x30) and the quantity as four hex digits
         ' each. For 4 outputs the expected echo is "00300004".
-        strWait = VB.Right("000" & Hex(48), 4) & VB.Right("000" & Hex(_doIndex), 4)
+        strWait = VB.Right("000" & Hex(48), 4) & VB.Right("000" & Hex(_doCount), 4)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
             RemoveModuleNodes(g_SelectedNode)
             Exit Sub
@@ -429,14 +429,14 @@ Partial Public Class DigitalOutputForm2
         End If
 
         strData2 = ""
-        ReDim strFS(_doIndex - 1)
+        ReDim strFS(_doCount - 1)
         strQueryHex = ""
         g_sLog = Mid(grpARModules.Text, 2, 4) & "ReadCFS1"
         If g_sProtocol = "RTU" Then
             ' These are the same coils at 0x30 that the fail-safe update writes with 0FH.
-            strQueryHex = Modbus01H_RTU(g_iStation, &H30S, _doIndex, False)
+            strQueryHex = Modbus01H_RTU(g_iStation, &H30S, _doCount, False)
         ElseIf g_sProtocol = "ASCII" Then
-            strQueryHex = Modbus01H_ASCII(g_iStation, &H30S, _doIndex, False)
+            strQueryHex = Modbus01H_ASCII(g_iStation, &H30S, _doCount, False)
         End If
         ' When querying is stopped, the function reports success without touching the buttons or
         ' the timeout box.
@@ -459,7 +459,7 @@ Partial Public Class DigitalOutputForm2
 
         ' With more than 8 outputs the reply has two bytes. The first byte gives outputs 0 to 7,
         ' and only four bits of the second byte are kept, for outputs 8 to 11.
-        If _doIndex > 8 Then
+        If _doCount > 8 Then
             strData1 = Mid(strQueryHex, 1, 2)
             strData2 = Mid(strQueryHex, 3, 2)
             strData1 = HexToBin(strData1)
@@ -473,7 +473,7 @@ Partial Public Class DigitalOutputForm2
             strQueryHex = Reverse(strQueryHex)
         End If
 
-        For i = 0 To _doIndex - 1
+        For i = 0 To _doCount - 1
             strFS(i) = Mid(strQueryHex, i + 1, 1)
             If strFS(i) = "0" Then
                 cmdCommFailSafe(i).Image = frmMainMDI.Image16.Images.Item(5)

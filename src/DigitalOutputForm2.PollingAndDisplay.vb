@@ -229,13 +229,13 @@ CheckPass:
         If Not m_flgPass Then Exit Sub
         '------------check Com End------------------------- 
 
-        ReDim arrDI(_diIndex - 1)
+        ReDim arrDI(_diCount - 1)
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display2"
 
         If g_sProtocol = "RTU" Then
-            sText = Modbus01H_RTU(g_iStation, 0, _diIndex, False)
+            sText = Modbus01H_RTU(g_iStation, 0, _diCount, False)
         ElseIf g_sProtocol = "ASCII" Then
-            sText = Modbus01H_ASCII(g_iStation, 0, _diIndex, False)
+            sText = Modbus01H_ASCII(g_iStation, 0, _diCount, False)
         End If
 
         If g_flgStopQuerying Then Exit Sub
@@ -249,7 +249,7 @@ CheckPass:
             TimerSearch.Enabled = True
             Exit Sub
         End If
-        If _diIndex <= 8 Then
+        If _diCount <= 8 Then
             ' An empty reply is read as all channels off. The text box is filled only when the
             ' status is OK.
             If sText = "" Then
@@ -287,7 +287,7 @@ CheckPass:
             sText = sOneBit & sTwoBit
         End If
 
-        For i = 0 To _diIndex - 1
+        For i = 0 To _diCount - 1
             arrDI(i) = Mid(sText, i + 1, 1)
 
             If g_flgStopQuerying Then Exit Sub
@@ -315,7 +315,7 @@ CheckPass:
             ' Pads the channel to two digits, so 5 becomes "05".
             sCh = IIf(Len(sCh) = 2, sCh, "0" & sCh)
 
-            ' k is shared by the DI and DO loops. The grid needs at least _diIndex + _doIndex
+            ' k is shared by the DI and DO loops. The grid needs at least _diCount + _doCount
             ' rows, or the error is swallowed by On Error Resume Next.
             With GridMapping
                 k += 1
@@ -328,13 +328,13 @@ CheckPass:
             End With
         Next
 
-        ReDim arrDO(_doIndex - 1)
+        ReDim arrDO(_doCount - 1)
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display3"
 
         If g_sProtocol = "RTU" Then
-            sText = Modbus01H_RTU(g_iStation, 16, _doIndex, False)
+            sText = Modbus01H_RTU(g_iStation, 16, _doCount, False)
         ElseIf g_sProtocol = "ASCII" Then
-            sText = Modbus01H_ASCII(g_iStation, 16, _doIndex, False)
+            sText = Modbus01H_ASCII(g_iStation, 16, _doCount, False)
         End If
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
@@ -347,7 +347,7 @@ CheckPass:
             TimerSearch.Enabled = True
             Exit Sub
         End If
-        If _doIndex <= 8 Then
+        If _doCount <= 8 Then
             If sText = "" Then
                 sText = "00"
             End If
@@ -383,7 +383,7 @@ CheckPass:
             sText = sOneBit & sTwoBit
         End If
 
-        For i = 0 To _doIndex - 1
+        For i = 0 To _doCount - 1
             arrDO(i) = Mid(sText, i + 1, 1)
 
             If g_flgStopQuerying Then Exit Sub

@@ -39,7 +39,7 @@ Partial Public Class DigitalOutputForm2
         ' rightmost bit. Each full group, and the last partial one, goes through BinToHex into
         ' sDataArray from index 1. With six outputs and only DO0 on, group 1 is "0001" and
         ' group 2 is "00".
-        For i = 0 To _doIndex - 1
+        For i = 0 To _doCount - 1
             If cmdPowerOnDO(i).Tag = "0" Then
                 sDataTemp = "0" & sDataTemp
             ElseIf cmdPowerOnDO(i).Tag = "1" Then
@@ -49,7 +49,7 @@ Partial Public Class DigitalOutputForm2
                 iTListCount = iTListCount + 1
                 sDataArray(iTListCount) = BinToHex(sDataTemp)
                 sDataTemp = ""
-            ElseIf i = _doIndex - 1 Then
+            ElseIf i = _doCount - 1 Then
                 iTListCount = iTListCount + 1
                 sDataArray(iTListCount) = BinToHex(sDataTemp)
             End If
@@ -61,11 +61,11 @@ Partial Public Class DigitalOutputForm2
         ' Groups are swapped in pairs so each pair sends the higher outputs first: DO4-DO7,
         ' then DO0-DO3. Only indices 1 to 10 are sent, which covers at most 40 outputs.
         sQuery = sDataArray(2) & sDataArray(1) & sDataArray(4) & sDataArray(3) & sDataArray(6) & sDataArray(5) & sDataArray(8) & sDataArray(7) & sDataArray(10) & sDataArray(9)
-        sReceive = Modbus0FH_RTU(0, 32, _doIndex, sQuery)
+        sReceive = Modbus0FH_RTU(0, 32, _doCount, sQuery)
 
         ' The reply is compared with coil 32 and the output count, four hex digits each. Eight
         ' outputs give "00200008".
-        sStartRegister = Strings.Right("000" & Hex(32), 4) & Strings.Right("000" & Hex(_doIndex), 4)
+        sStartRegister = Strings.Right("000" & Hex(32), 4) & Strings.Right("000" & Hex(_doCount), 4)
         ' A lost port is checked first because it removes the module node rather than only
         ' clearing the indicators.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
@@ -106,15 +106,15 @@ Partial Public Class DigitalOutputForm2
         End If
 
         sReceive = ""
-        ReDim sModuleInfo(_doIndex - 1)
+        ReDim sModuleInfo(_doCount - 1)
 
         g_sLog = Mid(grpARModules.Text, 2, 4) & "ReadPODO1"
 
         If g_sProtocol = "RTU" Then
-            sReceive = Modbus01H_RTU(g_iStation, 32, _doIndex, False)
+            sReceive = Modbus01H_RTU(g_iStation, 32, _doCount, False)
 
         ElseIf g_sProtocol = "ASCII" Then
-            sReceive = Modbus01H_ASCII(g_iStation, 32, _doIndex, False)
+            sReceive = Modbus01H_ASCII(g_iStation, 32, _doCount, False)
         End If
 
         ' A stopped query counts as success but leaves the buttons untouched.
@@ -136,7 +136,7 @@ Partial Public Class DigitalOutputForm2
         ' Coil replies put the first coil in the lowest bit, so each byte is reversed to bring
         ' output j to character j+1. A first byte 05 (00000101) becomes 10100000: DO0 and DO2
         ' are on.
-        If _doIndex <= 8 Then
+        If _doCount <= 8 Then
             sReceive = HexToBin(sReceive)
             sReceive = Reverse(sReceive)
         Else
@@ -149,7 +149,7 @@ Partial Public Class DigitalOutputForm2
             sReceive = sPartDO & sTempHexDO
         End If
 
-        For j = 0 To _doIndex - 1
+        For j = 0 To _doCount - 1
             sModuleInfo(j) = Mid(sReceive, j + 1, 1)
             If sModuleInfo(j) = "0" Then
                 cmdPowerOnDO(j).Image = frmMainMDI.Image16.Images(5)

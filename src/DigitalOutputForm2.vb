@@ -62,10 +62,10 @@ Partial Public Class DigitalOutputForm2
     ''' Every slot in these arrays is Nothing until code assigns a control to it, so indexing before
     ''' then yields Nothing.
     ''' </summary>
-    Dim _diIndex As Integer
-    Dim _doIndex As Integer
-    Dim _aiIndex As Integer
-    Dim _aoIndex As Integer
+    Dim _diCount As Integer
+    Dim _doCount As Integer
+    Dim _aiCount As Integer
+    Dim _aoCount As Integer
     Dim iTop1 As Integer
     Dim iTop2 As Integer
     Dim iTop3 As Integer
