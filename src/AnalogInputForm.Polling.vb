@@ -9,7 +9,7 @@ Partial Public Class AnalogInputForm
 
 #Region "Query"
     Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSearch.Tick
-        Dim t000, t001, t002 As Long
+        Dim lTimeStart, lTimeSpan, lTimeEnd As Long
         Dim d As Date
 
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
@@ -32,7 +32,7 @@ Partial Public Class AnalogInputForm
 
         d = Now
         ' Ticks divided by 10000 gives milliseconds.
-        t000 = d.Ticks / 10000
+        lTimeStart = d.Ticks / 10000
 
         If g_flgQueryDIDO Then
             Call DisplayDIDO()
@@ -83,13 +83,13 @@ Partial Public Class AnalogInputForm
         ' tick.
         On Error Resume Next
         d = Now
-        t002 = d.Ticks / 10000
-        t001 = t002 - t000 + 50
-        ' t001 is the tick's run time plus 50 ms; the interval is only reset when it is more
+        lTimeEnd = d.Ticks / 10000
+        lTimeSpan = lTimeEnd - lTimeStart + 50
+        ' lTimeSpan is the tick's run time plus 50 ms; the interval is only reset when it is more
         ' than 50 ms off run time plus 150, to that. Example: a 400 ms tick gives 450, and a
         ' 1000 ms interval becomes 550.
-        If Math.Abs(TimerSearch.Interval - (t001 + 100)) > 50 Then
-            TimerSearch.Interval = t001 + 100
+        If Math.Abs(TimerSearch.Interval - (lTimeSpan + 100)) > 50 Then
+            TimerSearch.Interval = lTimeSpan + 100
         End If
     End Sub
 
