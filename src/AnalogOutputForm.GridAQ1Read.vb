@@ -18,7 +18,7 @@ Partial Public Class AnalogOutputForm
 	Private Sub ReadGridAQ1()
 		Dim iTmp As Integer
 		Dim tmpByte3 As String
-		Dim RUN As String
+		Dim sDecodedFloat As String
 		Dim tmpByte2 As String
 
 		Dim i As Integer, j As Integer
@@ -234,57 +234,57 @@ Partial Public Class AnalogOutputForm
 			tmpByte3 = HexToBin(tmpByte3)
 			' The second register's bits are put before the first's before GetIEEE decodes them.
 			' Reversing this concatenation decodes a different value.
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(0).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(0).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 9, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(1).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(1).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 17, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(2).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(2).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 25, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(3).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(3).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 33, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(4).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(4).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 41, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(5).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(5).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 49, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(6).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(6).Cells(8).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 57, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(7).Cells(8).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(7).Cells(8).Value = sDecodedFloat
 		End With
 
 		If TimerSearch.Enabled = False Then Exit Sub
@@ -307,57 +307,57 @@ Partial Public Class AnalogOutputForm
 			tmpByte3 = HexToBin(tmpByte3)
 			' Word order here must match the block from 260h, or the two float columns would
 			' disagree for the same device.
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(0).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(0).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 9, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(1).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(1).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 17, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(2).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(2).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 25, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(3).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(3).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 33, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(4).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(4).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 41, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(5).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(5).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 49, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(6).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(6).Cells(10).Value = sDecodedFloat
 			tmpByte2 = Mid(MsgTmp, 57, 8)
 			tmpByte1 = Mid(tmpByte2, 1, 4)
 			tmpByte3 = Mid(tmpByte2, 5, 4)
 			tmpByte1 = HexToBin(tmpByte1)
 			tmpByte3 = HexToBin(tmpByte3)
-			RUN = GetIEEE(tmpByte3 + tmpByte1)
-			.Rows(7).Cells(10).Value = RUN
+			sDecodedFloat = GetIEEE(tmpByte3 + tmpByte1)
+			.Rows(7).Cells(10).Value = sDecodedFloat
 		End With
 
 
