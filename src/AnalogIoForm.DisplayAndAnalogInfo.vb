@@ -322,15 +322,15 @@ STEP01:
     End Sub
 
     Private Sub cmdAnaloInfoClick()
-        Dim RT As String
+        Dim sMsg As String
 
         ' The status comes from the last poll. The settings window opens only while the device
         ' answered "OK".
         If g_strErrMessage <> "OK" Then
             Me.Cursor = Cursors.WaitCursor
             Thread.Sleep(100)
-            RT = LoadLangString("9035") & Space(6)
-            MsgBox(RT, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Northwind")
+            sMsg = LoadLangString("9035") & Space(6)
+            MsgBox(sMsg, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Northwind")
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -343,8 +343,8 @@ STEP01:
             g_cnAnalog = New System.Data.OleDb.OleDbConnection(dbase)
             g_cnAnalog.Open()
         Catch ex As Exception
-            RT = LoadLangString("9002") & " " & Application.StartupPath & "\ARAnalog.mdb" & Space(6)
-            MsgBox(RT, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Northwind")
+            sMsg = LoadLangString("9002") & " " & Application.StartupPath & "\ARAnalog.mdb" & Space(6)
+            MsgBox(sMsg, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Northwind")
             Exit Sub
         End Try
         frmAnalogInfo.f_sDatabaseFile = Application.StartupPath & "\ARAnalog.mdb"
