@@ -276,13 +276,13 @@ Partial Public Class DigitalOutputForm4
     End Function
 
     Private Sub lblSerialNumber_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSerialNumber.DoubleClick
-        Dim sVsersion As String
-        sVsersion = lblSerialNumber.Text
+        Dim sSerialNumber As String
+        sSerialNumber = lblSerialNumber.Text
         ' Removes the dashes before copying, so "12-34" becomes "1234". Nothing is copied when
         ' the result is empty.
-        sVsersion = Replace(sVsersion, "-", "")
-        If sVsersion <> "" Then
-            Clipboard.SetText(sVsersion)
+        sSerialNumber = Replace(sSerialNumber, "-", "")
+        If sSerialNumber <> "" Then
+            Clipboard.SetText(sSerialNumber)
         End If
     End Sub
 End Class
