@@ -5,7 +5,7 @@ Partial Public Class DigitalOutputForm
         Dim sEven As String
         Dim sOdd As String
         Dim sRet As String
-        Dim sPOD0() As String
+        Dim sPODO() As String
         Dim i As Integer
 
         ' When the key equals the literal, the function returns the default False and no
@@ -18,7 +18,7 @@ Partial Public Class DigitalOutputForm
 
         sRet = ""
 
-        ReDim sPOD0(_digitalOutputCount - 1)
+        ReDim sPODO(_digitalOutputCount - 1)
 
         g_sLog = Mid(grpARModules.Text, 2, 4) + "ReadPODO1"
 
@@ -70,11 +70,11 @@ Partial Public Class DigitalOutputForm
         ' A character other than "0" or "1" leaves that button's image and Tag as they were.
         ' Tag holds the power-on state as "0" or "1".
         For i = 0 To _digitalOutputCount - 1
-            sPOD0(i) = Mid(sRet, i + 1, 1)
-            If sPOD0(i) = "0" Then
+            sPODO(i) = Mid(sRet, i + 1, 1)
+            If sPODO(i) = "0" Then
                 cmdPowerOnDO(i).Image = frmMainMDI.Image16.Images(5)
                 cmdPowerOnDO(i).Tag = "0"
-            ElseIf sPOD0(i) = "1" Then
+            ElseIf sPODO(i) = "1" Then
                 cmdPowerOnDO(i).Image = frmMainMDI.Image16.Images(4)
                 cmdPowerOnDO(i).Tag = "1"
             End If
