@@ -464,7 +464,7 @@ ExitRoutine:
         SettingForUpdateOK(g_strUpdateSuccess & Space(6), vbInformation, TimerSearch, True)
 
     End Sub
-#Region "魹ｽ魹ｽ魹ｽ魹ｽ"
+#Region "Comm Parameter Controls"
     ''' <summary>
     ''' Enables or disables the serial communication parameter controls as a group.
     ''' </summary>
