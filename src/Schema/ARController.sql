@@ -2,7 +2,7 @@
 -- kept as SQLite (see stubs/lib/OleDb.vb). No rows: the program adds them as it logs.
 -- Jet compares and sorts text without regard to case, so the text columns are COLLATE NOCASE.
 -- Main: one row per poll of a controller, 38 columns in the order the inserts bind them
--- (DatabaseForm.5.vb PollingController: mType '1'; DatabaseForm2.36.vb: mType '2').
+-- (DatabaseForm.ControllerPolling.vb PollingController: mType '1'; DatabaseForm2.PollingAndMainCategoryToolbar.vb: mType '2').
 -- A column that either insert fills with '--' is text.
 -- Its key (Date, Time, SNum) is what the logged tables join on; their rows go with its delete.
 CREATE TABLE Main (

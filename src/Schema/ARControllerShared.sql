@@ -10,7 +10,7 @@ CREATE TABLE Analog_Joint (
   [Date] TEXT(10) COLLATE NOCASE, [Time] TEXT(8) COLLATE NOCASE, SNum TEXT(30) COLLATE NOCASE,
   FOREIGN KEY ([Date], [Time], SNum) REFERENCES Main ON DELETE CASCADE
 );
--- Bit tables: Date, Time, SNum, then 64 bits as 0/1 (DatabaseForm.7.vb), named by address.
+-- Bit tables: Date, Time, SNum, then 64 bits as 0/1 (DatabaseForm.MiscDisplayAndDigitalInsert.vb), named by address.
 CREATE TABLE DigitalInput_1 (
   [Date] TEXT(10) COLLATE NOCASE, [Time] TEXT(8) COLLATE NOCASE, SNum TEXT(30) COLLATE NOCASE, I0 INT,
   I1 INT, I2 INT, I3 INT, I4 INT, I5 INT, I6 INT, I7 INT, I8 INT, I9 INT, I10 INT, I11 INT, I12 INT,
@@ -296,7 +296,7 @@ CREATE TABLE ShiftRegister (
   S13 INT, S14 INT, S15 INT,
   FOREIGN KEY ([Date], [Time], SNum) REFERENCES Main ON DELETE CASCADE
 );
--- Word tables: Date, Time, SNum, then 4-digit hex words (DatabaseForm.32.vb).
+-- Word tables: Date, Time, SNum, then 4-digit hex words (DatabaseForm.FormEventsAndCommonMembers.vb).
 CREATE TABLE AnalogInput (
   [Date] TEXT(10) COLLATE NOCASE, [Time] TEXT(8) COLLATE NOCASE, SNum TEXT(30) COLLATE NOCASE,
   AI0 TEXT(4) COLLATE NOCASE, AI1 TEXT(4) COLLATE NOCASE, AI2 TEXT(4) COLLATE NOCASE,

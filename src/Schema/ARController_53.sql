@@ -1,8 +1,8 @@
 -- Schema of ARController_53.mdb (and of its template ARControllerTemplate_53.mdb): the Jet database as the program's SQL uses it,
 -- kept as SQLite (see stubs/lib/OleDb.vb). No rows: the program adds them as it logs.
 -- Jet compares and sorts text without regard to case, so the text columns are COLLATE NOCASE.
--- Main: one row per poll of a 5388 controller. DatabaseForm3.9.vb inserts 10 values
--- (Date .. Protocol, mType '2'); the open-file check of DatabaseForm3.30.vb also reads
+-- Main: one row per poll of a 5388 controller. DatabaseForm3.ControllerPolling.vb inserts 10 values
+-- (Date .. Protocol, mType '2'); the open-file check of DatabaseForm3.ExcelExportAndOpenDB.vb also reads
 -- Connect, Mode and IP, which this controller does not log: they are generated columns
 -- that read '--' and take no value in an insert.
 -- Its key (Date, Time, SNum) is what the logged tables join on; their rows go with its delete.
