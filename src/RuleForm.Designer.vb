@@ -568,7 +568,7 @@ Partial Class RuleForm
         '
         'ProgressBar1
         '
-        Me.ProgressBar1.Maximum = f_iMFlagMaxIndex
+        Me.ProgressBar1.Maximum = 31
         Me.ProgressBar1.Name = "ProgressBar1"
         Me.ProgressBar1.Size = New System.Drawing.Size(200, 18)
         '
@@ -2925,7 +2925,7 @@ Partial Class RuleForm
         Me.lblR31.Location = New System.Drawing.Point(92, 252)
         Me.lblR31.Name = "lblR31"
         Me.lblR31.Size = New System.Drawing.Size(40, 14)
-        Me.lblR31.TabIndex = f_iMFlagMaxIndex
+        Me.lblR31.TabIndex = 31
         Me.lblR31.Text = "Rule32"
         '
         'lblR30
@@ -3658,7 +3658,7 @@ Partial Class RuleForm
         Me.picLGRight.BackColor = System.Drawing.Color.White
         Me.picLGRight.ErrorImage = Nothing
         Me.picLGRight.InitialImage = Nothing
-        Me.picLGRight.Location = New System.Drawing.Point(413, f_iMFlagMaxIndex)
+        Me.picLGRight.Location = New System.Drawing.Point(413, 31)
         Me.picLGRight.Name = "picLGRight"
         Me.picLGRight.Size = New System.Drawing.Size(65, 101)
         Me.picLGRight.TabIndex = 17
@@ -3696,7 +3696,7 @@ Partial Class RuleForm
         Me.picLGLeft.BackColor = System.Drawing.Color.White
         Me.picLGLeft.ErrorImage = Nothing
         Me.picLGLeft.InitialImage = Nothing
-        Me.picLGLeft.Location = New System.Drawing.Point(263, f_iMFlagMaxIndex)
+        Me.picLGLeft.Location = New System.Drawing.Point(263, 31)
         Me.picLGLeft.Name = "picLGLeft"
         Me.picLGLeft.Size = New System.Drawing.Size(65, 101)
         Me.picLGLeft.TabIndex = 12

@@ -23,8 +23,8 @@ Partial Public Class RuleForm
         Dim strValue As String
         Dim dblTmp As Double
         Dim strData() As String
-        Dim iMFlagIndex As Integer
-        Dim strMFlagIndex As String
+        Dim iBlock As Integer
+        Dim strBlock As String
         Dim iCount As Integer
 
         if (CheckRunningOK() = False) Then
@@ -33,8 +33,8 @@ Partial Public Class RuleForm
 
         strInstr = ""
         strValue = ""
-        ReDim strData(f_iMFlagMaxIndex)
-        strMFlagIndex = ""
+        ReDim strData(31)
+        strBlock = ""
 
         ToolStrip1.Enabled = False
         ' 1 at start plus 32 blocks leaves headroom; each counter or timer value raises both
@@ -165,19 +165,19 @@ Partial Public Class RuleForm
         Next
         strInstr = strInstr & strValue
 
-        For iMFlagIndex = 0 To f_iMFlagMaxIndex
+        For iBlock = 0 To 31
             ' Block k starts at character k*64+1. For example, block 2 covers characters 129
             ' to 192, which is 16 words of 4 hex digits.
-            iIndex = iMFlagIndex * 64 + 1
-            strData(iMFlagIndex) = Mid(strInstr, iIndex, &H40)
+            iIndex = iBlock * 64 + 1
+            strData(iBlock) = Mid(strInstr, iIndex, &H40)
         Next
 
-        For iMFlagIndex = 0 To f_iMFlagMaxIndex
+        For iBlock = 0 To 31
             iCount = 1
             ' The block number goes out as four hex digits. For example, 31 becomes "001F".
-            strMFlagIndex = Strings.Right("000" & Hex(iMFlagIndex), 4)
+            strBlock = Strings.Right("000" & Hex(iBlock), 4)
 
-            m_sData = m_sStation & Hex(&H54) & "0001" & strMFlagIndex & strData(iMFlagIndex)
+            m_sData = m_sStation & Hex(&H54) & "0001" & strBlock & strData(iBlock)
 
 
             ' Up to three attempts per block. A reply counts as success only when it equals
@@ -191,7 +191,7 @@ Partial Public Class RuleForm
 
                 Thread.Sleep(500)
 
-                If Not (m_sStation & Hex(&H54) & "0001" & strMFlagIndex = m_sRet) Then
+                If Not (m_sStation & Hex(&H54) & "0001" & strBlock = m_sRet) Then
                     If iCount < 3 Then
                         iCount = iCount + 1
                     Else
@@ -209,7 +209,7 @@ Partial Public Class RuleForm
             If ProgressBar1.Value < ProgressBar1.Maximum Then
                 ProgressBar1.Value = ProgressBar1.Value + 1
             End If
-        Next iMFlagIndex
+        Next iBlock
 
         ToolStrip1.Enabled = True
         Me.Cursor = Cursors.Default
@@ -319,7 +319,7 @@ Partial Public Class RuleForm
     Private Sub ToolbarUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolbarUpload.Click
         Dim bIsEnd As Boolean = False
         Dim i As Integer
-        Dim strMFlagIndex As String
+        Dim strBlock As String
         Dim strBuffer As String = ""
         Dim strValue As String = ""
         Dim strTBuffer As String = ""
@@ -331,16 +331,16 @@ Partial Public Class RuleForm
 
         ToolStrip1.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        ProgressBar1.Maximum = f_iMFlagMaxIndex
+        ProgressBar1.Maximum = 31
         ProgressBar1.Value = 0
         ProgressBar1.Visible = True
 
-        For iCount As Integer = 0 To f_iMFlagMaxIndex
-            strMFlagIndex = Strings.Right("000" & Hex(iCount), 4)
+        For iCount As Integer = 0 To 31
+            strBlock = Strings.Right("000" & Hex(iCount), 4)
 
             ' The reply is checked on its first 12 characters. That matches this request only
             ' when m_sStation is two characters long.
-            m_sData = m_sStation & Hex(&H55) & "0001" & strMFlagIndex
+            m_sData = m_sStation & Hex(&H55) & "0001" & strBlock
             Thread.Sleep(Delay(f_iBaudRate) * 2)
 
             If f_sProtocol = "RTU" Then

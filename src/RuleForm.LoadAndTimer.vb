@@ -51,9 +51,7 @@ Partial Public Class RuleForm
 		picRule(28) = picRule28
 		picRule(29) = picRule29
 		picRule(30) = picRule30
-		' This slot is chosen by f_iMFlagMaxIndex rather than a literal, so picRule31 goes
-		' wherever that value points.
-		picRule(f_iMFlagMaxIndex) = picRule31
+		picRule(31) = picRule31
 		
 		picRule(32) = picRule32
 		picRule(33) = picRule33
@@ -196,7 +194,7 @@ Partial Public Class RuleForm
 		lblRule(28) = lblR28
 		lblRule(29) = lblR29
 		lblRule(30) = lblR30
-		lblRule(f_iMFlagMaxIndex) = lblR31
+		lblRule(31) = lblR31
 		lblRule(32) = lblR32
 		lblRule(33) = lblR33
 		lblRule(34) = lblR34

@@ -274,10 +274,8 @@ Partial Public Class RuleForm
 
     Private Sub lblR31_Click(ByVal sender As System.Object, _
         ByVal e As System.EventArgs) Handles lblR31.Click
-        ' f_iMFlagMaxIndex is 31, which matches this slot. The number comes from the M flag
-        ' constant, not from a rule constant.
-        Rule_Click(f_iMFlagMaxIndex)
-        f_iRuleIndex = f_iMFlagMaxIndex
+        Rule_Click(31)
+        f_iRuleIndex = 31
     End Sub
 
     'rule (32->47)
