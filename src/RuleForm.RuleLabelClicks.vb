@@ -954,7 +954,7 @@ Partial Public Class RuleForm
 
         ' The slot is captured before the dialog opens. The final refresh selects this captured
         ' slot, not whatever f_iRuleIndex holds afterwards.
-        m_iModifiedRuleIndex = CStr(f_iRuleIndex)
+        m_iModifiedRuleIndex = f_iRuleIndex
         ' ShowDialog blocks until the editor closes, so the reads below see whatever the editor
         ' left in f_structRule.
         My.Forms.frmRFLogicGate.ShowDialog()
@@ -982,7 +982,7 @@ Partial Public Class RuleForm
         ' While f_iRuleIndex still equals this slot, Rule_Click clears and then re-sets the same
         ' label, so the label stays highlighted. The title is rebuilt from the rule's current
         ' gate.
-        Rule_Click(CInt(m_iModifiedRuleIndex))
+        Rule_Click(m_iModifiedRuleIndex)
     End Sub
 #End Region
 

@@ -159,11 +159,7 @@ Partial Public Class RuleForm
 
     Private m_sPreModifiedLogiGate As String
     Private m_iPreModifiedGateIndex As Integer
-    ''' <summary>
-    ''' This one is a String, while the gate index fields beside it are Integer. Convert it
-    ''' before doing arithmetic, and compare it as text when comparing it to another String.
-    ''' </summary>
-    Private m_iModifiedRuleIndex As String
+    Private m_iModifiedRuleIndex As Integer
     Private m_sModifiedLogiGate As String
     Private m_iModifiedGateIndex As Integer
 
