@@ -14,28 +14,28 @@ Partial Public Class RuleForm
 
         ' The Case labels must match the gate type text exactly; a type spelled differently
         ' falls into Case Else and is handled as a logic gate.
-        Select Case m_sPreModifiedLogiGate
+        Select Case m_sPreModifiedLogicGate
             Case "Counter", "Timer", "Entity Output", "M Flag"
-                Select Case m_sModifiedLogiGate
+                Select Case m_sModifiedLogicGate
                     Case "Counter", "Timer", "Entity Output", "M Flag"
                         ' Both types are in the group, so no logic output is added or removed;
                         ' only the matching references are repointed.
                         For k = 0 To f_iRuleMaxIndex
                             ' A slot matches only when both the type and the index match, so a
                             ' Counter with a different index is left alone.
-                            If (f_structRule(k).sInput0 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput0 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput0 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput0 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex0 = m_iModifiedGateIndex
                             End If
                             ' Slots are checked independently, so one rule can have several
                             ' slots repointed in a single pass, including the edited rule
                             ' itself.
-                            If (f_structRule(k).sInput1 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput1 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput1 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput1 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex1 = m_iModifiedGateIndex
                             End If
-                            If (f_structRule(k).sInput2 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput2 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput2 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput2 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex2 = m_iModifiedGateIndex
                             End If
                         Next k
@@ -54,25 +54,25 @@ Partial Public Class RuleForm
                             ' flags that pass reads. Matching references take the edited
                             ' rule's iLogicIndex as their new index, not m_iModifiedGateIndex.
                             bTheSame(k) = False
-                            If (f_structRule(k).sInput0 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput0 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput0 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput0 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex0 = f_structRule(m_iModifiedRuleIndex).iLogicIndex
                                 bTheSame(k) = True
                             End If
                             bInput0Same(k) = False
-                            If (f_structRule(k).sInput1 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput1 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput1 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput1 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex1 = f_structRule(m_iModifiedRuleIndex).iLogicIndex
                                 bInput0Same(k) = True
                             End If
                             bInput1Same(k) = False
-                            If (f_structRule(k).sInput2 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput2 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput2 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput2 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex2 = f_structRule(m_iModifiedRuleIndex).iLogicIndex
                                 bInput1Same(k) = True
                             End If
                         Next k
-                        ' Update others with the same inputs as m_sPreModifiedLogiGate + m_iPreModifiedGateIndex
+                        ' Update others with the same inputs as m_sPreModifiedLogicGate + m_iPreModifiedGateIndex
                         For k = 0 To f_iRuleMaxIndex
                             ' The edited rule now holds a logic output at its iLogicIndex, so
                             ' every reference to that index or above moves up one. Example:
@@ -94,27 +94,27 @@ Partial Public Class RuleForm
                         Next k
                 End Select
             Case Else
-                Select Case m_sModifiedLogiGate
+                Select Case m_sModifiedLogicGate
                     Case "Counter", "Timer", "Entity Output", "M Flag"
                         ' The old type was outside the group and the new one is inside it, so
                         ' the edited rule gives up its logic output. References are repointed
                         ' first, then the numbering is closed up.
                         For k = 0 To f_iRuleMaxIndex
-                            If (f_structRule(k).sInput0 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput0 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput0 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput0 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex0 = m_iModifiedGateIndex
                             End If
-                            If (f_structRule(k).sInput1 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput1 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput1 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput1 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex1 = m_iModifiedGateIndex
                             End If
-                            If (f_structRule(k).sInput2 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput2 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput2 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput2 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex2 = m_iModifiedGateIndex
                             End If
                         Next k
 
-                        ' Update others with the same inputs as m_sPreModifiedLogiGate + m_iPreModifiedGateIndex
+                        ' Update others with the same inputs as m_sPreModifiedLogicGate + m_iPreModifiedGateIndex
                         For k = 0 To f_iRuleMaxIndex
                             ' Closes the gap left by the output at m_iPreModifiedGateIndex:
                             ' references above it move down one. Example: removing index 3
@@ -137,16 +137,16 @@ Partial Public Class RuleForm
                         ' Neither type is in the group, so the number of logic outputs is
                         ' unchanged and only the matching references are repointed.
                         For k = 0 To f_iRuleMaxIndex
-                            If (f_structRule(k).sInput0 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput0 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput0 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex0 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput0 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex0 = m_iModifiedGateIndex
                             End If
-                            If (f_structRule(k).sInput1 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput1 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput1 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex1 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput1 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex1 = m_iModifiedGateIndex
                             End If
-                            If (f_structRule(k).sInput2 = m_sPreModifiedLogiGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
-                                f_structRule(k).sInput2 = m_sModifiedLogiGate
+                            If (f_structRule(k).sInput2 = m_sPreModifiedLogicGate) AndAlso (f_structRule(k).iIndex2 = m_iPreModifiedGateIndex) Then
+                                f_structRule(k).sInput2 = m_sModifiedLogicGate
                                 f_structRule(k).iIndex2 = m_iModifiedGateIndex
                             End If
                         Next k

@@ -936,19 +936,19 @@ Partial Public Class RuleForm
         ' iLogicIndex, the same fallback Rule_Click uses for the title.
         Select Case f_structRule(f_iRuleIndex).sLogicGate
             Case "Counter"
-                m_sPreModifiedLogiGate = "Counter"
+                m_sPreModifiedLogicGate = "Counter"
                 m_iPreModifiedGateIndex = f_structRule(f_iRuleIndex).iCounterIndex
             Case "Timer"
-                m_sPreModifiedLogiGate = "Timer"
+                m_sPreModifiedLogicGate = "Timer"
                 m_iPreModifiedGateIndex = f_structRule(f_iRuleIndex).iTimerIndex
             Case "M Flag"
-                m_sPreModifiedLogiGate = "M Flag"
+                m_sPreModifiedLogicGate = "M Flag"
                 m_iPreModifiedGateIndex = f_structRule(f_iRuleIndex).iMFlagIndex
             Case "Entity Output"
-                m_sPreModifiedLogiGate = "Entity Output"
+                m_sPreModifiedLogicGate = "Entity Output"
                 m_iPreModifiedGateIndex = f_structRule(f_iRuleIndex).iEntityIndex
             Case Else
-                m_sPreModifiedLogiGate = "Logic Gate Output"
+                m_sPreModifiedLogicGate = "Logic Gate Output"
                 m_iPreModifiedGateIndex = f_structRule(f_iRuleIndex).iLogicIndex
         End Select
 
@@ -963,19 +963,19 @@ Partial Public Class RuleForm
         ' compared.
         Select Case f_structRule(f_iRuleIndex).sLogicGate
             Case "Counter"
-                m_sModifiedLogiGate = "Counter"
+                m_sModifiedLogicGate = "Counter"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iCounterIndex
             Case "Timer"
-                m_sModifiedLogiGate = "Timer"
+                m_sModifiedLogicGate = "Timer"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iTimerIndex
             Case "M Flag"
-                m_sModifiedLogiGate = "M Flag"
+                m_sModifiedLogicGate = "M Flag"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iMFlagIndex
             Case "Entity Output"
-                m_sModifiedLogiGate = "Entity Output"
+                m_sModifiedLogicGate = "Entity Output"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iEntityIndex
             Case Else
-                m_sModifiedLogiGate = "Logic Gate Output"
+                m_sModifiedLogicGate = "Logic Gate Output"
                 m_iModifiedGateIndex = f_structRule(f_iRuleIndex).iLogicIndex
         End Select
         Call ResetLogicOutput()

@@ -157,10 +157,10 @@ Partial Public Class RuleForm
     Public f_iRuleIndex As Integer
     Public f_iInputIndex As Integer
 
-    Private m_sPreModifiedLogiGate As String
+    Private m_sPreModifiedLogicGate As String
     Private m_iPreModifiedGateIndex As Integer
     Private m_iModifiedRuleIndex As Integer
-    Private m_sModifiedLogiGate As String
+    Private m_sModifiedLogicGate As String
     Private m_iModifiedGateIndex As Integer
 
     ''' <summary>
