@@ -135,9 +135,9 @@ Partial Public Class RuleForm
         Dim iMFlagIndex As Integer
         Dim iValue As Integer
         Dim sVerifyOutput As String
-        ReDim flgTimerIndex(15)
-        ReDim flgCounterIndex(15)
-        ReDim flgEntityIndex(6)
+        ReDim flgTimerIndex(f_iTimerMaxIndex)
+        ReDim flgCounterIndex(f_iCounterMaxIndex)
+        ReDim flgEntityIndex(f_iEntityMaxIndex)
         ReDim flgMFlagIndex(f_iMFlagMaxIndex)
 
         On Error GoTo ERR_SetLayout
@@ -427,7 +427,7 @@ ERR_SetLayout:
                     GoTo ERR_VerifyInput
                 End If
             Case "Digital Output"
-                If iIndex < 0 Or iIndex > 6 Then
+                If iIndex < 0 Or iIndex > f_iEntityMaxIndex Then
                     GoTo ERR_VerifyInput
                 End If
             Case "Logic Gate Output"
@@ -435,11 +435,11 @@ ERR_SetLayout:
                     GoTo ERR_VerifyInput
                 End If
             Case "Counter"
-                If iIndex < 0 Or iIndex > 15 Then
+                If iIndex < 0 Or iIndex > f_iCounterMaxIndex Then
                     GoTo ERR_VerifyInput
                 End If
             Case "Timer"
-                If iIndex < 0 Or iIndex > 15 Then
+                If iIndex < 0 Or iIndex > f_iTimerMaxIndex Then
                     GoTo ERR_VerifyInput
                 End If
             Case "M Flag"

@@ -5,16 +5,16 @@ Partial Public Class RuleForm
 
     Public f_lblInput(2) As Label
     ''' <summary>
-    ''' VB array bounds are the highest index, so (127) holds 128 rules, (15) sixteen slots, and (2)
-    ''' three labels.
+    ''' VB array bounds are the highest index, so each array holds one slot more than its bound:
+    ''' 128 rules, sixteen timers and counters, and (2) three labels.
     ''' </summary>
-    Public f_structRule(127) As structRule
-    Public f_arrTimerIndex(15) As Boolean
-    Public f_arrCounterIndex(15) As Boolean
-    Public f_arrEntityIndex(6) As Boolean
-    Public f_arrMFlagIndex(31) As Boolean
-    Private picRule(127) As PictureBox
-    Private lblRule(127) As Label
+    Public f_structRule(f_iRuleMaxIndex) As structRule
+    Public f_arrTimerIndex(f_iTimerMaxIndex) As Boolean
+    Public f_arrCounterIndex(f_iCounterMaxIndex) As Boolean
+    Public f_arrEntityIndex(f_iEntityMaxIndex) As Boolean
+    Public f_arrMFlagIndex(f_iMFlagMaxIndex) As Boolean
+    Private picRule(f_iRuleMaxIndex) As PictureBox
+    Private lblRule(f_iRuleMaxIndex) As Label
 
     Public Sub New()
         InitializeComponent()
