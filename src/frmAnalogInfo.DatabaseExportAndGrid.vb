@@ -135,12 +135,10 @@ ExitSub:
     End Sub
 
     Private Sub cmdOpenDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpenDB.Click
-        Dim g_dst As DataTable
-        Dim g_cnAlarmHist As OleDbConnection
+        Dim dtGrid As DataTable
         Dim tmpSQL As String
         Dim tmpConnStr As String
         Dim tmpPreviousDBPath As String = f_sDatabaseFile
-        Dim tmpPreviousSNo As String
 
         Dim I As Long
         Dim J As Integer
@@ -162,16 +160,16 @@ ExitSub:
         End With
 
         Dim tmpDataBase As String
-        Dim Device_ConnAlarmHist As OleDbConnection
-        Dim Device_CommandAlarmHist As OleDbCommand
-        Dim Device_DataReaderAlarmHist As OleDbDataReader
+        Dim cnChosenFile As OleDbConnection
+        Dim cmdProbe As OleDbCommand
+        Dim rdrProbe As OleDbDataReader
 
         ' The chosen file is opened on its own connection first, so a failure leaves the current
         ' connection and state untouched.
         tmpDataBase = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & OpenDatabaseFile.FileName
         Try
-            Device_ConnAlarmHist = New OleDbConnection(tmpDataBase)
-            Device_ConnAlarmHist.Open()
+            cnChosenFile = New OleDbConnection(tmpDataBase)
+            cnChosenFile.Open()
         Catch ex As Exception
             MsgBox(ex.Message & Space(6), MsgBoxStyle.Critical, "ATC")
             Exit Sub
@@ -181,19 +179,19 @@ ExitSub:
         ' columns; if either fails, the file is rejected before any state changes.
         Try
             tmpSQL = "Select SNum From SerialNumber Where SNum='1'"
-            Device_CommandAlarmHist = New OleDbCommand(tmpSQL, Device_ConnAlarmHist)
-            Device_DataReaderAlarmHist = Device_CommandAlarmHist.ExecuteReader()
-            Device_DataReaderAlarmHist.Close()
+            cmdProbe = New OleDbCommand(tmpSQL, cnChosenFile)
+            rdrProbe = cmdProbe.ExecuteReader()
+            rdrProbe.Close()
             tmpSQL = "Select Date, Time, COM, Firmware, SNum, AQ0, AQ1, AI0, AI1, AI2, AI3, AI4, AI5, AI6, AI7 From Main Where SNum='1'"
-            Device_CommandAlarmHist = New OleDbCommand(tmpSQL, Device_ConnAlarmHist)
-            Device_DataReaderAlarmHist = Device_CommandAlarmHist.ExecuteReader()
+            cmdProbe = New OleDbCommand(tmpSQL, cnChosenFile)
+            rdrProbe = cmdProbe.ExecuteReader()
 
-            Device_DataReaderAlarmHist.Close()
+            rdrProbe.Close()
         Catch ex As Exception
             MsgBox(OpenDatabaseFile.FileName & " " & LoadLangString("9066") & Space(6), MsgBoxStyle.Critical, "ATC")
             Exit Sub
         Finally
-            Device_ConnAlarmHist.Dispose()
+            cnChosenFile.Dispose()
         End Try
 
         ' From here the new file is accepted.
@@ -302,9 +300,9 @@ ExitSub:
         ' The last file is recorded before the grid is cleared; rows are removed from the end so
         ' the remaining indexes stay valid.
         m_sLastDBFile = f_sDatabaseFile
-        g_dst = GridDatabase.DataSource
-        For I = (g_dst.Rows.Count - 1) To 0 Step -1
-            g_dst.Rows.RemoveAt(I)
+        dtGrid = GridDatabase.DataSource
+        For I = (dtGrid.Rows.Count - 1) To 0 Step -1
+            dtGrid.Rows.RemoveAt(I)
         Next I
     End Sub
 
