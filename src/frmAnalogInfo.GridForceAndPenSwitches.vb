@@ -94,7 +94,7 @@ Partial Public Class frmAnalogInfo
             frmForceAMData.f_ulngValue = sender.Item(ColFrom, RowFrom).Value
         End If
         ' Each row advances the address by 2. For example, row 3 gives 424 + 6 = 430.
-        frmForceAMData.f_iAddr = CInt(iAddr + RowFrom * 2)
+        frmForceAMData.f_iAddr = iAddr + RowFrom * 2
         frmForceAMData.f_sTitle = lblInput32.Text
         frmForceAMData.f_ulngRangeLo = 0
         frmForceAMData.f_ulngRangeHi = &HFFFFFFFFUI
@@ -133,7 +133,7 @@ Partial Public Class frmAnalogInfo
             frmForceAMData.f_ulngValue = sender.Item(ColFrom, RowFrom).Value
         End If
         ' Each row advances the address by 4. For example, row 2 gives 456 + 8 = 464.
-        frmForceAMData.f_iAddr = CInt(iAddr + RowFrom * 4)
+        frmForceAMData.f_iAddr = iAddr + RowFrom * 4
         frmForceAMData.f_sTitle = lblInput64.Text
         frmForceAMData.f_ulngRangeLo = 0
         frmForceAMData.f_ulngRangeHi = &HFFFFFFFFFFFFFFFFUL
