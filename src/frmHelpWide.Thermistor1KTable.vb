@@ -2852,16 +2852,12 @@ Partial Public Class frmHelpWide
         czar(2800) = "67.86"
 
 
-        ' Array assignment copies the reference, not the elements, so czars and czar name the same
-        ' 2801 strings. Writing through one name is visible through the other.
-        Dim czars() As String
-        czars = czar
         ' The row index stays equal to the loop index i2, because both start at 0 and rise by one
         ' per pass. Row n of the grid therefore always shows czar(n) at -40 + 0.05 × n °C.
         Dim rowcount As Integer
         rowcount = 0
         With GridT1
-            ' The row count must equal the array length, UBound(czars) + 1 = 2801. With fewer
+            ' The row count must equal the array length, UBound(czar) + 1 = 2801. With fewer
             ' rows, Rows(rowcount) goes past the last row, and the grid throws before the table is
             ' finished. With more rows, the surplus rows stay blank below 100.00 °C. Setting the
             ' count creates all rows at once, so the loop only fills existing rows and never adds
@@ -2876,7 +2872,7 @@ Partial Public Class frmHelpWide
             Dim dtemp As Single
             ' UBound is inclusive, so this runs for i2 = 0 through 2800, which is 2801 passes, one
             ' per array entry.
-            For i2 = 0 To UBound(czars)
+            For i2 = 0 To UBound(czar)
                 ' The temperature is computed fresh from the index rather than by adding 0.05 to a
                 ' running total. Adding 0.05 repeatedly would pile up binary rounding error over
                 ' 2800 additions, because 0.05 has no exact binary form. Computing from the index
@@ -2904,7 +2900,7 @@ Partial Public Class frmHelpWide
                 ' The resistance goes in exactly as written in the table, with its grouping
                 ' commas. It is never parsed, so the grid shows the literal text whatever the
                 ' current culture's number format is.
-                .Rows(rowcount).Cells(2).Value = czars(i2)
+                .Rows(rowcount).Cells(2).Value = czar(i2)
 
                 ' Centring is set on each cell's own style, row by row, so all three columns line
                 ' up in the middle for all 2801 rows. Leaving these three lines out would return
