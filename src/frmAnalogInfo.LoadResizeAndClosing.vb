@@ -67,7 +67,7 @@ Partial Public Class frmAnalogInfo
         Dim Ex, ExIV As Exception
         Dim iI As Integer
         Dim ExSC As Exception
-        Dim iETTemp As Integer
+        Dim iPen As Integer
         Dim sPenName, sPen As String
         Dim rsSC As OleDbCommand
         Dim rsIV As OleDbCommand
@@ -237,23 +237,23 @@ Partial Public Class frmAnalogInfo
         rsDS = rsIV.ExecuteReader
 
         ' Seeds ten pens for a new serial number: Pen01 is AQ0, Pen02 is AQ1, and Pen03 to Pen10
-        ' are AI0 to AI7. For example, iETTemp = 5 gives "Pen05" and "AI2". The last three columns
+        ' are AI0 to AI7. For example, iPen = 5 gives "Pen05" and "AI2". The last three columns
         ' are always 100, 100 and 0.
         If rsDS.HasRows = False Then
             Try
-                For iETTemp = 1 To 10
-                    If iETTemp = 1 Then
+                For iPen = 1 To 10
+                    If iPen = 1 Then
                         sPen = "AQ0"
-                    ElseIf iETTemp = 2 Then
+                    ElseIf iPen = 2 Then
                         sPen = "AQ1"
                     Else
-                        sPen = "AI" & (iETTemp - 3)
+                        sPen = "AI" & (iPen - 3)
                     End If
 
-                    If iETTemp < 10 Then
-                        sPenName = "Pen" & "0" & iETTemp
+                    If iPen < 10 Then
+                        sPenName = "Pen" & "0" & iPen
                     Else
-                        sPenName = "Pen" & iETTemp
+                        sPenName = "Pen" & iPen
                     End If
 
                     sSQL = "Insert Into TrendRealTime Values(?,?,?," & 100 & "," & 100 & "," & 0 & ")"
