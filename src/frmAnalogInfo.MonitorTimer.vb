@@ -38,7 +38,7 @@ Partial Public Class frmAnalogInfo
         ' The arrays start with one element. i stays -1 for an empty table, and that skips the
         ' delete loop.
         Dim mySNum(0) As String
-        Dim myVSion(0) As String
+        Dim myVersion(0) As String
         Dim i As Integer
         Dim mrc As OleDbDataReader
         Dim mrcselect As OleDbDataReader
@@ -89,23 +89,23 @@ Partial Public Class frmAnalogInfo
         Do While mrc.Read
 
             i = i + 1
-            ReDim Preserve myVSion(i)
-            myVSion(i) = mrc("Version").ToString
+            ReDim Preserve myVersion(i)
+            myVersion(i) = mrc("Version").ToString
 
         Loop
         mrc.Close()
 
         If i > -1 Then
-            For i = 0 To UBound(myVSion)
+            For i = 0 To UBound(myVersion)
                 strSql = "Select Firmware From Main Where Firmware=?"
                 Dim cmd7 As OleDbCommand
                 cmd7 = New OleDbCommand(strSql, g_cnAnalog)
-                cmd7.Parameters.AddWithValue("@Firmware", myVSion(i))
+                cmd7.Parameters.AddWithValue("@Firmware", myVersion(i))
                 mrcselect = cmd7.ExecuteReader
                 If Not mrcselect.HasRows() Then
                     m_sSql = "Delete From Firmware Where Version=?"
                     m_Command = New OleDbCommand(m_sSql, g_cnAnalog)
-                    m_Command.Parameters.AddWithValue("@Version", myVSion(i))
+                    m_Command.Parameters.AddWithValue("@Version", myVersion(i))
                     Try
                         m_iRet = m_Command.ExecuteNonQuery()
                     Catch ex As Exception
