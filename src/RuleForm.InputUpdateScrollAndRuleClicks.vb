@@ -160,7 +160,7 @@ Partial Public Class RuleForm
     ''' Moves one SmallChange per wheel event, whatever the size of e.Delta. A positive Delta
     ''' scrolls up; a Delta of zero falls into the downward branch.
     ''' </summary>
-    Private Sub frmRC_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseWheel
+    Private Sub RuleForm_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseWheel
         If e.Delta > 0 Then
             If VScrollRule.Value > VScrollRule.Minimum Then
                 ' Clamps instead of stepping past the end, because setting Value outside
@@ -194,7 +194,7 @@ Partial Public Class RuleForm
     ''' Up and Down step by SmallChange, and PageUp and PageDown step by LargeChange, using the
     ''' same clamps as the wheel handler. Other keys leave Value unchanged.
     ''' </summary>
-    Private Sub frmRC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub RuleForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Up Then
             If VScrollRule.Value > VScrollRule.Minimum Then
                 If VScrollRule.Value - VScrollRule.SmallChange < VScrollRule.Minimum Then

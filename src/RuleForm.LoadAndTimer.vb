@@ -7,7 +7,7 @@ Partial Public Class RuleForm
 	''' Runs once per opening: it fixes the drawing sizes, fills the control arrays, and then
 	''' arms a one-shot timer that fetches the station's rules after loading finishes.
 	''' </summary>
-	Private Sub frmRC_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub RuleForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Fixed pixel sizes set here take effect over whatever the designer gave these boxes.
 		PictureBox1.Size = New System.Drawing.Size(764, 200)
 		PictureBox1.BackColor = System.Drawing.Color.White
