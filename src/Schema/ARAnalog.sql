@@ -1,7 +1,7 @@
 -- Schema of ARAnalog.mdb (and of its template ARAnalogTemplate.mdb): the Jet database as the program's SQL uses it,
 -- kept as SQLite (see stubs/lib/OleDb.vb). No rows: the program adds them as it logs.
 -- Jet compares and sorts text without regard to case, so the text columns are COLLATE NOCASE.
--- Main: one row per poll of an analog module, 23 columns in the order frmAnalogInfo.7.vb binds them.
+-- Main: one row per poll of an analog module, 23 columns in the order frmAnalogInfo.LoadResizeAndClosing.vb binds them.
 CREATE TABLE Main (
   [Date] TEXT(10) COLLATE NOCASE, [Time] TEXT(8) COLLATE NOCASE, COM TEXT(10) COLLATE NOCASE,
   Firmware TEXT(10) COLLATE NOCASE, SNum TEXT(30) COLLATE NOCASE, ID TEXT(5) COLLATE NOCASE,
