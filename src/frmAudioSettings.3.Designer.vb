@@ -1,4 +1,0 @@
-Partial Class frmAudioSettings
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmMotorSettings
-    Inherits System.Windows.Forms.Form
-
-End Class
