@@ -399,7 +399,7 @@ Partial Public Class frmMain
         SetPos(Label64, 367, 10, 8)
 
         SetPos(Label73, 21, 53, 8)
-        SetPos(Label74, WM_WINDOWPOSCHANGING, 53, 8)
+        SetPos(Label74, 70, 53, 8)
         SetPos(Label75, 119, 53, 8)
         SetPos(Label77, 168, 53, 8)
         SetPos(Label76, 217, 53, 8)
@@ -456,7 +456,7 @@ Partial Public Class frmMain
         SetPos(Label97, 367, 10, 8)
 
         SetPos(Label82, 21, 53, 8)
-        SetPos(Label83, WM_WINDOWPOSCHANGING, 53, 8)
+        SetPos(Label83, 70, 53, 8)
         SetPos(Label84, 119, 53, 8)
         SetPos(Label86, 168, 53, 8)
         SetPos(Label85, 217, 53, 8)

@@ -803,7 +803,7 @@ Partial Public Class frmMain
         Me.cmdCommFailSafe4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdCommFailSafe4.Image = CType(resources.GetObject("cmdCommFailSafe4.Image"), System.Drawing.Image)
         Me.cmdCommFailSafe4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.cmdCommFailSafe4.Location = New System.Drawing.Point(169, WM_WINDOWPOSCHANGING)
+        Me.cmdCommFailSafe4.Location = New System.Drawing.Point(169, 70)
         Me.cmdCommFailSafe4.Margin = New System.Windows.Forms.Padding(2)
         Me.cmdCommFailSafe4.Name = "cmdCommFailSafe4"
         Me.cmdCommFailSafe4.Size = New System.Drawing.Size(40, 37)
@@ -817,7 +817,7 @@ Partial Public Class frmMain
         Me.cmdCommFailSafe5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdCommFailSafe5.Image = CType(resources.GetObject("cmdCommFailSafe5.Image"), System.Drawing.Image)
         Me.cmdCommFailSafe5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.cmdCommFailSafe5.Location = New System.Drawing.Point(130, WM_WINDOWPOSCHANGING)
+        Me.cmdCommFailSafe5.Location = New System.Drawing.Point(130, 70)
         Me.cmdCommFailSafe5.Margin = New System.Windows.Forms.Padding(2)
         Me.cmdCommFailSafe5.Name = "cmdCommFailSafe5"
         Me.cmdCommFailSafe5.Size = New System.Drawing.Size(40, 37)
@@ -831,7 +831,7 @@ Partial Public Class frmMain
         Me.cmdCommFailSafe6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdCommFailSafe6.Image = CType(resources.GetObject("cmdCommFailSafe6.Image"), System.Drawing.Image)
         Me.cmdCommFailSafe6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.cmdCommFailSafe6.Location = New System.Drawing.Point(91, WM_WINDOWPOSCHANGING)
+        Me.cmdCommFailSafe6.Location = New System.Drawing.Point(91, 70)
         Me.cmdCommFailSafe6.Margin = New System.Windows.Forms.Padding(2)
         Me.cmdCommFailSafe6.Name = "cmdCommFailSafe6"
         Me.cmdCommFailSafe6.Size = New System.Drawing.Size(40, 37)
@@ -845,7 +845,7 @@ Partial Public Class frmMain
         Me.cmdCommFailSafe7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdCommFailSafe7.Image = CType(resources.GetObject("cmdCommFailSafe7.Image"), System.Drawing.Image)
         Me.cmdCommFailSafe7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.cmdCommFailSafe7.Location = New System.Drawing.Point(52, WM_WINDOWPOSCHANGING)
+        Me.cmdCommFailSafe7.Location = New System.Drawing.Point(52, 70)
         Me.cmdCommFailSafe7.Margin = New System.Windows.Forms.Padding(2)
         Me.cmdCommFailSafe7.Name = "cmdCommFailSafe7"
         Me.cmdCommFailSafe7.Size = New System.Drawing.Size(40, 37)
