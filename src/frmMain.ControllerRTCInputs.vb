@@ -315,7 +315,7 @@ Partial Public Class frmMain
         ' Val of an empty or partial entry is 0, so only values above 23 are capped, for example
         ' "75" becomes "23".
         If Val(txtControllerRTCHour.Text) > 23 Then
-            txtControllerRTCHour.Text = CStr(23)
+            txtControllerRTCHour.Text = "23"
         End If
 
     End Sub
@@ -367,7 +367,7 @@ Partial Public Class frmMain
 
         ' Minutes above 59 are capped, for example "87" becomes "59".
         If Val(txtControllerRTCMin.Text) > 59 Then
-            txtControllerRTCMin.Text = CStr(59)
+            txtControllerRTCMin.Text = "59"
         End If
     End Sub
 
@@ -412,7 +412,7 @@ Partial Public Class frmMain
 
         ' Seconds above 59 are capped, for example "99" becomes "59".
         If Val(txtControllerRTCSec.Text) > 59 Then
-            txtControllerRTCSec.Text = CStr(59)
+            txtControllerRTCSec.Text = "59"
         End If
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class frmMain
         iNumOfDO = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(f_iModInfoIndex).iDOCh
 
         'Write OFF for DO for UI Display
-        For i = 0 To CInt(iNumOfDO) - 1
+        For i = 0 To iNumOfDO - 1
             ' The same index serves as the DO, comm fail-safe and power-on button arrays. Each of
             ' those arrays must hold iDOCh entries.
             cmdDO(i).Image = Image16.Images(5)
@@ -26,7 +26,7 @@ Partial Public Class frmMain
             cmdPowerOnDO(i).Image = Image16.Images(5)
         Next i
 
-        For i = 0 To CInt(iNumOfDI) - 1
+        For i = 0 To iNumOfDI - 1
             cmdDI(i).Image = Image16.Images(5)
         Next i
 
