@@ -367,19 +367,19 @@ Partial Public Class frmAudioSettings
 
     Private Sub ToolbarNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolbarNew.Click
         Dim i As Integer, k, j As Integer
-        Dim K1 As Integer
+        Dim iAnswer As Integer
 
         ' Yes saves first and aborts if the save was cancelled; No discards the changes; Cancel
         ' keeps everything as it is.
         If Strings.Right(Text, 1) = "*" Then
-            K1 = MsgBox(LoadLangString("9010") & Space(6), MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "ATC")
-            If K1 = MsgBoxResult.Yes Then
+            iAnswer = MsgBox(LoadLangString("9010") & Space(6), MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "ATC")
+            If iAnswer = MsgBoxResult.Yes Then
                 ToolbarSave_Click(sender, e)
                 If m_flgCancel = True Then
                     Exit Sub
                 End If
-            ElseIf K1 = MsgBoxResult.No Then
-            ElseIf K1 = MsgBoxResult.Cancel Then
+            ElseIf iAnswer = MsgBoxResult.No Then
+            ElseIf iAnswer = MsgBoxResult.Cancel Then
                 Exit Sub
             End If
         End If

@@ -10,7 +10,7 @@ Partial Public Class frmMain
 
         Dim sTxData As String
         Dim sRxData As String
-        Dim sWillBeSearchAudioOnly As String
+        Dim sSectionHex As String
 
         If CommandButtonPreHandle(TimerSearchAudio) = False Then Exit Sub
 
@@ -76,10 +76,10 @@ Partial Public Class frmMain
 
         ' The section is sent zero-based as two hex digits, so section 1 goes out as "00" and
         ' section 50 as "31".
-        sWillBeSearchAudioOnly = Microsoft.VisualBasic.Right("0" & Hex(Val(txtSection.Text) - 1), 2)
+        sSectionHex = Microsoft.VisualBasic.Right("0" & Hex(Val(txtSection.Text) - 1), 2)
         ' The value written to register 0000 carries sCode in its high byte and the section in its
         ' low byte. For station 10 and section 12 the frame is "0A060000" & sCode & "0B".
-        sTxData = Microsoft.VisualBasic.Right("0" & Hex(m_iStation), 2) & "060000" & sCode & sWillBeSearchAudioOnly
+        sTxData = Microsoft.VisualBasic.Right("0" & Hex(m_iStation), 2) & "060000" & sCode & sSectionHex
         Thread.Sleep(1)
 
         If m_sProtocol = "RTU" Then

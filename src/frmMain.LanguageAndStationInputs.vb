@@ -110,82 +110,82 @@ Partial Public Class frmMain
     ''' any other value falls back to English.
     ''' </summary>
     Private Sub HandleLanguage()
-        Dim SQL8 As String
-        Dim CmdDbf8 As System.Data.OleDb.OleDbCommand
-        Dim DbfReader As System.Data.OleDb.OleDbDataReader
+        Dim sSQL As String
+        Dim LangCommand As System.Data.OleDb.OleDbCommand
+        Dim LangReader As System.Data.OleDb.OleDbDataReader
 
-        SQL8 = "Select index, English From MultiLanguage Where Index='0000'"
+        sSQL = "Select index, English From MultiLanguage Where Index='0000'"
 
-        CmdDbf8 = New System.Data.OleDb.OleDbCommand(SQL8, m_CnLanguage)
-        DbfReader = CmdDbf8.ExecuteReader()
+        LangCommand = New System.Data.OleDb.OleDbCommand(sSQL, m_CnLanguage)
+        LangReader = LangCommand.ExecuteReader()
         ' If there is no '0000' row, Read() returns False and reading the column below throws.
-        DbfReader.Read()
-        f_sLanguage = Convert.ToString(DbfReader("English"))
-        DbfReader.Close()
+        LangReader.Read()
+        f_sLanguage = Convert.ToString(LangReader("English"))
+        LangReader.Close()
 
 
         If f_sLanguage = "TChi" Then
             ' The alias makes the column name equal f_sLanguage, so the loop reads it under that
             ' name.
-            SQL8 = "Select index, [Traditional Chinese] as TChi From MultiLanguage Order By index"
+            sSQL = "Select index, [Traditional Chinese] as TChi From MultiLanguage Order By index"
             Me.MenuItemEng.Checked = False
             Me.MenuItemCHS.Checked = False
             Me.MenuItemCHT.Checked = True
         ElseIf f_sLanguage = "SChi" Then
-            SQL8 = "Select index, [Simplified Chinese] as SChi From MultiLanguage Order By index"
+            sSQL = "Select index, [Simplified Chinese] as SChi From MultiLanguage Order By index"
             Me.MenuItemEng.Checked = False
             Me.MenuItemCHS.Checked = True
             Me.MenuItemCHT.Checked = False
         Else
             f_sLanguage = "Eng"
-            SQL8 = "Select index, English From MultiLanguage Order By index"
+            sSQL = "Select index, English From MultiLanguage Order By index"
             Me.MenuItemEng.Checked = True
             Me.MenuItemCHS.Checked = False
             Me.MenuItemCHT.Checked = False
         End If
 
-        CmdDbf8 = New System.Data.OleDb.OleDbCommand(SQL8, m_CnLanguage)
-        DbfReader = CmdDbf8.ExecuteReader()
+        LangCommand = New System.Data.OleDb.OleDbCommand(sSQL, m_CnLanguage)
+        LangReader = LangCommand.ExecuteReader()
         ' The array grows by one element per row, so it ends with one entry per row in index
         ' order, including the '0000' row. With no rows, g_arrLang is left as it was.
         Dim i As Integer = -1
-        While DbfReader.Read()
+        While LangReader.Read()
             i = i + 1
             ReDim Preserve g_arrLang(i)
-            g_arrLang(i).sIndex = DbfReader("index")
+            g_arrLang(i).sIndex = LangReader("index")
             ' A null cell leaves sLang unassigned for that entry.
             If f_sLanguage = "TChi" Then
-                If Not IsDBNull(DbfReader("TChi")) Then
-                    g_arrLang(i).sLang = DbfReader("TChi")
+                If Not IsDBNull(LangReader("TChi")) Then
+                    g_arrLang(i).sLang = LangReader("TChi")
                 End If
             ElseIf f_sLanguage = "SChi" Then
-                If Not IsDBNull(DbfReader("SChi")) Then
-                    g_arrLang(i).sLang = DbfReader("SChi")
+                If Not IsDBNull(LangReader("SChi")) Then
+                    g_arrLang(i).sLang = LangReader("SChi")
                 End If
             Else
-                If Not IsDBNull(DbfReader("English")) Then
-                    g_arrLang(i).sLang = DbfReader("English")
+                If Not IsDBNull(LangReader("English")) Then
+                    g_arrLang(i).sLang = LangReader("English")
                 End If
             End If
         End While
-        DbfReader.Close()
-        DbfReader = Nothing
+        LangReader.Close()
+        LangReader = Nothing
     End Sub
 
     'UPGRADE_WARNING: 事件 MenuItemEng.Click 可能會在元件初始化期間觸發。請點一下 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"' 以取得詳細資訊。
     Private Sub MenuItemEng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemEng.Click
         ' Stores 'Eng' as the selected language in row '0000'. Nothing here reloads g_arrLang, so
         ' the texts change only when HandleLanguage runs again.
-        Dim SQL8 As String
-        Dim CmdDbf8 As System.Data.OleDb.OleDbCommand
+        Dim sSQL As String
+        Dim LangCommand As System.Data.OleDb.OleDbCommand
         Dim i As Integer
 
         ' Clicking the language that is already checked writes nothing.
         If MenuItemEng.Checked Then Exit Sub
-        SQL8 = "Update MultiLanguage Set English = 'Eng' Where Index = '0000'"
-        CmdDbf8 = New System.Data.OleDb.OleDbCommand(SQL8, m_CnLanguage)
+        sSQL = "Update MultiLanguage Set English = 'Eng' Where Index = '0000'"
+        LangCommand = New System.Data.OleDb.OleDbCommand(sSQL, m_CnLanguage)
         Try
-            i = CmdDbf8.ExecuteNonQuery()
+            i = LangCommand.ExecuteNonQuery()
         Catch ex As Exception
             ' When the update fails, the menu checks stay unchanged.
             Me.Cursor = Cursors.Default
@@ -202,15 +202,15 @@ Partial Public Class frmMain
     'UPGRADE_WARNING: 事件 MenuItemCHS.Click 可能會在元件初始化期間觸發。請點一下 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"' 以取得詳細資訊。
     Private Sub MenuItemCHS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemCHS.Click
         ' Works like the English item, but stores 'SChi'.
-        Dim SQL8 As String
-        Dim CmdDbf8 As System.Data.OleDb.OleDbCommand
+        Dim sSQL As String
+        Dim LangCommand As System.Data.OleDb.OleDbCommand
         Dim i As Integer
 
         If MenuItemCHS.Checked Then Exit Sub
-        SQL8 = "Update MultiLanguage Set English = 'SChi' Where Index = '0000'"
-        CmdDbf8 = New System.Data.OleDb.OleDbCommand(SQL8, m_CnLanguage)
+        sSQL = "Update MultiLanguage Set English = 'SChi' Where Index = '0000'"
+        LangCommand = New System.Data.OleDb.OleDbCommand(sSQL, m_CnLanguage)
         Try
-            i = CmdDbf8.ExecuteNonQuery()
+            i = LangCommand.ExecuteNonQuery()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, 48 + 0, "Fabrikam")
@@ -226,15 +226,15 @@ Partial Public Class frmMain
     'UPGRADE_WARNING: 事件 MenuItemCHT.Click 可能會在元件初始化期間觸發。請點一下 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"' 以取得詳細資訊。
     Private Sub MenuItemCHT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemCHT.Click
         ' Works like the English item, but stores 'TChi'.
-        Dim SQL8 As String
-        Dim CmdDbf8 As System.Data.OleDb.OleDbCommand
+        Dim sSQL As String
+        Dim LangCommand As System.Data.OleDb.OleDbCommand
         Dim i As Integer
 
         If MenuItemCHT.Checked Then Exit Sub
-        SQL8 = "Update MultiLanguage Set English = 'TChi' Where Index = '0000'"
-        CmdDbf8 = New System.Data.OleDb.OleDbCommand(SQL8, m_CnLanguage)
+        sSQL = "Update MultiLanguage Set English = 'TChi' Where Index = '0000'"
+        LangCommand = New System.Data.OleDb.OleDbCommand(sSQL, m_CnLanguage)
         Try
-            i = CmdDbf8.ExecuteNonQuery()
+            i = LangCommand.ExecuteNonQuery()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, 48 + 0, "Fabrikam")

@@ -18,7 +18,7 @@ Partial Public Class frmMainMDI
         Dim lTimeMS, lTimeMS_end As Long
         Dim flgOWCExist As Boolean
         Dim strCnt As String
-        Dim iCHS_0804, iScreenHeight, iScreenWidth As Integer
+        Dim iDpiX, iScreenHeight, iScreenWidth As Integer
         Dim g As System.Drawing.Graphics
         Dim strEnv, strMsg, strErrLogPath As String
         Dim ErrMsgLen As Long
@@ -315,19 +315,19 @@ ReCalSize:
         ' This Graphics object is used only to read the screen DPI.
         g = Me.CreateGraphics()
         ' DpiX is a Single and is rounded into an Integer here.
-        iCHS_0804 = g.DpiX
+        iDpiX = g.DpiX
         g.Dispose()
 
         ' Each size is the target point size times 96, divided by DPI. At 96 DPI they are 6, 6.25,
         ' 6.75, 7.5, 8, 8.25 and 9 points; at 120 DPI, 576/120 gives 4.8. Fonts shrink as DPI
         ' rises, so text keeps the same pixel size under Windows scaling.
-        fontSize_A6 = 576 / iCHS_0804
-        fontSize_A625 = 600 / iCHS_0804
-        fontSize_A675 = 648 / iCHS_0804
-        fontSize_A75 = 720 / iCHS_0804
-        fontSize_A8 = 768 / iCHS_0804
-        fontSize_A825 = 792 / iCHS_0804
-        fontSize_A9 = 864 / iCHS_0804
+        fontSize_A6 = 576 / iDpiX
+        fontSize_A625 = 600 / iDpiX
+        fontSize_A675 = 648 / iDpiX
+        fontSize_A75 = 720 / iDpiX
+        fontSize_A8 = 768 / iDpiX
+        fontSize_A825 = 792 / iDpiX
+        fontSize_A9 = 864 / iDpiX
 
         g_fFontA6 = New Font("Arial", fontSize_A6)
         g_fFontA625 = New Font("Arial", fontSize_A625)

@@ -119,7 +119,7 @@ Partial Public Class frmMainMDI
 
 
         frmTree.TreeView1.Nodes.Clear()
-        Dim Grand As TreeNode = frmTree.TreeView1.Nodes.Add("KeyRoot1", "Ports", 0, 0)
+        Dim nodePorts As TreeNode = frmTree.TreeView1.Nodes.Add("KeyRoot1", "Ports", 0, 0)
 
         ' Index -1 makes the first serial port entry land at index 0.
         Erase g_arrCOMModule
@@ -193,7 +193,7 @@ Partial Public Class frmMainMDI
             SerialPort1.PortName = "COM" & iArr(i)
             vStr = "COM" & iArr(i)
 
-            Grand.Nodes.Add("KyeRoot1", vStr, 1, 2)
+            nodePorts.Nodes.Add("KyeRoot1", vStr, 1, 2)
 
             m_iArrCOMIndex = m_iArrCOMIndex + 1
             ReDim Preserve g_arrCOMModule(m_iArrCOMIndex)
