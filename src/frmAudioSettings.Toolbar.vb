@@ -15,16 +15,16 @@ Partial Public Class frmAudioSettings
         If Strings.Right(Me.Text, 1) = "*" Then
             iAnswer = MsgBox(LoadLangString("9010") & Space(6), vbQuestion + vbYesNoCancel, "ATC")
             ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel.
-            If iAnswer = 6 Then 'Save
+            If iAnswer = vbYes Then 'Save
                 Call ToolbarSave_Click(sender, e)
                 ' ToolbarSave_Click sets m_flgCancel when its save dialog is dismissed. Opening
                 ' then stops so the unsaved list stays on screen.
                 If m_flgCancel = True Then
                     Exit Sub
                 End If
-            ElseIf iAnswer = 7 Then 'No
+            ElseIf iAnswer = vbNo Then 'No
                 GoTo L0
-            ElseIf iAnswer = 2 Then
+            ElseIf iAnswer = vbCancel Then
                 Exit Sub
             End If
         End If

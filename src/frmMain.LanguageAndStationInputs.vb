@@ -28,7 +28,7 @@ Partial Public Class frmMain
         If g_strErrMessage <> "OK" Then
             Me.Cursor = Cursors.WaitCursor
             Threading.Thread.Sleep(1000)
-            MsgBox(LoadLangString("9035") & Space(6), 48 + 0, "Fabrikam")
+            MsgBox(LoadLangString("9035") & Space(6), vbExclamation + vbOKOnly, "Fabrikam")
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -42,7 +42,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' The message is text 9002, a space, then the full database path.
             l_sMsg(0) = LoadLangString("9002") : l_sMsg(1) = " " : l_sMsg(2) = Application.StartupPath : l_sMsg(3) = "\ARAnalog.mdb" : l_sMsg(4) = Space(6)
-            MsgBox(Join(l_sMsg, ""), 0 + 16, "Fabrikam")
+            MsgBox(Join(l_sMsg, ""), vbOKOnly + vbCritical, "Fabrikam")
             Exit Sub
         End Try
         frmAnalogInfo.f_sDatabaseFile = Application.StartupPath + "\ARAnalog.mdb"
@@ -189,7 +189,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' When the update fails, the menu checks stay unchanged.
             Me.Cursor = Cursors.Default
-            MsgBox(ex.Message, 48 + 0, "Fabrikam")
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Fabrikam")
             Exit Sub
         End Try
         MsgBox(LoadLangString("0005") & Space(8), MsgBoxStyle.Information, "Fabrikam")
@@ -213,7 +213,7 @@ Partial Public Class frmMain
             i = LangCommand.ExecuteNonQuery()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            MsgBox(ex.Message, 48 + 0, "Fabrikam")
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Fabrikam")
             Exit Sub
         End Try
         MsgBox(LoadLangString("0005") & Space(8), MsgBoxStyle.Information, "Fabrikam")
@@ -237,7 +237,7 @@ Partial Public Class frmMain
             i = LangCommand.ExecuteNonQuery()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            MsgBox(ex.Message, 48 + 0, "Fabrikam")
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Fabrikam")
             Exit Sub
         End Try
         MsgBox(LoadLangString("0005") & Space(8), MsgBoxStyle.Information, "Fabrikam")
