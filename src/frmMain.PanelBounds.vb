@@ -224,7 +224,7 @@ Partial Public Class frmMain
         panDetailedDesc.Width = 269
         panDetailedDesc.Height = 267
         ' The panel takes cmdDetailedDesc's current position, so it lands in the right place only
-        ' if SetPicMontorAll has already placed that button.
+        ' if SetPicMonitorAll has already placed that button.
         panDetailedDesc.Left = cmdDetailedDesc.Left
         panDetailedDesc.Top = cmdDetailedDesc.Top + 57
 
@@ -321,7 +321,7 @@ Partial Public Class frmMain
         SetPos(lblMSec5, 115, 25)
 
     End Sub
-    Private Sub SetPicMontorAll()
+    Private Sub SetPicMonitorAll()
         ' The four toolbar buttons are 31 px wide and step 31 px, so they sit edge to edge from x
         ' 5 to 129.
         cmdDetailedDesc.SetBounds(5, 4, 31, 31)

@@ -22,7 +22,7 @@ Partial Public Class frmWTimer
     Private m_flgCancel As Boolean          'cancel saving process
     Dim arrFileRows() As FileRows           'array to hold file rows (temporary)
 
-    Private Sub GridAdvTimerCellDouleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox, ByRef txtCycle As TextBox)
+    Private Sub GridAdvTimerCellDoubleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox, ByRef txtCycle As TextBox)
         ' Sized to two entries so that indexes 0 and 1 exist even when neither time format option
         ' is checked. In that case the hour and minute fields become Nothing.
         Dim sTime() As String = New String(1) {}        'time to be extracted
@@ -112,7 +112,7 @@ Partial Public Class frmWTimer
     ''' <summary>
     ''' Pulse variant: only the on time and the on days in cells 1-8 are read and prefilled.
     ''' </summary>
-    Private Sub GridAdvPulseCellDouleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox)
+    Private Sub GridAdvPulseCellDoubleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox)
         Dim sTime() As String = New String(1) {}        'time to be extracted
         Dim sTimeHold As String                         'sign hold time
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Designer part of frmWTimer: creates the controls the form's code declares and uses, and the
 ''' few containers that hold them (tool strip, status strip, group boxes). Positions that change
-''' with the mode are set again by SetPositionBasic, SetVisivleEasy and the SetPositionAdvance*
+''' with the mode are set again by SetPositionBasic, SetVisibleEasy and the SetPositionAdvance*
 ''' routines.
 ''' </summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -203,7 +203,7 @@ Partial Public Class frmWTimer
         ' From here on the file is known to be valid, so the form is switched to basic mode and
         ' filled.
         SetPositionBasic()
-        SetVisivleEasy(True)
+        SetVisibleEasy(True)
         Me.grpDisplayMode.Enabled = False
         Me.grpDST.Enabled = False
         Me.grpSwitch.Enabled = False
@@ -548,7 +548,7 @@ Partial Public Class frmWTimer
         ' and filled.
         g_flgRedo = True
         optAdvance.Checked = True
-        SetVisivleEasy(False)
+        SetVisibleEasy(False)
         Me.grpDisplayMode.Enabled = True
         Me.grpDST.Enabled = True
         Me.grpSwitch.Enabled = True

@@ -150,7 +150,7 @@ Partial Public Class frmWTimer
             'Do nothing
         Else
             SetPositionBasic()
-            SetVisivleEasy(True)
+            SetVisibleEasy(True)
             SetCboManualControl(1)
 
             grpDisplayMode.Enabled = False
@@ -185,7 +185,7 @@ Partial Public Class frmWTimer
             If grpOutputMode1.Visible = True Then
                 'here do nothing
             Else
-                SetVisivleEasy(False)
+                SetVisibleEasy(False)
                 SetCboManualControl(2)
 
                 grpDisplayMode.Enabled = True
@@ -695,7 +695,7 @@ Partial Public Class frmWTimer
     ''' True shows what only the basic (easy) mode uses, the days of each output; False shows the
     ''' output mode groups of the advanced mode instead. The legends name the row kinds.
     ''' </summary>
-    Private Sub SetVisivleEasy(ByVal flgVisible As Boolean)
+    Private Sub SetVisibleEasy(ByVal flgVisible As Boolean)
         grpDays1.Visible = flgVisible
         grpDays2.Visible = flgVisible
         grpOutputMode1.Visible = Not flgVisible

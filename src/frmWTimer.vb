@@ -70,7 +70,7 @@ Partial Public Class frmWTimer
 
         optAdvance.Checked = True
         m_flgOptAdvanced = True
-        SetVisivleEasy(False)
+        SetVisibleEasy(False)
         SetCboManualControl(2)
         SetPositionAdvanceTimer1()
         SetPositionAdvanceTimer2()
@@ -449,34 +449,34 @@ Partial Public Class frmWTimer
         f_iSelectedIndex2 = GridAdvPulse2.CurrentRow.Index
     End Sub
     Private Sub GridBasic1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic1.CellDoubleClick
-        GridBasicCellDouleClick(GridBasic1, f_iSelectedIndex1, txtTimer1, txtCycle1)
+        GridBasicCellDoubleClick(GridBasic1, f_iSelectedIndex1, txtTimer1, txtCycle1)
     End Sub
 
     Private Sub GridBasic2_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridBasic2.CellDoubleClick
-        GridBasicCellDouleClick(GridBasic2, f_iSelectedIndex2, txtTimer2, txtCycle2)
+        GridBasicCellDoubleClick(GridBasic2, f_iSelectedIndex2, txtTimer2, txtCycle2)
     End Sub
 
     Private Sub GridAdvTimer1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvTimer1.CellDoubleClick
-        GridAdvTimerCellDouleClick(GridAdvTimer1, f_iSelectedIndex1, txtTimer1, txtCycle1)
+        GridAdvTimerCellDoubleClick(GridAdvTimer1, f_iSelectedIndex1, txtTimer1, txtCycle1)
     End Sub
 
     Private Sub GridAdvTimer2_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvTimer2.CellDoubleClick
-        GridAdvTimerCellDouleClick(GridAdvTimer2, f_iSelectedIndex2, txtTimer2, txtCycle2)
+        GridAdvTimerCellDoubleClick(GridAdvTimer2, f_iSelectedIndex2, txtTimer2, txtCycle2)
     End Sub
 
     Private Sub GridAdvPulse1_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvPulse1.CellDoubleClick
-        GridAdvPulseCellDouleClick(GridAdvPulse1, f_iSelectedIndex1, txtTimer1)
+        GridAdvPulseCellDoubleClick(GridAdvPulse1, f_iSelectedIndex1, txtTimer1)
     End Sub
 
     Private Sub GridAdvPulse2_CellDoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridAdvPulse2.CellDoubleClick
-        GridAdvPulseCellDouleClick(GridAdvPulse2, f_iSelectedIndex2, txtTimer2)
+        GridAdvPulseCellDoubleClick(GridAdvPulse2, f_iSelectedIndex2, txtTimer2)
     End Sub
 
     ''' <summary>
     ''' Loads the shared f_ fields from the double-clicked row and shows frmSettingBasic modally.
     ''' Unless the dialog is cancelled, the result is written back to the row.
     ''' </summary>
-    Private Sub GridBasicCellDouleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox, ByRef txtCycle As TextBox)
+    Private Sub GridBasicCellDoubleClick(ByRef GridPass As DataGridView, ByVal iSelectedIndex As Integer, ByRef txtTimer As TextBox, ByRef txtCycle As TextBox)
         Dim arrStr() As String
         Dim i As Integer
 
