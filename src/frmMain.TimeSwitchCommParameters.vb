@@ -17,7 +17,7 @@ Partial Public Class frmMain
 
 #Region "Topology-scanning Methods"
     Private Sub ReadModuleCommParametersTS(ByVal sWholeModuleType As String)
-        'Read the common communication parameters of the module, and display them in the topology summary
+        'Read the common communication parameters of the TS-4848 time switch module, and display them in its group box (grpTimeSwitch)
         'Input:
         '   sWholeModuleType: module type with Station ID, [ModuleType]
         'Local variables
