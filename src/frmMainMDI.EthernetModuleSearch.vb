@@ -4,10 +4,10 @@ Partial Public Class frmMainMDI
     Inherits System.Windows.Forms.Form
 
 
-#Region "指撬 Variables"
+#Region "Variables"
 #End Region
 
-#Region "指应 Functions & Subs"
+#Region "Functions & Subs"
     Private Function PreSearchModulesEthernet() As Boolean
         On Error Resume Next
 

@@ -195,7 +195,7 @@ Partial Public Class frmMainMDI
                                     ' An empty reply means no module answered on this combination.
                                     If sResponse <> "" Then 'Dosenot search Modbus RTU ?
 
-#Region " NS4发 "
+#Region " Control type of the controller families "
 
                                         ' For these controller families the control type is read
                                         ' as well; other types skip it.
@@ -440,7 +440,7 @@ Partial Public Class frmMainMDI
 
                                     If sResponse <> "" Then
 
-#Region " NS4发 "
+#Region " Control type of the controller families "
                                         'follow this statement the same like in above statement about 3 basic elements(station, baudRate, Parities)
                                         If sdefType = "1012" Or sdefType = "1013" Or _
                                         sdefType = "1026" Or sdefType = "1036" Or sdefType = "1038" Or _
