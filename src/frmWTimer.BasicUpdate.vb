@@ -160,11 +160,11 @@ Partial Public Class frmWTimer
 #Region "Basic One"
         ' Channel 1 has 20 slots of 8 registers each, starting at 384. The last slot starts at
         ' 384+19*8 = 536, so channel 2's block at 544 follows directly.
-        Dim ii As Integer = 384
+        Dim iSlotAddr As Integer = 384
         ' Rows 0 to 19 are read unconditionally, so GridBasic1 must hold at least twenty rows.
         For i = 0 To 19
             If i > 0 Then
-                ii += 8
+                iSlotAddr += 8
             End If
             strInput = ""
             If GridBasic1.Rows(i).Cells(1).Value = "Timer" Then
@@ -214,9 +214,9 @@ Partial Public Class frmWTimer
             End If
             'Send the Schedule
             If f_sProtocol = "RTU" Then
-                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, ii, 8, strInput)
+                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, iSlotAddr, 8, strInput)
             ElseIf f_sProtocol = "ASCII" Then
-                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, ii, 8, strInput)
+                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, iSlotAddr, 8, strInput)
             End If
 
             ' The counter advances once for each successful write: three setting writes, then
@@ -236,11 +236,11 @@ Partial Public Class frmWTimer
 #Region "Basic Two"
         ' Channel 2 slots run from 544 to 544+19*8 = 696, with the same 8-register layout as
         ' channel 1.
-        ii = 544
+        iSlotAddr = 544
         ' GridBasic2 must also hold at least twenty rows.
         For i = 0 To 19
             If i > 0 Then
-                ii += 8
+                iSlotAddr += 8
             End If
             strInput = ""
             If GridBasic2.Rows(i).Cells(1).Value = "Timer" Then
@@ -281,9 +281,9 @@ Partial Public Class frmWTimer
             End If
             'Send the Schedule
             If f_sProtocol = "RTU" Then
-                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, ii, 8, strInput)
+                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, iSlotAddr, 8, strInput)
             ElseIf f_sProtocol = "ASCII" Then
-                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, ii, 8, strInput)
+                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, iSlotAddr, 8, strInput)
             End If
 
             If g_strErrMessage = "OK" Then
@@ -310,7 +310,7 @@ Partial Public Class frmWTimer
     ''' The progress bar is not touched here.
     ''' </summary>
     Private Function ClearSchedules() As Boolean
-        Dim ii As Integer = 384
+        Dim iSlotAddr As Integer = 384
         Dim iValue As Integer = 0
         Dim strInput As String
         Dim strReturn As String
@@ -318,13 +318,13 @@ Partial Public Class frmWTimer
         strInput = "FFFFFFFFFFFFFFFFFFFFFFFFFFFFFFFF"
         For iValue = 0 To 19
             If iValue > 0 Then
-                ii += 8
+                iSlotAddr += 8
             End If
 
             If f_sProtocol = "RTU" Then
-                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, ii, 8, strInput)
+                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, iSlotAddr, 8, strInput)
             ElseIf f_sProtocol = "ASCII" Then
-                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, ii, 8, strInput)
+                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, iSlotAddr, 8, strInput)
             End If
 
             If g_strErrMessage = "OK" Then
@@ -335,16 +335,16 @@ Partial Public Class frmWTimer
         Next iValue
 
 
-        ii = 544
+        iSlotAddr = 544
         For iValue = 0 To 19
             If iValue > 0 Then
-                ii += 8
+                iSlotAddr += 8
             End If
 
             If f_sProtocol = "RTU" Then
-                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, ii, 8, strInput)
+                strReturn = modModbusRTU.Modbus10H_RTU(f_iStation, iSlotAddr, 8, strInput)
             ElseIf f_sProtocol = "ASCII" Then
-                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, ii, 8, strInput)
+                strReturn = modModbusASCII.Modbus10H_ASCII(f_iStation, iSlotAddr, 8, strInput)
             End If
 
             If g_strErrMessage = "OK" Then

@@ -22,8 +22,8 @@ Partial Public Class frmWTimer
         Dim j As Integer
         Dim color_back As Color
         Dim Cells(7) As String
-        Dim q As DataGridView
-        Dim p As DataGridView
+        Dim gridCh2 As DataGridView
+        Dim gridCh1 As DataGridView
 
         ' The split is on single spaces, so a double space leaves sCol(1) empty and the line fails
         ' the value check.
@@ -358,11 +358,11 @@ Partial Public Class frmWTimer
                 color_back = Color.White
             End If
             For i = 0 To 7
-                p = Me.GridBasic1
+                gridCh1 = Me.GridBasic1
                 ' GridBasic1 must already have at least 20 rows and 8 columns. This method never
                 ' adds rows.
-                p.Rows(j - 21).Cells(i).Style.BackColor = color_back
-                p.Rows(j - 21).Cells(i).Value = Cells(i)
+                gridCh1.Rows(j - 21).Cells(i).Style.BackColor = color_back
+                gridCh1.Rows(j - 21).Cells(i).Value = Cells(i)
             Next i
         Next j
         If arrRow(41) = "Sun" Then
@@ -429,9 +429,9 @@ Partial Public Class frmWTimer
                 color_back = Color.White
             End If
             For i = 0 To 7
-                q = Me.GridBasic2
-                q.Rows(j - 48).Cells(i).Style.BackColor = color_back
-                q.Rows(j - 48).Cells(i).Value = Cells(i)
+                gridCh2 = Me.GridBasic2
+                gridCh2.Rows(j - 48).Cells(i).Style.BackColor = color_back
+                gridCh2.Rows(j - 48).Cells(i).Value = Cells(i)
             Next i
         Next j
         ' Records that the form now holds a basic-mode schedule.
