@@ -1,12 +1,12 @@
 -- Schema of ARModule.mdb, the database of frmMain (the earlier single-window main form): its
 -- f_Connection and m_CnLanguage. The file name is not in the code; this one is chosen here.
--- Main: the module catalogue read by frmMain.IsModuleTypeFounded (frmMain.21.vb:247) and
--- SearchVirtualModules (frmMain.17.vb:303): one row per model, its DI/DO/AI/AO channel counts.
--- MultiLanguage: the text table read by frmMain.HandleLanguage (frmMain.34.vb); row '0000' holds
+-- Main: the module catalogue read by frmMain.IsModuleTypeFounded (frmMain.TimeSwitchCommParameters.vb) and
+-- SearchVirtualModules (frmMain.SearchAndTreeRefresh.vb): one row per model, its DI/DO/AI/AO channel counts.
+-- MultiLanguage: the text table read by frmMain.HandleLanguage (frmMain.LanguageAndStationInputs.vb); row '0000' holds
 -- the chosen language code in English; the rows are the program's own texts (modLang*.vb).
 CREATE TABLE Main (SModule TEXT(10), DI INT, DO INT, AI INT, AO INT);
 CREATE TABLE MultiLanguage ([Index] TEXT(4), English TEXT, [Traditional Chinese] TEXT, [Simplified Chinese] TEXT);
--- Channel counts as frmMainMDI.IsModuleTypeFounded gives them (frmMainMDI.10.vb).
+-- Channel counts as frmMainMDI.IsModuleTypeFounded gives them (frmMainMDI.TreeNodes.vb).
 INSERT INTO Main VALUES ('1010', 8, 4, 8, 2);
 INSERT INTO Main VALUES ('1051', 16, 0, 0, 0);
 INSERT INTO Main VALUES ('1055', 8, 8, 0, 0);
