@@ -1,3 +1,0 @@
-Partial Public Class ModuleSettingsForm10
-    Inherits System.Windows.Forms.Form
-End Class
