@@ -355,9 +355,9 @@ Partial Public Class EthernetSettingsForm2
             End If
         Next i
         If _usingTcp Then
-            sOut = Modbus10H_TCP(g_iStation, CInt(402), 32, sOno)
+            sOut = Modbus10H_TCP(g_iStation, 402, 32, sOno)
         Else
-            sOut = Modbus10H_RTU(g_iStation, CInt(402), 32, sOno)
+            sOut = Modbus10H_RTU(g_iStation, 402, 32, sOno)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -382,20 +382,20 @@ Partial Public Class EthernetSettingsForm2
         sEthernet1 = Mid(sOno, 1, 128)
         sEthernet2 = Mid(sOno, 129, 128)
         If _usingTcp Then
-            sOut = Modbus10H_TCP(g_iStation, CInt(434), 32, sEthernet1)
+            sOut = Modbus10H_TCP(g_iStation, 434, 32, sEthernet1)
             If g_strErrMessage <> "OK" Then
                 GoTo ShowResult
             End If
-            sOut = Modbus10H_TCP(g_iStation, CInt(466), 32, sEthernet2)
+            sOut = Modbus10H_TCP(g_iStation, 466, 32, sEthernet2)
             If g_strErrMessage <> "OK" Then
                 GoTo ShowResult
             End If
         Else
-            sOut = Modbus10H_RTU(g_iStation, CInt(434), 32, sEthernet1)
+            sOut = Modbus10H_RTU(g_iStation, 434, 32, sEthernet1)
             If g_strErrMessage <> "OK" Then
                 GoTo ShowResult
             End If
-            sOut = Modbus10H_RTU(g_iStation, CInt(466), 32, sEthernet2)
+            sOut = Modbus10H_RTU(g_iStation, 466, 32, sEthernet2)
             If g_strErrMessage <> "OK" Then
                 GoTo ShowResult
             End If
@@ -412,9 +412,9 @@ Partial Public Class EthernetSettingsForm2
         sEthernet4 = Microsoft.VisualBasic.Right("000" & Hex(iByte4), 4)
         sOno = sEthernet1 + sEthernet2 + sEthernet3 + sEthernet4
         If _usingTcp Then
-            sOut = Modbus10H_TCP(g_iStation, CInt(499), 4, sOno)
+            sOut = Modbus10H_TCP(g_iStation, 499, 4, sOno)
         Else
-            sOut = Modbus10H_RTU(g_iStation, CInt(499), 4, sOno)
+            sOut = Modbus10H_RTU(g_iStation, 499, 4, sOno)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -433,9 +433,9 @@ Partial Public Class EthernetSettingsForm2
         If _usingTcp Then
             ' The mask is at 503 and the gateway at 507, four registers each, matching the
             ' read offsets 17 and 33.
-            sOut = Modbus10H_TCP(g_iStation, CInt(503), 4, sOno)
+            sOut = Modbus10H_TCP(g_iStation, 503, 4, sOno)
         Else
-            sOut = Modbus10H_RTU(g_iStation, CInt(503), 4, sOno)
+            sOut = Modbus10H_RTU(g_iStation, 503, 4, sOno)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -453,9 +453,9 @@ Partial Public Class EthernetSettingsForm2
         sEthernet4 = Microsoft.VisualBasic.Right("000" & Hex(iByte4), 4)
         sOno = sEthernet1 + sEthernet2 + sEthernet3 + sEthernet4
         If _usingTcp Then
-            sOut = Modbus10H_TCP(g_iStation, CInt(507), 4, sOno)
+            sOut = Modbus10H_TCP(g_iStation, 507, 4, sOno)
         Else
-            sOut = Modbus10H_RTU(g_iStation, CInt(507), 4, sOno)
+            sOut = Modbus10H_RTU(g_iStation, 507, 4, sOno)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -465,9 +465,9 @@ Partial Public Class EthernetSettingsForm2
         'ID
         iOut = txtID.Text
         If _usingTcp Then
-            sOut = Modbus06H_TCP(g_iStation, CInt(511), iOut, False)
+            sOut = Modbus06H_TCP(g_iStation, 511, iOut, False)
         Else
-            sOut = Modbus06H_RTU(g_iStation, CInt(511), iOut, False)
+            sOut = Modbus06H_RTU(g_iStation, 511, iOut, False)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -476,9 +476,9 @@ Partial Public Class EthernetSettingsForm2
         'LPort
         iOut = txtLPort.Text
         If _usingTcp Then
-            sOut = Modbus06H_TCP(g_iStation, CInt(512), iOut, False)
+            sOut = Modbus06H_TCP(g_iStation, 512, iOut, False)
         Else
-            sOut = Modbus06H_RTU(g_iStation, CInt(512), iOut, False)
+            sOut = Modbus06H_RTU(g_iStation, 512, iOut, False)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -492,9 +492,9 @@ Partial Public Class EthernetSettingsForm2
             iOut = 1
         End If
         If _usingTcp Then
-            sOut = Modbus06H_TCP(g_iStation, CInt(514), iOut, False)
+            sOut = Modbus06H_TCP(g_iStation, 514, iOut, False)
         Else
-            sOut = Modbus06H_RTU(g_iStation, CInt(514), iOut, False)
+            sOut = Modbus06H_RTU(g_iStation, 514, iOut, False)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult
@@ -512,9 +512,9 @@ Partial Public Class EthernetSettingsForm2
         End If
 
         If _usingTcp Then
-            sOut = Modbus06H_TCP(g_iStation, CInt(515), iOut, False)
+            sOut = Modbus06H_TCP(g_iStation, 515, iOut, False)
         Else
-            sOut = Modbus06H_RTU(g_iStation, CInt(515), iOut, False)
+            sOut = Modbus06H_RTU(g_iStation, 515, iOut, False)
         End If
         If g_strErrMessage <> "OK" Then
             GoTo ShowResult

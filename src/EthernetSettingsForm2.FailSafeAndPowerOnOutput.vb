@@ -39,8 +39,8 @@ Partial Public Class EthernetSettingsForm2
         Dim sFSO As String
         Dim sFSO_Req As String
 
-        sFSO = CStr("")
-        sFSO_Req = CStr("")
+        sFSO = ""
+        sFSO_Req = ""
 
         ' From here every runtime error is ignored. Err is checked only after the buffer discards,
         ' and a failure there is treated as a disconnected COM port.
@@ -59,14 +59,14 @@ Partial Public Class EthernetSettingsForm2
             ' Bits are prepended, so button 0 becomes the rightmost, least significant bit. With
             ' four outputs tagged 1,0,0,0 this gives "0001". A tag that is neither "0" nor "1"
             ' adds no bit and shortens the string.
-            If cmdCommFailSafe(iIndex).Tag = CStr("0") Then
-                sFSO_Req = CStr("0") & sFSO_Req
-            ElseIf cmdCommFailSafe(iIndex).Tag = CStr("1") Then
-                sFSO_Req = CStr("1") & sFSO_Req
+            If cmdCommFailSafe(iIndex).Tag = "0" Then
+                sFSO_Req = "0" & sFSO_Req
+            ElseIf cmdCommFailSafe(iIndex).Tag = "1" Then
+                sFSO_Req = "1" & sFSO_Req
             End If
         Next
         '二進制轉16進制
-        sFSO = CStr("0") & BinToHex(sFSO_Req)
+        sFSO = "0" & BinToHex(sFSO_Req)
 
         ' 選擇通訊協定
         If _usingTcp Then
@@ -81,7 +81,7 @@ Partial Public Class EthernetSettingsForm2
         ' This is the reply expected from a multiple-coil write: start address and quantity as
         ' four hex digits each. For address 48 and 8 outputs that is "00300008". Any other reply
         ' counts as a failure.
-        sCmdSend = Strings.Right(CStr("000") & Hex(48), 4) & Strings.Right(CStr("000") & Hex(m_iDO), 4)
+        sCmdSend = Strings.Right("000" & Hex(48), 4) & Strings.Right("000" & Hex(m_iDO), 4)
 
         ' A lost COM link is detected by comparing the global status text. A mismatch here means
         ' the link is still up, and the reply is checked next.
@@ -100,7 +100,7 @@ Partial Public Class EthernetSettingsForm2
         STR_MIN = CStr(lStartResp)
         ' This is the expected echo of the written register value as four hex digits. A timeout of
         ' 300 gives "012C".
-        sCmdSend = Strings.Right(CStr("000") & Hex(STR_MIN), 4)
+        sCmdSend = Strings.Right("000" & Hex(STR_MIN), 4)
 
         If _usingTcp Then
             ' The communication timeout is held in the single register at address 176.
@@ -122,7 +122,7 @@ Partial Public Class EthernetSettingsForm2
         End If
 
         ' The echoed hex value goes back into the box as decimal, so "012C" shows as 300.
-        txtTimeoutCFS.Text = CStr(CInt(CStr("&H") & sCmdResp))
+        txtTimeoutCFS.Text = CStr(CInt("&H" & sCmdResp))
 
         ' After the fail-safe write succeeds, the power-on states are written too. The success
         ' message the user sees comes from that second write.
@@ -134,8 +134,8 @@ Partial Public Class EthernetSettingsForm2
 		Dim ResponseData As String
         Dim sVer, sSubVer As String
 
-        sVer = CStr("")
-        sSubVer = CStr("")
+        sVer = ""
+        sSubVer = ""
 
         ' The log tag is characters 2 to 5 of the group box caption followed by the step name.
         g_sLog = Mid(grpARModules.Text, 2, 4) + "ReadVersion"
@@ -159,13 +159,13 @@ Partial Public Class EthernetSettingsForm2
         ' below decides what is shown.
         m_flgReadVer = True
 
-        If g_strErrMessage = CStr("OK") AndAlso Not (ResponseData = "") Then       'Read data OK
+        If g_strErrMessage = "OK" AndAlso Not (ResponseData = "") Then       'Read data OK
             ' The reply's first two hex characters are the major version and the next two are the
             ' minor, so "0102" is stored as "01.02".
             sVer = Mid(ResponseData, 1, 2)
             sSubVer = Mid(ResponseData, 3, 2)
             g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sVer = sVer & "." & sSubVer
-        ElseIf g_strErrMessage = CStr("COM") & CStr(g_iCOMPort) & CStr(" ") & g_strIsDisconnected Then
+        ElseIf g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
             If Not (g_isEthernetConnected) Then
                 ComIsDisconnected()
             End If
@@ -189,7 +189,7 @@ Partial Public Class EthernetSettingsForm2
             Exit Function
         End If
 
-        If g_strErrMessage <> CStr("OK") Then
+        If g_strErrMessage <> "OK" Then
             ReadCFS = False
             Exit Function
         End If
@@ -217,8 +217,8 @@ Partial Public Class EthernetSettingsForm2
         If g_flgStopQuerying Then
             ReadCFS = True
             Exit Function
-        ElseIf g_strErrMessage <> CStr("OK") OrElse ResponseData = "" Then
-            If g_strErrMessage = CStr("COM") & CStr(g_iCOMPort) & CStr(" ") & g_strIsDisconnected Then
+        ElseIf g_strErrMessage <> "OK" OrElse ResponseData = "" Then
+            If g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
                 RemoveModuleNodes(g_SelectedNode)
             End If
             ' The alarm, clearing of the displayed outputs and the message box happen only when
@@ -253,12 +253,12 @@ Partial Public Class EthernetSettingsForm2
             For iIndex = 0 To m_iDO - 1     'DO buttons
                 ' Characters other than "0" or "1" leave that button's image and tag unchanged.
                 sDO(iIndex) = Mid(ResponseData, iIndex + 1, 1)
-                If sDO(iIndex) = CStr("0") Then
+                If sDO(iIndex) = "0" Then
                     cmdCommFailSafe(iIndex).Image = frmMainMDI.Image16.Images(5)
-                    cmdCommFailSafe(iIndex).Tag = CStr("0")
-                ElseIf sDO(iIndex) = CStr("1") Then
+                    cmdCommFailSafe(iIndex).Tag = "0"
+                ElseIf sDO(iIndex) = "1" Then
                     cmdCommFailSafe(iIndex).Image = frmMainMDI.Image16.Images(4)
-                    cmdCommFailSafe(iIndex).Tag = CStr("1")
+                    cmdCommFailSafe(iIndex).Tag = "1"
                 End If
             Next
             g_iSignalFrom = 2
@@ -280,8 +280,8 @@ Partial Public Class EthernetSettingsForm2
                 ReadCFS = True
                 Exit Function
 
-            ElseIf g_strErrMessage <> CStr("OK") OrElse ResponseData = "" Then
-                If g_strErrMessage = CStr("COM") & CStr(g_iCOMPort) & CStr(" ") & g_strIsDisconnected Then
+            ElseIf g_strErrMessage <> "OK" OrElse ResponseData = "" Then
+                If g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
                     RemoveModuleNodes(g_SelectedNode)
                 End If
                 If Not flgAlarm = False Then
@@ -293,7 +293,7 @@ Partial Public Class EthernetSettingsForm2
                 Exit Function
             Else
                 ' The register comes back as hex and is shown as decimal.
-                ResponseData = CInt(CStr("&H") & ResponseData)
+                ResponseData = CInt("&H" & ResponseData)
                 txtTimeoutCFS.Text = ResponseData
             End If
         End If      'G_FLGSTOPQUERYING = FALSE AND READ CFS SUCCESSFULLY
@@ -321,10 +321,10 @@ Partial Public Class EthernetSettingsForm2
         ' exactly what is displayed.
         If cmdPowerOnDO(Index).Tag = "0" Then
             cmdPowerOnDO(Index).Image = frmMainMDI.Image16.Images(4)
-            cmdPowerOnDO(Index).Tag = CStr("1")
-        ElseIf cmdPowerOnDO(Index).Tag = CStr("1") Then
+            cmdPowerOnDO(Index).Tag = "1"
+        ElseIf cmdPowerOnDO(Index).Tag = "1" Then
             cmdPowerOnDO(Index).Image = frmMainMDI.Image16.Images(5)
-            cmdPowerOnDO(Index).Tag = CStr("0")
+            cmdPowerOnDO(Index).Tag = "0"
         End If
     End Sub
     Private Sub cmdPowerOnDO0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -386,8 +386,8 @@ Partial Public Class EthernetSettingsForm2
 
         Dim sResp, sSend, sDO As String
 
-        sSend = CStr("")
-        sDO = CStr("")
+        sSend = ""
+        sDO = ""
         ReDim sHex(10)
 
 
@@ -396,13 +396,13 @@ Partial Public Class EthernetSettingsForm2
         '先換算byte format
         Dim iIndex As Integer
         For iIndex = 0 To m_iDO - 1
-            If cmdPowerOnDO(iIndex).Tag = CStr("0") Then
-                sDO = CStr("0") & sDO
-            ElseIf cmdPowerOnDO(iIndex).Tag = CStr("1") Then
-                sDO = CStr("1") & sDO
+            If cmdPowerOnDO(iIndex).Tag = "0" Then
+                sDO = "0" & sDO
+            ElseIf cmdPowerOnDO(iIndex).Tag = "1" Then
+                sDO = "1" & sDO
             End If
         Next
-        sSend = CStr("0") & BinToHex(sDO)
+        sSend = "0" & BinToHex(sDO)
 
         '選擇通訊協定
         If _usingTcp Then
@@ -413,7 +413,7 @@ Partial Public Class EthernetSettingsForm2
         End If
 
         ' The expected echo for address 32 and 8 outputs is "00200008".
-        sSend = Strings.Right(CStr("000") & Hex(32), 4) & Strings.Right(CStr("000") & Hex(m_iDO), 4)
+        sSend = Strings.Right("000" & Hex(32), 4) & Strings.Right("000" & Hex(m_iDO), 4)
         If g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
             RemoveModuleNodes(g_SelectedNode)
             Exit Sub
@@ -464,7 +464,7 @@ Partial Public Class EthernetSettingsForm2
             ReadPODO = True
             Exit Function
         ElseIf Not (g_strErrMessage = "OK") OrElse ResponseData = "" Then
-            If g_strErrMessage = CStr("COM") & CStr(g_iCOMPort) & CStr(" ") & g_strIsDisconnected Then
+            If g_strErrMessage = "COM" & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
                 RemoveModuleNodes(g_SelectedNode)
             End If
             If Not flgAlarm = False Then
@@ -493,12 +493,12 @@ Partial Public Class EthernetSettingsForm2
             ''Display data for Power On DO
             For iIndex = 0 To m_iDO - 1     'DO buttons
                 sDO(iIndex) = Mid(ResponseData, iIndex + 1, 1)
-                If sDO(iIndex) = CStr("0") Then
+                If sDO(iIndex) = "0" Then
                     cmdPowerOnDO(iIndex).Image = frmMainMDI.Image16.Images(5)
-                    cmdPowerOnDO(iIndex).Tag = CStr("0")
-                ElseIf sDO(iIndex) = CStr("1") Then
+                    cmdPowerOnDO(iIndex).Tag = "0"
+                ElseIf sDO(iIndex) = "1" Then
                     cmdPowerOnDO(iIndex).Image = frmMainMDI.Image16.Images(4)
-                    cmdPowerOnDO(iIndex).Tag = CStr("1")
+                    cmdPowerOnDO(iIndex).Tag = "1"
                 End If
             Next
             ReadPODO = True

@@ -110,9 +110,9 @@ Partial Public Class ModuleSettingsForm11
             ' Writes 8 registers starting at 225 in one request, and sData supplies one 4-digit
             ' word per channel. The count of 8 is fixed and does not follow the number of offset
             ' boxes.
-            sResponse = Modbus10H_TCP(0, CStr(225), CInt(8), sData)
+            sResponse = Modbus10H_TCP(0, CStr(225), 8, sData)
         Else
-            sResponse = Modbus10H_RTU(0, CStr(225), CInt(8), sData)
+            sResponse = Modbus10H_RTU(0, CStr(225), 8, sData)
         End If
 
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then

@@ -137,7 +137,7 @@ Partial Public Class WiFiSettingsForm
         strTmp = CStr(iLng)
         ' Only the register value is compared, padded to four hex digits, e.g. 4000 gives "0FA0"
         ' and 1000 gives "03E8".
-        strSend = Microsoft.VisualBasic.Right("000" & Hex$(CStr(strTmp)), 4)
+        strSend = Microsoft.VisualBasic.Right("000" & Hex$(strTmp), 4)
 
         If _useTcp Then
             strResp = Modbus06H_TCP(0, &H30, strTmp, False)
@@ -157,7 +157,7 @@ Partial Public Class WiFiSettingsForm
         iLng = CInt(txtAQ1CFS.Text)
         strResp = ""
         strTmp = CStr(iLng)
-        strSend = Microsoft.VisualBasic.Right("000" & Hex$(CStr(strTmp)), 4)
+        strSend = Microsoft.VisualBasic.Right("000" & Hex$(strTmp), 4)
 
         If _useTcp Then
             strResp = Modbus06H_TCP(0, &H31, strTmp, False)
@@ -177,7 +177,7 @@ Partial Public Class WiFiSettingsForm
         iLng = CInt(txtTimeoutCFS.Text)
         strResp = ""
         strTmp = CStr(iLng)
-        strSend = Microsoft.VisualBasic.Right("000" & Hex$(CStr(strTmp)), 4)
+        strSend = Microsoft.VisualBasic.Right("000" & Hex$(strTmp), 4)
 
         If _useTcp Then
             strResp = Modbus06H_TCP(0, &HB0, strTmp, False)

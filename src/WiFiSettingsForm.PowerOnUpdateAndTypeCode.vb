@@ -442,7 +442,7 @@ Partial Public Class WiFiSettingsForm
             strHexTmp = Mid(strModbus, 1, 4)
 
             ' Any value other than 0000 shows 0~10 V.
-            If strHexTmp = CStr("0000") Then
+            If strHexTmp = "0000" Then
                 cboCode0.Text = "2~10 V"
                 m_iInputTypeCode0 = 0
             Else
@@ -452,7 +452,7 @@ Partial Public Class WiFiSettingsForm
 
             strHexTmp = Mid(strModbus, 5, 4)
 
-            If strHexTmp = CStr("0000") Then
+            If strHexTmp = "0000" Then
                 cboCode1.Text = "2~10 V"
                 m_iInputTypeCode1 = 0
             Else
@@ -584,7 +584,7 @@ Partial Public Class WiFiSettingsForm
             Exit Sub
         Else
             strHexTmp = Mid(strModbus, 1, 4)
-            If strHexTmp = CStr("0000") Then
+            If strHexTmp = "0000" Then
                 cboCodeOut0.Text = "2~10 V"
                 m_iOutputTypeCode0 = 0
             Else
@@ -592,7 +592,7 @@ Partial Public Class WiFiSettingsForm
                 m_iOutputTypeCode0 = 1
             End If
             strHexTmp = Mid(strModbus, 5, 4)
-            If strHexTmp = CStr("0000") Then
+            If strHexTmp = "0000" Then
                 cboCodeOut1.Text = "2~10 V"
                 m_iOutputTypeCode1 = 0
             Else
