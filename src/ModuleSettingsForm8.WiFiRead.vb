@@ -17,10 +17,10 @@ Partial Public Class ModuleSettingsForm8
         Dim strTemp As String
         Dim strKeyWord As String
         Dim strTemps As String
-        Dim str0x03 As String
-        Dim str0x10 As String
-        Dim str0x11 As String
-        Dim str0x20 As String
+        Dim strModeSsidBlock As String
+        Dim strPasswordBlock1 As String
+        Dim strPasswordBlock2 As String
+        Dim strNetworkBlock As String
         Dim strIP1 As String
         Dim strIP2 As String
         Dim strIP3 As String
@@ -33,12 +33,12 @@ Partial Public Class ModuleSettingsForm8
         Dim strGway2 As String
         Dim strGway3 As String
         Dim strGway4 As String
-        Dim strMS1 As String
-        Dim strMS2 As String
-        Dim strMS3 As String
-        Dim strMS4 As String
-        Dim strSS As String
-        Dim strSSS As String
+        Dim strMac1 As String
+        Dim strMac2 As String
+        Dim strMac3 As String
+        Dim strMac4 As String
+        Dim strMac5 As String
+        Dim strMac6 As String
 
         ' Exit Function returns False, the Boolean default, without reading or changing any
         ' control.
@@ -48,10 +48,10 @@ Partial Public Class ModuleSettingsForm8
         If g_strErrMessage <> "OK" Then Return False
 
         strTemps = ""
-        str0x03 = ""
-        str0x10 = ""
-        str0x11 = ""
-        str0x20 = ""
+        strModeSsidBlock = ""
+        strPasswordBlock1 = ""
+        strPasswordBlock2 = ""
+        strNetworkBlock = ""
 
         ' Four reads of 34+32+32+25 = 123 registers. The parsing below takes four hex characters
         ' per register, 492 in all. Mode, encryption and SSID are 400-433, the password is 434-497
@@ -61,26 +61,26 @@ Partial Public Class ModuleSettingsForm8
             ' g_sLog names the step about to run, characters 2 to 5 of the group title plus the
             ' step name.
             g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi1"
-            str0x03 = Modbus03H_TCP(g_iStation, 400, 34, False)
+            strModeSsidBlock = Modbus03H_TCP(g_iStation, 400, 34, False)
 
             g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi2"
             ' Each block is requested only when the one before returned data, so a failure stops
             ' further traffic.
-            If str0x03 <> "" Then
-                str0x10 = Modbus03H_TCP(g_iStation, 434, 32, False)
+            If strModeSsidBlock <> "" Then
+                strPasswordBlock1 = Modbus03H_TCP(g_iStation, 434, 32, False)
             End If
 
             g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi3"
-            If str0x10 <> "" Then
-                str0x11 = Modbus03H_TCP(g_iStation, 466, 32, False)
+            If strPasswordBlock1 <> "" Then
+                strPasswordBlock2 = Modbus03H_TCP(g_iStation, 466, 32, False)
             End If
 
             g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi4"
-            If str0x11 <> "" Then
-                str0x20 = Modbus03H_TCP(g_iStation, 498, 25, False)
+            If strPasswordBlock2 <> "" Then
+                strNetworkBlock = Modbus03H_TCP(g_iStation, 498, 25, False)
             End If
 
-            strTemps = str0x03 & str0x10 & str0x11 & str0x20
+            strTemps = strModeSsidBlock & strPasswordBlock1 & strPasswordBlock2 & strNetworkBlock
 
         Else '*** serial port communication ***'
 
@@ -89,46 +89,46 @@ Partial Public Class ModuleSettingsForm8
             If g_sProtocol = "RTU" Then
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi1"
-                str0x03 = Modbus03H_RTU(g_iStation, 400, 34, False)
+                strModeSsidBlock = Modbus03H_RTU(g_iStation, 400, 34, False)
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi2"
-                If str0x03 <> "" Then
-                    str0x10 = Modbus03H_RTU(g_iStation, 434, 32, False)
+                If strModeSsidBlock <> "" Then
+                    strPasswordBlock1 = Modbus03H_RTU(g_iStation, 434, 32, False)
                 End If
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi3"
-                If str0x10 <> "" Then
-                    str0x11 = Modbus03H_RTU(g_iStation, 466, 32, False)
+                If strPasswordBlock1 <> "" Then
+                    strPasswordBlock2 = Modbus03H_RTU(g_iStation, 466, 32, False)
                 End If
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi4"
-                If str0x11 <> "" Then
-                    str0x20 = Modbus03H_RTU(g_iStation, 498, 25, False)
+                If strPasswordBlock2 <> "" Then
+                    strNetworkBlock = Modbus03H_RTU(g_iStation, 498, 25, False)
                 End If
 
-                strTemps = str0x03 & str0x10 & str0x11 & str0x20
+                strTemps = strModeSsidBlock & strPasswordBlock1 & strPasswordBlock2 & strNetworkBlock
 
             ElseIf g_sProtocol = "ASCII" Then
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi1"
-                str0x03 = Modbus03H_ASCII(g_iStation, 400, 34, False)
+                strModeSsidBlock = Modbus03H_ASCII(g_iStation, 400, 34, False)
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi2"
-                If str0x03 <> "" Then
-                    str0x10 = Modbus03H_ASCII(g_iStation, 434, 32, False)
+                If strModeSsidBlock <> "" Then
+                    strPasswordBlock1 = Modbus03H_ASCII(g_iStation, 434, 32, False)
                 End If
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi3"
-                If str0x10 <> "" Then
-                    str0x11 = Modbus03H_ASCII(g_iStation, 466, 32, False)
+                If strPasswordBlock1 <> "" Then
+                    strPasswordBlock2 = Modbus03H_ASCII(g_iStation, 466, 32, False)
                 End If
 
                 g_sLog = Mid$(Me.grpARModules.Text, 2, 4) & "ReadWiFi4"
-                If str0x11 <> "" Then
-                    str0x20 = Modbus03H_ASCII(g_iStation, 498, 25, False)
+                If strPasswordBlock2 <> "" Then
+                    strNetworkBlock = Modbus03H_ASCII(g_iStation, 498, 25, False)
                 End If
 
-                strTemps = str0x03 & str0x10 & str0x11 & str0x20
+                strTemps = strModeSsidBlock & strPasswordBlock1 & strPasswordBlock2 & strNetworkBlock
 
             End If
 
@@ -319,19 +319,19 @@ Partial Public Class ModuleSettingsForm8
         strTemp = Mid$(strTemps, 469, 24)
         ' Each register holds two ASCII characters, low byte first, e.g. 3130 gives "01". Six
         ' registers give six pairs joined by dashes.
-        strMS1 = Mid$(strTemp, 1, 4)
-        strMS1 = Chr(Val("&H" & (Mid$(strMS1, 3, 2)))) & Chr(Val("&H" & (Mid$(strMS1, 1, 2))))
-        strMS2 = Mid$(strTemp, 5, 4)
-        strMS2 = Chr(Val("&H" & (Mid$(strMS2, 3, 2)))) & Chr(Val("&H" & (Mid$(strMS2, 1, 2))))
-        strMS3 = Mid$(strTemp, 9, 4)
-        strMS3 = Chr(Val("&H" & (Mid$(strMS3, 3, 2)))) & Chr(Val("&H" & (Mid$(strMS3, 1, 2))))
-        strMS4 = Mid$(strTemp, 13, 4)
-        strMS4 = Chr(Val("&H" & (Mid$(strMS4, 3, 2)))) & Chr(Val("&H" & (Mid$(strMS4, 1, 2))))
-        strSS = Mid$(strTemp, 17, 4)
-        strSS = Chr(Val("&H" & (Mid$(strSS, 3, 2)))) & Chr(Val("&H" & (Mid$(strSS, 1, 2))))
-        strSSS = Mid$(strTemp, 21, 4)
-        strSSS = Chr(Val("&H" & (Mid$(strSSS, 3, 2)))) & Chr(Val("&H" & (Mid$(strSSS, 1, 2))))
-        Me.txtMAC.Text = strMS1 & "-" & strMS2 & "-" & strMS3 & "-" & strMS4 & "-" & strSS & "-" & strSSS
+        strMac1 = Mid$(strTemp, 1, 4)
+        strMac1 = Chr(Val("&H" & (Mid$(strMac1, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac1, 1, 2))))
+        strMac2 = Mid$(strTemp, 5, 4)
+        strMac2 = Chr(Val("&H" & (Mid$(strMac2, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac2, 1, 2))))
+        strMac3 = Mid$(strTemp, 9, 4)
+        strMac3 = Chr(Val("&H" & (Mid$(strMac3, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac3, 1, 2))))
+        strMac4 = Mid$(strTemp, 13, 4)
+        strMac4 = Chr(Val("&H" & (Mid$(strMac4, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac4, 1, 2))))
+        strMac5 = Mid$(strTemp, 17, 4)
+        strMac5 = Chr(Val("&H" & (Mid$(strMac5, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac5, 1, 2))))
+        strMac6 = Mid$(strTemp, 21, 4)
+        strMac6 = Chr(Val("&H" & (Mid$(strMac6, 3, 2)))) & Chr(Val("&H" & (Mid$(strMac6, 1, 2))))
+        Me.txtMAC.Text = strMac1 & "-" & strMac2 & "-" & strMac3 & "-" & strMac4 & "-" & strMac5 & "-" & strMac6
 
         Return True
 
