@@ -70,9 +70,9 @@ Partial Public Class ModuleSettingsForm9
             End If
         End If
 
-        Dim s_ARIDO As String = "" : Dim s_Modules As String
-        Dim s_xRaw As String = ""
-        Dim sAO As String = ""
+        Dim sLineSettings As String = "" : Dim s_Modules As String
+        Dim sDIAllInBin As String = ""
+        Dim sDOAllInBin As String = ""
         s_Modules = ""
         g_iSignalFrom = 1
         flgCheckModule = False : Dim iCount As Integer
@@ -115,13 +115,13 @@ Partial Public Class ModuleSettingsForm9
             Else
                 If TimerSearch.Enabled = False Then Exit Sub
                 If _useTcp Then
-                    s_ARIDO = Modbus03H_TCP(g_iStation, 302, 2, False)
+                    sLineSettings = Modbus03H_TCP(g_iStation, 302, 2, False)
                 Else
                     If g_sProtocol = "RTU" Then
-                        s_ARIDO = Modbus03H_RTU(g_iStation, 302, 2, False)
+                        sLineSettings = Modbus03H_RTU(g_iStation, 302, 2, False)
                     Else
                         If g_sProtocol = "ASCII" Then
-                            s_ARIDO = Modbus03H_ASCII(g_iStation, 302, 2, False)
+                            sLineSettings = Modbus03H_ASCII(g_iStation, 302, 2, False)
                         End If
                     End If
                 End If
@@ -131,7 +131,7 @@ Partial Public Class ModuleSettingsForm9
                 ' Characters 3-4 of the reply give the parity code, compared with the first
                 ' character of g_sSettings. A code other than 00/01/02 stays two characters, never
                 ' equals one character, and so counts as a mismatch.
-                sDI = Mid(s_ARIDO, 3, 2)
+                sDI = Mid(sLineSettings, 3, 2)
                 If sDI = "00" Then   'N81
                     sDI = "n"
                 ElseIf sDI = "01" Then   'o81
@@ -144,7 +144,7 @@ Partial Public Class ModuleSettingsForm9
 
                 ' Characters 7-8 give the stop-bit code, compared with the fifth character of
                 ' g_sSettings.
-                sDI = Mid(s_ARIDO, 7, 2)
+                sDI = Mid(sLineSettings, 7, 2)
                 If sDI = "00" Then   '1 stop bit       'N81
                     sDI = "1"
                 ElseIf sDI = "01" Then   '2 stop bits
@@ -173,15 +173,15 @@ ExitCheckModule:
         If TimerSearch.Enabled = False Then Exit Sub
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display2"
         If _useTcp Then
-            s_xRaw = Modbus01H_TCP(g_iStation, 0, m_iDI, False)
+            sDIAllInBin = Modbus01H_TCP(g_iStation, 0, m_iDI, False)
         Else
             ' Over the serial line, inputs are read only after the module check passed with status
-            ' OK. Otherwise s_xRaw stays empty and is shown as all off. TCP reads without that
+            ' OK. Otherwise sDIAllInBin stays empty and is shown as all off. TCP reads without that
             ' condition.
             If g_sProtocol = "RTU" AndAlso flgCheckModule AndAlso g_strErrMessage = "OK" Then
-                s_xRaw = Modbus01H_RTU(g_iStation, 0, m_iDI, False)
+                sDIAllInBin = Modbus01H_RTU(g_iStation, 0, m_iDI, False)
             ElseIf g_sProtocol = "ASCII" AndAlso flgCheckModule AndAlso g_strErrMessage = "OK" Then
-                s_xRaw = Modbus01H_ASCII(g_iStation, 0, m_iDI, False)
+                sDIAllInBin = Modbus01H_ASCII(g_iStation, 0, m_iDI, False)
             End If
         End If
         If g_flgStopQuerying Then Exit Sub
@@ -200,31 +200,31 @@ ExitCheckModule:
         End If
 
         If m_iDI <= 8 Then
-            If s_xRaw = "" Then
-                s_xRaw = "00"
+            If sDIAllInBin = "" Then
+                sDIAllInBin = "00"
             End If
 
-            If s_xRaw <> "" Then
-                txtDI.Text = "0x" & s_xRaw
+            If sDIAllInBin <> "" Then
+                txtDI.Text = "0x" & sDIAllInBin
             Else
                 If g_isEthernetConnected = False Then
                     txtDI.Text = ""
                 End If
             End If
 
-            s_xRaw = HexToBin(s_xRaw)
-            s_xRaw = Reverse(s_xRaw)
+            sDIAllInBin = HexToBin(sDIAllInBin)
+            sDIAllInBin = Reverse(sDIAllInBin)
         Else
-            If s_xRaw = "" Then
-                s_xRaw = "0000"
+            If sDIAllInBin = "" Then
+                sDIAllInBin = "0000"
             End If
 
             ' The first byte holds inputs 0-7 and the second 8-15. The text shows the second byte
             ' first, so reply "3401" displays as 0x0134.
-            sDI1 = Mid(s_xRaw, 1, 2)
-            sDI2 = Mid(s_xRaw, 3, 2)
+            sDI1 = Mid(sDIAllInBin, 1, 2)
+            sDI2 = Mid(sDIAllInBin, 3, 2)
 
-            If s_xRaw <> "" Then
+            If sDIAllInBin <> "" Then
                 txtDI.Text = "0x" & sDI2 & sDI1
             Else
                 If g_isEthernetConnected = False Then
@@ -239,13 +239,13 @@ ExitCheckModule:
             sDI2 = HexToBin(sDI2)
             sDI2 = Reverse(sDI2)
 
-            s_xRaw = sDI1 & sDI2
+            sDIAllInBin = sDI1 & sDI2
         End If
 
         For iCount = 0 To m_iDI - 1
             ' Past the end of the string Mid gives "", which matches neither branch, so that lamp
             ' keeps its last image.
-            arrDI(iCount) = Mid(s_xRaw, iCount + 1, 1)
+            arrDI(iCount) = Mid(sDIAllInBin, iCount + 1, 1)
 
             If g_flgStopQuerying Then Exit Sub
 
@@ -273,12 +273,12 @@ ExitCheckModule:
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display3"
         If _useTcp Then
             ' Outputs are read as coils starting at address 16.
-            sAO = Modbus01H_TCP(g_iStation, 16, m_iDO, False)
+            sDOAllInBin = Modbus01H_TCP(g_iStation, 16, m_iDO, False)
         Else
             If g_sProtocol = "RTU" AndAlso flgCheckModule AndAlso g_strErrMessage = "OK" Then
-                sAO = Modbus01H_RTU(g_iStation, 16, m_iDO, False)
+                sDOAllInBin = Modbus01H_RTU(g_iStation, 16, m_iDO, False)
             ElseIf g_sProtocol = "ASCII" AndAlso flgCheckModule AndAlso g_strErrMessage = "OK" Then
-                sAO = Modbus01H_ASCII(g_iStation, 16, m_iDO, False)
+                sDOAllInBin = Modbus01H_ASCII(g_iStation, 16, m_iDO, False)
             End If
         End If
         If g_isEthernetConnected = False Then
@@ -295,29 +295,29 @@ ExitCheckModule:
         End If
 
         If m_iDO <= 8 Then
-            If sAO = "" Then
-                sAO = "00"
+            If sDOAllInBin = "" Then
+                sDOAllInBin = "00"
             End If
 
-            If sAO <> "" Then
-                txtDO.Text = "0x" & sAO
+            If sDOAllInBin <> "" Then
+                txtDO.Text = "0x" & sDOAllInBin
             Else
                 If g_isEthernetConnected = False Then
                     txtDO.Text = ""
                 End If
             End If
 
-            sAO = HexToBin(sAO)
-            sAO = Reverse(sAO)
+            sDOAllInBin = HexToBin(sDOAllInBin)
+            sDOAllInBin = Reverse(sDOAllInBin)
         Else
-            If sAO = "" Then
-                sAO = "0000"
+            If sDOAllInBin = "" Then
+                sDOAllInBin = "0000"
             End If
 
-            sDI1 = Mid(sAO, 1, 2)
-            sDI2 = Mid(sAO, 3, 2)
+            sDI1 = Mid(sDOAllInBin, 1, 2)
+            sDI2 = Mid(sDOAllInBin, 3, 2)
 
-            If sAO <> "" Then
+            If sDOAllInBin <> "" Then
                 txtDO.Text = "0x" & sDI2 & sDI1
             Else
                 If g_isEthernetConnected = False Then
@@ -332,11 +332,11 @@ ExitCheckModule:
             ' Buttons beyond that keep their last image.
             sDI2 = Strings.Left(Reverse(sDI2), 4)
 
-            sAO = sDI1 & sDI2
+            sDOAllInBin = sDI1 & sDI2
         End If
 
         For iCount = 0 To m_iDO - 1
-            arrDO(iCount) = Mid(sAO, iCount + 1, 1)
+            arrDO(iCount) = Mid(sDOAllInBin, iCount + 1, 1)
 
             If g_flgStopQuerying Then Exit Sub
 
