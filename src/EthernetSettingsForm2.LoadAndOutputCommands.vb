@@ -8,9 +8,9 @@ Partial Public Class EthernetSettingsForm2
     Public Sub frm1955_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Dim iLen As Integer
-        Dim sData, sIP1, sIP2, sIP3, sIP4, sInputField, sOutputField As String
+        Dim sData, sSN1, sSN2, sSN3, sSN4, sNodeCaption, sSN6 As String
         Dim v As Integer
-        Dim CSQInfo As String
+        Dim sSN5 As String
 
         Dim i As Integer
 
@@ -151,11 +151,11 @@ Partial Public Class EthernetSettingsForm2
         ' A "*" as the second character marks the node as editable. The field name then runs from
         ' character 4 to the end. Otherwise it is the text after the first ")".
         If Mid(g_SelectedNode.Text, 2, 1) = "*" Then
-            sInputField = Mid(g_SelectedNode.Text, 4, Len(g_SelectedNode.Text) - 3)
+            sNodeCaption = Mid(g_SelectedNode.Text, 4, Len(g_SelectedNode.Text) - 3)
             g_flgUpdate = True
         Else
             iLen = InStr(g_SelectedNode.Text, ")")
-            sInputField = Mid(g_SelectedNode.Text, iLen + 1, Len(g_SelectedNode.Text) - iLen)
+            sNodeCaption = Mid(g_SelectedNode.Text, iLen + 1, Len(g_SelectedNode.Text) - iLen)
             g_flgUpdate = False
         End If
 
@@ -226,14 +226,14 @@ Retry:
             ' The reply is split into six 4-character groups, one per register, at positions 1, 5,
             ' 9, 13, 17 and 21. A 24-character reply fills all six groups, and the serial number
             ' shows them joined by "-".
-            sIP1 = VB.Mid(sData, 1, 4)
-            sIP2 = VB.Mid(sData, 5, 4)
-            sIP3 = VB.Mid(sData, 9, 4)
-            sIP4 = VB.Mid(sData, 13, 4)
-            CSQInfo = VB.Mid(sData, 17, 4)
-            sOutputField = VB.Mid(sData, 21, 4)
+            sSN1 = VB.Mid(sData, 1, 4)
+            sSN2 = VB.Mid(sData, 5, 4)
+            sSN3 = VB.Mid(sData, 9, 4)
+            sSN4 = VB.Mid(sData, 13, 4)
+            sSN5 = VB.Mid(sData, 17, 4)
+            sSN6 = VB.Mid(sData, 21, 4)
 
-            lblSerialNumber.Text = sIP1 & "-" & sIP2 & "-" & sIP3 & "-" & sIP4 & "-" & CSQInfo & "-" & sOutputField
+            lblSerialNumber.Text = sSN1 & "-" & sSN2 & "-" & sSN3 & "-" & sSN4 & "-" & sSN5 & "-" & sSN6
         End If
 
         ' The read is tried again only when data came back but the status is "Error", with a 20 ms
