@@ -1,8 +1,8 @@
 Imports System.Threading
 Imports System.Net.Sockets
 
-' Comm parameters, timeout clearing and the monitor timer, brought over from the twin screen
-' EthernetSettingsForm2 (1955), which shares this screen's tabs, registers and alias blocks.
+' Comm parameters, timeout clearing and the monitor timer. EthernetSettingsForm2 (1955) has
+' the same tabs, registers and alias blocks as this screen.
 Partial Public Class EthernetSettingsForm
     Inherits Form
 

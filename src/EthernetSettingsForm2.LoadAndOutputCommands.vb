@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-' Load, DO, comm fail-safe toggles and restore, brought over from the twin screen
-' EthernetSettingsForm (1855), which shares this screen's tabs, registers and alias blocks.
+' Load, DO, comm fail-safe toggles and restore. EthernetSettingsForm (1855) has the same
+' tabs, registers and alias blocks as this screen.
 Partial Public Class EthernetSettingsForm2
     Inherits System.Windows.Forms.Form
     Public Sub frm1955_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

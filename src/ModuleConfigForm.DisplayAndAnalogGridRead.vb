@@ -1,9 +1,8 @@
 Partial Public Class ModuleConfigForm
     Inherits System.Windows.Forms.Form
 
-    ' The monitor pass and the grid reads of AI tabs 1 and 2, brought over from the twins of this
-    ' Ethernet 1012: DisplayDIDO from WiFiSettingsForm (1213, without its DO block: this module
-    ' has no DO) and ReadGridAI1/ReadGridAI2 from ModuleSettingsForm6 (1212).
+    ' The monitor pass and the grid reads of AI tabs 1 and 2 of this Ethernet 1012. DisplayDIDO
+    ' reads no DO block, as this module has no DO.
 
     ''' <summary>
     ''' Builds the type name from the reply: the first 4 characters are kept as text, and

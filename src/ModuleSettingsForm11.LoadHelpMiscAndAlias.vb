@@ -5,10 +5,9 @@ Imports VB = Microsoft.VisualBasic
 Imports System.Threading
 Imports System.Net.Sockets
 
-' The Load handler, written for this screen, and the members it shares with its twins:
-' SetIP, ConnectTcpClient and IsInitMode from ModuleConfigForm (1812), the thermocouple
-' offsets, CJC and sensor-table help from ModuleSettingsForm7 (1219), and the alias block
-' from ModuleSettingsForm13 (1951), here for the eight AI aliases at 1415.
+' The Load handler, the address and connect members (SetIP, ConnectTcpClient, IsInitMode),
+' the thermocouple offsets, CJC and sensor-table help, and the alias block, here for the
+' eight AI aliases at 1415.
 Partial Public Class ModuleSettingsForm11
     Inherits System.Windows.Forms.Form
 

@@ -3,8 +3,7 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 
-' The DI alias block (16 names at 1095), brought over from ModuleSettingsForm13 (1951), which
-' has the same alias tab.
+' The DI alias block: 16 names at 1095. ModuleSettingsForm13 (1951) has the same alias tab.
 Partial Public Class ModuleSettingsForm12
     Inherits System.Windows.Forms.Form
 
