@@ -31,11 +31,11 @@ Partial Public Class EthernetSettingsForm2
             Exit Sub
         End If
 
-        Dim lStartResp As Integer
-        Dim STR_MIN As String
+        Dim iTimeoutCFS As Integer
+        Dim sTimeoutCFS As String
         Dim iIndex As Integer
         Dim sCmdResp As String
-        Dim sCmdSend As String
+        Dim sExpectedEcho As String
         Dim sFSO As String
         Dim sFSO_Req As String
 
@@ -81,7 +81,7 @@ Partial Public Class EthernetSettingsForm2
         ' This is the reply expected from a multiple-coil write: start address and quantity as
         ' four hex digits each. For address 48 and 8 outputs that is "00300008". Any other reply
         ' counts as a failure.
-        sCmdSend = Strings.Right("000" & Hex(48), 4) & Strings.Right("000" & Hex(m_iDO), 4)
+        sExpectedEcho = Strings.Right("000" & Hex(48), 4) & Strings.Right("000" & Hex(m_iDO), 4)
 
         ' A lost COM link is detected by comparing the global status text. A mismatch here means
         ' the link is still up, and the reply is checked next.
@@ -90,23 +90,23 @@ Partial Public Class EthernetSettingsForm2
             Exit Sub
         End If
 
-        If Not (sCmdResp = sCmdSend) Then
+        If Not (sCmdResp = sExpectedEcho) Then
             ErrHandle()
             Exit Sub
         End If
 
         ' Text that passed the checks above may still be fractional, and CInt rounds it.
-        lStartResp = CInt(txtTimeoutCFS.Text)
-        STR_MIN = CStr(lStartResp)
+        iTimeoutCFS = CInt(txtTimeoutCFS.Text)
+        sTimeoutCFS = CStr(iTimeoutCFS)
         ' This is the expected echo of the written register value as four hex digits. A timeout of
         ' 300 gives "012C".
-        sCmdSend = Strings.Right("000" & Hex(STR_MIN), 4)
+        sExpectedEcho = Strings.Right("000" & Hex(sTimeoutCFS), 4)
 
         If _usingTcp Then
             ' The communication timeout is held in the single register at address 176.
-            sCmdResp = Modbus06H_TCP(0, 176, STR_MIN, False)
+            sCmdResp = Modbus06H_TCP(0, 176, sTimeoutCFS, False)
         Else
-            sCmdResp = Modbus06H_RTU(0, 176, STR_MIN, False)
+            sCmdResp = Modbus06H_RTU(0, 176, sTimeoutCFS, False)
         End If
 
         System.Threading.Thread.Sleep(10)
@@ -116,7 +116,7 @@ Partial Public Class EthernetSettingsForm2
             Exit Sub
         End If
 
-        If Not (sCmdResp = sCmdSend) Then
+        If Not (sCmdResp = sExpectedEcho) Then
             ErrHandle()
             Exit Sub
         End If
