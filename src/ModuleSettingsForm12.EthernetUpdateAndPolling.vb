@@ -101,7 +101,7 @@ Partial Public Class ModuleSettingsForm12
             Else
                 sResult = Modbus06H_RTU(g_iStation, 523, CStr(nData), False)
             End If
-            If g_strErrMessage <> OK_Renamed Then GoTo UpdateEthernet
+            If g_strErrMessage <> OKText Then GoTo UpdateEthernet
         End If
 
         '----------------------------------------------  write SSID
@@ -123,7 +123,7 @@ Partial Public Class ModuleSettingsForm12
             sResult = Modbus10H_RTU(g_iStation, 402, 32, sDataString)
         End If
 
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
 
@@ -147,7 +147,7 @@ Partial Public Class ModuleSettingsForm12
             sResult = Modbus10H_RTU(g_iStation, 499, 4, sDataString)
         End If
 
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
         '------------------------------------------ Subnet Mask
@@ -168,7 +168,7 @@ Partial Public Class ModuleSettingsForm12
             sResult = Modbus10H_RTU(g_iStation, 503, 4, sDataString)
         End If
 
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
 
@@ -190,7 +190,7 @@ Partial Public Class ModuleSettingsForm12
             sResult = Modbus10H_RTU(g_iStation, 507, 4, sDataString)
         End If
 
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
         '------------------------------------------ ID
@@ -200,7 +200,7 @@ Partial Public Class ModuleSettingsForm12
         Else
             sResult = Modbus06H_RTU(g_iStation, 511, CStr(nData), False)
         End If
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
         '------------------------------------------ Local Port
@@ -210,7 +210,7 @@ Partial Public Class ModuleSettingsForm12
         Else
             sResult = Modbus06H_RTU(g_iStation, 512, CStr(nData), False)
         End If
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
         '------------------------------------------ DHCP
@@ -225,7 +225,7 @@ Partial Public Class ModuleSettingsForm12
         Else
             sResult = Modbus06H_RTU(g_iStation, 514, CStr(nData), False)
         End If
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
         '------------------------------------------ Protocol
@@ -243,14 +243,14 @@ Partial Public Class ModuleSettingsForm12
         Else
             sResult = Modbus06H_RTU(g_iStation, 515, CStr(nData), False)
         End If
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             GoTo UpdateEthernet
         End If
 ' Every failed write jumps here, so the writes after it are skipped while registers already
 ' written keep their new values.
 UpdateEthernet:
         '------------------------------------------------------------------------------- UpdateEthernet
-        If g_strErrMessage <> OK_Renamed Then
+        If g_strErrMessage <> OKText Then
             SettingParams(TimerSearch)
             MsgBox(g_strErrMessage & VB.Space(10), MsgBoxStyle.Information, ATCText)
         Else
@@ -373,7 +373,7 @@ UpdateEthernet:
         If g_flgReloadFrom = True Then
             frm1851_Load(eventSender, eventArgs)
             g_flgReloadFrom = False
-            If g_strErrMessage <> OK_Renamed Then
+            If g_strErrMessage <> OKText Then
                 ClearDIDOForTimeout("Disconnected")
                 Exit Sub
             End If
@@ -398,13 +398,13 @@ UpdateEthernet:
 
         ' This message is cleared to OK and the tick is skipped, so polling carries on next time.
         If g_strErrMessage = g_str0921 Then
-            g_strErrMessage = OK_Renamed
+            g_strErrMessage = OKText
             Exit Sub
         ElseIf g_strErrMessage = COMText & CStr(g_iCOMPort) & " " & g_strIsDisconnected Then
             Exit Sub
         End If
 
-        If g_strErrMessage = OK_Renamed Then
+        If g_strErrMessage = OKText Then
 
             ' Parameters, version and Ethernet settings are read only when polling starts, not on
             ' every tick.
@@ -426,7 +426,7 @@ UpdateEthernet:
 
         ' The disconnect count is kept only for Ethernet and resets on any good tick.
         If g_isEthernetConnected = True Then
-            If g_strErrMessage = OK_Renamed Then
+            If g_strErrMessage = OKText Then
                 g_iDisconnectedCount = 0
             Else
                 g_iDisconnectedCount = g_iDisconnectedCount + 1

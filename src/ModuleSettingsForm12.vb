@@ -17,7 +17,7 @@ Partial Public Class ModuleSettingsForm12
     ''' </summary>
     Private m_Command As OleDbCommand
     Private m_Reader As OleDbDataReader
-    Private Const OK_Renamed As String = "OK"
+    Private Const OKText As String = "OK"
     Private Const ATCText As String = "Fabrikam"
     Private Const COMText As String = "COM"
 
