@@ -33,7 +33,7 @@ Partial Class AnalogOutputForm
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        ResultLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        lblAQ1PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         TabABA.BackColor = System.Drawing.SystemColors.Control
         TabABA.Controls.Add(Me.cmdAQ3ABA)
         TabABA.Controls.Add(Me.cmdAQ2ABA)

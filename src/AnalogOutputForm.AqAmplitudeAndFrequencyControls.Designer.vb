@@ -9,10 +9,10 @@ Partial Class AnalogOutputForm
     Friend WithEvents AbValueBox2 As System.Windows.Forms.TextBox
     Friend WithEvents AbValueBox1 As System.Windows.Forms.TextBox
     Friend WithEvents AbValueBox0 As System.Windows.Forms.TextBox
-    Friend WithEvents AbfGroupLabel2 As System.Windows.Forms.Label
-    Friend WithEvents AbfGroupLabel3 As System.Windows.Forms.Label
-    Friend WithEvents AbfGroupLabel0 As System.Windows.Forms.Label
-    Friend WithEvents AbfGroupLabel1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2ABFPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3ABFPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0ABFPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1ABFPOAO As System.Windows.Forms.Label
     Friend WithEvents lblAQ7PRCFS_percent As System.Windows.Forms.Label
     Friend WithEvents lblAQ3PRCFS_percent As System.Windows.Forms.Label
     Friend WithEvents lblAQ6PRCFS_percent As System.Windows.Forms.Label

@@ -11,7 +11,7 @@ Partial Public Class AnalogOutputForm
 	''' This handles the plain AQ0 button. The seventeen handlers differ only in tag, index, source
 	''' text box, limits and address.
 	''' </summary>
-	Private Sub cmdAQ0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton0.Click
+	Private Sub cmdAQ0_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ0.Click
 		' The wait cursor is set before the link check, so both the early exit and the normal path
 		' must put the default cursor back.
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -55,7 +55,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton1.Click
+	Private Sub cmdAQ1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ1.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -80,7 +80,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton2.Click
+	Private Sub cmdAQ2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ2.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -105,7 +105,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton3.Click
+	Private Sub cmdAQ3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ3.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -130,7 +130,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton4.Click
+	Private Sub cmdAQ4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ4.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -155,7 +155,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton5.Click
+	Private Sub cmdAQ5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ5.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -180,7 +180,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton6.Click
+	Private Sub cmdAQ6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ6.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then
@@ -205,7 +205,7 @@ Partial Public Class AnalogOutputForm
         TimerSearch.Enabled = True
 	End Sub
 
-	Private Sub cmdAQ7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuestionButton7.Click
+	Private Sub cmdAQ7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ7.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         If g_strErrMessage <> "OK" Then

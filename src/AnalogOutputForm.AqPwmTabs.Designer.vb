@@ -541,14 +541,14 @@ Partial Class AnalogOutputForm
         Me.TabPR.Controls.Add(Me.txtAQ2PR)
         Me.TabPR.Controls.Add(Me.txtAQ1PR)
         Me.TabPR.Controls.Add(Me.txtAQ0PR)
-        Me.TabPR.Controls.Add(Me.ResultLabel6)
-        Me.TabPR.Controls.Add(Me.ResultLabel7)
-        Me.TabPR.Controls.Add(Me.ResultLabel4)
-        Me.TabPR.Controls.Add(Me.ResultLabel5)
-        Me.TabPR.Controls.Add(Me.ResultLabel2)
-        Me.TabPR.Controls.Add(Me.ResultLabel3)
-        Me.TabPR.Controls.Add(Me.ResultLabel0)
-        Me.TabPR.Controls.Add(Me.ResultLabel1)
+        Me.TabPR.Controls.Add(Me.lblAQ6PR)
+        Me.TabPR.Controls.Add(Me.lblAQ7PR)
+        Me.TabPR.Controls.Add(Me.lblAQ4PR)
+        Me.TabPR.Controls.Add(Me.lblAQ5PR)
+        Me.TabPR.Controls.Add(Me.lblAQ2PR)
+        Me.TabPR.Controls.Add(Me.lblAQ3PR)
+        Me.TabPR.Controls.Add(Me.lblAQ0PR)
+        Me.TabPR.Controls.Add(Me.lblAQ1PR)
         Me.TabPR.Location = New System.Drawing.Point(4, 22)
         Me.TabPR.Name = "TabPR"
         Me.TabPR.Size = New System.Drawing.Size(698, 58)
@@ -835,92 +835,92 @@ Partial Class AnalogOutputForm
         Me.txtAQ0PR.TabIndex = 100
         Me.ToolTip1.SetToolTip(Me.txtAQ0PR, "0 ~ 100")
         '
-        'ResultLabel6
+        'lblAQ6PR
         '
-        Me.ResultLabel6.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel6.Location = New System.Drawing.Point(313, 32)
-        Me.ResultLabel6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel6.Name = "lblAQ6PR"
-        Me.ResultLabel6.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel6.TabIndex = 253
-        Me.ResultLabel6.Text = "AQ6"
-        Me.ResultLabel6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ6PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ6PR.Location = New System.Drawing.Point(313, 32)
+        Me.lblAQ6PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ6PR.Name = "lblAQ6PR"
+        Me.lblAQ6PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ6PR.TabIndex = 253
+        Me.lblAQ6PR.Text = "AQ6"
+        Me.lblAQ6PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel7
+        'lblAQ7PR
         '
-        Me.ResultLabel7.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel7.Location = New System.Drawing.Point(454, 32)
-        Me.ResultLabel7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel7.Name = "lblAQ7PR"
-        Me.ResultLabel7.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel7.TabIndex = 252
-        Me.ResultLabel7.Text = "AQ7"
-        Me.ResultLabel7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ7PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ7PR.Location = New System.Drawing.Point(454, 32)
+        Me.lblAQ7PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ7PR.Name = "lblAQ7PR"
+        Me.lblAQ7PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ7PR.TabIndex = 252
+        Me.lblAQ7PR.Text = "AQ7"
+        Me.lblAQ7PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel4
+        'lblAQ4PR
         '
-        Me.ResultLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel4.Location = New System.Drawing.Point(31, 32)
-        Me.ResultLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel4.Name = "lblAQ4PR"
-        Me.ResultLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel4.TabIndex = 251
-        Me.ResultLabel4.Text = "AQ4"
-        Me.ResultLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PR.Location = New System.Drawing.Point(31, 32)
+        Me.lblAQ4PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PR.Name = "lblAQ4PR"
+        Me.lblAQ4PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PR.TabIndex = 251
+        Me.lblAQ4PR.Text = "AQ4"
+        Me.lblAQ4PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel5
+        'lblAQ5PR
         '
-        Me.ResultLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel5.Location = New System.Drawing.Point(172, 32)
-        Me.ResultLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel5.Name = "lblAQ5PR"
-        Me.ResultLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel5.TabIndex = 250
-        Me.ResultLabel5.Text = "AQ5"
-        Me.ResultLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PR.Location = New System.Drawing.Point(172, 32)
+        Me.lblAQ5PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PR.Name = "lblAQ5PR"
+        Me.lblAQ5PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PR.TabIndex = 250
+        Me.lblAQ5PR.Text = "AQ5"
+        Me.lblAQ5PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel2
+        'lblAQ2PR
         '
-        Me.ResultLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel2.Location = New System.Drawing.Point(313, 10)
-        Me.ResultLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel2.Name = "lblAQ2PR"
-        Me.ResultLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel2.TabIndex = 249
-        Me.ResultLabel2.Text = "AQ2"
-        Me.ResultLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PR.Location = New System.Drawing.Point(313, 10)
+        Me.lblAQ2PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PR.Name = "lblAQ2PR"
+        Me.lblAQ2PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PR.TabIndex = 249
+        Me.lblAQ2PR.Text = "AQ2"
+        Me.lblAQ2PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel3
+        'lblAQ3PR
         '
-        Me.ResultLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel3.Location = New System.Drawing.Point(454, 10)
-        Me.ResultLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel3.Name = "lblAQ3PR"
-        Me.ResultLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel3.TabIndex = 248
-        Me.ResultLabel3.Text = "AQ3"
-        Me.ResultLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PR.Location = New System.Drawing.Point(454, 10)
+        Me.lblAQ3PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PR.Name = "lblAQ3PR"
+        Me.lblAQ3PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PR.TabIndex = 248
+        Me.lblAQ3PR.Text = "AQ3"
+        Me.lblAQ3PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel0
+        'lblAQ0PR
         '
-        Me.ResultLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel0.Location = New System.Drawing.Point(31, 10)
-        Me.ResultLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel0.Name = "lblAQ0PR"
-        Me.ResultLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel0.TabIndex = 247
-        Me.ResultLabel0.Text = "AQ0"
-        Me.ResultLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PR.Location = New System.Drawing.Point(31, 10)
+        Me.lblAQ0PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PR.Name = "lblAQ0PR"
+        Me.lblAQ0PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PR.TabIndex = 247
+        Me.lblAQ0PR.Text = "AQ0"
+        Me.lblAQ0PR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ResultLabel1
+        'lblAQ1PR
         '
-        Me.ResultLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ResultLabel1.Location = New System.Drawing.Point(172, 10)
-        Me.ResultLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ResultLabel1.Name = "lblAQ1PR"
-        Me.ResultLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.ResultLabel1.TabIndex = 246
-        Me.ResultLabel1.Text = "AQ1"
+        Me.lblAQ1PR.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PR.Location = New System.Drawing.Point(172, 10)
+        Me.lblAQ1PR.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PR.Name = "lblAQ1PR"
+        Me.lblAQ1PR.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PR.TabIndex = 246
+        Me.lblAQ1PR.Text = "AQ1"
     End Sub
 
 End Class

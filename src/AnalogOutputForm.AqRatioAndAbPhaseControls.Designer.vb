@@ -16,14 +16,14 @@ Partial Class AnalogOutputForm
     Friend WithEvents txtAQ2PR As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1PR As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0PR As System.Windows.Forms.TextBox
-    Friend WithEvents ResultLabel6 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel7 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel4 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel5 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel2 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel3 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel0 As System.Windows.Forms.Label
-    Friend WithEvents ResultLabel1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ6PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ7PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ4PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0PR As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1PR As System.Windows.Forms.Label
     Friend WithEvents TabABA As System.Windows.Forms.TabPage
     Friend WithEvents txtAQ3ABA As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ2ABA As System.Windows.Forms.TextBox
@@ -42,30 +42,30 @@ Partial Class AnalogOutputForm
     Friend WithEvents SectionFLabel3 As System.Windows.Forms.Label
     Friend WithEvents SectionFLabel0 As System.Windows.Forms.Label
     Friend WithEvents SectionFLabel1 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel7 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel6 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel5 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel4 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel3 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel2 As System.Windows.Forms.Label
-    Friend WithEvents QuestionLabel1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ7 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ6 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ4 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1 As System.Windows.Forms.Label
     Friend WithEvents txtAQ7 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ6 As System.Windows.Forms.TextBox
-    Friend WithEvents QuestionButton7 As System.Windows.Forms.Button
-    Friend WithEvents QuestionButton6 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ7 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ6 As System.Windows.Forms.Button
     Friend WithEvents txtAQ5 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ4 As System.Windows.Forms.TextBox
-    Friend WithEvents QuestionButton5 As System.Windows.Forms.Button
-    Friend WithEvents QuestionButton4 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ5 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ4 As System.Windows.Forms.Button
     Friend WithEvents txtAQ3 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ2 As System.Windows.Forms.TextBox
-    Friend WithEvents QuestionButton3 As System.Windows.Forms.Button
-    Friend WithEvents QuestionButton2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ3 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ2 As System.Windows.Forms.Button
     Friend WithEvents txtAQ1 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0 As System.Windows.Forms.TextBox
-    Friend WithEvents QuestionLabel0 As System.Windows.Forms.Label
-    Friend WithEvents QuestionButton1 As System.Windows.Forms.Button
-    Friend WithEvents QuestionButton0 As System.Windows.Forms.Button
+    Friend WithEvents lblAQ0 As System.Windows.Forms.Label
+    Friend WithEvents cmdAQ1 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0 As System.Windows.Forms.Button
     Friend WithEvents cmdAQ7PA As System.Windows.Forms.Button
     Friend WithEvents cmdAQ6PA As System.Windows.Forms.Button
     Friend WithEvents cmdAQ5PA As System.Windows.Forms.Button

@@ -300,23 +300,23 @@ Partial Public Class AnalogOutputForm
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ6PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfValue6Text.KeyPress
+    Private Sub txtAQ6PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ6PFPOAO.KeyPress
         Dim invalid As Integer
         If Asc(e.KeyChar) = 8 OrElse Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57 Then invalid = 0 Else invalid = 1
         If invalid <> 0 Then e.KeyChar = ChrW(0)
     End Sub
 
-    Private Sub txtAQ6PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue6Text.Leave
+    Private Sub txtAQ6PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ6PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ7PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfValue7Text.KeyPress
+    Private Sub txtAQ7PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ7PFPOAO.KeyPress
         Dim invalid As Integer
         If Asc(e.KeyChar) = 8 OrElse Asc(e.KeyChar) >= 48 AndAlso Asc(e.KeyChar) <= 57 Then invalid = 0 Else invalid = 1
         If invalid <> 0 Then e.KeyChar = ChrW(0)
     End Sub
 
-    Private Sub txtAQ7PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue7Text.Leave
+    Private Sub txtAQ7PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ7PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 

@@ -6,30 +6,30 @@ Partial Class AnalogOutputForm
 		Me.picModule = New System.Windows.Forms.Panel
 		Me.SSTabAQ = New System.Windows.Forms.TabControl
 		Me.TabAQ = New System.Windows.Forms.TabPage
-		Me.QuestionLabel7 = New System.Windows.Forms.Label
-		Me.QuestionLabel6 = New System.Windows.Forms.Label
-		Me.QuestionLabel5 = New System.Windows.Forms.Label
-		Me.QuestionLabel4 = New System.Windows.Forms.Label
-		Me.QuestionLabel3 = New System.Windows.Forms.Label
-		Me.QuestionLabel2 = New System.Windows.Forms.Label
-		Me.QuestionLabel1 = New System.Windows.Forms.Label
+		Me.lblAQ7 = New System.Windows.Forms.Label
+		Me.lblAQ6 = New System.Windows.Forms.Label
+		Me.lblAQ5 = New System.Windows.Forms.Label
+		Me.lblAQ4 = New System.Windows.Forms.Label
+		Me.lblAQ3 = New System.Windows.Forms.Label
+		Me.lblAQ2 = New System.Windows.Forms.Label
+		Me.lblAQ1 = New System.Windows.Forms.Label
 		Me.txtAQ7 = New System.Windows.Forms.TextBox
 		Me.txtAQ6 = New System.Windows.Forms.TextBox
-		Me.QuestionButton7 = New System.Windows.Forms.Button
-		Me.QuestionButton6 = New System.Windows.Forms.Button
+		Me.cmdAQ7 = New System.Windows.Forms.Button
+		Me.cmdAQ6 = New System.Windows.Forms.Button
 		Me.txtAQ5 = New System.Windows.Forms.TextBox
 		Me.txtAQ4 = New System.Windows.Forms.TextBox
-		Me.QuestionButton5 = New System.Windows.Forms.Button
-		Me.QuestionButton4 = New System.Windows.Forms.Button
+		Me.cmdAQ5 = New System.Windows.Forms.Button
+		Me.cmdAQ4 = New System.Windows.Forms.Button
 		Me.txtAQ3 = New System.Windows.Forms.TextBox
 		Me.txtAQ2 = New System.Windows.Forms.TextBox
-		Me.QuestionButton3 = New System.Windows.Forms.Button
-		Me.QuestionButton2 = New System.Windows.Forms.Button
+		Me.cmdAQ3 = New System.Windows.Forms.Button
+		Me.cmdAQ2 = New System.Windows.Forms.Button
 		Me.txtAQ1 = New System.Windows.Forms.TextBox
 		Me.txtAQ0 = New System.Windows.Forms.TextBox
-		Me.QuestionLabel0 = New System.Windows.Forms.Label
-		Me.QuestionButton1 = New System.Windows.Forms.Button
-		Me.QuestionButton0 = New System.Windows.Forms.Button
+		Me.lblAQ0 = New System.Windows.Forms.Label
+		Me.cmdAQ1 = New System.Windows.Forms.Button
+		Me.cmdAQ0 = New System.Windows.Forms.Button
 		Me.TabPA = New System.Windows.Forms.TabPage
 		Me.cmdAQ7PA = New System.Windows.Forms.Button
 		Me.cmdAQ6PA = New System.Windows.Forms.Button
@@ -105,14 +105,14 @@ Partial Class AnalogOutputForm
 		Me.txtAQ2PR = New System.Windows.Forms.TextBox
 		Me.txtAQ1PR = New System.Windows.Forms.TextBox
 		Me.txtAQ0PR = New System.Windows.Forms.TextBox
-		Me.ResultLabel6 = New System.Windows.Forms.Label
-		Me.ResultLabel7 = New System.Windows.Forms.Label
-		Me.ResultLabel4 = New System.Windows.Forms.Label
-		Me.ResultLabel5 = New System.Windows.Forms.Label
-		Me.ResultLabel2 = New System.Windows.Forms.Label
-		Me.ResultLabel3 = New System.Windows.Forms.Label
-		Me.ResultLabel0 = New System.Windows.Forms.Label
-		Me.ResultLabel1 = New System.Windows.Forms.Label
+		Me.lblAQ6PR = New System.Windows.Forms.Label
+		Me.lblAQ7PR = New System.Windows.Forms.Label
+		Me.lblAQ4PR = New System.Windows.Forms.Label
+		Me.lblAQ5PR = New System.Windows.Forms.Label
+		Me.lblAQ2PR = New System.Windows.Forms.Label
+		Me.lblAQ3PR = New System.Windows.Forms.Label
+		Me.lblAQ0PR = New System.Windows.Forms.Label
+		Me.lblAQ1PR = New System.Windows.Forms.Label
 		Me.TabABA = New System.Windows.Forms.TabPage
 		Me.cmdAQ3ABA = New System.Windows.Forms.Button
 		Me.cmdAQ2ABA = New System.Windows.Forms.Button
@@ -337,22 +337,22 @@ Partial Class AnalogOutputForm
 		Me.PfpoaoTabPage = New System.Windows.Forms.TabPage
 		Me.lblPFPOAO_Title = New System.Windows.Forms.Label
 		Me.lblPFPOAO = New System.Windows.Forms.Label
-		Me.PfValue7Text = New System.Windows.Forms.TextBox
-		Me.PfValue6Text = New System.Windows.Forms.TextBox
+		Me.txtAQ7PFPOAO = New System.Windows.Forms.TextBox
+		Me.txtAQ6PFPOAO = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox5 = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox4 = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox3 = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox2 = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox1 = New System.Windows.Forms.TextBox
 		Me.PfPoaoBox0 = New System.Windows.Forms.TextBox
-		Me.PrimaryLabel6 = New System.Windows.Forms.Label
-		Me.PrimaryLabel7 = New System.Windows.Forms.Label
-		Me.PrimaryLabel4 = New System.Windows.Forms.Label
-		Me.PrimaryLabel5 = New System.Windows.Forms.Label
-		Me.PrimaryLabel2 = New System.Windows.Forms.Label
-		Me.PrimaryLabel3 = New System.Windows.Forms.Label
-		Me.PrimaryLabel0 = New System.Windows.Forms.Label
-		Me.PrimaryLabel1 = New System.Windows.Forms.Label
+		Me.lblAQ6PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ7PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ4PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ5PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ2PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ3PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ0PFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ1PFPOAO = New System.Windows.Forms.Label
 		Me.TabPRPOAO = New System.Windows.Forms.TabPage
 		Me.lblAQ7PRPOAO_percent = New System.Windows.Forms.Label
 		Me.lblAQ3PRPOAO_percent = New System.Windows.Forms.Label
@@ -370,14 +370,14 @@ Partial Class AnalogOutputForm
 		Me.txtAQ2PRPOAO = New System.Windows.Forms.TextBox
 		Me.txtAQ1PRPOAO = New System.Windows.Forms.TextBox
 		Me.txtAQ0PRPOAO = New System.Windows.Forms.TextBox
-		Me.SecondaryLabel6 = New System.Windows.Forms.Label
-		Me.SecondaryLabel7 = New System.Windows.Forms.Label
-		Me.SecondaryLabel4 = New System.Windows.Forms.Label
-		Me.SecondaryLabel5 = New System.Windows.Forms.Label
-		Me.SecondaryLabel2 = New System.Windows.Forms.Label
-		Me.SecondaryLabel3 = New System.Windows.Forms.Label
-		Me.SecondaryLabel0 = New System.Windows.Forms.Label
-		Me.SecondaryLabel1 = New System.Windows.Forms.Label
+		Me.lblAQ6PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ7PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ4PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ5PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ2PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ3PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ0PRPOAO = New System.Windows.Forms.Label
+		Me.lblAQ1PRPOAO = New System.Windows.Forms.Label
 		Me.TabABAPOAO = New System.Windows.Forms.TabPage
 		Me.txtAQ3ABAPOAO = New System.Windows.Forms.TextBox
 		Me.txtAQ2ABAPOAO = New System.Windows.Forms.TextBox
@@ -394,10 +394,10 @@ Partial Class AnalogOutputForm
 		Me.AbValueBox2 = New System.Windows.Forms.TextBox
 		Me.AbValueBox1 = New System.Windows.Forms.TextBox
 		Me.AbValueBox0 = New System.Windows.Forms.TextBox
-		Me.AbfGroupLabel2 = New System.Windows.Forms.Label
-		Me.AbfGroupLabel3 = New System.Windows.Forms.Label
-		Me.AbfGroupLabel0 = New System.Windows.Forms.Label
-		Me.AbfGroupLabel1 = New System.Windows.Forms.Label
+		Me.lblAQ2ABFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ3ABFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ0ABFPOAO = New System.Windows.Forms.Label
+		Me.lblAQ1ABFPOAO = New System.Windows.Forms.Label
 		Me.TabABDPOAO = New System.Windows.Forms.TabPage
 		Me.grpAQ3ABDPOAO = New System.Windows.Forms.GroupBox
 		Me.optAQ31ABDPOAO = New System.Windows.Forms.RadioButton
@@ -562,30 +562,30 @@ Partial Class AnalogOutputForm
 		'TabAQ
 		'
 		Me.TabAQ.BackColor = System.Drawing.SystemColors.Control
-		Me.TabAQ.Controls.Add(Me.QuestionLabel7)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel6)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel5)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel4)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel3)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel2)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel1)
+		Me.TabAQ.Controls.Add(Me.lblAQ7)
+		Me.TabAQ.Controls.Add(Me.lblAQ6)
+		Me.TabAQ.Controls.Add(Me.lblAQ5)
+		Me.TabAQ.Controls.Add(Me.lblAQ4)
+		Me.TabAQ.Controls.Add(Me.lblAQ3)
+		Me.TabAQ.Controls.Add(Me.lblAQ2)
+		Me.TabAQ.Controls.Add(Me.lblAQ1)
 		Me.TabAQ.Controls.Add(Me.txtAQ7)
 		Me.TabAQ.Controls.Add(Me.txtAQ6)
-		Me.TabAQ.Controls.Add(Me.QuestionButton7)
-		Me.TabAQ.Controls.Add(Me.QuestionButton6)
+		Me.TabAQ.Controls.Add(Me.cmdAQ7)
+		Me.TabAQ.Controls.Add(Me.cmdAQ6)
 		Me.TabAQ.Controls.Add(Me.txtAQ5)
 		Me.TabAQ.Controls.Add(Me.txtAQ4)
-		Me.TabAQ.Controls.Add(Me.QuestionButton5)
-		Me.TabAQ.Controls.Add(Me.QuestionButton4)
+		Me.TabAQ.Controls.Add(Me.cmdAQ5)
+		Me.TabAQ.Controls.Add(Me.cmdAQ4)
 		Me.TabAQ.Controls.Add(Me.txtAQ3)
 		Me.TabAQ.Controls.Add(Me.txtAQ2)
-		Me.TabAQ.Controls.Add(Me.QuestionButton3)
-		Me.TabAQ.Controls.Add(Me.QuestionButton2)
+		Me.TabAQ.Controls.Add(Me.cmdAQ3)
+		Me.TabAQ.Controls.Add(Me.cmdAQ2)
 		Me.TabAQ.Controls.Add(Me.txtAQ1)
 		Me.TabAQ.Controls.Add(Me.txtAQ0)
-		Me.TabAQ.Controls.Add(Me.QuestionLabel0)
-		Me.TabAQ.Controls.Add(Me.QuestionButton1)
-		Me.TabAQ.Controls.Add(Me.QuestionButton0)
+		Me.TabAQ.Controls.Add(Me.lblAQ0)
+		Me.TabAQ.Controls.Add(Me.cmdAQ1)
+		Me.TabAQ.Controls.Add(Me.cmdAQ0)
 		Me.TabAQ.Location = New System.Drawing.Point(4, 22)
 		Me.TabAQ.Name = "TabAQ"
 		Me.TabAQ.Padding = New System.Windows.Forms.Padding(3)
@@ -593,82 +593,82 @@ Partial Class AnalogOutputForm
 		Me.TabAQ.TabIndex = 0
 		Me.TabAQ.Text = " AQ "
 		'
-		'QuestionLabel7
+		'lblAQ7
 		'
-		Me.QuestionLabel7.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel7.Location = New System.Drawing.Point(454, 32)
-		Me.QuestionLabel7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel7.Name = "lblAQ7"
-		Me.QuestionLabel7.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel7.TabIndex = 242
-		Me.QuestionLabel7.Text = "AQ7"
-		Me.QuestionLabel7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ7.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ7.Location = New System.Drawing.Point(454, 32)
+		Me.lblAQ7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ7.Name = "lblAQ7"
+		Me.lblAQ7.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ7.TabIndex = 242
+		Me.lblAQ7.Text = "AQ7"
+		Me.lblAQ7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel6
+		'lblAQ6
 		'
-		Me.QuestionLabel6.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel6.Location = New System.Drawing.Point(313, 32)
-		Me.QuestionLabel6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel6.Name = "lblAQ6"
-		Me.QuestionLabel6.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel6.TabIndex = 241
-		Me.QuestionLabel6.Text = "AQ6"
-		Me.QuestionLabel6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ6.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ6.Location = New System.Drawing.Point(313, 32)
+		Me.lblAQ6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ6.Name = "lblAQ6"
+		Me.lblAQ6.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ6.TabIndex = 241
+		Me.lblAQ6.Text = "AQ6"
+		Me.lblAQ6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel5
+		'lblAQ5
 		'
-		Me.QuestionLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel5.Location = New System.Drawing.Point(172, 32)
-		Me.QuestionLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel5.Name = "lblAQ5"
-		Me.QuestionLabel5.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel5.TabIndex = 240
-		Me.QuestionLabel5.Text = "AQ5"
-		Me.QuestionLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ5.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ5.Location = New System.Drawing.Point(172, 32)
+		Me.lblAQ5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ5.Name = "lblAQ5"
+		Me.lblAQ5.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ5.TabIndex = 240
+		Me.lblAQ5.Text = "AQ5"
+		Me.lblAQ5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel4
+		'lblAQ4
 		'
-		Me.QuestionLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel4.Location = New System.Drawing.Point(31, 32)
-		Me.QuestionLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel4.Name = "lblAQ4"
-		Me.QuestionLabel4.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel4.TabIndex = 239
-		Me.QuestionLabel4.Text = "AQ4"
-		Me.QuestionLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ4.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ4.Location = New System.Drawing.Point(31, 32)
+		Me.lblAQ4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ4.Name = "lblAQ4"
+		Me.lblAQ4.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ4.TabIndex = 239
+		Me.lblAQ4.Text = "AQ4"
+		Me.lblAQ4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel3
+		'lblAQ3
 		'
-		Me.QuestionLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel3.Location = New System.Drawing.Point(454, 10)
-		Me.QuestionLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel3.Name = "lblAQ3"
-		Me.QuestionLabel3.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel3.TabIndex = 238
-		Me.QuestionLabel3.Text = "AQ3"
-		Me.QuestionLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ3.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ3.Location = New System.Drawing.Point(454, 10)
+		Me.lblAQ3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ3.Name = "lblAQ3"
+		Me.lblAQ3.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ3.TabIndex = 238
+		Me.lblAQ3.Text = "AQ3"
+		Me.lblAQ3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel2
+		'lblAQ2
 		'
-		Me.QuestionLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel2.Location = New System.Drawing.Point(313, 10)
-		Me.QuestionLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel2.Name = "lblAQ2"
-		Me.QuestionLabel2.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel2.TabIndex = 237
-		Me.QuestionLabel2.Text = "AQ2"
-		Me.QuestionLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ2.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ2.Location = New System.Drawing.Point(313, 10)
+		Me.lblAQ2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ2.Name = "lblAQ2"
+		Me.lblAQ2.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ2.TabIndex = 237
+		Me.lblAQ2.Text = "AQ2"
+		Me.lblAQ2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionLabel1
+		'lblAQ1
 		'
-		Me.QuestionLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel1.Location = New System.Drawing.Point(172, 10)
-		Me.QuestionLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel1.Name = "lblAQ1"
-		Me.QuestionLabel1.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel1.TabIndex = 236
-		Me.QuestionLabel1.Text = "AQ1"
-		Me.QuestionLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ1.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ1.Location = New System.Drawing.Point(172, 10)
+		Me.lblAQ1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ1.Name = "lblAQ1"
+		Me.lblAQ1.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ1.TabIndex = 236
+		Me.lblAQ1.Text = "AQ1"
+		Me.lblAQ1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
 		'txtAQ7
 		'
@@ -692,27 +692,27 @@ Partial Class AnalogOutputForm
 		Me.txtAQ6.Size = New System.Drawing.Size(54, 21)
 		Me.txtAQ6.TabIndex = 112
 		'
-		'QuestionButton7
+		'cmdAQ7
 		'
-		Me.QuestionButton7.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton7.Location = New System.Drawing.Point(539, 29)
-		Me.QuestionButton7.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton7.Name = "cmdAQ7"
-		Me.QuestionButton7.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton7.TabIndex = 115
-		Me.QuestionButton7.Text = ".."
-		Me.QuestionButton7.UseVisualStyleBackColor = True
+		Me.cmdAQ7.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ7.Location = New System.Drawing.Point(539, 29)
+		Me.cmdAQ7.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ7.Name = "cmdAQ7"
+		Me.cmdAQ7.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ7.TabIndex = 115
+		Me.cmdAQ7.Text = ".."
+		Me.cmdAQ7.UseVisualStyleBackColor = True
 		'
-		'QuestionButton6
+		'cmdAQ6
 		'
-		Me.QuestionButton6.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton6.Location = New System.Drawing.Point(398, 29)
-		Me.QuestionButton6.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton6.Name = "cmdAQ6"
-		Me.QuestionButton6.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton6.TabIndex = 113
-		Me.QuestionButton6.Text = ".."
-		Me.QuestionButton6.UseVisualStyleBackColor = True
+		Me.cmdAQ6.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ6.Location = New System.Drawing.Point(398, 29)
+		Me.cmdAQ6.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ6.Name = "cmdAQ6"
+		Me.cmdAQ6.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ6.TabIndex = 113
+		Me.cmdAQ6.Text = ".."
+		Me.cmdAQ6.UseVisualStyleBackColor = True
 		'
 		'txtAQ5
 		'
@@ -736,27 +736,27 @@ Partial Class AnalogOutputForm
 		Me.txtAQ4.Size = New System.Drawing.Size(54, 21)
 		Me.txtAQ4.TabIndex = 108
 		'
-		'QuestionButton5
+		'cmdAQ5
 		'
-		Me.QuestionButton5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton5.Location = New System.Drawing.Point(257, 29)
-		Me.QuestionButton5.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton5.Name = "cmdAQ5"
-		Me.QuestionButton5.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton5.TabIndex = 111
-		Me.QuestionButton5.Text = ".."
-		Me.QuestionButton5.UseVisualStyleBackColor = True
+		Me.cmdAQ5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ5.Location = New System.Drawing.Point(257, 29)
+		Me.cmdAQ5.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ5.Name = "cmdAQ5"
+		Me.cmdAQ5.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ5.TabIndex = 111
+		Me.cmdAQ5.Text = ".."
+		Me.cmdAQ5.UseVisualStyleBackColor = True
 		'
-		'QuestionButton4
+		'cmdAQ4
 		'
-		Me.QuestionButton4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton4.Location = New System.Drawing.Point(116, 29)
-		Me.QuestionButton4.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton4.Name = "cmdAQ4"
-		Me.QuestionButton4.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton4.TabIndex = 109
-		Me.QuestionButton4.Text = ".."
-		Me.QuestionButton4.UseVisualStyleBackColor = True
+		Me.cmdAQ4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ4.Location = New System.Drawing.Point(116, 29)
+		Me.cmdAQ4.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ4.Name = "cmdAQ4"
+		Me.cmdAQ4.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ4.TabIndex = 109
+		Me.cmdAQ4.Text = ".."
+		Me.cmdAQ4.UseVisualStyleBackColor = True
 		'
 		'txtAQ3
 		'
@@ -780,27 +780,27 @@ Partial Class AnalogOutputForm
 		Me.txtAQ2.Size = New System.Drawing.Size(54, 21)
 		Me.txtAQ2.TabIndex = 104
 		'
-		'QuestionButton3
+		'cmdAQ3
 		'
-		Me.QuestionButton3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton3.Location = New System.Drawing.Point(539, 7)
-		Me.QuestionButton3.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton3.Name = "cmdAQ3"
-		Me.QuestionButton3.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton3.TabIndex = 107
-		Me.QuestionButton3.Text = ".."
-		Me.QuestionButton3.UseVisualStyleBackColor = True
+		Me.cmdAQ3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ3.Location = New System.Drawing.Point(539, 7)
+		Me.cmdAQ3.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ3.Name = "cmdAQ3"
+		Me.cmdAQ3.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ3.TabIndex = 107
+		Me.cmdAQ3.Text = ".."
+		Me.cmdAQ3.UseVisualStyleBackColor = True
 		'
-		'QuestionButton2
+		'cmdAQ2
 		'
-		Me.QuestionButton2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton2.Location = New System.Drawing.Point(398, 7)
-		Me.QuestionButton2.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton2.Name = "cmdAQ2"
-		Me.QuestionButton2.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton2.TabIndex = 105
-		Me.QuestionButton2.Text = ".."
-		Me.QuestionButton2.UseVisualStyleBackColor = True
+		Me.cmdAQ2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ2.Location = New System.Drawing.Point(398, 7)
+		Me.cmdAQ2.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ2.Name = "cmdAQ2"
+		Me.cmdAQ2.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ2.TabIndex = 105
+		Me.cmdAQ2.Text = ".."
+		Me.cmdAQ2.UseVisualStyleBackColor = True
 		'
 		'txtAQ1
 		'
@@ -824,38 +824,38 @@ Partial Class AnalogOutputForm
 		Me.txtAQ0.Size = New System.Drawing.Size(54, 21)
 		Me.txtAQ0.TabIndex = 100
 		'
-		'QuestionLabel0
+		'lblAQ0
 		'
-		Me.QuestionLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-		Me.QuestionLabel0.Location = New System.Drawing.Point(31, 10)
-		Me.QuestionLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-		Me.QuestionLabel0.Name = "lblAQ0"
-		Me.QuestionLabel0.Size = New System.Drawing.Size(29, 14)
-		Me.QuestionLabel0.TabIndex = 223
-		Me.QuestionLabel0.Text = "AQ0"
-		Me.QuestionLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+		Me.lblAQ0.Font = New System.Drawing.Font("Arial", 8.25!)
+		Me.lblAQ0.Location = New System.Drawing.Point(31, 10)
+		Me.lblAQ0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+		Me.lblAQ0.Name = "lblAQ0"
+		Me.lblAQ0.Size = New System.Drawing.Size(29, 14)
+		Me.lblAQ0.TabIndex = 223
+		Me.lblAQ0.Text = "AQ0"
+		Me.lblAQ0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 		'
-		'QuestionButton1
+		'cmdAQ1
 		'
-		Me.QuestionButton1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton1.Location = New System.Drawing.Point(257, 7)
-		Me.QuestionButton1.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton1.Name = "cmdAQ1"
-		Me.QuestionButton1.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton1.TabIndex = 103
-		Me.QuestionButton1.Text = ".."
-		Me.QuestionButton1.UseVisualStyleBackColor = True
+		Me.cmdAQ1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ1.Location = New System.Drawing.Point(257, 7)
+		Me.cmdAQ1.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ1.Name = "cmdAQ1"
+		Me.cmdAQ1.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ1.TabIndex = 103
+		Me.cmdAQ1.Text = ".."
+		Me.cmdAQ1.UseVisualStyleBackColor = True
 		'
-		'QuestionButton0
+		'cmdAQ0
 		'
-		Me.QuestionButton0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.QuestionButton0.Location = New System.Drawing.Point(116, 7)
-		Me.QuestionButton0.Margin = New System.Windows.Forms.Padding(2)
-		Me.QuestionButton0.Name = "cmdAQ0"
-		Me.QuestionButton0.Size = New System.Drawing.Size(21, 21)
-		Me.QuestionButton0.TabIndex = 101
-		Me.QuestionButton0.Text = ".."
-		Me.QuestionButton0.UseVisualStyleBackColor = True
+		Me.cmdAQ0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdAQ0.Location = New System.Drawing.Point(116, 7)
+		Me.cmdAQ0.Margin = New System.Windows.Forms.Padding(2)
+		Me.cmdAQ0.Name = "cmdAQ0"
+		Me.cmdAQ0.Size = New System.Drawing.Size(21, 21)
+		Me.cmdAQ0.TabIndex = 101
+		Me.cmdAQ0.Text = ".."
+		Me.cmdAQ0.UseVisualStyleBackColor = True
 		'
 		'TabPA
 		'

@@ -578,14 +578,14 @@ Partial Public Class AnalogOutputForm
             txtAQ7PAPOAO.Font = g_fFontA9
 
             PfpoaoTabPage.Font = g_fFontA8
-            PrimaryLabel0.Font = g_fFontA8
-            PrimaryLabel1.Font = g_fFontA8
-            PrimaryLabel2.Font = g_fFontA8
-            PrimaryLabel3.Font = g_fFontA8
-            PrimaryLabel4.Font = g_fFontA8
-            PrimaryLabel5.Font = g_fFontA8
-            PrimaryLabel6.Font = g_fFontA8
-            PrimaryLabel7.Font = g_fFontA8
+            lblAQ0PFPOAO.Font = g_fFontA8
+            lblAQ1PFPOAO.Font = g_fFontA8
+            lblAQ2PFPOAO.Font = g_fFontA8
+            lblAQ3PFPOAO.Font = g_fFontA8
+            lblAQ4PFPOAO.Font = g_fFontA8
+            lblAQ5PFPOAO.Font = g_fFontA8
+            lblAQ6PFPOAO.Font = g_fFontA8
+            lblAQ7PFPOAO.Font = g_fFontA8
 
             PfPoaoBox0.Font = g_fFontA9
             PfPoaoBox1.Font = g_fFontA9
@@ -593,21 +593,21 @@ Partial Public Class AnalogOutputForm
             PfPoaoBox3.Font = g_fFontA9
             PfPoaoBox4.Font = g_fFontA9
             PfPoaoBox5.Font = g_fFontA9
-            PfValue6Text.Font = g_fFontA9
-            PfValue7Text.Font = g_fFontA9
+            txtAQ6PFPOAO.Font = g_fFontA9
+            txtAQ7PFPOAO.Font = g_fFontA9
 
             lblPFPOAO_Title.Font = g_fFontA8
             lblPFPOAO.Font = g_fFontA8
 
             TabPRPOAO.Font = g_fFontA8
-            SecondaryLabel0.Font = g_fFontA8
-            SecondaryLabel1.Font = g_fFontA8
-            SecondaryLabel2.Font = g_fFontA8
-            SecondaryLabel3.Font = g_fFontA8
-            SecondaryLabel4.Font = g_fFontA8
-            SecondaryLabel5.Font = g_fFontA8
-            SecondaryLabel6.Font = g_fFontA8
-            SecondaryLabel7.Font = g_fFontA8
+            lblAQ0PRPOAO.Font = g_fFontA8
+            lblAQ1PRPOAO.Font = g_fFontA8
+            lblAQ2PRPOAO.Font = g_fFontA8
+            lblAQ3PRPOAO.Font = g_fFontA8
+            lblAQ4PRPOAO.Font = g_fFontA8
+            lblAQ5PRPOAO.Font = g_fFontA8
+            lblAQ6PRPOAO.Font = g_fFontA8
+            lblAQ7PRPOAO.Font = g_fFontA8
 
             lblAQ0PRPOAO_percent.Font = g_fFontA8
             lblAQ1PRPOAO_percent.Font = g_fFontA8
@@ -639,10 +639,10 @@ Partial Public Class AnalogOutputForm
             txtAQ3ABAPOAO.Font = g_fFontA9
 
             TabABFPOAO.Font = g_fFontA8
-            AbfGroupLabel0.Font = g_fFontA8
-            AbfGroupLabel1.Font = g_fFontA8
-            AbfGroupLabel2.Font = g_fFontA8
-            AbfGroupLabel3.Font = g_fFontA8
+            lblAQ0ABFPOAO.Font = g_fFontA8
+            lblAQ1ABFPOAO.Font = g_fFontA8
+            lblAQ2ABFPOAO.Font = g_fFontA8
+            lblAQ3ABFPOAO.Font = g_fFontA8
 
             AbValueBox0.Font = g_fFontA9
             AbValueBox1.Font = g_fFontA9
@@ -678,14 +678,14 @@ Partial Public Class AnalogOutputForm
             SSTabAQ.Font = g_fFontA8
 
             TabAQ.Font = g_fFontA8
-            QuestionLabel0.Font = g_fFontA8
-            QuestionLabel1.Font = g_fFontA8
-            QuestionLabel2.Font = g_fFontA8
-            QuestionLabel3.Font = g_fFontA8
-            QuestionLabel4.Font = g_fFontA8
-            QuestionLabel5.Font = g_fFontA8
-            QuestionLabel6.Font = g_fFontA8
-            QuestionLabel7.Font = g_fFontA8
+            lblAQ0.Font = g_fFontA8
+            lblAQ1.Font = g_fFontA8
+            lblAQ2.Font = g_fFontA8
+            lblAQ3.Font = g_fFontA8
+            lblAQ4.Font = g_fFontA8
+            lblAQ5.Font = g_fFontA8
+            lblAQ6.Font = g_fFontA8
+            lblAQ7.Font = g_fFontA8
 
             txtAQ0.Font = g_fFontA9
             txtAQ1.Font = g_fFontA9
@@ -735,14 +735,14 @@ Partial Public Class AnalogOutputForm
             PfTextBox7.Font = g_fFontA9
 
             TabPR.Font = g_fFontA8
-            ResultLabel0.Font = g_fFontA8
-            ResultLabel1.Font = g_fFontA8
-            ResultLabel2.Font = g_fFontA8
-            ResultLabel3.Font = g_fFontA8
-            ResultLabel4.Font = g_fFontA8
-            ResultLabel5.Font = g_fFontA8
-            ResultLabel6.Font = g_fFontA8
-            ResultLabel7.Font = g_fFontA8
+            lblAQ0PR.Font = g_fFontA8
+            lblAQ1PR.Font = g_fFontA8
+            lblAQ2PR.Font = g_fFontA8
+            lblAQ3PR.Font = g_fFontA8
+            lblAQ4PR.Font = g_fFontA8
+            lblAQ5PR.Font = g_fFontA8
+            lblAQ6PR.Font = g_fFontA8
+            lblAQ7PR.Font = g_fFontA8
 
             txtAQ0PR.Font = g_fFontA9
             txtAQ1PR.Font = g_fFontA9
@@ -889,8 +889,8 @@ Partial Public Class AnalogOutputForm
         PfPoaoBox3.Enabled = g_flgUpdate
         PfPoaoBox4.Enabled = g_flgUpdate
         PfPoaoBox5.Enabled = g_flgUpdate
-        PfValue6Text.Enabled = g_flgUpdate
-        PfValue7Text.Enabled = g_flgUpdate
+        txtAQ6PFPOAO.Enabled = g_flgUpdate
+        txtAQ7PFPOAO.Enabled = g_flgUpdate
         txtAQ0PRPOAO.Enabled = g_flgUpdate
         txtAQ1PRPOAO.Enabled = g_flgUpdate
         txtAQ2PRPOAO.Enabled = g_flgUpdate

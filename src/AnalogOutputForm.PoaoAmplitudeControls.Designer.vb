@@ -43,5 +43,5 @@ Partial Class AnalogOutputForm
     Friend WithEvents lblAQ0PAPOAO As System.Windows.Forms.Label
     Friend WithEvents lblAQ1PAPOAO As System.Windows.Forms.Label
     Friend WithEvents PfpoaoTabPage As System.Windows.Forms.TabPage
-    Friend WithEvents PfValue7Text As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ7PFPOAO As System.Windows.Forms.TextBox
 End Class

@@ -10,12 +10,12 @@ Partial Public Class AnalogOutputForm
     ''' The title label names the box that last got focus and is set before ValueChanged is called.
     ''' The TextChanged handlers below call ValueChanged without touching the label.
     ''' </summary>
-    Private Sub txtAQ6PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue6Text.GotFocus
-        lblPFPOAO_Title.Text = "AQ6" : ValueChanged(PfValue6Text)
+    Private Sub txtAQ6PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ6PFPOAO.GotFocus
+        lblPFPOAO_Title.Text = "AQ6" : ValueChanged(txtAQ6PFPOAO)
     End Sub
 
-    Private Sub txtAQ7PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue7Text.GotFocus
-        lblPFPOAO_Title.Text = "AQ7" : ValueChanged(PfValue7Text)
+    Private Sub txtAQ7PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ7PFPOAO.GotFocus
+        lblPFPOAO_Title.Text = "AQ7" : ValueChanged(txtAQ7PFPOAO)
     End Sub
 
     ''' <summary>
@@ -45,12 +45,12 @@ Partial Public Class AnalogOutputForm
     Private Sub txtAQ5PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPoaoBox5.TextChanged
         ValueChanged(PfPoaoBox5)
     End Sub
-    Private Sub txtAQ6PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue6Text.TextChanged
-        ValueChanged(PfValue6Text)
+    Private Sub txtAQ6PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ6PFPOAO.TextChanged
+        ValueChanged(txtAQ6PFPOAO)
     End Sub
 
-    Private Sub txtAQ7PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfValue7Text.TextChanged
-        ValueChanged(PfValue7Text)
+    Private Sub txtAQ7PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ7PFPOAO.TextChanged
+        ValueChanged(txtAQ7PFPOAO)
     End Sub
 
     ''' <summary>

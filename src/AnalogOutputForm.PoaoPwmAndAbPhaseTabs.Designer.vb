@@ -6,22 +6,22 @@ Partial Public Class AnalogOutputForm
 Private Sub InitializeComponentPart6()
 
         Me.PfpoaoTabPage.Controls.Add(Me.lblPFPOAO)
-        Me.PfpoaoTabPage.Controls.Add(Me.PfValue7Text)
-        Me.PfpoaoTabPage.Controls.Add(Me.PfValue6Text)
+        Me.PfpoaoTabPage.Controls.Add(Me.txtAQ7PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.txtAQ6PFPOAO)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox5)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox4)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox3)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox2)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox1)
         Me.PfpoaoTabPage.Controls.Add(Me.PfPoaoBox0)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel6)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel7)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel4)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel5)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel2)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel3)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel0)
-        Me.PfpoaoTabPage.Controls.Add(Me.PrimaryLabel1)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ6PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ7PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ4PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ5PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ2PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ3PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ0PFPOAO)
+        Me.PfpoaoTabPage.Controls.Add(Me.lblAQ1PFPOAO)
         Me.PfpoaoTabPage.Location = New System.Drawing.Point(4, 23)
         Me.PfpoaoTabPage.Name = "TabPFPOAO"
         Me.PfpoaoTabPage.Size = New System.Drawing.Size(402, 103)
@@ -47,27 +47,27 @@ Private Sub InitializeComponentPart6()
         Me.lblPFPOAO.Text = "(10000.00 Hz) [0.05ms/pulse]"
         Me.lblPFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'PfValue7Text
+        'txtAQ7PFPOAO
         '
-        Me.PfValue7Text.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfValue7Text.Location = New System.Drawing.Point(329, 40)
-        Me.PfValue7Text.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfValue7Text.MaxLength = 5
-        Me.PfValue7Text.Name = "txtAQ7PFPOAO"
-        Me.PfValue7Text.Size = New System.Drawing.Size(56, 21)
-        Me.PfValue7Text.TabIndex = 29
-        Me.ToolTip1.SetToolTip(Me.PfValue7Text, "10 ~ 10000")
+        Me.txtAQ7PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ7PFPOAO.Location = New System.Drawing.Point(329, 40)
+        Me.txtAQ7PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ7PFPOAO.MaxLength = 5
+        Me.txtAQ7PFPOAO.Name = "txtAQ7PFPOAO"
+        Me.txtAQ7PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ7PFPOAO.TabIndex = 29
+        Me.ToolTip1.SetToolTip(Me.txtAQ7PFPOAO, "10 ~ 10000")
         '
-        'PfValue6Text
+        'txtAQ6PFPOAO
         '
-        Me.PfValue6Text.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfValue6Text.Location = New System.Drawing.Point(234, 40)
-        Me.PfValue6Text.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfValue6Text.MaxLength = 5
-        Me.PfValue6Text.Name = "txtAQ6PFPOAO"
-        Me.PfValue6Text.Size = New System.Drawing.Size(56, 21)
-        Me.PfValue6Text.TabIndex = 28
-        Me.ToolTip1.SetToolTip(Me.PfValue6Text, "10 ~ 10000")
+        Me.txtAQ6PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ6PFPOAO.Location = New System.Drawing.Point(234, 40)
+        Me.txtAQ6PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ6PFPOAO.MaxLength = 5
+        Me.txtAQ6PFPOAO.Name = "txtAQ6PFPOAO"
+        Me.txtAQ6PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ6PFPOAO.TabIndex = 28
+        Me.ToolTip1.SetToolTip(Me.txtAQ6PFPOAO, "10 ~ 10000")
         '
         'PfPoaoBox5
         '
@@ -135,93 +135,93 @@ Private Sub InitializeComponentPart6()
         Me.PfPoaoBox0.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.PfPoaoBox0, "10 ~ 10000")
         '
-        'PrimaryLabel6
+        'lblAQ6PFPOAO
         '
-        Me.PrimaryLabel6.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel6.Location = New System.Drawing.Point(204, 43)
-        Me.PrimaryLabel6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel6.Name = "lblAQ6PFPOAO"
-        Me.PrimaryLabel6.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel6.TabIndex = 253
-        Me.PrimaryLabel6.Text = "AQ6"
-        Me.PrimaryLabel6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ6PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ6PFPOAO.Location = New System.Drawing.Point(204, 43)
+        Me.lblAQ6PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ6PFPOAO.Name = "lblAQ6PFPOAO"
+        Me.lblAQ6PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ6PFPOAO.TabIndex = 253
+        Me.lblAQ6PFPOAO.Text = "AQ6"
+        Me.lblAQ6PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel7
+        'lblAQ7PFPOAO
         '
-        Me.PrimaryLabel7.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel7.Location = New System.Drawing.Point(299, 43)
-        Me.PrimaryLabel7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel7.Name = "lblAQ7PFPOAO"
-        Me.PrimaryLabel7.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel7.TabIndex = 252
-        Me.PrimaryLabel7.Text = "AQ7"
-        Me.PrimaryLabel7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ7PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ7PFPOAO.Location = New System.Drawing.Point(299, 43)
+        Me.lblAQ7PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ7PFPOAO.Name = "lblAQ7PFPOAO"
+        Me.lblAQ7PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ7PFPOAO.TabIndex = 252
+        Me.lblAQ7PFPOAO.Text = "AQ7"
+        Me.lblAQ7PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel4
+        'lblAQ4PFPOAO
         '
-        Me.PrimaryLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel4.Location = New System.Drawing.Point(14, 43)
-        Me.PrimaryLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel4.Name = "lblAQ4PFPOAO"
-        Me.PrimaryLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel4.TabIndex = 251
-        Me.PrimaryLabel4.Text = "AQ4"
-        Me.PrimaryLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PFPOAO.Location = New System.Drawing.Point(14, 43)
+        Me.lblAQ4PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PFPOAO.Name = "lblAQ4PFPOAO"
+        Me.lblAQ4PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PFPOAO.TabIndex = 251
+        Me.lblAQ4PFPOAO.Text = "AQ4"
+        Me.lblAQ4PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel5
+        'lblAQ5PFPOAO
         '
-        Me.PrimaryLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel5.Location = New System.Drawing.Point(109, 43)
-        Me.PrimaryLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel5.Name = "lblAQ5PFPOAO"
-        Me.PrimaryLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel5.TabIndex = 250
-        Me.PrimaryLabel5.Text = "AQ5"
-        Me.PrimaryLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PFPOAO.Location = New System.Drawing.Point(109, 43)
+        Me.lblAQ5PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PFPOAO.Name = "lblAQ5PFPOAO"
+        Me.lblAQ5PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PFPOAO.TabIndex = 250
+        Me.lblAQ5PFPOAO.Text = "AQ5"
+        Me.lblAQ5PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel2
+        'lblAQ2PFPOAO
         '
-        Me.PrimaryLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel2.Location = New System.Drawing.Point(204, 17)
-        Me.PrimaryLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel2.Name = "lblAQ2PFPOAO"
-        Me.PrimaryLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel2.TabIndex = 249
-        Me.PrimaryLabel2.Text = "AQ2"
-        Me.PrimaryLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PFPOAO.Location = New System.Drawing.Point(204, 17)
+        Me.lblAQ2PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PFPOAO.Name = "lblAQ2PFPOAO"
+        Me.lblAQ2PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PFPOAO.TabIndex = 249
+        Me.lblAQ2PFPOAO.Text = "AQ2"
+        Me.lblAQ2PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel3
+        'lblAQ3PFPOAO
         '
-        Me.PrimaryLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel3.Location = New System.Drawing.Point(299, 17)
-        Me.PrimaryLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel3.Name = "lblAQ3PFPOAO"
-        Me.PrimaryLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel3.TabIndex = 248
-        Me.PrimaryLabel3.Text = "AQ3"
-        Me.PrimaryLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PFPOAO.Location = New System.Drawing.Point(299, 17)
+        Me.lblAQ3PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PFPOAO.Name = "lblAQ3PFPOAO"
+        Me.lblAQ3PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PFPOAO.TabIndex = 248
+        Me.lblAQ3PFPOAO.Text = "AQ3"
+        Me.lblAQ3PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel0
+        'lblAQ0PFPOAO
         '
-        Me.PrimaryLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel0.Location = New System.Drawing.Point(14, 17)
-        Me.PrimaryLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel0.Name = "lblAQ0PFPOAO"
-        Me.PrimaryLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel0.TabIndex = 247
-        Me.PrimaryLabel0.Text = "AQ0"
-        Me.PrimaryLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PFPOAO.Location = New System.Drawing.Point(14, 17)
+        Me.lblAQ0PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PFPOAO.Name = "lblAQ0PFPOAO"
+        Me.lblAQ0PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PFPOAO.TabIndex = 247
+        Me.lblAQ0PFPOAO.Text = "AQ0"
+        Me.lblAQ0PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PrimaryLabel1
+        'lblAQ1PFPOAO
         '
-        Me.PrimaryLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrimaryLabel1.Location = New System.Drawing.Point(109, 17)
-        Me.PrimaryLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrimaryLabel1.Name = "lblAQ1PFPOAO"
-        Me.PrimaryLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.PrimaryLabel1.TabIndex = 246
-        Me.PrimaryLabel1.Text = "AQ1"
-        Me.PrimaryLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PFPOAO.Location = New System.Drawing.Point(109, 17)
+        Me.lblAQ1PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PFPOAO.Name = "lblAQ1PFPOAO"
+        Me.lblAQ1PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PFPOAO.TabIndex = 246
+        Me.lblAQ1PFPOAO.Text = "AQ1"
+        Me.lblAQ1PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
 
         '
         'TabPRPOAO
@@ -243,14 +243,14 @@ Private Sub InitializeComponentPart6()
         Me.TabPRPOAO.Controls.Add(Me.txtAQ2PRPOAO)
         Me.TabPRPOAO.Controls.Add(Me.txtAQ1PRPOAO)
         Me.TabPRPOAO.Controls.Add(Me.txtAQ0PRPOAO)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel6)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel7)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel4)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel5)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel2)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel3)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel0)
-        Me.TabPRPOAO.Controls.Add(Me.SecondaryLabel1)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ6PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ7PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ4PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ5PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ2PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ3PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ0PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ1PRPOAO)
         Me.TabPRPOAO.Location = New System.Drawing.Point(4, 23)
         Me.TabPRPOAO.Name = "TabPRPOAO"
         Me.TabPRPOAO.Size = New System.Drawing.Size(402, 103)
@@ -441,93 +441,93 @@ Private Sub InitializeComponentPart6()
         Me.txtAQ0PRPOAO.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.txtAQ0PRPOAO, "0 ~ 100")
         '
-        'SecondaryLabel6
+        'lblAQ6PRPOAO
         '
-        Me.SecondaryLabel6.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel6.Location = New System.Drawing.Point(205, 53)
-        Me.SecondaryLabel6.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel6.Name = "lblAQ6PRPOAO"
-        Me.SecondaryLabel6.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel6.TabIndex = 253
-        Me.SecondaryLabel6.Text = "AQ6"
-        Me.SecondaryLabel6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ6PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ6PRPOAO.Location = New System.Drawing.Point(205, 53)
+        Me.lblAQ6PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ6PRPOAO.Name = "lblAQ6PRPOAO"
+        Me.lblAQ6PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ6PRPOAO.TabIndex = 253
+        Me.lblAQ6PRPOAO.Text = "AQ6"
+        Me.lblAQ6PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel7
+        'lblAQ7PRPOAO
         '
-        Me.SecondaryLabel7.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel7.Location = New System.Drawing.Point(298, 53)
-        Me.SecondaryLabel7.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel7.Name = "lblAQ7PRPOAO"
-        Me.SecondaryLabel7.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel7.TabIndex = 252
-        Me.SecondaryLabel7.Text = "AQ7"
-        Me.SecondaryLabel7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ7PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ7PRPOAO.Location = New System.Drawing.Point(298, 53)
+        Me.lblAQ7PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ7PRPOAO.Name = "lblAQ7PRPOAO"
+        Me.lblAQ7PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ7PRPOAO.TabIndex = 252
+        Me.lblAQ7PRPOAO.Text = "AQ7"
+        Me.lblAQ7PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel4
+        'lblAQ4PRPOAO
         '
-        Me.SecondaryLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel4.Location = New System.Drawing.Point(19, 53)
-        Me.SecondaryLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel4.Name = "lblAQ4PRPOAO"
-        Me.SecondaryLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel4.TabIndex = 251
-        Me.SecondaryLabel4.Text = "AQ4"
-        Me.SecondaryLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PRPOAO.Location = New System.Drawing.Point(19, 53)
+        Me.lblAQ4PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PRPOAO.Name = "lblAQ4PRPOAO"
+        Me.lblAQ4PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PRPOAO.TabIndex = 251
+        Me.lblAQ4PRPOAO.Text = "AQ4"
+        Me.lblAQ4PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel5
+        'lblAQ5PRPOAO
         '
-        Me.SecondaryLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel5.Location = New System.Drawing.Point(112, 53)
-        Me.SecondaryLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel5.Name = "lblAQ5PRPOAO"
-        Me.SecondaryLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel5.TabIndex = 250
-        Me.SecondaryLabel5.Text = "AQ5"
-        Me.SecondaryLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PRPOAO.Location = New System.Drawing.Point(112, 53)
+        Me.lblAQ5PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PRPOAO.Name = "lblAQ5PRPOAO"
+        Me.lblAQ5PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PRPOAO.TabIndex = 250
+        Me.lblAQ5PRPOAO.Text = "AQ5"
+        Me.lblAQ5PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel2
+        'lblAQ2PRPOAO
         '
-        Me.SecondaryLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel2.Location = New System.Drawing.Point(205, 27)
-        Me.SecondaryLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel2.Name = "lblAQ2PRPOAO"
-        Me.SecondaryLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel2.TabIndex = 249
-        Me.SecondaryLabel2.Text = "AQ2"
-        Me.SecondaryLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PRPOAO.Location = New System.Drawing.Point(205, 27)
+        Me.lblAQ2PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PRPOAO.Name = "lblAQ2PRPOAO"
+        Me.lblAQ2PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PRPOAO.TabIndex = 249
+        Me.lblAQ2PRPOAO.Text = "AQ2"
+        Me.lblAQ2PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel3
+        'lblAQ3PRPOAO
         '
-        Me.SecondaryLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel3.Location = New System.Drawing.Point(298, 27)
-        Me.SecondaryLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel3.Name = "lblAQ3PRPOAO"
-        Me.SecondaryLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel3.TabIndex = 248
-        Me.SecondaryLabel3.Text = "AQ3"
-        Me.SecondaryLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PRPOAO.Location = New System.Drawing.Point(298, 27)
+        Me.lblAQ3PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PRPOAO.Name = "lblAQ3PRPOAO"
+        Me.lblAQ3PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PRPOAO.TabIndex = 248
+        Me.lblAQ3PRPOAO.Text = "AQ3"
+        Me.lblAQ3PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel0
+        'lblAQ0PRPOAO
         '
-        Me.SecondaryLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel0.Location = New System.Drawing.Point(19, 27)
-        Me.SecondaryLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel0.Name = "lblAQ0PRPOAO"
-        Me.SecondaryLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel0.TabIndex = 247
-        Me.SecondaryLabel0.Text = "AQ0"
-        Me.SecondaryLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PRPOAO.Location = New System.Drawing.Point(19, 27)
+        Me.lblAQ0PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PRPOAO.Name = "lblAQ0PRPOAO"
+        Me.lblAQ0PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PRPOAO.TabIndex = 247
+        Me.lblAQ0PRPOAO.Text = "AQ0"
+        Me.lblAQ0PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabel1
+        'lblAQ1PRPOAO
         '
-        Me.SecondaryLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabel1.Location = New System.Drawing.Point(112, 27)
-        Me.SecondaryLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabel1.Name = "lblAQ1PRPOAO"
-        Me.SecondaryLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.SecondaryLabel1.TabIndex = 246
-        Me.SecondaryLabel1.Text = "AQ1"
-        Me.SecondaryLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PRPOAO.Location = New System.Drawing.Point(112, 27)
+        Me.lblAQ1PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PRPOAO.Name = "lblAQ1PRPOAO"
+        Me.lblAQ1PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PRPOAO.TabIndex = 246
+        Me.lblAQ1PRPOAO.Text = "AQ1"
+        Me.lblAQ1PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabABAPOAO
         '
@@ -643,10 +643,10 @@ Private Sub InitializeComponentPart6()
         Me.TabABFPOAO.Controls.Add(Me.AbValueBox2)
         Me.TabABFPOAO.Controls.Add(Me.AbValueBox1)
         Me.TabABFPOAO.Controls.Add(Me.AbValueBox0)
-        Me.TabABFPOAO.Controls.Add(Me.AbfGroupLabel2)
-        Me.TabABFPOAO.Controls.Add(Me.AbfGroupLabel3)
-        Me.TabABFPOAO.Controls.Add(Me.AbfGroupLabel0)
-        Me.TabABFPOAO.Controls.Add(Me.AbfGroupLabel1)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ2ABFPOAO)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ3ABFPOAO)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ0ABFPOAO)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ1ABFPOAO)
         Me.TabABFPOAO.Location = New System.Drawing.Point(4, 23)
         Me.TabABFPOAO.Name = "TabABFPOAO"
         Me.TabABFPOAO.Size = New System.Drawing.Size(402, 103)
@@ -721,49 +721,49 @@ Private Sub InitializeComponentPart6()
         Me.AbValueBox0.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.AbValueBox0, "10 ~ 10000")
         '
-        'AbfGroupLabel2
+        'lblAQ2ABFPOAO
         '
-        Me.AbfGroupLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.AbfGroupLabel2.Location = New System.Drawing.Point(51, 43)
-        Me.AbfGroupLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.AbfGroupLabel2.Name = "lblAQ2ABFPOAO"
-        Me.AbfGroupLabel2.Size = New System.Drawing.Size(65, 14)
-        Me.AbfGroupLabel2.TabIndex = 265
-        Me.AbfGroupLabel2.Text = "AB-Phase 2"
-        Me.AbfGroupLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2ABFPOAO.Location = New System.Drawing.Point(51, 43)
+        Me.lblAQ2ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2ABFPOAO.Name = "lblAQ2ABFPOAO"
+        Me.lblAQ2ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ2ABFPOAO.TabIndex = 265
+        Me.lblAQ2ABFPOAO.Text = "AB-Phase 2"
+        Me.lblAQ2ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'AbfGroupLabel3
+        'lblAQ3ABFPOAO
         '
-        Me.AbfGroupLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.AbfGroupLabel3.Location = New System.Drawing.Point(195, 43)
-        Me.AbfGroupLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.AbfGroupLabel3.Name = "lblAQ3ABFPOAO"
-        Me.AbfGroupLabel3.Size = New System.Drawing.Size(65, 14)
-        Me.AbfGroupLabel3.TabIndex = 264
-        Me.AbfGroupLabel3.Text = "AB-Phase 3"
-        Me.AbfGroupLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3ABFPOAO.Location = New System.Drawing.Point(195, 43)
+        Me.lblAQ3ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3ABFPOAO.Name = "lblAQ3ABFPOAO"
+        Me.lblAQ3ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ3ABFPOAO.TabIndex = 264
+        Me.lblAQ3ABFPOAO.Text = "AB-Phase 3"
+        Me.lblAQ3ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'AbfGroupLabel0
+        'lblAQ0ABFPOAO
         '
-        Me.AbfGroupLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.AbfGroupLabel0.Location = New System.Drawing.Point(51, 17)
-        Me.AbfGroupLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.AbfGroupLabel0.Name = "lblAQ0ABFPOAO"
-        Me.AbfGroupLabel0.Size = New System.Drawing.Size(65, 14)
-        Me.AbfGroupLabel0.TabIndex = 263
-        Me.AbfGroupLabel0.Text = "AB-Phase 0"
-        Me.AbfGroupLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0ABFPOAO.Location = New System.Drawing.Point(51, 17)
+        Me.lblAQ0ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0ABFPOAO.Name = "lblAQ0ABFPOAO"
+        Me.lblAQ0ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ0ABFPOAO.TabIndex = 263
+        Me.lblAQ0ABFPOAO.Text = "AB-Phase 0"
+        Me.lblAQ0ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'AbfGroupLabel1
+        'lblAQ1ABFPOAO
         '
-        Me.AbfGroupLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.AbfGroupLabel1.Location = New System.Drawing.Point(195, 17)
-        Me.AbfGroupLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.AbfGroupLabel1.Name = "lblAQ1ABFPOAO"
-        Me.AbfGroupLabel1.Size = New System.Drawing.Size(65, 14)
-        Me.AbfGroupLabel1.TabIndex = 262
-        Me.AbfGroupLabel1.Text = "AB-Phase 1"
-        Me.AbfGroupLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1ABFPOAO.Location = New System.Drawing.Point(195, 17)
+        Me.lblAQ1ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1ABFPOAO.Name = "lblAQ1ABFPOAO"
+        Me.lblAQ1ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ1ABFPOAO.TabIndex = 262
+        Me.lblAQ1ABFPOAO.Text = "AB-Phase 1"
+        Me.lblAQ1ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabABDPOAO
         '

@@ -158,10 +158,10 @@ Partial Public Class AnalogOutputForm
             PfPoaoBox5.Text = Val("&H" & sMsg)
 
             sMsg = Mid(sPOAO, 25, 4)
-            PfValue6Text.Text = Val("&H" & sMsg)
+            txtAQ6PFPOAO.Text = Val("&H" & sMsg)
 
             sMsg = Mid(sPOAO, 29, 4)
-            PfValue7Text.Text = Val("&H" & sMsg)
+            txtAQ7PFPOAO.Text = Val("&H" & sMsg)
         Else
             If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then RemoveModuleNodes(g_SelectedNode)
             If flgAlarm Then ClearFormForTimeout("Disconnected") : MsgBox(g_strErrMessage & Space(6), MsgBoxStyle.Exclamation, "ATC")

@@ -203,8 +203,8 @@ Partial Public Class AnalogOutputForm
         PfPoaoBox3.Text = Val(PfPoaoBox3.Text)
         PfPoaoBox4.Text = Val(PfPoaoBox4.Text)
         PfPoaoBox5.Text = Val(PfPoaoBox5.Text)
-        PfValue6Text.Text = Val(PfValue6Text.Text)
-        PfValue7Text.Text = Val(PfValue7Text.Text)
+        txtAQ6PFPOAO.Text = Val(txtAQ6PFPOAO.Text)
+        txtAQ7PFPOAO.Text = Val(txtAQ7PFPOAO.Text)
 
         ' These fields use 10 to 10000 instead of 0 to 4000. The upper limit still fits one
         ' register, since 10000 is &H2710.
@@ -262,18 +262,18 @@ Partial Public Class AnalogOutputForm
             Exit Sub
         End If
 
-        If Val(PfValue6Text.Text) < 10 OrElse Val(PfValue6Text.Text) > 10000 Then
+        If Val(txtAQ6PFPOAO.Text) < 10 OrElse Val(txtAQ6PFPOAO.Text) > 10000 Then
             TabSubPOAO.SelectedTab = PfpoaoTabPage
-            PfValue6Text.Focus()
+            txtAQ6PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & Space(1) & "10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Fabrikam")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If Val(PfValue7Text.Text) < 10 OrElse Val(PfValue7Text.Text) > 10000 Then
+        If Val(txtAQ7PFPOAO.Text) < 10 OrElse Val(txtAQ7PFPOAO.Text) > 10000 Then
             TabSubPOAO.SelectedTab = PfpoaoTabPage
-            PfValue7Text.Focus()
+            txtAQ7PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & Space(1) & "10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Fabrikam")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
@@ -593,11 +593,11 @@ Partial Public Class AnalogOutputForm
         sTxdMessage = CStr(iData)
         sByteSendString = sByteSendString & Strings.Right("000" & Hex(sTxdMessage), 4)
 
-        iData = PfValue6Text.Text
+        iData = txtAQ6PFPOAO.Text
         sTxdMessage = CStr(iData)
         sByteSendString = sByteSendString & Strings.Right("000" & Hex(sTxdMessage), 4)
 
-        iData = PfValue7Text.Text
+        iData = txtAQ7PFPOAO.Text
         sTxdMessage = CStr(iData)
         sByteSendString = sByteSendString & Strings.Right("000" & Hex(sTxdMessage), 4)
 
