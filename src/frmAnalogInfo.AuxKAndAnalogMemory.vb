@@ -14,459 +14,459 @@ Partial Public Class frmAnalogInfo
     ''' <summary>
     ''' Each bbN handler passes its own number to bb_Click. Handlers exist for 14 through 127.
     ''' </summary>
-    Private Sub bb14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button14.Click
+    Private Sub bb14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb14.Click
         Call bb_Click(14)
     End Sub
 
-    Private Sub bb15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button15.Click
+    Private Sub bb15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb15.Click
         Call bb_Click(15)
     End Sub
 
-    Private Sub bb16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton16.Click
+    Private Sub bb16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb16.Click
         Call bb_Click(16)
     End Sub
 
-    Private Sub bb17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton17.Click
+    Private Sub bb17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb17.Click
         Call bb_Click(17)
     End Sub
 
-    Private Sub bb18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton18.Click
+    Private Sub bb18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb18.Click
         Call bb_Click(18)
     End Sub
 
-    Private Sub bb19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton19.Click
+    Private Sub bb19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb19.Click
         Call bb_Click(19)
     End Sub
 
-    Private Sub bb20_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton20.Click
+    Private Sub bb20_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb20.Click
         Call bb_Click(20)
     End Sub
 
-    Private Sub bb21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton21.Click
+    Private Sub bb21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb21.Click
         Call bb_Click(21)
     End Sub
 
-    Private Sub bb22_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton22.Click
+    Private Sub bb22_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb22.Click
         Call bb_Click(22)
     End Sub
 
-    Private Sub bb23_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton23.Click
+    Private Sub bb23_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb23.Click
         Call bb_Click(23)
     End Sub
 
-    Private Sub bb24_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton24.Click
+    Private Sub bb24_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb24.Click
         Call bb_Click(24)
     End Sub
 
-    Private Sub bb25_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton25.Click
+    Private Sub bb25_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb25.Click
         Call bb_Click(25)
     End Sub
 
-    Private Sub bb26_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton26.Click
+    Private Sub bb26_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb26.Click
         Call bb_Click(26)
     End Sub
 
-    Private Sub bb27_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton27.Click
+    Private Sub bb27_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb27.Click
         Call bb_Click(27)
     End Sub
 
-    Private Sub bb28_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton28.Click
+    Private Sub bb28_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb28.Click
         Call bb_Click(28)
     End Sub
 
-    Private Sub bb29_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton29.Click
+    Private Sub bb29_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb29.Click
         Call bb_Click(29)
     End Sub
 
-    Private Sub bb30_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton30.Click
+    Private Sub bb30_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb30.Click
         Call bb_Click(30)
     End Sub
 
-    Private Sub bb31_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton31.Click
+    Private Sub bb31_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb31.Click
         Call bb_Click(31)
     End Sub
 
-    Private Sub bb32_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton32.Click
+    Private Sub bb32_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb32.Click
         Call bb_Click(32)
     End Sub
 
-    Private Sub bb33_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton33.Click
+    Private Sub bb33_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb33.Click
         Call bb_Click(33)
     End Sub
 
-    Private Sub bb34_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton34.Click
+    Private Sub bb34_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb34.Click
         Call bb_Click(34)
     End Sub
 
-    Private Sub bb35_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton35.Click
+    Private Sub bb35_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb35.Click
         Call bb_Click(35)
     End Sub
 
-    Private Sub bb36_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton36.Click
+    Private Sub bb36_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb36.Click
         Call bb_Click(36)
     End Sub
 
-    Private Sub bb37_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton37.Click
+    Private Sub bb37_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb37.Click
         Call bb_Click(37)
     End Sub
 
-    Private Sub bb38_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton38.Click
+    Private Sub bb38_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb38.Click
         Call bb_Click(38)
     End Sub
 
-    Private Sub bb39_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogButton39.Click
+    Private Sub bb39_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb39.Click
         Call bb_Click(39)
     End Sub
 
-    Private Sub bb40_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton40.Click
+    Private Sub bb40_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb40.Click
         Call bb_Click(40)
     End Sub
 
-    Private Sub bb41_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton41.Click
+    Private Sub bb41_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb41.Click
         Call bb_Click(41)
     End Sub
 
-    Private Sub bb42_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton42.Click
+    Private Sub bb42_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb42.Click
         Call bb_Click(42)
     End Sub
 
-    Private Sub bb43_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton43.Click
+    Private Sub bb43_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb43.Click
         Call bb_Click(43)
     End Sub
 
-    Private Sub bb44_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton44.Click
+    Private Sub bb44_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb44.Click
         Call bb_Click(44)
     End Sub
 
-    Private Sub bb45_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton45.Click
+    Private Sub bb45_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb45.Click
         Call bb_Click(45)
     End Sub
 
-    Private Sub bb46_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton46.Click
+    Private Sub bb46_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb46.Click
         Call bb_Click(46)
     End Sub
 
-    Private Sub bb47_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton47.Click
+    Private Sub bb47_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb47.Click
         Call bb_Click(47)
     End Sub
 
-    Private Sub bb48_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton48.Click
+    Private Sub bb48_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb48.Click
         Call bb_Click(48)
     End Sub
 
-    Private Sub bb49_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton49.Click
+    Private Sub bb49_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb49.Click
         Call bb_Click(49)
     End Sub
 
-    Private Sub bb50_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton50.Click
+    Private Sub bb50_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb50.Click
         Call bb_Click(50)
     End Sub
 
-    Private Sub bb51_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton51.Click
+    Private Sub bb51_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb51.Click
         Call bb_Click(51)
     End Sub
 
-    Private Sub bb52_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton52.Click
+    Private Sub bb52_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb52.Click
         Call bb_Click(52)
     End Sub
 
-    Private Sub bb53_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton53.Click
+    Private Sub bb53_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb53.Click
         Call bb_Click(53)
     End Sub
 
-    Private Sub bb54_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton54.Click
+    Private Sub bb54_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb54.Click
         Call bb_Click(54)
     End Sub
 
-    Private Sub bb55_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton55.Click
+    Private Sub bb55_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb55.Click
         Call bb_Click(55)
     End Sub
 
-    Private Sub bb56_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton56.Click
+    Private Sub bb56_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb56.Click
         Call bb_Click(56)
     End Sub
 
-    Private Sub bb57_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton57.Click
+    Private Sub bb57_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb57.Click
         Call bb_Click(57)
     End Sub
 
-    Private Sub bb58_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton58.Click
+    Private Sub bb58_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb58.Click
         Call bb_Click(58)
     End Sub
 
-    Private Sub bb59_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton59.Click
+    Private Sub bb59_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb59.Click
         Call bb_Click(59)
     End Sub
 
-    Private Sub bb60_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton60.Click
+    Private Sub bb60_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb60.Click
         Call bb_Click(60)
     End Sub
 
-    Private Sub bb61_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton61.Click
+    Private Sub bb61_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb61.Click
         Call bb_Click(61)
     End Sub
 
-    Private Sub bb62_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton62.Click
+    Private Sub bb62_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb62.Click
         Call bb_Click(62)
     End Sub
 
-    Private Sub bb63_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton63.Click
+    Private Sub bb63_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb63.Click
         Call bb_Click(63)
     End Sub
 
-    Private Sub bb64_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton64.Click
+    Private Sub bb64_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb64.Click
         Call bb_Click(64)
     End Sub
 
-    Private Sub bb65_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton65.Click
+    Private Sub bb65_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb65.Click
         Call bb_Click(65)
     End Sub
 
-    Private Sub bb66_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton66.Click
+    Private Sub bb66_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb66.Click
         Call bb_Click(66)
     End Sub
 
-    Private Sub bb67_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton67.Click
+    Private Sub bb67_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb67.Click
         Call bb_Click(67)
     End Sub
 
-    Private Sub bb68_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton68.Click
+    Private Sub bb68_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb68.Click
         Call bb_Click(68)
     End Sub
 
-    Private Sub bb69_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton69.Click
+    Private Sub bb69_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb69.Click
         Call bb_Click(69)
     End Sub
 
-    Private Sub bb70_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton70.Click
+    Private Sub bb70_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb70.Click
         Call bb_Click(70)
     End Sub
 
-    Private Sub bb71_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton71.Click
+    Private Sub bb71_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb71.Click
         Call bb_Click(71)
     End Sub
 
-    Private Sub bb72_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton72.Click
+    Private Sub bb72_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb72.Click
         Call bb_Click(72)
     End Sub
 
-    Private Sub bb73_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton73.Click
+    Private Sub bb73_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb73.Click
         Call bb_Click(73)
     End Sub
 
-    Private Sub bb74_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton74.Click
+    Private Sub bb74_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb74.Click
         Call bb_Click(74)
     End Sub
 
-    Private Sub bb75_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton75.Click
+    Private Sub bb75_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb75.Click
         Call bb_Click(75)
     End Sub
 
-    Private Sub bb76_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton76.Click
+    Private Sub bb76_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb76.Click
         Call bb_Click(76)
     End Sub
 
-    Private Sub bb77_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton77.Click
+    Private Sub bb77_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb77.Click
         Call bb_Click(77)
     End Sub
 
-    Private Sub bb78_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton78.Click
+    Private Sub bb78_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb78.Click
         Call bb_Click(78)
     End Sub
 
-    Private Sub bb79_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton79.Click
+    Private Sub bb79_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb79.Click
         Call bb_Click(79)
     End Sub
 
-    Private Sub bb80_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton80.Click
+    Private Sub bb80_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb80.Click
         Call bb_Click(80)
     End Sub
 
-    Private Sub bb81_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton81.Click
+    Private Sub bb81_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb81.Click
         Call bb_Click(81)
     End Sub
 
-    Private Sub bb82_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton82.Click
+    Private Sub bb82_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb82.Click
         Call bb_Click(82)
     End Sub
 
-    Private Sub bb83_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton83.Click
+    Private Sub bb83_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb83.Click
         Call bb_Click(83)
     End Sub
 
-    Private Sub bb84_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton84.Click
+    Private Sub bb84_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb84.Click
         Call bb_Click(84)
     End Sub
 
-    Private Sub bb85_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton85.Click
+    Private Sub bb85_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb85.Click
         Call bb_Click(85)
     End Sub
 
-    Private Sub bb86_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton86.Click
+    Private Sub bb86_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb86.Click
         Call bb_Click(86)
     End Sub
 
-    Private Sub bb87_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton87.Click
+    Private Sub bb87_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb87.Click
         Call bb_Click(87)
     End Sub
 
-    Private Sub bb88_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button88.Click
+    Private Sub bb88_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb88.Click
         Call bb_Click(88)
     End Sub
 
-    Private Sub bb89_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button89.Click
+    Private Sub bb89_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb89.Click
         Call bb_Click(89)
     End Sub
 
-    Private Sub bb90_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button90.Click
+    Private Sub bb90_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb90.Click
         Call bb_Click(90)
     End Sub
 
-    Private Sub bb91_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button91.Click
+    Private Sub bb91_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb91.Click
         Call bb_Click(91)
     End Sub
 
-    Private Sub bb92_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button92.Click
+    Private Sub bb92_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb92.Click
         Call bb_Click(92)
     End Sub
 
-    Private Sub bb93_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton93.Click
+    Private Sub bb93_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb93.Click
         Call bb_Click(93)
     End Sub
 
-    Private Sub bb94_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton94.Click
+    Private Sub bb94_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb94.Click
         Call bb_Click(94)
     End Sub
 
-    Private Sub bb95_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AnalogInfoButton95.Click
+    Private Sub bb95_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb95.Click
         Call bb_Click(95)
     End Sub
 
-    Private Sub bb96_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button96.Click
+    Private Sub bb96_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb96.Click
         Call bb_Click(96)
     End Sub
 
-    Private Sub bb97_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button97.Click
+    Private Sub bb97_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb97.Click
         Call bb_Click(97)
     End Sub
 
-    Private Sub bb98_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button98.Click
+    Private Sub bb98_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb98.Click
         Call bb_Click(98)
     End Sub
 
-    Private Sub bb99_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button99.Click
+    Private Sub bb99_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb99.Click
         Call bb_Click(99)
     End Sub
 
-    Private Sub bb100_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button100.Click
+    Private Sub bb100_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb100.Click
         Call bb_Click(100)
     End Sub
 
-    Private Sub bb101_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button101.Click
+    Private Sub bb101_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb101.Click
         Call bb_Click(101)
     End Sub
 
-    Private Sub bb102_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button102.Click
+    Private Sub bb102_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb102.Click
         Call bb_Click(102)
     End Sub
 
-    Private Sub bb103_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button103.Click
+    Private Sub bb103_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb103.Click
         Call bb_Click(103)
     End Sub
 
-    Private Sub bb104_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button104.Click
+    Private Sub bb104_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb104.Click
         Call bb_Click(104)
     End Sub
 
-    Private Sub bb105_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button105.Click
+    Private Sub bb105_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb105.Click
         Call bb_Click(105)
     End Sub
 
-    Private Sub bb106_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button106.Click
+    Private Sub bb106_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb106.Click
         Call bb_Click(106)
     End Sub
 
-    Private Sub bb107_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button107.Click
+    Private Sub bb107_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb107.Click
         Call bb_Click(107)
     End Sub
 
-    Private Sub bb108_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button108.Click
+    Private Sub bb108_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb108.Click
         Call bb_Click(108)
     End Sub
 
-    Private Sub bb109_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button109.Click
+    Private Sub bb109_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb109.Click
         Call bb_Click(109)
     End Sub
 
-    Private Sub bb110_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button110.Click
+    Private Sub bb110_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb110.Click
         Call bb_Click(110)
     End Sub
 
-    Private Sub bb111_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button111.Click
+    Private Sub bb111_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb111.Click
         Call bb_Click(111)
     End Sub
 
-    Private Sub bb112_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button112.Click
+    Private Sub bb112_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb112.Click
         Call bb_Click(112)
     End Sub
 
-    Private Sub bb113_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button113.Click
+    Private Sub bb113_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb113.Click
         Call bb_Click(113)
     End Sub
 
-    Private Sub bb114_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button114.Click
+    Private Sub bb114_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb114.Click
         Call bb_Click(114)
     End Sub
 
-    Private Sub bb115_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button115.Click
+    Private Sub bb115_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb115.Click
         Call bb_Click(115)
     End Sub
 
-    Private Sub bb116_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button116.Click
+    Private Sub bb116_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb116.Click
         Call bb_Click(116)
     End Sub
 
-    Private Sub bb117_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button117.Click
+    Private Sub bb117_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb117.Click
         Call bb_Click(117)
     End Sub
 
-    Private Sub bb118_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button118.Click
+    Private Sub bb118_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb118.Click
         Call bb_Click(118)
     End Sub
 
-    Private Sub bb119_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button119.Click
+    Private Sub bb119_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb119.Click
         Call bb_Click(119)
     End Sub
 
-    Private Sub bb120_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button120.Click
+    Private Sub bb120_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb120.Click
         Call bb_Click(120)
     End Sub
 
-    Private Sub bb121_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button121.Click
+    Private Sub bb121_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb121.Click
         Call bb_Click(121)
     End Sub
 
-    Private Sub bb122_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button122.Click
+    Private Sub bb122_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb122.Click
         Call bb_Click(122)
     End Sub
 
-    Private Sub bb123_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button123.Click
+    Private Sub bb123_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb123.Click
         Call bb_Click(123)
     End Sub
 
-    Private Sub bb124_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button124.Click
+    Private Sub bb124_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb124.Click
         Call bb_Click(124)
     End Sub
 
-    Private Sub bb125_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button125.Click
+    Private Sub bb125_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb125.Click
         Call bb_Click(125)
     End Sub
 
-    Private Sub bb126_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button126.Click
+    Private Sub bb126_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb126.Click
         Call bb_Click(126)
     End Sub
 
-    Private Sub bb127_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button127.Click
+    Private Sub bb127_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bb127.Click
         Call bb_Click(127)
     End Sub
 

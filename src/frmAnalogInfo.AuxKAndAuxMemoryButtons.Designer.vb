@@ -7,670 +7,670 @@ Partial Class frmAnalogInfo
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart4()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAnalogInfo))
-        Me.AnalogInfoButton53.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton55
-        '
-        Me.AnalogInfoButton55.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton55.Image = CType(resources.GetObject("bb55.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton55.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton55.Location = New System.Drawing.Point(414, 262)
-        Me.AnalogInfoButton55.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton55.Name = "bb55"
-        Me.AnalogInfoButton55.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton55.TabIndex = 629
-        Me.AnalogInfoButton55.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton55.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton54
-        '
-        Me.AnalogInfoButton54.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton54.Image = CType(resources.GetObject("bb54.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton54.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton54.Location = New System.Drawing.Point(449, 262)
-        Me.AnalogInfoButton54.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton54.Name = "bb54"
-        Me.AnalogInfoButton54.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton54.TabIndex = 628
-        Me.AnalogInfoButton54.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton54.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton40
-        '
-        Me.AnalogInfoButton40.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton40.Image = CType(resources.GetObject("bb40.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton40.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton40.Location = New System.Drawing.Point(659, 227)
-        Me.AnalogInfoButton40.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton40.Name = "bb40"
-        Me.AnalogInfoButton40.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton40.TabIndex = 614
-        Me.AnalogInfoButton40.Text = "40"
-        Me.AnalogInfoButton40.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton40.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton41
-        '
-        Me.AnalogInfoButton41.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton41.Image = CType(resources.GetObject("bb41.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton41.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton41.Location = New System.Drawing.Point(624, 227)
-        Me.AnalogInfoButton41.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton41.Name = "bb41"
-        Me.AnalogInfoButton41.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton41.TabIndex = 615
-        Me.AnalogInfoButton41.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton41.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton42
-        '
-        Me.AnalogInfoButton42.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton42.Image = CType(resources.GetObject("bb42.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton42.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton42.Location = New System.Drawing.Point(589, 227)
-        Me.AnalogInfoButton42.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton42.Name = "bb42"
-        Me.AnalogInfoButton42.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton42.TabIndex = 616
-        Me.AnalogInfoButton42.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton42.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton43
-        '
-        Me.AnalogInfoButton43.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton43.Image = CType(resources.GetObject("bb43.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton43.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton43.Location = New System.Drawing.Point(554, 227)
-        Me.AnalogInfoButton43.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton43.Name = "bb43"
-        Me.AnalogInfoButton43.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton43.TabIndex = 617
-        Me.AnalogInfoButton43.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton43.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton44
-        '
-        Me.AnalogInfoButton44.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton44.Image = CType(resources.GetObject("bb44.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton44.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton44.Location = New System.Drawing.Point(519, 227)
-        Me.AnalogInfoButton44.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton44.Name = "bb44"
-        Me.AnalogInfoButton44.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton44.TabIndex = 618
-        Me.AnalogInfoButton44.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton44.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton45
-        '
-        Me.AnalogInfoButton45.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton45.Image = CType(resources.GetObject("bb45.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton45.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton45.Location = New System.Drawing.Point(484, 227)
-        Me.AnalogInfoButton45.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton45.Name = "bb45"
-        Me.AnalogInfoButton45.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton45.TabIndex = 619
-        Me.AnalogInfoButton45.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton45.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton47
-        '
-        Me.AnalogInfoButton47.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton47.Image = CType(resources.GetObject("bb47.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton47.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton47.Location = New System.Drawing.Point(414, 227)
-        Me.AnalogInfoButton47.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton47.Name = "bb47"
-        Me.AnalogInfoButton47.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton47.TabIndex = 621
-        Me.AnalogInfoButton47.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton47.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton46
-        '
-        Me.AnalogInfoButton46.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton46.Image = CType(resources.GetObject("bb46.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton46.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton46.Location = New System.Drawing.Point(449, 227)
-        Me.AnalogInfoButton46.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton46.Name = "bb46"
-        Me.AnalogInfoButton46.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton46.TabIndex = 620
-        Me.AnalogInfoButton46.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton46.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton32
-        '
-        Me.AnalogInfoButton32.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton32.Image = CType(resources.GetObject("bb32.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton32.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton32.Location = New System.Drawing.Point(659, 192)
-        Me.AnalogInfoButton32.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton32.Name = "bb32"
-        Me.AnalogInfoButton32.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton32.TabIndex = 606
-        Me.AnalogInfoButton32.Text = "32"
-        Me.AnalogInfoButton32.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton32.UseVisualStyleBackColor = True
-        '
-        'AnalogInfoButton33
-        '
-        Me.AnalogInfoButton33.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogInfoButton33.Image = CType(resources.GetObject("bb33.Image"), System.Drawing.Image)
-        Me.AnalogInfoButton33.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogInfoButton33.Location = New System.Drawing.Point(624, 192)
-        Me.AnalogInfoButton33.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogInfoButton33.Name = "bb33"
-        Me.AnalogInfoButton33.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogInfoButton33.TabIndex = 607
-        Me.AnalogInfoButton33.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogInfoButton33.UseVisualStyleBackColor = True
-        '
-        'AnalogButton34
-        '
-        Me.AnalogButton34.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton34.Image = CType(resources.GetObject("bb34.Image"), System.Drawing.Image)
-        Me.AnalogButton34.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton34.Location = New System.Drawing.Point(589, 192)
-        Me.AnalogButton34.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton34.Name = "bb34"
-        Me.AnalogButton34.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton34.TabIndex = 608
-        Me.AnalogButton34.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton34.UseVisualStyleBackColor = True
-        '
-        'AnalogButton35
-        '
-        Me.AnalogButton35.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton35.Image = CType(resources.GetObject("bb35.Image"), System.Drawing.Image)
-        Me.AnalogButton35.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton35.Location = New System.Drawing.Point(554, 192)
-        Me.AnalogButton35.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton35.Name = "bb35"
-        Me.AnalogButton35.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton35.TabIndex = 609
-        Me.AnalogButton35.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton35.UseVisualStyleBackColor = True
-        '
-        'AnalogButton36
-        '
-        Me.AnalogButton36.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton36.Image = CType(resources.GetObject("bb36.Image"), System.Drawing.Image)
-        Me.AnalogButton36.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton36.Location = New System.Drawing.Point(519, 192)
-        Me.AnalogButton36.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton36.Name = "bb36"
-        Me.AnalogButton36.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton36.TabIndex = 610
-        Me.AnalogButton36.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton36.UseVisualStyleBackColor = True
-        '
-        'AnalogButton37
-        '
-        Me.AnalogButton37.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton37.Image = CType(resources.GetObject("bb37.Image"), System.Drawing.Image)
-        Me.AnalogButton37.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton37.Location = New System.Drawing.Point(484, 192)
-        Me.AnalogButton37.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton37.Name = "bb37"
-        Me.AnalogButton37.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton37.TabIndex = 611
-        Me.AnalogButton37.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton37.UseVisualStyleBackColor = True
-        '
-        'AnalogButton39
-        '
-        Me.AnalogButton39.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton39.Image = CType(resources.GetObject("bb39.Image"), System.Drawing.Image)
-        Me.AnalogButton39.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton39.Location = New System.Drawing.Point(414, 192)
-        Me.AnalogButton39.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton39.Name = "bb39"
-        Me.AnalogButton39.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton39.TabIndex = 613
-        Me.AnalogButton39.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton39.UseVisualStyleBackColor = True
-        '
-        'AnalogButton38
-        '
-        Me.AnalogButton38.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton38.Image = CType(resources.GetObject("bb38.Image"), System.Drawing.Image)
-        Me.AnalogButton38.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton38.Location = New System.Drawing.Point(449, 192)
-        Me.AnalogButton38.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton38.Name = "bb38"
-        Me.AnalogButton38.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton38.TabIndex = 612
-        Me.AnalogButton38.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton38.UseVisualStyleBackColor = True
-        '
-        'AnalogButton24
-        '
-        Me.AnalogButton24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton24.Image = CType(resources.GetObject("bb24.Image"), System.Drawing.Image)
-        Me.AnalogButton24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton24.Location = New System.Drawing.Point(659, 157)
-        Me.AnalogButton24.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton24.Name = "bb24"
-        Me.AnalogButton24.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton24.TabIndex = 598
-        Me.AnalogButton24.Text = "24"
-        Me.AnalogButton24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton24.UseVisualStyleBackColor = True
-        '
-        'AnalogButton25
-        '
-        Me.AnalogButton25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton25.Image = CType(resources.GetObject("bb25.Image"), System.Drawing.Image)
-        Me.AnalogButton25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton25.Location = New System.Drawing.Point(624, 157)
-        Me.AnalogButton25.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton25.Name = "bb25"
-        Me.AnalogButton25.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton25.TabIndex = 599
-        Me.AnalogButton25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton25.UseVisualStyleBackColor = True
-        '
-        'AnalogButton26
-        '
-        Me.AnalogButton26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton26.Image = CType(resources.GetObject("bb26.Image"), System.Drawing.Image)
-        Me.AnalogButton26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton26.Location = New System.Drawing.Point(589, 157)
-        Me.AnalogButton26.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton26.Name = "bb26"
-        Me.AnalogButton26.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton26.TabIndex = 600
-        Me.AnalogButton26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton26.UseVisualStyleBackColor = True
-        '
-        'AnalogButton27
-        '
-        Me.AnalogButton27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton27.Image = CType(resources.GetObject("bb27.Image"), System.Drawing.Image)
-        Me.AnalogButton27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton27.Location = New System.Drawing.Point(554, 157)
-        Me.AnalogButton27.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton27.Name = "bb27"
-        Me.AnalogButton27.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton27.TabIndex = 601
-        Me.AnalogButton27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton27.UseVisualStyleBackColor = True
-        '
-        'AnalogButton28
-        '
-        Me.AnalogButton28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton28.Image = CType(resources.GetObject("bb28.Image"), System.Drawing.Image)
-        Me.AnalogButton28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton28.Location = New System.Drawing.Point(519, 157)
-        Me.AnalogButton28.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton28.Name = "bb28"
-        Me.AnalogButton28.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton28.TabIndex = 602
-        Me.AnalogButton28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton28.UseVisualStyleBackColor = True
-        '
-        'AnalogButton29
-        '
-        Me.AnalogButton29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton29.Image = CType(resources.GetObject("bb29.Image"), System.Drawing.Image)
-        Me.AnalogButton29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton29.Location = New System.Drawing.Point(484, 157)
-        Me.AnalogButton29.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton29.Name = "bb29"
-        Me.AnalogButton29.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton29.TabIndex = 603
-        Me.AnalogButton29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton29.UseVisualStyleBackColor = True
-        '
-        'AnalogButton31
-        '
-        Me.AnalogButton31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton31.Image = CType(resources.GetObject("bb31.Image"), System.Drawing.Image)
-        Me.AnalogButton31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton31.Location = New System.Drawing.Point(414, 157)
-        Me.AnalogButton31.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton31.Name = "bb31"
-        Me.AnalogButton31.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton31.TabIndex = 605
-        Me.AnalogButton31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton31.UseVisualStyleBackColor = True
-        '
-        'AnalogButton30
-        '
-        Me.AnalogButton30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton30.Image = CType(resources.GetObject("bb30.Image"), System.Drawing.Image)
-        Me.AnalogButton30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton30.Location = New System.Drawing.Point(449, 157)
-        Me.AnalogButton30.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton30.Name = "bb30"
-        Me.AnalogButton30.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton30.TabIndex = 604
-        Me.AnalogButton30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton30.UseVisualStyleBackColor = True
-        '
-        'AnalogButton16
-        '
-        Me.AnalogButton16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton16.Image = CType(resources.GetObject("bb16.Image"), System.Drawing.Image)
-        Me.AnalogButton16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton16.Location = New System.Drawing.Point(659, 122)
-        Me.AnalogButton16.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton16.Name = "bb16"
-        Me.AnalogButton16.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton16.TabIndex = 590
-        Me.AnalogButton16.Text = "16"
-        Me.AnalogButton16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton16.UseVisualStyleBackColor = True
-        '
-        'AnalogButton17
-        '
-        Me.AnalogButton17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton17.Image = CType(resources.GetObject("bb17.Image"), System.Drawing.Image)
-        Me.AnalogButton17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton17.Location = New System.Drawing.Point(624, 122)
-        Me.AnalogButton17.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton17.Name = "bb17"
-        Me.AnalogButton17.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton17.TabIndex = 591
-        Me.AnalogButton17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton17.UseVisualStyleBackColor = True
-        '
-        'AnalogButton18
-        '
-        Me.AnalogButton18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton18.Image = CType(resources.GetObject("bb18.Image"), System.Drawing.Image)
-        Me.AnalogButton18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton18.Location = New System.Drawing.Point(589, 122)
-        Me.AnalogButton18.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton18.Name = "bb18"
-        Me.AnalogButton18.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton18.TabIndex = 592
-        Me.AnalogButton18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton18.UseVisualStyleBackColor = True
-        '
-        'AnalogButton19
-        '
-        Me.AnalogButton19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton19.Image = CType(resources.GetObject("bb19.Image"), System.Drawing.Image)
-        Me.AnalogButton19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton19.Location = New System.Drawing.Point(554, 122)
-        Me.AnalogButton19.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton19.Name = "bb19"
-        Me.AnalogButton19.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton19.TabIndex = 593
-        Me.AnalogButton19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton19.UseVisualStyleBackColor = True
-        '
-        'AnalogButton20
-        '
-        Me.AnalogButton20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton20.Image = CType(resources.GetObject("bb20.Image"), System.Drawing.Image)
-        Me.AnalogButton20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton20.Location = New System.Drawing.Point(519, 122)
-        Me.AnalogButton20.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton20.Name = "bb20"
-        Me.AnalogButton20.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton20.TabIndex = 594
-        Me.AnalogButton20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton20.UseVisualStyleBackColor = True
-        '
-        'AnalogButton21
-        '
-        Me.AnalogButton21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton21.Image = CType(resources.GetObject("bb21.Image"), System.Drawing.Image)
-        Me.AnalogButton21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton21.Location = New System.Drawing.Point(484, 122)
-        Me.AnalogButton21.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton21.Name = "bb21"
-        Me.AnalogButton21.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton21.TabIndex = 595
-        Me.AnalogButton21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton21.UseVisualStyleBackColor = True
-        '
-        'AnalogButton23
-        '
-        Me.AnalogButton23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton23.Image = CType(resources.GetObject("bb23.Image"), System.Drawing.Image)
-        Me.AnalogButton23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton23.Location = New System.Drawing.Point(414, 122)
-        Me.AnalogButton23.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton23.Name = "bb23"
-        Me.AnalogButton23.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton23.TabIndex = 597
-        Me.AnalogButton23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton23.UseVisualStyleBackColor = True
-        '
-        'AnalogButton22
-        '
-        Me.AnalogButton22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AnalogButton22.Image = CType(resources.GetObject("bb22.Image"), System.Drawing.Image)
-        Me.AnalogButton22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.AnalogButton22.Location = New System.Drawing.Point(449, 122)
-        Me.AnalogButton22.Margin = New System.Windows.Forms.Padding(2)
-        Me.AnalogButton22.Name = "bb22"
-        Me.AnalogButton22.Size = New System.Drawing.Size(36, 36)
-        Me.AnalogButton22.TabIndex = 596
-        Me.AnalogButton22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.AnalogButton22.UseVisualStyleBackColor = True
-        '
-        'Button8
-        '
-        Me.Button8.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button8.Image = CType(resources.GetObject("bb8.Image"), System.Drawing.Image)
-        Me.Button8.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button8.Location = New System.Drawing.Point(659, 86)
-        Me.Button8.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button8.Name = "bb8"
-        Me.Button8.Size = New System.Drawing.Size(36, 36)
-        Me.Button8.TabIndex = 582
-        Me.Button8.Text = "8"
-        Me.Button8.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button8.UseVisualStyleBackColor = True
-        '
-        'Button9
-        '
-        Me.Button9.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button9.Image = CType(resources.GetObject("bb9.Image"), System.Drawing.Image)
-        Me.Button9.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button9.Location = New System.Drawing.Point(624, 86)
-        Me.Button9.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button9.Name = "bb9"
-        Me.Button9.Size = New System.Drawing.Size(36, 36)
-        Me.Button9.TabIndex = 583
-        Me.Button9.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button9.UseVisualStyleBackColor = True
-        '
-        'Button10
-        '
-        Me.Button10.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button10.Image = CType(resources.GetObject("bb10.Image"), System.Drawing.Image)
-        Me.Button10.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button10.Location = New System.Drawing.Point(589, 86)
-        Me.Button10.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button10.Name = "bb10"
-        Me.Button10.Size = New System.Drawing.Size(36, 36)
-        Me.Button10.TabIndex = 584
-        Me.Button10.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button10.UseVisualStyleBackColor = True
-        '
-        'Button11
-        '
-        Me.Button11.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button11.Image = CType(resources.GetObject("bb11.Image"), System.Drawing.Image)
-        Me.Button11.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button11.Location = New System.Drawing.Point(554, 86)
-        Me.Button11.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button11.Name = "bb11"
-        Me.Button11.Size = New System.Drawing.Size(36, 36)
-        Me.Button11.TabIndex = 585
-        Me.Button11.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button11.UseVisualStyleBackColor = True
-        '
-        'Button12
-        '
-        Me.Button12.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button12.Image = CType(resources.GetObject("bb12.Image"), System.Drawing.Image)
-        Me.Button12.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button12.Location = New System.Drawing.Point(519, 86)
-        Me.Button12.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button12.Name = "bb12"
-        Me.Button12.Size = New System.Drawing.Size(36, 36)
-        Me.Button12.TabIndex = 586
-        Me.Button12.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button12.UseVisualStyleBackColor = True
-        '
-        'Button13
-        '
-        Me.Button13.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button13.Image = CType(resources.GetObject("bb13.Image"), System.Drawing.Image)
-        Me.Button13.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button13.Location = New System.Drawing.Point(484, 86)
-        Me.Button13.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button13.Name = "bb13"
-        Me.Button13.Size = New System.Drawing.Size(36, 36)
-        Me.Button13.TabIndex = 587
-        Me.Button13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button13.UseVisualStyleBackColor = True
-        '
-        'Button15
-        '
-        Me.Button15.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button15.Image = CType(resources.GetObject("bb15.Image"), System.Drawing.Image)
-        Me.Button15.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button15.Location = New System.Drawing.Point(414, 86)
-        Me.Button15.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button15.Name = "bb15"
-        Me.Button15.Size = New System.Drawing.Size(36, 36)
-        Me.Button15.TabIndex = 589
-        Me.Button15.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button15.UseVisualStyleBackColor = True
-        '
-        'Button14
-        '
-        Me.Button14.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button14.Image = CType(resources.GetObject("bb14.Image"), System.Drawing.Image)
-        Me.Button14.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button14.Location = New System.Drawing.Point(449, 86)
-        Me.Button14.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button14.Name = "bb14"
-        Me.Button14.Size = New System.Drawing.Size(36, 36)
-        Me.Button14.TabIndex = 588
-        Me.Button14.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button14.UseVisualStyleBackColor = True
-        '
-        'Button0
-        '
-        Me.Button0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button0.Image = CType(resources.GetObject("bb0.Image"), System.Drawing.Image)
-        Me.Button0.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button0.Location = New System.Drawing.Point(659, 51)
-        Me.Button0.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button0.Name = "bb0"
-        Me.Button0.Size = New System.Drawing.Size(36, 36)
-        Me.Button0.TabIndex = 574
-        Me.Button0.Text = "0"
-        Me.Button0.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button0.UseVisualStyleBackColor = True
-        '
-        'Button1
-        '
-        Me.Button1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Image = CType(resources.GetObject("bb1.Image"), System.Drawing.Image)
-        Me.Button1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1.Location = New System.Drawing.Point(624, 51)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1.Name = "bb1"
-        Me.Button1.Size = New System.Drawing.Size(36, 36)
-        Me.Button1.TabIndex = 575
-        Me.Button1.Text = "1"
-        Me.Button1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1.UseVisualStyleBackColor = True
-        '
-        'Button2
-        '
-        Me.Button2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Image = CType(resources.GetObject("bb2.Image"), System.Drawing.Image)
-        Me.Button2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button2.Location = New System.Drawing.Point(589, 51)
-        Me.Button2.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button2.Name = "bb2"
-        Me.Button2.Size = New System.Drawing.Size(36, 36)
-        Me.Button2.TabIndex = 576
-        Me.Button2.Text = "2"
-        Me.Button2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button2.UseVisualStyleBackColor = True
-        '
-        'Button3
-        '
-        Me.Button3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.Image = CType(resources.GetObject("bb3.Image"), System.Drawing.Image)
-        Me.Button3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button3.Location = New System.Drawing.Point(554, 51)
-        Me.Button3.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button3.Name = "bb3"
-        Me.Button3.Size = New System.Drawing.Size(36, 36)
-        Me.Button3.TabIndex = 577
-        Me.Button3.Text = "3"
-        Me.Button3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button3.UseVisualStyleBackColor = True
-        '
-        'Button4
-        '
-        Me.Button4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button4.Image = CType(resources.GetObject("bb4.Image"), System.Drawing.Image)
-        Me.Button4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button4.Location = New System.Drawing.Point(519, 51)
-        Me.Button4.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button4.Name = "bb4"
-        Me.Button4.Size = New System.Drawing.Size(36, 36)
-        Me.Button4.TabIndex = 578
-        Me.Button4.Text = "4"
-        Me.Button4.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button4.UseVisualStyleBackColor = True
-        '
-        'Button5
-        '
-        Me.Button5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button5.Image = CType(resources.GetObject("bb5.Image"), System.Drawing.Image)
-        Me.Button5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button5.Location = New System.Drawing.Point(484, 51)
-        Me.Button5.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button5.Name = "bb5"
-        Me.Button5.Size = New System.Drawing.Size(36, 36)
-        Me.Button5.TabIndex = 579
-        Me.Button5.Text = "5"
-        Me.Button5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button5.UseVisualStyleBackColor = True
-        '
-        'Button7
-        '
-        Me.Button7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button7.Image = CType(resources.GetObject("bb7.Image"), System.Drawing.Image)
-        Me.Button7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button7.Location = New System.Drawing.Point(414, 51)
-        Me.Button7.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button7.Name = "bb7"
-        Me.Button7.Size = New System.Drawing.Size(36, 36)
-        Me.Button7.TabIndex = 581
-        Me.Button7.Text = "7"
-        Me.Button7.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button7.UseVisualStyleBackColor = True
-        '
-        'Button6
-        '
-        Me.Button6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button6.Image = CType(resources.GetObject("bb6.Image"), System.Drawing.Image)
-        Me.Button6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button6.Location = New System.Drawing.Point(449, 51)
-        Me.Button6.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button6.Name = "bb6"
-        Me.Button6.Size = New System.Drawing.Size(36, 36)
-        Me.Button6.TabIndex = 580
-        Me.Button6.Text = "6"
-        Me.Button6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.bb53.UseVisualStyleBackColor = True
+        '
+        'bb55
+        '
+        Me.bb55.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb55.Image = CType(resources.GetObject("bb55.Image"), System.Drawing.Image)
+        Me.bb55.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb55.Location = New System.Drawing.Point(414, 262)
+        Me.bb55.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb55.Name = "bb55"
+        Me.bb55.Size = New System.Drawing.Size(36, 36)
+        Me.bb55.TabIndex = 629
+        Me.bb55.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb55.UseVisualStyleBackColor = True
+        '
+        'bb54
+        '
+        Me.bb54.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb54.Image = CType(resources.GetObject("bb54.Image"), System.Drawing.Image)
+        Me.bb54.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb54.Location = New System.Drawing.Point(449, 262)
+        Me.bb54.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb54.Name = "bb54"
+        Me.bb54.Size = New System.Drawing.Size(36, 36)
+        Me.bb54.TabIndex = 628
+        Me.bb54.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb54.UseVisualStyleBackColor = True
+        '
+        'bb40
+        '
+        Me.bb40.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb40.Image = CType(resources.GetObject("bb40.Image"), System.Drawing.Image)
+        Me.bb40.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb40.Location = New System.Drawing.Point(659, 227)
+        Me.bb40.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb40.Name = "bb40"
+        Me.bb40.Size = New System.Drawing.Size(36, 36)
+        Me.bb40.TabIndex = 614
+        Me.bb40.Text = "40"
+        Me.bb40.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb40.UseVisualStyleBackColor = True
+        '
+        'bb41
+        '
+        Me.bb41.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb41.Image = CType(resources.GetObject("bb41.Image"), System.Drawing.Image)
+        Me.bb41.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb41.Location = New System.Drawing.Point(624, 227)
+        Me.bb41.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb41.Name = "bb41"
+        Me.bb41.Size = New System.Drawing.Size(36, 36)
+        Me.bb41.TabIndex = 615
+        Me.bb41.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb41.UseVisualStyleBackColor = True
+        '
+        'bb42
+        '
+        Me.bb42.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb42.Image = CType(resources.GetObject("bb42.Image"), System.Drawing.Image)
+        Me.bb42.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb42.Location = New System.Drawing.Point(589, 227)
+        Me.bb42.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb42.Name = "bb42"
+        Me.bb42.Size = New System.Drawing.Size(36, 36)
+        Me.bb42.TabIndex = 616
+        Me.bb42.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb42.UseVisualStyleBackColor = True
+        '
+        'bb43
+        '
+        Me.bb43.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb43.Image = CType(resources.GetObject("bb43.Image"), System.Drawing.Image)
+        Me.bb43.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb43.Location = New System.Drawing.Point(554, 227)
+        Me.bb43.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb43.Name = "bb43"
+        Me.bb43.Size = New System.Drawing.Size(36, 36)
+        Me.bb43.TabIndex = 617
+        Me.bb43.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb43.UseVisualStyleBackColor = True
+        '
+        'bb44
+        '
+        Me.bb44.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb44.Image = CType(resources.GetObject("bb44.Image"), System.Drawing.Image)
+        Me.bb44.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb44.Location = New System.Drawing.Point(519, 227)
+        Me.bb44.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb44.Name = "bb44"
+        Me.bb44.Size = New System.Drawing.Size(36, 36)
+        Me.bb44.TabIndex = 618
+        Me.bb44.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb44.UseVisualStyleBackColor = True
+        '
+        'bb45
+        '
+        Me.bb45.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb45.Image = CType(resources.GetObject("bb45.Image"), System.Drawing.Image)
+        Me.bb45.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb45.Location = New System.Drawing.Point(484, 227)
+        Me.bb45.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb45.Name = "bb45"
+        Me.bb45.Size = New System.Drawing.Size(36, 36)
+        Me.bb45.TabIndex = 619
+        Me.bb45.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb45.UseVisualStyleBackColor = True
+        '
+        'bb47
+        '
+        Me.bb47.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb47.Image = CType(resources.GetObject("bb47.Image"), System.Drawing.Image)
+        Me.bb47.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb47.Location = New System.Drawing.Point(414, 227)
+        Me.bb47.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb47.Name = "bb47"
+        Me.bb47.Size = New System.Drawing.Size(36, 36)
+        Me.bb47.TabIndex = 621
+        Me.bb47.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb47.UseVisualStyleBackColor = True
+        '
+        'bb46
+        '
+        Me.bb46.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb46.Image = CType(resources.GetObject("bb46.Image"), System.Drawing.Image)
+        Me.bb46.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb46.Location = New System.Drawing.Point(449, 227)
+        Me.bb46.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb46.Name = "bb46"
+        Me.bb46.Size = New System.Drawing.Size(36, 36)
+        Me.bb46.TabIndex = 620
+        Me.bb46.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb46.UseVisualStyleBackColor = True
+        '
+        'bb32
+        '
+        Me.bb32.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb32.Image = CType(resources.GetObject("bb32.Image"), System.Drawing.Image)
+        Me.bb32.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb32.Location = New System.Drawing.Point(659, 192)
+        Me.bb32.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb32.Name = "bb32"
+        Me.bb32.Size = New System.Drawing.Size(36, 36)
+        Me.bb32.TabIndex = 606
+        Me.bb32.Text = "32"
+        Me.bb32.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb32.UseVisualStyleBackColor = True
+        '
+        'bb33
+        '
+        Me.bb33.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb33.Image = CType(resources.GetObject("bb33.Image"), System.Drawing.Image)
+        Me.bb33.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb33.Location = New System.Drawing.Point(624, 192)
+        Me.bb33.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb33.Name = "bb33"
+        Me.bb33.Size = New System.Drawing.Size(36, 36)
+        Me.bb33.TabIndex = 607
+        Me.bb33.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb33.UseVisualStyleBackColor = True
+        '
+        'bb34
+        '
+        Me.bb34.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb34.Image = CType(resources.GetObject("bb34.Image"), System.Drawing.Image)
+        Me.bb34.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb34.Location = New System.Drawing.Point(589, 192)
+        Me.bb34.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb34.Name = "bb34"
+        Me.bb34.Size = New System.Drawing.Size(36, 36)
+        Me.bb34.TabIndex = 608
+        Me.bb34.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb34.UseVisualStyleBackColor = True
+        '
+        'bb35
+        '
+        Me.bb35.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb35.Image = CType(resources.GetObject("bb35.Image"), System.Drawing.Image)
+        Me.bb35.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb35.Location = New System.Drawing.Point(554, 192)
+        Me.bb35.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb35.Name = "bb35"
+        Me.bb35.Size = New System.Drawing.Size(36, 36)
+        Me.bb35.TabIndex = 609
+        Me.bb35.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb35.UseVisualStyleBackColor = True
+        '
+        'bb36
+        '
+        Me.bb36.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb36.Image = CType(resources.GetObject("bb36.Image"), System.Drawing.Image)
+        Me.bb36.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb36.Location = New System.Drawing.Point(519, 192)
+        Me.bb36.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb36.Name = "bb36"
+        Me.bb36.Size = New System.Drawing.Size(36, 36)
+        Me.bb36.TabIndex = 610
+        Me.bb36.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb36.UseVisualStyleBackColor = True
+        '
+        'bb37
+        '
+        Me.bb37.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb37.Image = CType(resources.GetObject("bb37.Image"), System.Drawing.Image)
+        Me.bb37.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb37.Location = New System.Drawing.Point(484, 192)
+        Me.bb37.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb37.Name = "bb37"
+        Me.bb37.Size = New System.Drawing.Size(36, 36)
+        Me.bb37.TabIndex = 611
+        Me.bb37.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb37.UseVisualStyleBackColor = True
+        '
+        'bb39
+        '
+        Me.bb39.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb39.Image = CType(resources.GetObject("bb39.Image"), System.Drawing.Image)
+        Me.bb39.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb39.Location = New System.Drawing.Point(414, 192)
+        Me.bb39.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb39.Name = "bb39"
+        Me.bb39.Size = New System.Drawing.Size(36, 36)
+        Me.bb39.TabIndex = 613
+        Me.bb39.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb39.UseVisualStyleBackColor = True
+        '
+        'bb38
+        '
+        Me.bb38.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb38.Image = CType(resources.GetObject("bb38.Image"), System.Drawing.Image)
+        Me.bb38.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb38.Location = New System.Drawing.Point(449, 192)
+        Me.bb38.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb38.Name = "bb38"
+        Me.bb38.Size = New System.Drawing.Size(36, 36)
+        Me.bb38.TabIndex = 612
+        Me.bb38.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb38.UseVisualStyleBackColor = True
+        '
+        'bb24
+        '
+        Me.bb24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb24.Image = CType(resources.GetObject("bb24.Image"), System.Drawing.Image)
+        Me.bb24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb24.Location = New System.Drawing.Point(659, 157)
+        Me.bb24.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb24.Name = "bb24"
+        Me.bb24.Size = New System.Drawing.Size(36, 36)
+        Me.bb24.TabIndex = 598
+        Me.bb24.Text = "24"
+        Me.bb24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb24.UseVisualStyleBackColor = True
+        '
+        'bb25
+        '
+        Me.bb25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb25.Image = CType(resources.GetObject("bb25.Image"), System.Drawing.Image)
+        Me.bb25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb25.Location = New System.Drawing.Point(624, 157)
+        Me.bb25.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb25.Name = "bb25"
+        Me.bb25.Size = New System.Drawing.Size(36, 36)
+        Me.bb25.TabIndex = 599
+        Me.bb25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb25.UseVisualStyleBackColor = True
+        '
+        'bb26
+        '
+        Me.bb26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb26.Image = CType(resources.GetObject("bb26.Image"), System.Drawing.Image)
+        Me.bb26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb26.Location = New System.Drawing.Point(589, 157)
+        Me.bb26.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb26.Name = "bb26"
+        Me.bb26.Size = New System.Drawing.Size(36, 36)
+        Me.bb26.TabIndex = 600
+        Me.bb26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb26.UseVisualStyleBackColor = True
+        '
+        'bb27
+        '
+        Me.bb27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb27.Image = CType(resources.GetObject("bb27.Image"), System.Drawing.Image)
+        Me.bb27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb27.Location = New System.Drawing.Point(554, 157)
+        Me.bb27.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb27.Name = "bb27"
+        Me.bb27.Size = New System.Drawing.Size(36, 36)
+        Me.bb27.TabIndex = 601
+        Me.bb27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb27.UseVisualStyleBackColor = True
+        '
+        'bb28
+        '
+        Me.bb28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb28.Image = CType(resources.GetObject("bb28.Image"), System.Drawing.Image)
+        Me.bb28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb28.Location = New System.Drawing.Point(519, 157)
+        Me.bb28.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb28.Name = "bb28"
+        Me.bb28.Size = New System.Drawing.Size(36, 36)
+        Me.bb28.TabIndex = 602
+        Me.bb28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb28.UseVisualStyleBackColor = True
+        '
+        'bb29
+        '
+        Me.bb29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb29.Image = CType(resources.GetObject("bb29.Image"), System.Drawing.Image)
+        Me.bb29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb29.Location = New System.Drawing.Point(484, 157)
+        Me.bb29.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb29.Name = "bb29"
+        Me.bb29.Size = New System.Drawing.Size(36, 36)
+        Me.bb29.TabIndex = 603
+        Me.bb29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb29.UseVisualStyleBackColor = True
+        '
+        'bb31
+        '
+        Me.bb31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb31.Image = CType(resources.GetObject("bb31.Image"), System.Drawing.Image)
+        Me.bb31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb31.Location = New System.Drawing.Point(414, 157)
+        Me.bb31.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb31.Name = "bb31"
+        Me.bb31.Size = New System.Drawing.Size(36, 36)
+        Me.bb31.TabIndex = 605
+        Me.bb31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb31.UseVisualStyleBackColor = True
+        '
+        'bb30
+        '
+        Me.bb30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb30.Image = CType(resources.GetObject("bb30.Image"), System.Drawing.Image)
+        Me.bb30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb30.Location = New System.Drawing.Point(449, 157)
+        Me.bb30.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb30.Name = "bb30"
+        Me.bb30.Size = New System.Drawing.Size(36, 36)
+        Me.bb30.TabIndex = 604
+        Me.bb30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb30.UseVisualStyleBackColor = True
+        '
+        'bb16
+        '
+        Me.bb16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb16.Image = CType(resources.GetObject("bb16.Image"), System.Drawing.Image)
+        Me.bb16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb16.Location = New System.Drawing.Point(659, 122)
+        Me.bb16.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb16.Name = "bb16"
+        Me.bb16.Size = New System.Drawing.Size(36, 36)
+        Me.bb16.TabIndex = 590
+        Me.bb16.Text = "16"
+        Me.bb16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb16.UseVisualStyleBackColor = True
+        '
+        'bb17
+        '
+        Me.bb17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb17.Image = CType(resources.GetObject("bb17.Image"), System.Drawing.Image)
+        Me.bb17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb17.Location = New System.Drawing.Point(624, 122)
+        Me.bb17.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb17.Name = "bb17"
+        Me.bb17.Size = New System.Drawing.Size(36, 36)
+        Me.bb17.TabIndex = 591
+        Me.bb17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb17.UseVisualStyleBackColor = True
+        '
+        'bb18
+        '
+        Me.bb18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb18.Image = CType(resources.GetObject("bb18.Image"), System.Drawing.Image)
+        Me.bb18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb18.Location = New System.Drawing.Point(589, 122)
+        Me.bb18.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb18.Name = "bb18"
+        Me.bb18.Size = New System.Drawing.Size(36, 36)
+        Me.bb18.TabIndex = 592
+        Me.bb18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb18.UseVisualStyleBackColor = True
+        '
+        'bb19
+        '
+        Me.bb19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb19.Image = CType(resources.GetObject("bb19.Image"), System.Drawing.Image)
+        Me.bb19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb19.Location = New System.Drawing.Point(554, 122)
+        Me.bb19.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb19.Name = "bb19"
+        Me.bb19.Size = New System.Drawing.Size(36, 36)
+        Me.bb19.TabIndex = 593
+        Me.bb19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb19.UseVisualStyleBackColor = True
+        '
+        'bb20
+        '
+        Me.bb20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb20.Image = CType(resources.GetObject("bb20.Image"), System.Drawing.Image)
+        Me.bb20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb20.Location = New System.Drawing.Point(519, 122)
+        Me.bb20.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb20.Name = "bb20"
+        Me.bb20.Size = New System.Drawing.Size(36, 36)
+        Me.bb20.TabIndex = 594
+        Me.bb20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb20.UseVisualStyleBackColor = True
+        '
+        'bb21
+        '
+        Me.bb21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb21.Image = CType(resources.GetObject("bb21.Image"), System.Drawing.Image)
+        Me.bb21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb21.Location = New System.Drawing.Point(484, 122)
+        Me.bb21.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb21.Name = "bb21"
+        Me.bb21.Size = New System.Drawing.Size(36, 36)
+        Me.bb21.TabIndex = 595
+        Me.bb21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb21.UseVisualStyleBackColor = True
+        '
+        'bb23
+        '
+        Me.bb23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb23.Image = CType(resources.GetObject("bb23.Image"), System.Drawing.Image)
+        Me.bb23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb23.Location = New System.Drawing.Point(414, 122)
+        Me.bb23.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb23.Name = "bb23"
+        Me.bb23.Size = New System.Drawing.Size(36, 36)
+        Me.bb23.TabIndex = 597
+        Me.bb23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb23.UseVisualStyleBackColor = True
+        '
+        'bb22
+        '
+        Me.bb22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb22.Image = CType(resources.GetObject("bb22.Image"), System.Drawing.Image)
+        Me.bb22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb22.Location = New System.Drawing.Point(449, 122)
+        Me.bb22.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb22.Name = "bb22"
+        Me.bb22.Size = New System.Drawing.Size(36, 36)
+        Me.bb22.TabIndex = 596
+        Me.bb22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb22.UseVisualStyleBackColor = True
+        '
+        'bb8
+        '
+        Me.bb8.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb8.Image = CType(resources.GetObject("bb8.Image"), System.Drawing.Image)
+        Me.bb8.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb8.Location = New System.Drawing.Point(659, 86)
+        Me.bb8.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb8.Name = "bb8"
+        Me.bb8.Size = New System.Drawing.Size(36, 36)
+        Me.bb8.TabIndex = 582
+        Me.bb8.Text = "8"
+        Me.bb8.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb8.UseVisualStyleBackColor = True
+        '
+        'bb9
+        '
+        Me.bb9.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb9.Image = CType(resources.GetObject("bb9.Image"), System.Drawing.Image)
+        Me.bb9.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb9.Location = New System.Drawing.Point(624, 86)
+        Me.bb9.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb9.Name = "bb9"
+        Me.bb9.Size = New System.Drawing.Size(36, 36)
+        Me.bb9.TabIndex = 583
+        Me.bb9.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb9.UseVisualStyleBackColor = True
+        '
+        'bb10
+        '
+        Me.bb10.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb10.Image = CType(resources.GetObject("bb10.Image"), System.Drawing.Image)
+        Me.bb10.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb10.Location = New System.Drawing.Point(589, 86)
+        Me.bb10.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb10.Name = "bb10"
+        Me.bb10.Size = New System.Drawing.Size(36, 36)
+        Me.bb10.TabIndex = 584
+        Me.bb10.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb10.UseVisualStyleBackColor = True
+        '
+        'bb11
+        '
+        Me.bb11.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb11.Image = CType(resources.GetObject("bb11.Image"), System.Drawing.Image)
+        Me.bb11.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb11.Location = New System.Drawing.Point(554, 86)
+        Me.bb11.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb11.Name = "bb11"
+        Me.bb11.Size = New System.Drawing.Size(36, 36)
+        Me.bb11.TabIndex = 585
+        Me.bb11.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb11.UseVisualStyleBackColor = True
+        '
+        'bb12
+        '
+        Me.bb12.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb12.Image = CType(resources.GetObject("bb12.Image"), System.Drawing.Image)
+        Me.bb12.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb12.Location = New System.Drawing.Point(519, 86)
+        Me.bb12.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb12.Name = "bb12"
+        Me.bb12.Size = New System.Drawing.Size(36, 36)
+        Me.bb12.TabIndex = 586
+        Me.bb12.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb12.UseVisualStyleBackColor = True
+        '
+        'bb13
+        '
+        Me.bb13.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb13.Image = CType(resources.GetObject("bb13.Image"), System.Drawing.Image)
+        Me.bb13.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb13.Location = New System.Drawing.Point(484, 86)
+        Me.bb13.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb13.Name = "bb13"
+        Me.bb13.Size = New System.Drawing.Size(36, 36)
+        Me.bb13.TabIndex = 587
+        Me.bb13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb13.UseVisualStyleBackColor = True
+        '
+        'bb15
+        '
+        Me.bb15.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb15.Image = CType(resources.GetObject("bb15.Image"), System.Drawing.Image)
+        Me.bb15.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb15.Location = New System.Drawing.Point(414, 86)
+        Me.bb15.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb15.Name = "bb15"
+        Me.bb15.Size = New System.Drawing.Size(36, 36)
+        Me.bb15.TabIndex = 589
+        Me.bb15.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb15.UseVisualStyleBackColor = True
+        '
+        'bb14
+        '
+        Me.bb14.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb14.Image = CType(resources.GetObject("bb14.Image"), System.Drawing.Image)
+        Me.bb14.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb14.Location = New System.Drawing.Point(449, 86)
+        Me.bb14.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb14.Name = "bb14"
+        Me.bb14.Size = New System.Drawing.Size(36, 36)
+        Me.bb14.TabIndex = 588
+        Me.bb14.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb14.UseVisualStyleBackColor = True
+        '
+        'bb0
+        '
+        Me.bb0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb0.Image = CType(resources.GetObject("bb0.Image"), System.Drawing.Image)
+        Me.bb0.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb0.Location = New System.Drawing.Point(659, 51)
+        Me.bb0.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb0.Name = "bb0"
+        Me.bb0.Size = New System.Drawing.Size(36, 36)
+        Me.bb0.TabIndex = 574
+        Me.bb0.Text = "0"
+        Me.bb0.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb0.UseVisualStyleBackColor = True
+        '
+        'bb1
+        '
+        Me.bb1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb1.Image = CType(resources.GetObject("bb1.Image"), System.Drawing.Image)
+        Me.bb1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb1.Location = New System.Drawing.Point(624, 51)
+        Me.bb1.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb1.Name = "bb1"
+        Me.bb1.Size = New System.Drawing.Size(36, 36)
+        Me.bb1.TabIndex = 575
+        Me.bb1.Text = "1"
+        Me.bb1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb1.UseVisualStyleBackColor = True
+        '
+        'bb2
+        '
+        Me.bb2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb2.Image = CType(resources.GetObject("bb2.Image"), System.Drawing.Image)
+        Me.bb2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb2.Location = New System.Drawing.Point(589, 51)
+        Me.bb2.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb2.Name = "bb2"
+        Me.bb2.Size = New System.Drawing.Size(36, 36)
+        Me.bb2.TabIndex = 576
+        Me.bb2.Text = "2"
+        Me.bb2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb2.UseVisualStyleBackColor = True
+        '
+        'bb3
+        '
+        Me.bb3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb3.Image = CType(resources.GetObject("bb3.Image"), System.Drawing.Image)
+        Me.bb3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb3.Location = New System.Drawing.Point(554, 51)
+        Me.bb3.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb3.Name = "bb3"
+        Me.bb3.Size = New System.Drawing.Size(36, 36)
+        Me.bb3.TabIndex = 577
+        Me.bb3.Text = "3"
+        Me.bb3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb3.UseVisualStyleBackColor = True
+        '
+        'bb4
+        '
+        Me.bb4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb4.Image = CType(resources.GetObject("bb4.Image"), System.Drawing.Image)
+        Me.bb4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb4.Location = New System.Drawing.Point(519, 51)
+        Me.bb4.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb4.Name = "bb4"
+        Me.bb4.Size = New System.Drawing.Size(36, 36)
+        Me.bb4.TabIndex = 578
+        Me.bb4.Text = "4"
+        Me.bb4.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb4.UseVisualStyleBackColor = True
+        '
+        'bb5
+        '
+        Me.bb5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb5.Image = CType(resources.GetObject("bb5.Image"), System.Drawing.Image)
+        Me.bb5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb5.Location = New System.Drawing.Point(484, 51)
+        Me.bb5.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb5.Name = "bb5"
+        Me.bb5.Size = New System.Drawing.Size(36, 36)
+        Me.bb5.TabIndex = 579
+        Me.bb5.Text = "5"
+        Me.bb5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb5.UseVisualStyleBackColor = True
+        '
+        'bb7
+        '
+        Me.bb7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb7.Image = CType(resources.GetObject("bb7.Image"), System.Drawing.Image)
+        Me.bb7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb7.Location = New System.Drawing.Point(414, 51)
+        Me.bb7.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb7.Name = "bb7"
+        Me.bb7.Size = New System.Drawing.Size(36, 36)
+        Me.bb7.TabIndex = 581
+        Me.bb7.Text = "7"
+        Me.bb7.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb7.UseVisualStyleBackColor = True
+        '
+        'bb6
+        '
+        Me.bb6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb6.Image = CType(resources.GetObject("bb6.Image"), System.Drawing.Image)
+        Me.bb6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb6.Location = New System.Drawing.Point(449, 51)
+        Me.bb6.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb6.Name = "bb6"
+        Me.bb6.Size = New System.Drawing.Size(36, 36)
+        Me.bb6.TabIndex = 580
+        Me.bb6.Text = "6"
+        Me.bb6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb6.UseVisualStyleBackColor = True
         '
         'cboAuxMemory
         '
@@ -683,261 +683,261 @@ Partial Class frmAnalogInfo
         Me.cboAuxMemory.TabIndex = 573
         Me.cboAuxMemory.Text = "Auxiliary memory M0 ~ M127"
         '
-        'ActionButton120
+        'btn120
         '
-        Me.ActionButton120.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton120.Image = CType(resources.GetObject("btn120.Image"), System.Drawing.Image)
-        Me.ActionButton120.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton120.Location = New System.Drawing.Point(264, 576)
-        Me.ActionButton120.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton120.Name = "btn120"
-        Me.ActionButton120.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton120.TabIndex = 565
-        Me.ActionButton120.Text = "120"
-        Me.ActionButton120.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton120.UseVisualStyleBackColor = True
+        Me.btn120.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn120.Image = CType(resources.GetObject("btn120.Image"), System.Drawing.Image)
+        Me.btn120.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn120.Location = New System.Drawing.Point(264, 576)
+        Me.btn120.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn120.Name = "btn120"
+        Me.btn120.Size = New System.Drawing.Size(36, 36)
+        Me.btn120.TabIndex = 565
+        Me.btn120.Text = "120"
+        Me.btn120.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn120.UseVisualStyleBackColor = True
         '
-        'ActionButton121
+        'btn121
         '
-        Me.ActionButton121.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton121.Image = CType(resources.GetObject("btn121.Image"), System.Drawing.Image)
-        Me.ActionButton121.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton121.Location = New System.Drawing.Point(229, 576)
-        Me.ActionButton121.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton121.Name = "btn121"
-        Me.ActionButton121.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton121.TabIndex = 566
-        Me.ActionButton121.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton121.UseVisualStyleBackColor = True
+        Me.btn121.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn121.Image = CType(resources.GetObject("btn121.Image"), System.Drawing.Image)
+        Me.btn121.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn121.Location = New System.Drawing.Point(229, 576)
+        Me.btn121.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn121.Name = "btn121"
+        Me.btn121.Size = New System.Drawing.Size(36, 36)
+        Me.btn121.TabIndex = 566
+        Me.btn121.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn121.UseVisualStyleBackColor = True
         '
-        'ActionButton122
+        'btn122
         '
-        Me.ActionButton122.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton122.Image = CType(resources.GetObject("btn122.Image"), System.Drawing.Image)
-        Me.ActionButton122.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton122.Location = New System.Drawing.Point(194, 576)
-        Me.ActionButton122.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton122.Name = "btn122"
-        Me.ActionButton122.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton122.TabIndex = 567
-        Me.ActionButton122.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton122.UseVisualStyleBackColor = True
+        Me.btn122.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn122.Image = CType(resources.GetObject("btn122.Image"), System.Drawing.Image)
+        Me.btn122.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn122.Location = New System.Drawing.Point(194, 576)
+        Me.btn122.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn122.Name = "btn122"
+        Me.btn122.Size = New System.Drawing.Size(36, 36)
+        Me.btn122.TabIndex = 567
+        Me.btn122.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn122.UseVisualStyleBackColor = True
         '
-        'ActionButton123
+        'btn123
         '
-        Me.ActionButton123.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton123.Image = CType(resources.GetObject("btn123.Image"), System.Drawing.Image)
-        Me.ActionButton123.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton123.Location = New System.Drawing.Point(159, 576)
-        Me.ActionButton123.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton123.Name = "btn123"
-        Me.ActionButton123.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton123.TabIndex = 568
-        Me.ActionButton123.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton123.UseVisualStyleBackColor = True
+        Me.btn123.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn123.Image = CType(resources.GetObject("btn123.Image"), System.Drawing.Image)
+        Me.btn123.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn123.Location = New System.Drawing.Point(159, 576)
+        Me.btn123.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn123.Name = "btn123"
+        Me.btn123.Size = New System.Drawing.Size(36, 36)
+        Me.btn123.TabIndex = 568
+        Me.btn123.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn123.UseVisualStyleBackColor = True
         '
-        'ActionButton124
+        'btn124
         '
-        Me.ActionButton124.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton124.Image = CType(resources.GetObject("btn124.Image"), System.Drawing.Image)
-        Me.ActionButton124.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton124.Location = New System.Drawing.Point(124, 576)
-        Me.ActionButton124.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton124.Name = "btn124"
-        Me.ActionButton124.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton124.TabIndex = 569
-        Me.ActionButton124.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton124.UseVisualStyleBackColor = True
+        Me.btn124.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn124.Image = CType(resources.GetObject("btn124.Image"), System.Drawing.Image)
+        Me.btn124.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn124.Location = New System.Drawing.Point(124, 576)
+        Me.btn124.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn124.Name = "btn124"
+        Me.btn124.Size = New System.Drawing.Size(36, 36)
+        Me.btn124.TabIndex = 569
+        Me.btn124.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn124.UseVisualStyleBackColor = True
         '
-        'ActionButton125
+        'btn125
         '
-        Me.ActionButton125.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton125.Image = CType(resources.GetObject("btn125.Image"), System.Drawing.Image)
-        Me.ActionButton125.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton125.Location = New System.Drawing.Point(89, 576)
-        Me.ActionButton125.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton125.Name = "btn125"
-        Me.ActionButton125.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton125.TabIndex = 570
-        Me.ActionButton125.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton125.UseVisualStyleBackColor = True
+        Me.btn125.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn125.Image = CType(resources.GetObject("btn125.Image"), System.Drawing.Image)
+        Me.btn125.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn125.Location = New System.Drawing.Point(89, 576)
+        Me.btn125.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn125.Name = "btn125"
+        Me.btn125.Size = New System.Drawing.Size(36, 36)
+        Me.btn125.TabIndex = 570
+        Me.btn125.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn125.UseVisualStyleBackColor = True
         '
-        'ActionButton127
+        'btn127
         '
-        Me.ActionButton127.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton127.Image = CType(resources.GetObject("btn127.Image"), System.Drawing.Image)
-        Me.ActionButton127.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton127.Location = New System.Drawing.Point(19, 576)
-        Me.ActionButton127.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton127.Name = "btn127"
-        Me.ActionButton127.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton127.TabIndex = 572
-        Me.ActionButton127.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton127.UseVisualStyleBackColor = True
+        Me.btn127.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn127.Image = CType(resources.GetObject("btn127.Image"), System.Drawing.Image)
+        Me.btn127.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn127.Location = New System.Drawing.Point(19, 576)
+        Me.btn127.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn127.Name = "btn127"
+        Me.btn127.Size = New System.Drawing.Size(36, 36)
+        Me.btn127.TabIndex = 572
+        Me.btn127.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn127.UseVisualStyleBackColor = True
         '
-        'ActionButton126
+        'btn126
         '
-        Me.ActionButton126.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton126.Image = CType(resources.GetObject("btn126.Image"), System.Drawing.Image)
-        Me.ActionButton126.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton126.Location = New System.Drawing.Point(54, 576)
-        Me.ActionButton126.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton126.Name = "btn126"
-        Me.ActionButton126.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton126.TabIndex = 571
-        Me.ActionButton126.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton126.UseVisualStyleBackColor = True
+        Me.btn126.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn126.Image = CType(resources.GetObject("btn126.Image"), System.Drawing.Image)
+        Me.btn126.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn126.Location = New System.Drawing.Point(54, 576)
+        Me.btn126.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn126.Name = "btn126"
+        Me.btn126.Size = New System.Drawing.Size(36, 36)
+        Me.btn126.TabIndex = 571
+        Me.btn126.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn126.UseVisualStyleBackColor = True
         '
-        'ActionButton88
+        'btn88
         '
-        Me.ActionButton88.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton88.Image = CType(resources.GetObject("btn88.Image"), System.Drawing.Image)
-        Me.ActionButton88.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton88.Location = New System.Drawing.Point(264, 436)
-        Me.ActionButton88.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton88.Name = "btn88"
-        Me.ActionButton88.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton88.TabIndex = 533
-        Me.ActionButton88.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton88.UseVisualStyleBackColor = True
+        Me.btn88.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn88.Image = CType(resources.GetObject("btn88.Image"), System.Drawing.Image)
+        Me.btn88.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn88.Location = New System.Drawing.Point(264, 436)
+        Me.btn88.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn88.Name = "btn88"
+        Me.btn88.Size = New System.Drawing.Size(36, 36)
+        Me.btn88.TabIndex = 533
+        Me.btn88.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn88.UseVisualStyleBackColor = True
         '
-        'ActionButton89
+        'btn89
         '
-        Me.ActionButton89.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton89.Image = CType(resources.GetObject("btn89.Image"), System.Drawing.Image)
-        Me.ActionButton89.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton89.Location = New System.Drawing.Point(229, 436)
-        Me.ActionButton89.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton89.Name = "btn89"
-        Me.ActionButton89.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton89.TabIndex = 534
-        Me.ActionButton89.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton89.UseVisualStyleBackColor = True
+        Me.btn89.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn89.Image = CType(resources.GetObject("btn89.Image"), System.Drawing.Image)
+        Me.btn89.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn89.Location = New System.Drawing.Point(229, 436)
+        Me.btn89.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn89.Name = "btn89"
+        Me.btn89.Size = New System.Drawing.Size(36, 36)
+        Me.btn89.TabIndex = 534
+        Me.btn89.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn89.UseVisualStyleBackColor = True
         '
-        'ActionButton90
+        'btn90
         '
-        Me.ActionButton90.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton90.Image = CType(resources.GetObject("btn90.Image"), System.Drawing.Image)
-        Me.ActionButton90.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton90.Location = New System.Drawing.Point(194, 436)
-        Me.ActionButton90.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton90.Name = "btn90"
-        Me.ActionButton90.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton90.TabIndex = 535
-        Me.ActionButton90.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton90.UseVisualStyleBackColor = True
+        Me.btn90.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn90.Image = CType(resources.GetObject("btn90.Image"), System.Drawing.Image)
+        Me.btn90.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn90.Location = New System.Drawing.Point(194, 436)
+        Me.btn90.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn90.Name = "btn90"
+        Me.btn90.Size = New System.Drawing.Size(36, 36)
+        Me.btn90.TabIndex = 535
+        Me.btn90.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn90.UseVisualStyleBackColor = True
         '
-        'ActionButton91
+        'btn91
         '
-        Me.ActionButton91.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton91.Image = CType(resources.GetObject("btn91.Image"), System.Drawing.Image)
-        Me.ActionButton91.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton91.Location = New System.Drawing.Point(159, 436)
-        Me.ActionButton91.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton91.Name = "btn91"
-        Me.ActionButton91.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton91.TabIndex = 536
-        Me.ActionButton91.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton91.UseVisualStyleBackColor = True
+        Me.btn91.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn91.Image = CType(resources.GetObject("btn91.Image"), System.Drawing.Image)
+        Me.btn91.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn91.Location = New System.Drawing.Point(159, 436)
+        Me.btn91.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn91.Name = "btn91"
+        Me.btn91.Size = New System.Drawing.Size(36, 36)
+        Me.btn91.TabIndex = 536
+        Me.btn91.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn91.UseVisualStyleBackColor = True
         '
-        'ActionButton92
+        'btn92
         '
-        Me.ActionButton92.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton92.Image = CType(resources.GetObject("btn92.Image"), System.Drawing.Image)
-        Me.ActionButton92.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton92.Location = New System.Drawing.Point(124, 436)
-        Me.ActionButton92.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton92.Name = "btn92"
-        Me.ActionButton92.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton92.TabIndex = 537
-        Me.ActionButton92.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton92.UseVisualStyleBackColor = True
+        Me.btn92.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn92.Image = CType(resources.GetObject("btn92.Image"), System.Drawing.Image)
+        Me.btn92.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn92.Location = New System.Drawing.Point(124, 436)
+        Me.btn92.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn92.Name = "btn92"
+        Me.btn92.Size = New System.Drawing.Size(36, 36)
+        Me.btn92.TabIndex = 537
+        Me.btn92.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn92.UseVisualStyleBackColor = True
         '
-        'ActionButton93
+        'btn93
         '
-        Me.ActionButton93.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton93.Image = CType(resources.GetObject("btn93.Image"), System.Drawing.Image)
-        Me.ActionButton93.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton93.Location = New System.Drawing.Point(89, 436)
-        Me.ActionButton93.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton93.Name = "btn93"
-        Me.ActionButton93.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton93.TabIndex = 538
-        Me.ActionButton93.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton93.UseVisualStyleBackColor = True
+        Me.btn93.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn93.Image = CType(resources.GetObject("btn93.Image"), System.Drawing.Image)
+        Me.btn93.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn93.Location = New System.Drawing.Point(89, 436)
+        Me.btn93.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn93.Name = "btn93"
+        Me.btn93.Size = New System.Drawing.Size(36, 36)
+        Me.btn93.TabIndex = 538
+        Me.btn93.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn93.UseVisualStyleBackColor = True
         '
-        'ActionButton95
+        'btn95
         '
-        Me.ActionButton95.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton95.Image = CType(resources.GetObject("btn95.Image"), System.Drawing.Image)
-        Me.ActionButton95.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton95.Location = New System.Drawing.Point(19, 436)
-        Me.ActionButton95.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton95.Name = "btn95"
-        Me.ActionButton95.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton95.TabIndex = 540
-        Me.ActionButton95.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton95.UseVisualStyleBackColor = True
+        Me.btn95.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn95.Image = CType(resources.GetObject("btn95.Image"), System.Drawing.Image)
+        Me.btn95.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn95.Location = New System.Drawing.Point(19, 436)
+        Me.btn95.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn95.Name = "btn95"
+        Me.btn95.Size = New System.Drawing.Size(36, 36)
+        Me.btn95.TabIndex = 540
+        Me.btn95.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn95.UseVisualStyleBackColor = True
         '
-        'ActionButton94
+        'btn94
         '
-        Me.ActionButton94.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton94.Image = CType(resources.GetObject("btn94.Image"), System.Drawing.Image)
-        Me.ActionButton94.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton94.Location = New System.Drawing.Point(54, 436)
-        Me.ActionButton94.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton94.Name = "btn94"
-        Me.ActionButton94.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton94.TabIndex = 539
-        Me.ActionButton94.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton94.UseVisualStyleBackColor = True
+        Me.btn94.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn94.Image = CType(resources.GetObject("btn94.Image"), System.Drawing.Image)
+        Me.btn94.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn94.Location = New System.Drawing.Point(54, 436)
+        Me.btn94.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn94.Name = "btn94"
+        Me.btn94.Size = New System.Drawing.Size(36, 36)
+        Me.btn94.TabIndex = 539
+        Me.btn94.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn94.UseVisualStyleBackColor = True
         '
-        'ActionButton80
+        'btn80
         '
-        Me.ActionButton80.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton80.Image = CType(resources.GetObject("btn80.Image"), System.Drawing.Image)
-        Me.ActionButton80.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton80.Location = New System.Drawing.Point(264, 401)
-        Me.ActionButton80.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton80.Name = "btn80"
-        Me.ActionButton80.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton80.TabIndex = 525
-        Me.ActionButton80.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton80.UseVisualStyleBackColor = True
+        Me.btn80.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn80.Image = CType(resources.GetObject("btn80.Image"), System.Drawing.Image)
+        Me.btn80.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn80.Location = New System.Drawing.Point(264, 401)
+        Me.btn80.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn80.Name = "btn80"
+        Me.btn80.Size = New System.Drawing.Size(36, 36)
+        Me.btn80.TabIndex = 525
+        Me.btn80.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn80.UseVisualStyleBackColor = True
         '
-        'ActionButton81
+        'btn81
         '
-        Me.ActionButton81.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton81.Image = CType(resources.GetObject("btn81.Image"), System.Drawing.Image)
-        Me.ActionButton81.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton81.Location = New System.Drawing.Point(229, 401)
-        Me.ActionButton81.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton81.Name = "btn81"
-        Me.ActionButton81.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton81.TabIndex = 526
-        Me.ActionButton81.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton81.UseVisualStyleBackColor = True
+        Me.btn81.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn81.Image = CType(resources.GetObject("btn81.Image"), System.Drawing.Image)
+        Me.btn81.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn81.Location = New System.Drawing.Point(229, 401)
+        Me.btn81.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn81.Name = "btn81"
+        Me.btn81.Size = New System.Drawing.Size(36, 36)
+        Me.btn81.TabIndex = 526
+        Me.btn81.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn81.UseVisualStyleBackColor = True
         '
-        'ActionButton82
+        'btn82
         '
-        Me.ActionButton82.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton82.Image = CType(resources.GetObject("btn82.Image"), System.Drawing.Image)
-        Me.ActionButton82.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton82.Location = New System.Drawing.Point(194, 401)
-        Me.ActionButton82.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton82.Name = "btn82"
-        Me.ActionButton82.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton82.TabIndex = 527
-        Me.ActionButton82.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton82.UseVisualStyleBackColor = True
+        Me.btn82.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn82.Image = CType(resources.GetObject("btn82.Image"), System.Drawing.Image)
+        Me.btn82.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn82.Location = New System.Drawing.Point(194, 401)
+        Me.btn82.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn82.Name = "btn82"
+        Me.btn82.Size = New System.Drawing.Size(36, 36)
+        Me.btn82.TabIndex = 527
+        Me.btn82.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn82.UseVisualStyleBackColor = True
         '
-        'ActionButton83
+        'btn83
         '
-        Me.ActionButton83.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton83.Image = CType(resources.GetObject("btn83.Image"), System.Drawing.Image)
-        Me.ActionButton83.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton83.Location = New System.Drawing.Point(159, 401)
-        Me.ActionButton83.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton83.Name = "btn83"
+        Me.btn83.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn83.Image = CType(resources.GetObject("btn83.Image"), System.Drawing.Image)
+        Me.btn83.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn83.Location = New System.Drawing.Point(159, 401)
+        Me.btn83.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn83.Name = "btn83"
     End Sub
 End Class

@@ -1,28 +1,28 @@
 Partial Class frmAnalogInfo
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents AnalogButton34 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton35 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton36 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton37 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton39 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton38 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton24 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton25 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton26 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton27 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton28 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton29 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton31 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton30 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton16 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton17 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton18 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton19 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton20 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton21 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton23 As System.Windows.Forms.Button
-    Friend WithEvents AnalogButton22 As System.Windows.Forms.Button
+    Friend WithEvents bb34 As System.Windows.Forms.Button
+    Friend WithEvents bb35 As System.Windows.Forms.Button
+    Friend WithEvents bb36 As System.Windows.Forms.Button
+    Friend WithEvents bb37 As System.Windows.Forms.Button
+    Friend WithEvents bb39 As System.Windows.Forms.Button
+    Friend WithEvents bb38 As System.Windows.Forms.Button
+    Friend WithEvents bb24 As System.Windows.Forms.Button
+    Friend WithEvents bb25 As System.Windows.Forms.Button
+    Friend WithEvents bb26 As System.Windows.Forms.Button
+    Friend WithEvents bb27 As System.Windows.Forms.Button
+    Friend WithEvents bb28 As System.Windows.Forms.Button
+    Friend WithEvents bb29 As System.Windows.Forms.Button
+    Friend WithEvents bb31 As System.Windows.Forms.Button
+    Friend WithEvents bb30 As System.Windows.Forms.Button
+    Friend WithEvents bb16 As System.Windows.Forms.Button
+    Friend WithEvents bb17 As System.Windows.Forms.Button
+    Friend WithEvents bb18 As System.Windows.Forms.Button
+    Friend WithEvents bb19 As System.Windows.Forms.Button
+    Friend WithEvents bb20 As System.Windows.Forms.Button
+    Friend WithEvents bb21 As System.Windows.Forms.Button
+    Friend WithEvents bb23 As System.Windows.Forms.Button
+    Friend WithEvents bb22 As System.Windows.Forms.Button
     Friend WithEvents cboAuxMemoryII As System.Windows.Forms.ComboBox
     Friend WithEvents lblPromptAM As System.Windows.Forms.Label
     Friend WithEvents GridAMData As System.Windows.Forms.DataGridView

@@ -184,100 +184,100 @@ Partial Public Class frmAnalogInfo
     ''' Each handler passes its button's number, which is also the coil offset within the current
     ''' bank.
     ''' </summary>
-    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button02.Click
+    Private Sub btn0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn0.Click
         btn_Click(0)
     End Sub
-    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button129.Click
+    Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn1.Click
         btn_Click(1)
     End Sub
-    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button210.Click
+    Private Sub btn2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn2.Click
         btn_Click(2)
     End Sub
-    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
+    Private Sub btn3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn3.Click
         btn_Click(3)
     End Sub
-    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click
+    Private Sub btn4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4.Click
         btn_Click(4)
     End Sub
-    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button52.Click
+    Private Sub btn5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn5.Click
         btn_Click(5)
     End Sub
-    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click
+    Private Sub btn6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn6.Click
         btn_Click(6)
     End Sub
-    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button72.Click
+    Private Sub btn7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn7.Click
         btn_Click(7)
     End Sub
-    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button82.Click
+    Private Sub btn8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn8.Click
         btn_Click(8)
     End Sub
-    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button93.Click
+    Private Sub btn9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn9.Click
         btn_Click(9)
     End Sub
-    Private Sub btn10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1010.Click
+    Private Sub btn10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn10.Click
         btn_Click(10)
     End Sub
-    Private Sub btn11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1110.Click
+    Private Sub btn11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn11.Click
         btn_Click(11)
     End Sub
-    Private Sub btn12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button128.Click
+    Private Sub btn12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn12.Click
         btn_Click(12)
     End Sub
-    Private Sub btn13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button132.Click
+    Private Sub btn13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn13.Click
         btn_Click(13)
     End Sub
-    Private Sub btn14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button142.Click
+    Private Sub btn14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn14.Click
         btn_Click(14)
     End Sub
-    Private Sub btn15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button152.Click
+    Private Sub btn15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn15.Click
         btn_Click(15)
     End Sub
-    Private Sub btn16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+    Private Sub btn16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn16.Click
         btn_Click(16)
     End Sub
-    Private Sub btn17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+    Private Sub btn17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn17.Click
         btn_Click(17)
     End Sub
-    Private Sub btn18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+    Private Sub btn18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn18.Click
         btn_Click(18)
     End Sub
-    Private Sub btn19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+    Private Sub btn19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn19.Click
         btn_Click(19)
     End Sub
-    Private Sub btn20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+    Private Sub btn20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn20.Click
         btn_Click(20)
     End Sub
-    Private Sub btn21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+    Private Sub btn21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn21.Click
         btn_Click(21)
     End Sub
-    Private Sub btn22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
+    Private Sub btn22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn22.Click
         btn_Click(22)
     End Sub
-    Private Sub btn23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
+    Private Sub btn23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn23.Click
         btn_Click(23)
     End Sub
-    Private Sub btn24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
+    Private Sub btn24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn24.Click
         btn_Click(24)
     End Sub
-    Private Sub btn25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
+    Private Sub btn25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn25.Click
         btn_Click(25)
     End Sub
-    Private Sub btn26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+    Private Sub btn26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn26.Click
         btn_Click(26)
     End Sub
-    Private Sub btn27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
+    Private Sub btn27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn27.Click
         btn_Click(27)
     End Sub
-    Private Sub btn28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
+    Private Sub btn28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn28.Click
         btn_Click(28)
     End Sub
-    Private Sub btn29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
+    Private Sub btn29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn29.Click
         btn_Click(29)
     End Sub
-    Private Sub btn30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
+    Private Sub btn30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn30.Click
         btn_Click(30)
     End Sub
-    Private Sub btn31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
+    Private Sub btn31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn31.Click
         btn_Click(31)
     End Sub
     Private Sub btn32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn32.Click
@@ -424,22 +424,22 @@ Partial Public Class frmAnalogInfo
     Private Sub btn79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn79.Click
         btn_Click(79)
     End Sub
-    Private Sub btn80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton80.Click
+    Private Sub btn80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn80.Click
         btn_Click(80)
     End Sub
-    Private Sub btn81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton81.Click
+    Private Sub btn81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn81.Click
         btn_Click(81)
     End Sub
-    Private Sub btn82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton82.Click
+    Private Sub btn82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn82.Click
         btn_Click(82)
     End Sub
-    Private Sub btn83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton83.Click
+    Private Sub btn83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn83.Click
         btn_Click(83)
     End Sub
-    Private Sub btn84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton84.Click
+    Private Sub btn84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn84.Click
         btn_Click(84)
     End Sub
-    Private Sub btn85_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton85.Click
+    Private Sub btn85_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn85.Click
         btn_Click(85)
     End Sub
     Private Sub btn86_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn86.Click
@@ -448,76 +448,76 @@ Partial Public Class frmAnalogInfo
     Private Sub btn87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn87.Click
         btn_Click(87)
     End Sub
-    Private Sub btn88_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton88.Click
+    Private Sub btn88_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn88.Click
         btn_Click(88)
     End Sub
-    Private Sub btn89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton89.Click
+    Private Sub btn89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn89.Click
         btn_Click(89)
     End Sub
-    Private Sub btn90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton90.Click
+    Private Sub btn90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn90.Click
         btn_Click(90)
     End Sub
-    Private Sub btn91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton91.Click
+    Private Sub btn91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn91.Click
         btn_Click(91)
     End Sub
-    Private Sub btn92_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton92.Click
+    Private Sub btn92_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn92.Click
         btn_Click(92)
     End Sub
-    Private Sub btn93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton93.Click
+    Private Sub btn93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn93.Click
         btn_Click(93)
     End Sub
-    Private Sub btn94_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton94.Click
+    Private Sub btn94_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn94.Click
         btn_Click(94)
     End Sub
-    Private Sub btn95_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton95.Click
+    Private Sub btn95_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn95.Click
         btn_Click(95)
     End Sub
-    Private Sub btn96_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button962.Click
+    Private Sub btn96_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn96.Click
         btn_Click(96)
     End Sub
-    Private Sub btn97_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button972.Click
+    Private Sub btn97_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn97.Click
         btn_Click(97)
     End Sub
-    Private Sub btn98_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button982.Click
+    Private Sub btn98_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn98.Click
         btn_Click(98)
     End Sub
-    Private Sub btn99_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button992.Click
+    Private Sub btn99_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn99.Click
         btn_Click(99)
     End Sub
-    Private Sub btn100_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1002.Click
+    Private Sub btn100_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn100.Click
         btn_Click(100)
     End Sub
-    Private Sub btn101_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1012.Click
+    Private Sub btn101_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn101.Click
         btn_Click(101)
     End Sub
-    Private Sub btn102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1022.Click
+    Private Sub btn102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn102.Click
         btn_Click(102)
     End Sub
-    Private Sub btn103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1032.Click
+    Private Sub btn103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn103.Click
         btn_Click(103)
     End Sub
-    Private Sub btn104_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1042.Click
+    Private Sub btn104_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn104.Click
         btn_Click(104)
     End Sub
-    Private Sub btn105_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1052.Click
+    Private Sub btn105_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn105.Click
         btn_Click(105)
     End Sub
-    Private Sub btn106_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1062.Click
+    Private Sub btn106_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn106.Click
         btn_Click(106)
     End Sub
-    Private Sub btn107_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1072.Click
+    Private Sub btn107_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn107.Click
         btn_Click(107)
     End Sub
-    Private Sub btn108_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1082.Click
+    Private Sub btn108_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn108.Click
         btn_Click(108)
     End Sub
-    Private Sub btn109_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1092.Click
+    Private Sub btn109_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn109.Click
         btn_Click(109)
     End Sub
-    Private Sub btn110_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1102.Click
+    Private Sub btn110_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn110.Click
         btn_Click(110)
     End Sub
-    Private Sub btn111_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1112.Click
+    Private Sub btn111_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn111.Click
         btn_Click(111)
     End Sub
     Private Sub btn112_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn112.Click
@@ -529,43 +529,43 @@ Partial Public Class frmAnalogInfo
     Private Sub btn114_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn114.Click
         btn_Click(114)
     End Sub
-    Private Sub btn115_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1152.Click
+    Private Sub btn115_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn115.Click
         btn_Click(115)
     End Sub
-    Private Sub btn116_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1162.Click
+    Private Sub btn116_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn116.Click
         btn_Click(116)
     End Sub
-    Private Sub btn117_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1172.Click
+    Private Sub btn117_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn117.Click
         btn_Click(117)
     End Sub
-    Private Sub btn118_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1182.Click
+    Private Sub btn118_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn118.Click
         btn_Click(118)
     End Sub
-    Private Sub btn119_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1192.Click
+    Private Sub btn119_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn119.Click
         btn_Click(119)
     End Sub
-    Private Sub btn120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton120.Click
+    Private Sub btn120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn120.Click
         btn_Click(120)
     End Sub
-    Private Sub btn121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton121.Click
+    Private Sub btn121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn121.Click
         btn_Click(121)
     End Sub
-    Private Sub btn122_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton122.Click
+    Private Sub btn122_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn122.Click
         btn_Click(122)
     End Sub
-    Private Sub btn123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton123.Click
+    Private Sub btn123_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn123.Click
         btn_Click(123)
     End Sub
-    Private Sub btn124_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton124.Click
+    Private Sub btn124_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn124.Click
         btn_Click(124)
     End Sub
-    Private Sub btn125_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton125.Click
+    Private Sub btn125_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn125.Click
         btn_Click(125)
     End Sub
-    Private Sub btn126_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton126.Click
+    Private Sub btn126_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn126.Click
         btn_Click(126)
     End Sub
-    Private Sub btn127_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton127.Click
+    Private Sub btn127_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn127.Click
         btn_Click(127)
     End Sub
 
@@ -780,46 +780,46 @@ Partial Public Class frmAnalogInfo
     ''' Each handler passes its button's number as the coil offset within the bank chosen by
     ''' _auxKMemBank.
     ''' </summary>
-    Private Sub bb0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button0.Click
+    Private Sub bb0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb0.Click
         bb_Click(0)
     End Sub
-    Private Sub bb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub bb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb1.Click
         bb_Click(1)
     End Sub
-    Private Sub bb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub bb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb2.Click
         bb_Click(2)
     End Sub
-    Private Sub bb3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub bb3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb3.Click
         bb_Click(3)
     End Sub
-    Private Sub bb4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub bb4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb4.Click
         bb_Click(4)
     End Sub
-    Private Sub bb5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub bb5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb5.Click
         bb_Click(5)
     End Sub
-    Private Sub bb6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub bb6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb6.Click
         bb_Click(6)
     End Sub
-    Private Sub bb7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+    Private Sub bb7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb7.Click
         bb_Click(7)
     End Sub
-    Private Sub bb8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub bb8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb8.Click
         bb_Click(8)
     End Sub
-    Private Sub bb9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+    Private Sub bb9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb9.Click
         bb_Click(9)
     End Sub
-    Private Sub bb10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+    Private Sub bb10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb10.Click
         bb_Click(10)
     End Sub
-    Private Sub bb11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+    Private Sub bb11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb11.Click
         bb_Click(11)
     End Sub
-    Private Sub bb12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+    Private Sub bb12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb12.Click
         bb_Click(12)
     End Sub
-    Private Sub bb13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+    Private Sub bb13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb13.Click
         bb_Click(13)
     End Sub
 

@@ -7,36 +7,36 @@ Partial Class frmAnalogInfo
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart5()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAnalogInfo))
-        Me.ActionButton83.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton83.TabIndex = 528
-        Me.ActionButton83.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton83.UseVisualStyleBackColor = True
+        Me.btn83.Size = New System.Drawing.Size(36, 36)
+        Me.btn83.TabIndex = 528
+        Me.btn83.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn83.UseVisualStyleBackColor = True
         '
         'btn84
         '
-        Me.ActionButton84.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton84.Image = CType(resources.GetObject("btn84.Image"), System.Drawing.Image)
-        Me.ActionButton84.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton84.Location = New System.Drawing.Point(124, 401)
-        Me.ActionButton84.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton84.Name = "btn84"
-        Me.ActionButton84.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton84.TabIndex = 529
-        Me.ActionButton84.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton84.UseVisualStyleBackColor = True
+        Me.btn84.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn84.Image = CType(resources.GetObject("btn84.Image"), System.Drawing.Image)
+        Me.btn84.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn84.Location = New System.Drawing.Point(124, 401)
+        Me.btn84.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn84.Name = "btn84"
+        Me.btn84.Size = New System.Drawing.Size(36, 36)
+        Me.btn84.TabIndex = 529
+        Me.btn84.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn84.UseVisualStyleBackColor = True
         '
         'btn85
         '
-        Me.ActionButton85.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton85.Image = CType(resources.GetObject("btn85.Image"), System.Drawing.Image)
-        Me.ActionButton85.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton85.Location = New System.Drawing.Point(89, 401)
-        Me.ActionButton85.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton85.Name = "btn85"
-        Me.ActionButton85.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton85.TabIndex = 530
-        Me.ActionButton85.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton85.UseVisualStyleBackColor = True
+        Me.btn85.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn85.Image = CType(resources.GetObject("btn85.Image"), System.Drawing.Image)
+        Me.btn85.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn85.Location = New System.Drawing.Point(89, 401)
+        Me.btn85.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn85.Name = "btn85"
+        Me.btn85.Size = New System.Drawing.Size(36, 36)
+        Me.btn85.TabIndex = 530
+        Me.btn85.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn85.UseVisualStyleBackColor = True
         '
         'btn87
         '
@@ -729,204 +729,204 @@ Partial Class frmAnalogInfo
         '
         'btn115
         '
-        Me.Button1152.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1152.Image = CType(resources.GetObject("btn115.Image"), System.Drawing.Image)
-        Me.Button1152.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1152.Location = New System.Drawing.Point(159, 541)
-        Me.Button1152.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1152.Name = "btn115"
-        Me.Button1152.Size = New System.Drawing.Size(36, 36)
-        Me.Button1152.TabIndex = 560
-        Me.Button1152.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1152.UseVisualStyleBackColor = True
+        Me.btn115.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn115.Image = CType(resources.GetObject("btn115.Image"), System.Drawing.Image)
+        Me.btn115.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn115.Location = New System.Drawing.Point(159, 541)
+        Me.btn115.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn115.Name = "btn115"
+        Me.btn115.Size = New System.Drawing.Size(36, 36)
+        Me.btn115.TabIndex = 560
+        Me.btn115.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn115.UseVisualStyleBackColor = True
         '
         'btn116
         '
-        Me.Button1162.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1162.Image = CType(resources.GetObject("btn116.Image"), System.Drawing.Image)
-        Me.Button1162.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1162.Location = New System.Drawing.Point(124, 541)
-        Me.Button1162.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1162.Name = "btn116"
-        Me.Button1162.Size = New System.Drawing.Size(36, 36)
-        Me.Button1162.TabIndex = 561
-        Me.Button1162.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1162.UseVisualStyleBackColor = True
+        Me.btn116.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn116.Image = CType(resources.GetObject("btn116.Image"), System.Drawing.Image)
+        Me.btn116.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn116.Location = New System.Drawing.Point(124, 541)
+        Me.btn116.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn116.Name = "btn116"
+        Me.btn116.Size = New System.Drawing.Size(36, 36)
+        Me.btn116.TabIndex = 561
+        Me.btn116.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn116.UseVisualStyleBackColor = True
         '
         'btn117
         '
-        Me.Button1172.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1172.Image = CType(resources.GetObject("btn117.Image"), System.Drawing.Image)
-        Me.Button1172.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1172.Location = New System.Drawing.Point(89, 541)
-        Me.Button1172.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1172.Name = "btn117"
-        Me.Button1172.Size = New System.Drawing.Size(36, 36)
-        Me.Button1172.TabIndex = 562
-        Me.Button1172.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1172.UseVisualStyleBackColor = True
+        Me.btn117.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn117.Image = CType(resources.GetObject("btn117.Image"), System.Drawing.Image)
+        Me.btn117.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn117.Location = New System.Drawing.Point(89, 541)
+        Me.btn117.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn117.Name = "btn117"
+        Me.btn117.Size = New System.Drawing.Size(36, 36)
+        Me.btn117.TabIndex = 562
+        Me.btn117.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn117.UseVisualStyleBackColor = True
         '
         'btn119
         '
-        Me.Button1192.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1192.Image = CType(resources.GetObject("btn119.Image"), System.Drawing.Image)
-        Me.Button1192.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1192.Location = New System.Drawing.Point(19, 541)
-        Me.Button1192.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1192.Name = "btn119"
-        Me.Button1192.Size = New System.Drawing.Size(36, 36)
-        Me.Button1192.TabIndex = 564
-        Me.Button1192.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1192.UseVisualStyleBackColor = True
+        Me.btn119.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn119.Image = CType(resources.GetObject("btn119.Image"), System.Drawing.Image)
+        Me.btn119.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn119.Location = New System.Drawing.Point(19, 541)
+        Me.btn119.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn119.Name = "btn119"
+        Me.btn119.Size = New System.Drawing.Size(36, 36)
+        Me.btn119.TabIndex = 564
+        Me.btn119.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn119.UseVisualStyleBackColor = True
         '
         'btn118
         '
-        Me.Button1182.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1182.Image = CType(resources.GetObject("btn118.Image"), System.Drawing.Image)
-        Me.Button1182.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1182.Location = New System.Drawing.Point(54, 541)
-        Me.Button1182.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1182.Name = "btn118"
-        Me.Button1182.Size = New System.Drawing.Size(36, 36)
-        Me.Button1182.TabIndex = 563
-        Me.Button1182.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1182.UseVisualStyleBackColor = True
+        Me.btn118.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn118.Image = CType(resources.GetObject("btn118.Image"), System.Drawing.Image)
+        Me.btn118.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn118.Location = New System.Drawing.Point(54, 541)
+        Me.btn118.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn118.Name = "btn118"
+        Me.btn118.Size = New System.Drawing.Size(36, 36)
+        Me.btn118.TabIndex = 563
+        Me.btn118.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn118.UseVisualStyleBackColor = True
         '
         'btn104
         '
-        Me.Button1042.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1042.Image = CType(resources.GetObject("btn104.Image"), System.Drawing.Image)
-        Me.Button1042.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1042.Location = New System.Drawing.Point(264, 506)
-        Me.Button1042.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1042.Name = "btn104"
-        Me.Button1042.Size = New System.Drawing.Size(36, 36)
-        Me.Button1042.TabIndex = 549
-        Me.Button1042.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1042.UseVisualStyleBackColor = True
+        Me.btn104.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn104.Image = CType(resources.GetObject("btn104.Image"), System.Drawing.Image)
+        Me.btn104.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn104.Location = New System.Drawing.Point(264, 506)
+        Me.btn104.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn104.Name = "btn104"
+        Me.btn104.Size = New System.Drawing.Size(36, 36)
+        Me.btn104.TabIndex = 549
+        Me.btn104.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn104.UseVisualStyleBackColor = True
         '
         'btn105
         '
-        Me.Button1052.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1052.Image = CType(resources.GetObject("btn105.Image"), System.Drawing.Image)
-        Me.Button1052.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1052.Location = New System.Drawing.Point(229, 506)
-        Me.Button1052.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1052.Name = "btn105"
-        Me.Button1052.Size = New System.Drawing.Size(36, 36)
-        Me.Button1052.TabIndex = 550
-        Me.Button1052.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1052.UseVisualStyleBackColor = True
+        Me.btn105.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn105.Image = CType(resources.GetObject("btn105.Image"), System.Drawing.Image)
+        Me.btn105.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn105.Location = New System.Drawing.Point(229, 506)
+        Me.btn105.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn105.Name = "btn105"
+        Me.btn105.Size = New System.Drawing.Size(36, 36)
+        Me.btn105.TabIndex = 550
+        Me.btn105.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn105.UseVisualStyleBackColor = True
         '
         'btn106
         '
-        Me.Button1062.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1062.Image = CType(resources.GetObject("btn106.Image"), System.Drawing.Image)
-        Me.Button1062.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1062.Location = New System.Drawing.Point(194, 506)
-        Me.Button1062.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1062.Name = "btn106"
-        Me.Button1062.Size = New System.Drawing.Size(36, 36)
-        Me.Button1062.TabIndex = 551
-        Me.Button1062.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1062.UseVisualStyleBackColor = True
+        Me.btn106.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn106.Image = CType(resources.GetObject("btn106.Image"), System.Drawing.Image)
+        Me.btn106.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn106.Location = New System.Drawing.Point(194, 506)
+        Me.btn106.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn106.Name = "btn106"
+        Me.btn106.Size = New System.Drawing.Size(36, 36)
+        Me.btn106.TabIndex = 551
+        Me.btn106.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn106.UseVisualStyleBackColor = True
         '
         'btn107
         '
-        Me.Button1072.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1072.Image = CType(resources.GetObject("btn107.Image"), System.Drawing.Image)
-        Me.Button1072.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1072.Location = New System.Drawing.Point(159, 506)
-        Me.Button1072.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1072.Name = "btn107"
-        Me.Button1072.Size = New System.Drawing.Size(36, 36)
-        Me.Button1072.TabIndex = 552
-        Me.Button1072.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1072.UseVisualStyleBackColor = True
+        Me.btn107.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn107.Image = CType(resources.GetObject("btn107.Image"), System.Drawing.Image)
+        Me.btn107.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn107.Location = New System.Drawing.Point(159, 506)
+        Me.btn107.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn107.Name = "btn107"
+        Me.btn107.Size = New System.Drawing.Size(36, 36)
+        Me.btn107.TabIndex = 552
+        Me.btn107.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn107.UseVisualStyleBackColor = True
         '
         'btn108
         '
-        Me.Button1082.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1082.Image = CType(resources.GetObject("btn108.Image"), System.Drawing.Image)
-        Me.Button1082.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1082.Location = New System.Drawing.Point(124, 506)
-        Me.Button1082.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1082.Name = "btn108"
-        Me.Button1082.Size = New System.Drawing.Size(36, 36)
-        Me.Button1082.TabIndex = 553
-        Me.Button1082.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1082.UseVisualStyleBackColor = True
+        Me.btn108.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn108.Image = CType(resources.GetObject("btn108.Image"), System.Drawing.Image)
+        Me.btn108.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn108.Location = New System.Drawing.Point(124, 506)
+        Me.btn108.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn108.Name = "btn108"
+        Me.btn108.Size = New System.Drawing.Size(36, 36)
+        Me.btn108.TabIndex = 553
+        Me.btn108.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn108.UseVisualStyleBackColor = True
         '
         'btn109
         '
-        Me.Button1092.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1092.Image = CType(resources.GetObject("btn109.Image"), System.Drawing.Image)
-        Me.Button1092.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1092.Location = New System.Drawing.Point(89, 506)
-        Me.Button1092.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1092.Name = "btn109"
-        Me.Button1092.Size = New System.Drawing.Size(36, 36)
-        Me.Button1092.TabIndex = 554
-        Me.Button1092.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1092.UseVisualStyleBackColor = True
+        Me.btn109.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn109.Image = CType(resources.GetObject("btn109.Image"), System.Drawing.Image)
+        Me.btn109.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn109.Location = New System.Drawing.Point(89, 506)
+        Me.btn109.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn109.Name = "btn109"
+        Me.btn109.Size = New System.Drawing.Size(36, 36)
+        Me.btn109.TabIndex = 554
+        Me.btn109.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn109.UseVisualStyleBackColor = True
         '
         'btn111
         '
-        Me.Button1112.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1112.Image = CType(resources.GetObject("btn111.Image"), System.Drawing.Image)
-        Me.Button1112.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1112.Location = New System.Drawing.Point(19, 506)
-        Me.Button1112.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1112.Name = "btn111"
-        Me.Button1112.Size = New System.Drawing.Size(36, 36)
-        Me.Button1112.TabIndex = 556
-        Me.Button1112.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1112.UseVisualStyleBackColor = True
+        Me.btn111.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn111.Image = CType(resources.GetObject("btn111.Image"), System.Drawing.Image)
+        Me.btn111.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn111.Location = New System.Drawing.Point(19, 506)
+        Me.btn111.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn111.Name = "btn111"
+        Me.btn111.Size = New System.Drawing.Size(36, 36)
+        Me.btn111.TabIndex = 556
+        Me.btn111.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn111.UseVisualStyleBackColor = True
         '
         'btn110
         '
-        Me.Button1102.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1102.Image = CType(resources.GetObject("btn110.Image"), System.Drawing.Image)
-        Me.Button1102.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1102.Location = New System.Drawing.Point(54, 506)
-        Me.Button1102.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1102.Name = "btn110"
-        Me.Button1102.Size = New System.Drawing.Size(36, 36)
-        Me.Button1102.TabIndex = 555
-        Me.Button1102.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1102.UseVisualStyleBackColor = True
+        Me.btn110.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn110.Image = CType(resources.GetObject("btn110.Image"), System.Drawing.Image)
+        Me.btn110.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn110.Location = New System.Drawing.Point(54, 506)
+        Me.btn110.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn110.Name = "btn110"
+        Me.btn110.Size = New System.Drawing.Size(36, 36)
+        Me.btn110.TabIndex = 555
+        Me.btn110.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn110.UseVisualStyleBackColor = True
         '
         'btn96
         '
-        Me.Button962.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button962.Image = CType(resources.GetObject("btn96.Image"), System.Drawing.Image)
-        Me.Button962.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button962.Location = New System.Drawing.Point(264, 471)
-        Me.Button962.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button962.Name = "btn96"
-        Me.Button962.Size = New System.Drawing.Size(36, 36)
-        Me.Button962.TabIndex = 541
-        Me.Button962.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button962.UseVisualStyleBackColor = True
+        Me.btn96.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn96.Image = CType(resources.GetObject("btn96.Image"), System.Drawing.Image)
+        Me.btn96.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn96.Location = New System.Drawing.Point(264, 471)
+        Me.btn96.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn96.Name = "btn96"
+        Me.btn96.Size = New System.Drawing.Size(36, 36)
+        Me.btn96.TabIndex = 541
+        Me.btn96.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn96.UseVisualStyleBackColor = True
         '
         'btn97
         '
-        Me.Button972.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button972.Image = CType(resources.GetObject("btn97.Image"), System.Drawing.Image)
-        Me.Button972.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button972.Location = New System.Drawing.Point(229, 471)
-        Me.Button972.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button972.Name = "btn97"
-        Me.Button972.Size = New System.Drawing.Size(36, 36)
-        Me.Button972.TabIndex = 542
-        Me.Button972.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button972.UseVisualStyleBackColor = True
+        Me.btn97.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn97.Image = CType(resources.GetObject("btn97.Image"), System.Drawing.Image)
+        Me.btn97.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn97.Location = New System.Drawing.Point(229, 471)
+        Me.btn97.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn97.Name = "btn97"
+        Me.btn97.Size = New System.Drawing.Size(36, 36)
+        Me.btn97.TabIndex = 542
+        Me.btn97.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn97.UseVisualStyleBackColor = True
         '
         'btn98
         '
-        Me.Button982.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button982.Image = CType(resources.GetObject("btn98.Image"), System.Drawing.Image)
-        Me.Button982.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn98.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn98.Image = CType(resources.GetObject("btn98.Image"), System.Drawing.Image)
+        Me.btn98.ImageAlign = System.Drawing.ContentAlignment.TopCenter
     End Sub
 
 End Class

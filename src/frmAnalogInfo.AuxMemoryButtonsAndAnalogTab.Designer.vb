@@ -36,503 +36,503 @@ Partial Class frmAnalogInfo
         Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.Button982.Location = New System.Drawing.Point(194, 471)
-        Me.Button982.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button982.Name = "btn98"
-        Me.Button982.Size = New System.Drawing.Size(36, 36)
-        Me.Button982.TabIndex = 543
-        Me.Button982.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button982.UseVisualStyleBackColor = True
-        '
-        'Button992
-        '
-        Me.Button992.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button992.Image = CType(resources.GetObject("btn99.Image"), System.Drawing.Image)
-        Me.Button992.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button992.Location = New System.Drawing.Point(159, 471)
-        Me.Button992.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button992.Name = "btn99"
-        Me.Button992.Size = New System.Drawing.Size(36, 36)
-        Me.Button992.TabIndex = 544
-        Me.Button992.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button992.UseVisualStyleBackColor = True
-        '
-        'Button1002
-        '
-        Me.Button1002.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1002.Image = CType(resources.GetObject("btn100.Image"), System.Drawing.Image)
-        Me.Button1002.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1002.Location = New System.Drawing.Point(124, 471)
-        Me.Button1002.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1002.Name = "btn100"
-        Me.Button1002.Size = New System.Drawing.Size(36, 36)
-        Me.Button1002.TabIndex = 545
-        Me.Button1002.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1002.UseVisualStyleBackColor = True
-        '
-        'Button1012
-        '
-        Me.Button1012.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1012.Image = CType(resources.GetObject("btn101.Image"), System.Drawing.Image)
-        Me.Button1012.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1012.Location = New System.Drawing.Point(89, 471)
-        Me.Button1012.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1012.Name = "btn101"
-        Me.Button1012.Size = New System.Drawing.Size(36, 36)
-        Me.Button1012.TabIndex = 546
-        Me.Button1012.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1012.UseVisualStyleBackColor = True
-        '
-        'Button1032
-        '
-        Me.Button1032.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1032.Image = CType(resources.GetObject("btn103.Image"), System.Drawing.Image)
-        Me.Button1032.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1032.Location = New System.Drawing.Point(19, 471)
-        Me.Button1032.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1032.Name = "btn103"
-        Me.Button1032.Size = New System.Drawing.Size(36, 36)
-        Me.Button1032.TabIndex = 548
-        Me.Button1032.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1032.UseVisualStyleBackColor = True
-        '
-        'Button1022
-        '
-        Me.Button1022.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1022.Image = CType(resources.GetObject("btn102.Image"), System.Drawing.Image)
-        Me.Button1022.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1022.Location = New System.Drawing.Point(54, 471)
-        Me.Button1022.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1022.Name = "btn102"
-        Me.Button1022.Size = New System.Drawing.Size(36, 36)
-        Me.Button1022.TabIndex = 547
-        Me.Button1022.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1022.UseVisualStyleBackColor = True
-        '
-        'Button24
-        '
-        Me.Button24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button24.Image = CType(resources.GetObject("btn24.Image"), System.Drawing.Image)
-        Me.Button24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button24.Location = New System.Drawing.Point(290, 156)
-        Me.Button24.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button24.Name = "btn24"
-        Me.Button24.Size = New System.Drawing.Size(36, 36)
-        Me.Button24.TabIndex = 469
-        Me.Button24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button24.UseVisualStyleBackColor = True
-        '
-        'Button25
-        '
-        Me.Button25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button25.Image = CType(resources.GetObject("btn25.Image"), System.Drawing.Image)
-        Me.Button25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button25.Location = New System.Drawing.Point(255, 156)
-        Me.Button25.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button25.Name = "btn25"
-        Me.Button25.Size = New System.Drawing.Size(36, 36)
-        Me.Button25.TabIndex = 470
-        Me.Button25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button25.UseVisualStyleBackColor = True
-        '
-        'Button26
-        '
-        Me.Button26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button26.Image = CType(resources.GetObject("btn26.Image"), System.Drawing.Image)
-        Me.Button26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button26.Location = New System.Drawing.Point(220, 156)
-        Me.Button26.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button26.Name = "btn26"
-        Me.Button26.Size = New System.Drawing.Size(36, 36)
-        Me.Button26.TabIndex = 471
-        Me.Button26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button26.UseVisualStyleBackColor = True
-        '
-        'Button27
-        '
-        Me.Button27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button27.Image = CType(resources.GetObject("btn27.Image"), System.Drawing.Image)
-        Me.Button27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button27.Location = New System.Drawing.Point(185, 156)
-        Me.Button27.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button27.Name = "btn27"
-        Me.Button27.Size = New System.Drawing.Size(36, 36)
-        Me.Button27.TabIndex = 472
-        Me.Button27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button27.UseVisualStyleBackColor = True
-        '
-        'Button28
-        '
-        Me.Button28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button28.Image = CType(resources.GetObject("btn28.Image"), System.Drawing.Image)
-        Me.Button28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button28.Location = New System.Drawing.Point(150, 156)
-        Me.Button28.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button28.Name = "btn28"
-        Me.Button28.Size = New System.Drawing.Size(36, 36)
-        Me.Button28.TabIndex = 473
-        Me.Button28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button28.UseVisualStyleBackColor = True
-        '
-        'Button29
-        '
-        Me.Button29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button29.Image = CType(resources.GetObject("btn29.Image"), System.Drawing.Image)
-        Me.Button29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button29.Location = New System.Drawing.Point(115, 156)
-        Me.Button29.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button29.Name = "btn29"
-        Me.Button29.Size = New System.Drawing.Size(36, 36)
-        Me.Button29.TabIndex = 474
-        Me.Button29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button29.UseVisualStyleBackColor = True
-        '
-        'Button31
-        '
-        Me.Button31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button31.Image = CType(resources.GetObject("btn31.Image"), System.Drawing.Image)
-        Me.Button31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button31.Location = New System.Drawing.Point(45, 156)
-        Me.Button31.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button31.Name = "btn31"
-        Me.Button31.Size = New System.Drawing.Size(36, 36)
-        Me.Button31.TabIndex = 476
-        Me.Button31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button31.UseVisualStyleBackColor = True
-        '
-        'Button30
-        '
-        Me.Button30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button30.Image = CType(resources.GetObject("btn30.Image"), System.Drawing.Image)
-        Me.Button30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button30.Location = New System.Drawing.Point(80, 156)
-        Me.Button30.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button30.Name = "btn30"
-        Me.Button30.Size = New System.Drawing.Size(36, 36)
-        Me.Button30.TabIndex = 475
-        Me.Button30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button30.UseVisualStyleBackColor = True
-        '
-        'Button16
-        '
-        Me.Button16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button16.Image = CType(resources.GetObject("btn16.Image"), System.Drawing.Image)
-        Me.Button16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button16.Location = New System.Drawing.Point(290, 121)
-        Me.Button16.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button16.Name = "btn16"
-        Me.Button16.Size = New System.Drawing.Size(36, 36)
-        Me.Button16.TabIndex = 461
-        Me.Button16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button16.UseVisualStyleBackColor = True
-        '
-        'Button17
-        '
-        Me.Button17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button17.Image = CType(resources.GetObject("btn17.Image"), System.Drawing.Image)
-        Me.Button17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button17.Location = New System.Drawing.Point(255, 121)
-        Me.Button17.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button17.Name = "btn17"
-        Me.Button17.Size = New System.Drawing.Size(36, 36)
-        Me.Button17.TabIndex = 462
-        Me.Button17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button17.UseVisualStyleBackColor = True
-        '
-        'Button18
-        '
-        Me.Button18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button18.Image = CType(resources.GetObject("btn18.Image"), System.Drawing.Image)
-        Me.Button18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button18.Location = New System.Drawing.Point(220, 121)
-        Me.Button18.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button18.Name = "btn18"
-        Me.Button18.Size = New System.Drawing.Size(36, 36)
-        Me.Button18.TabIndex = 463
-        Me.Button18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button18.UseVisualStyleBackColor = True
-        '
-        'Button19
-        '
-        Me.Button19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button19.Image = CType(resources.GetObject("btn19.Image"), System.Drawing.Image)
-        Me.Button19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button19.Location = New System.Drawing.Point(185, 121)
-        Me.Button19.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button19.Name = "btn19"
-        Me.Button19.Size = New System.Drawing.Size(36, 36)
-        Me.Button19.TabIndex = 464
-        Me.Button19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button19.UseVisualStyleBackColor = True
-        '
-        'Button20
-        '
-        Me.Button20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button20.Image = CType(resources.GetObject("btn20.Image"), System.Drawing.Image)
-        Me.Button20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button20.Location = New System.Drawing.Point(150, 121)
-        Me.Button20.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button20.Name = "btn20"
-        Me.Button20.Size = New System.Drawing.Size(36, 36)
-        Me.Button20.TabIndex = 465
-        Me.Button20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button20.UseVisualStyleBackColor = True
-        '
-        'Button21
-        '
-        Me.Button21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button21.Image = CType(resources.GetObject("btn21.Image"), System.Drawing.Image)
-        Me.Button21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button21.Location = New System.Drawing.Point(115, 121)
-        Me.Button21.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button21.Name = "btn21"
-        Me.Button21.Size = New System.Drawing.Size(36, 36)
-        Me.Button21.TabIndex = 466
-        Me.Button21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button21.UseVisualStyleBackColor = True
-        '
-        'Button23
-        '
-        Me.Button23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button23.Image = CType(resources.GetObject("btn23.Image"), System.Drawing.Image)
-        Me.Button23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button23.Location = New System.Drawing.Point(45, 121)
-        Me.Button23.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button23.Name = "btn23"
-        Me.Button23.Size = New System.Drawing.Size(36, 36)
-        Me.Button23.TabIndex = 468
-        Me.Button23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button23.UseVisualStyleBackColor = True
-        '
-        'Button22
-        '
-        Me.Button22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button22.Image = CType(resources.GetObject("btn22.Image"), System.Drawing.Image)
-        Me.Button22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button22.Location = New System.Drawing.Point(80, 121)
-        Me.Button22.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button22.Name = "btn22"
-        Me.Button22.Size = New System.Drawing.Size(36, 36)
-        Me.Button22.TabIndex = 467
-        Me.Button22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button22.UseVisualStyleBackColor = True
-        '
-        'Button82
-        '
-        Me.Button82.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button82.Image = CType(resources.GetObject("btn8.Image"), System.Drawing.Image)
-        Me.Button82.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button82.Location = New System.Drawing.Point(290, 86)
-        Me.Button82.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button82.Name = "btn8"
-        Me.Button82.Size = New System.Drawing.Size(36, 36)
-        Me.Button82.TabIndex = 453
-        Me.Button82.Text = "8"
-        Me.Button82.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button82.UseVisualStyleBackColor = True
-        '
-        'Button93
-        '
-        Me.Button93.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button93.Image = CType(resources.GetObject("btn9.Image"), System.Drawing.Image)
-        Me.Button93.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button93.Location = New System.Drawing.Point(255, 86)
-        Me.Button93.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button93.Name = "btn9"
-        Me.Button93.Size = New System.Drawing.Size(36, 36)
-        Me.Button93.TabIndex = 454
-        Me.Button93.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button93.UseVisualStyleBackColor = True
-        '
-        'Button1010
-        '
-        Me.Button1010.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1010.Image = CType(resources.GetObject("btn10.Image"), System.Drawing.Image)
-        Me.Button1010.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1010.Location = New System.Drawing.Point(220, 86)
-        Me.Button1010.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1010.Name = "btn10"
-        Me.Button1010.Size = New System.Drawing.Size(36, 36)
-        Me.Button1010.TabIndex = 455
-        Me.Button1010.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1010.UseVisualStyleBackColor = True
-        '
-        'Button1110
-        '
-        Me.Button1110.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1110.Image = CType(resources.GetObject("btn11.Image"), System.Drawing.Image)
-        Me.Button1110.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button1110.Location = New System.Drawing.Point(185, 86)
-        Me.Button1110.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button1110.Name = "btn11"
-        Me.Button1110.Size = New System.Drawing.Size(36, 36)
-        Me.Button1110.TabIndex = 456
-        Me.Button1110.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button1110.UseVisualStyleBackColor = True
-        '
-        'Button128
-        '
-        Me.Button128.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button128.Image = CType(resources.GetObject("btn12.Image"), System.Drawing.Image)
-        Me.Button128.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button128.Location = New System.Drawing.Point(150, 86)
-        Me.Button128.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button128.Name = "btn12"
-        Me.Button128.Size = New System.Drawing.Size(36, 36)
-        Me.Button128.TabIndex = 457
-        Me.Button128.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button128.UseVisualStyleBackColor = True
-        '
-        'Button132
-        '
-        Me.Button132.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button132.Image = CType(resources.GetObject("btn13.Image"), System.Drawing.Image)
-        Me.Button132.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button132.Location = New System.Drawing.Point(115, 86)
-        Me.Button132.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button132.Name = "btn13"
-        Me.Button132.Size = New System.Drawing.Size(36, 36)
-        Me.Button132.TabIndex = 458
-        Me.Button132.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button132.UseVisualStyleBackColor = True
-        '
-        'Button152
-        '
-        Me.Button152.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button152.Image = CType(resources.GetObject("btn15.Image"), System.Drawing.Image)
-        Me.Button152.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button152.Location = New System.Drawing.Point(45, 86)
-        Me.Button152.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button152.Name = "btn15"
-        Me.Button152.Size = New System.Drawing.Size(36, 36)
-        Me.Button152.TabIndex = 460
-        Me.Button152.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button152.UseVisualStyleBackColor = True
-        '
-        'Button142
-        '
-        Me.Button142.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button142.Image = CType(resources.GetObject("btn14.Image"), System.Drawing.Image)
-        Me.Button142.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button142.Location = New System.Drawing.Point(80, 86)
-        Me.Button142.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button142.Name = "btn14"
-        Me.Button142.Size = New System.Drawing.Size(36, 36)
-        Me.Button142.TabIndex = 459
-        Me.Button142.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button142.UseVisualStyleBackColor = True
-        '
-        'Button02
-        '
-        Me.Button02.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button02.Image = CType(resources.GetObject("btn0.Image"), System.Drawing.Image)
-        Me.Button02.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button02.Location = New System.Drawing.Point(290, 51)
-        Me.Button02.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button02.Name = "btn0"
-        Me.Button02.Size = New System.Drawing.Size(36, 36)
-        Me.Button02.TabIndex = 445
-        Me.Button02.Text = "0"
-        Me.Button02.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button02.UseVisualStyleBackColor = True
-        '
-        'Button129
-        '
-        Me.Button129.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button129.Image = CType(resources.GetObject("btn1.Image"), System.Drawing.Image)
-        Me.Button129.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button129.Location = New System.Drawing.Point(255, 51)
-        Me.Button129.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button129.Name = "btn1"
-        Me.Button129.Size = New System.Drawing.Size(36, 36)
-        Me.Button129.TabIndex = 446
-        Me.Button129.Text = "1"
-        Me.Button129.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button129.UseVisualStyleBackColor = True
-        '
-        'Button210
-        '
-        Me.Button210.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button210.Image = CType(resources.GetObject("btn2.Image"), System.Drawing.Image)
-        Me.Button210.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button210.Location = New System.Drawing.Point(220, 51)
-        Me.Button210.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button210.Name = "btn2"
-        Me.Button210.Size = New System.Drawing.Size(36, 36)
-        Me.Button210.TabIndex = 447
-        Me.Button210.Text = "2"
-        Me.Button210.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button210.UseVisualStyleBackColor = True
-        '
-        'Button32
-        '
-        Me.Button32.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button32.Image = CType(resources.GetObject("btn3.Image"), System.Drawing.Image)
-        Me.Button32.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button32.Location = New System.Drawing.Point(185, 51)
-        Me.Button32.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button32.Name = "btn3"
-        Me.Button32.Size = New System.Drawing.Size(36, 36)
-        Me.Button32.TabIndex = 448
-        Me.Button32.Text = "3"
-        Me.Button32.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button32.UseVisualStyleBackColor = True
-        '
-        'Button42
-        '
-        Me.Button42.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button42.Image = CType(resources.GetObject("btn4.Image"), System.Drawing.Image)
-        Me.Button42.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button42.Location = New System.Drawing.Point(150, 51)
-        Me.Button42.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button42.Name = "btn4"
-        Me.Button42.Size = New System.Drawing.Size(36, 36)
-        Me.Button42.TabIndex = 449
-        Me.Button42.Text = "4"
-        Me.Button42.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button42.UseVisualStyleBackColor = True
-        '
-        'Button52
-        '
-        Me.Button52.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button52.Image = CType(resources.GetObject("btn5.Image"), System.Drawing.Image)
-        Me.Button52.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button52.Location = New System.Drawing.Point(115, 51)
-        Me.Button52.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button52.Name = "btn5"
-        Me.Button52.Size = New System.Drawing.Size(36, 36)
-        Me.Button52.TabIndex = 450
-        Me.Button52.Text = "5"
-        Me.Button52.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button52.UseVisualStyleBackColor = True
-        '
-        'Button72
-        '
-        Me.Button72.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button72.Image = CType(resources.GetObject("btn7.Image"), System.Drawing.Image)
-        Me.Button72.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button72.Location = New System.Drawing.Point(45, 51)
-        Me.Button72.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button72.Name = "btn7"
-        Me.Button72.Size = New System.Drawing.Size(36, 36)
-        Me.Button72.TabIndex = 452
-        Me.Button72.Text = "7"
-        Me.Button72.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button72.UseVisualStyleBackColor = True
-        '
-        'Button62
-        '
-        Me.Button62.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button62.Image = CType(resources.GetObject("btn6.Image"), System.Drawing.Image)
-        Me.Button62.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.Button62.Location = New System.Drawing.Point(80, 51)
-        Me.Button62.Margin = New System.Windows.Forms.Padding(2)
-        Me.Button62.Name = "btn6"
-        Me.Button62.Size = New System.Drawing.Size(36, 36)
-        Me.Button62.TabIndex = 451
-        Me.Button62.Text = "6"
-        Me.Button62.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.Button62.UseVisualStyleBackColor = True
+        Me.btn98.Location = New System.Drawing.Point(194, 471)
+        Me.btn98.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn98.Name = "btn98"
+        Me.btn98.Size = New System.Drawing.Size(36, 36)
+        Me.btn98.TabIndex = 543
+        Me.btn98.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn98.UseVisualStyleBackColor = True
+        '
+        'btn99
+        '
+        Me.btn99.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn99.Image = CType(resources.GetObject("btn99.Image"), System.Drawing.Image)
+        Me.btn99.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn99.Location = New System.Drawing.Point(159, 471)
+        Me.btn99.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn99.Name = "btn99"
+        Me.btn99.Size = New System.Drawing.Size(36, 36)
+        Me.btn99.TabIndex = 544
+        Me.btn99.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn99.UseVisualStyleBackColor = True
+        '
+        'btn100
+        '
+        Me.btn100.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn100.Image = CType(resources.GetObject("btn100.Image"), System.Drawing.Image)
+        Me.btn100.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn100.Location = New System.Drawing.Point(124, 471)
+        Me.btn100.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn100.Name = "btn100"
+        Me.btn100.Size = New System.Drawing.Size(36, 36)
+        Me.btn100.TabIndex = 545
+        Me.btn100.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn100.UseVisualStyleBackColor = True
+        '
+        'btn101
+        '
+        Me.btn101.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn101.Image = CType(resources.GetObject("btn101.Image"), System.Drawing.Image)
+        Me.btn101.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn101.Location = New System.Drawing.Point(89, 471)
+        Me.btn101.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn101.Name = "btn101"
+        Me.btn101.Size = New System.Drawing.Size(36, 36)
+        Me.btn101.TabIndex = 546
+        Me.btn101.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn101.UseVisualStyleBackColor = True
+        '
+        'btn103
+        '
+        Me.btn103.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn103.Image = CType(resources.GetObject("btn103.Image"), System.Drawing.Image)
+        Me.btn103.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn103.Location = New System.Drawing.Point(19, 471)
+        Me.btn103.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn103.Name = "btn103"
+        Me.btn103.Size = New System.Drawing.Size(36, 36)
+        Me.btn103.TabIndex = 548
+        Me.btn103.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn103.UseVisualStyleBackColor = True
+        '
+        'btn102
+        '
+        Me.btn102.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn102.Image = CType(resources.GetObject("btn102.Image"), System.Drawing.Image)
+        Me.btn102.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn102.Location = New System.Drawing.Point(54, 471)
+        Me.btn102.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn102.Name = "btn102"
+        Me.btn102.Size = New System.Drawing.Size(36, 36)
+        Me.btn102.TabIndex = 547
+        Me.btn102.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn102.UseVisualStyleBackColor = True
+        '
+        'btn24
+        '
+        Me.btn24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn24.Image = CType(resources.GetObject("btn24.Image"), System.Drawing.Image)
+        Me.btn24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn24.Location = New System.Drawing.Point(290, 156)
+        Me.btn24.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn24.Name = "btn24"
+        Me.btn24.Size = New System.Drawing.Size(36, 36)
+        Me.btn24.TabIndex = 469
+        Me.btn24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn24.UseVisualStyleBackColor = True
+        '
+        'btn25
+        '
+        Me.btn25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn25.Image = CType(resources.GetObject("btn25.Image"), System.Drawing.Image)
+        Me.btn25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn25.Location = New System.Drawing.Point(255, 156)
+        Me.btn25.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn25.Name = "btn25"
+        Me.btn25.Size = New System.Drawing.Size(36, 36)
+        Me.btn25.TabIndex = 470
+        Me.btn25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn25.UseVisualStyleBackColor = True
+        '
+        'btn26
+        '
+        Me.btn26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn26.Image = CType(resources.GetObject("btn26.Image"), System.Drawing.Image)
+        Me.btn26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn26.Location = New System.Drawing.Point(220, 156)
+        Me.btn26.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn26.Name = "btn26"
+        Me.btn26.Size = New System.Drawing.Size(36, 36)
+        Me.btn26.TabIndex = 471
+        Me.btn26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn26.UseVisualStyleBackColor = True
+        '
+        'btn27
+        '
+        Me.btn27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn27.Image = CType(resources.GetObject("btn27.Image"), System.Drawing.Image)
+        Me.btn27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn27.Location = New System.Drawing.Point(185, 156)
+        Me.btn27.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn27.Name = "btn27"
+        Me.btn27.Size = New System.Drawing.Size(36, 36)
+        Me.btn27.TabIndex = 472
+        Me.btn27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn27.UseVisualStyleBackColor = True
+        '
+        'btn28
+        '
+        Me.btn28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn28.Image = CType(resources.GetObject("btn28.Image"), System.Drawing.Image)
+        Me.btn28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn28.Location = New System.Drawing.Point(150, 156)
+        Me.btn28.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn28.Name = "btn28"
+        Me.btn28.Size = New System.Drawing.Size(36, 36)
+        Me.btn28.TabIndex = 473
+        Me.btn28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn28.UseVisualStyleBackColor = True
+        '
+        'btn29
+        '
+        Me.btn29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn29.Image = CType(resources.GetObject("btn29.Image"), System.Drawing.Image)
+        Me.btn29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn29.Location = New System.Drawing.Point(115, 156)
+        Me.btn29.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn29.Name = "btn29"
+        Me.btn29.Size = New System.Drawing.Size(36, 36)
+        Me.btn29.TabIndex = 474
+        Me.btn29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn29.UseVisualStyleBackColor = True
+        '
+        'btn31
+        '
+        Me.btn31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn31.Image = CType(resources.GetObject("btn31.Image"), System.Drawing.Image)
+        Me.btn31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn31.Location = New System.Drawing.Point(45, 156)
+        Me.btn31.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn31.Name = "btn31"
+        Me.btn31.Size = New System.Drawing.Size(36, 36)
+        Me.btn31.TabIndex = 476
+        Me.btn31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn31.UseVisualStyleBackColor = True
+        '
+        'btn30
+        '
+        Me.btn30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn30.Image = CType(resources.GetObject("btn30.Image"), System.Drawing.Image)
+        Me.btn30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn30.Location = New System.Drawing.Point(80, 156)
+        Me.btn30.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn30.Name = "btn30"
+        Me.btn30.Size = New System.Drawing.Size(36, 36)
+        Me.btn30.TabIndex = 475
+        Me.btn30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn30.UseVisualStyleBackColor = True
+        '
+        'btn16
+        '
+        Me.btn16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn16.Image = CType(resources.GetObject("btn16.Image"), System.Drawing.Image)
+        Me.btn16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn16.Location = New System.Drawing.Point(290, 121)
+        Me.btn16.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn16.Name = "btn16"
+        Me.btn16.Size = New System.Drawing.Size(36, 36)
+        Me.btn16.TabIndex = 461
+        Me.btn16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn16.UseVisualStyleBackColor = True
+        '
+        'btn17
+        '
+        Me.btn17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn17.Image = CType(resources.GetObject("btn17.Image"), System.Drawing.Image)
+        Me.btn17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn17.Location = New System.Drawing.Point(255, 121)
+        Me.btn17.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn17.Name = "btn17"
+        Me.btn17.Size = New System.Drawing.Size(36, 36)
+        Me.btn17.TabIndex = 462
+        Me.btn17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn17.UseVisualStyleBackColor = True
+        '
+        'btn18
+        '
+        Me.btn18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn18.Image = CType(resources.GetObject("btn18.Image"), System.Drawing.Image)
+        Me.btn18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn18.Location = New System.Drawing.Point(220, 121)
+        Me.btn18.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn18.Name = "btn18"
+        Me.btn18.Size = New System.Drawing.Size(36, 36)
+        Me.btn18.TabIndex = 463
+        Me.btn18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn18.UseVisualStyleBackColor = True
+        '
+        'btn19
+        '
+        Me.btn19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn19.Image = CType(resources.GetObject("btn19.Image"), System.Drawing.Image)
+        Me.btn19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn19.Location = New System.Drawing.Point(185, 121)
+        Me.btn19.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn19.Name = "btn19"
+        Me.btn19.Size = New System.Drawing.Size(36, 36)
+        Me.btn19.TabIndex = 464
+        Me.btn19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn19.UseVisualStyleBackColor = True
+        '
+        'btn20
+        '
+        Me.btn20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn20.Image = CType(resources.GetObject("btn20.Image"), System.Drawing.Image)
+        Me.btn20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn20.Location = New System.Drawing.Point(150, 121)
+        Me.btn20.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn20.Name = "btn20"
+        Me.btn20.Size = New System.Drawing.Size(36, 36)
+        Me.btn20.TabIndex = 465
+        Me.btn20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn20.UseVisualStyleBackColor = True
+        '
+        'btn21
+        '
+        Me.btn21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn21.Image = CType(resources.GetObject("btn21.Image"), System.Drawing.Image)
+        Me.btn21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn21.Location = New System.Drawing.Point(115, 121)
+        Me.btn21.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn21.Name = "btn21"
+        Me.btn21.Size = New System.Drawing.Size(36, 36)
+        Me.btn21.TabIndex = 466
+        Me.btn21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn21.UseVisualStyleBackColor = True
+        '
+        'btn23
+        '
+        Me.btn23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn23.Image = CType(resources.GetObject("btn23.Image"), System.Drawing.Image)
+        Me.btn23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn23.Location = New System.Drawing.Point(45, 121)
+        Me.btn23.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn23.Name = "btn23"
+        Me.btn23.Size = New System.Drawing.Size(36, 36)
+        Me.btn23.TabIndex = 468
+        Me.btn23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn23.UseVisualStyleBackColor = True
+        '
+        'btn22
+        '
+        Me.btn22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn22.Image = CType(resources.GetObject("btn22.Image"), System.Drawing.Image)
+        Me.btn22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn22.Location = New System.Drawing.Point(80, 121)
+        Me.btn22.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn22.Name = "btn22"
+        Me.btn22.Size = New System.Drawing.Size(36, 36)
+        Me.btn22.TabIndex = 467
+        Me.btn22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn22.UseVisualStyleBackColor = True
+        '
+        'btn8
+        '
+        Me.btn8.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn8.Image = CType(resources.GetObject("btn8.Image"), System.Drawing.Image)
+        Me.btn8.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn8.Location = New System.Drawing.Point(290, 86)
+        Me.btn8.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn8.Name = "btn8"
+        Me.btn8.Size = New System.Drawing.Size(36, 36)
+        Me.btn8.TabIndex = 453
+        Me.btn8.Text = "8"
+        Me.btn8.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn8.UseVisualStyleBackColor = True
+        '
+        'btn9
+        '
+        Me.btn9.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn9.Image = CType(resources.GetObject("btn9.Image"), System.Drawing.Image)
+        Me.btn9.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn9.Location = New System.Drawing.Point(255, 86)
+        Me.btn9.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn9.Name = "btn9"
+        Me.btn9.Size = New System.Drawing.Size(36, 36)
+        Me.btn9.TabIndex = 454
+        Me.btn9.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn9.UseVisualStyleBackColor = True
+        '
+        'btn10
+        '
+        Me.btn10.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn10.Image = CType(resources.GetObject("btn10.Image"), System.Drawing.Image)
+        Me.btn10.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn10.Location = New System.Drawing.Point(220, 86)
+        Me.btn10.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn10.Name = "btn10"
+        Me.btn10.Size = New System.Drawing.Size(36, 36)
+        Me.btn10.TabIndex = 455
+        Me.btn10.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn10.UseVisualStyleBackColor = True
+        '
+        'btn11
+        '
+        Me.btn11.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn11.Image = CType(resources.GetObject("btn11.Image"), System.Drawing.Image)
+        Me.btn11.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn11.Location = New System.Drawing.Point(185, 86)
+        Me.btn11.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn11.Name = "btn11"
+        Me.btn11.Size = New System.Drawing.Size(36, 36)
+        Me.btn11.TabIndex = 456
+        Me.btn11.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn11.UseVisualStyleBackColor = True
+        '
+        'btn12
+        '
+        Me.btn12.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn12.Image = CType(resources.GetObject("btn12.Image"), System.Drawing.Image)
+        Me.btn12.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn12.Location = New System.Drawing.Point(150, 86)
+        Me.btn12.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn12.Name = "btn12"
+        Me.btn12.Size = New System.Drawing.Size(36, 36)
+        Me.btn12.TabIndex = 457
+        Me.btn12.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn12.UseVisualStyleBackColor = True
+        '
+        'btn13
+        '
+        Me.btn13.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn13.Image = CType(resources.GetObject("btn13.Image"), System.Drawing.Image)
+        Me.btn13.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn13.Location = New System.Drawing.Point(115, 86)
+        Me.btn13.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn13.Name = "btn13"
+        Me.btn13.Size = New System.Drawing.Size(36, 36)
+        Me.btn13.TabIndex = 458
+        Me.btn13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn13.UseVisualStyleBackColor = True
+        '
+        'btn15
+        '
+        Me.btn15.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn15.Image = CType(resources.GetObject("btn15.Image"), System.Drawing.Image)
+        Me.btn15.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn15.Location = New System.Drawing.Point(45, 86)
+        Me.btn15.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn15.Name = "btn15"
+        Me.btn15.Size = New System.Drawing.Size(36, 36)
+        Me.btn15.TabIndex = 460
+        Me.btn15.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn15.UseVisualStyleBackColor = True
+        '
+        'btn14
+        '
+        Me.btn14.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn14.Image = CType(resources.GetObject("btn14.Image"), System.Drawing.Image)
+        Me.btn14.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn14.Location = New System.Drawing.Point(80, 86)
+        Me.btn14.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn14.Name = "btn14"
+        Me.btn14.Size = New System.Drawing.Size(36, 36)
+        Me.btn14.TabIndex = 459
+        Me.btn14.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn14.UseVisualStyleBackColor = True
+        '
+        'btn0
+        '
+        Me.btn0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn0.Image = CType(resources.GetObject("btn0.Image"), System.Drawing.Image)
+        Me.btn0.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn0.Location = New System.Drawing.Point(290, 51)
+        Me.btn0.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn0.Name = "btn0"
+        Me.btn0.Size = New System.Drawing.Size(36, 36)
+        Me.btn0.TabIndex = 445
+        Me.btn0.Text = "0"
+        Me.btn0.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn0.UseVisualStyleBackColor = True
+        '
+        'btn1
+        '
+        Me.btn1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn1.Image = CType(resources.GetObject("btn1.Image"), System.Drawing.Image)
+        Me.btn1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn1.Location = New System.Drawing.Point(255, 51)
+        Me.btn1.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn1.Name = "btn1"
+        Me.btn1.Size = New System.Drawing.Size(36, 36)
+        Me.btn1.TabIndex = 446
+        Me.btn1.Text = "1"
+        Me.btn1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn1.UseVisualStyleBackColor = True
+        '
+        'btn2
+        '
+        Me.btn2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn2.Image = CType(resources.GetObject("btn2.Image"), System.Drawing.Image)
+        Me.btn2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn2.Location = New System.Drawing.Point(220, 51)
+        Me.btn2.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn2.Name = "btn2"
+        Me.btn2.Size = New System.Drawing.Size(36, 36)
+        Me.btn2.TabIndex = 447
+        Me.btn2.Text = "2"
+        Me.btn2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn2.UseVisualStyleBackColor = True
+        '
+        'btn3
+        '
+        Me.btn3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn3.Image = CType(resources.GetObject("btn3.Image"), System.Drawing.Image)
+        Me.btn3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn3.Location = New System.Drawing.Point(185, 51)
+        Me.btn3.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn3.Name = "btn3"
+        Me.btn3.Size = New System.Drawing.Size(36, 36)
+        Me.btn3.TabIndex = 448
+        Me.btn3.Text = "3"
+        Me.btn3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn3.UseVisualStyleBackColor = True
+        '
+        'btn4
+        '
+        Me.btn4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn4.Image = CType(resources.GetObject("btn4.Image"), System.Drawing.Image)
+        Me.btn4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn4.Location = New System.Drawing.Point(150, 51)
+        Me.btn4.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn4.Name = "btn4"
+        Me.btn4.Size = New System.Drawing.Size(36, 36)
+        Me.btn4.TabIndex = 449
+        Me.btn4.Text = "4"
+        Me.btn4.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn4.UseVisualStyleBackColor = True
+        '
+        'btn5
+        '
+        Me.btn5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn5.Image = CType(resources.GetObject("btn5.Image"), System.Drawing.Image)
+        Me.btn5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn5.Location = New System.Drawing.Point(115, 51)
+        Me.btn5.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn5.Name = "btn5"
+        Me.btn5.Size = New System.Drawing.Size(36, 36)
+        Me.btn5.TabIndex = 450
+        Me.btn5.Text = "5"
+        Me.btn5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn5.UseVisualStyleBackColor = True
+        '
+        'btn7
+        '
+        Me.btn7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn7.Image = CType(resources.GetObject("btn7.Image"), System.Drawing.Image)
+        Me.btn7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn7.Location = New System.Drawing.Point(45, 51)
+        Me.btn7.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn7.Name = "btn7"
+        Me.btn7.Size = New System.Drawing.Size(36, 36)
+        Me.btn7.TabIndex = 452
+        Me.btn7.Text = "7"
+        Me.btn7.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn7.UseVisualStyleBackColor = True
+        '
+        'btn6
+        '
+        Me.btn6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btn6.Image = CType(resources.GetObject("btn6.Image"), System.Drawing.Image)
+        Me.btn6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.btn6.Location = New System.Drawing.Point(80, 51)
+        Me.btn6.Margin = New System.Windows.Forms.Padding(2)
+        Me.btn6.Name = "btn6"
+        Me.btn6.Size = New System.Drawing.Size(36, 36)
+        Me.btn6.TabIndex = 451
+        Me.btn6.Text = "6"
+        Me.btn6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btn6.UseVisualStyleBackColor = True
         '
         'TabAnalog
         '

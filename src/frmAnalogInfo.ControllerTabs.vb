@@ -8,39 +8,39 @@ Partial Public Class frmAnalogInfo
     Private Sub SetDigital()
         ' Both arrays are indexed 0 to 127 by the layout loops below, so each needs at least 128
         ' slots, and the slot order sets which button shows which number.
-        btn(0) = Button02 : btn(1) = Button129 : btn(2) = Button210 : btn(3) = Button32 : btn(4) = Button42 : btn(5) = Button52 : btn(6) = Button62 : btn(7) = Button72
-        btn(8) = Button82 : btn(9) = Button93 : btn(10) = Button1010 : btn(11) = Button1110 : btn(12) = Button128 : btn(13) = Button132 : btn(14) = Button142 : btn(15) = Button152
-        btn(16) = Button16 : btn(17) = Button17 : btn(18) = Button18 : btn(19) = Button19 : btn(20) = Button20 : btn(21) = Button21 : btn(22) = Button22 : btn(23) = Button23
-        btn(24) = Button24 : btn(25) = Button25 : btn(26) = Button26 : btn(27) = Button27 : btn(28) = Button28 : btn(29) = Button29 : btn(30) = Button30 : btn(31) = Button31
+        btn(0) = btn0 : btn(1) = btn1 : btn(2) = btn2 : btn(3) = btn3 : btn(4) = btn4 : btn(5) = btn5 : btn(6) = btn6 : btn(7) = btn7
+        btn(8) = btn8 : btn(9) = btn9 : btn(10) = btn10 : btn(11) = btn11 : btn(12) = btn12 : btn(13) = btn13 : btn(14) = btn14 : btn(15) = btn15
+        btn(16) = btn16 : btn(17) = btn17 : btn(18) = btn18 : btn(19) = btn19 : btn(20) = btn20 : btn(21) = btn21 : btn(22) = btn22 : btn(23) = btn23
+        btn(24) = btn24 : btn(25) = btn25 : btn(26) = btn26 : btn(27) = btn27 : btn(28) = btn28 : btn(29) = btn29 : btn(30) = btn30 : btn(31) = btn31
         btn(32) = btn32 : btn(33) = btn33 : btn(34) = btn34 : btn(35) = btn35 : btn(36) = btn36 : btn(37) = btn37 : btn(38) = btn38 : btn(39) = btn39
         btn(40) = btn40 : btn(41) = btn41 : btn(42) = btn42 : btn(43) = btn43 : btn(44) = btn44 : btn(45) = btn45 : btn(46) = btn46 : btn(47) = btn47
         btn(48) = btn48 : btn(49) = btn49 : btn(50) = btn50 : btn(51) = btn51 : btn(52) = btn52 : btn(53) = btn53 : btn(54) = btn54 : btn(55) = btn55
         btn(56) = btn56 : btn(57) = btn57 : btn(58) = btn58 : btn(59) = btn59 : btn(60) = btn60 : btn(61) = btn61 : btn(62) = btn62 : btn(63) = btn63
         btn(64) = btn64 : btn(65) = btn65 : btn(66) = btn66 : btn(67) = btn67 : btn(68) = btn68 : btn(69) = btn69 : btn(70) = btn70 : btn(71) = btn71
         btn(72) = btn72 : btn(73) = btn73 : btn(74) = btn74 : btn(75) = btn75 : btn(76) = btn76 : btn(77) = btn77 : btn(78) = btn78 : btn(79) = btn79
-        btn(80) = ActionButton80 : btn(81) = ActionButton81 : btn(82) = ActionButton82 : btn(83) = ActionButton83 : btn(84) = ActionButton84 : btn(85) = ActionButton85 : btn(86) = btn86 : btn(87) = btn87
-        btn(88) = ActionButton88 : btn(89) = ActionButton89 : btn(90) = ActionButton90 : btn(91) = ActionButton91 : btn(92) = ActionButton92 : btn(93) = ActionButton93 : btn(94) = ActionButton94 : btn(95) = ActionButton95
-        btn(96) = Button962 : btn(97) = Button972 : btn(98) = Button982 : btn(99) = Button992 : btn(100) = Button1002 : btn(101) = Button1012 : btn(102) = Button1022 : btn(103) = Button1032
-        btn(104) = Button1042 : btn(105) = Button1052 : btn(106) = Button1062 : btn(107) = Button1072 : btn(108) = Button1082 : btn(109) = Button1092 : btn(110) = Button1102 : btn(111) = Button1112
-        btn(112) = btn112 : btn(113) = btn113 : btn(114) = btn114 : btn(115) = Button1152 : btn(116) = Button1162 : btn(117) = Button1172 : btn(118) = Button1182 : btn(119) = Button1192
-        btn(120) = ActionButton120 : btn(121) = ActionButton121 : btn(122) = ActionButton122 : btn(123) = ActionButton123 : btn(124) = ActionButton124 : btn(125) = ActionButton125 : btn(126) = ActionButton126 : btn(127) = ActionButton127
+        btn(80) = btn80 : btn(81) = btn81 : btn(82) = btn82 : btn(83) = btn83 : btn(84) = btn84 : btn(85) = btn85 : btn(86) = btn86 : btn(87) = btn87
+        btn(88) = btn88 : btn(89) = btn89 : btn(90) = btn90 : btn(91) = btn91 : btn(92) = btn92 : btn(93) = btn93 : btn(94) = btn94 : btn(95) = btn95
+        btn(96) = btn96 : btn(97) = btn97 : btn(98) = btn98 : btn(99) = btn99 : btn(100) = btn100 : btn(101) = btn101 : btn(102) = btn102 : btn(103) = btn103
+        btn(104) = btn104 : btn(105) = btn105 : btn(106) = btn106 : btn(107) = btn107 : btn(108) = btn108 : btn(109) = btn109 : btn(110) = btn110 : btn(111) = btn111
+        btn(112) = btn112 : btn(113) = btn113 : btn(114) = btn114 : btn(115) = btn115 : btn(116) = btn116 : btn(117) = btn117 : btn(118) = btn118 : btn(119) = btn119
+        btn(120) = btn120 : btn(121) = btn121 : btn(122) = btn122 : btn(123) = btn123 : btn(124) = btn124 : btn(125) = btn125 : btn(126) = btn126 : btn(127) = btn127
 
-        AuxKButtons(0) = Button0 : AuxKButtons(1) = Button1 : AuxKButtons(2) = Button2 : AuxKButtons(3) = Button3 : AuxKButtons(4) = Button4 : AuxKButtons(5) = Button5 : AuxKButtons(6) = Button6 : AuxKButtons(7) = Button7
-        AuxKButtons(8) = Button8 : AuxKButtons(9) = Button9 : AuxKButtons(10) = Button10 : AuxKButtons(11) = Button11 : AuxKButtons(12) = Button12 : AuxKButtons(13) = Button13 : AuxKButtons(14) = Button14 : AuxKButtons(15) = Button15
-        AuxKButtons(16) = AnalogButton16 : AuxKButtons(17) = AnalogButton17 : AuxKButtons(18) = AnalogButton18 : AuxKButtons(19) = AnalogButton19 : AuxKButtons(20) = AnalogButton20 : AuxKButtons(21) = AnalogButton21 : AuxKButtons(22) = AnalogButton22 : AuxKButtons(23) = AnalogButton23
-        AuxKButtons(24) = AnalogButton24 : AuxKButtons(25) = AnalogButton25 : AuxKButtons(26) = AnalogButton26 : AuxKButtons(27) = AnalogButton27 : AuxKButtons(28) = AnalogButton28 : AuxKButtons(29) = AnalogButton29 : AuxKButtons(30) = AnalogButton30 : AuxKButtons(31) = AnalogButton31
-        AuxKButtons(32) = AnalogInfoButton32 : AuxKButtons(33) = AnalogInfoButton33 : AuxKButtons(34) = AnalogButton34 : AuxKButtons(35) = AnalogButton35 : AuxKButtons(36) = AnalogButton36 : AuxKButtons(37) = AnalogButton37 : AuxKButtons(38) = AnalogButton38 : AuxKButtons(39) = AnalogButton39
-        AuxKButtons(40) = AnalogInfoButton40 : AuxKButtons(41) = AnalogInfoButton41 : AuxKButtons(42) = AnalogInfoButton42 : AuxKButtons(43) = AnalogInfoButton43 : AuxKButtons(44) = AnalogInfoButton44 : AuxKButtons(45) = AnalogInfoButton45 : AuxKButtons(46) = AnalogInfoButton46 : AuxKButtons(47) = AnalogInfoButton47
-        AuxKButtons(48) = AnalogInfoButton48 : AuxKButtons(49) = AnalogInfoButton49 : AuxKButtons(50) = AnalogInfoButton50 : AuxKButtons(51) = AnalogInfoButton51 : AuxKButtons(52) = AnalogInfoButton52 : AuxKButtons(53) = AnalogInfoButton53 : AuxKButtons(54) = AnalogInfoButton54 : AuxKButtons(55) = AnalogInfoButton55
-        AuxKButtons(56) = AnalogInfoButton56 : AuxKButtons(57) = AnalogInfoButton57 : AuxKButtons(58) = AnalogInfoButton58 : AuxKButtons(59) = AnalogInfoButton59 : AuxKButtons(60) = AnalogInfoButton60 : AuxKButtons(61) = AnalogInfoButton61 : AuxKButtons(62) = AnalogInfoButton62 : AuxKButtons(63) = AnalogInfoButton63
-        AuxKButtons(64) = AnalogInfoButton64 : AuxKButtons(65) = AnalogInfoButton65 : AuxKButtons(66) = AnalogInfoButton66 : AuxKButtons(67) = AnalogInfoButton67 : AuxKButtons(68) = AnalogInfoButton68 : AuxKButtons(69) = AnalogInfoButton69 : AuxKButtons(70) = AnalogInfoButton70 : AuxKButtons(71) = AnalogInfoButton71
-        AuxKButtons(72) = AnalogInfoButton72 : AuxKButtons(73) = AnalogInfoButton73 : AuxKButtons(74) = AnalogInfoButton74 : AuxKButtons(75) = AnalogInfoButton75 : AuxKButtons(76) = AnalogInfoButton76 : AuxKButtons(77) = AnalogInfoButton77 : AuxKButtons(78) = AnalogInfoButton78 : AuxKButtons(79) = AnalogInfoButton79
-        AuxKButtons(80) = AnalogInfoButton80 : AuxKButtons(81) = AnalogInfoButton81 : AuxKButtons(82) = AnalogInfoButton82 : AuxKButtons(83) = AnalogInfoButton83 : AuxKButtons(84) = AnalogInfoButton84 : AuxKButtons(85) = AnalogInfoButton85 : AuxKButtons(86) = AnalogInfoButton86 : AuxKButtons(87) = AnalogInfoButton87
-        AuxKButtons(88) = Button88 : AuxKButtons(89) = Button89 : AuxKButtons(90) = Button90 : AuxKButtons(91) = Button91 : AuxKButtons(92) = Button92 : AuxKButtons(93) = AnalogInfoButton93 : AuxKButtons(94) = AnalogInfoButton94 : AuxKButtons(95) = AnalogInfoButton95
-        AuxKButtons(96) = Button96 : AuxKButtons(97) = Button97 : AuxKButtons(98) = Button98 : AuxKButtons(99) = Button99 : AuxKButtons(100) = Button100 : AuxKButtons(101) = Button101 : AuxKButtons(102) = Button102 : AuxKButtons(103) = Button103
-        AuxKButtons(104) = Button104 : AuxKButtons(105) = Button105 : AuxKButtons(106) = Button106 : AuxKButtons(107) = Button107 : AuxKButtons(108) = Button108 : AuxKButtons(109) = Button109 : AuxKButtons(110) = Button110 : AuxKButtons(111) = Button111
-        AuxKButtons(112) = Button112 : AuxKButtons(113) = Button113 : AuxKButtons(114) = Button114 : AuxKButtons(115) = Button115 : AuxKButtons(116) = Button116 : AuxKButtons(117) = Button117 : AuxKButtons(118) = Button118 : AuxKButtons(119) = Button119
-        AuxKButtons(120) = Button120 : AuxKButtons(121) = Button121 : AuxKButtons(122) = Button122 : AuxKButtons(123) = Button123 : AuxKButtons(124) = Button124 : AuxKButtons(125) = Button125 : AuxKButtons(126) = Button126 : AuxKButtons(127) = Button127
+        AuxKButtons(0) = bb0 : AuxKButtons(1) = bb1 : AuxKButtons(2) = bb2 : AuxKButtons(3) = bb3 : AuxKButtons(4) = bb4 : AuxKButtons(5) = bb5 : AuxKButtons(6) = bb6 : AuxKButtons(7) = bb7
+        AuxKButtons(8) = bb8 : AuxKButtons(9) = bb9 : AuxKButtons(10) = bb10 : AuxKButtons(11) = bb11 : AuxKButtons(12) = bb12 : AuxKButtons(13) = bb13 : AuxKButtons(14) = bb14 : AuxKButtons(15) = bb15
+        AuxKButtons(16) = bb16 : AuxKButtons(17) = bb17 : AuxKButtons(18) = bb18 : AuxKButtons(19) = bb19 : AuxKButtons(20) = bb20 : AuxKButtons(21) = bb21 : AuxKButtons(22) = bb22 : AuxKButtons(23) = bb23
+        AuxKButtons(24) = bb24 : AuxKButtons(25) = bb25 : AuxKButtons(26) = bb26 : AuxKButtons(27) = bb27 : AuxKButtons(28) = bb28 : AuxKButtons(29) = bb29 : AuxKButtons(30) = bb30 : AuxKButtons(31) = bb31
+        AuxKButtons(32) = bb32 : AuxKButtons(33) = bb33 : AuxKButtons(34) = bb34 : AuxKButtons(35) = bb35 : AuxKButtons(36) = bb36 : AuxKButtons(37) = bb37 : AuxKButtons(38) = bb38 : AuxKButtons(39) = bb39
+        AuxKButtons(40) = bb40 : AuxKButtons(41) = bb41 : AuxKButtons(42) = bb42 : AuxKButtons(43) = bb43 : AuxKButtons(44) = bb44 : AuxKButtons(45) = bb45 : AuxKButtons(46) = bb46 : AuxKButtons(47) = bb47
+        AuxKButtons(48) = bb48 : AuxKButtons(49) = bb49 : AuxKButtons(50) = bb50 : AuxKButtons(51) = bb51 : AuxKButtons(52) = bb52 : AuxKButtons(53) = bb53 : AuxKButtons(54) = bb54 : AuxKButtons(55) = bb55
+        AuxKButtons(56) = bb56 : AuxKButtons(57) = bb57 : AuxKButtons(58) = bb58 : AuxKButtons(59) = bb59 : AuxKButtons(60) = bb60 : AuxKButtons(61) = bb61 : AuxKButtons(62) = bb62 : AuxKButtons(63) = bb63
+        AuxKButtons(64) = bb64 : AuxKButtons(65) = bb65 : AuxKButtons(66) = bb66 : AuxKButtons(67) = bb67 : AuxKButtons(68) = bb68 : AuxKButtons(69) = bb69 : AuxKButtons(70) = bb70 : AuxKButtons(71) = bb71
+        AuxKButtons(72) = bb72 : AuxKButtons(73) = bb73 : AuxKButtons(74) = bb74 : AuxKButtons(75) = bb75 : AuxKButtons(76) = bb76 : AuxKButtons(77) = bb77 : AuxKButtons(78) = bb78 : AuxKButtons(79) = bb79
+        AuxKButtons(80) = bb80 : AuxKButtons(81) = bb81 : AuxKButtons(82) = bb82 : AuxKButtons(83) = bb83 : AuxKButtons(84) = bb84 : AuxKButtons(85) = bb85 : AuxKButtons(86) = bb86 : AuxKButtons(87) = bb87
+        AuxKButtons(88) = bb88 : AuxKButtons(89) = bb89 : AuxKButtons(90) = bb90 : AuxKButtons(91) = bb91 : AuxKButtons(92) = bb92 : AuxKButtons(93) = bb93 : AuxKButtons(94) = bb94 : AuxKButtons(95) = bb95
+        AuxKButtons(96) = bb96 : AuxKButtons(97) = bb97 : AuxKButtons(98) = bb98 : AuxKButtons(99) = bb99 : AuxKButtons(100) = bb100 : AuxKButtons(101) = bb101 : AuxKButtons(102) = bb102 : AuxKButtons(103) = bb103
+        AuxKButtons(104) = bb104 : AuxKButtons(105) = bb105 : AuxKButtons(106) = bb106 : AuxKButtons(107) = bb107 : AuxKButtons(108) = bb108 : AuxKButtons(109) = bb109 : AuxKButtons(110) = bb110 : AuxKButtons(111) = bb111
+        AuxKButtons(112) = bb112 : AuxKButtons(113) = bb113 : AuxKButtons(114) = bb114 : AuxKButtons(115) = bb115 : AuxKButtons(116) = bb116 : AuxKButtons(117) = bb117 : AuxKButtons(118) = bb118 : AuxKButtons(119) = bb119
+        AuxKButtons(120) = bb120 : AuxKButtons(121) = bb121 : AuxKButtons(122) = bb122 : AuxKButtons(123) = bb123 : AuxKButtons(124) = bb124 : AuxKButtons(125) = bb125 : AuxKButtons(126) = bb126 : AuxKButtons(127) = bb127
 
         Dim Index As Integer
         Dim ItemLeft As Integer

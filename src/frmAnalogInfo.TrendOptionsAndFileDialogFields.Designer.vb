@@ -34,26 +34,26 @@ Partial Class frmAnalogInfo
     Friend WithEvents OpenCategoryFile As System.Windows.Forms.OpenFileDialog
     Friend WithEvents OpenDatabaseFile As System.Windows.Forms.OpenFileDialog
     Friend WithEvents cboAuxMemory As System.Windows.Forms.ComboBox
-    Friend WithEvents ActionButton120 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton121 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton122 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton123 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton124 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton125 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton127 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton126 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton88 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton89 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton90 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton91 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton92 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton93 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton95 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton94 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton80 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton81 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton82 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton83 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton84 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton85 As System.Windows.Forms.Button
+    Friend WithEvents btn120 As System.Windows.Forms.Button
+    Friend WithEvents btn121 As System.Windows.Forms.Button
+    Friend WithEvents btn122 As System.Windows.Forms.Button
+    Friend WithEvents btn123 As System.Windows.Forms.Button
+    Friend WithEvents btn124 As System.Windows.Forms.Button
+    Friend WithEvents btn125 As System.Windows.Forms.Button
+    Friend WithEvents btn127 As System.Windows.Forms.Button
+    Friend WithEvents btn126 As System.Windows.Forms.Button
+    Friend WithEvents btn88 As System.Windows.Forms.Button
+    Friend WithEvents btn89 As System.Windows.Forms.Button
+    Friend WithEvents btn90 As System.Windows.Forms.Button
+    Friend WithEvents btn91 As System.Windows.Forms.Button
+    Friend WithEvents btn92 As System.Windows.Forms.Button
+    Friend WithEvents btn93 As System.Windows.Forms.Button
+    Friend WithEvents btn95 As System.Windows.Forms.Button
+    Friend WithEvents btn94 As System.Windows.Forms.Button
+    Friend WithEvents btn80 As System.Windows.Forms.Button
+    Friend WithEvents btn81 As System.Windows.Forms.Button
+    Friend WithEvents btn82 As System.Windows.Forms.Button
+    Friend WithEvents btn83 As System.Windows.Forms.Button
+    Friend WithEvents btn84 As System.Windows.Forms.Button
+    Friend WithEvents btn85 As System.Windows.Forms.Button
 End Class
