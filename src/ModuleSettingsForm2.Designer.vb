@@ -69,20 +69,20 @@ Partial Class ModuleSettingsForm2
         Me.cmdQuickManual = New System.Windows.Forms.Button()
         Me.VScrollBar1 = New System.Windows.Forms.VScrollBar()
         Me.grpDI = New System.Windows.Forms.GroupBox()
-        Me.LabelSearchTitle = New System.Windows.Forms.Label()
+        Me.lbl00003 = New System.Windows.Forms.Label()
         Me.lblDI2 = New System.Windows.Forms.Label()
         Me.lblDI3 = New System.Windows.Forms.Label()
         Me.picDI2 = New System.Windows.Forms.PictureBox()
         Me.picDI3 = New System.Windows.Forms.PictureBox()
-        Me.LabelDIFooter = New System.Windows.Forms.Label()
-        Me.LabelDIGroupTitle = New System.Windows.Forms.Label()
+        Me.lbl00004 = New System.Windows.Forms.Label()
+        Me.lbl00001 = New System.Windows.Forms.Label()
         Me.lblDI0 = New System.Windows.Forms.Label()
         Me.lblDI1 = New System.Windows.Forms.Label()
         Me.picDI0 = New System.Windows.Forms.PictureBox()
         Me.picDI1 = New System.Windows.Forms.PictureBox()
         Me.txtDI = New System.Windows.Forms.TextBox()
         Me.lblHexDI = New System.Windows.Forms.Label()
-        Me.LabelDISecondaryTitle = New System.Windows.Forms.Label()
+        Me.lbl00002 = New System.Windows.Forms.Label()
         Me.grpBurnoutSignal = New System.Windows.Forms.GroupBox()
         Me.AiLabel6 = New System.Windows.Forms.Label()
         Me.AiLabel7 = New System.Windows.Forms.Label()
@@ -92,18 +92,18 @@ Partial Class ModuleSettingsForm2
         Me.AiLabel3 = New System.Windows.Forms.Label()
         Me.AiLabel0 = New System.Windows.Forms.Label()
         Me.AiLabel1 = New System.Windows.Forms.Label()
-        Me.LabelDIUnit = New System.Windows.Forms.Label()
-        Me.LabelDIValue = New System.Windows.Forms.Label()
-        Me.LabelDIStatus = New System.Windows.Forms.Label()
-        Me.LabelDINote = New System.Windows.Forms.Label()
+        Me.lbl00069 = New System.Windows.Forms.Label()
+        Me.lbl00070 = New System.Windows.Forms.Label()
+        Me.lbl00071 = New System.Windows.Forms.Label()
+        Me.lbl00072 = New System.Windows.Forms.Label()
         Me.picBurnOut6 = New System.Windows.Forms.PictureBox()
         Me.picBurnOut7 = New System.Windows.Forms.PictureBox()
         Me.picBurnOut4 = New System.Windows.Forms.PictureBox()
         Me.picBurnOut5 = New System.Windows.Forms.PictureBox()
-        Me.LabelBurnoutTitle = New System.Windows.Forms.Label()
-        Me.LabelBurnoutDescription = New System.Windows.Forms.Label()
-        Me.LabelBurnoutValue = New System.Windows.Forms.Label()
-        Me.LabelBurnoutUnit = New System.Windows.Forms.Label()
+        Me.lbl00065 = New System.Windows.Forms.Label()
+        Me.lbl00066 = New System.Windows.Forms.Label()
+        Me.lbl00067 = New System.Windows.Forms.Label()
+        Me.lbl00068 = New System.Windows.Forms.Label()
         Me.picBurnOut2 = New System.Windows.Forms.PictureBox()
         Me.picBurnOut3 = New System.Windows.Forms.PictureBox()
         Me.picBurnOut0 = New System.Windows.Forms.PictureBox()
@@ -545,20 +545,20 @@ Partial Class ModuleSettingsForm2
         Me.VScrollBar1.Size = New System.Drawing.Size(17, 152)
         Me.VScrollBar1.SmallChange = 10
         Me.VScrollBar1.TabIndex = 66
-        Me.grpDI.Controls.Add(Me.LabelSearchTitle)
+        Me.grpDI.Controls.Add(Me.lbl00003)
         Me.grpDI.Controls.Add(Me.lblDI2)
         Me.grpDI.Controls.Add(Me.lblDI3)
         Me.grpDI.Controls.Add(Me.picDI2)
         Me.grpDI.Controls.Add(Me.picDI3)
-        Me.grpDI.Controls.Add(Me.LabelDIFooter)
-        Me.grpDI.Controls.Add(Me.LabelDIGroupTitle)
+        Me.grpDI.Controls.Add(Me.lbl00004)
+        Me.grpDI.Controls.Add(Me.lbl00001)
         Me.grpDI.Controls.Add(Me.lblDI0)
         Me.grpDI.Controls.Add(Me.lblDI1)
         Me.grpDI.Controls.Add(Me.picDI0)
         Me.grpDI.Controls.Add(Me.picDI1)
         Me.grpDI.Controls.Add(Me.txtDI)
         Me.grpDI.Controls.Add(Me.lblHexDI)
-        Me.grpDI.Controls.Add(Me.LabelDISecondaryTitle)
+        Me.grpDI.Controls.Add(Me.lbl00002)
         Me.grpDI.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grpDI.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.grpDI.Location = New System.Drawing.Point(12, 292)
@@ -569,15 +569,15 @@ Partial Class ModuleSettingsForm2
         Me.grpDI.TabIndex = 27
         Me.grpDI.TabStop = False
         Me.grpDI.Text = " Digital Input "
-        Me.LabelSearchTitle.AutoSize = True
-        Me.LabelSearchTitle.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelSearchTitle.Location = New System.Drawing.Point(62, 57)
-        Me.LabelSearchTitle.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelSearchTitle.Name = "lbl00003"
-        Me.LabelSearchTitle.Size = New System.Drawing.Size(37, 13)
-        Me.LabelSearchTitle.TabIndex = 105
-        Me.LabelSearchTitle.Text = "00003"
-        Me.ToolTip1.SetToolTip(Me.LabelSearchTitle, "Modbus address")
+        Me.lbl00003.AutoSize = True
+        Me.lbl00003.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00003.Location = New System.Drawing.Point(62, 57)
+        Me.lbl00003.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00003.Name = "lbl00003"
+        Me.lbl00003.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00003.TabIndex = 105
+        Me.lbl00003.Text = "00003"
+        Me.ToolTip1.SetToolTip(Me.lbl00003, "Modbus address")
         Me.lblDI2.AutoSize = True
         Me.lblDI2.Font = New System.Drawing.Font("Arial", 6.75!)
         Me.lblDI2.Location = New System.Drawing.Point(67, 39)
@@ -606,24 +606,24 @@ Partial Class ModuleSettingsForm2
         Me.picDI3.Size = New System.Drawing.Size(38, 35)
         Me.picDI3.TabIndex = 100
         Me.picDI3.TabStop = False
-        Me.LabelDIFooter.AutoSize = True
-        Me.LabelDIFooter.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDIFooter.Location = New System.Drawing.Point(22, 57)
-        Me.LabelDIFooter.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDIFooter.Name = "lbl00004"
-        Me.LabelDIFooter.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDIFooter.TabIndex = 104
-        Me.LabelDIFooter.Text = "00004"
-        Me.ToolTip1.SetToolTip(Me.LabelDIFooter, "Modbus address")
-        Me.LabelDIGroupTitle.AutoSize = True
-        Me.LabelDIGroupTitle.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDIGroupTitle.Location = New System.Drawing.Point(140, 57)
-        Me.LabelDIGroupTitle.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDIGroupTitle.Name = "lbl00001"
-        Me.LabelDIGroupTitle.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDIGroupTitle.TabIndex = 99
-        Me.LabelDIGroupTitle.Text = "00001"
-        Me.ToolTip1.SetToolTip(Me.LabelDIGroupTitle, "Modbus address")
+        Me.lbl00004.AutoSize = True
+        Me.lbl00004.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00004.Location = New System.Drawing.Point(22, 57)
+        Me.lbl00004.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00004.Name = "lbl00004"
+        Me.lbl00004.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00004.TabIndex = 104
+        Me.lbl00004.Text = "00004"
+        Me.ToolTip1.SetToolTip(Me.lbl00004, "Modbus address")
+        Me.lbl00001.AutoSize = True
+        Me.lbl00001.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00001.Location = New System.Drawing.Point(140, 57)
+        Me.lbl00001.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00001.Name = "lbl00001"
+        Me.lbl00001.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00001.TabIndex = 99
+        Me.lbl00001.Text = "00001"
+        Me.ToolTip1.SetToolTip(Me.lbl00001, "Modbus address")
         Me.lblDI0.AutoSize = True
         Me.lblDI0.Font = New System.Drawing.Font("Arial", 6.75!)
         Me.lblDI0.Location = New System.Drawing.Point(145, 39)
@@ -666,15 +666,15 @@ Partial Class ModuleSettingsForm2
         Me.lblHexDI.Size = New System.Drawing.Size(42, 15)
         Me.lblHexDI.TabIndex = 48
         Me.lblHexDI.Text = "(Hex)"
-        Me.LabelDISecondaryTitle.AutoSize = True
-        Me.LabelDISecondaryTitle.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDISecondaryTitle.Location = New System.Drawing.Point(100, 57)
-        Me.LabelDISecondaryTitle.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDISecondaryTitle.Name = "lbl00002"
-        Me.LabelDISecondaryTitle.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDISecondaryTitle.TabIndex = 98
-        Me.LabelDISecondaryTitle.Text = "00002"
-        Me.ToolTip1.SetToolTip(Me.LabelDISecondaryTitle, "Modbus address")
+        Me.lbl00002.AutoSize = True
+        Me.lbl00002.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00002.Location = New System.Drawing.Point(100, 57)
+        Me.lbl00002.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00002.Name = "lbl00002"
+        Me.lbl00002.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00002.TabIndex = 98
+        Me.lbl00002.Text = "00002"
+        Me.ToolTip1.SetToolTip(Me.lbl00002, "Modbus address")
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel6)
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel7)
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel4)
@@ -683,18 +683,18 @@ Partial Class ModuleSettingsForm2
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel3)
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel0)
         Me.grpBurnoutSignal.Controls.Add(Me.AiLabel1)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelDIUnit)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelDIValue)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelDIStatus)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelDINote)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00069)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00070)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00071)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00072)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut6)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut7)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut4)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut5)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelBurnoutTitle)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelBurnoutDescription)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelBurnoutValue)
-        Me.grpBurnoutSignal.Controls.Add(Me.LabelBurnoutUnit)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00065)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00066)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00067)
+        Me.grpBurnoutSignal.Controls.Add(Me.lbl00068)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut2)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut3)
         Me.grpBurnoutSignal.Controls.Add(Me.picBurnOut0)
@@ -783,42 +783,42 @@ Partial Class ModuleSettingsForm2
         Me.AiLabel1.TabIndex = 150
         Me.AiLabel1.Text = "AI1"
         Me.AiLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.LabelDIUnit.AutoSize = True
-        Me.LabelDIUnit.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDIUnit.Location = New System.Drawing.Point(140, 57)
-        Me.LabelDIUnit.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDIUnit.Name = "lbl00069"
-        Me.LabelDIUnit.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDIUnit.TabIndex = 125
-        Me.LabelDIUnit.Text = "00069"
-        Me.ToolTip1.SetToolTip(Me.LabelDIUnit, "Modbus address")
-        Me.LabelDIValue.AutoSize = True
-        Me.LabelDIValue.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDIValue.Location = New System.Drawing.Point(101, 57)
-        Me.LabelDIValue.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDIValue.Name = "lbl00070"
-        Me.LabelDIValue.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDIValue.TabIndex = 124
-        Me.LabelDIValue.Text = "00070"
-        Me.ToolTip1.SetToolTip(Me.LabelDIValue, "Modbus address")
-        Me.LabelDIStatus.AutoSize = True
-        Me.LabelDIStatus.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDIStatus.Location = New System.Drawing.Point(62, 57)
-        Me.LabelDIStatus.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDIStatus.Name = "lbl00071"
-        Me.LabelDIStatus.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDIStatus.TabIndex = 123
-        Me.LabelDIStatus.Text = "00071"
-        Me.ToolTip1.SetToolTip(Me.LabelDIStatus, "Modbus address")
-        Me.LabelDINote.AutoSize = True
-        Me.LabelDINote.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelDINote.Location = New System.Drawing.Point(22, 57)
-        Me.LabelDINote.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelDINote.Name = "lbl00072"
-        Me.LabelDINote.Size = New System.Drawing.Size(37, 13)
-        Me.LabelDINote.TabIndex = 122
-        Me.LabelDINote.Text = "00072"
-        Me.ToolTip1.SetToolTip(Me.LabelDINote, "Modbus address")
+        Me.lbl00069.AutoSize = True
+        Me.lbl00069.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00069.Location = New System.Drawing.Point(140, 57)
+        Me.lbl00069.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00069.Name = "lbl00069"
+        Me.lbl00069.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00069.TabIndex = 125
+        Me.lbl00069.Text = "00069"
+        Me.ToolTip1.SetToolTip(Me.lbl00069, "Modbus address")
+        Me.lbl00070.AutoSize = True
+        Me.lbl00070.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00070.Location = New System.Drawing.Point(101, 57)
+        Me.lbl00070.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00070.Name = "lbl00070"
+        Me.lbl00070.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00070.TabIndex = 124
+        Me.lbl00070.Text = "00070"
+        Me.ToolTip1.SetToolTip(Me.lbl00070, "Modbus address")
+        Me.lbl00071.AutoSize = True
+        Me.lbl00071.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00071.Location = New System.Drawing.Point(62, 57)
+        Me.lbl00071.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00071.Name = "lbl00071"
+        Me.lbl00071.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00071.TabIndex = 123
+        Me.lbl00071.Text = "00071"
+        Me.ToolTip1.SetToolTip(Me.lbl00071, "Modbus address")
+        Me.lbl00072.AutoSize = True
+        Me.lbl00072.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00072.Location = New System.Drawing.Point(22, 57)
+        Me.lbl00072.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00072.Name = "lbl00072"
+        Me.lbl00072.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00072.TabIndex = 122
+        Me.lbl00072.Text = "00072"
+        Me.ToolTip1.SetToolTip(Me.lbl00072, "Modbus address")
         Me.picBurnOut6.Image = CType(resources.GetObject("picBurnOut6.Image"), System.Drawing.Image)
         Me.picBurnOut6.Location = New System.Drawing.Point(60, 19)
         Me.picBurnOut6.Name = "picBurnOut6"
@@ -843,42 +843,42 @@ Partial Class ModuleSettingsForm2
         Me.picBurnOut5.Size = New System.Drawing.Size(38, 35)
         Me.picBurnOut5.TabIndex = 114
         Me.picBurnOut5.TabStop = False
-        Me.LabelBurnoutTitle.AutoSize = True
-        Me.LabelBurnoutTitle.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelBurnoutTitle.Location = New System.Drawing.Point(296, 57)
-        Me.LabelBurnoutTitle.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelBurnoutTitle.Name = "lbl00065"
-        Me.LabelBurnoutTitle.Size = New System.Drawing.Size(37, 13)
-        Me.LabelBurnoutTitle.TabIndex = 109
-        Me.LabelBurnoutTitle.Text = "00065"
-        Me.ToolTip1.SetToolTip(Me.LabelBurnoutTitle, "Modbus address")
-        Me.LabelBurnoutDescription.AutoSize = True
-        Me.LabelBurnoutDescription.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelBurnoutDescription.Location = New System.Drawing.Point(257, 57)
-        Me.LabelBurnoutDescription.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelBurnoutDescription.Name = "lbl00066"
-        Me.LabelBurnoutDescription.Size = New System.Drawing.Size(37, 13)
-        Me.LabelBurnoutDescription.TabIndex = 108
-        Me.LabelBurnoutDescription.Text = "00066"
-        Me.ToolTip1.SetToolTip(Me.LabelBurnoutDescription, "Modbus address")
-        Me.LabelBurnoutValue.AutoSize = True
-        Me.LabelBurnoutValue.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelBurnoutValue.Location = New System.Drawing.Point(218, 57)
-        Me.LabelBurnoutValue.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelBurnoutValue.Name = "lbl00067"
-        Me.LabelBurnoutValue.Size = New System.Drawing.Size(37, 13)
-        Me.LabelBurnoutValue.TabIndex = 107
-        Me.LabelBurnoutValue.Text = "00067"
-        Me.ToolTip1.SetToolTip(Me.LabelBurnoutValue, "Modbus address")
-        Me.LabelBurnoutUnit.AutoSize = True
-        Me.LabelBurnoutUnit.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.LabelBurnoutUnit.Location = New System.Drawing.Point(178, 57)
-        Me.LabelBurnoutUnit.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.LabelBurnoutUnit.Name = "lbl00068"
-        Me.LabelBurnoutUnit.Size = New System.Drawing.Size(37, 13)
-        Me.LabelBurnoutUnit.TabIndex = 106
-        Me.LabelBurnoutUnit.Text = "00068"
-        Me.ToolTip1.SetToolTip(Me.LabelBurnoutUnit, "Modbus address")
+        Me.lbl00065.AutoSize = True
+        Me.lbl00065.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00065.Location = New System.Drawing.Point(296, 57)
+        Me.lbl00065.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00065.Name = "lbl00065"
+        Me.lbl00065.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00065.TabIndex = 109
+        Me.lbl00065.Text = "00065"
+        Me.ToolTip1.SetToolTip(Me.lbl00065, "Modbus address")
+        Me.lbl00066.AutoSize = True
+        Me.lbl00066.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00066.Location = New System.Drawing.Point(257, 57)
+        Me.lbl00066.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00066.Name = "lbl00066"
+        Me.lbl00066.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00066.TabIndex = 108
+        Me.lbl00066.Text = "00066"
+        Me.ToolTip1.SetToolTip(Me.lbl00066, "Modbus address")
+        Me.lbl00067.AutoSize = True
+        Me.lbl00067.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00067.Location = New System.Drawing.Point(218, 57)
+        Me.lbl00067.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00067.Name = "lbl00067"
+        Me.lbl00067.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00067.TabIndex = 107
+        Me.lbl00067.Text = "00067"
+        Me.ToolTip1.SetToolTip(Me.lbl00067, "Modbus address")
+        Me.lbl00068.AutoSize = True
+        Me.lbl00068.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00068.Location = New System.Drawing.Point(178, 57)
+        Me.lbl00068.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00068.Name = "lbl00068"
+        Me.lbl00068.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00068.TabIndex = 106
+        Me.lbl00068.Text = "00068"
+        Me.ToolTip1.SetToolTip(Me.lbl00068, "Modbus address")
         Me.picBurnOut2.Image = CType(resources.GetObject("picBurnOut2.Image"), System.Drawing.Image)
         Me.picBurnOut2.Location = New System.Drawing.Point(216, 19)
         Me.picBurnOut2.Name = "picBurnOut2"

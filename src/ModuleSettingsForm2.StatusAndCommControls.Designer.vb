@@ -3,19 +3,19 @@ Partial Class ModuleSettingsForm2
 #Region "Windows Form Designer generated code "
 	Friend WithEvents picModule As System.Windows.Forms.Panel
 	Friend WithEvents grpDI As System.Windows.Forms.GroupBox
-	Friend WithEvents LabelDIGroupTitle As System.Windows.Forms.Label
+	Friend WithEvents lbl00001 As System.Windows.Forms.Label
 	Friend WithEvents lblDI0 As System.Windows.Forms.Label
 	Friend WithEvents lblDI1 As System.Windows.Forms.Label
 	Friend WithEvents picDI0 As System.Windows.Forms.PictureBox
 	Friend WithEvents picDI1 As System.Windows.Forms.PictureBox
 	Friend WithEvents txtDI As System.Windows.Forms.TextBox
 	Friend WithEvents lblHexDI As System.Windows.Forms.Label
-	Friend WithEvents LabelDISecondaryTitle As System.Windows.Forms.Label
+	Friend WithEvents lbl00002 As System.Windows.Forms.Label
 	Friend WithEvents grpBurnoutSignal As System.Windows.Forms.GroupBox
-	Friend WithEvents LabelBurnoutTitle As System.Windows.Forms.Label
-	Friend WithEvents LabelBurnoutDescription As System.Windows.Forms.Label
-	Friend WithEvents LabelBurnoutValue As System.Windows.Forms.Label
-	Friend WithEvents LabelBurnoutUnit As System.Windows.Forms.Label
+	Friend WithEvents lbl00065 As System.Windows.Forms.Label
+	Friend WithEvents lbl00066 As System.Windows.Forms.Label
+	Friend WithEvents lbl00067 As System.Windows.Forms.Label
+	Friend WithEvents lbl00068 As System.Windows.Forms.Label
 	Friend WithEvents picBurnOut2 As System.Windows.Forms.PictureBox
 	Friend WithEvents picBurnOut3 As System.Windows.Forms.PictureBox
 	Friend WithEvents picBurnOut0 As System.Windows.Forms.PictureBox
@@ -54,16 +54,16 @@ Partial Class ModuleSettingsForm2
 	Friend WithEvents lblStation As System.Windows.Forms.Label
 	Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
 	Friend WithEvents TimerSearch As System.Windows.Forms.Timer
-	Friend WithEvents LabelSearchTitle As System.Windows.Forms.Label
+	Friend WithEvents lbl00003 As System.Windows.Forms.Label
 	Friend WithEvents lblDI2 As System.Windows.Forms.Label
 	Friend WithEvents lblDI3 As System.Windows.Forms.Label
 	Friend WithEvents picDI2 As System.Windows.Forms.PictureBox
 	Friend WithEvents picDI3 As System.Windows.Forms.PictureBox
-	Friend WithEvents LabelDIFooter As System.Windows.Forms.Label
-	Friend WithEvents LabelDIUnit As System.Windows.Forms.Label
-	Friend WithEvents LabelDIValue As System.Windows.Forms.Label
-	Friend WithEvents LabelDIStatus As System.Windows.Forms.Label
-	Friend WithEvents LabelDINote As System.Windows.Forms.Label
+	Friend WithEvents lbl00004 As System.Windows.Forms.Label
+	Friend WithEvents lbl00069 As System.Windows.Forms.Label
+	Friend WithEvents lbl00070 As System.Windows.Forms.Label
+	Friend WithEvents lbl00071 As System.Windows.Forms.Label
+	Friend WithEvents lbl00072 As System.Windows.Forms.Label
 	Friend WithEvents picBurnOut6 As System.Windows.Forms.PictureBox
 #End Region 
 End Class
