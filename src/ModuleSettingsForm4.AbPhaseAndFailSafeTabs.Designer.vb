@@ -252,7 +252,7 @@ Partial Class ModuleSettingsForm4
         Me.lblDisabled.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.TabSubCFS.Controls.Add(Me.TabAQCFS)
         Me.TabSubCFS.Controls.Add(Me.TabPACFS)
-        Me.TabSubCFS.Controls.Add(Me.BetaCfsTab)
+        Me.TabSubCFS.Controls.Add(Me.TabPFCFS)
         Me.TabSubCFS.Controls.Add(Me.TabPRCFS)
         Me.TabSubCFS.Controls.Add(Me.TabABACFS)
         Me.TabSubCFS.Controls.Add(Me.TabABFCFS)
@@ -396,26 +396,26 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ1PACFS.TabIndex = 246
         Me.lblAQ1PACFS.Text = "AQ1"
         Me.lblAQ1PACFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsTab.BackColor = System.Drawing.SystemColors.Control
-        Me.BetaCfsTab.Controls.Add(Me.lblPFCFS_Title)
-        Me.BetaCfsTab.Controls.Add(Me.lblPFCFS)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox5)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox4)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox3)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox2)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox1)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsTextBox0)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel4)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel5)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel2)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel3)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel0)
-        Me.BetaCfsTab.Controls.Add(Me.BetaCfsLabel1)
-        Me.BetaCfsTab.Location = New System.Drawing.Point(4, 23)
-        Me.BetaCfsTab.Name = "TabPFCFS"
-        Me.BetaCfsTab.Size = New System.Drawing.Size(402, 103)
-        Me.BetaCfsTab.TabIndex = 5
-        Me.BetaCfsTab.Text = "PWM Frequency"
+        Me.TabPFCFS.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPFCFS.Controls.Add(Me.lblPFCFS_Title)
+        Me.TabPFCFS.Controls.Add(Me.lblPFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ5PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ4PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ3PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ2PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ1PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.txtAQ0PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ4PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ5PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ2PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ3PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ0PFCFS)
+        Me.TabPFCFS.Controls.Add(Me.lblAQ1PFCFS)
+        Me.TabPFCFS.Location = New System.Drawing.Point(4, 23)
+        Me.TabPFCFS.Name = "TabPFCFS"
+        Me.TabPFCFS.Size = New System.Drawing.Size(402, 103)
+        Me.TabPFCFS.TabIndex = 5
+        Me.TabPFCFS.Text = "PWM Frequency"
         Me.lblPFCFS_Title.Font = New System.Drawing.Font("Arial", 8.25!)
         Me.lblPFCFS_Title.ForeColor = System.Drawing.Color.Maroon
         Me.lblPFCFS_Title.Location = New System.Drawing.Point(109, 73)
@@ -433,54 +433,54 @@ Partial Class ModuleSettingsForm4
         Me.lblPFCFS.TabIndex = 264
         Me.lblPFCFS.Text = "(10000.00 Hz) [0.05ms/pulse]"
         Me.lblPFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.BetaCfsLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel4.Location = New System.Drawing.Point(152, 45)
-        Me.BetaCfsLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel4.Name = "lblAQ4PFCFS"
-        Me.BetaCfsLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel4.TabIndex = 251
-        Me.BetaCfsLabel4.Text = "AQ4"
-        Me.BetaCfsLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel5.Location = New System.Drawing.Point(252, 45)
-        Me.BetaCfsLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel5.Name = "lblAQ5PFCFS"
-        Me.BetaCfsLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel5.TabIndex = 250
-        Me.BetaCfsLabel5.Text = "AQ5"
-        Me.BetaCfsLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel2.Location = New System.Drawing.Point(252, 19)
-        Me.BetaCfsLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel2.Name = "lblAQ2PFCFS"
-        Me.BetaCfsLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel2.TabIndex = 249
-        Me.BetaCfsLabel2.Text = "AQ2"
-        Me.BetaCfsLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel3.Location = New System.Drawing.Point(52, 45)
-        Me.BetaCfsLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel3.Name = "lblAQ3PFCFS"
-        Me.BetaCfsLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel3.TabIndex = 248
-        Me.BetaCfsLabel3.Text = "AQ3"
-        Me.BetaCfsLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel0.Location = New System.Drawing.Point(52, 19)
-        Me.BetaCfsLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel0.Name = "lblAQ0PFCFS"
-        Me.BetaCfsLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel0.TabIndex = 247
-        Me.BetaCfsLabel0.Text = "AQ0"
-        Me.BetaCfsLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.BetaCfsLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.BetaCfsLabel1.Location = New System.Drawing.Point(152, 19)
-        Me.BetaCfsLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.BetaCfsLabel1.Name = "lblAQ1PFCFS"
-        Me.BetaCfsLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.BetaCfsLabel1.TabIndex = 246
-        Me.BetaCfsLabel1.Text = "AQ1"
-        Me.BetaCfsLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PFCFS.Location = New System.Drawing.Point(152, 45)
+        Me.lblAQ4PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PFCFS.Name = "lblAQ4PFCFS"
+        Me.lblAQ4PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PFCFS.TabIndex = 251
+        Me.lblAQ4PFCFS.Text = "AQ4"
+        Me.lblAQ4PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PFCFS.Location = New System.Drawing.Point(252, 45)
+        Me.lblAQ5PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PFCFS.Name = "lblAQ5PFCFS"
+        Me.lblAQ5PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PFCFS.TabIndex = 250
+        Me.lblAQ5PFCFS.Text = "AQ5"
+        Me.lblAQ5PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PFCFS.Location = New System.Drawing.Point(252, 19)
+        Me.lblAQ2PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PFCFS.Name = "lblAQ2PFCFS"
+        Me.lblAQ2PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PFCFS.TabIndex = 249
+        Me.lblAQ2PFCFS.Text = "AQ2"
+        Me.lblAQ2PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PFCFS.Location = New System.Drawing.Point(52, 45)
+        Me.lblAQ3PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PFCFS.Name = "lblAQ3PFCFS"
+        Me.lblAQ3PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PFCFS.TabIndex = 248
+        Me.lblAQ3PFCFS.Text = "AQ3"
+        Me.lblAQ3PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PFCFS.Location = New System.Drawing.Point(52, 19)
+        Me.lblAQ0PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PFCFS.Name = "lblAQ0PFCFS"
+        Me.lblAQ0PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PFCFS.TabIndex = 247
+        Me.lblAQ0PFCFS.Text = "AQ0"
+        Me.lblAQ0PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PFCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PFCFS.Location = New System.Drawing.Point(152, 19)
+        Me.lblAQ1PFCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PFCFS.Name = "lblAQ1PFCFS"
+        Me.lblAQ1PFCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PFCFS.TabIndex = 246
+        Me.lblAQ1PFCFS.Text = "AQ1"
+        Me.lblAQ1PFCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.TabPRCFS.BackColor = System.Drawing.SystemColors.Control
         Me.TabPRCFS.Controls.Add(Me.lblAQ3PRCFS_percent)
         Me.TabPRCFS.Controls.Add(Me.lblAQ2PRCFS_percent)
@@ -494,12 +494,12 @@ Partial Class ModuleSettingsForm4
         Me.TabPRCFS.Controls.Add(Me.txtAQ2PRCFS)
         Me.TabPRCFS.Controls.Add(Me.txtAQ1PRCFS)
         Me.TabPRCFS.Controls.Add(Me.txtAQ0PRCFS)
-        Me.TabPRCFS.Controls.Add(Me.GammaCfsLabel4)
-        Me.TabPRCFS.Controls.Add(Me.GammaCfsLabel5)
-        Me.TabPRCFS.Controls.Add(Me.GammaCfsLabel2)
-        Me.TabPRCFS.Controls.Add(Me.PrcCfsLabel3)
-        Me.TabPRCFS.Controls.Add(Me.PrcCfsLabel0)
-        Me.TabPRCFS.Controls.Add(Me.PrcCfsLabel1)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ4PRCFS)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ5PRCFS)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ2PRCFS)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ3PRCFS)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ0PRCFS)
+        Me.TabPRCFS.Controls.Add(Me.lblAQ1PRCFS)
         Me.TabPRCFS.Location = New System.Drawing.Point(4, 23)
         Me.TabPRCFS.Name = "TabPRCFS"
         Me.TabPRCFS.Size = New System.Drawing.Size(402, 103)
@@ -559,54 +559,54 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ0PRCFS_percent.TabIndex = 262
         Me.lblAQ0PRCFS_percent.Text = "%"
         Me.lblAQ0PRCFS_percent.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.GammaCfsLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.GammaCfsLabel4.Location = New System.Drawing.Point(152, 53)
-        Me.GammaCfsLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.GammaCfsLabel4.Name = "lblAQ4PRCFS"
-        Me.GammaCfsLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.GammaCfsLabel4.TabIndex = 251
-        Me.GammaCfsLabel4.Text = "AQ4"
-        Me.GammaCfsLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.GammaCfsLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.GammaCfsLabel5.Location = New System.Drawing.Point(252, 53)
-        Me.GammaCfsLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.GammaCfsLabel5.Name = "lblAQ5PRCFS"
-        Me.GammaCfsLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.GammaCfsLabel5.TabIndex = 250
-        Me.GammaCfsLabel5.Text = "AQ5"
-        Me.GammaCfsLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.GammaCfsLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.GammaCfsLabel2.Location = New System.Drawing.Point(252, 27)
-        Me.GammaCfsLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.GammaCfsLabel2.Name = "lblAQ2PRCFS"
-        Me.GammaCfsLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.GammaCfsLabel2.TabIndex = 249
-        Me.GammaCfsLabel2.Text = "AQ2"
-        Me.GammaCfsLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.PrcCfsLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrcCfsLabel3.Location = New System.Drawing.Point(52, 53)
-        Me.PrcCfsLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrcCfsLabel3.Name = "lblAQ3PRCFS"
-        Me.PrcCfsLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.PrcCfsLabel3.TabIndex = 248
-        Me.PrcCfsLabel3.Text = "AQ3"
-        Me.PrcCfsLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.PrcCfsLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrcCfsLabel0.Location = New System.Drawing.Point(52, 27)
-        Me.PrcCfsLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrcCfsLabel0.Name = "lblAQ0PRCFS"
-        Me.PrcCfsLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.PrcCfsLabel0.TabIndex = 247
-        Me.PrcCfsLabel0.Text = "AQ0"
-        Me.PrcCfsLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.PrcCfsLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PrcCfsLabel1.Location = New System.Drawing.Point(152, 27)
-        Me.PrcCfsLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PrcCfsLabel1.Name = "lblAQ1PRCFS"
-        Me.PrcCfsLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.PrcCfsLabel1.TabIndex = 246
-        Me.PrcCfsLabel1.Text = "AQ1"
-        Me.PrcCfsLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PRCFS.Location = New System.Drawing.Point(152, 53)
+        Me.lblAQ4PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PRCFS.Name = "lblAQ4PRCFS"
+        Me.lblAQ4PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PRCFS.TabIndex = 251
+        Me.lblAQ4PRCFS.Text = "AQ4"
+        Me.lblAQ4PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PRCFS.Location = New System.Drawing.Point(252, 53)
+        Me.lblAQ5PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PRCFS.Name = "lblAQ5PRCFS"
+        Me.lblAQ5PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PRCFS.TabIndex = 250
+        Me.lblAQ5PRCFS.Text = "AQ5"
+        Me.lblAQ5PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PRCFS.Location = New System.Drawing.Point(252, 27)
+        Me.lblAQ2PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PRCFS.Name = "lblAQ2PRCFS"
+        Me.lblAQ2PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PRCFS.TabIndex = 249
+        Me.lblAQ2PRCFS.Text = "AQ2"
+        Me.lblAQ2PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PRCFS.Location = New System.Drawing.Point(52, 53)
+        Me.lblAQ3PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PRCFS.Name = "lblAQ3PRCFS"
+        Me.lblAQ3PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PRCFS.TabIndex = 248
+        Me.lblAQ3PRCFS.Text = "AQ3"
+        Me.lblAQ3PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PRCFS.Location = New System.Drawing.Point(52, 27)
+        Me.lblAQ0PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PRCFS.Name = "lblAQ0PRCFS"
+        Me.lblAQ0PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PRCFS.TabIndex = 247
+        Me.lblAQ0PRCFS.Text = "AQ0"
+        Me.lblAQ0PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PRCFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PRCFS.Location = New System.Drawing.Point(152, 27)
+        Me.lblAQ1PRCFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PRCFS.Name = "lblAQ1PRCFS"
+        Me.lblAQ1PRCFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PRCFS.TabIndex = 246
+        Me.lblAQ1PRCFS.Text = "AQ1"
+        Me.lblAQ1PRCFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.TabABACFS.BackColor = System.Drawing.SystemColors.Control
         Me.TabABACFS.Controls.Add(Me.txtAQ2ABACFS)
         Me.TabABACFS.Controls.Add(Me.txtAQ1ABACFS)
@@ -646,9 +646,9 @@ Partial Class ModuleSettingsForm4
         Me.TabABFCFS.BackColor = System.Drawing.SystemColors.Control
         Me.TabABFCFS.Controls.Add(Me.lblABFCFS_Title)
         Me.TabABFCFS.Controls.Add(Me.lblABFCFS)
-        Me.TabABFCFS.Controls.Add(Me.AbfCfsChannel2)
-        Me.TabABFCFS.Controls.Add(Me.AbfCfsChannel1)
-        Me.TabABFCFS.Controls.Add(Me.AbfCfsChannel0)
+        Me.TabABFCFS.Controls.Add(Me.txtAQ2ABFCFS)
+        Me.TabABFCFS.Controls.Add(Me.txtAQ1ABFCFS)
+        Me.TabABFCFS.Controls.Add(Me.txtAQ0ABFCFS)
         Me.TabABFCFS.Controls.Add(Me.AbfCfsLabel2)
         Me.TabABFCFS.Controls.Add(Me.AbfCfsLabel0)
         Me.TabABFCFS.Controls.Add(Me.AbfCfsLabel1)

@@ -1,9 +1,9 @@
 Partial Class ModuleSettingsForm4
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents PrcCfsLabel3 As System.Windows.Forms.Label
-    Friend WithEvents PrcCfsLabel0 As System.Windows.Forms.Label
-    Friend WithEvents PrcCfsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3PRCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0PRCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1PRCFS As System.Windows.Forms.Label
     Friend WithEvents TabABACFS As System.Windows.Forms.TabPage
     Friend WithEvents txtAQ2ABACFS As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1ABACFS As System.Windows.Forms.TextBox
@@ -12,9 +12,9 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents lblAQ0ABACFS As System.Windows.Forms.Label
     Friend WithEvents lblAQ1ABACFS As System.Windows.Forms.Label
     Friend WithEvents TabABFCFS As System.Windows.Forms.TabPage
-    Friend WithEvents AbfCfsChannel2 As System.Windows.Forms.TextBox
-    Friend WithEvents AbfCfsChannel1 As System.Windows.Forms.TextBox
-    Friend WithEvents AbfCfsChannel0 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ2ABFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ1ABFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0ABFCFS As System.Windows.Forms.TextBox
     Friend WithEvents AbfCfsLabel2 As System.Windows.Forms.Label
     Friend WithEvents AbfCfsLabel0 As System.Windows.Forms.Label
     Friend WithEvents AbfCfsLabel1 As System.Windows.Forms.Label

@@ -4,9 +4,9 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents lblAQ0ABAPOAO As System.Windows.Forms.Label
     Friend WithEvents lblAQ1ABAPOAO As System.Windows.Forms.Label
     Friend WithEvents TabABFPOAO As System.Windows.Forms.TabPage
-    Friend WithEvents AbfPhase2Box As System.Windows.Forms.TextBox
-    Friend WithEvents AbfPhase1Box As System.Windows.Forms.TextBox
-    Friend WithEvents AbfPhase0Box As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ2ABFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ1ABFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0ABFPOAO As System.Windows.Forms.TextBox
     Friend WithEvents SecondaryLabelAq2 As System.Windows.Forms.Label
     Friend WithEvents SecondaryLabelAq0 As System.Windows.Forms.Label
     Friend WithEvents SecondaryLabelAq1 As System.Windows.Forms.Label

@@ -445,7 +445,7 @@ Partial Public Class ModuleSettingsForm4
     Private Sub txtAQ5PACFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PACFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
-    Private Sub txtAQ0PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox0.KeyPress
+    Private Sub txtAQ0PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0PFCFS.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.KeyChar = Chr(0)
@@ -453,11 +453,11 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub txtAQ0PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox0.Leave
+    Private Sub txtAQ0PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFCFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ1PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox1.KeyPress
+    Private Sub txtAQ1PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ1PFCFS.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.KeyChar = Chr(0)
@@ -465,11 +465,11 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub txtAQ1PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox1.Leave
+    Private Sub txtAQ1PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFCFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ2PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox2.KeyPress
+    Private Sub txtAQ2PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ2PFCFS.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.KeyChar = Chr(0)
@@ -477,11 +477,11 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub txtAQ2PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox2.Leave
+    Private Sub txtAQ2PFCFS_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFCFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ3PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox3.KeyPress
+    Private Sub txtAQ3PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ3PFCFS.KeyPress
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.KeyChar = Chr(0)

@@ -23,12 +23,12 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2PA = New System.Windows.Forms.TextBox
         Me.txtAQ1PA = New System.Windows.Forms.TextBox
         Me.txtAQ0PA = New System.Windows.Forms.TextBox
-        Me.FilterTextBox5 = New System.Windows.Forms.TextBox
-        Me.FilterTextBox4 = New System.Windows.Forms.TextBox
-        Me.FilterTextBox3 = New System.Windows.Forms.TextBox
-        Me.FilterTextBox2 = New System.Windows.Forms.TextBox
-        Me.FilterTextBox1 = New System.Windows.Forms.TextBox
-        Me.FilterTextBox0 = New System.Windows.Forms.TextBox
+        Me.txtAQ5PF = New System.Windows.Forms.TextBox
+        Me.txtAQ4PF = New System.Windows.Forms.TextBox
+        Me.txtAQ3PF = New System.Windows.Forms.TextBox
+        Me.txtAQ2PF = New System.Windows.Forms.TextBox
+        Me.txtAQ1PF = New System.Windows.Forms.TextBox
+        Me.txtAQ0PF = New System.Windows.Forms.TextBox
         Me.txtAQ5PR = New System.Windows.Forms.TextBox
         Me.txtAQ4PR = New System.Windows.Forms.TextBox
         Me.txtAQ3PR = New System.Windows.Forms.TextBox
@@ -79,12 +79,12 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2PACFS = New System.Windows.Forms.TextBox
         Me.txtAQ1PACFS = New System.Windows.Forms.TextBox
         Me.txtAQ0PACFS = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox5 = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox4 = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox3 = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox2 = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox1 = New System.Windows.Forms.TextBox
-        Me.BetaCfsTextBox0 = New System.Windows.Forms.TextBox
+        Me.txtAQ5PFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ4PFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ3PFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ2PFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ1PFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ0PFCFS = New System.Windows.Forms.TextBox
         Me.txtAQ5PRCFS = New System.Windows.Forms.TextBox
         Me.txtAQ4PRCFS = New System.Windows.Forms.TextBox
         Me.txtAQ3PRCFS = New System.Windows.Forms.TextBox
@@ -94,9 +94,9 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2ABACFS = New System.Windows.Forms.TextBox
         Me.txtAQ1ABACFS = New System.Windows.Forms.TextBox
         Me.txtAQ0ABACFS = New System.Windows.Forms.TextBox
-        Me.AbfCfsChannel2 = New System.Windows.Forms.TextBox
-        Me.AbfCfsChannel1 = New System.Windows.Forms.TextBox
-        Me.AbfCfsChannel0 = New System.Windows.Forms.TextBox
+        Me.txtAQ2ABFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ1ABFCFS = New System.Windows.Forms.TextBox
+        Me.txtAQ0ABFCFS = New System.Windows.Forms.TextBox
         Me.txtTimeoutCFS = New System.Windows.Forms.TextBox
         Me.txtAQ5POAO = New System.Windows.Forms.TextBox
         Me.txtAQ4POAO = New System.Windows.Forms.TextBox
@@ -110,12 +110,12 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2PAPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ1PAPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ0PAPOAO = New System.Windows.Forms.TextBox
-        Me.PfPhase5Box = New System.Windows.Forms.TextBox
-        Me.PfPhase4Box = New System.Windows.Forms.TextBox
-        Me.PfPhase3Box = New System.Windows.Forms.TextBox
-        Me.PfPhase2Box = New System.Windows.Forms.TextBox
-        Me.PfPhase1Box = New System.Windows.Forms.TextBox
-        Me.PfPhase0Box = New System.Windows.Forms.TextBox
+        Me.txtAQ5PFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ4PFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ3PFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ2PFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ1PFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ0PFPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ5PRPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ4PRPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ3PRPOAO = New System.Windows.Forms.TextBox
@@ -125,9 +125,9 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2ABAPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ1ABAPOAO = New System.Windows.Forms.TextBox
         Me.txtAQ0ABAPOAO = New System.Windows.Forms.TextBox
-        Me.AbfPhase2Box = New System.Windows.Forms.TextBox
-        Me.AbfPhase1Box = New System.Windows.Forms.TextBox
-        Me.AbfPhase0Box = New System.Windows.Forms.TextBox
+        Me.txtAQ2ABFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ1ABFPOAO = New System.Windows.Forms.TextBox
+        Me.txtAQ0ABFPOAO = New System.Windows.Forms.TextBox
         Me.txtAQOffset5 = New System.Windows.Forms.TextBox
         Me.txtAQOffset4 = New System.Windows.Forms.TextBox
         Me.txtAQOffset2 = New System.Windows.Forms.TextBox
@@ -251,15 +251,15 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ3PACFS = New System.Windows.Forms.Label
         Me.lblAQ0PACFS = New System.Windows.Forms.Label
         Me.lblAQ1PACFS = New System.Windows.Forms.Label
-        Me.BetaCfsTab = New System.Windows.Forms.TabPage
+        Me.TabPFCFS = New System.Windows.Forms.TabPage
         Me.lblPFCFS_Title = New System.Windows.Forms.Label
         Me.lblPFCFS = New System.Windows.Forms.Label
-        Me.BetaCfsLabel4 = New System.Windows.Forms.Label
-        Me.BetaCfsLabel5 = New System.Windows.Forms.Label
-        Me.BetaCfsLabel2 = New System.Windows.Forms.Label
-        Me.BetaCfsLabel3 = New System.Windows.Forms.Label
-        Me.BetaCfsLabel0 = New System.Windows.Forms.Label
-        Me.BetaCfsLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ4PFCFS = New System.Windows.Forms.Label
+        Me.lblAQ5PFCFS = New System.Windows.Forms.Label
+        Me.lblAQ2PFCFS = New System.Windows.Forms.Label
+        Me.lblAQ3PFCFS = New System.Windows.Forms.Label
+        Me.lblAQ0PFCFS = New System.Windows.Forms.Label
+        Me.lblAQ1PFCFS = New System.Windows.Forms.Label
         Me.TabPRCFS = New System.Windows.Forms.TabPage
         Me.lblAQ3PRCFS_percent = New System.Windows.Forms.Label
         Me.lblAQ2PRCFS_percent = New System.Windows.Forms.Label
@@ -267,12 +267,12 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ1PRCFS_percent = New System.Windows.Forms.Label
         Me.lblAQ4PRCFS_percent = New System.Windows.Forms.Label
         Me.lblAQ0PRCFS_percent = New System.Windows.Forms.Label
-        Me.GammaCfsLabel4 = New System.Windows.Forms.Label
-        Me.GammaCfsLabel5 = New System.Windows.Forms.Label
-        Me.GammaCfsLabel2 = New System.Windows.Forms.Label
-        Me.PrcCfsLabel3 = New System.Windows.Forms.Label
-        Me.PrcCfsLabel0 = New System.Windows.Forms.Label
-        Me.PrcCfsLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ4PRCFS = New System.Windows.Forms.Label
+        Me.lblAQ5PRCFS = New System.Windows.Forms.Label
+        Me.lblAQ2PRCFS = New System.Windows.Forms.Label
+        Me.lblAQ3PRCFS = New System.Windows.Forms.Label
+        Me.lblAQ0PRCFS = New System.Windows.Forms.Label
+        Me.lblAQ1PRCFS = New System.Windows.Forms.Label
         Me.TabABACFS = New System.Windows.Forms.TabPage
         Me.lblAQ2ABACFS = New System.Windows.Forms.Label
         Me.lblAQ0ABACFS = New System.Windows.Forms.Label
@@ -452,7 +452,7 @@ Partial Class ModuleSettingsForm4
         Me.TabSubCFS.SuspendLayout()
         Me.TabAQCFS.SuspendLayout()
         Me.TabPACFS.SuspendLayout()
-        Me.BetaCfsTab.SuspendLayout()
+        Me.TabPFCFS.SuspendLayout()
         Me.TabPRCFS.SuspendLayout()
         Me.TabABACFS.SuspendLayout()
         Me.TabABFCFS.SuspendLayout()
@@ -554,77 +554,77 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0PA.TabIndex = 100
         Me.ToolTip1.SetToolTip(Me.txtAQ0PA, "0 ~ 4000")
         '
-        'FilterTextBox5
+        'txtAQ5PF
         '
-        Me.FilterTextBox5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox5.Location = New System.Drawing.Point(362, 29)
-        Me.FilterTextBox5.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox5.MaxLength = 5
-        Me.FilterTextBox5.Name = "txtAQ5PF"
-        Me.FilterTextBox5.ReadOnly = True
-        Me.FilterTextBox5.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox5.TabIndex = 110
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox5, "10 ~ 10000")
+        Me.txtAQ5PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ5PF.Location = New System.Drawing.Point(362, 29)
+        Me.txtAQ5PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ5PF.MaxLength = 5
+        Me.txtAQ5PF.Name = "txtAQ5PF"
+        Me.txtAQ5PF.ReadOnly = True
+        Me.txtAQ5PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ5PF.TabIndex = 110
+        Me.ToolTip1.SetToolTip(Me.txtAQ5PF, "10 ~ 10000")
         '
-        'FilterTextBox4
+        'txtAQ4PF
         '
-        Me.FilterTextBox4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox4.Location = New System.Drawing.Point(221, 29)
-        Me.FilterTextBox4.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox4.MaxLength = 5
-        Me.FilterTextBox4.Name = "txtAQ4PF"
-        Me.FilterTextBox4.ReadOnly = True
-        Me.FilterTextBox4.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox4.TabIndex = 108
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox4, "10 ~ 10000")
+        Me.txtAQ4PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ4PF.Location = New System.Drawing.Point(221, 29)
+        Me.txtAQ4PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ4PF.MaxLength = 5
+        Me.txtAQ4PF.Name = "txtAQ4PF"
+        Me.txtAQ4PF.ReadOnly = True
+        Me.txtAQ4PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ4PF.TabIndex = 108
+        Me.ToolTip1.SetToolTip(Me.txtAQ4PF, "10 ~ 10000")
         '
-        'FilterTextBox3
+        'txtAQ3PF
         '
-        Me.FilterTextBox3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox3.Location = New System.Drawing.Point(80, 29)
-        Me.FilterTextBox3.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox3.MaxLength = 5
-        Me.FilterTextBox3.Name = "txtAQ3PF"
-        Me.FilterTextBox3.ReadOnly = True
-        Me.FilterTextBox3.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox3.TabIndex = 106
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox3, "10 ~ 10000")
+        Me.txtAQ3PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ3PF.Location = New System.Drawing.Point(80, 29)
+        Me.txtAQ3PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ3PF.MaxLength = 5
+        Me.txtAQ3PF.Name = "txtAQ3PF"
+        Me.txtAQ3PF.ReadOnly = True
+        Me.txtAQ3PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ3PF.TabIndex = 106
+        Me.ToolTip1.SetToolTip(Me.txtAQ3PF, "10 ~ 10000")
         '
-        'FilterTextBox2
+        'txtAQ2PF
         '
-        Me.FilterTextBox2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox2.Location = New System.Drawing.Point(362, 7)
-        Me.FilterTextBox2.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox2.MaxLength = 5
-        Me.FilterTextBox2.Name = "txtAQ2PF"
-        Me.FilterTextBox2.ReadOnly = True
-        Me.FilterTextBox2.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox2.TabIndex = 104
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox2, "10 ~ 10000")
+        Me.txtAQ2PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ2PF.Location = New System.Drawing.Point(362, 7)
+        Me.txtAQ2PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ2PF.MaxLength = 5
+        Me.txtAQ2PF.Name = "txtAQ2PF"
+        Me.txtAQ2PF.ReadOnly = True
+        Me.txtAQ2PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ2PF.TabIndex = 104
+        Me.ToolTip1.SetToolTip(Me.txtAQ2PF, "10 ~ 10000")
         '
-        'FilterTextBox1
+        'txtAQ1PF
         '
-        Me.FilterTextBox1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox1.Location = New System.Drawing.Point(221, 7)
-        Me.FilterTextBox1.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox1.MaxLength = 5
-        Me.FilterTextBox1.Name = "txtAQ1PF"
-        Me.FilterTextBox1.ReadOnly = True
-        Me.FilterTextBox1.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox1.TabIndex = 102
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox1, "10 ~ 10000")
+        Me.txtAQ1PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ1PF.Location = New System.Drawing.Point(221, 7)
+        Me.txtAQ1PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ1PF.MaxLength = 5
+        Me.txtAQ1PF.Name = "txtAQ1PF"
+        Me.txtAQ1PF.ReadOnly = True
+        Me.txtAQ1PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ1PF.TabIndex = 102
+        Me.ToolTip1.SetToolTip(Me.txtAQ1PF, "10 ~ 10000")
         '
-        'FilterTextBox0
+        'txtAQ0PF
         '
-        Me.FilterTextBox0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterTextBox0.Location = New System.Drawing.Point(80, 7)
-        Me.FilterTextBox0.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterTextBox0.MaxLength = 5
-        Me.FilterTextBox0.Name = "txtAQ0PF"
-        Me.FilterTextBox0.ReadOnly = True
-        Me.FilterTextBox0.Size = New System.Drawing.Size(54, 21)
-        Me.FilterTextBox0.TabIndex = 100
-        Me.ToolTip1.SetToolTip(Me.FilterTextBox0, "10 ~ 10000")
+        Me.txtAQ0PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ0PF.Location = New System.Drawing.Point(80, 7)
+        Me.txtAQ0PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ0PF.MaxLength = 5
+        Me.txtAQ0PF.Name = "txtAQ0PF"
+        Me.txtAQ0PF.ReadOnly = True
+        Me.txtAQ0PF.Size = New System.Drawing.Size(54, 21)
+        Me.txtAQ0PF.TabIndex = 100
+        Me.ToolTip1.SetToolTip(Me.txtAQ0PF, "10 ~ 10000")
         '
         'txtAQ5PR
         '

@@ -29,7 +29,7 @@ Partial Public Class ModuleSettingsForm4
             frmForceAOMDI.f_sTag = "AQ4"
             frmForceAOMDI.f_iIndex = 20
             ' Val reads the leading number of the text and gives 0 for empty or non-numeric text.
-            frmForceAOMDI.f_iValue = Val(FilterTextBox4.Text)
+            frmForceAOMDI.f_iValue = Val(txtAQ4PF.Text)
             frmForceAOMDI.f_iMinValue = 10
             frmForceAOMDI.f_iMaxValue = 10000
             ' Index and register address go together for each setting: index 20 writes 1428 here
@@ -57,7 +57,7 @@ Partial Public Class ModuleSettingsForm4
             frmForceAOMDI.f_strForm = "1026"
             frmForceAOMDI.f_sTag = "AQ5"
             frmForceAOMDI.f_iIndex = 21
-            frmForceAOMDI.f_iValue = Val(FilterTextBox5.Text)
+            frmForceAOMDI.f_iValue = Val(txtAQ5PF.Text)
             frmForceAOMDI.f_iMinValue = 10
             frmForceAOMDI.f_iMaxValue = 10000
             frmForceAOMDI.f_iAddr = 1429

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class ModuleSettingsForm4
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtAQ3PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox3.Leave
+    Private Sub txtAQ3PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ3PFCFS.Leave
         ' With Option Strict Off, sender.Text is bound late at run time, so this handler only
         ' works while it is attached to controls that have a Text property.
         sender.Text = Val(sender.Text)
@@ -12,7 +12,7 @@ Partial Public Class ModuleSettingsForm4
     ''' Only the digits 0 to 9 and backspace get through. A minus sign or decimal point can never be
     ''' typed, so typed input is always a non-negative whole number.
     ''' </summary>
-    Private Sub txtAQ4PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox4.KeyPress
+    Private Sub txtAQ4PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ4PFCFS.KeyPress
         ' 8 is backspace; 48 to 57 are the codes for the characters 0 to 9.
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Action :   Key press check
@@ -31,14 +31,14 @@ Partial Public Class ModuleSettingsForm4
 
     End Sub
 
-    Private Sub txtAQ4PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox4.Leave
-        ' BetaCfsTextBox4 also has a TextChanged handler, so rewriting the text here runs
+    Private Sub txtAQ4PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ4PFCFS.Leave
+        ' txtAQ4PFCFS also has a TextChanged handler, so rewriting the text here runs
         ' ValueChanged again whenever the normalised text differs from what was typed, for example
         ' "05" becoming "5".
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ5PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BetaCfsTextBox5.KeyPress
+    Private Sub txtAQ5PFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ5PFCFS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Action :   Key press check
         ' Allows :   Backspace and numeric inputs only
@@ -52,7 +52,7 @@ Partial Public Class ModuleSettingsForm4
 
     End Sub
 
-    Private Sub txtAQ5PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox5.Leave
+    Private Sub txtAQ5PFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ5PFCFS.Leave
         ' Val returns a Double, so a long digit string loses precision past about 15 significant
         ' digits, and a very large one is written back in exponent form, such as "1E+20".
         sender.Text = Val(sender.Text)
@@ -62,68 +62,68 @@ Partial Public Class ModuleSettingsForm4
     ''' Focus alone refreshes the dependent values, so they match this box even if its text has not
     ''' changed since the last refresh.
     ''' </summary>
-    Private Sub txtAQ0PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox0.GotFocus
+    Private Sub txtAQ0PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFCFS.GotFocus
         ' The caption is set before ValueChanged runs, so it already names the focused channel
         ' during that call.
         lblPFCFS_Title.Text = "AQ0"
-        ValueChanged(BetaCfsTextBox0)
+        ValueChanged(txtAQ0PFCFS)
     End Sub
 
-    Private Sub txtAQ1PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox1.GotFocus
+    Private Sub txtAQ1PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFCFS.GotFocus
         lblPFCFS_Title.Text = "AQ1"
-        ValueChanged(BetaCfsTextBox1)
+        ValueChanged(txtAQ1PFCFS)
     End Sub
 
-    Private Sub txtAQ2PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox2.GotFocus
+    Private Sub txtAQ2PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFCFS.GotFocus
         lblPFCFS_Title.Text = "AQ2"
-        ValueChanged(BetaCfsTextBox2)
+        ValueChanged(txtAQ2PFCFS)
     End Sub
 
-    Private Sub txtAQ3PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox3.GotFocus
+    Private Sub txtAQ3PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ3PFCFS.GotFocus
         lblPFCFS_Title.Text = "AQ3"
-        ValueChanged(BetaCfsTextBox3)
+        ValueChanged(txtAQ3PFCFS)
     End Sub
 
-    Private Sub txtAQ4PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox4.GotFocus
+    Private Sub txtAQ4PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ4PFCFS.GotFocus
         lblPFCFS_Title.Text = "AQ4"
-        ValueChanged(BetaCfsTextBox4)
+        ValueChanged(txtAQ4PFCFS)
     End Sub
 
-    Private Sub txtAQ5PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox5.GotFocus
+    Private Sub txtAQ5PFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PFCFS.GotFocus
         lblPFCFS_Title.Text = "AQ5"
-        ValueChanged(BetaCfsTextBox5)
+        ValueChanged(txtAQ5PFCFS)
     End Sub
 
     ''' <summary>
     ''' This runs on every keystroke, so ValueChanged also sees intermediate text, including "" once
     ''' all digits are deleted; numbers are only normalised on Leave.
     ''' </summary>
-    Private Sub txtAQ0PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox0.TextChanged
-        ValueChanged(BetaCfsTextBox0)
+    Private Sub txtAQ0PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFCFS.TextChanged
+        ValueChanged(txtAQ0PFCFS)
     End Sub
 
-    Private Sub txtAQ1PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox1.TextChanged
-        ValueChanged(BetaCfsTextBox1)
+    Private Sub txtAQ1PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFCFS.TextChanged
+        ValueChanged(txtAQ1PFCFS)
     End Sub
 
-    Private Sub txtAQ2PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox2.TextChanged
-        ValueChanged(BetaCfsTextBox2)
+    Private Sub txtAQ2PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFCFS.TextChanged
+        ValueChanged(txtAQ2PFCFS)
     End Sub
 
-    Private Sub txtAQ3PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox3.TextChanged
-        ValueChanged(BetaCfsTextBox3)
+    Private Sub txtAQ3PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ3PFCFS.TextChanged
+        ValueChanged(txtAQ3PFCFS)
     End Sub
 
-    Private Sub txtAQ4PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox4.TextChanged
-        ValueChanged(BetaCfsTextBox4)
+    Private Sub txtAQ4PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ4PFCFS.TextChanged
+        ValueChanged(txtAQ4PFCFS)
     End Sub
 
-    Private Sub txtAQ5PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BetaCfsTextBox5.TextChanged
-        ValueChanged(BetaCfsTextBox5)
+    Private Sub txtAQ5PFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PFCFS.TextChanged
+        ValueChanged(txtAQ5PFCFS)
     End Sub
 
     ''' <summary>
-    ''' Same digit-and-backspace filter as the BetaCfs boxes, applied to the PRCFS group.
+    ''' Same digit-and-backspace filter as the PFCFS boxes, applied to the PRCFS group.
     ''' </summary>
     Private Sub txtAQ0PRCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0PRCFS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
@@ -290,7 +290,7 @@ Partial Public Class ModuleSettingsForm4
     ''' Same filter for the AbfCfsChannel boxes; these also have GotFocus and TextChanged handlers,
     ''' so every accepted key leads to a ValueChanged call.
     ''' </summary>
-    Private Sub txtAQ0ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfCfsChannel0.KeyPress
+    Private Sub txtAQ0ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0ABFCFS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Action :   Key press check
         ' Allows :   Backspace and numeric inputs only
@@ -306,11 +306,11 @@ Partial Public Class ModuleSettingsForm4
     ''' <summary>
     ''' Leave fires before Validating, so any validation on this box sees the normalised number.
     ''' </summary>
-    Private Sub txtAQ0ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbfCfsChannel0.Leave
+    Private Sub txtAQ0ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ0ABFCFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ1ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfCfsChannel1.KeyPress
+    Private Sub txtAQ1ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ1ABFCFS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Action :   Key press check
         ' Allows :   Backspace and numeric inputs only
@@ -323,12 +323,12 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub txtAQ1ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbfCfsChannel1.Leave
+    Private Sub txtAQ1ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ1ABFCFS.Leave
 
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ2ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfCfsChannel2.KeyPress
+    Private Sub txtAQ2ABFCFS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ2ABFCFS.KeyPress
         Dim KeyAscii As Integer = Asc(e.KeyChar)
         ' Action :   Key press check
         ' Allows :   Backspace and numeric inputs only
@@ -341,7 +341,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub txtAQ2ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbfCfsChannel2.Leave
+    Private Sub txtAQ2ABFCFS_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAQ2ABFCFS.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
@@ -349,35 +349,35 @@ Partial Public Class ModuleSettingsForm4
     ''' Focusing a channel both relabels the AB caption and refreshes the dependent values for it,
     ''' even without an edit.
     ''' </summary>
-    Private Sub txtAQ0ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel0.GotFocus
+    Private Sub txtAQ0ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFCFS.GotFocus
         lblABFCFS_Title.Text = "AB-Phase 0"
-        ValueChanged(AbfCfsChannel0)
+        ValueChanged(txtAQ0ABFCFS)
     End Sub
 
-    Private Sub txtAQ1ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel1.GotFocus
+    Private Sub txtAQ1ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFCFS.GotFocus
         lblABFCFS_Title.Text = "AB-Phase 1"
-        ValueChanged(AbfCfsChannel1)
+        ValueChanged(txtAQ1ABFCFS)
     End Sub
 
-    Private Sub txtAQ2ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel2.GotFocus
+    Private Sub txtAQ2ABFCFS_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFCFS.GotFocus
         lblABFCFS_Title.Text = "AB-Phase 2"
-        ValueChanged(AbfCfsChannel2)
+        ValueChanged(txtAQ2ABFCFS)
     End Sub
 
     ''' <summary>
     ''' Each change, including the rewrite done on Leave when it alters the text, refreshes the
     ''' dependent values for this channel.
     ''' </summary>
-    Private Sub txtAQ0ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel0.TextChanged
-        ValueChanged(AbfCfsChannel0)
+    Private Sub txtAQ0ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFCFS.TextChanged
+        ValueChanged(txtAQ0ABFCFS)
     End Sub
 
-    Private Sub txtAQ1ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel1.TextChanged
-        ValueChanged(AbfCfsChannel1)
+    Private Sub txtAQ1ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFCFS.TextChanged
+        ValueChanged(txtAQ1ABFCFS)
     End Sub
 
-    Private Sub txtAQ2ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfCfsChannel2.TextChanged
-        ValueChanged(AbfCfsChannel2)
+    Private Sub txtAQ2ABFCFS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFCFS.TextChanged
+        ValueChanged(txtAQ2ABFCFS)
     End Sub
 
 

@@ -137,17 +137,17 @@ Partial Public Class ModuleSettingsForm4
 
         If g_strErrMessage = "OK" And strSentData <> "" Then
             strTemp = Mid$(strSentData, 1, 4)
-            BetaCfsTextBox0.Text = CStr(Val("&H" & strTemp))     'A/D 
+            txtAQ0PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D 
             strTemp = Mid$(strSentData, 5, 4)
-            BetaCfsTextBox1.Text = CStr(Val("&H" & strTemp))     'A/D
+            txtAQ1PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D
             strTemp = Mid$(strSentData, 9, 4)
-            BetaCfsTextBox2.Text = CStr(Val("&H" & strTemp))     'A/D 
+            txtAQ2PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D 
             strTemp = Mid$(strSentData, 13, 4)
-            BetaCfsTextBox3.Text = CStr(Val("&H" & strTemp))     'A/D
+            txtAQ3PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D
             strTemp = Mid$(strSentData, 17, 4)
-            BetaCfsTextBox4.Text = CStr(Val("&H" & strTemp))     'A/D 
+            txtAQ4PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D 
             strTemp = Mid$(strSentData, 21, 4)
-            BetaCfsTextBox5.Text = CStr(Val("&H" & strTemp))     'A/D
+            txtAQ5PFCFS.Text = CStr(Val("&H" & strTemp))     'A/D
         Else
             If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
                 RemoveModuleNodes(g_SelectedNode)
@@ -251,11 +251,11 @@ Partial Public Class ModuleSettingsForm4
 
         If g_strErrMessage = "OK" And strSentData <> "" Then
             strTemp = Mid$(strSentData, 1, 4)
-            AbfCfsChannel0.Text = CStr(Val("&H" & strTemp))     'A/D 
+            txtAQ0ABFCFS.Text = CStr(Val("&H" & strTemp))     'A/D 
             strTemp = Mid$(strSentData, 5, 4)
-            AbfCfsChannel1.Text = CStr(Val("&H" & strTemp))     'A/D
+            txtAQ1ABFCFS.Text = CStr(Val("&H" & strTemp))     'A/D
             strTemp = Mid$(strSentData, 9, 4)
-            AbfCfsChannel2.Text = CStr(Val("&H" & strTemp))     'A/D 
+            txtAQ2ABFCFS.Text = CStr(Val("&H" & strTemp))     'A/D 
         Else
             If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
                 RemoveModuleNodes(g_SelectedNode)

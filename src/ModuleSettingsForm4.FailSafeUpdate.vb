@@ -6,7 +6,7 @@ Partial Public Class ModuleSettingsForm4
 	Inherits System.Windows.Forms.Form
 	
 	''' <summary>
-	''' Validates every field before anything is sent, in this order: timeout, AQ, PA, Beta, PR,
+	''' Validates every field before anything is sent, in this order: timeout, AQ, PA, PF, PR,
 	''' ABA, ABF. The first field that fails selects its tab, focuses the field, shows the range and
 	''' exits. Every early exit restores the cursor and re-enables TimerSearch itself. Only when all
 	''' fields pass does it write six register blocks, three coils and the timeout, then read the
@@ -158,57 +158,57 @@ Partial Public Class ModuleSettingsForm4
 			Exit Sub
 		End If
 		
-		BetaCfsTextBox0.Text = Val(BetaCfsTextBox0.Text)
-		BetaCfsTextBox1.Text = Val(BetaCfsTextBox1.Text)
-		BetaCfsTextBox2.Text = Val(BetaCfsTextBox2.Text)
-		BetaCfsTextBox3.Text = Val(BetaCfsTextBox3.Text)
-		BetaCfsTextBox4.Text = Val(BetaCfsTextBox4.Text)
-		BetaCfsTextBox5.Text = Val(BetaCfsTextBox5.Text)
+		txtAQ0PFCFS.Text = Val(txtAQ0PFCFS.Text)
+		txtAQ1PFCFS.Text = Val(txtAQ1PFCFS.Text)
+		txtAQ2PFCFS.Text = Val(txtAQ2PFCFS.Text)
+		txtAQ3PFCFS.Text = Val(txtAQ3PFCFS.Text)
+		txtAQ4PFCFS.Text = Val(txtAQ4PFCFS.Text)
+		txtAQ5PFCFS.Text = Val(txtAQ5PFCFS.Text)
 		
 		' The lower bound here is 10, not 0, so a blank box (normalized to 0) is rejected.
-		If Val(BetaCfsTextBox0.Text) < 10 Or Val(BetaCfsTextBox0.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox0.Focus()
+		If Val(txtAQ0PFCFS.Text) < 10 Or Val(txtAQ0PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ0PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(BetaCfsTextBox1.Text) < 10 Or Val(BetaCfsTextBox1.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox1.Focus()
+		If Val(txtAQ1PFCFS.Text) < 10 Or Val(txtAQ1PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ1PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(BetaCfsTextBox2.Text) < 10 Or Val(BetaCfsTextBox2.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox2.Focus()
+		If Val(txtAQ2PFCFS.Text) < 10 Or Val(txtAQ2PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ2PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(BetaCfsTextBox3.Text) < 10 Or Val(BetaCfsTextBox3.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox3.Focus()
+		If Val(txtAQ3PFCFS.Text) < 10 Or Val(txtAQ3PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ3PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(BetaCfsTextBox4.Text) < 10 Or Val(BetaCfsTextBox4.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox4.Focus()
+		If Val(txtAQ4PFCFS.Text) < 10 Or Val(txtAQ4PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ4PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(BetaCfsTextBox5.Text) < 10 Or Val(BetaCfsTextBox5.Text) > 10000 Then 
-			TabSubCFS.SelectedTab = BetaCfsTab
-			BetaCfsTextBox5.Focus()
+		If Val(txtAQ5PFCFS.Text) < 10 Or Val(txtAQ5PFCFS.Text) > 10000 Then 
+			TabSubCFS.SelectedTab = TabPFCFS
+			txtAQ5PFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
@@ -298,28 +298,28 @@ Partial Public Class ModuleSettingsForm4
 			Exit Sub
 		End If
 		
-		AbfCfsChannel0.Text = Val(AbfCfsChannel0.Text)
-		AbfCfsChannel1.Text = Val(AbfCfsChannel1.Text)
-		AbfCfsChannel2.Text = Val(AbfCfsChannel2.Text)
-		If Val(AbfCfsChannel0.Text) < 10 Or Val(AbfCfsChannel0.Text) > 10000 Then 
+		txtAQ0ABFCFS.Text = Val(txtAQ0ABFCFS.Text)
+		txtAQ1ABFCFS.Text = Val(txtAQ1ABFCFS.Text)
+		txtAQ2ABFCFS.Text = Val(txtAQ2ABFCFS.Text)
+		If Val(txtAQ0ABFCFS.Text) < 10 Or Val(txtAQ0ABFCFS.Text) > 10000 Then 
 			TabSubCFS.SelectedTab = TabABFCFS
-			AbfCfsChannel0.Focus()
+			txtAQ0ABFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(AbfCfsChannel1.Text) < 10 Or Val(AbfCfsChannel1.Text) > 10000 Then 
+		If Val(txtAQ1ABFCFS.Text) < 10 Or Val(txtAQ1ABFCFS.Text) > 10000 Then 
 			TabSubCFS.SelectedTab = TabABFCFS
-			AbfCfsChannel1.Focus()
+			txtAQ1ABFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
 			Exit Sub
 		End If
-		If Val(AbfCfsChannel2.Text) < 10 Or Val(AbfCfsChannel2.Text) > 10000 Then 
+		If Val(txtAQ2ABFCFS.Text) < 10 Or Val(txtAQ2ABFCFS.Text) > 10000 Then 
 			TabSubCFS.SelectedTab = TabABFCFS
-			AbfCfsChannel2.Focus()
+			txtAQ2ABFCFS.Focus()
 			MsgBox(LoadLangString(9034) & " 10 ~ 10000" & Space(6), MsgBoxStyle.Exclamation, "DRADETO")
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			TimerSearch.Enabled = True
@@ -409,22 +409,22 @@ Partial Public Class ModuleSettingsForm4
 			Exit Sub
 		End If
 		
-		AO0 = BetaCfsTextBox0.Text
+		AO0 = txtAQ0PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = VB.Right("000" & Hex(sData), 4)
-		AO0 = BetaCfsTextBox1.Text
+		AO0 = txtAQ1PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
-		AO0 = BetaCfsTextBox2.Text
+		AO0 = txtAQ2PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
-		AO0 = BetaCfsTextBox3.Text
+		AO0 = txtAQ3PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
-		AO0 = BetaCfsTextBox4.Text
+		AO0 = txtAQ4PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
-		AO0 = BetaCfsTextBox5.Text
+		AO0 = txtAQ5PFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
 		sReportFG = Modbus10H_RTU(0, 1584, 6, sWordH)
@@ -486,13 +486,13 @@ Partial Public Class ModuleSettingsForm4
 			Exit Sub
 		End If
 		
-		AO0 = AbfCfsChannel0.Text
+		AO0 = txtAQ0ABFCFS.Text
 		sData = CStr(AO0)
 		sWordH = VB.Right("000" & Hex(sData), 4)
-		AO0 = AbfCfsChannel1.Text
+		AO0 = txtAQ1ABFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
-		AO0 = AbfCfsChannel2.Text
+		AO0 = txtAQ2ABFCFS.Text
 		sData = CStr(AO0)
 		sWordH = sWordH & VB.Right("000" & Hex(sData), 4)
 		sReportFG = Modbus10H_RTU(0, 1632, 3, sWordH)

@@ -66,12 +66,12 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents FilterButton2 As System.Windows.Forms.Button
     Friend WithEvents FilterButton1 As System.Windows.Forms.Button
     Friend WithEvents FilterButton0 As System.Windows.Forms.Button
-    Friend WithEvents FilterTextBox5 As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox4 As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox1 As System.Windows.Forms.TextBox
-    Friend WithEvents FilterTextBox0 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ5PF As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ4PF As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ3PF As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ2PF As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ1PF As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0PF As System.Windows.Forms.TextBox
     Friend WithEvents FilterLabel4 As System.Windows.Forms.Label
     Friend WithEvents FilterLabel5 As System.Windows.Forms.Label
     Friend WithEvents FilterLabel2 As System.Windows.Forms.Label
@@ -639,12 +639,12 @@ Partial Class ModuleSettingsForm4
         Me.TabPF.Controls.Add(Me.FilterButton2)
         Me.TabPF.Controls.Add(Me.FilterButton1)
         Me.TabPF.Controls.Add(Me.FilterButton0)
-        Me.TabPF.Controls.Add(Me.FilterTextBox5)
-        Me.TabPF.Controls.Add(Me.FilterTextBox4)
-        Me.TabPF.Controls.Add(Me.FilterTextBox3)
-        Me.TabPF.Controls.Add(Me.FilterTextBox2)
-        Me.TabPF.Controls.Add(Me.FilterTextBox1)
-        Me.TabPF.Controls.Add(Me.FilterTextBox0)
+        Me.TabPF.Controls.Add(Me.txtAQ5PF)
+        Me.TabPF.Controls.Add(Me.txtAQ4PF)
+        Me.TabPF.Controls.Add(Me.txtAQ3PF)
+        Me.TabPF.Controls.Add(Me.txtAQ2PF)
+        Me.TabPF.Controls.Add(Me.txtAQ1PF)
+        Me.TabPF.Controls.Add(Me.txtAQ0PF)
         Me.TabPF.Controls.Add(Me.FilterLabel4)
         Me.TabPF.Controls.Add(Me.FilterLabel5)
         Me.TabPF.Controls.Add(Me.FilterLabel2)

@@ -286,71 +286,71 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0PACFS.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.txtAQ0PACFS, "0 ~ 4000")
         '
-        'BetaCfsTextBox5
+        'txtAQ5PFCFS
         '
-        Me.BetaCfsTextBox5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox5.Location = New System.Drawing.Point(282, 42)
-        Me.BetaCfsTextBox5.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox5.MaxLength = 5
-        Me.BetaCfsTextBox5.Name = "txtAQ5PFCFS"
-        Me.BetaCfsTextBox5.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox5.TabIndex = 27
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox5, "10 ~ 10000")
+        Me.txtAQ5PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ5PFCFS.Location = New System.Drawing.Point(282, 42)
+        Me.txtAQ5PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ5PFCFS.MaxLength = 5
+        Me.txtAQ5PFCFS.Name = "txtAQ5PFCFS"
+        Me.txtAQ5PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ5PFCFS.TabIndex = 27
+        Me.ToolTip1.SetToolTip(Me.txtAQ5PFCFS, "10 ~ 10000")
         '
-        'BetaCfsTextBox4
+        'txtAQ4PFCFS
         '
-        Me.BetaCfsTextBox4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox4.Location = New System.Drawing.Point(182, 42)
-        Me.BetaCfsTextBox4.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox4.MaxLength = 5
-        Me.BetaCfsTextBox4.Name = "txtAQ4PFCFS"
-        Me.BetaCfsTextBox4.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox4.TabIndex = 26
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox4, "10 ~ 10000")
+        Me.txtAQ4PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ4PFCFS.Location = New System.Drawing.Point(182, 42)
+        Me.txtAQ4PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ4PFCFS.MaxLength = 5
+        Me.txtAQ4PFCFS.Name = "txtAQ4PFCFS"
+        Me.txtAQ4PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ4PFCFS.TabIndex = 26
+        Me.ToolTip1.SetToolTip(Me.txtAQ4PFCFS, "10 ~ 10000")
         '
-        'BetaCfsTextBox3
+        'txtAQ3PFCFS
         '
-        Me.BetaCfsTextBox3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox3.Location = New System.Drawing.Point(82, 42)
-        Me.BetaCfsTextBox3.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox3.MaxLength = 5
-        Me.BetaCfsTextBox3.Name = "txtAQ3PFCFS"
-        Me.BetaCfsTextBox3.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox3.TabIndex = 25
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox3, "10 ~ 10000")
+        Me.txtAQ3PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ3PFCFS.Location = New System.Drawing.Point(82, 42)
+        Me.txtAQ3PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ3PFCFS.MaxLength = 5
+        Me.txtAQ3PFCFS.Name = "txtAQ3PFCFS"
+        Me.txtAQ3PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ3PFCFS.TabIndex = 25
+        Me.ToolTip1.SetToolTip(Me.txtAQ3PFCFS, "10 ~ 10000")
         '
-        'BetaCfsTextBox2
+        'txtAQ2PFCFS
         '
-        Me.BetaCfsTextBox2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox2.Location = New System.Drawing.Point(282, 16)
-        Me.BetaCfsTextBox2.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox2.MaxLength = 5
-        Me.BetaCfsTextBox2.Name = "txtAQ2PFCFS"
-        Me.BetaCfsTextBox2.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox2.TabIndex = 24
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox2, "10 ~ 10000")
+        Me.txtAQ2PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ2PFCFS.Location = New System.Drawing.Point(282, 16)
+        Me.txtAQ2PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ2PFCFS.MaxLength = 5
+        Me.txtAQ2PFCFS.Name = "txtAQ2PFCFS"
+        Me.txtAQ2PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ2PFCFS.TabIndex = 24
+        Me.ToolTip1.SetToolTip(Me.txtAQ2PFCFS, "10 ~ 10000")
         '
-        'BetaCfsTextBox1
+        'txtAQ1PFCFS
         '
-        Me.BetaCfsTextBox1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox1.Location = New System.Drawing.Point(182, 16)
-        Me.BetaCfsTextBox1.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox1.MaxLength = 5
-        Me.BetaCfsTextBox1.Name = "txtAQ1PFCFS"
-        Me.BetaCfsTextBox1.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox1.TabIndex = 23
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox1, "10 ~ 10000")
+        Me.txtAQ1PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ1PFCFS.Location = New System.Drawing.Point(182, 16)
+        Me.txtAQ1PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ1PFCFS.MaxLength = 5
+        Me.txtAQ1PFCFS.Name = "txtAQ1PFCFS"
+        Me.txtAQ1PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ1PFCFS.TabIndex = 23
+        Me.ToolTip1.SetToolTip(Me.txtAQ1PFCFS, "10 ~ 10000")
         '
-        'BetaCfsTextBox0
+        'txtAQ0PFCFS
         '
-        Me.BetaCfsTextBox0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BetaCfsTextBox0.Location = New System.Drawing.Point(82, 16)
-        Me.BetaCfsTextBox0.Margin = New System.Windows.Forms.Padding(2)
-        Me.BetaCfsTextBox0.MaxLength = 5
-        Me.BetaCfsTextBox0.Name = "txtAQ0PFCFS"
-        Me.BetaCfsTextBox0.Size = New System.Drawing.Size(56, 21)
-        Me.BetaCfsTextBox0.TabIndex = 22
-        Me.ToolTip1.SetToolTip(Me.BetaCfsTextBox0, "10 ~ 10000")
+        Me.txtAQ0PFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ0PFCFS.Location = New System.Drawing.Point(82, 16)
+        Me.txtAQ0PFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ0PFCFS.MaxLength = 5
+        Me.txtAQ0PFCFS.Name = "txtAQ0PFCFS"
+        Me.txtAQ0PFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ0PFCFS.TabIndex = 22
+        Me.ToolTip1.SetToolTip(Me.txtAQ0PFCFS, "10 ~ 10000")
         '
         'txtAQ5PRCFS
         '
@@ -451,38 +451,38 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0ABACFS.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.txtAQ0ABACFS, "0 ~ 4000")
         '
-        'AbfCfsChannel2
+        'txtAQ2ABFCFS
         '
-        Me.AbfCfsChannel2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfCfsChannel2.Location = New System.Drawing.Point(120, 40)
-        Me.AbfCfsChannel2.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfCfsChannel2.MaxLength = 5
-        Me.AbfCfsChannel2.Name = "txtAQ2ABFCFS"
-        Me.AbfCfsChannel2.Size = New System.Drawing.Size(56, 21)
-        Me.AbfCfsChannel2.TabIndex = 24
-        Me.ToolTip1.SetToolTip(Me.AbfCfsChannel2, "10 ~ 10000")
+        Me.txtAQ2ABFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ2ABFCFS.Location = New System.Drawing.Point(120, 40)
+        Me.txtAQ2ABFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ2ABFCFS.MaxLength = 5
+        Me.txtAQ2ABFCFS.Name = "txtAQ2ABFCFS"
+        Me.txtAQ2ABFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ2ABFCFS.TabIndex = 24
+        Me.ToolTip1.SetToolTip(Me.txtAQ2ABFCFS, "10 ~ 10000")
         '
-        'AbfCfsChannel1
+        'txtAQ1ABFCFS
         '
-        Me.AbfCfsChannel1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfCfsChannel1.Location = New System.Drawing.Point(261, 14)
-        Me.AbfCfsChannel1.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfCfsChannel1.MaxLength = 5
-        Me.AbfCfsChannel1.Name = "txtAQ1ABFCFS"
-        Me.AbfCfsChannel1.Size = New System.Drawing.Size(56, 21)
-        Me.AbfCfsChannel1.TabIndex = 23
-        Me.ToolTip1.SetToolTip(Me.AbfCfsChannel1, "10 ~ 10000")
+        Me.txtAQ1ABFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ1ABFCFS.Location = New System.Drawing.Point(261, 14)
+        Me.txtAQ1ABFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ1ABFCFS.MaxLength = 5
+        Me.txtAQ1ABFCFS.Name = "txtAQ1ABFCFS"
+        Me.txtAQ1ABFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ1ABFCFS.TabIndex = 23
+        Me.ToolTip1.SetToolTip(Me.txtAQ1ABFCFS, "10 ~ 10000")
         '
-        'AbfCfsChannel0
+        'txtAQ0ABFCFS
         '
-        Me.AbfCfsChannel0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfCfsChannel0.Location = New System.Drawing.Point(120, 14)
-        Me.AbfCfsChannel0.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfCfsChannel0.MaxLength = 5
-        Me.AbfCfsChannel0.Name = "txtAQ0ABFCFS"
-        Me.AbfCfsChannel0.Size = New System.Drawing.Size(56, 21)
-        Me.AbfCfsChannel0.TabIndex = 22
-        Me.ToolTip1.SetToolTip(Me.AbfCfsChannel0, "10 ~ 10000")
+        Me.txtAQ0ABFCFS.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ0ABFCFS.Location = New System.Drawing.Point(120, 14)
+        Me.txtAQ0ABFCFS.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ0ABFCFS.MaxLength = 5
+        Me.txtAQ0ABFCFS.Name = "txtAQ0ABFCFS"
+        Me.txtAQ0ABFCFS.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ0ABFCFS.TabIndex = 22
+        Me.ToolTip1.SetToolTip(Me.txtAQ0ABFCFS, "10 ~ 10000")
         '
         'txtTimeoutCFS
         '
@@ -627,71 +627,71 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0PAPOAO.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.txtAQ0PAPOAO, "0 ~ 4000")
         '
-        'PfPhase5Box
+        'txtAQ5PFPOAO
         '
-        Me.PfPhase5Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase5Box.Location = New System.Drawing.Point(282, 40)
-        Me.PfPhase5Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase5Box.MaxLength = 5
-        Me.PfPhase5Box.Name = "txtAQ5PFPOAO"
-        Me.PfPhase5Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase5Box.TabIndex = 27
-        Me.ToolTip1.SetToolTip(Me.PfPhase5Box, "10 ~ 10000")
+        Me.txtAQ5PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ5PFPOAO.Location = New System.Drawing.Point(282, 40)
+        Me.txtAQ5PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ5PFPOAO.MaxLength = 5
+        Me.txtAQ5PFPOAO.Name = "txtAQ5PFPOAO"
+        Me.txtAQ5PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ5PFPOAO.TabIndex = 27
+        Me.ToolTip1.SetToolTip(Me.txtAQ5PFPOAO, "10 ~ 10000")
         '
-        'PfPhase4Box
+        'txtAQ4PFPOAO
         '
-        Me.PfPhase4Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase4Box.Location = New System.Drawing.Point(182, 40)
-        Me.PfPhase4Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase4Box.MaxLength = 5
-        Me.PfPhase4Box.Name = "txtAQ4PFPOAO"
-        Me.PfPhase4Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase4Box.TabIndex = 26
-        Me.ToolTip1.SetToolTip(Me.PfPhase4Box, "10 ~ 10000")
+        Me.txtAQ4PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ4PFPOAO.Location = New System.Drawing.Point(182, 40)
+        Me.txtAQ4PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ4PFPOAO.MaxLength = 5
+        Me.txtAQ4PFPOAO.Name = "txtAQ4PFPOAO"
+        Me.txtAQ4PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ4PFPOAO.TabIndex = 26
+        Me.ToolTip1.SetToolTip(Me.txtAQ4PFPOAO, "10 ~ 10000")
         '
-        'PfPhase3Box
+        'txtAQ3PFPOAO
         '
-        Me.PfPhase3Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase3Box.Location = New System.Drawing.Point(82, 40)
-        Me.PfPhase3Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase3Box.MaxLength = 5
-        Me.PfPhase3Box.Name = "txtAQ3PFPOAO"
-        Me.PfPhase3Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase3Box.TabIndex = 25
-        Me.ToolTip1.SetToolTip(Me.PfPhase3Box, "10 ~ 10000")
+        Me.txtAQ3PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ3PFPOAO.Location = New System.Drawing.Point(82, 40)
+        Me.txtAQ3PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ3PFPOAO.MaxLength = 5
+        Me.txtAQ3PFPOAO.Name = "txtAQ3PFPOAO"
+        Me.txtAQ3PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ3PFPOAO.TabIndex = 25
+        Me.ToolTip1.SetToolTip(Me.txtAQ3PFPOAO, "10 ~ 10000")
         '
-        'PfPhase2Box
+        'txtAQ2PFPOAO
         '
-        Me.PfPhase2Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase2Box.Location = New System.Drawing.Point(282, 14)
-        Me.PfPhase2Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase2Box.MaxLength = 5
-        Me.PfPhase2Box.Name = "txtAQ2PFPOAO"
-        Me.PfPhase2Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase2Box.TabIndex = 24
-        Me.ToolTip1.SetToolTip(Me.PfPhase2Box, "10 ~ 10000")
+        Me.txtAQ2PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ2PFPOAO.Location = New System.Drawing.Point(282, 14)
+        Me.txtAQ2PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ2PFPOAO.MaxLength = 5
+        Me.txtAQ2PFPOAO.Name = "txtAQ2PFPOAO"
+        Me.txtAQ2PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ2PFPOAO.TabIndex = 24
+        Me.ToolTip1.SetToolTip(Me.txtAQ2PFPOAO, "10 ~ 10000")
         '
-        'PfPhase1Box
+        'txtAQ1PFPOAO
         '
-        Me.PfPhase1Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase1Box.Location = New System.Drawing.Point(182, 14)
-        Me.PfPhase1Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase1Box.MaxLength = 5
-        Me.PfPhase1Box.Name = "txtAQ1PFPOAO"
-        Me.PfPhase1Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase1Box.TabIndex = 23
-        Me.ToolTip1.SetToolTip(Me.PfPhase1Box, "10 ~ 10000")
+        Me.txtAQ1PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ1PFPOAO.Location = New System.Drawing.Point(182, 14)
+        Me.txtAQ1PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ1PFPOAO.MaxLength = 5
+        Me.txtAQ1PFPOAO.Name = "txtAQ1PFPOAO"
+        Me.txtAQ1PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ1PFPOAO.TabIndex = 23
+        Me.ToolTip1.SetToolTip(Me.txtAQ1PFPOAO, "10 ~ 10000")
         '
-        'PfPhase0Box
+        'txtAQ0PFPOAO
         '
-        Me.PfPhase0Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PfPhase0Box.Location = New System.Drawing.Point(82, 14)
-        Me.PfPhase0Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.PfPhase0Box.MaxLength = 5
-        Me.PfPhase0Box.Name = "txtAQ0PFPOAO"
-        Me.PfPhase0Box.Size = New System.Drawing.Size(56, 21)
-        Me.PfPhase0Box.TabIndex = 22
-        Me.ToolTip1.SetToolTip(Me.PfPhase0Box, "10 ~ 10000")
+        Me.txtAQ0PFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ0PFPOAO.Location = New System.Drawing.Point(82, 14)
+        Me.txtAQ0PFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ0PFPOAO.MaxLength = 5
+        Me.txtAQ0PFPOAO.Name = "txtAQ0PFPOAO"
+        Me.txtAQ0PFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ0PFPOAO.TabIndex = 22
+        Me.ToolTip1.SetToolTip(Me.txtAQ0PFPOAO, "10 ~ 10000")
         '
         'txtAQ5PRPOAO
         '
@@ -792,38 +792,38 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0ABAPOAO.TabIndex = 22
         Me.ToolTip1.SetToolTip(Me.txtAQ0ABAPOAO, "0 ~ 4000")
         '
-        'AbfPhase2Box
+        'txtAQ2ABFPOAO
         '
-        Me.AbfPhase2Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfPhase2Box.Location = New System.Drawing.Point(120, 40)
-        Me.AbfPhase2Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfPhase2Box.MaxLength = 5
-        Me.AbfPhase2Box.Name = "txtAQ2ABFPOAO"
-        Me.AbfPhase2Box.Size = New System.Drawing.Size(56, 21)
-        Me.AbfPhase2Box.TabIndex = 24
-        Me.ToolTip1.SetToolTip(Me.AbfPhase2Box, "10 ~ 10000")
+        Me.txtAQ2ABFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ2ABFPOAO.Location = New System.Drawing.Point(120, 40)
+        Me.txtAQ2ABFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ2ABFPOAO.MaxLength = 5
+        Me.txtAQ2ABFPOAO.Name = "txtAQ2ABFPOAO"
+        Me.txtAQ2ABFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ2ABFPOAO.TabIndex = 24
+        Me.ToolTip1.SetToolTip(Me.txtAQ2ABFPOAO, "10 ~ 10000")
         '
-        'AbfPhase1Box
+        'txtAQ1ABFPOAO
         '
-        Me.AbfPhase1Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfPhase1Box.Location = New System.Drawing.Point(261, 14)
-        Me.AbfPhase1Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfPhase1Box.MaxLength = 5
-        Me.AbfPhase1Box.Name = "txtAQ1ABFPOAO"
-        Me.AbfPhase1Box.Size = New System.Drawing.Size(56, 21)
-        Me.AbfPhase1Box.TabIndex = 23
-        Me.ToolTip1.SetToolTip(Me.AbfPhase1Box, "10 ~ 10000")
+        Me.txtAQ1ABFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ1ABFPOAO.Location = New System.Drawing.Point(261, 14)
+        Me.txtAQ1ABFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ1ABFPOAO.MaxLength = 5
+        Me.txtAQ1ABFPOAO.Name = "txtAQ1ABFPOAO"
+        Me.txtAQ1ABFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ1ABFPOAO.TabIndex = 23
+        Me.ToolTip1.SetToolTip(Me.txtAQ1ABFPOAO, "10 ~ 10000")
         '
-        'AbfPhase0Box
+        'txtAQ0ABFPOAO
         '
-        Me.AbfPhase0Box.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.AbfPhase0Box.Location = New System.Drawing.Point(120, 14)
-        Me.AbfPhase0Box.Margin = New System.Windows.Forms.Padding(2)
-        Me.AbfPhase0Box.MaxLength = 5
-        Me.AbfPhase0Box.Name = "txtAQ0ABFPOAO"
-        Me.AbfPhase0Box.Size = New System.Drawing.Size(56, 21)
-        Me.AbfPhase0Box.TabIndex = 22
-        Me.ToolTip1.SetToolTip(Me.AbfPhase0Box, "10 ~ 10000")
+        Me.txtAQ0ABFPOAO.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAQ0ABFPOAO.Location = New System.Drawing.Point(120, 14)
+        Me.txtAQ0ABFPOAO.Margin = New System.Windows.Forms.Padding(2)
+        Me.txtAQ0ABFPOAO.MaxLength = 5
+        Me.txtAQ0ABFPOAO.Name = "txtAQ0ABFPOAO"
+        Me.txtAQ0ABFPOAO.Size = New System.Drawing.Size(56, 21)
+        Me.txtAQ0ABFPOAO.TabIndex = 22
+        Me.ToolTip1.SetToolTip(Me.txtAQ0ABFPOAO, "10 ~ 10000")
         '
         'txtAQOffset5
         '

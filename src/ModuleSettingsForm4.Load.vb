@@ -430,29 +430,29 @@ Partial Public Class ModuleSettingsForm4
             txtAQ4PACFS.Font = g_fFontA9
             txtAQ5PACFS.Font = g_fFontA9
             '--
-            BetaCfsTab.Font = g_fFontA8
-            BetaCfsLabel0.Font = g_fFontA8
-            BetaCfsLabel1.Font = g_fFontA8
-            BetaCfsLabel2.Font = g_fFontA8
-            BetaCfsLabel3.Font = g_fFontA8
-            BetaCfsLabel4.Font = g_fFontA8
-            BetaCfsLabel5.Font = g_fFontA8
-            BetaCfsTextBox0.Font = g_fFontA9
-            BetaCfsTextBox1.Font = g_fFontA9
-            BetaCfsTextBox2.Font = g_fFontA9
-            BetaCfsTextBox3.Font = g_fFontA9
-            BetaCfsTextBox4.Font = g_fFontA9
-            BetaCfsTextBox5.Font = g_fFontA9
+            TabPFCFS.Font = g_fFontA8
+            lblAQ0PFCFS.Font = g_fFontA8
+            lblAQ1PFCFS.Font = g_fFontA8
+            lblAQ2PFCFS.Font = g_fFontA8
+            lblAQ3PFCFS.Font = g_fFontA8
+            lblAQ4PFCFS.Font = g_fFontA8
+            lblAQ5PFCFS.Font = g_fFontA8
+            txtAQ0PFCFS.Font = g_fFontA9
+            txtAQ1PFCFS.Font = g_fFontA9
+            txtAQ2PFCFS.Font = g_fFontA9
+            txtAQ3PFCFS.Font = g_fFontA9
+            txtAQ4PFCFS.Font = g_fFontA9
+            txtAQ5PFCFS.Font = g_fFontA9
             lblPFCFS_Title.Font = g_fFontA8
             lblPFCFS.Font = g_fFontA8
             '--
             TabPRCFS.Font = g_fFontA8
-            PrcCfsLabel0.Font = g_fFontA8
-            PrcCfsLabel1.Font = g_fFontA8
-            GammaCfsLabel2.Font = g_fFontA8
-            PrcCfsLabel3.Font = g_fFontA8
-            GammaCfsLabel4.Font = g_fFontA8
-            GammaCfsLabel5.Font = g_fFontA8
+            lblAQ0PRCFS.Font = g_fFontA8
+            lblAQ1PRCFS.Font = g_fFontA8
+            lblAQ2PRCFS.Font = g_fFontA8
+            lblAQ3PRCFS.Font = g_fFontA8
+            lblAQ4PRCFS.Font = g_fFontA8
+            lblAQ5PRCFS.Font = g_fFontA8
             lblAQ0PRCFS_percent.Font = g_fFontA8
             lblAQ1PRCFS_percent.Font = g_fFontA8
             lblAQ2PRCFS_percent.Font = g_fFontA8
@@ -478,9 +478,9 @@ Partial Public Class ModuleSettingsForm4
             AbfCfsLabel0.Font = g_fFontA8
             AbfCfsLabel1.Font = g_fFontA8
             AbfCfsLabel2.Font = g_fFontA8
-            AbfCfsChannel0.Font = g_fFontA9
-            AbfCfsChannel1.Font = g_fFontA9
-            AbfCfsChannel2.Font = g_fFontA9
+            txtAQ0ABFCFS.Font = g_fFontA9
+            txtAQ1ABFCFS.Font = g_fFontA9
+            txtAQ2ABFCFS.Font = g_fFontA9
             lblABFCFS_Title.Font = g_fFontA8
             lblABFCFS.Font = g_fFontA8
             '--
@@ -542,12 +542,12 @@ Partial Public Class ModuleSettingsForm4
             SectionTwoLabel3.Font = g_fFontA8
             SectionTwoLabel4.Font = g_fFontA8
             SectionTwoLabel5.Font = g_fFontA8
-            PfPhase0Box.Font = g_fFontA9
-            PfPhase1Box.Font = g_fFontA9
-            PfPhase2Box.Font = g_fFontA9
-            PfPhase3Box.Font = g_fFontA9
-            PfPhase4Box.Font = g_fFontA9
-            PfPhase5Box.Font = g_fFontA9
+            txtAQ0PFPOAO.Font = g_fFontA9
+            txtAQ1PFPOAO.Font = g_fFontA9
+            txtAQ2PFPOAO.Font = g_fFontA9
+            txtAQ3PFPOAO.Font = g_fFontA9
+            txtAQ4PFPOAO.Font = g_fFontA9
+            txtAQ5PFPOAO.Font = g_fFontA9
             lblPFPOAO_Title.Font = g_fFontA8
             lblPFPOAO.Font = g_fFontA8
             '--
@@ -583,9 +583,9 @@ Partial Public Class ModuleSettingsForm4
             SecondaryLabelAq0.Font = g_fFontA8
             SecondaryLabelAq1.Font = g_fFontA8
             SecondaryLabelAq2.Font = g_fFontA8
-            AbfPhase0Box.Font = g_fFontA9
-            AbfPhase1Box.Font = g_fFontA9
-            AbfPhase2Box.Font = g_fFontA9
+            txtAQ0ABFPOAO.Font = g_fFontA9
+            txtAQ1ABFPOAO.Font = g_fFontA9
+            txtAQ2ABFPOAO.Font = g_fFontA9
             lblABFPOAO_Title.Font = g_fFontA8
             lblABFPOAO.Font = g_fFontA8
             '--
@@ -640,12 +640,12 @@ Partial Public Class ModuleSettingsForm4
             FilterLabel3.Font = g_fFontA8
             FilterLabel4.Font = g_fFontA8
             FilterLabel5.Font = g_fFontA8
-            FilterTextBox0.Font = g_fFontA9
-            FilterTextBox1.Font = g_fFontA9
-            FilterTextBox2.Font = g_fFontA9
-            FilterTextBox3.Font = g_fFontA9
-            FilterTextBox4.Font = g_fFontA9
-            FilterTextBox5.Font = g_fFontA9
+            txtAQ0PF.Font = g_fFontA9
+            txtAQ1PF.Font = g_fFontA9
+            txtAQ2PF.Font = g_fFontA9
+            txtAQ3PF.Font = g_fFontA9
+            txtAQ4PF.Font = g_fFontA9
+            txtAQ5PF.Font = g_fFontA9
             '--------
             TabPR.Font = g_fFontA8
             Aq0PrLabel.Font = g_fFontA8
@@ -731,12 +731,12 @@ Partial Public Class ModuleSettingsForm4
         txtAQ4PACFS.Enabled = g_flgUpdate
         txtAQ5PACFS.Enabled = g_flgUpdate
         '
-        BetaCfsTextBox0.Enabled = g_flgUpdate
-        BetaCfsTextBox1.Enabled = g_flgUpdate
-        BetaCfsTextBox2.Enabled = g_flgUpdate
-        BetaCfsTextBox3.Enabled = g_flgUpdate
-        BetaCfsTextBox4.Enabled = g_flgUpdate
-        BetaCfsTextBox5.Enabled = g_flgUpdate
+        txtAQ0PFCFS.Enabled = g_flgUpdate
+        txtAQ1PFCFS.Enabled = g_flgUpdate
+        txtAQ2PFCFS.Enabled = g_flgUpdate
+        txtAQ3PFCFS.Enabled = g_flgUpdate
+        txtAQ4PFCFS.Enabled = g_flgUpdate
+        txtAQ5PFCFS.Enabled = g_flgUpdate
         '
         txtAQ0PRCFS.Enabled = g_flgUpdate
         txtAQ1PRCFS.Enabled = g_flgUpdate
@@ -749,9 +749,9 @@ Partial Public Class ModuleSettingsForm4
         txtAQ1ABACFS.Enabled = g_flgUpdate
         txtAQ2ABACFS.Enabled = g_flgUpdate
         '
-        AbfCfsChannel0.Enabled = g_flgUpdate
-        AbfCfsChannel1.Enabled = g_flgUpdate
-        AbfCfsChannel2.Enabled = g_flgUpdate
+        txtAQ0ABFCFS.Enabled = g_flgUpdate
+        txtAQ1ABFCFS.Enabled = g_flgUpdate
+        txtAQ2ABFCFS.Enabled = g_flgUpdate
         '**************************
         '
         txtAQ0POAO.Enabled = g_flgUpdate
@@ -768,12 +768,12 @@ Partial Public Class ModuleSettingsForm4
         txtAQ4PAPOAO.Enabled = g_flgUpdate
         txtAQ5PAPOAO.Enabled = g_flgUpdate
         '
-        PfPhase0Box.Enabled = g_flgUpdate
-        PfPhase1Box.Enabled = g_flgUpdate
-        PfPhase2Box.Enabled = g_flgUpdate
-        PfPhase3Box.Enabled = g_flgUpdate
-        PfPhase4Box.Enabled = g_flgUpdate
-        PfPhase5Box.Enabled = g_flgUpdate
+        txtAQ0PFPOAO.Enabled = g_flgUpdate
+        txtAQ1PFPOAO.Enabled = g_flgUpdate
+        txtAQ2PFPOAO.Enabled = g_flgUpdate
+        txtAQ3PFPOAO.Enabled = g_flgUpdate
+        txtAQ4PFPOAO.Enabled = g_flgUpdate
+        txtAQ5PFPOAO.Enabled = g_flgUpdate
         '
         txtAQ0PRPOAO.Enabled = g_flgUpdate
         txtAQ1PRPOAO.Enabled = g_flgUpdate
@@ -786,9 +786,9 @@ Partial Public Class ModuleSettingsForm4
         txtAQ1ABAPOAO.Enabled = g_flgUpdate
         txtAQ2ABAPOAO.Enabled = g_flgUpdate
         '
-        AbfPhase0Box.Enabled = g_flgUpdate
-        AbfPhase1Box.Enabled = g_flgUpdate
-        AbfPhase2Box.Enabled = g_flgUpdate
+        txtAQ0ABFPOAO.Enabled = g_flgUpdate
+        txtAQ1ABFPOAO.Enabled = g_flgUpdate
+        txtAQ2ABFPOAO.Enabled = g_flgUpdate
         '
         '---Enable or Disabled
         chkPWM0.Enabled = g_flgUpdate

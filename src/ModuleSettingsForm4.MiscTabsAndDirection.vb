@@ -247,14 +247,14 @@ Partial Public Class ModuleSettingsForm4
 		If TabSubCFS.SelectedTab.Name = "TabPFCFS" Then
 			
 			lblPFCFS_Title.Text = "AQ"
-			BetaCfsTextBox0.Focus()
-			ValueChanged(BetaCfsTextBox0)
+			txtAQ0PFCFS.Focus()
+			ValueChanged(txtAQ0PFCFS)
 			
 		ElseIf TabSubCFS.SelectedTab.Name = "TabABFCFS" Then
 			
 			lblABFCFS_Title.Text = "AB-Phase 0"
-			AbfCfsChannel0.Focus()
-			ValueChanged(AbfCfsChannel0)
+			txtAQ0ABFCFS.Focus()
+			ValueChanged(txtAQ0ABFCFS)
 			
 		End If
 		
@@ -265,14 +265,14 @@ Partial Public Class ModuleSettingsForm4
 		If TabSubPOAO.SelectedTab.Name = "TabPFPOAO" Then
 			
 			lblPFPOAO_Title.Text = "AQ"
-			PfPhase0Box.Focus()
-			ValueChanged(PfPhase0Box)
+			txtAQ0PFPOAO.Focus()
+			ValueChanged(txtAQ0PFPOAO)
 			
 		ElseIf TabSubPOAO.SelectedTab.Name = "TabABFPOAO" Then
 			
 			lblABFPOAO_Title.Text = "AB-Phase 0"
-			AbfPhase0Box.Focus()
-			ValueChanged(AbfPhase0Box)
+			txtAQ0ABFPOAO.Focus()
+			ValueChanged(txtAQ0ABFPOAO)
 			
 		End If
 		

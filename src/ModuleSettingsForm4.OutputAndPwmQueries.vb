@@ -332,8 +332,8 @@ Partial Public Class ModuleSettingsForm4
 	End Sub
 	
 	''' <summary>
-	''' Frequency for AQ0. Only channels 0 to 3 have a frequency button, read from FilterTextBox0 to
-	''' FilterTextBox3.
+	''' Frequency for AQ0. Only channels 0 to 3 have a frequency button, read from txtAQ0PF to
+	''' txtAQ3PF.
 	''' </summary>
 	Private Sub cmdAQ0PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton0.Click
 23740:    Me.Cursor = Cursors.WaitCursor
@@ -348,7 +348,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_sTag = "AQ0"
 		' Index 0+16, address 1424+0. Channel 3 gives 19 and 1427.
 		frmForceAOMDI.f_iIndex = 16
-23760:    frmForceAOMDI.f_iValue = Val(FilterTextBox0.Text)
+23760:    frmForceAOMDI.f_iValue = Val(txtAQ0PF.Text)
 		' The frequency handlers assign the range 10 to 10000 instead of
 		' the 0 to 4000 used for value and pulse width.
 		frmForceAOMDI.f_iMinValue = 10
@@ -375,7 +375,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_strForm = "1026"
 		frmForceAOMDI.f_sTag = "AQ1"
 		frmForceAOMDI.f_iIndex = 17
-23810:    frmForceAOMDI.f_iValue = Val(FilterTextBox1.Text)
+23810:    frmForceAOMDI.f_iValue = Val(txtAQ1PF.Text)
 		frmForceAOMDI.f_iMinValue = 10
 		frmForceAOMDI.f_iMaxValue = 10000
 		frmForceAOMDI.f_iAddr = 1425
@@ -400,7 +400,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_strForm = "1026"
 		frmForceAOMDI.f_sTag = "AQ2"
 		frmForceAOMDI.f_iIndex = 18
-23860:    frmForceAOMDI.f_iValue = Val(FilterTextBox2.Text)
+23860:    frmForceAOMDI.f_iValue = Val(txtAQ2PF.Text)
 		frmForceAOMDI.f_iMinValue = 10
 		frmForceAOMDI.f_iMaxValue = 10000
 		frmForceAOMDI.f_iAddr = 1426
@@ -425,7 +425,7 @@ Partial Public Class ModuleSettingsForm4
 		frmForceAOMDI.f_strForm = "1026"
 		frmForceAOMDI.f_sTag = "AQ3"
 		frmForceAOMDI.f_iIndex = 19
-23910:    frmForceAOMDI.f_iValue = Val(FilterTextBox3.Text)
+23910:    frmForceAOMDI.f_iValue = Val(txtAQ3PF.Text)
 		frmForceAOMDI.f_iMinValue = 10
 		frmForceAOMDI.f_iMaxValue = 10000
 		frmForceAOMDI.f_iAddr = 1427

@@ -408,17 +408,17 @@ PassBroadCastID:
 			End If
 			
 			[Module] = VB.Mid(tempstr, 1, 4)
-			FilterTextBox0.Text = Val("&H" & [Module])
+			txtAQ0PF.Text = Val("&H" & [Module])
 			[Module] = VB.Mid(tempstr, 5, 4)
-			FilterTextBox1.Text = Val("&H" & [Module])
+			txtAQ1PF.Text = Val("&H" & [Module])
 			[Module] = VB.Mid(tempstr, 9, 4)
-			FilterTextBox2.Text = Val("&H" & [Module])
+			txtAQ2PF.Text = Val("&H" & [Module])
 			[Module] = VB.Mid(tempstr, 13, 4)
-			FilterTextBox3.Text = Val("&H" & [Module])
+			txtAQ3PF.Text = Val("&H" & [Module])
 			[Module] = VB.Mid(tempstr, 17, 4)
-			FilterTextBox4.Text = Val("&H" & [Module])
+			txtAQ4PF.Text = Val("&H" & [Module])
 			[Module] = VB.Mid(tempstr, 21, 4)
-			FilterTextBox5.Text = Val("&H" & [Module])
+			txtAQ5PF.Text = Val("&H" & [Module])
 		End If
 		
 		If SSTabAQ.SelectedTab.Name = "TabPR" Then

@@ -54,123 +54,119 @@ Partial Public Class ModuleSettingsForm4
 #End Region
 
 #Region "ABF"
-    ''' <summary>
-    ''' The handler name says txtAQ0PFPOAO, but Handles binds it to PfPhase0Box. The same holds for
-    ''' the other PfPhase handlers below.
-    ''' </summary>
-    Private Sub txtAQ0PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase0Box.KeyPress
+    Private Sub txtAQ0PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ0PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase0Box.Leave
+    Private Sub txtAQ0PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ1PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase1Box.KeyPress
+    Private Sub txtAQ1PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ1PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ1PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase1Box.Leave
+    Private Sub txtAQ1PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ2PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase2Box.KeyPress
+    Private Sub txtAQ2PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ2PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ2PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase2Box.Leave
+    Private Sub txtAQ2PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ3PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase3Box.KeyPress
+    Private Sub txtAQ3PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ3PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ3PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase3Box.Leave
+    Private Sub txtAQ3PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ3PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ4PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase4Box.KeyPress
+    Private Sub txtAQ4PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ4PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ4PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase4Box.Leave
+    Private Sub txtAQ4PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ4PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ5PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PfPhase5Box.KeyPress
+    Private Sub txtAQ5PFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ5PFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ5PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase5Box.Leave
+    Private Sub txtAQ5PFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ0PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase0Box.GotFocus
+    Private Sub txtAQ0PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFPOAO.GotFocus
         ' The caption is set first, then the preview is refreshed. Focusing a box refreshes the
         ' preview even without an edit, so the preview switches to the box that just gained focus.
         lblPFPOAO_Title.Text = "AQ0"
-        Call ValueChanged(PfPhase0Box)
+        Call ValueChanged(txtAQ0PFPOAO)
     End Sub
-    Private Sub txtAQ1PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase1Box.GotFocus
+    Private Sub txtAQ1PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFPOAO.GotFocus
         lblPFPOAO_Title.Text = "AQ1"
-        Call ValueChanged(PfPhase1Box)
+        Call ValueChanged(txtAQ1PFPOAO)
     End Sub
-    Private Sub txtAQ2PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase2Box.GotFocus
+    Private Sub txtAQ2PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFPOAO.GotFocus
         lblPFPOAO_Title.Text = "AQ2"
-        Call ValueChanged(PfPhase2Box)
+        Call ValueChanged(txtAQ2PFPOAO)
     End Sub
-    Private Sub txtAQ3PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase3Box.GotFocus
+    Private Sub txtAQ3PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ3PFPOAO.GotFocus
         lblPFPOAO_Title.Text = "AQ3"
-        Call ValueChanged(PfPhase3Box)
+        Call ValueChanged(txtAQ3PFPOAO)
     End Sub
-    Private Sub txtAQ4PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase4Box.GotFocus
+    Private Sub txtAQ4PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ4PFPOAO.GotFocus
         lblPFPOAO_Title.Text = "AQ4"
-        Call ValueChanged(PfPhase4Box)
+        Call ValueChanged(txtAQ4PFPOAO)
     End Sub
-    Private Sub txtAQ5PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase5Box.GotFocus
+    Private Sub txtAQ5PFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PFPOAO.GotFocus
         lblPFPOAO_Title.Text = "AQ5"
-        Call ValueChanged(PfPhase5Box)
+        Call ValueChanged(txtAQ5PFPOAO)
     End Sub
 
-    Private Sub txtAQ0PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase0Box.TextChanged
+    Private Sub txtAQ0PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0PFPOAO.TextChanged
         ' This runs on every keystroke and also when the Leave handler rewrites the text. If
         ' normalising changes the text, ValueChanged runs a second time for the same box with the
         ' normalised value.
-        Call ValueChanged(PfPhase0Box)
+        Call ValueChanged(txtAQ0PFPOAO)
     End Sub
-    Private Sub txtAQ1PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase1Box.TextChanged
-        Call ValueChanged(PfPhase1Box)
+    Private Sub txtAQ1PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1PFPOAO.TextChanged
+        Call ValueChanged(txtAQ1PFPOAO)
     End Sub
-    Private Sub txtAQ2PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase2Box.TextChanged
-        Call ValueChanged(PfPhase2Box)
+    Private Sub txtAQ2PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2PFPOAO.TextChanged
+        Call ValueChanged(txtAQ2PFPOAO)
     End Sub
-    Private Sub txtAQ3PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase3Box.TextChanged
-        Call ValueChanged(PfPhase3Box)
+    Private Sub txtAQ3PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ3PFPOAO.TextChanged
+        Call ValueChanged(txtAQ3PFPOAO)
     End Sub
-    Private Sub txtAQ4PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase4Box.TextChanged
-        Call ValueChanged(PfPhase4Box)
+    Private Sub txtAQ4PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ4PFPOAO.TextChanged
+        Call ValueChanged(txtAQ4PFPOAO)
     End Sub
-    Private Sub txtAQ5PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PfPhase5Box.TextChanged
-        Call ValueChanged(PfPhase5Box)
+    Private Sub txtAQ5PFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ5PFPOAO.TextChanged
+        Call ValueChanged(txtAQ5PFPOAO)
     End Sub
 #End Region
 
@@ -283,70 +279,66 @@ Partial Public Class ModuleSettingsForm4
 #End Region
 
 #Region "For AB"
-    ''' <summary>
-    ''' The handler names keep the txtAQ…ABFPOAO pattern while Handles binds them to AbfPhaseNBox.
-    ''' The Handles clause, not the method name, decides which box a handler serves.
-    ''' </summary>
-    Private Sub txtAQ0ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfPhase0Box.KeyPress
+    Private Sub txtAQ0ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ0ABFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ0ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase0Box.Leave
+    Private Sub txtAQ0ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ1ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfPhase1Box.KeyPress
+    Private Sub txtAQ1ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ1ABFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ1ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase1Box.Leave
+    Private Sub txtAQ1ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ2ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AbfPhase2Box.KeyPress
+    Private Sub txtAQ2ABFPOAO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAQ2ABFPOAO.KeyPress
         If Asc(e.KeyChar) <> &H8 Then
             If Asc(e.KeyChar) < &H30 OrElse Asc(e.KeyChar) > &H39 Then
                 e.KeyChar = ChrW(0)
             End If
         End If
     End Sub
-    Private Sub txtAQ2ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase2Box.Leave
+    Private Sub txtAQ2ABFPOAO_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFPOAO.Leave
         sender.Text = Val(sender.Text)
     End Sub
 
-    Private Sub txtAQ0ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase0Box.GotFocus
-        ' Same order as the PfPhase boxes: caption first, then the preview refresh for the box
+    Private Sub txtAQ0ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFPOAO.GotFocus
+        ' Same order as the PFPOAO boxes: caption first, then the preview refresh for the box
         ' that gained focus.
         lblABFPOAO_Title.Text = "AB-Phase 0"
-        Call ValueChanged(AbfPhase0Box)
+        Call ValueChanged(txtAQ0ABFPOAO)
     End Sub
-    Private Sub txtAQ1ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase1Box.GotFocus
+    Private Sub txtAQ1ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFPOAO.GotFocus
         lblABFPOAO_Title.Text = "AB-Phase 1"
-        Call ValueChanged(AbfPhase1Box)
+        Call ValueChanged(txtAQ1ABFPOAO)
     End Sub
-    Private Sub txtAQ2ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase2Box.GotFocus
+    Private Sub txtAQ2ABFPOAO_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFPOAO.GotFocus
         lblABFPOAO_Title.Text = "AB-Phase 2"
-        Call ValueChanged(AbfPhase2Box)
+        Call ValueChanged(txtAQ2ABFPOAO)
     End Sub
 
     ''' <summary>
-    ''' As with the PfPhase boxes, this fires per keystroke and again when Leave rewrites a changed
+    ''' As with the PFPOAO boxes, this fires per keystroke and again when Leave rewrites a changed
     ''' value.
     ''' </summary>
-    Private Sub txtAQ0ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase0Box.TextChanged
-        Call ValueChanged(AbfPhase0Box)
+    Private Sub txtAQ0ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ0ABFPOAO.TextChanged
+        Call ValueChanged(txtAQ0ABFPOAO)
     End Sub
-    Private Sub txtAQ1ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase1Box.TextChanged
-        Call ValueChanged(AbfPhase1Box)
+    Private Sub txtAQ1ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ1ABFPOAO.TextChanged
+        Call ValueChanged(txtAQ1ABFPOAO)
     End Sub
-    Private Sub txtAQ2ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AbfPhase2Box.TextChanged
-        Call ValueChanged(AbfPhase2Box)
+    Private Sub txtAQ2ABFPOAO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAQ2ABFPOAO.TextChanged
+        Call ValueChanged(txtAQ2ABFPOAO)
     End Sub
 #End Region
 

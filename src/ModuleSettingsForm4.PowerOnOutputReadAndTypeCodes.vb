@@ -125,17 +125,17 @@ Partial Public Class ModuleSettingsForm4
 
         If g_strErrMessage = "OK" And strResponse <> "" Then
             strTH = Mid(strResponse, 1, 4)
-            PfPhase0Box.Text = Val("&H" & strTH)
+            txtAQ0PFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 5, 4)
-            PfPhase1Box.Text = Val("&H" & strTH)
+            txtAQ1PFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 9, 4)
-            PfPhase2Box.Text = Val("&H" & strTH)
+            txtAQ2PFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 13, 4)
-            PfPhase3Box.Text = Val("&H" & strTH)
+            txtAQ3PFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 17, 4)
-            PfPhase4Box.Text = Val("&H" & strTH)
+            txtAQ4PFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 21, 4)
-            PfPhase5Box.Text = Val("&H" & strTH)
+            txtAQ5PFPOAO.Text = Val("&H" & strTH)
         Else
             If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
                 Call RemoveModuleNodes(g_SelectedNode)
@@ -235,11 +235,11 @@ Partial Public Class ModuleSettingsForm4
 
         If g_strErrMessage = "OK" And strResponse <> "" Then
             strTH = Mid(strResponse, 1, 4)
-            AbfPhase0Box.Text = Val("&H" & strTH)
+            txtAQ0ABFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 5, 4)
-            AbfPhase1Box.Text = Val("&H" & strTH)
+            txtAQ1ABFPOAO.Text = Val("&H" & strTH)
             strTH = Mid(strResponse, 9, 4)
-            AbfPhase2Box.Text = Val("&H" & strTH)
+            txtAQ2ABFPOAO.Text = Val("&H" & strTH)
         Else
             If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
                 Call RemoveModuleNodes(g_SelectedNode)

@@ -149,60 +149,60 @@ Partial Public Class ModuleSettingsForm4
 
         ' Filter frequencies have a floor of 10, not 0, so an empty or non-numeric box (Val gives
         ' 0) is rejected here.
-        PfPhase0Box.Text = Val(PfPhase0Box.Text)
-        PfPhase1Box.Text = Val(PfPhase1Box.Text)
-        PfPhase2Box.Text = Val(PfPhase2Box.Text)
-        PfPhase3Box.Text = Val(PfPhase3Box.Text)
-        PfPhase4Box.Text = Val(PfPhase4Box.Text)
-        PfPhase5Box.Text = Val(PfPhase5Box.Text)
-        If (Val(PfPhase0Box.Text) < 10 Or Val(PfPhase0Box.Text) > 10000) Then
+        txtAQ0PFPOAO.Text = Val(txtAQ0PFPOAO.Text)
+        txtAQ1PFPOAO.Text = Val(txtAQ1PFPOAO.Text)
+        txtAQ2PFPOAO.Text = Val(txtAQ2PFPOAO.Text)
+        txtAQ3PFPOAO.Text = Val(txtAQ3PFPOAO.Text)
+        txtAQ4PFPOAO.Text = Val(txtAQ4PFPOAO.Text)
+        txtAQ5PFPOAO.Text = Val(txtAQ5PFPOAO.Text)
+        If (Val(txtAQ0PFPOAO.Text) < 10 Or Val(txtAQ0PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase0Box.Focus()
+            txtAQ0PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(PfPhase1Box.Text) < 10 Or Val(PfPhase1Box.Text) > 10000) Then
+        If (Val(txtAQ1PFPOAO.Text) < 10 Or Val(txtAQ1PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase1Box.Focus()
+            txtAQ1PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(PfPhase2Box.Text) < 10 Or Val(PfPhase2Box.Text) > 10000) Then
+        If (Val(txtAQ2PFPOAO.Text) < 10 Or Val(txtAQ2PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase2Box.Focus()
+            txtAQ2PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(PfPhase3Box.Text) < 10 Or Val(PfPhase3Box.Text) > 10000) Then
+        If (Val(txtAQ3PFPOAO.Text) < 10 Or Val(txtAQ3PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase3Box.Focus()
+            txtAQ3PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(PfPhase4Box.Text) < 10 Or Val(PfPhase4Box.Text) > 10000) Then
+        If (Val(txtAQ4PFPOAO.Text) < 10 Or Val(txtAQ4PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase4Box.Focus()
+            txtAQ4PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(PfPhase5Box.Text) < 10 Or Val(PfPhase5Box.Text) > 10000) Then
+        If (Val(txtAQ5PFPOAO.Text) < 10 Or Val(txtAQ5PFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = SectionTwoTab
-            PfPhase5Box.Focus()
+            txtAQ5PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
@@ -304,30 +304,30 @@ Partial Public Class ModuleSettingsForm4
             Exit Sub
         End If
 
-        AbfPhase0Box.Text = Val(AbfPhase0Box.Text)
-        AbfPhase1Box.Text = Val(AbfPhase1Box.Text)
-        AbfPhase2Box.Text = Val(AbfPhase2Box.Text)
-        If (Val(AbfPhase0Box.Text) < 10 Or Val(AbfPhase0Box.Text) > 10000) Then
+        txtAQ0ABFPOAO.Text = Val(txtAQ0ABFPOAO.Text)
+        txtAQ1ABFPOAO.Text = Val(txtAQ1ABFPOAO.Text)
+        txtAQ2ABFPOAO.Text = Val(txtAQ2ABFPOAO.Text)
+        If (Val(txtAQ0ABFPOAO.Text) < 10 Or Val(txtAQ0ABFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = TabABFPOAO
-            AbfPhase0Box.Focus()
+            txtAQ0ABFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(AbfPhase1Box.Text) < 10 Or Val(AbfPhase1Box.Text) > 10000) Then
+        If (Val(txtAQ1ABFPOAO.Text) < 10 Or Val(txtAQ1ABFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = TabABFPOAO
-            AbfPhase1Box.Focus()
+            txtAQ1ABFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
             Exit Sub
         End If
 
-        If (Val(AbfPhase2Box.Text) < 10 Or Val(AbfPhase2Box.Text) > 10000) Then
+        If (Val(txtAQ2ABFPOAO.Text) < 10 Or Val(txtAQ2ABFPOAO.Text) > 10000) Then
             TabSubPOAO.SelectedTab = TabABFPOAO
-            AbfPhase2Box.Focus()
+            txtAQ2ABFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
             TimerSearch.Enabled = True
@@ -439,27 +439,27 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         '-----Parameter F-----
-        i = PfPhase0Box.Text
+        i = txtAQ0PFPOAO.Text
         strData = CStr(i)
         sVal = Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = PfPhase1Box.Text
+        i = txtAQ1PFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = PfPhase2Box.Text
+        i = txtAQ2PFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = PfPhase3Box.Text
+        i = txtAQ3PFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = PfPhase4Box.Text
+        i = txtAQ4PFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = PfPhase5Box.Text
+        i = txtAQ5PFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
@@ -538,15 +538,15 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         '-----Analog Cut Off Frequency-----
-        i = AbfPhase0Box.Text
+        i = txtAQ0ABFPOAO.Text
         strData = CStr(i)
         sVal = Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = AbfPhase1Box.Text
+        i = txtAQ1ABFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 
-        i = AbfPhase2Box.Text
+        i = txtAQ2ABFPOAO.Text
         strData = CStr(i)
         sVal = sVal & Microsoft.VisualBasic.Right("000" & Hex(strData), 4)
 

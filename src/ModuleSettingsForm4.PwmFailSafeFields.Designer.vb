@@ -15,19 +15,19 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents lblAQ3PACFS As System.Windows.Forms.Label
     Friend WithEvents lblAQ0PACFS As System.Windows.Forms.Label
     Friend WithEvents lblAQ1PACFS As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsTab As System.Windows.Forms.TabPage
-    Friend WithEvents BetaCfsTextBox5 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsTextBox4 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsTextBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsTextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsTextBox1 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsTextBox0 As System.Windows.Forms.TextBox
-    Friend WithEvents BetaCfsLabel4 As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsLabel5 As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsLabel2 As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsLabel3 As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsLabel0 As System.Windows.Forms.Label
-    Friend WithEvents BetaCfsLabel1 As System.Windows.Forms.Label
+    Friend WithEvents TabPFCFS As System.Windows.Forms.TabPage
+    Friend WithEvents txtAQ5PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ4PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ3PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ2PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ1PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0PFCFS As System.Windows.Forms.TextBox
+    Friend WithEvents lblAQ4PFCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5PFCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2PFCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3PFCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0PFCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1PFCFS As System.Windows.Forms.Label
     Friend WithEvents TabPRCFS As System.Windows.Forms.TabPage
     Friend WithEvents lblAQ3PRCFS_percent As System.Windows.Forms.Label
     Friend WithEvents lblAQ2PRCFS_percent As System.Windows.Forms.Label
@@ -41,7 +41,7 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents txtAQ2PRCFS As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1PRCFS As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0PRCFS As System.Windows.Forms.TextBox
-    Friend WithEvents GammaCfsLabel4 As System.Windows.Forms.Label
-    Friend WithEvents GammaCfsLabel5 As System.Windows.Forms.Label
-    Friend WithEvents GammaCfsLabel2 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ4PRCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5PRCFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2PRCFS As System.Windows.Forms.Label
 End Class

@@ -9,12 +9,12 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents lblAQ0PAPOAO As System.Windows.Forms.Label
     Friend WithEvents lblAQ1PAPOAO As System.Windows.Forms.Label
     Friend WithEvents SectionTwoTab As System.Windows.Forms.TabPage
-    Friend WithEvents PfPhase5Box As System.Windows.Forms.TextBox
-    Friend WithEvents PfPhase4Box As System.Windows.Forms.TextBox
-    Friend WithEvents PfPhase3Box As System.Windows.Forms.TextBox
-    Friend WithEvents PfPhase2Box As System.Windows.Forms.TextBox
-    Friend WithEvents PfPhase1Box As System.Windows.Forms.TextBox
-    Friend WithEvents PfPhase0Box As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ5PFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ4PFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ3PFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ2PFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ1PFPOAO As System.Windows.Forms.TextBox
+    Friend WithEvents txtAQ0PFPOAO As System.Windows.Forms.TextBox
     Friend WithEvents SectionTwoLabel4 As System.Windows.Forms.Label
     Friend WithEvents SectionTwoLabel5 As System.Windows.Forms.Label
     Friend WithEvents SectionTwoLabel2 As System.Windows.Forms.Label
