@@ -20,38 +20,38 @@ Partial Class ModuleSettingsForm5
     Friend WithEvents Tab3 As System.Windows.Forms.TabPage
     Friend WithEvents btnSMFlag As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents ActionButton24 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton25 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton26 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton27 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton28 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton29 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton31 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton30 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton16 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton17 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton18 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton19 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton20 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton21 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton23 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton22 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton8 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton9 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton10 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton11 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton12 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton13 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton15 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton14 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton0 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton1 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton2 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton3 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton4 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton5 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton7 As System.Windows.Forms.Button
-    Friend WithEvents ActionButton6 As System.Windows.Forms.Button
+    Friend WithEvents bb24 As System.Windows.Forms.Button
+    Friend WithEvents bb25 As System.Windows.Forms.Button
+    Friend WithEvents bb26 As System.Windows.Forms.Button
+    Friend WithEvents bb27 As System.Windows.Forms.Button
+    Friend WithEvents bb28 As System.Windows.Forms.Button
+    Friend WithEvents bb29 As System.Windows.Forms.Button
+    Friend WithEvents bb31 As System.Windows.Forms.Button
+    Friend WithEvents bb30 As System.Windows.Forms.Button
+    Friend WithEvents bb16 As System.Windows.Forms.Button
+    Friend WithEvents bb17 As System.Windows.Forms.Button
+    Friend WithEvents bb18 As System.Windows.Forms.Button
+    Friend WithEvents bb19 As System.Windows.Forms.Button
+    Friend WithEvents bb20 As System.Windows.Forms.Button
+    Friend WithEvents bb21 As System.Windows.Forms.Button
+    Friend WithEvents bb23 As System.Windows.Forms.Button
+    Friend WithEvents bb22 As System.Windows.Forms.Button
+    Friend WithEvents bb8 As System.Windows.Forms.Button
+    Friend WithEvents bb9 As System.Windows.Forms.Button
+    Friend WithEvents bb10 As System.Windows.Forms.Button
+    Friend WithEvents bb11 As System.Windows.Forms.Button
+    Friend WithEvents bb12 As System.Windows.Forms.Button
+    Friend WithEvents bb13 As System.Windows.Forms.Button
+    Friend WithEvents bb15 As System.Windows.Forms.Button
+    Friend WithEvents bb14 As System.Windows.Forms.Button
+    Friend WithEvents bb0 As System.Windows.Forms.Button
+    Friend WithEvents bb1 As System.Windows.Forms.Button
+    Friend WithEvents bb2 As System.Windows.Forms.Button
+    Friend WithEvents bb3 As System.Windows.Forms.Button
+    Friend WithEvents bb4 As System.Windows.Forms.Button
+    Friend WithEvents bb5 As System.Windows.Forms.Button
+    Friend WithEvents bb7 As System.Windows.Forms.Button
+    Friend WithEvents bb6 As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
     Friend WithEvents Tab4 As System.Windows.Forms.TabPage

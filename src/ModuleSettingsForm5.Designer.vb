@@ -15,38 +15,38 @@ Partial Class ModuleSettingsForm5
         Me.Tab1 = New System.Windows.Forms.TabPage()
         Me.btnSMFlag = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.ActionButton24 = New System.Windows.Forms.Button()
-        Me.ActionButton25 = New System.Windows.Forms.Button()
-        Me.ActionButton26 = New System.Windows.Forms.Button()
-        Me.ActionButton27 = New System.Windows.Forms.Button()
-        Me.ActionButton28 = New System.Windows.Forms.Button()
-        Me.ActionButton29 = New System.Windows.Forms.Button()
-        Me.ActionButton31 = New System.Windows.Forms.Button()
-        Me.ActionButton30 = New System.Windows.Forms.Button()
-        Me.ActionButton16 = New System.Windows.Forms.Button()
-        Me.ActionButton17 = New System.Windows.Forms.Button()
-        Me.ActionButton18 = New System.Windows.Forms.Button()
-        Me.ActionButton19 = New System.Windows.Forms.Button()
-        Me.ActionButton20 = New System.Windows.Forms.Button()
-        Me.ActionButton21 = New System.Windows.Forms.Button()
-        Me.ActionButton23 = New System.Windows.Forms.Button()
-        Me.ActionButton22 = New System.Windows.Forms.Button()
-        Me.ActionButton8 = New System.Windows.Forms.Button()
-        Me.ActionButton9 = New System.Windows.Forms.Button()
-        Me.ActionButton10 = New System.Windows.Forms.Button()
-        Me.ActionButton11 = New System.Windows.Forms.Button()
-        Me.ActionButton12 = New System.Windows.Forms.Button()
-        Me.ActionButton13 = New System.Windows.Forms.Button()
-        Me.ActionButton15 = New System.Windows.Forms.Button()
-        Me.ActionButton14 = New System.Windows.Forms.Button()
-        Me.ActionButton0 = New System.Windows.Forms.Button()
-        Me.ActionButton1 = New System.Windows.Forms.Button()
-        Me.ActionButton2 = New System.Windows.Forms.Button()
-        Me.ActionButton3 = New System.Windows.Forms.Button()
-        Me.ActionButton4 = New System.Windows.Forms.Button()
-        Me.ActionButton5 = New System.Windows.Forms.Button()
-        Me.ActionButton7 = New System.Windows.Forms.Button()
-        Me.ActionButton6 = New System.Windows.Forms.Button()
+        Me.bb24 = New System.Windows.Forms.Button()
+        Me.bb25 = New System.Windows.Forms.Button()
+        Me.bb26 = New System.Windows.Forms.Button()
+        Me.bb27 = New System.Windows.Forms.Button()
+        Me.bb28 = New System.Windows.Forms.Button()
+        Me.bb29 = New System.Windows.Forms.Button()
+        Me.bb31 = New System.Windows.Forms.Button()
+        Me.bb30 = New System.Windows.Forms.Button()
+        Me.bb16 = New System.Windows.Forms.Button()
+        Me.bb17 = New System.Windows.Forms.Button()
+        Me.bb18 = New System.Windows.Forms.Button()
+        Me.bb19 = New System.Windows.Forms.Button()
+        Me.bb20 = New System.Windows.Forms.Button()
+        Me.bb21 = New System.Windows.Forms.Button()
+        Me.bb23 = New System.Windows.Forms.Button()
+        Me.bb22 = New System.Windows.Forms.Button()
+        Me.bb8 = New System.Windows.Forms.Button()
+        Me.bb9 = New System.Windows.Forms.Button()
+        Me.bb10 = New System.Windows.Forms.Button()
+        Me.bb11 = New System.Windows.Forms.Button()
+        Me.bb12 = New System.Windows.Forms.Button()
+        Me.bb13 = New System.Windows.Forms.Button()
+        Me.bb15 = New System.Windows.Forms.Button()
+        Me.bb14 = New System.Windows.Forms.Button()
+        Me.bb0 = New System.Windows.Forms.Button()
+        Me.bb1 = New System.Windows.Forms.Button()
+        Me.bb2 = New System.Windows.Forms.Button()
+        Me.bb3 = New System.Windows.Forms.Button()
+        Me.bb4 = New System.Windows.Forms.Button()
+        Me.bb5 = New System.Windows.Forms.Button()
+        Me.bb7 = New System.Windows.Forms.Button()
+        Me.bb6 = New System.Windows.Forms.Button()
         Me.Tab2 = New System.Windows.Forms.TabPage()
         Me.cmdUpdateCounter = New System.Windows.Forms.Button()
         Me.cmdRestoreCounter = New System.Windows.Forms.Button()
@@ -365,38 +365,38 @@ Partial Class ModuleSettingsForm5
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.ActionButton24)
-        Me.GroupBox1.Controls.Add(Me.ActionButton25)
-        Me.GroupBox1.Controls.Add(Me.ActionButton26)
-        Me.GroupBox1.Controls.Add(Me.ActionButton27)
-        Me.GroupBox1.Controls.Add(Me.ActionButton28)
-        Me.GroupBox1.Controls.Add(Me.ActionButton29)
-        Me.GroupBox1.Controls.Add(Me.ActionButton31)
-        Me.GroupBox1.Controls.Add(Me.ActionButton30)
-        Me.GroupBox1.Controls.Add(Me.ActionButton16)
-        Me.GroupBox1.Controls.Add(Me.ActionButton17)
-        Me.GroupBox1.Controls.Add(Me.ActionButton18)
-        Me.GroupBox1.Controls.Add(Me.ActionButton19)
-        Me.GroupBox1.Controls.Add(Me.ActionButton20)
-        Me.GroupBox1.Controls.Add(Me.ActionButton21)
-        Me.GroupBox1.Controls.Add(Me.ActionButton23)
-        Me.GroupBox1.Controls.Add(Me.ActionButton22)
-        Me.GroupBox1.Controls.Add(Me.ActionButton8)
-        Me.GroupBox1.Controls.Add(Me.ActionButton9)
-        Me.GroupBox1.Controls.Add(Me.ActionButton10)
-        Me.GroupBox1.Controls.Add(Me.ActionButton11)
-        Me.GroupBox1.Controls.Add(Me.ActionButton12)
-        Me.GroupBox1.Controls.Add(Me.ActionButton13)
-        Me.GroupBox1.Controls.Add(Me.ActionButton15)
-        Me.GroupBox1.Controls.Add(Me.ActionButton14)
-        Me.GroupBox1.Controls.Add(Me.ActionButton0)
-        Me.GroupBox1.Controls.Add(Me.ActionButton1)
-        Me.GroupBox1.Controls.Add(Me.ActionButton2)
-        Me.GroupBox1.Controls.Add(Me.ActionButton3)
-        Me.GroupBox1.Controls.Add(Me.ActionButton4)
-        Me.GroupBox1.Controls.Add(Me.ActionButton5)
-        Me.GroupBox1.Controls.Add(Me.ActionButton7)
-        Me.GroupBox1.Controls.Add(Me.ActionButton6)
+        Me.GroupBox1.Controls.Add(Me.bb24)
+        Me.GroupBox1.Controls.Add(Me.bb25)
+        Me.GroupBox1.Controls.Add(Me.bb26)
+        Me.GroupBox1.Controls.Add(Me.bb27)
+        Me.GroupBox1.Controls.Add(Me.bb28)
+        Me.GroupBox1.Controls.Add(Me.bb29)
+        Me.GroupBox1.Controls.Add(Me.bb31)
+        Me.GroupBox1.Controls.Add(Me.bb30)
+        Me.GroupBox1.Controls.Add(Me.bb16)
+        Me.GroupBox1.Controls.Add(Me.bb17)
+        Me.GroupBox1.Controls.Add(Me.bb18)
+        Me.GroupBox1.Controls.Add(Me.bb19)
+        Me.GroupBox1.Controls.Add(Me.bb20)
+        Me.GroupBox1.Controls.Add(Me.bb21)
+        Me.GroupBox1.Controls.Add(Me.bb23)
+        Me.GroupBox1.Controls.Add(Me.bb22)
+        Me.GroupBox1.Controls.Add(Me.bb8)
+        Me.GroupBox1.Controls.Add(Me.bb9)
+        Me.GroupBox1.Controls.Add(Me.bb10)
+        Me.GroupBox1.Controls.Add(Me.bb11)
+        Me.GroupBox1.Controls.Add(Me.bb12)
+        Me.GroupBox1.Controls.Add(Me.bb13)
+        Me.GroupBox1.Controls.Add(Me.bb15)
+        Me.GroupBox1.Controls.Add(Me.bb14)
+        Me.GroupBox1.Controls.Add(Me.bb0)
+        Me.GroupBox1.Controls.Add(Me.bb1)
+        Me.GroupBox1.Controls.Add(Me.bb2)
+        Me.GroupBox1.Controls.Add(Me.bb3)
+        Me.GroupBox1.Controls.Add(Me.bb4)
+        Me.GroupBox1.Controls.Add(Me.bb5)
+        Me.GroupBox1.Controls.Add(Me.bb7)
+        Me.GroupBox1.Controls.Add(Me.bb6)
         Me.GroupBox1.Location = New System.Drawing.Point(13, 8)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(597, 101)
@@ -404,453 +404,453 @@ Partial Class ModuleSettingsForm5
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = " M Flag "
         '
-        'ActionButton24
+        'bb24
         '
-        Me.ActionButton24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton24.Image = CType(resources.GetObject("bb24.Image"), System.Drawing.Image)
-        Me.ActionButton24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton24.Location = New System.Drawing.Point(262, 55)
-        Me.ActionButton24.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton24.Name = "bb24"
-        Me.ActionButton24.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton24.TabIndex = 646
-        Me.ActionButton24.Text = "24"
-        Me.ActionButton24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton24.UseVisualStyleBackColor = True
+        Me.bb24.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb24.Image = CType(resources.GetObject("bb24.Image"), System.Drawing.Image)
+        Me.bb24.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb24.Location = New System.Drawing.Point(262, 55)
+        Me.bb24.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb24.Name = "bb24"
+        Me.bb24.Size = New System.Drawing.Size(36, 36)
+        Me.bb24.TabIndex = 646
+        Me.bb24.Text = "24"
+        Me.bb24.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb24.UseVisualStyleBackColor = True
         '
-        'ActionButton25
+        'bb25
         '
-        Me.ActionButton25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton25.Image = CType(resources.GetObject("bb25.Image"), System.Drawing.Image)
-        Me.ActionButton25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton25.Location = New System.Drawing.Point(226, 55)
-        Me.ActionButton25.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton25.Name = "bb25"
-        Me.ActionButton25.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton25.TabIndex = 647
-        Me.ActionButton25.Text = "25"
-        Me.ActionButton25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton25.UseVisualStyleBackColor = True
+        Me.bb25.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb25.Image = CType(resources.GetObject("bb25.Image"), System.Drawing.Image)
+        Me.bb25.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb25.Location = New System.Drawing.Point(226, 55)
+        Me.bb25.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb25.Name = "bb25"
+        Me.bb25.Size = New System.Drawing.Size(36, 36)
+        Me.bb25.TabIndex = 647
+        Me.bb25.Text = "25"
+        Me.bb25.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb25.UseVisualStyleBackColor = True
         '
-        'ActionButton26
+        'bb26
         '
-        Me.ActionButton26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton26.Image = CType(resources.GetObject("bb26.Image"), System.Drawing.Image)
-        Me.ActionButton26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton26.Location = New System.Drawing.Point(190, 55)
-        Me.ActionButton26.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton26.Name = "bb26"
-        Me.ActionButton26.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton26.TabIndex = 648
-        Me.ActionButton26.Text = "26"
-        Me.ActionButton26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton26.UseVisualStyleBackColor = True
+        Me.bb26.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb26.Image = CType(resources.GetObject("bb26.Image"), System.Drawing.Image)
+        Me.bb26.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb26.Location = New System.Drawing.Point(190, 55)
+        Me.bb26.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb26.Name = "bb26"
+        Me.bb26.Size = New System.Drawing.Size(36, 36)
+        Me.bb26.TabIndex = 648
+        Me.bb26.Text = "26"
+        Me.bb26.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb26.UseVisualStyleBackColor = True
         '
-        'ActionButton27
+        'bb27
         '
-        Me.ActionButton27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton27.Image = CType(resources.GetObject("bb27.Image"), System.Drawing.Image)
-        Me.ActionButton27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton27.Location = New System.Drawing.Point(154, 55)
-        Me.ActionButton27.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton27.Name = "bb27"
-        Me.ActionButton27.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton27.TabIndex = 649
-        Me.ActionButton27.Text = "27"
-        Me.ActionButton27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton27.UseVisualStyleBackColor = True
+        Me.bb27.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb27.Image = CType(resources.GetObject("bb27.Image"), System.Drawing.Image)
+        Me.bb27.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb27.Location = New System.Drawing.Point(154, 55)
+        Me.bb27.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb27.Name = "bb27"
+        Me.bb27.Size = New System.Drawing.Size(36, 36)
+        Me.bb27.TabIndex = 649
+        Me.bb27.Text = "27"
+        Me.bb27.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb27.UseVisualStyleBackColor = True
         '
-        'ActionButton28
+        'bb28
         '
-        Me.ActionButton28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton28.Image = CType(resources.GetObject("bb28.Image"), System.Drawing.Image)
-        Me.ActionButton28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton28.Location = New System.Drawing.Point(118, 55)
-        Me.ActionButton28.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton28.Name = "bb28"
-        Me.ActionButton28.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton28.TabIndex = 650
-        Me.ActionButton28.Text = "28"
-        Me.ActionButton28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton28.UseVisualStyleBackColor = True
+        Me.bb28.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb28.Image = CType(resources.GetObject("bb28.Image"), System.Drawing.Image)
+        Me.bb28.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb28.Location = New System.Drawing.Point(118, 55)
+        Me.bb28.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb28.Name = "bb28"
+        Me.bb28.Size = New System.Drawing.Size(36, 36)
+        Me.bb28.TabIndex = 650
+        Me.bb28.Text = "28"
+        Me.bb28.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb28.UseVisualStyleBackColor = True
         '
-        'ActionButton29
+        'bb29
         '
-        Me.ActionButton29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton29.Image = CType(resources.GetObject("bb29.Image"), System.Drawing.Image)
-        Me.ActionButton29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton29.Location = New System.Drawing.Point(82, 55)
-        Me.ActionButton29.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton29.Name = "bb29"
-        Me.ActionButton29.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton29.TabIndex = 651
-        Me.ActionButton29.Text = "29"
-        Me.ActionButton29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton29.UseVisualStyleBackColor = True
+        Me.bb29.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb29.Image = CType(resources.GetObject("bb29.Image"), System.Drawing.Image)
+        Me.bb29.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb29.Location = New System.Drawing.Point(82, 55)
+        Me.bb29.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb29.Name = "bb29"
+        Me.bb29.Size = New System.Drawing.Size(36, 36)
+        Me.bb29.TabIndex = 651
+        Me.bb29.Text = "29"
+        Me.bb29.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb29.UseVisualStyleBackColor = True
         '
-        'ActionButton31
+        'bb31
         '
-        Me.ActionButton31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton31.Image = CType(resources.GetObject("bb31.Image"), System.Drawing.Image)
-        Me.ActionButton31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton31.Location = New System.Drawing.Point(10, 55)
-        Me.ActionButton31.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton31.Name = "bb31"
-        Me.ActionButton31.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton31.TabIndex = 653
-        Me.ActionButton31.Text = "31"
-        Me.ActionButton31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton31.UseVisualStyleBackColor = True
+        Me.bb31.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb31.Image = CType(resources.GetObject("bb31.Image"), System.Drawing.Image)
+        Me.bb31.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb31.Location = New System.Drawing.Point(10, 55)
+        Me.bb31.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb31.Name = "bb31"
+        Me.bb31.Size = New System.Drawing.Size(36, 36)
+        Me.bb31.TabIndex = 653
+        Me.bb31.Text = "31"
+        Me.bb31.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb31.UseVisualStyleBackColor = True
         '
-        'ActionButton30
+        'bb30
         '
-        Me.ActionButton30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton30.Image = CType(resources.GetObject("bb30.Image"), System.Drawing.Image)
-        Me.ActionButton30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton30.Location = New System.Drawing.Point(46, 55)
-        Me.ActionButton30.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton30.Name = "bb30"
-        Me.ActionButton30.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton30.TabIndex = 652
-        Me.ActionButton30.Text = "30"
-        Me.ActionButton30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton30.UseVisualStyleBackColor = True
+        Me.bb30.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb30.Image = CType(resources.GetObject("bb30.Image"), System.Drawing.Image)
+        Me.bb30.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb30.Location = New System.Drawing.Point(46, 55)
+        Me.bb30.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb30.Name = "bb30"
+        Me.bb30.Size = New System.Drawing.Size(36, 36)
+        Me.bb30.TabIndex = 652
+        Me.bb30.Text = "30"
+        Me.bb30.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb30.UseVisualStyleBackColor = True
         '
-        'ActionButton16
+        'bb16
         '
-        Me.ActionButton16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton16.Image = CType(resources.GetObject("bb16.Image"), System.Drawing.Image)
-        Me.ActionButton16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton16.Location = New System.Drawing.Point(550, 55)
-        Me.ActionButton16.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton16.Name = "bb16"
-        Me.ActionButton16.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton16.TabIndex = 638
-        Me.ActionButton16.Text = "16"
-        Me.ActionButton16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton16.UseVisualStyleBackColor = True
+        Me.bb16.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb16.Image = CType(resources.GetObject("bb16.Image"), System.Drawing.Image)
+        Me.bb16.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb16.Location = New System.Drawing.Point(550, 55)
+        Me.bb16.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb16.Name = "bb16"
+        Me.bb16.Size = New System.Drawing.Size(36, 36)
+        Me.bb16.TabIndex = 638
+        Me.bb16.Text = "16"
+        Me.bb16.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb16.UseVisualStyleBackColor = True
         '
-        'ActionButton17
+        'bb17
         '
-        Me.ActionButton17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton17.Image = CType(resources.GetObject("bb17.Image"), System.Drawing.Image)
-        Me.ActionButton17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton17.Location = New System.Drawing.Point(514, 55)
-        Me.ActionButton17.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton17.Name = "bb17"
-        Me.ActionButton17.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton17.TabIndex = 639
-        Me.ActionButton17.Text = "17"
-        Me.ActionButton17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton17.UseVisualStyleBackColor = True
+        Me.bb17.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb17.Image = CType(resources.GetObject("bb17.Image"), System.Drawing.Image)
+        Me.bb17.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb17.Location = New System.Drawing.Point(514, 55)
+        Me.bb17.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb17.Name = "bb17"
+        Me.bb17.Size = New System.Drawing.Size(36, 36)
+        Me.bb17.TabIndex = 639
+        Me.bb17.Text = "17"
+        Me.bb17.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb17.UseVisualStyleBackColor = True
         '
-        'ActionButton18
+        'bb18
         '
-        Me.ActionButton18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton18.Image = CType(resources.GetObject("bb18.Image"), System.Drawing.Image)
-        Me.ActionButton18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton18.Location = New System.Drawing.Point(478, 55)
-        Me.ActionButton18.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton18.Name = "bb18"
-        Me.ActionButton18.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton18.TabIndex = 640
-        Me.ActionButton18.Text = "18"
-        Me.ActionButton18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton18.UseVisualStyleBackColor = True
+        Me.bb18.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb18.Image = CType(resources.GetObject("bb18.Image"), System.Drawing.Image)
+        Me.bb18.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb18.Location = New System.Drawing.Point(478, 55)
+        Me.bb18.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb18.Name = "bb18"
+        Me.bb18.Size = New System.Drawing.Size(36, 36)
+        Me.bb18.TabIndex = 640
+        Me.bb18.Text = "18"
+        Me.bb18.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb18.UseVisualStyleBackColor = True
         '
-        'ActionButton19
+        'bb19
         '
-        Me.ActionButton19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton19.Image = CType(resources.GetObject("bb19.Image"), System.Drawing.Image)
-        Me.ActionButton19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton19.Location = New System.Drawing.Point(442, 55)
-        Me.ActionButton19.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton19.Name = "bb19"
-        Me.ActionButton19.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton19.TabIndex = 641
-        Me.ActionButton19.Text = "19"
-        Me.ActionButton19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton19.UseVisualStyleBackColor = True
+        Me.bb19.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb19.Image = CType(resources.GetObject("bb19.Image"), System.Drawing.Image)
+        Me.bb19.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb19.Location = New System.Drawing.Point(442, 55)
+        Me.bb19.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb19.Name = "bb19"
+        Me.bb19.Size = New System.Drawing.Size(36, 36)
+        Me.bb19.TabIndex = 641
+        Me.bb19.Text = "19"
+        Me.bb19.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb19.UseVisualStyleBackColor = True
         '
-        'ActionButton20
+        'bb20
         '
-        Me.ActionButton20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton20.Image = CType(resources.GetObject("bb20.Image"), System.Drawing.Image)
-        Me.ActionButton20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton20.Location = New System.Drawing.Point(406, 55)
-        Me.ActionButton20.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton20.Name = "bb20"
-        Me.ActionButton20.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton20.TabIndex = 642
-        Me.ActionButton20.Text = "20"
-        Me.ActionButton20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton20.UseVisualStyleBackColor = True
+        Me.bb20.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb20.Image = CType(resources.GetObject("bb20.Image"), System.Drawing.Image)
+        Me.bb20.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb20.Location = New System.Drawing.Point(406, 55)
+        Me.bb20.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb20.Name = "bb20"
+        Me.bb20.Size = New System.Drawing.Size(36, 36)
+        Me.bb20.TabIndex = 642
+        Me.bb20.Text = "20"
+        Me.bb20.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb20.UseVisualStyleBackColor = True
         '
-        'ActionButton21
+        'bb21
         '
-        Me.ActionButton21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton21.Image = CType(resources.GetObject("bb21.Image"), System.Drawing.Image)
-        Me.ActionButton21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton21.Location = New System.Drawing.Point(370, 55)
-        Me.ActionButton21.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton21.Name = "bb21"
-        Me.ActionButton21.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton21.TabIndex = 643
-        Me.ActionButton21.Text = "21"
-        Me.ActionButton21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton21.UseVisualStyleBackColor = True
+        Me.bb21.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb21.Image = CType(resources.GetObject("bb21.Image"), System.Drawing.Image)
+        Me.bb21.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb21.Location = New System.Drawing.Point(370, 55)
+        Me.bb21.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb21.Name = "bb21"
+        Me.bb21.Size = New System.Drawing.Size(36, 36)
+        Me.bb21.TabIndex = 643
+        Me.bb21.Text = "21"
+        Me.bb21.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb21.UseVisualStyleBackColor = True
         '
-        'ActionButton23
+        'bb23
         '
-        Me.ActionButton23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton23.Image = CType(resources.GetObject("bb23.Image"), System.Drawing.Image)
-        Me.ActionButton23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton23.Location = New System.Drawing.Point(298, 55)
-        Me.ActionButton23.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton23.Name = "bb23"
-        Me.ActionButton23.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton23.TabIndex = 645
-        Me.ActionButton23.Text = "23"
-        Me.ActionButton23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton23.UseVisualStyleBackColor = True
+        Me.bb23.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb23.Image = CType(resources.GetObject("bb23.Image"), System.Drawing.Image)
+        Me.bb23.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb23.Location = New System.Drawing.Point(298, 55)
+        Me.bb23.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb23.Name = "bb23"
+        Me.bb23.Size = New System.Drawing.Size(36, 36)
+        Me.bb23.TabIndex = 645
+        Me.bb23.Text = "23"
+        Me.bb23.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb23.UseVisualStyleBackColor = True
         '
-        'ActionButton22
+        'bb22
         '
-        Me.ActionButton22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton22.Image = CType(resources.GetObject("bb22.Image"), System.Drawing.Image)
-        Me.ActionButton22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton22.Location = New System.Drawing.Point(334, 55)
-        Me.ActionButton22.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton22.Name = "bb22"
-        Me.ActionButton22.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton22.TabIndex = 644
-        Me.ActionButton22.Text = "22"
-        Me.ActionButton22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton22.UseVisualStyleBackColor = True
+        Me.bb22.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb22.Image = CType(resources.GetObject("bb22.Image"), System.Drawing.Image)
+        Me.bb22.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb22.Location = New System.Drawing.Point(334, 55)
+        Me.bb22.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb22.Name = "bb22"
+        Me.bb22.Size = New System.Drawing.Size(36, 36)
+        Me.bb22.TabIndex = 644
+        Me.bb22.Text = "22"
+        Me.bb22.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb22.UseVisualStyleBackColor = True
         '
-        'ActionButton8
+        'bb8
         '
-        Me.ActionButton8.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton8.Image = CType(resources.GetObject("bb8.Image"), System.Drawing.Image)
-        Me.ActionButton8.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton8.Location = New System.Drawing.Point(262, 19)
-        Me.ActionButton8.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton8.Name = "bb8"
-        Me.ActionButton8.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton8.TabIndex = 630
-        Me.ActionButton8.Text = "8"
-        Me.ActionButton8.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton8.UseVisualStyleBackColor = True
+        Me.bb8.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb8.Image = CType(resources.GetObject("bb8.Image"), System.Drawing.Image)
+        Me.bb8.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb8.Location = New System.Drawing.Point(262, 19)
+        Me.bb8.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb8.Name = "bb8"
+        Me.bb8.Size = New System.Drawing.Size(36, 36)
+        Me.bb8.TabIndex = 630
+        Me.bb8.Text = "8"
+        Me.bb8.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb8.UseVisualStyleBackColor = True
         '
-        'ActionButton9
+        'bb9
         '
-        Me.ActionButton9.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton9.Image = CType(resources.GetObject("bb9.Image"), System.Drawing.Image)
-        Me.ActionButton9.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton9.Location = New System.Drawing.Point(226, 19)
-        Me.ActionButton9.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton9.Name = "bb9"
-        Me.ActionButton9.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton9.TabIndex = 631
-        Me.ActionButton9.Text = "9"
-        Me.ActionButton9.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton9.UseVisualStyleBackColor = True
+        Me.bb9.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb9.Image = CType(resources.GetObject("bb9.Image"), System.Drawing.Image)
+        Me.bb9.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb9.Location = New System.Drawing.Point(226, 19)
+        Me.bb9.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb9.Name = "bb9"
+        Me.bb9.Size = New System.Drawing.Size(36, 36)
+        Me.bb9.TabIndex = 631
+        Me.bb9.Text = "9"
+        Me.bb9.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb9.UseVisualStyleBackColor = True
         '
-        'ActionButton10
+        'bb10
         '
-        Me.ActionButton10.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton10.Image = CType(resources.GetObject("bb10.Image"), System.Drawing.Image)
-        Me.ActionButton10.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton10.Location = New System.Drawing.Point(190, 19)
-        Me.ActionButton10.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton10.Name = "bb10"
-        Me.ActionButton10.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton10.TabIndex = 632
-        Me.ActionButton10.Text = "10"
-        Me.ActionButton10.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton10.UseVisualStyleBackColor = True
+        Me.bb10.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb10.Image = CType(resources.GetObject("bb10.Image"), System.Drawing.Image)
+        Me.bb10.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb10.Location = New System.Drawing.Point(190, 19)
+        Me.bb10.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb10.Name = "bb10"
+        Me.bb10.Size = New System.Drawing.Size(36, 36)
+        Me.bb10.TabIndex = 632
+        Me.bb10.Text = "10"
+        Me.bb10.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb10.UseVisualStyleBackColor = True
         '
-        'ActionButton11
+        'bb11
         '
-        Me.ActionButton11.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton11.Image = CType(resources.GetObject("bb11.Image"), System.Drawing.Image)
-        Me.ActionButton11.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton11.Location = New System.Drawing.Point(154, 19)
-        Me.ActionButton11.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton11.Name = "bb11"
-        Me.ActionButton11.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton11.TabIndex = 633
-        Me.ActionButton11.Text = "11"
-        Me.ActionButton11.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton11.UseVisualStyleBackColor = True
+        Me.bb11.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb11.Image = CType(resources.GetObject("bb11.Image"), System.Drawing.Image)
+        Me.bb11.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb11.Location = New System.Drawing.Point(154, 19)
+        Me.bb11.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb11.Name = "bb11"
+        Me.bb11.Size = New System.Drawing.Size(36, 36)
+        Me.bb11.TabIndex = 633
+        Me.bb11.Text = "11"
+        Me.bb11.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb11.UseVisualStyleBackColor = True
         '
-        'ActionButton12
+        'bb12
         '
-        Me.ActionButton12.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton12.Image = CType(resources.GetObject("bb12.Image"), System.Drawing.Image)
-        Me.ActionButton12.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton12.Location = New System.Drawing.Point(118, 19)
-        Me.ActionButton12.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton12.Name = "bb12"
-        Me.ActionButton12.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton12.TabIndex = 634
-        Me.ActionButton12.Text = "12"
-        Me.ActionButton12.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton12.UseVisualStyleBackColor = True
+        Me.bb12.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb12.Image = CType(resources.GetObject("bb12.Image"), System.Drawing.Image)
+        Me.bb12.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb12.Location = New System.Drawing.Point(118, 19)
+        Me.bb12.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb12.Name = "bb12"
+        Me.bb12.Size = New System.Drawing.Size(36, 36)
+        Me.bb12.TabIndex = 634
+        Me.bb12.Text = "12"
+        Me.bb12.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb12.UseVisualStyleBackColor = True
         '
-        'ActionButton13
+        'bb13
         '
-        Me.ActionButton13.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton13.Image = CType(resources.GetObject("bb13.Image"), System.Drawing.Image)
-        Me.ActionButton13.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton13.Location = New System.Drawing.Point(82, 19)
-        Me.ActionButton13.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton13.Name = "bb13"
-        Me.ActionButton13.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton13.TabIndex = 635
-        Me.ActionButton13.Text = "13"
-        Me.ActionButton13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton13.UseVisualStyleBackColor = True
+        Me.bb13.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb13.Image = CType(resources.GetObject("bb13.Image"), System.Drawing.Image)
+        Me.bb13.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb13.Location = New System.Drawing.Point(82, 19)
+        Me.bb13.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb13.Name = "bb13"
+        Me.bb13.Size = New System.Drawing.Size(36, 36)
+        Me.bb13.TabIndex = 635
+        Me.bb13.Text = "13"
+        Me.bb13.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb13.UseVisualStyleBackColor = True
         '
-        'ActionButton15
+        'bb15
         '
-        Me.ActionButton15.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton15.Image = CType(resources.GetObject("bb15.Image"), System.Drawing.Image)
-        Me.ActionButton15.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton15.Location = New System.Drawing.Point(10, 19)
-        Me.ActionButton15.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton15.Name = "bb15"
-        Me.ActionButton15.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton15.TabIndex = 637
-        Me.ActionButton15.Text = "15"
-        Me.ActionButton15.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton15.UseVisualStyleBackColor = True
+        Me.bb15.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb15.Image = CType(resources.GetObject("bb15.Image"), System.Drawing.Image)
+        Me.bb15.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb15.Location = New System.Drawing.Point(10, 19)
+        Me.bb15.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb15.Name = "bb15"
+        Me.bb15.Size = New System.Drawing.Size(36, 36)
+        Me.bb15.TabIndex = 637
+        Me.bb15.Text = "15"
+        Me.bb15.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb15.UseVisualStyleBackColor = True
         '
-        'ActionButton14
+        'bb14
         '
-        Me.ActionButton14.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton14.Image = CType(resources.GetObject("bb14.Image"), System.Drawing.Image)
-        Me.ActionButton14.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton14.Location = New System.Drawing.Point(46, 19)
-        Me.ActionButton14.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton14.Name = "bb14"
-        Me.ActionButton14.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton14.TabIndex = 636
-        Me.ActionButton14.Text = "14"
-        Me.ActionButton14.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton14.UseVisualStyleBackColor = True
+        Me.bb14.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb14.Image = CType(resources.GetObject("bb14.Image"), System.Drawing.Image)
+        Me.bb14.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb14.Location = New System.Drawing.Point(46, 19)
+        Me.bb14.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb14.Name = "bb14"
+        Me.bb14.Size = New System.Drawing.Size(36, 36)
+        Me.bb14.TabIndex = 636
+        Me.bb14.Text = "14"
+        Me.bb14.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb14.UseVisualStyleBackColor = True
         '
-        'ActionButton0
+        'bb0
         '
-        Me.ActionButton0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton0.Image = CType(resources.GetObject("bb0.Image"), System.Drawing.Image)
-        Me.ActionButton0.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton0.Location = New System.Drawing.Point(550, 19)
-        Me.ActionButton0.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton0.Name = "bb0"
-        Me.ActionButton0.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton0.TabIndex = 622
-        Me.ActionButton0.Text = "0"
-        Me.ActionButton0.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton0.UseVisualStyleBackColor = True
+        Me.bb0.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb0.Image = CType(resources.GetObject("bb0.Image"), System.Drawing.Image)
+        Me.bb0.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb0.Location = New System.Drawing.Point(550, 19)
+        Me.bb0.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb0.Name = "bb0"
+        Me.bb0.Size = New System.Drawing.Size(36, 36)
+        Me.bb0.TabIndex = 622
+        Me.bb0.Text = "0"
+        Me.bb0.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb0.UseVisualStyleBackColor = True
         '
-        'ActionButton1
+        'bb1
         '
-        Me.ActionButton1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton1.Image = CType(resources.GetObject("bb1.Image"), System.Drawing.Image)
-        Me.ActionButton1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton1.Location = New System.Drawing.Point(514, 19)
-        Me.ActionButton1.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton1.Name = "bb1"
-        Me.ActionButton1.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton1.TabIndex = 623
-        Me.ActionButton1.Text = "1"
-        Me.ActionButton1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton1.UseVisualStyleBackColor = True
+        Me.bb1.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb1.Image = CType(resources.GetObject("bb1.Image"), System.Drawing.Image)
+        Me.bb1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb1.Location = New System.Drawing.Point(514, 19)
+        Me.bb1.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb1.Name = "bb1"
+        Me.bb1.Size = New System.Drawing.Size(36, 36)
+        Me.bb1.TabIndex = 623
+        Me.bb1.Text = "1"
+        Me.bb1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb1.UseVisualStyleBackColor = True
         '
-        'ActionButton2
+        'bb2
         '
-        Me.ActionButton2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton2.Image = CType(resources.GetObject("bb2.Image"), System.Drawing.Image)
-        Me.ActionButton2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton2.Location = New System.Drawing.Point(478, 19)
-        Me.ActionButton2.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton2.Name = "bb2"
-        Me.ActionButton2.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton2.TabIndex = 624
-        Me.ActionButton2.Text = "2"
-        Me.ActionButton2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton2.UseVisualStyleBackColor = True
+        Me.bb2.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb2.Image = CType(resources.GetObject("bb2.Image"), System.Drawing.Image)
+        Me.bb2.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb2.Location = New System.Drawing.Point(478, 19)
+        Me.bb2.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb2.Name = "bb2"
+        Me.bb2.Size = New System.Drawing.Size(36, 36)
+        Me.bb2.TabIndex = 624
+        Me.bb2.Text = "2"
+        Me.bb2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb2.UseVisualStyleBackColor = True
         '
-        'ActionButton3
+        'bb3
         '
-        Me.ActionButton3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton3.Image = CType(resources.GetObject("bb3.Image"), System.Drawing.Image)
-        Me.ActionButton3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton3.Location = New System.Drawing.Point(442, 19)
-        Me.ActionButton3.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton3.Name = "bb3"
-        Me.ActionButton3.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton3.TabIndex = 625
-        Me.ActionButton3.Text = "3"
-        Me.ActionButton3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton3.UseVisualStyleBackColor = True
+        Me.bb3.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb3.Image = CType(resources.GetObject("bb3.Image"), System.Drawing.Image)
+        Me.bb3.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb3.Location = New System.Drawing.Point(442, 19)
+        Me.bb3.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb3.Name = "bb3"
+        Me.bb3.Size = New System.Drawing.Size(36, 36)
+        Me.bb3.TabIndex = 625
+        Me.bb3.Text = "3"
+        Me.bb3.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb3.UseVisualStyleBackColor = True
         '
-        'ActionButton4
+        'bb4
         '
-        Me.ActionButton4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton4.Image = CType(resources.GetObject("bb4.Image"), System.Drawing.Image)
-        Me.ActionButton4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton4.Location = New System.Drawing.Point(406, 19)
-        Me.ActionButton4.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton4.Name = "bb4"
-        Me.ActionButton4.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton4.TabIndex = 626
-        Me.ActionButton4.Text = "4"
-        Me.ActionButton4.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton4.UseVisualStyleBackColor = True
+        Me.bb4.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb4.Image = CType(resources.GetObject("bb4.Image"), System.Drawing.Image)
+        Me.bb4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb4.Location = New System.Drawing.Point(406, 19)
+        Me.bb4.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb4.Name = "bb4"
+        Me.bb4.Size = New System.Drawing.Size(36, 36)
+        Me.bb4.TabIndex = 626
+        Me.bb4.Text = "4"
+        Me.bb4.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb4.UseVisualStyleBackColor = True
         '
-        'ActionButton5
+        'bb5
         '
-        Me.ActionButton5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton5.Image = CType(resources.GetObject("bb5.Image"), System.Drawing.Image)
-        Me.ActionButton5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton5.Location = New System.Drawing.Point(370, 19)
-        Me.ActionButton5.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton5.Name = "bb5"
-        Me.ActionButton5.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton5.TabIndex = 627
-        Me.ActionButton5.Text = "5"
-        Me.ActionButton5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton5.UseVisualStyleBackColor = True
+        Me.bb5.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb5.Image = CType(resources.GetObject("bb5.Image"), System.Drawing.Image)
+        Me.bb5.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb5.Location = New System.Drawing.Point(370, 19)
+        Me.bb5.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb5.Name = "bb5"
+        Me.bb5.Size = New System.Drawing.Size(36, 36)
+        Me.bb5.TabIndex = 627
+        Me.bb5.Text = "5"
+        Me.bb5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb5.UseVisualStyleBackColor = True
         '
-        'ActionButton7
+        'bb7
         '
-        Me.ActionButton7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton7.Image = CType(resources.GetObject("bb7.Image"), System.Drawing.Image)
-        Me.ActionButton7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton7.Location = New System.Drawing.Point(298, 19)
-        Me.ActionButton7.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton7.Name = "bb7"
-        Me.ActionButton7.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton7.TabIndex = 629
-        Me.ActionButton7.Text = "7"
-        Me.ActionButton7.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton7.UseVisualStyleBackColor = True
+        Me.bb7.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb7.Image = CType(resources.GetObject("bb7.Image"), System.Drawing.Image)
+        Me.bb7.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb7.Location = New System.Drawing.Point(298, 19)
+        Me.bb7.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb7.Name = "bb7"
+        Me.bb7.Size = New System.Drawing.Size(36, 36)
+        Me.bb7.TabIndex = 629
+        Me.bb7.Text = "7"
+        Me.bb7.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb7.UseVisualStyleBackColor = True
         '
-        'ActionButton6
+        'bb6
         '
-        Me.ActionButton6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ActionButton6.Image = CType(resources.GetObject("bb6.Image"), System.Drawing.Image)
-        Me.ActionButton6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ActionButton6.Location = New System.Drawing.Point(334, 19)
-        Me.ActionButton6.Margin = New System.Windows.Forms.Padding(2)
-        Me.ActionButton6.Name = "bb6"
-        Me.ActionButton6.Size = New System.Drawing.Size(36, 36)
-        Me.ActionButton6.TabIndex = 628
-        Me.ActionButton6.Text = "6"
-        Me.ActionButton6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.ActionButton6.UseVisualStyleBackColor = True
+        Me.bb6.Font = New System.Drawing.Font("Arial", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bb6.Image = CType(resources.GetObject("bb6.Image"), System.Drawing.Image)
+        Me.bb6.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.bb6.Location = New System.Drawing.Point(334, 19)
+        Me.bb6.Margin = New System.Windows.Forms.Padding(2)
+        Me.bb6.Name = "bb6"
+        Me.bb6.Size = New System.Drawing.Size(36, 36)
+        Me.bb6.TabIndex = 628
+        Me.bb6.Text = "6"
+        Me.bb6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.bb6.UseVisualStyleBackColor = True
         '
         'Tab2
         '

@@ -457,131 +457,131 @@ passed:
         TimerSearch.Enabled = True
     End Sub
 
-    Private Sub BitButton0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton0.Click
+    Private Sub BitButton0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb0.Click
         Call BitButton_Click(0)
     End Sub
 
-    Private Sub BitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton1.Click
+    Private Sub BitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb1.Click
         Call BitButton_Click(1)
     End Sub
 
-    Private Sub BitButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton2.Click
+    Private Sub BitButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb2.Click
         Call BitButton_Click(2)
     End Sub
 
-    Private Sub BitButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton3.Click
+    Private Sub BitButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb3.Click
         Call BitButton_Click(3)
     End Sub
 
-    Private Sub BitButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton4.Click
+    Private Sub BitButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb4.Click
         Call BitButton_Click(4)
     End Sub
 
-    Private Sub BitButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton5.Click
+    Private Sub BitButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb5.Click
         Call BitButton_Click(5)
     End Sub
 
-    Private Sub BitButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton6.Click
+    Private Sub BitButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb6.Click
         Call BitButton_Click(6)
     End Sub
 
-    Private Sub BitButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton7.Click
+    Private Sub BitButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb7.Click
         Call BitButton_Click(7)
     End Sub
 
-    Private Sub BitButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton8.Click
+    Private Sub BitButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb8.Click
         Call BitButton_Click(8)
     End Sub
 
-    Private Sub BitButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton9.Click
+    Private Sub BitButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb9.Click
         Call BitButton_Click(9)
     End Sub
 
-    Private Sub BitButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton10.Click
+    Private Sub BitButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb10.Click
         Call BitButton_Click(10)
     End Sub
 
-    Private Sub BitButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton11.Click
+    Private Sub BitButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb11.Click
         Call BitButton_Click(11)
     End Sub
 
-    Private Sub BitButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton12.Click
+    Private Sub BitButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb12.Click
         Call BitButton_Click(12)
     End Sub
 
-    Private Sub BitButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton13.Click
+    Private Sub BitButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb13.Click
         Call BitButton_Click(13)
     End Sub
 
-    Private Sub BitButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton14.Click
+    Private Sub BitButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb14.Click
         Call BitButton_Click(14)
     End Sub
 
-    Private Sub BitButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton15.Click
+    Private Sub BitButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb15.Click
         Call BitButton_Click(15)
     End Sub
 
-    Private Sub BitButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton16.Click
+    Private Sub BitButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb16.Click
         Call BitButton_Click(16)
     End Sub
 
-    Private Sub BitButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton17.Click
+    Private Sub BitButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb17.Click
         Call BitButton_Click(17)
     End Sub
 
-    Private Sub BitButton18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton18.Click
+    Private Sub BitButton18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb18.Click
         Call BitButton_Click(18)
     End Sub
 
-    Private Sub BitButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton19.Click
+    Private Sub BitButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb19.Click
         Call BitButton_Click(19)
     End Sub
 
-    Private Sub BitButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton20.Click
+    Private Sub BitButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb20.Click
         Call BitButton_Click(20)
     End Sub
 
-    Private Sub BitButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton21.Click
+    Private Sub BitButton21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb21.Click
         Call BitButton_Click(21)
     End Sub
 
-    Private Sub BitButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton22.Click
+    Private Sub BitButton22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb22.Click
         Call BitButton_Click(22)
     End Sub
 
-    Private Sub BitButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton23.Click
+    Private Sub BitButton23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb23.Click
         Call BitButton_Click(23)
     End Sub
 
-    Private Sub BitButton24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton24.Click
+    Private Sub BitButton24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb24.Click
         Call BitButton_Click(24)
     End Sub
 
-    Private Sub BitButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton25.Click
+    Private Sub BitButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb25.Click
         Call BitButton_Click(25)
     End Sub
 
-    Private Sub BitButton26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton26.Click
+    Private Sub BitButton26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb26.Click
         Call BitButton_Click(26)
     End Sub
 
-    Private Sub BitButton27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton27.Click
+    Private Sub BitButton27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb27.Click
         Call BitButton_Click(27)
     End Sub
 
-    Private Sub BitButton28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton28.Click
+    Private Sub BitButton28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb28.Click
         Call BitButton_Click(28)
     End Sub
 
-    Private Sub BitButton29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton29.Click
+    Private Sub BitButton29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb29.Click
         Call BitButton_Click(29)
     End Sub
 
-    Private Sub BitButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton30.Click
+    Private Sub BitButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb30.Click
         Call BitButton_Click(30)
     End Sub
 
-    Private Sub BitButton31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles actionButton31.Click
+    Private Sub BitButton31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb31.Click
         Call BitButton_Click(31)
     End Sub
 
