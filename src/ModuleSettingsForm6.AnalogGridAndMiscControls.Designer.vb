@@ -32,16 +32,16 @@ Partial Class ModuleSettingsForm6
     Friend WithEvents DataGridViewTextBoxColumn70 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn71 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn72 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Analog2OutputCfsLabel As System.Windows.Forms.Label
-    Friend WithEvents Analog1OutputCfsLabel As System.Windows.Forms.Label
-    Friend WithEvents Analog2OutputPoaoLabel As System.Windows.Forms.Label
-    Friend WithEvents Analog1OutputPoaoLabel As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1CFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0CFS As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1POAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0POAO As System.Windows.Forms.Label
     Friend WithEvents lblTCAI3 As System.Windows.Forms.Label
     Friend WithEvents lblTCAI2 As System.Windows.Forms.Label
     Friend WithEvents lblTCAI1 As System.Windows.Forms.Label
     Friend WithEvents lblTCAI0 As System.Windows.Forms.Label
-    Friend WithEvents TotalOutput1Label As System.Windows.Forms.Label
-    Friend WithEvents TotalOutput0Label As System.Windows.Forms.Label
+    Friend WithEvents lblTCAQ1 As System.Windows.Forms.Label
+    Friend WithEvents lblTCAQ0 As System.Windows.Forms.Label
     Friend WithEvents Analog2Label As System.Windows.Forms.Label
     Friend WithEvents Analog3Label As System.Windows.Forms.Label
     Friend WithEvents Analog0Label As System.Windows.Forms.Label

@@ -119,15 +119,15 @@ Partial Class ModuleSettingsForm6
         Me.cmdUpdateCFS = New System.Windows.Forms.Button
         Me.cmdRestoreCFS = New System.Windows.Forms.Button
         Me.grpPODO = New System.Windows.Forms.GroupBox
-        Me.Analog2OutputPoaoLabel = New System.Windows.Forms.Label
-        Me.Analog1OutputPoaoLabel = New System.Windows.Forms.Label
+        Me.lblAQ1POAO = New System.Windows.Forms.Label
+        Me.lblAQ0POAO = New System.Windows.Forms.Label
         Me.txtAQ1POAO = New System.Windows.Forms.TextBox
         Me.txtAQ0POAO = New System.Windows.Forms.TextBox
         Me.cmdPowerOnDO0 = New System.Windows.Forms.Button
         Me.cmdPowerOnDO1 = New System.Windows.Forms.Button
         Me.CfsGroup = New System.Windows.Forms.GroupBox
-        Me.Analog2OutputCfsLabel = New System.Windows.Forms.Label
-        Me.Analog1OutputCfsLabel = New System.Windows.Forms.Label
+        Me.lblAQ1CFS = New System.Windows.Forms.Label
+        Me.lblAQ0CFS = New System.Windows.Forms.Label
         Me.lblmsec = New System.Windows.Forms.Label
         Me.txtTimeoutCFS = New System.Windows.Forms.TextBox
         Me.lblTimeoutCFS = New System.Windows.Forms.Label
@@ -137,8 +137,8 @@ Partial Class ModuleSettingsForm6
         Me.cmdUpdateCodeOutput = New System.Windows.Forms.Button
         Me.cmdRestoreCodeOutput = New System.Windows.Forms.Button
         Me.grpOutputType = New System.Windows.Forms.GroupBox
-        Me.TotalOutput1Label = New System.Windows.Forms.Label
-        Me.TotalOutput0Label = New System.Windows.Forms.Label
+        Me.lblTCAQ1 = New System.Windows.Forms.Label
+        Me.lblTCAQ0 = New System.Windows.Forms.Label
         Me.cboCodeOut1 = New System.Windows.Forms.ComboBox
         Me.cboCodeOut0 = New System.Windows.Forms.ComboBox
         Me.grpInputType = New System.Windows.Forms.GroupBox
@@ -1330,8 +1330,8 @@ Partial Class ModuleSettingsForm6
         '
         'grpPODO
         '
-        Me.grpPODO.Controls.Add(Me.Analog2OutputPoaoLabel)
-        Me.grpPODO.Controls.Add(Me.Analog1OutputPoaoLabel)
+        Me.grpPODO.Controls.Add(Me.lblAQ1POAO)
+        Me.grpPODO.Controls.Add(Me.lblAQ0POAO)
         Me.grpPODO.Controls.Add(Me.txtAQ1POAO)
         Me.grpPODO.Controls.Add(Me.txtAQ0POAO)
         Me.grpPODO.Controls.Add(Me.cmdPowerOnDO0)
@@ -1344,29 +1344,29 @@ Partial Class ModuleSettingsForm6
         Me.grpPODO.TabStop = False
         Me.grpPODO.Text = " Power On Output "
         '
-        'Analog2OutputPoaoLabel
+        'lblAQ1POAO
         '
-        Me.Analog2OutputPoaoLabel.AutoSize = True
-        Me.Analog2OutputPoaoLabel.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.Analog2OutputPoaoLabel.Location = New System.Drawing.Point(33, 117)
-        Me.Analog2OutputPoaoLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.Analog2OutputPoaoLabel.Name = "lblAQ1POAO"
-        Me.Analog2OutputPoaoLabel.Size = New System.Drawing.Size(29, 14)
-        Me.Analog2OutputPoaoLabel.TabIndex = 213
-        Me.Analog2OutputPoaoLabel.Text = "AQ1"
-        Me.Analog2OutputPoaoLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1POAO.AutoSize = True
+        Me.lblAQ1POAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1POAO.Location = New System.Drawing.Point(33, 117)
+        Me.lblAQ1POAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1POAO.Name = "lblAQ1POAO"
+        Me.lblAQ1POAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1POAO.TabIndex = 213
+        Me.lblAQ1POAO.Text = "AQ1"
+        Me.lblAQ1POAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Analog1OutputPoaoLabel
+        'lblAQ0POAO
         '
-        Me.Analog1OutputPoaoLabel.AutoSize = True
-        Me.Analog1OutputPoaoLabel.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.Analog1OutputPoaoLabel.Location = New System.Drawing.Point(33, 93)
-        Me.Analog1OutputPoaoLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.Analog1OutputPoaoLabel.Name = "lblAQ0POAO"
-        Me.Analog1OutputPoaoLabel.Size = New System.Drawing.Size(29, 14)
-        Me.Analog1OutputPoaoLabel.TabIndex = 212
-        Me.Analog1OutputPoaoLabel.Text = "AQ0"
-        Me.Analog1OutputPoaoLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0POAO.AutoSize = True
+        Me.lblAQ0POAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0POAO.Location = New System.Drawing.Point(33, 93)
+        Me.lblAQ0POAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0POAO.Name = "lblAQ0POAO"
+        Me.lblAQ0POAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0POAO.TabIndex = 212
+        Me.lblAQ0POAO.Text = "AQ0"
+        Me.lblAQ0POAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtAQ1POAO
         '
@@ -1420,8 +1420,8 @@ Partial Class ModuleSettingsForm6
         '
         'CfsGroup
         '
-        Me.CfsGroup.Controls.Add(Me.Analog2OutputCfsLabel)
-        Me.CfsGroup.Controls.Add(Me.Analog1OutputCfsLabel)
+        Me.CfsGroup.Controls.Add(Me.lblAQ1CFS)
+        Me.CfsGroup.Controls.Add(Me.lblAQ0CFS)
         Me.CfsGroup.Controls.Add(Me.txtAQ1CFS)
         Me.CfsGroup.Controls.Add(Me.txtAQ0CFS)
         Me.CfsGroup.Controls.Add(Me.lblmsec)
@@ -1436,29 +1436,29 @@ Partial Class ModuleSettingsForm6
         Me.CfsGroup.TabStop = False
         Me.CfsGroup.Text = " Comm. Fail Safe "
         '
-        'Analog2OutputCfsLabel
+        'lblAQ1CFS
         '
-        Me.Analog2OutputCfsLabel.AutoSize = True
-        Me.Analog2OutputCfsLabel.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.Analog2OutputCfsLabel.Location = New System.Drawing.Point(57, 95)
-        Me.Analog2OutputCfsLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.Analog2OutputCfsLabel.Name = "lblAQ1CFS"
-        Me.Analog2OutputCfsLabel.Size = New System.Drawing.Size(29, 14)
-        Me.Analog2OutputCfsLabel.TabIndex = 211
-        Me.Analog2OutputCfsLabel.Text = "AQ1"
-        Me.Analog2OutputCfsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1CFS.AutoSize = True
+        Me.lblAQ1CFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1CFS.Location = New System.Drawing.Point(57, 95)
+        Me.lblAQ1CFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1CFS.Name = "lblAQ1CFS"
+        Me.lblAQ1CFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1CFS.TabIndex = 211
+        Me.lblAQ1CFS.Text = "AQ1"
+        Me.lblAQ1CFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Analog1OutputCfsLabel
+        'lblAQ0CFS
         '
-        Me.Analog1OutputCfsLabel.AutoSize = True
-        Me.Analog1OutputCfsLabel.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.Analog1OutputCfsLabel.Location = New System.Drawing.Point(57, 71)
-        Me.Analog1OutputCfsLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.Analog1OutputCfsLabel.Name = "lblAQ0CFS"
-        Me.Analog1OutputCfsLabel.Size = New System.Drawing.Size(29, 14)
-        Me.Analog1OutputCfsLabel.TabIndex = 210
-        Me.Analog1OutputCfsLabel.Text = "AQ0"
-        Me.Analog1OutputCfsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0CFS.AutoSize = True
+        Me.lblAQ0CFS.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0CFS.Location = New System.Drawing.Point(57, 71)
+        Me.lblAQ0CFS.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0CFS.Name = "lblAQ0CFS"
+        Me.lblAQ0CFS.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0CFS.TabIndex = 210
+        Me.lblAQ0CFS.Text = "AQ0"
+        Me.lblAQ0CFS.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'lblmsec
         '
@@ -1562,8 +1562,8 @@ Partial Class ModuleSettingsForm6
         '
         'grpOutputType
         '
-        Me.grpOutputType.Controls.Add(Me.TotalOutput1Label)
-        Me.grpOutputType.Controls.Add(Me.TotalOutput0Label)
+        Me.grpOutputType.Controls.Add(Me.lblTCAQ1)
+        Me.grpOutputType.Controls.Add(Me.lblTCAQ0)
         Me.grpOutputType.Controls.Add(Me.cboCodeOut1)
         Me.grpOutputType.Controls.Add(Me.cboCodeOut0)
         Me.grpOutputType.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1574,29 +1574,29 @@ Partial Class ModuleSettingsForm6
         Me.grpOutputType.TabStop = False
         Me.grpOutputType.Text = " Output Type Code "
         '
-        'TotalOutput1Label
+        'lblTCAQ1
         '
-        Me.TotalOutput1Label.AutoSize = True
-        Me.TotalOutput1Label.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TotalOutput1Label.Location = New System.Drawing.Point(31, 68)
-        Me.TotalOutput1Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TotalOutput1Label.Name = "lblTCAQ1"
-        Me.TotalOutput1Label.Size = New System.Drawing.Size(28, 14)
-        Me.TotalOutput1Label.TabIndex = 213
-        Me.TotalOutput1Label.Text = "AQ1"
-        Me.TotalOutput1Label.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblTCAQ1.AutoSize = True
+        Me.lblTCAQ1.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTCAQ1.Location = New System.Drawing.Point(31, 68)
+        Me.lblTCAQ1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblTCAQ1.Name = "lblTCAQ1"
+        Me.lblTCAQ1.Size = New System.Drawing.Size(28, 14)
+        Me.lblTCAQ1.TabIndex = 213
+        Me.lblTCAQ1.Text = "AQ1"
+        Me.lblTCAQ1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'TotalOutput0Label
+        'lblTCAQ0
         '
-        Me.TotalOutput0Label.AutoSize = True
-        Me.TotalOutput0Label.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TotalOutput0Label.Location = New System.Drawing.Point(31, 35)
-        Me.TotalOutput0Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TotalOutput0Label.Name = "lblTCAQ0"
-        Me.TotalOutput0Label.Size = New System.Drawing.Size(28, 14)
-        Me.TotalOutput0Label.TabIndex = 212
-        Me.TotalOutput0Label.Text = "AQ0"
-        Me.TotalOutput0Label.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblTCAQ0.AutoSize = True
+        Me.lblTCAQ0.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTCAQ0.Location = New System.Drawing.Point(31, 35)
+        Me.lblTCAQ0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblTCAQ0.Name = "lblTCAQ0"
+        Me.lblTCAQ0.Size = New System.Drawing.Size(28, 14)
+        Me.lblTCAQ0.TabIndex = 212
+        Me.lblTCAQ0.Text = "AQ0"
+        Me.lblTCAQ0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'cboCodeOut1
         '

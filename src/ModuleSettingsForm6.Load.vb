@@ -349,9 +349,9 @@ Partial Public Class ModuleSettingsForm6
             CfsGroup.Font = g_fFontA8
             cmdCommFailSafe0.Font = g_fFontA675
             cmdCommFailSafe1.Font = g_fFontA675
-            Analog1OutputCfsLabel.Font = g_fFontA8
+            lblAQ0CFS.Font = g_fFontA8
             txtAQ0CFS.Font = g_fFontA9
-            Analog2OutputCfsLabel.Font = g_fFontA8
+            lblAQ1CFS.Font = g_fFontA8
             txtAQ1CFS.Font = g_fFontA9
             lblTimeoutCFS.Font = g_fFontA9
             txtTimeoutCFS.Font = g_fFontA9
@@ -360,9 +360,9 @@ Partial Public Class ModuleSettingsForm6
             grpPODO.Font = g_fFontA8
             cmdPowerOnDO0.Font = g_fFontA675
             cmdPowerOnDO1.Font = g_fFontA675
-            Analog1OutputPoaoLabel.Font = g_fFontA8
+            lblAQ0POAO.Font = g_fFontA8
             txtAQ0POAO.Font = g_fFontA9
-            Analog2OutputPoaoLabel.Font = g_fFontA8
+            lblAQ1POAO.Font = g_fFontA8
             txtAQ1POAO.Font = g_fFontA9
             cmdRestoreCFS.Font = g_fFontA8
             cmdUpdateCFS.Font = g_fFontA8
@@ -378,8 +378,8 @@ Partial Public Class ModuleSettingsForm6
                 cboInputCode(X).Font = g_fFontA8
             Next
             grpOutputType.Font = g_fFontA8
-            TotalOutput0Label.Font = g_fFontC8
-            TotalOutput1Label.Font = g_fFontC8
+            lblTCAQ0.Font = g_fFontC8
+            lblTCAQ1.Font = g_fFontC8
             cboCodeOut0.Font = g_fFontA8
             cboCodeOut1.Font = g_fFontA8
             cmdRestoreCode.Font = g_fFontA8
