@@ -7,9 +7,9 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents txtAQ2ABFPOAO As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1ABFPOAO As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0ABFPOAO As System.Windows.Forms.TextBox
-    Friend WithEvents SecondaryLabelAq2 As System.Windows.Forms.Label
-    Friend WithEvents SecondaryLabelAq0 As System.Windows.Forms.Label
-    Friend WithEvents SecondaryLabelAq1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2ABFPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0ABFPOAO As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1ABFPOAO As System.Windows.Forms.Label
     Friend WithEvents cmdUpdatePOAO As System.Windows.Forms.Button
     Friend WithEvents cmdRestorePOAO As System.Windows.Forms.Button
     Friend WithEvents TabTypeCode As System.Windows.Forms.TabPage

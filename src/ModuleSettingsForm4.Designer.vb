@@ -145,24 +145,24 @@ Partial Class ModuleSettingsForm4
         Me.picModule = New System.Windows.Forms.Panel
         Me.SSTabAQ = New System.Windows.Forms.TabControl
         Me.TabAQ = New System.Windows.Forms.TabPage
-        Me.QueryLabel5 = New System.Windows.Forms.Label
-        Me.QueryLabel4 = New System.Windows.Forms.Label
-        Me.QueryLabel3 = New System.Windows.Forms.Label
-        Me.QueryLabel2 = New System.Windows.Forms.Label
-        Me.QueryLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ5 = New System.Windows.Forms.Label
+        Me.lblAQ4 = New System.Windows.Forms.Label
+        Me.lblAQ3 = New System.Windows.Forms.Label
+        Me.lblAQ2 = New System.Windows.Forms.Label
+        Me.lblAQ1 = New System.Windows.Forms.Label
         Me.txtAQ5 = New System.Windows.Forms.TextBox
         Me.txtAQ4 = New System.Windows.Forms.TextBox
-        Me.QueryButton5 = New System.Windows.Forms.Button
-        Me.QueryButton4 = New System.Windows.Forms.Button
+        Me.cmdAQ5 = New System.Windows.Forms.Button
+        Me.cmdAQ4 = New System.Windows.Forms.Button
         Me.txtAQ3 = New System.Windows.Forms.TextBox
         Me.txtAQ2 = New System.Windows.Forms.TextBox
-        Me.QueryButton3 = New System.Windows.Forms.Button
-        Me.QueryButton2 = New System.Windows.Forms.Button
+        Me.cmdAQ3 = New System.Windows.Forms.Button
+        Me.cmdAQ2 = New System.Windows.Forms.Button
         Me.txtAQ1 = New System.Windows.Forms.TextBox
         Me.txtAQ0 = New System.Windows.Forms.TextBox
-        Me.QueryLabel0 = New System.Windows.Forms.Label
-        Me.QueryButton1 = New System.Windows.Forms.Button
-        Me.QueryButton0 = New System.Windows.Forms.Button
+        Me.lblAQ0 = New System.Windows.Forms.Label
+        Me.cmdAQ1 = New System.Windows.Forms.Button
+        Me.cmdAQ0 = New System.Windows.Forms.Button
         Me.TabPA = New System.Windows.Forms.TabPage
         Me.cmdAQ5PA = New System.Windows.Forms.Button
         Me.cmdAQ4PA = New System.Windows.Forms.Button
@@ -170,25 +170,25 @@ Partial Class ModuleSettingsForm4
         Me.cmdAQ2PA = New System.Windows.Forms.Button
         Me.cmdAQ1PA = New System.Windows.Forms.Button
         Me.cmdAQ0PA = New System.Windows.Forms.Button
-        Me.PreviewLabel4 = New System.Windows.Forms.Label
-        Me.PreviewLabel5 = New System.Windows.Forms.Label
-        Me.PreviewLabel2 = New System.Windows.Forms.Label
-        Me.PreviewLabel3 = New System.Windows.Forms.Label
-        Me.PreviewLabel0 = New System.Windows.Forms.Label
-        Me.PreviewLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ4PA = New System.Windows.Forms.Label
+        Me.lblAQ5PA = New System.Windows.Forms.Label
+        Me.lblAQ2PA = New System.Windows.Forms.Label
+        Me.lblAQ3PA = New System.Windows.Forms.Label
+        Me.lblAQ0PA = New System.Windows.Forms.Label
+        Me.lblAQ1PA = New System.Windows.Forms.Label
         Me.TabPF = New System.Windows.Forms.TabPage
-        Me.FilterButton5 = New System.Windows.Forms.Button
-        Me.FilterButton4 = New System.Windows.Forms.Button
-        Me.FilterButton3 = New System.Windows.Forms.Button
-        Me.FilterButton2 = New System.Windows.Forms.Button
-        Me.FilterButton1 = New System.Windows.Forms.Button
-        Me.FilterButton0 = New System.Windows.Forms.Button
-        Me.FilterLabel4 = New System.Windows.Forms.Label
-        Me.FilterLabel5 = New System.Windows.Forms.Label
-        Me.FilterLabel2 = New System.Windows.Forms.Label
-        Me.FilterLabel3 = New System.Windows.Forms.Label
-        Me.FilterLabel0 = New System.Windows.Forms.Label
-        Me.FilterLabel1 = New System.Windows.Forms.Label
+        Me.cmdAQ5PF = New System.Windows.Forms.Button
+        Me.cmdAQ4PF = New System.Windows.Forms.Button
+        Me.cmdAQ3PF = New System.Windows.Forms.Button
+        Me.cmdAQ2PF = New System.Windows.Forms.Button
+        Me.cmdAQ1PF = New System.Windows.Forms.Button
+        Me.cmdAQ0PF = New System.Windows.Forms.Button
+        Me.lblAQ4PF = New System.Windows.Forms.Label
+        Me.lblAQ5PF = New System.Windows.Forms.Label
+        Me.lblAQ2PF = New System.Windows.Forms.Label
+        Me.lblAQ3PF = New System.Windows.Forms.Label
+        Me.lblAQ0PF = New System.Windows.Forms.Label
+        Me.lblAQ1PF = New System.Windows.Forms.Label
         Me.TabPR = New System.Windows.Forms.TabPage
         Me.cmdAQ5PR = New System.Windows.Forms.Button
         Me.cmdAQ4PR = New System.Windows.Forms.Button
@@ -313,15 +313,15 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ3PAPOAO = New System.Windows.Forms.Label
         Me.lblAQ0PAPOAO = New System.Windows.Forms.Label
         Me.lblAQ1PAPOAO = New System.Windows.Forms.Label
-        Me.SectionTwoTab = New System.Windows.Forms.TabPage
+        Me.TabPFPOAO = New System.Windows.Forms.TabPage
         Me.lblPFPOAO_Title = New System.Windows.Forms.Label
         Me.lblPFPOAO = New System.Windows.Forms.Label
-        Me.SectionTwoLabel4 = New System.Windows.Forms.Label
-        Me.SectionTwoLabel5 = New System.Windows.Forms.Label
-        Me.SectionTwoLabel2 = New System.Windows.Forms.Label
-        Me.SectionTwoLabel3 = New System.Windows.Forms.Label
-        Me.SectionTwoLabel0 = New System.Windows.Forms.Label
-        Me.SectionTwoLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ4PFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ5PFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ2PFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ3PFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ0PFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ1PFPOAO = New System.Windows.Forms.Label
         Me.TabPRPOAO = New System.Windows.Forms.TabPage
         Me.lblAQ3PRPOAO_percent = New System.Windows.Forms.Label
         Me.lblAQ2PRPOAO_percent = New System.Windows.Forms.Label
@@ -329,12 +329,12 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ1PRPOAO_percent = New System.Windows.Forms.Label
         Me.lblAQ4PRPOAO_percent = New System.Windows.Forms.Label
         Me.lblAQ0PRPOAO_percent = New System.Windows.Forms.Label
-        Me.SectionThreeLabel4 = New System.Windows.Forms.Label
-        Me.SectionThreeLabel5 = New System.Windows.Forms.Label
-        Me.SectionThreeLabel2 = New System.Windows.Forms.Label
-        Me.SectionThreeLabel3 = New System.Windows.Forms.Label
-        Me.SectionThreeLabel0 = New System.Windows.Forms.Label
-        Me.SectionThreeLabel1 = New System.Windows.Forms.Label
+        Me.lblAQ4PRPOAO = New System.Windows.Forms.Label
+        Me.lblAQ5PRPOAO = New System.Windows.Forms.Label
+        Me.lblAQ2PRPOAO = New System.Windows.Forms.Label
+        Me.lblAQ3PRPOAO = New System.Windows.Forms.Label
+        Me.lblAQ0PRPOAO = New System.Windows.Forms.Label
+        Me.lblAQ1PRPOAO = New System.Windows.Forms.Label
         Me.TabABAPOAO = New System.Windows.Forms.TabPage
         Me.lblAQ2ABAPOAO = New System.Windows.Forms.Label
         Me.lblAQ0ABAPOAO = New System.Windows.Forms.Label
@@ -342,9 +342,9 @@ Partial Class ModuleSettingsForm4
         Me.TabABFPOAO = New System.Windows.Forms.TabPage
         Me.lblABFPOAO_Title = New System.Windows.Forms.Label
         Me.lblABFPOAO = New System.Windows.Forms.Label
-        Me.SecondaryLabelAq2 = New System.Windows.Forms.Label
-        Me.SecondaryLabelAq0 = New System.Windows.Forms.Label
-        Me.SecondaryLabelAq1 = New System.Windows.Forms.Label
+        Me.lblAQ2ABFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ0ABFPOAO = New System.Windows.Forms.Label
+        Me.lblAQ1ABFPOAO = New System.Windows.Forms.Label
         Me.TabABDPOAO = New System.Windows.Forms.TabPage
         Me.grpAQ1ABDPOAO = New System.Windows.Forms.GroupBox
         Me.optAQ11ABDPOAO = New System.Windows.Forms.RadioButton
@@ -464,7 +464,7 @@ Partial Class ModuleSettingsForm4
         Me.TabSubPOAO.SuspendLayout()
         Me.TabAQPOAO.SuspendLayout()
         Me.TabPAPOAO.SuspendLayout()
-        Me.SectionTwoTab.SuspendLayout()
+        Me.TabPFPOAO.SuspendLayout()
         Me.TabPRPOAO.SuspendLayout()
         Me.TabABAPOAO.SuspendLayout()
         Me.TabABFPOAO.SuspendLayout()

@@ -13,7 +13,7 @@ Partial Public Class ModuleSettingsForm4
     ''' The same frmForceAOMDI object serves every button. Any field not assigned before ShowDialog
     ''' keeps the value from the previous opening.
     ''' </summary>
-    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FilterButton4.Click
+    Private Sub cmdAQ4PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ4PF.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -45,7 +45,7 @@ Partial Public Class ModuleSettingsForm4
         End If
     End Sub
 
-    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FilterButton5.Click
+    Private Sub cmdAQ5PF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAQ5PF.Click
 
         Me.Cursor = Cursors.WaitCursor
 

@@ -24,24 +24,24 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents TabABA As System.Windows.Forms.TabPage
     Friend WithEvents TabABF As System.Windows.Forms.TabPage
     Friend WithEvents TabABD As System.Windows.Forms.TabPage
-    Friend WithEvents QueryLabel5 As System.Windows.Forms.Label
-    Friend WithEvents QueryLabel4 As System.Windows.Forms.Label
-    Friend WithEvents QueryLabel3 As System.Windows.Forms.Label
-    Friend WithEvents QueryLabel2 As System.Windows.Forms.Label
-    Friend WithEvents QueryLabel1 As System.Windows.Forms.Label
-    Friend WithEvents QueryLabel0 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ4 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0 As System.Windows.Forms.Label
     Friend WithEvents txtAQ5 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ4 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ3 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ2 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1 As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0 As System.Windows.Forms.TextBox
-    Friend WithEvents QueryButton5 As System.Windows.Forms.Button
-    Friend WithEvents QueryButton4 As System.Windows.Forms.Button
-    Friend WithEvents QueryButton3 As System.Windows.Forms.Button
-    Friend WithEvents QueryButton2 As System.Windows.Forms.Button
-    Friend WithEvents QueryButton1 As System.Windows.Forms.Button
-    Friend WithEvents QueryButton0 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ5 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ4 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ3 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ1 As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0 As System.Windows.Forms.Button
     Friend WithEvents cmdAQ5PA As System.Windows.Forms.Button
     Friend WithEvents cmdAQ4PA As System.Windows.Forms.Button
     Friend WithEvents cmdAQ3PA As System.Windows.Forms.Button
@@ -54,30 +54,30 @@ Partial Class ModuleSettingsForm4
     Friend WithEvents txtAQ2PA As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1PA As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0PA As System.Windows.Forms.TextBox
-    Friend WithEvents PreviewLabel4 As System.Windows.Forms.Label
-    Friend WithEvents PreviewLabel5 As System.Windows.Forms.Label
-    Friend WithEvents PreviewLabel2 As System.Windows.Forms.Label
-    Friend WithEvents PreviewLabel3 As System.Windows.Forms.Label
-    Friend WithEvents PreviewLabel0 As System.Windows.Forms.Label
-    Friend WithEvents PreviewLabel1 As System.Windows.Forms.Label
-    Friend WithEvents FilterButton5 As System.Windows.Forms.Button
-    Friend WithEvents FilterButton4 As System.Windows.Forms.Button
-    Friend WithEvents FilterButton3 As System.Windows.Forms.Button
-    Friend WithEvents FilterButton2 As System.Windows.Forms.Button
-    Friend WithEvents FilterButton1 As System.Windows.Forms.Button
-    Friend WithEvents FilterButton0 As System.Windows.Forms.Button
+    Friend WithEvents lblAQ4PA As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5PA As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2PA As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3PA As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0PA As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1PA As System.Windows.Forms.Label
+    Friend WithEvents cmdAQ5PF As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ4PF As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ3PF As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ2PF As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ1PF As System.Windows.Forms.Button
+    Friend WithEvents cmdAQ0PF As System.Windows.Forms.Button
     Friend WithEvents txtAQ5PF As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ4PF As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ3PF As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ2PF As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ1PF As System.Windows.Forms.TextBox
     Friend WithEvents txtAQ0PF As System.Windows.Forms.TextBox
-    Friend WithEvents FilterLabel4 As System.Windows.Forms.Label
-    Friend WithEvents FilterLabel5 As System.Windows.Forms.Label
-    Friend WithEvents FilterLabel2 As System.Windows.Forms.Label
-    Friend WithEvents FilterLabel3 As System.Windows.Forms.Label
-    Friend WithEvents FilterLabel0 As System.Windows.Forms.Label
-    Friend WithEvents FilterLabel1 As System.Windows.Forms.Label
+    Friend WithEvents lblAQ4PF As System.Windows.Forms.Label
+    Friend WithEvents lblAQ5PF As System.Windows.Forms.Label
+    Friend WithEvents lblAQ2PF As System.Windows.Forms.Label
+    Friend WithEvents lblAQ3PF As System.Windows.Forms.Label
+    Friend WithEvents lblAQ0PF As System.Windows.Forms.Label
+    Friend WithEvents lblAQ1PF As System.Windows.Forms.Label
     Friend WithEvents cmdAQ5PR As System.Windows.Forms.Button
     Friend WithEvents cmdAQ4PR As System.Windows.Forms.Button
     Friend WithEvents cmdAQ3PR As System.Windows.Forms.Button
@@ -247,24 +247,24 @@ Partial Class ModuleSettingsForm4
         'TabAQ
         '
         Me.TabAQ.BackColor = System.Drawing.SystemColors.Control
-        Me.TabAQ.Controls.Add(Me.QueryLabel5)
-        Me.TabAQ.Controls.Add(Me.QueryLabel4)
-        Me.TabAQ.Controls.Add(Me.QueryLabel3)
-        Me.TabAQ.Controls.Add(Me.QueryLabel2)
-        Me.TabAQ.Controls.Add(Me.QueryLabel1)
+        Me.TabAQ.Controls.Add(Me.lblAQ5)
+        Me.TabAQ.Controls.Add(Me.lblAQ4)
+        Me.TabAQ.Controls.Add(Me.lblAQ3)
+        Me.TabAQ.Controls.Add(Me.lblAQ2)
+        Me.TabAQ.Controls.Add(Me.lblAQ1)
         Me.TabAQ.Controls.Add(Me.txtAQ5)
         Me.TabAQ.Controls.Add(Me.txtAQ4)
-        Me.TabAQ.Controls.Add(Me.QueryButton5)
-        Me.TabAQ.Controls.Add(Me.QueryButton4)
+        Me.TabAQ.Controls.Add(Me.cmdAQ5)
+        Me.TabAQ.Controls.Add(Me.cmdAQ4)
         Me.TabAQ.Controls.Add(Me.txtAQ3)
         Me.TabAQ.Controls.Add(Me.txtAQ2)
-        Me.TabAQ.Controls.Add(Me.QueryButton3)
-        Me.TabAQ.Controls.Add(Me.QueryButton2)
+        Me.TabAQ.Controls.Add(Me.cmdAQ3)
+        Me.TabAQ.Controls.Add(Me.cmdAQ2)
         Me.TabAQ.Controls.Add(Me.txtAQ1)
         Me.TabAQ.Controls.Add(Me.txtAQ0)
-        Me.TabAQ.Controls.Add(Me.QueryLabel0)
-        Me.TabAQ.Controls.Add(Me.QueryButton1)
-        Me.TabAQ.Controls.Add(Me.QueryButton0)
+        Me.TabAQ.Controls.Add(Me.lblAQ0)
+        Me.TabAQ.Controls.Add(Me.cmdAQ1)
+        Me.TabAQ.Controls.Add(Me.cmdAQ0)
         Me.TabAQ.Location = New System.Drawing.Point(4, 22)
         Me.TabAQ.Name = "TabAQ"
         Me.TabAQ.Padding = New System.Windows.Forms.Padding(3)
@@ -272,60 +272,60 @@ Partial Class ModuleSettingsForm4
         Me.TabAQ.TabIndex = 0
         Me.TabAQ.Text = " AQ "
         '
-        'QueryLabel5
+        'lblAQ5
         '
-        Me.QueryLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel5.Location = New System.Drawing.Point(332, 32)
-        Me.QueryLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel5.Name = "QueryLabel5"
-        Me.QueryLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel5.TabIndex = 240
-        Me.QueryLabel5.Text = "AQ5"
-        Me.QueryLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5.Location = New System.Drawing.Point(332, 32)
+        Me.lblAQ5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5.Name = "QueryLabel5"
+        Me.lblAQ5.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5.TabIndex = 240
+        Me.lblAQ5.Text = "AQ5"
+        Me.lblAQ5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'QueryLabel4
+        'lblAQ4
         '
-        Me.QueryLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel4.Location = New System.Drawing.Point(191, 32)
-        Me.QueryLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel4.Name = "QueryLabel4"
-        Me.QueryLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel4.TabIndex = 239
-        Me.QueryLabel4.Text = "AQ4"
-        Me.QueryLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4.Location = New System.Drawing.Point(191, 32)
+        Me.lblAQ4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4.Name = "QueryLabel4"
+        Me.lblAQ4.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4.TabIndex = 239
+        Me.lblAQ4.Text = "AQ4"
+        Me.lblAQ4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'QueryLabel3
+        'lblAQ3
         '
-        Me.QueryLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel3.Location = New System.Drawing.Point(50, 32)
-        Me.QueryLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel3.Name = "QueryLabel3"
-        Me.QueryLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel3.TabIndex = 238
-        Me.QueryLabel3.Text = "AQ3"
-        Me.QueryLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3.Location = New System.Drawing.Point(50, 32)
+        Me.lblAQ3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3.Name = "QueryLabel3"
+        Me.lblAQ3.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3.TabIndex = 238
+        Me.lblAQ3.Text = "AQ3"
+        Me.lblAQ3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'QueryLabel2
+        'lblAQ2
         '
-        Me.QueryLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel2.Location = New System.Drawing.Point(332, 10)
-        Me.QueryLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel2.Name = "QueryLabel2"
-        Me.QueryLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel2.TabIndex = 237
-        Me.QueryLabel2.Text = "AQ2"
-        Me.QueryLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2.Location = New System.Drawing.Point(332, 10)
+        Me.lblAQ2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2.Name = "QueryLabel2"
+        Me.lblAQ2.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2.TabIndex = 237
+        Me.lblAQ2.Text = "AQ2"
+        Me.lblAQ2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'QueryLabel1
+        'lblAQ1
         '
-        Me.QueryLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel1.Location = New System.Drawing.Point(191, 10)
-        Me.QueryLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel1.Name = "QueryLabel1"
-        Me.QueryLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel1.TabIndex = 236
-        Me.QueryLabel1.Text = "AQ1"
-        Me.QueryLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1.Location = New System.Drawing.Point(191, 10)
+        Me.lblAQ1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1.Name = "QueryLabel1"
+        Me.lblAQ1.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1.TabIndex = 236
+        Me.lblAQ1.Text = "AQ1"
+        Me.lblAQ1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtAQ5
         '
@@ -349,27 +349,27 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ4.Size = New System.Drawing.Size(54, 21)
         Me.txtAQ4.TabIndex = 108
         '
-        'QueryButton5
+        'cmdAQ5
         '
-        Me.QueryButton5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton5.Location = New System.Drawing.Point(417, 29)
-        Me.QueryButton5.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton5.Name = "QueryButton5"
-        Me.QueryButton5.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton5.TabIndex = 111
-        Me.QueryButton5.Text = ".."
-        Me.QueryButton5.UseVisualStyleBackColor = True
+        Me.cmdAQ5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ5.Location = New System.Drawing.Point(417, 29)
+        Me.cmdAQ5.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ5.Name = "QueryButton5"
+        Me.cmdAQ5.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ5.TabIndex = 111
+        Me.cmdAQ5.Text = ".."
+        Me.cmdAQ5.UseVisualStyleBackColor = True
         '
-        'QueryButton4
+        'cmdAQ4
         '
-        Me.QueryButton4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton4.Location = New System.Drawing.Point(276, 29)
-        Me.QueryButton4.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton4.Name = "QueryButton4"
-        Me.QueryButton4.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton4.TabIndex = 109
-        Me.QueryButton4.Text = ".."
-        Me.QueryButton4.UseVisualStyleBackColor = True
+        Me.cmdAQ4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ4.Location = New System.Drawing.Point(276, 29)
+        Me.cmdAQ4.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ4.Name = "QueryButton4"
+        Me.cmdAQ4.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ4.TabIndex = 109
+        Me.cmdAQ4.Text = ".."
+        Me.cmdAQ4.UseVisualStyleBackColor = True
         '
         'txtAQ3
         '
@@ -393,27 +393,27 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ2.Size = New System.Drawing.Size(54, 21)
         Me.txtAQ2.TabIndex = 104
         '
-        'QueryButton3
+        'cmdAQ3
         '
-        Me.QueryButton3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton3.Location = New System.Drawing.Point(135, 29)
-        Me.QueryButton3.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton3.Name = "QueryButton3"
-        Me.QueryButton3.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton3.TabIndex = 107
-        Me.QueryButton3.Text = ".."
-        Me.QueryButton3.UseVisualStyleBackColor = True
+        Me.cmdAQ3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ3.Location = New System.Drawing.Point(135, 29)
+        Me.cmdAQ3.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ3.Name = "QueryButton3"
+        Me.cmdAQ3.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ3.TabIndex = 107
+        Me.cmdAQ3.Text = ".."
+        Me.cmdAQ3.UseVisualStyleBackColor = True
         '
-        'QueryButton2
+        'cmdAQ2
         '
-        Me.QueryButton2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton2.Location = New System.Drawing.Point(417, 7)
-        Me.QueryButton2.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton2.Name = "QueryButton2"
-        Me.QueryButton2.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton2.TabIndex = 105
-        Me.QueryButton2.Text = ".."
-        Me.QueryButton2.UseVisualStyleBackColor = True
+        Me.cmdAQ2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ2.Location = New System.Drawing.Point(417, 7)
+        Me.cmdAQ2.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ2.Name = "QueryButton2"
+        Me.cmdAQ2.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ2.TabIndex = 105
+        Me.cmdAQ2.Text = ".."
+        Me.cmdAQ2.UseVisualStyleBackColor = True
         '
         'txtAQ1
         '
@@ -437,38 +437,38 @@ Partial Class ModuleSettingsForm4
         Me.txtAQ0.Size = New System.Drawing.Size(54, 21)
         Me.txtAQ0.TabIndex = 100
         '
-        'QueryLabel0
+        'lblAQ0
         '
-        Me.QueryLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.QueryLabel0.Location = New System.Drawing.Point(50, 10)
-        Me.QueryLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.QueryLabel0.Name = "QueryLabel0"
-        Me.QueryLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.QueryLabel0.TabIndex = 223
-        Me.QueryLabel0.Text = "AQ0"
-        Me.QueryLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0.Location = New System.Drawing.Point(50, 10)
+        Me.lblAQ0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0.Name = "QueryLabel0"
+        Me.lblAQ0.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0.TabIndex = 223
+        Me.lblAQ0.Text = "AQ0"
+        Me.lblAQ0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'QueryButton1
+        'cmdAQ1
         '
-        Me.QueryButton1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton1.Location = New System.Drawing.Point(276, 7)
-        Me.QueryButton1.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton1.Name = "QueryButton1"
-        Me.QueryButton1.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton1.TabIndex = 103
-        Me.QueryButton1.Text = ".."
-        Me.QueryButton1.UseVisualStyleBackColor = True
+        Me.cmdAQ1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ1.Location = New System.Drawing.Point(276, 7)
+        Me.cmdAQ1.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ1.Name = "QueryButton1"
+        Me.cmdAQ1.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ1.TabIndex = 103
+        Me.cmdAQ1.Text = ".."
+        Me.cmdAQ1.UseVisualStyleBackColor = True
         '
-        'QueryButton0
+        'cmdAQ0
         '
-        Me.QueryButton0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QueryButton0.Location = New System.Drawing.Point(135, 7)
-        Me.QueryButton0.Margin = New System.Windows.Forms.Padding(2)
-        Me.QueryButton0.Name = "QueryButton0"
-        Me.QueryButton0.Size = New System.Drawing.Size(21, 21)
-        Me.QueryButton0.TabIndex = 101
-        Me.QueryButton0.Text = ".."
-        Me.QueryButton0.UseVisualStyleBackColor = True
+        Me.cmdAQ0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ0.Location = New System.Drawing.Point(135, 7)
+        Me.cmdAQ0.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ0.Name = "QueryButton0"
+        Me.cmdAQ0.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ0.TabIndex = 101
+        Me.cmdAQ0.Text = ".."
+        Me.cmdAQ0.UseVisualStyleBackColor = True
         '
         'TabPA
         '
@@ -485,12 +485,12 @@ Partial Class ModuleSettingsForm4
         Me.TabPA.Controls.Add(Me.txtAQ2PA)
         Me.TabPA.Controls.Add(Me.txtAQ1PA)
         Me.TabPA.Controls.Add(Me.txtAQ0PA)
-        Me.TabPA.Controls.Add(Me.PreviewLabel4)
-        Me.TabPA.Controls.Add(Me.PreviewLabel5)
-        Me.TabPA.Controls.Add(Me.PreviewLabel2)
-        Me.TabPA.Controls.Add(Me.PreviewLabel3)
-        Me.TabPA.Controls.Add(Me.PreviewLabel0)
-        Me.TabPA.Controls.Add(Me.PreviewLabel1)
+        Me.TabPA.Controls.Add(Me.lblAQ4PA)
+        Me.TabPA.Controls.Add(Me.lblAQ5PA)
+        Me.TabPA.Controls.Add(Me.lblAQ2PA)
+        Me.TabPA.Controls.Add(Me.lblAQ3PA)
+        Me.TabPA.Controls.Add(Me.lblAQ0PA)
+        Me.TabPA.Controls.Add(Me.lblAQ1PA)
         Me.TabPA.Location = New System.Drawing.Point(4, 22)
         Me.TabPA.Name = "TabPA"
         Me.TabPA.Padding = New System.Windows.Forms.Padding(3)
@@ -564,230 +564,230 @@ Partial Class ModuleSettingsForm4
         Me.cmdAQ0PA.Text = ".."
         Me.cmdAQ0PA.UseVisualStyleBackColor = True
         '
-        'PreviewLabel4
+        'lblAQ4PA
         '
-        Me.PreviewLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel4.Location = New System.Drawing.Point(191, 32)
-        Me.PreviewLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel4.Name = "PreviewLabel4"
-        Me.PreviewLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel4.TabIndex = 251
-        Me.PreviewLabel4.Text = "AQ4"
-        Me.PreviewLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PA.Location = New System.Drawing.Point(191, 32)
+        Me.lblAQ4PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PA.Name = "PreviewLabel4"
+        Me.lblAQ4PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PA.TabIndex = 251
+        Me.lblAQ4PA.Text = "AQ4"
+        Me.lblAQ4PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewLabel5
+        'lblAQ5PA
         '
-        Me.PreviewLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel5.Location = New System.Drawing.Point(332, 32)
-        Me.PreviewLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel5.Name = "PreviewLabel5"
-        Me.PreviewLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel5.TabIndex = 250
-        Me.PreviewLabel5.Text = "AQ5"
-        Me.PreviewLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PA.Location = New System.Drawing.Point(332, 32)
+        Me.lblAQ5PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PA.Name = "PreviewLabel5"
+        Me.lblAQ5PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PA.TabIndex = 250
+        Me.lblAQ5PA.Text = "AQ5"
+        Me.lblAQ5PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewLabel2
+        'lblAQ2PA
         '
-        Me.PreviewLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel2.Location = New System.Drawing.Point(332, 10)
-        Me.PreviewLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel2.Name = "PreviewLabel2"
-        Me.PreviewLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel2.TabIndex = 249
-        Me.PreviewLabel2.Text = "AQ2"
-        Me.PreviewLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PA.Location = New System.Drawing.Point(332, 10)
+        Me.lblAQ2PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PA.Name = "PreviewLabel2"
+        Me.lblAQ2PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PA.TabIndex = 249
+        Me.lblAQ2PA.Text = "AQ2"
+        Me.lblAQ2PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewLabel3
+        'lblAQ3PA
         '
-        Me.PreviewLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel3.Location = New System.Drawing.Point(50, 32)
-        Me.PreviewLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel3.Name = "PreviewLabel3"
-        Me.PreviewLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel3.TabIndex = 248
-        Me.PreviewLabel3.Text = "AQ3"
-        Me.PreviewLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PA.Location = New System.Drawing.Point(50, 32)
+        Me.lblAQ3PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PA.Name = "PreviewLabel3"
+        Me.lblAQ3PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PA.TabIndex = 248
+        Me.lblAQ3PA.Text = "AQ3"
+        Me.lblAQ3PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewLabel0
+        'lblAQ0PA
         '
-        Me.PreviewLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel0.Location = New System.Drawing.Point(50, 10)
-        Me.PreviewLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel0.Name = "PreviewLabel0"
-        Me.PreviewLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel0.TabIndex = 247
-        Me.PreviewLabel0.Text = "AQ0"
-        Me.PreviewLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PA.Location = New System.Drawing.Point(50, 10)
+        Me.lblAQ0PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PA.Name = "PreviewLabel0"
+        Me.lblAQ0PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PA.TabIndex = 247
+        Me.lblAQ0PA.Text = "AQ0"
+        Me.lblAQ0PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewLabel1
+        'lblAQ1PA
         '
-        Me.PreviewLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.PreviewLabel1.Location = New System.Drawing.Point(191, 10)
-        Me.PreviewLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.PreviewLabel1.Name = "PreviewLabel1"
-        Me.PreviewLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.PreviewLabel1.TabIndex = 246
-        Me.PreviewLabel1.Text = "AQ1"
-        Me.PreviewLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PA.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PA.Location = New System.Drawing.Point(191, 10)
+        Me.lblAQ1PA.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PA.Name = "PreviewLabel1"
+        Me.lblAQ1PA.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PA.TabIndex = 246
+        Me.lblAQ1PA.Text = "AQ1"
+        Me.lblAQ1PA.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabPF
         '
         Me.TabPF.BackColor = System.Drawing.SystemColors.Control
-        Me.TabPF.Controls.Add(Me.FilterButton5)
-        Me.TabPF.Controls.Add(Me.FilterButton4)
-        Me.TabPF.Controls.Add(Me.FilterButton3)
-        Me.TabPF.Controls.Add(Me.FilterButton2)
-        Me.TabPF.Controls.Add(Me.FilterButton1)
-        Me.TabPF.Controls.Add(Me.FilterButton0)
+        Me.TabPF.Controls.Add(Me.cmdAQ5PF)
+        Me.TabPF.Controls.Add(Me.cmdAQ4PF)
+        Me.TabPF.Controls.Add(Me.cmdAQ3PF)
+        Me.TabPF.Controls.Add(Me.cmdAQ2PF)
+        Me.TabPF.Controls.Add(Me.cmdAQ1PF)
+        Me.TabPF.Controls.Add(Me.cmdAQ0PF)
         Me.TabPF.Controls.Add(Me.txtAQ5PF)
         Me.TabPF.Controls.Add(Me.txtAQ4PF)
         Me.TabPF.Controls.Add(Me.txtAQ3PF)
         Me.TabPF.Controls.Add(Me.txtAQ2PF)
         Me.TabPF.Controls.Add(Me.txtAQ1PF)
         Me.TabPF.Controls.Add(Me.txtAQ0PF)
-        Me.TabPF.Controls.Add(Me.FilterLabel4)
-        Me.TabPF.Controls.Add(Me.FilterLabel5)
-        Me.TabPF.Controls.Add(Me.FilterLabel2)
-        Me.TabPF.Controls.Add(Me.FilterLabel3)
-        Me.TabPF.Controls.Add(Me.FilterLabel0)
-        Me.TabPF.Controls.Add(Me.FilterLabel1)
+        Me.TabPF.Controls.Add(Me.lblAQ4PF)
+        Me.TabPF.Controls.Add(Me.lblAQ5PF)
+        Me.TabPF.Controls.Add(Me.lblAQ2PF)
+        Me.TabPF.Controls.Add(Me.lblAQ3PF)
+        Me.TabPF.Controls.Add(Me.lblAQ0PF)
+        Me.TabPF.Controls.Add(Me.lblAQ1PF)
         Me.TabPF.Location = New System.Drawing.Point(4, 22)
         Me.TabPF.Name = "TabPF"
         Me.TabPF.Size = New System.Drawing.Size(698, 58)
         Me.TabPF.TabIndex = 5
         Me.TabPF.Text = "PWM Frequency"
         '
-        'FilterButton5
+        'cmdAQ5PF
         '
-        Me.FilterButton5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton5.Location = New System.Drawing.Point(417, 29)
-        Me.FilterButton5.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton5.Name = "FilterButton5"
-        Me.FilterButton5.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton5.TabIndex = 111
-        Me.FilterButton5.Text = ".."
-        Me.FilterButton5.UseVisualStyleBackColor = True
+        Me.cmdAQ5PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ5PF.Location = New System.Drawing.Point(417, 29)
+        Me.cmdAQ5PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ5PF.Name = "FilterButton5"
+        Me.cmdAQ5PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ5PF.TabIndex = 111
+        Me.cmdAQ5PF.Text = ".."
+        Me.cmdAQ5PF.UseVisualStyleBackColor = True
         '
-        'FilterButton4
+        'cmdAQ4PF
         '
-        Me.FilterButton4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton4.Location = New System.Drawing.Point(276, 29)
-        Me.FilterButton4.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton4.Name = "FilterButton4"
-        Me.FilterButton4.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton4.TabIndex = 109
-        Me.FilterButton4.Text = ".."
-        Me.FilterButton4.UseVisualStyleBackColor = True
+        Me.cmdAQ4PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ4PF.Location = New System.Drawing.Point(276, 29)
+        Me.cmdAQ4PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ4PF.Name = "FilterButton4"
+        Me.cmdAQ4PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ4PF.TabIndex = 109
+        Me.cmdAQ4PF.Text = ".."
+        Me.cmdAQ4PF.UseVisualStyleBackColor = True
         '
-        'FilterButton3
+        'cmdAQ3PF
         '
-        Me.FilterButton3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton3.Location = New System.Drawing.Point(135, 29)
-        Me.FilterButton3.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton3.Name = "FilterButton3"
-        Me.FilterButton3.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton3.TabIndex = 107
-        Me.FilterButton3.Text = ".."
-        Me.FilterButton3.UseVisualStyleBackColor = True
+        Me.cmdAQ3PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ3PF.Location = New System.Drawing.Point(135, 29)
+        Me.cmdAQ3PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ3PF.Name = "FilterButton3"
+        Me.cmdAQ3PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ3PF.TabIndex = 107
+        Me.cmdAQ3PF.Text = ".."
+        Me.cmdAQ3PF.UseVisualStyleBackColor = True
         '
-        'FilterButton2
+        'cmdAQ2PF
         '
-        Me.FilterButton2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton2.Location = New System.Drawing.Point(417, 7)
-        Me.FilterButton2.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton2.Name = "FilterButton2"
-        Me.FilterButton2.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton2.TabIndex = 105
-        Me.FilterButton2.Text = ".."
-        Me.FilterButton2.UseVisualStyleBackColor = True
+        Me.cmdAQ2PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ2PF.Location = New System.Drawing.Point(417, 7)
+        Me.cmdAQ2PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ2PF.Name = "FilterButton2"
+        Me.cmdAQ2PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ2PF.TabIndex = 105
+        Me.cmdAQ2PF.Text = ".."
+        Me.cmdAQ2PF.UseVisualStyleBackColor = True
         '
-        'FilterButton1
+        'cmdAQ1PF
         '
-        Me.FilterButton1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton1.Location = New System.Drawing.Point(276, 7)
-        Me.FilterButton1.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton1.Name = "FilterButton1"
-        Me.FilterButton1.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton1.TabIndex = 103
-        Me.FilterButton1.Text = ".."
-        Me.FilterButton1.UseVisualStyleBackColor = True
+        Me.cmdAQ1PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ1PF.Location = New System.Drawing.Point(276, 7)
+        Me.cmdAQ1PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ1PF.Name = "FilterButton1"
+        Me.cmdAQ1PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ1PF.TabIndex = 103
+        Me.cmdAQ1PF.Text = ".."
+        Me.cmdAQ1PF.UseVisualStyleBackColor = True
         '
-        'FilterButton0
+        'cmdAQ0PF
         '
-        Me.FilterButton0.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.FilterButton0.Location = New System.Drawing.Point(135, 7)
-        Me.FilterButton0.Margin = New System.Windows.Forms.Padding(2)
-        Me.FilterButton0.Name = "FilterButton0"
-        Me.FilterButton0.Size = New System.Drawing.Size(21, 21)
-        Me.FilterButton0.TabIndex = 101
-        Me.FilterButton0.Text = ".."
-        Me.FilterButton0.UseVisualStyleBackColor = True
+        Me.cmdAQ0PF.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAQ0PF.Location = New System.Drawing.Point(135, 7)
+        Me.cmdAQ0PF.Margin = New System.Windows.Forms.Padding(2)
+        Me.cmdAQ0PF.Name = "FilterButton0"
+        Me.cmdAQ0PF.Size = New System.Drawing.Size(21, 21)
+        Me.cmdAQ0PF.TabIndex = 101
+        Me.cmdAQ0PF.Text = ".."
+        Me.cmdAQ0PF.UseVisualStyleBackColor = True
         '
-        'FilterLabel4
+        'lblAQ4PF
         '
-        Me.FilterLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel4.Location = New System.Drawing.Point(191, 32)
-        Me.FilterLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel4.Name = "FilterLabel4"
-        Me.FilterLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel4.TabIndex = 251
-        Me.FilterLabel4.Text = "AQ4"
-        Me.FilterLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PF.Location = New System.Drawing.Point(191, 32)
+        Me.lblAQ4PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PF.Name = "FilterLabel4"
+        Me.lblAQ4PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PF.TabIndex = 251
+        Me.lblAQ4PF.Text = "AQ4"
+        Me.lblAQ4PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'FilterLabel5
+        'lblAQ5PF
         '
-        Me.FilterLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel5.Location = New System.Drawing.Point(332, 32)
-        Me.FilterLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel5.Name = "FilterLabel5"
-        Me.FilterLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel5.TabIndex = 250
-        Me.FilterLabel5.Text = "AQ5"
-        Me.FilterLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PF.Location = New System.Drawing.Point(332, 32)
+        Me.lblAQ5PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PF.Name = "FilterLabel5"
+        Me.lblAQ5PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PF.TabIndex = 250
+        Me.lblAQ5PF.Text = "AQ5"
+        Me.lblAQ5PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'FilterLabel2
+        'lblAQ2PF
         '
-        Me.FilterLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel2.Location = New System.Drawing.Point(332, 10)
-        Me.FilterLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel2.Name = "FilterLabel2"
-        Me.FilterLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel2.TabIndex = 249
-        Me.FilterLabel2.Text = "AQ2"
-        Me.FilterLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PF.Location = New System.Drawing.Point(332, 10)
+        Me.lblAQ2PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PF.Name = "FilterLabel2"
+        Me.lblAQ2PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PF.TabIndex = 249
+        Me.lblAQ2PF.Text = "AQ2"
+        Me.lblAQ2PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'FilterLabel3
+        'lblAQ3PF
         '
-        Me.FilterLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel3.Location = New System.Drawing.Point(50, 32)
-        Me.FilterLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel3.Name = "FilterLabel3"
-        Me.FilterLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel3.TabIndex = 248
-        Me.FilterLabel3.Text = "AQ3"
-        Me.FilterLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PF.Location = New System.Drawing.Point(50, 32)
+        Me.lblAQ3PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PF.Name = "FilterLabel3"
+        Me.lblAQ3PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PF.TabIndex = 248
+        Me.lblAQ3PF.Text = "AQ3"
+        Me.lblAQ3PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'FilterLabel0
+        'lblAQ0PF
         '
-        Me.FilterLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel0.Location = New System.Drawing.Point(50, 10)
-        Me.FilterLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel0.Name = "FilterLabel0"
-        Me.FilterLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel0.TabIndex = 247
-        Me.FilterLabel0.Text = "AQ0"
-        Me.FilterLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PF.Location = New System.Drawing.Point(50, 10)
+        Me.lblAQ0PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PF.Name = "FilterLabel0"
+        Me.lblAQ0PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PF.TabIndex = 247
+        Me.lblAQ0PF.Text = "AQ0"
+        Me.lblAQ0PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'FilterLabel1
+        'lblAQ1PF
         '
-        Me.FilterLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.FilterLabel1.Location = New System.Drawing.Point(191, 10)
-        Me.FilterLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.FilterLabel1.Name = "FilterLabel1"
-        Me.FilterLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.FilterLabel1.TabIndex = 246
-        Me.FilterLabel1.Text = "AQ1"
-        Me.FilterLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PF.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PF.Location = New System.Drawing.Point(191, 10)
+        Me.lblAQ1PF.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PF.Name = "FilterLabel1"
+        Me.lblAQ1PF.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PF.TabIndex = 246
+        Me.lblAQ1PF.Text = "AQ1"
+        Me.lblAQ1PF.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabPR
         '

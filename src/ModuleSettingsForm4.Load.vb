@@ -535,13 +535,13 @@ Partial Public Class ModuleSettingsForm4
             txtAQ4PAPOAO.Font = g_fFontA9
             txtAQ5PAPOAO.Font = g_fFontA9
             '--
-            SectionTwoTab.Font = g_fFontA8
-            SectionTwoLabel0.Font = g_fFontA8
-            SectionTwoLabel1.Font = g_fFontA8
-            SectionTwoLabel2.Font = g_fFontA8
-            SectionTwoLabel3.Font = g_fFontA8
-            SectionTwoLabel4.Font = g_fFontA8
-            SectionTwoLabel5.Font = g_fFontA8
+            TabPFPOAO.Font = g_fFontA8
+            lblAQ0PFPOAO.Font = g_fFontA8
+            lblAQ1PFPOAO.Font = g_fFontA8
+            lblAQ2PFPOAO.Font = g_fFontA8
+            lblAQ3PFPOAO.Font = g_fFontA8
+            lblAQ4PFPOAO.Font = g_fFontA8
+            lblAQ5PFPOAO.Font = g_fFontA8
             txtAQ0PFPOAO.Font = g_fFontA9
             txtAQ1PFPOAO.Font = g_fFontA9
             txtAQ2PFPOAO.Font = g_fFontA9
@@ -552,12 +552,12 @@ Partial Public Class ModuleSettingsForm4
             lblPFPOAO.Font = g_fFontA8
             '--
             TabPRPOAO.Font = g_fFontA8
-            SectionThreeLabel0.Font = g_fFontA8
-            SectionThreeLabel1.Font = g_fFontA8
-            SectionThreeLabel2.Font = g_fFontA8
-            SectionThreeLabel3.Font = g_fFontA8
-            SectionThreeLabel4.Font = g_fFontA8
-            SectionThreeLabel5.Font = g_fFontA8
+            lblAQ0PRPOAO.Font = g_fFontA8
+            lblAQ1PRPOAO.Font = g_fFontA8
+            lblAQ2PRPOAO.Font = g_fFontA8
+            lblAQ3PRPOAO.Font = g_fFontA8
+            lblAQ4PRPOAO.Font = g_fFontA8
+            lblAQ5PRPOAO.Font = g_fFontA8
             lblAQ0PRPOAO_percent.Font = g_fFontA8
             lblAQ1PRPOAO_percent.Font = g_fFontA8
             lblAQ2PRPOAO_percent.Font = g_fFontA8
@@ -580,9 +580,9 @@ Partial Public Class ModuleSettingsForm4
             txtAQ2ABAPOAO.Font = g_fFontA9
             '--
             TabABFPOAO.Font = g_fFontA8
-            SecondaryLabelAq0.Font = g_fFontA8
-            SecondaryLabelAq1.Font = g_fFontA8
-            SecondaryLabelAq2.Font = g_fFontA8
+            lblAQ0ABFPOAO.Font = g_fFontA8
+            lblAQ1ABFPOAO.Font = g_fFontA8
+            lblAQ2ABFPOAO.Font = g_fFontA8
             txtAQ0ABFPOAO.Font = g_fFontA9
             txtAQ1ABFPOAO.Font = g_fFontA9
             txtAQ2ABFPOAO.Font = g_fFontA9
@@ -606,12 +606,12 @@ Partial Public Class ModuleSettingsForm4
             '----------- Analog Output Configuration Tab ---------------
             SSTabAQ.Font = g_fFontA8
             TabAQ.Font = g_fFontA8
-            QueryLabel0.Font = g_fFontA8
-            QueryLabel1.Font = g_fFontA8
-            QueryLabel2.Font = g_fFontA8
-            QueryLabel3.Font = g_fFontA8
-            QueryLabel4.Font = g_fFontA8
-            QueryLabel5.Font = g_fFontA8
+            lblAQ0.Font = g_fFontA8
+            lblAQ1.Font = g_fFontA8
+            lblAQ2.Font = g_fFontA8
+            lblAQ3.Font = g_fFontA8
+            lblAQ4.Font = g_fFontA8
+            lblAQ5.Font = g_fFontA8
             txtAQ0.Font = g_fFontA9
             txtAQ1.Font = g_fFontA9
             txtAQ2.Font = g_fFontA9
@@ -620,12 +620,12 @@ Partial Public Class ModuleSettingsForm4
             txtAQ5.Font = g_fFontA9
             '------
             TabPA.Font = g_fFontA8
-            PreviewLabel0.Font = g_fFontA8
-            PreviewLabel1.Font = g_fFontA8
-            PreviewLabel2.Font = g_fFontA8
-            PreviewLabel3.Font = g_fFontA8
-            PreviewLabel4.Font = g_fFontA8
-            PreviewLabel5.Font = g_fFontA8
+            lblAQ0PA.Font = g_fFontA8
+            lblAQ1PA.Font = g_fFontA8
+            lblAQ2PA.Font = g_fFontA8
+            lblAQ3PA.Font = g_fFontA8
+            lblAQ4PA.Font = g_fFontA8
+            lblAQ5PA.Font = g_fFontA8
             txtAQ0PA.Font = g_fFontA9
             txtAQ1PA.Font = g_fFontA9
             txtAQ2PA.Font = g_fFontA9
@@ -634,12 +634,12 @@ Partial Public Class ModuleSettingsForm4
             txtAQ5PA.Font = g_fFontA9
             '-------
             TabPF.Font = g_fFontA8
-            FilterLabel0.Font = g_fFontA8
-            FilterLabel1.Font = g_fFontA8
-            FilterLabel2.Font = g_fFontA8
-            FilterLabel3.Font = g_fFontA8
-            FilterLabel4.Font = g_fFontA8
-            FilterLabel5.Font = g_fFontA8
+            lblAQ0PF.Font = g_fFontA8
+            lblAQ1PF.Font = g_fFontA8
+            lblAQ2PF.Font = g_fFontA8
+            lblAQ3PF.Font = g_fFontA8
+            lblAQ4PF.Font = g_fFontA8
+            lblAQ5PF.Font = g_fFontA8
             txtAQ0PF.Font = g_fFontA9
             txtAQ1PF.Font = g_fFontA9
             txtAQ2PF.Font = g_fFontA9

@@ -12,7 +12,7 @@ Partial Public Class ModuleSettingsForm4
 	''' at address 1408+n, and frequency uses index n+16 at address 1424+n. For example, AQ3 pulse
 	''' width is index 11 at address 1411. Keep all three columns in step when adding a channel.
 	''' </summary>
-	Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton0.Click
+	Private Sub cmdAQ0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ0.Click
         Me.Cursor = Cursors.WaitCursor
 23260:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -43,7 +43,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Same steps as AQ0 with index 1 and address 17.
 	''' </summary>
-	Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton1.Click
+	Private Sub cmdAQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ1.Click
         Me.Cursor = Cursors.WaitCursor
 23300:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -70,7 +70,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Same steps with index 2 and address 18.
 	''' </summary>
-	Private Sub cmdAQ2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton2.Click
+	Private Sub cmdAQ2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ2.Click
         Me.Cursor = Cursors.WaitCursor
 23340:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -97,7 +97,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Same steps with index 3 and address 19.
 	''' </summary>
-	Private Sub cmdAQ3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton3.Click
+	Private Sub cmdAQ3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ3.Click
         Me.Cursor = Cursors.WaitCursor
 23380:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -124,7 +124,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Same steps with index 4 and address 20.
 	''' </summary>
-	Private Sub cmdAQ4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton4.Click
+	Private Sub cmdAQ4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ4.Click
         Me.Cursor = Cursors.WaitCursor
 23420:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -151,7 +151,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Same steps with index 5 and address 21.
 	''' </summary>
-	Private Sub cmdAQ5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QueryButton5.Click
+	Private Sub cmdAQ5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ5.Click
         Me.Cursor = Cursors.WaitCursor
 23460:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -335,7 +335,7 @@ Partial Public Class ModuleSettingsForm4
 	''' Frequency for AQ0. Only channels 0 to 3 have a frequency button, read from txtAQ0PF to
 	''' txtAQ3PF.
 	''' </summary>
-	Private Sub cmdAQ0PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton0.Click
+	Private Sub cmdAQ0PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ0PF.Click
 23740:    Me.Cursor = Cursors.WaitCursor
 23750:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -363,7 +363,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Frequency for AQ1: index 17, address 1425, range 10 to 10000.
 	''' </summary>
-	Private Sub cmdAQ1PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton1.Click
+	Private Sub cmdAQ1PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ1PF.Click
 23790:    Me.Cursor = Cursors.WaitCursor
 23800:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -388,7 +388,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Frequency for AQ2: index 18, address 1426, range 10 to 10000.
 	''' </summary>
-	Private Sub cmdAQ2PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton2.Click
+	Private Sub cmdAQ2PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ2PF.Click
 23840:    Me.Cursor = Cursors.WaitCursor
 23850:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)
@@ -413,7 +413,7 @@ Partial Public Class ModuleSettingsForm4
 	''' <summary>
 	''' Frequency for AQ3: index 19, address 1427, range 10 to 10000.
 	''' </summary>
-	Private Sub cmdAQ3PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton3.Click
+	Private Sub cmdAQ3PF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAQ3PF.Click
 23890:    Me.Cursor = Cursors.WaitCursor
 23900:    If g_strErrMessage <> "OK" Then
             Threading.Thread.Sleep(10)

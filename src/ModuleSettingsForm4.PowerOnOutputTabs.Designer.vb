@@ -180,7 +180,7 @@ Partial Class ModuleSettingsForm4
         '
         Me.TabSubPOAO.Controls.Add(Me.TabAQPOAO)
         Me.TabSubPOAO.Controls.Add(Me.TabPAPOAO)
-        Me.TabSubPOAO.Controls.Add(Me.SectionTwoTab)
+        Me.TabSubPOAO.Controls.Add(Me.TabPFPOAO)
         Me.TabSubPOAO.Controls.Add(Me.TabPRPOAO)
         Me.TabSubPOAO.Controls.Add(Me.TabABAPOAO)
         Me.TabSubPOAO.Controls.Add(Me.TabABFPOAO)
@@ -367,28 +367,28 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ1PAPOAO.Text = "AQ1"
         Me.lblAQ1PAPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoTab
+        'TabPFPOAO
         '
-        Me.SectionTwoTab.BackColor = System.Drawing.SystemColors.Control
-        Me.SectionTwoTab.Controls.Add(Me.lblPFPOAO_Title)
-        Me.SectionTwoTab.Controls.Add(Me.lblPFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ5PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ4PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ3PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ2PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ1PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.txtAQ0PFPOAO)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel4)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel5)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel2)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel3)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel0)
-        Me.SectionTwoTab.Controls.Add(Me.SectionTwoLabel1)
-        Me.SectionTwoTab.Location = New System.Drawing.Point(4, 23)
-        Me.SectionTwoTab.Name = "SectionTwoTab"
-        Me.SectionTwoTab.Size = New System.Drawing.Size(402, 103)
-        Me.SectionTwoTab.TabIndex = 5
-        Me.SectionTwoTab.Text = "PWM Frequency"
+        Me.TabPFPOAO.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPFPOAO.Controls.Add(Me.lblPFPOAO_Title)
+        Me.TabPFPOAO.Controls.Add(Me.lblPFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ5PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ4PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ3PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ2PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ1PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.txtAQ0PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ4PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ5PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ2PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ3PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ0PFPOAO)
+        Me.TabPFPOAO.Controls.Add(Me.lblAQ1PFPOAO)
+        Me.TabPFPOAO.Location = New System.Drawing.Point(4, 23)
+        Me.TabPFPOAO.Name = "SectionTwoTab"
+        Me.TabPFPOAO.Size = New System.Drawing.Size(402, 103)
+        Me.TabPFPOAO.TabIndex = 5
+        Me.TabPFPOAO.Text = "PWM Frequency"
         '
         'lblPFPOAO_Title
         '
@@ -413,71 +413,71 @@ Partial Class ModuleSettingsForm4
         Me.lblPFPOAO.Text = "(10000.00 Hz) [0.05ms/pulse]"
         Me.lblPFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'SectionTwoLabel4
+        'lblAQ4PFPOAO
         '
-        Me.SectionTwoLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel4.Location = New System.Drawing.Point(152, 43)
-        Me.SectionTwoLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel4.Name = "SectionTwoLabel4"
-        Me.SectionTwoLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel4.TabIndex = 251
-        Me.SectionTwoLabel4.Text = "AQ4"
-        Me.SectionTwoLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PFPOAO.Location = New System.Drawing.Point(152, 43)
+        Me.lblAQ4PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PFPOAO.Name = "SectionTwoLabel4"
+        Me.lblAQ4PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PFPOAO.TabIndex = 251
+        Me.lblAQ4PFPOAO.Text = "AQ4"
+        Me.lblAQ4PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoLabel5
+        'lblAQ5PFPOAO
         '
-        Me.SectionTwoLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel5.Location = New System.Drawing.Point(252, 43)
-        Me.SectionTwoLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel5.Name = "SectionTwoLabel5"
-        Me.SectionTwoLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel5.TabIndex = 250
-        Me.SectionTwoLabel5.Text = "AQ5"
-        Me.SectionTwoLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PFPOAO.Location = New System.Drawing.Point(252, 43)
+        Me.lblAQ5PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PFPOAO.Name = "SectionTwoLabel5"
+        Me.lblAQ5PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PFPOAO.TabIndex = 250
+        Me.lblAQ5PFPOAO.Text = "AQ5"
+        Me.lblAQ5PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoLabel2
+        'lblAQ2PFPOAO
         '
-        Me.SectionTwoLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel2.Location = New System.Drawing.Point(252, 17)
-        Me.SectionTwoLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel2.Name = "SectionTwoLabel2"
-        Me.SectionTwoLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel2.TabIndex = 249
-        Me.SectionTwoLabel2.Text = "AQ2"
-        Me.SectionTwoLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PFPOAO.Location = New System.Drawing.Point(252, 17)
+        Me.lblAQ2PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PFPOAO.Name = "SectionTwoLabel2"
+        Me.lblAQ2PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PFPOAO.TabIndex = 249
+        Me.lblAQ2PFPOAO.Text = "AQ2"
+        Me.lblAQ2PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoLabel3
+        'lblAQ3PFPOAO
         '
-        Me.SectionTwoLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel3.Location = New System.Drawing.Point(52, 43)
-        Me.SectionTwoLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel3.Name = "SectionTwoLabel3"
-        Me.SectionTwoLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel3.TabIndex = 248
-        Me.SectionTwoLabel3.Text = "AQ3"
-        Me.SectionTwoLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PFPOAO.Location = New System.Drawing.Point(52, 43)
+        Me.lblAQ3PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PFPOAO.Name = "SectionTwoLabel3"
+        Me.lblAQ3PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PFPOAO.TabIndex = 248
+        Me.lblAQ3PFPOAO.Text = "AQ3"
+        Me.lblAQ3PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoLabel0
+        'lblAQ0PFPOAO
         '
-        Me.SectionTwoLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel0.Location = New System.Drawing.Point(52, 17)
-        Me.SectionTwoLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel0.Name = "SectionTwoLabel0"
-        Me.SectionTwoLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel0.TabIndex = 247
-        Me.SectionTwoLabel0.Text = "AQ0"
-        Me.SectionTwoLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PFPOAO.Location = New System.Drawing.Point(52, 17)
+        Me.lblAQ0PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PFPOAO.Name = "SectionTwoLabel0"
+        Me.lblAQ0PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PFPOAO.TabIndex = 247
+        Me.lblAQ0PFPOAO.Text = "AQ0"
+        Me.lblAQ0PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionTwoLabel1
+        'lblAQ1PFPOAO
         '
-        Me.SectionTwoLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionTwoLabel1.Location = New System.Drawing.Point(152, 17)
-        Me.SectionTwoLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionTwoLabel1.Name = "SectionTwoLabel1"
-        Me.SectionTwoLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.SectionTwoLabel1.TabIndex = 246
-        Me.SectionTwoLabel1.Text = "AQ1"
-        Me.SectionTwoLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PFPOAO.Location = New System.Drawing.Point(152, 17)
+        Me.lblAQ1PFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PFPOAO.Name = "SectionTwoLabel1"
+        Me.lblAQ1PFPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PFPOAO.TabIndex = 246
+        Me.lblAQ1PFPOAO.Text = "AQ1"
+        Me.lblAQ1PFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabPRPOAO
         '
@@ -494,12 +494,12 @@ Partial Class ModuleSettingsForm4
         Me.TabPRPOAO.Controls.Add(Me.txtAQ2PRPOAO)
         Me.TabPRPOAO.Controls.Add(Me.txtAQ1PRPOAO)
         Me.TabPRPOAO.Controls.Add(Me.txtAQ0PRPOAO)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel4)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel5)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel2)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel3)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel0)
-        Me.TabPRPOAO.Controls.Add(Me.SectionThreeLabel1)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ4PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ5PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ2PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ3PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ0PRPOAO)
+        Me.TabPRPOAO.Controls.Add(Me.lblAQ1PRPOAO)
         Me.TabPRPOAO.Location = New System.Drawing.Point(4, 23)
         Me.TabPRPOAO.Name = "TabPRPOAO"
         Me.TabPRPOAO.Size = New System.Drawing.Size(402, 103)
@@ -578,71 +578,71 @@ Partial Class ModuleSettingsForm4
         Me.lblAQ0PRPOAO_percent.Text = "%"
         Me.lblAQ0PRPOAO_percent.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel4
+        'lblAQ4PRPOAO
         '
-        Me.SectionThreeLabel4.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel4.Location = New System.Drawing.Point(152, 53)
-        Me.SectionThreeLabel4.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel4.Name = "SectionThreeLabel4"
-        Me.SectionThreeLabel4.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel4.TabIndex = 251
-        Me.SectionThreeLabel4.Text = "AQ4"
-        Me.SectionThreeLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ4PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ4PRPOAO.Location = New System.Drawing.Point(152, 53)
+        Me.lblAQ4PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ4PRPOAO.Name = "SectionThreeLabel4"
+        Me.lblAQ4PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ4PRPOAO.TabIndex = 251
+        Me.lblAQ4PRPOAO.Text = "AQ4"
+        Me.lblAQ4PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel5
+        'lblAQ5PRPOAO
         '
-        Me.SectionThreeLabel5.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel5.Location = New System.Drawing.Point(252, 53)
-        Me.SectionThreeLabel5.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel5.Name = "SectionThreeLabel5"
-        Me.SectionThreeLabel5.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel5.TabIndex = 250
-        Me.SectionThreeLabel5.Text = "AQ5"
-        Me.SectionThreeLabel5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ5PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ5PRPOAO.Location = New System.Drawing.Point(252, 53)
+        Me.lblAQ5PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ5PRPOAO.Name = "SectionThreeLabel5"
+        Me.lblAQ5PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ5PRPOAO.TabIndex = 250
+        Me.lblAQ5PRPOAO.Text = "AQ5"
+        Me.lblAQ5PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel2
+        'lblAQ2PRPOAO
         '
-        Me.SectionThreeLabel2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel2.Location = New System.Drawing.Point(252, 27)
-        Me.SectionThreeLabel2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel2.Name = "SectionThreeLabel2"
-        Me.SectionThreeLabel2.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel2.TabIndex = 249
-        Me.SectionThreeLabel2.Text = "AQ2"
-        Me.SectionThreeLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2PRPOAO.Location = New System.Drawing.Point(252, 27)
+        Me.lblAQ2PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2PRPOAO.Name = "SectionThreeLabel2"
+        Me.lblAQ2PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ2PRPOAO.TabIndex = 249
+        Me.lblAQ2PRPOAO.Text = "AQ2"
+        Me.lblAQ2PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel3
+        'lblAQ3PRPOAO
         '
-        Me.SectionThreeLabel3.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel3.Location = New System.Drawing.Point(52, 53)
-        Me.SectionThreeLabel3.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel3.Name = "SectionThreeLabel3"
-        Me.SectionThreeLabel3.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel3.TabIndex = 248
-        Me.SectionThreeLabel3.Text = "AQ3"
-        Me.SectionThreeLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ3PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ3PRPOAO.Location = New System.Drawing.Point(52, 53)
+        Me.lblAQ3PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ3PRPOAO.Name = "SectionThreeLabel3"
+        Me.lblAQ3PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ3PRPOAO.TabIndex = 248
+        Me.lblAQ3PRPOAO.Text = "AQ3"
+        Me.lblAQ3PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel0
+        'lblAQ0PRPOAO
         '
-        Me.SectionThreeLabel0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel0.Location = New System.Drawing.Point(52, 27)
-        Me.SectionThreeLabel0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel0.Name = "SectionThreeLabel0"
-        Me.SectionThreeLabel0.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel0.TabIndex = 247
-        Me.SectionThreeLabel0.Text = "AQ0"
-        Me.SectionThreeLabel0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0PRPOAO.Location = New System.Drawing.Point(52, 27)
+        Me.lblAQ0PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0PRPOAO.Name = "SectionThreeLabel0"
+        Me.lblAQ0PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ0PRPOAO.TabIndex = 247
+        Me.lblAQ0PRPOAO.Text = "AQ0"
+        Me.lblAQ0PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SectionThreeLabel1
+        'lblAQ1PRPOAO
         '
-        Me.SectionThreeLabel1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SectionThreeLabel1.Location = New System.Drawing.Point(152, 27)
-        Me.SectionThreeLabel1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SectionThreeLabel1.Name = "SectionThreeLabel1"
-        Me.SectionThreeLabel1.Size = New System.Drawing.Size(29, 14)
-        Me.SectionThreeLabel1.TabIndex = 246
-        Me.SectionThreeLabel1.Text = "AQ1"
-        Me.SectionThreeLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1PRPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1PRPOAO.Location = New System.Drawing.Point(152, 27)
+        Me.lblAQ1PRPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1PRPOAO.Name = "SectionThreeLabel1"
+        Me.lblAQ1PRPOAO.Size = New System.Drawing.Size(29, 14)
+        Me.lblAQ1PRPOAO.TabIndex = 246
+        Me.lblAQ1PRPOAO.Text = "AQ1"
+        Me.lblAQ1PRPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabABAPOAO
         '
@@ -700,9 +700,9 @@ Partial Class ModuleSettingsForm4
         Me.TabABFPOAO.Controls.Add(Me.txtAQ2ABFPOAO)
         Me.TabABFPOAO.Controls.Add(Me.txtAQ1ABFPOAO)
         Me.TabABFPOAO.Controls.Add(Me.txtAQ0ABFPOAO)
-        Me.TabABFPOAO.Controls.Add(Me.SecondaryLabelAq2)
-        Me.TabABFPOAO.Controls.Add(Me.SecondaryLabelAq0)
-        Me.TabABFPOAO.Controls.Add(Me.SecondaryLabelAq1)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ2ABFPOAO)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ0ABFPOAO)
+        Me.TabABFPOAO.Controls.Add(Me.lblAQ1ABFPOAO)
         Me.TabABFPOAO.Location = New System.Drawing.Point(4, 23)
         Me.TabABFPOAO.Name = "TabABFPOAO"
         Me.TabABFPOAO.Size = New System.Drawing.Size(402, 103)
@@ -733,38 +733,38 @@ Partial Class ModuleSettingsForm4
         Me.lblABFPOAO.Text = "(10000.00 Hz) [0.05ms/pulse]"
         Me.lblABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'SecondaryLabelAq2
+        'lblAQ2ABFPOAO
         '
-        Me.SecondaryLabelAq2.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabelAq2.Location = New System.Drawing.Point(54, 43)
-        Me.SecondaryLabelAq2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabelAq2.Name = "SecondaryLabelAq2"
-        Me.SecondaryLabelAq2.Size = New System.Drawing.Size(65, 14)
-        Me.SecondaryLabelAq2.TabIndex = 265
-        Me.SecondaryLabelAq2.Text = "AB-Phase 2"
-        Me.SecondaryLabelAq2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ2ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ2ABFPOAO.Location = New System.Drawing.Point(54, 43)
+        Me.lblAQ2ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ2ABFPOAO.Name = "SecondaryLabelAq2"
+        Me.lblAQ2ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ2ABFPOAO.TabIndex = 265
+        Me.lblAQ2ABFPOAO.Text = "AB-Phase 2"
+        Me.lblAQ2ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabelAq0
+        'lblAQ0ABFPOAO
         '
-        Me.SecondaryLabelAq0.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabelAq0.Location = New System.Drawing.Point(54, 17)
-        Me.SecondaryLabelAq0.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabelAq0.Name = "SecondaryLabelAq0"
-        Me.SecondaryLabelAq0.Size = New System.Drawing.Size(65, 14)
-        Me.SecondaryLabelAq0.TabIndex = 263
-        Me.SecondaryLabelAq0.Text = "AB-Phase 0"
-        Me.SecondaryLabelAq0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ0ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ0ABFPOAO.Location = New System.Drawing.Point(54, 17)
+        Me.lblAQ0ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ0ABFPOAO.Name = "SecondaryLabelAq0"
+        Me.lblAQ0ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ0ABFPOAO.TabIndex = 263
+        Me.lblAQ0ABFPOAO.Text = "AB-Phase 0"
+        Me.lblAQ0ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SecondaryLabelAq1
+        'lblAQ1ABFPOAO
         '
-        Me.SecondaryLabelAq1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.SecondaryLabelAq1.Location = New System.Drawing.Point(195, 17)
-        Me.SecondaryLabelAq1.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SecondaryLabelAq1.Name = "SecondaryLabelAq1"
-        Me.SecondaryLabelAq1.Size = New System.Drawing.Size(65, 14)
-        Me.SecondaryLabelAq1.TabIndex = 262
-        Me.SecondaryLabelAq1.Text = "AB-Phase 1"
-        Me.SecondaryLabelAq1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAQ1ABFPOAO.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.lblAQ1ABFPOAO.Location = New System.Drawing.Point(195, 17)
+        Me.lblAQ1ABFPOAO.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lblAQ1ABFPOAO.Name = "SecondaryLabelAq1"
+        Me.lblAQ1ABFPOAO.Size = New System.Drawing.Size(65, 14)
+        Me.lblAQ1ABFPOAO.TabIndex = 262
+        Me.lblAQ1ABFPOAO.Text = "AB-Phase 1"
+        Me.lblAQ1ABFPOAO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TabABDPOAO
         '

@@ -156,7 +156,7 @@ Partial Public Class ModuleSettingsForm4
         txtAQ4PFPOAO.Text = Val(txtAQ4PFPOAO.Text)
         txtAQ5PFPOAO.Text = Val(txtAQ5PFPOAO.Text)
         If (Val(txtAQ0PFPOAO.Text) < 10 Or Val(txtAQ0PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ0PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
@@ -165,7 +165,7 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         If (Val(txtAQ1PFPOAO.Text) < 10 Or Val(txtAQ1PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ1PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
@@ -174,7 +174,7 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         If (Val(txtAQ2PFPOAO.Text) < 10 Or Val(txtAQ2PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ2PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
@@ -183,7 +183,7 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         If (Val(txtAQ3PFPOAO.Text) < 10 Or Val(txtAQ3PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ3PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
@@ -192,7 +192,7 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         If (Val(txtAQ4PFPOAO.Text) < 10 Or Val(txtAQ4PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ4PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
@@ -201,7 +201,7 @@ Partial Public Class ModuleSettingsForm4
         End If
 
         If (Val(txtAQ5PFPOAO.Text) < 10 Or Val(txtAQ5PFPOAO.Text) > 10000) Then
-            TabSubPOAO.SelectedTab = SectionTwoTab
+            TabSubPOAO.SelectedTab = TabPFPOAO
             txtAQ5PFPOAO.Focus()
             MsgBox(LoadLangString("9034") & " 10 ~ 10000" & Space(6), vbExclamation + vbOKOnly, "DRADETO")
             Me.Cursor = Cursors.Default
