@@ -27,10 +27,10 @@ Partial Class frmMain
     Friend WithEvents ToolbarSearchStop As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuItemSearchStop As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TimerMsgLog As System.Windows.Forms.Timer
-    Friend WithEvents StatusLabel1069 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel1068 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel1058 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel1057 As System.Windows.Forms.Label
+    Friend WithEvents lbl_1069 As System.Windows.Forms.Label
+    Friend WithEvents lbl_1068 As System.Windows.Forms.Label
+    Friend WithEvents lbl_1058 As System.Windows.Forms.Label
+    Friend WithEvents lbl_1057 As System.Windows.Forms.Label
     Friend WithEvents TabAQType As System.Windows.Forms.TabPage
     Friend WithEvents cboAQType0 As System.Windows.Forms.ComboBox
     Friend WithEvents lblAQType1 As System.Windows.Forms.Label
@@ -39,12 +39,12 @@ Partial Class frmMain
     Friend WithEvents cmdUpdateAQType As System.Windows.Forms.Button
     Friend WithEvents cmdRestoreAQType As System.Windows.Forms.Button
     Friend WithEvents cmdAnaloInfo3 As System.Windows.Forms.Button
-    Friend WithEvents StatusLabel2189 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel2188 As System.Windows.Forms.Label
+    Friend WithEvents lbl_2189 As System.Windows.Forms.Label
+    Friend WithEvents lbl_2188 As System.Windows.Forms.Label
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItemContents_CHT As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StatusLabel5189 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel5188 As System.Windows.Forms.Label
+    Friend WithEvents lbl_5189 As System.Windows.Forms.Label
+    Friend WithEvents lbl_5188 As System.Windows.Forms.Label
     Friend WithEvents TabControlButton As System.Windows.Forms.TabPage
     Friend WithEvents lblRFSettings52 As System.Windows.Forms.Label
     Friend WithEvents lblRFSettings51 As System.Windows.Forms.Label
@@ -55,8 +55,8 @@ Partial Class frmMain
     Friend WithEvents cmdRFButtonUpdate As System.Windows.Forms.Button
     Friend WithEvents optRunWithoutButton As System.Windows.Forms.RadioButton
     Friend WithEvents optRunWithButton As System.Windows.Forms.RadioButton
-    Friend WithEvents StatusLabel6189 As System.Windows.Forms.Label
-    Friend WithEvents StatusLabel6188 As System.Windows.Forms.Label
+    Friend WithEvents lbl_6189 As System.Windows.Forms.Label
+    Friend WithEvents lbl_6188 As System.Windows.Forms.Label
     Friend WithEvents MenuItemLanguage As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItemEng As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItemCHS As System.Windows.Forms.ToolStripMenuItem

@@ -550,7 +550,7 @@ Partial Class frmMain
         Me.GridControllerCOM.AllowUserToResizeRows = False
         Me.GridControllerCOM.BackgroundColor = System.Drawing.Color.White
         Me.GridControllerCOM.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridControllerCOM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ComColumn, Me.C1, Me.C2, Me.GridTextColumn, Me.C4, Me.C5, Me.C6, Me.C7, Me.C8, Me.C9, Me.NameColumn, Me.CodeColumn})
+        Me.GridControllerCOM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ComColumn, Me.C1, Me.C2, Me.C3, Me.C4, Me.C5, Me.C6, Me.C7, Me.C8, Me.C9, Me.C10, Me.C11})
         Me.GridControllerCOM.GridColor = System.Drawing.Color.White
         Me.GridControllerCOM.Location = New System.Drawing.Point(13, 196)
         Me.GridControllerCOM.Margin = New System.Windows.Forms.Padding(2)
@@ -595,14 +595,14 @@ Partial Class frmMain
         Me.C2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.C2.Width = 59
         '
-        'GridTextColumn
+        'C3
         '
-        Me.GridTextColumn.HeaderText = "ID"
-        Me.GridTextColumn.Name = "C3"
-        Me.GridTextColumn.ReadOnly = True
-        Me.GridTextColumn.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.GridTextColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.GridTextColumn.Width = 36
+        Me.C3.HeaderText = "ID"
+        Me.C3.Name = "C3"
+        Me.C3.ReadOnly = True
+        Me.C3.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C3.Width = 36
         '
         'C4
         '
@@ -658,23 +658,23 @@ Partial Class frmMain
         Me.C9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.C9.Width = 68
         '
-        'NameColumn
+        'C10
         '
-        Me.NameColumn.HeaderText = "Register Index"
-        Me.NameColumn.Name = "C10"
-        Me.NameColumn.ReadOnly = True
-        Me.NameColumn.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.NameColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.NameColumn.Width = 95
+        Me.C10.HeaderText = "Register Index"
+        Me.C10.Name = "C10"
+        Me.C10.ReadOnly = True
+        Me.C10.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C10.Width = 95
         '
-        'CodeColumn
+        'C11
         '
-        Me.CodeColumn.HeaderText = "Status"
-        Me.CodeColumn.Name = "C11"
-        Me.CodeColumn.ReadOnly = True
-        Me.CodeColumn.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CodeColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CodeColumn.Width = 50
+        Me.C11.HeaderText = "Status"
+        Me.C11.Name = "C11"
+        Me.C11.ReadOnly = True
+        Me.C11.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C11.Width = 50
         '
         'grpTimeSwitch
         '

@@ -45,37 +45,37 @@ Partial Class frmMain
         Me.TreeView1 = New System.Windows.Forms.TreeView
         Me.Image21 = New System.Windows.Forms.ImageList(Me.components)
         Me.lblSupport = New System.Windows.Forms.Label
-        Me.SeriesModulesLabel = New System.Windows.Forms.Label
+        Me.lbl_1000 = New System.Windows.Forms.Label
         Me.picRoot = New System.Windows.Forms.Panel
         Me.lbl_5191 = New System.Windows.Forms.Label
         Me.lbl_5290 = New System.Windows.Forms.Label
         Me.lbl_5190 = New System.Windows.Forms.Label
-        Me.StatusLabelOne = New System.Windows.Forms.Label
-        Me.StatusLabelTwo = New System.Windows.Forms.Label
-        Me.ModbusLabel = New System.Windows.Forms.Label
-        Me.StatusLabel6189 = New System.Windows.Forms.Label
-        Me.StatusLabel6188 = New System.Windows.Forms.Label
-        Me.StatusLabel5189 = New System.Windows.Forms.Label
-        Me.StatusLabel5188 = New System.Windows.Forms.Label
-        Me.StatusLabel2189 = New System.Windows.Forms.Label
-        Me.StatusLabel2188 = New System.Windows.Forms.Label
-        Me.StatusLabel1069 = New System.Windows.Forms.Label
-        Me.StatusLabel1068 = New System.Windows.Forms.Label
-        Me.StatusLabel1058 = New System.Windows.Forms.Label
-        Me.StatusLabel1057 = New System.Windows.Forms.Label
+        Me.lbl_5289 = New System.Windows.Forms.Label
+        Me.lbl_5288 = New System.Windows.Forms.Label
+        Me.lbl_3450 = New System.Windows.Forms.Label
+        Me.lbl_6189 = New System.Windows.Forms.Label
+        Me.lbl_6188 = New System.Windows.Forms.Label
+        Me.lbl_5189 = New System.Windows.Forms.Label
+        Me.lbl_5188 = New System.Windows.Forms.Label
+        Me.lbl_2189 = New System.Windows.Forms.Label
+        Me.lbl_2188 = New System.Windows.Forms.Label
+        Me.lbl_1069 = New System.Windows.Forms.Label
+        Me.lbl_1068 = New System.Windows.Forms.Label
+        Me.lbl_1058 = New System.Windows.Forms.Label
+        Me.lbl_1057 = New System.Windows.Forms.Label
         Me.Model1010Label = New System.Windows.Forms.Label
         Me.Model1189Label = New System.Windows.Forms.Label
         Me.Model1188Label = New System.Windows.Forms.Label
         Me.lbl_Controller = New System.Windows.Forms.Label
         Me.Model3016ULabel = New System.Windows.Forms.Label
-        Me.WriteStatusLabel = New System.Windows.Forms.Label
-        Me.WriteCountLabel = New System.Windows.Forms.Label
+        Me.lbl_4848 = New System.Windows.Forms.Label
+        Me.lbl_4000 = New System.Windows.Forms.Label
         Me.OSLabel = New System.Windows.Forms.Label
-        Me.TimeoutValueLabel = New System.Windows.Forms.Label
-        Me.TimeoutUnitLabel = New System.Windows.Forms.Label
-        Me.TopStatusLabel = New System.Windows.Forms.Label
-        Me.TopValueLabel = New System.Windows.Forms.Label
-        Me.TopLabel = New System.Windows.Forms.Label
+        Me.lbl_3016 = New System.Windows.Forms.Label
+        Me.lbl_3000 = New System.Windows.Forms.Label
+        Me.lbl_1055S = New System.Windows.Forms.Label
+        Me.lbl_1055 = New System.Windows.Forms.Label
+        Me.lbl_1060 = New System.Windows.Forms.Label
         Me.Model1051Label = New System.Windows.Forms.Label
         Me.picCOM = New System.Windows.Forms.Panel
         Me.grpDelay = New System.Windows.Forms.GroupBox
@@ -485,15 +485,15 @@ Partial Class frmMain
         Me.ComColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C2 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.GridTextColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.C3 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C4 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C5 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C6 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C7 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C8 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.C9 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.NameColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.CodeColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.C10 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.C11 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.grpTimeSwitch = New System.Windows.Forms.GroupBox
         Me.txtWriteIn = New System.Windows.Forms.TextBox
         Me.Label58 = New System.Windows.Forms.Label
@@ -567,20 +567,20 @@ Partial Class frmMain
         Me.Label144 = New System.Windows.Forms.Label
         Me.cmdDetailedDesc = New System.Windows.Forms.Button
         Me.GridMonitorAll = New System.Windows.Forms.DataGridView
-        Me.SelectColumn = New System.Windows.Forms.DataGridViewCheckBoxColumn
-        Me.ValueColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn10 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn12 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ValueColumn13 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M0 = New System.Windows.Forms.DataGridViewCheckBoxColumn
+        Me.M1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M5 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M6 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M7 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M8 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M9 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M10 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M11 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M12 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.M13 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.cmdDataBase = New System.Windows.Forms.Button
         Me.picNone = New System.Windows.Forms.Panel
         Me.lblMessage = New System.Windows.Forms.Label
@@ -1020,16 +1020,16 @@ Partial Class frmMain
         Me.lblSupport.TabIndex = 15
         Me.lblSupport.Text = "Support the following controllers, modules and time switches"
         '
-        'SeriesModulesLabel
+        'lbl_1000
         '
-        Me.SeriesModulesLabel.AutoSize = True
-        Me.SeriesModulesLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.SeriesModulesLabel.Location = New System.Drawing.Point(30, 205)
-        Me.SeriesModulesLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.SeriesModulesLabel.Name = "lbl_1000"
-        Me.SeriesModulesLabel.Size = New System.Drawing.Size(124, 15)
-        Me.SeriesModulesLabel.TabIndex = 16
-        Me.SeriesModulesLabel.Text = "1000 Series Modules"
+        Me.lbl_1000.AutoSize = True
+        Me.lbl_1000.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1000.Location = New System.Drawing.Point(30, 205)
+        Me.lbl_1000.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1000.Name = "lbl_1000"
+        Me.lbl_1000.Size = New System.Drawing.Size(124, 15)
+        Me.lbl_1000.TabIndex = 16
+        Me.lbl_1000.Text = "1000 Series Modules"
         '
         'picRoot
         '
@@ -1037,31 +1037,31 @@ Partial Class frmMain
         Me.picRoot.Controls.Add(Me.lbl_5191)
         Me.picRoot.Controls.Add(Me.lbl_5290)
         Me.picRoot.Controls.Add(Me.lbl_5190)
-        Me.picRoot.Controls.Add(Me.StatusLabelOne)
-        Me.picRoot.Controls.Add(Me.StatusLabelTwo)
-        Me.picRoot.Controls.Add(Me.ModbusLabel)
-        Me.picRoot.Controls.Add(Me.StatusLabel6189)
-        Me.picRoot.Controls.Add(Me.StatusLabel6188)
-        Me.picRoot.Controls.Add(Me.StatusLabel5189)
-        Me.picRoot.Controls.Add(Me.StatusLabel5188)
-        Me.picRoot.Controls.Add(Me.StatusLabel2189)
-        Me.picRoot.Controls.Add(Me.StatusLabel2188)
-        Me.picRoot.Controls.Add(Me.StatusLabel1069)
-        Me.picRoot.Controls.Add(Me.StatusLabel1068)
-        Me.picRoot.Controls.Add(Me.StatusLabel1058)
-        Me.picRoot.Controls.Add(Me.StatusLabel1057)
+        Me.picRoot.Controls.Add(Me.lbl_5289)
+        Me.picRoot.Controls.Add(Me.lbl_5288)
+        Me.picRoot.Controls.Add(Me.lbl_3450)
+        Me.picRoot.Controls.Add(Me.lbl_6189)
+        Me.picRoot.Controls.Add(Me.lbl_6188)
+        Me.picRoot.Controls.Add(Me.lbl_5189)
+        Me.picRoot.Controls.Add(Me.lbl_5188)
+        Me.picRoot.Controls.Add(Me.lbl_2189)
+        Me.picRoot.Controls.Add(Me.lbl_2188)
+        Me.picRoot.Controls.Add(Me.lbl_1069)
+        Me.picRoot.Controls.Add(Me.lbl_1068)
+        Me.picRoot.Controls.Add(Me.lbl_1058)
+        Me.picRoot.Controls.Add(Me.lbl_1057)
         Me.picRoot.Controls.Add(Me.Model1010Label)
         Me.picRoot.Controls.Add(Me.Model1189Label)
         Me.picRoot.Controls.Add(Me.Model1188Label)
         Me.picRoot.Controls.Add(Me.lbl_Controller)
         Me.picRoot.Controls.Add(Me.Model3016ULabel)
-        Me.picRoot.Controls.Add(Me.WriteStatusLabel)
-        Me.picRoot.Controls.Add(Me.WriteCountLabel)
+        Me.picRoot.Controls.Add(Me.lbl_4848)
+        Me.picRoot.Controls.Add(Me.lbl_4000)
         Me.picRoot.Controls.Add(Me.OSLabel)
-        Me.picRoot.Controls.Add(Me.TimeoutValueLabel)
-        Me.picRoot.Controls.Add(Me.TimeoutUnitLabel)
-        Me.picRoot.Controls.Add(Me.TopStatusLabel)
-        Me.picRoot.Controls.Add(Me.TopValueLabel)
+        Me.picRoot.Controls.Add(Me.lbl_3016)
+        Me.picRoot.Controls.Add(Me.lbl_3000)
+        Me.picRoot.Controls.Add(Me.lbl_1055S)
+        Me.picRoot.Controls.Add(Me.lbl_1055)
         Me.InitializeComponentPart2()
         Me.InitializeComponentPart3()
         Me.InitializeComponentPart4()

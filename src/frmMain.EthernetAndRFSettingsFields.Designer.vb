@@ -25,7 +25,7 @@ Partial Class frmMain
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents chkModbusE1 As System.Windows.Forms.CheckBox
     Friend WithEvents chkModbusE0 As System.Windows.Forms.CheckBox
-    Friend WithEvents ModbusLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl_3450 As System.Windows.Forms.Label
     Friend WithEvents TabRFSettings As System.Windows.Forms.TabPage
     Friend WithEvents lblRFPower As System.Windows.Forms.Label
     Friend WithEvents txtRFPower As System.Windows.Forms.TextBox
@@ -51,8 +51,8 @@ Partial Class frmMain
     Friend WithEvents txtPortRx As System.Windows.Forms.TextBox
     Friend WithEvents lblRx As System.Windows.Forms.Label
     Friend WithEvents lblTx As System.Windows.Forms.Label
-    Friend WithEvents StatusLabelOne As System.Windows.Forms.Label
-    Friend WithEvents StatusLabelTwo As System.Windows.Forms.Label
+    Friend WithEvents lbl_5289 As System.Windows.Forms.Label
+    Friend WithEvents lbl_5288 As System.Windows.Forms.Label
     Friend WithEvents cmdWiFiSettings As System.Windows.Forms.Button
     Friend WithEvents txtIP4 As System.Windows.Forms.TextBox
 End Class

@@ -1,22 +1,22 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents NameColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CodeColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SelectColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents ValueColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ValueColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M0 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents M1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents M13 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TabControlMode As System.Windows.Forms.TabPage
     Friend WithEvents TabIDCode As System.Windows.Forms.TabPage
     Friend WithEvents txtIDCode3 As System.Windows.Forms.TextBox

@@ -476,7 +476,7 @@ Validation:
         TreeView1.Enabled = True : TimerSearch1188.Enabled = True : TimerDisplay.Enabled = True
     End Sub
 
-    Private Sub lbl_1057_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1057.Click
+    Private Sub lbl_1057_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_1057.Click
         Dim sHelpFile As String
 
         ' The help file is looked up in the application folder, and the topic path is given inside
@@ -485,21 +485,21 @@ Validation:
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1058_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1058.Click
+    Private Sub lbl_1058_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_1058.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1068_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1068.Click
+    Private Sub lbl_1068_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_1068.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"
         Help.ShowHelp(Me, sHelpFile, sHelpFile & "::/Specifications/AR1057586869.jpg")
     End Sub
 
-    Private Sub lbl_1069_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusLabel1069.Click
+    Private Sub lbl_1069_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_1069.Click
         Dim sHelpFile As String
 
         sHelpFile = Application.StartupPath & "\Help.chm"

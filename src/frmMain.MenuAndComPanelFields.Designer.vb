@@ -30,7 +30,7 @@ Partial Class frmMain
     Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
     Friend WithEvents Image21 As System.Windows.Forms.ImageList
     Friend WithEvents lblSupport As System.Windows.Forms.Label
-    Friend WithEvents SeriesModulesLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl_1000 As System.Windows.Forms.Label
     Friend WithEvents picRoot As System.Windows.Forms.Panel
     Friend WithEvents picCOM As System.Windows.Forms.Panel
     Friend WithEvents grpModbus As System.Windows.Forms.GroupBox

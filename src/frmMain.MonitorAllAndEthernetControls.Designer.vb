@@ -677,7 +677,7 @@ Partial Class frmMain
         Me.GridMonitorAll.AllowUserToResizeRows = False
         Me.GridMonitorAll.BackgroundColor = System.Drawing.Color.White
         Me.GridMonitorAll.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridMonitorAll.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SelectColumn, Me.ValueColumn1, Me.ValueColumn2, Me.ValueColumn3, Me.ValueColumn4, Me.ValueColumn5, Me.ValueColumn6, Me.ValueColumn7, Me.ValueColumn8, Me.ValueColumn9, Me.ValueColumn10, Me.ValueColumn11, Me.ValueColumn12, Me.ValueColumn13})
+        Me.GridMonitorAll.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.M0, Me.M1, Me.M2, Me.M3, Me.M4, Me.M5, Me.M6, Me.M7, Me.M8, Me.M9, Me.M10, Me.M11, Me.M12, Me.M13})
         Me.GridMonitorAll.GridColor = System.Drawing.Color.White
         Me.GridMonitorAll.Location = New System.Drawing.Point(5, 38)
         Me.GridMonitorAll.Margin = New System.Windows.Forms.Padding(2)
@@ -694,116 +694,116 @@ Partial Class frmMain
         Me.GridMonitorAll.TabIndex = 17
         Me.GridMonitorAll.TabStop = False
         '
-        'SelectColumn
+        'M0
         '
-        Me.SelectColumn.HeaderText = "DB"
-        Me.SelectColumn.Name = "M0"
-        Me.SelectColumn.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.SelectColumn.Width = 30
+        Me.M0.HeaderText = "DB"
+        Me.M0.Name = "M0"
+        Me.M0.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.M0.Width = 30
         '
-        'ValueColumn1
+        'M1
         '
-        Me.ValueColumn1.HeaderText = "ID"
-        Me.ValueColumn1.Name = "M1"
-        Me.ValueColumn1.ReadOnly = True
-        Me.ValueColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn1.Width = 35
+        Me.M1.HeaderText = "ID"
+        Me.M1.Name = "M1"
+        Me.M1.ReadOnly = True
+        Me.M1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M1.Width = 35
         '
-        'ValueColumn2
+        'M2
         '
-        Me.ValueColumn2.HeaderText = "Module"
-        Me.ValueColumn2.Name = "M2"
-        Me.ValueColumn2.ReadOnly = True
-        Me.ValueColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn2.Width = 55
+        Me.M2.HeaderText = "Module"
+        Me.M2.Name = "M2"
+        Me.M2.ReadOnly = True
+        Me.M2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M2.Width = 55
         '
-        'ValueColumn3
+        'M3
         '
-        Me.ValueColumn3.HeaderText = "Status"
-        Me.ValueColumn3.Name = "M3"
-        Me.ValueColumn3.ReadOnly = True
-        Me.ValueColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn3.Width = 90
+        Me.M3.HeaderText = "Status"
+        Me.M3.Name = "M3"
+        Me.M3.ReadOnly = True
+        Me.M3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M3.Width = 90
         '
-        'ValueColumn4
+        'M4
         '
-        Me.ValueColumn4.HeaderText = "Settings"
-        Me.ValueColumn4.Name = "M4"
-        Me.ValueColumn4.ReadOnly = True
-        Me.ValueColumn4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn4.Width = 90
+        Me.M4.HeaderText = "Settings"
+        Me.M4.Name = "M4"
+        Me.M4.ReadOnly = True
+        Me.M4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M4.Width = 90
         '
-        'ValueColumn5
+        'M5
         '
-        Me.ValueColumn5.HeaderText = "Protocol"
-        Me.ValueColumn5.Name = "M5"
-        Me.ValueColumn5.ReadOnly = True
-        Me.ValueColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn5.Width = 60
+        Me.M5.HeaderText = "Protocol"
+        Me.M5.Name = "M5"
+        Me.M5.ReadOnly = True
+        Me.M5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M5.Width = 60
         '
-        'ValueColumn6
+        'M6
         '
-        Me.ValueColumn6.HeaderText = "DI"
-        Me.ValueColumn6.Name = "M6"
-        Me.ValueColumn6.ReadOnly = True
-        Me.ValueColumn6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn6.Width = 30
+        Me.M6.HeaderText = "DI"
+        Me.M6.Name = "M6"
+        Me.M6.ReadOnly = True
+        Me.M6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M6.Width = 30
         '
-        'ValueColumn7
+        'M7
         '
-        Me.ValueColumn7.HeaderText = "CH"
-        Me.ValueColumn7.Name = "M7"
-        Me.ValueColumn7.ReadOnly = True
-        Me.ValueColumn7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn7.Width = 30
+        Me.M7.HeaderText = "CH"
+        Me.M7.Name = "M7"
+        Me.M7.ReadOnly = True
+        Me.M7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M7.Width = 30
         '
-        'ValueColumn8
+        'M8
         '
-        Me.ValueColumn8.HeaderText = "Value"
-        Me.ValueColumn8.Name = "M8"
-        Me.ValueColumn8.ReadOnly = True
-        Me.ValueColumn8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn8.Width = 60
+        Me.M8.HeaderText = "Value"
+        Me.M8.Name = "M8"
+        Me.M8.ReadOnly = True
+        Me.M8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M8.Width = 60
         '
-        'ValueColumn9
+        'M9
         '
-        Me.ValueColumn9.HeaderText = "DO"
-        Me.ValueColumn9.Name = "M9"
-        Me.ValueColumn9.ReadOnly = True
-        Me.ValueColumn9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn9.Width = 30
+        Me.M9.HeaderText = "DO"
+        Me.M9.Name = "M9"
+        Me.M9.ReadOnly = True
+        Me.M9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M9.Width = 30
         '
-        'ValueColumn10
+        'M10
         '
-        Me.ValueColumn10.HeaderText = "CH"
-        Me.ValueColumn10.Name = "M10"
-        Me.ValueColumn10.ReadOnly = True
-        Me.ValueColumn10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn10.Width = 30
+        Me.M10.HeaderText = "CH"
+        Me.M10.Name = "M10"
+        Me.M10.ReadOnly = True
+        Me.M10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M10.Width = 30
         '
-        'ValueColumn11
+        'M11
         '
-        Me.ValueColumn11.HeaderText = "Value"
-        Me.ValueColumn11.Name = "M11"
-        Me.ValueColumn11.ReadOnly = True
-        Me.ValueColumn11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn11.Width = 60
+        Me.M11.HeaderText = "Value"
+        Me.M11.Name = "M11"
+        Me.M11.ReadOnly = True
+        Me.M11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M11.Width = 60
         '
-        'ValueColumn12
+        'M12
         '
-        Me.ValueColumn12.HeaderText = "CFS"
-        Me.ValueColumn12.Name = "M12"
-        Me.ValueColumn12.ReadOnly = True
-        Me.ValueColumn12.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn12.Width = 60
+        Me.M12.HeaderText = "CFS"
+        Me.M12.Name = "M12"
+        Me.M12.ReadOnly = True
+        Me.M12.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M12.Width = 60
         '
-        'ValueColumn13
+        'M13
         '
-        Me.ValueColumn13.HeaderText = "PODO"
-        Me.ValueColumn13.Name = "M13"
-        Me.ValueColumn13.ReadOnly = True
-        Me.ValueColumn13.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ValueColumn13.Width = 60
+        Me.M13.HeaderText = "PODO"
+        Me.M13.Name = "M13"
+        Me.M13.ReadOnly = True
+        Me.M13.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.M13.Width = 60
         '
         'cmdDataBase
         '

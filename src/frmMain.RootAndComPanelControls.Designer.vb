@@ -4,9 +4,9 @@ Partial Class frmMain
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart2()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
-        Me.picRoot.Controls.Add(Me.TopLabel)
+        Me.picRoot.Controls.Add(Me.lbl_1060)
         Me.picRoot.Controls.Add(Me.Model1051Label)
-        Me.picRoot.Controls.Add(Me.SeriesModulesLabel)
+        Me.picRoot.Controls.Add(Me.lbl_1000)
         Me.picRoot.Controls.Add(Me.lblSupport)
         Me.picRoot.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.picRoot.Location = New System.Drawing.Point(15, 138)
@@ -41,123 +41,123 @@ Partial Class frmMain
         Me.lbl_5190.Size = New System.Drawing.Size(35, 15)
         Me.lbl_5190.TabIndex = 54
         Me.lbl_5190.Text = "5190"
-        'StatusLabelOne
-        Me.StatusLabelOne.AutoSize = True
-        Me.StatusLabelOne.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabelOne.Location = New System.Drawing.Point(120, 160)
-        Me.StatusLabelOne.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabelOne.Name = "lbl_5289"
-        Me.StatusLabelOne.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabelOne.TabIndex = 53
-        Me.StatusLabelOne.Text = "5289"
-        'StatusLabelTwo
-        Me.StatusLabelTwo.AutoSize = True
-        Me.StatusLabelTwo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabelTwo.Location = New System.Drawing.Point(60, 160)
-        Me.StatusLabelTwo.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabelTwo.Name = "lbl_5288"
-        Me.StatusLabelTwo.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabelTwo.TabIndex = 52
-        Me.StatusLabelTwo.Text = "5288"
-        'ModbusLabel
-        Me.ModbusLabel.AutoSize = True
-        Me.ModbusLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ModbusLabel.Location = New System.Drawing.Point(60, 310)
-        Me.ModbusLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.ModbusLabel.Name = "lbl_3450"
-        Me.ModbusLabel.Size = New System.Drawing.Size(35, 15)
-        Me.ModbusLabel.TabIndex = 51
-        Me.ModbusLabel.Text = "3450"
-        'StatusLabel6189
-        Me.StatusLabel6189.AutoSize = True
-        Me.StatusLabel6189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel6189.Location = New System.Drawing.Point(120, 175)
-        Me.StatusLabel6189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel6189.Name = "lbl_6189"
-        Me.StatusLabel6189.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel6189.TabIndex = 50
-        Me.StatusLabel6189.Text = "6189"
-        'StatusLabel6188
-        Me.StatusLabel6188.AutoSize = True
-        Me.StatusLabel6188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel6188.Location = New System.Drawing.Point(60, 175)
-        Me.StatusLabel6188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel6188.Name = "lbl_6188"
-        Me.StatusLabel6188.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel6188.TabIndex = 49
-        Me.StatusLabel6188.Text = "6188"
-        'StatusLabel5189
-        Me.StatusLabel5189.AutoSize = True
-        Me.StatusLabel5189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel5189.Location = New System.Drawing.Point(120, 145)
-        Me.StatusLabel5189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel5189.Name = "lbl_5189"
-        Me.StatusLabel5189.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel5189.TabIndex = 48
-        Me.StatusLabel5189.Text = "5189"
-        'StatusLabel5188
-        Me.StatusLabel5188.AutoSize = True
-        Me.StatusLabel5188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel5188.Location = New System.Drawing.Point(60, 145)
-        Me.StatusLabel5188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel5188.Name = "lbl_5188"
-        Me.StatusLabel5188.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel5188.TabIndex = 47
-        Me.StatusLabel5188.Text = "5188"
-        'StatusLabel2189
-        Me.StatusLabel2189.AutoSize = True
-        Me.StatusLabel2189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel2189.Location = New System.Drawing.Point(120, 130)
-        Me.StatusLabel2189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel2189.Name = "lbl_2189"
-        Me.StatusLabel2189.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel2189.TabIndex = 46
-        Me.StatusLabel2189.Text = "2189"
-        'StatusLabel2188
-        Me.StatusLabel2188.AutoSize = True
-        Me.StatusLabel2188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel2188.Location = New System.Drawing.Point(60, 130)
-        Me.StatusLabel2188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel2188.Name = "lbl_2188"
-        Me.StatusLabel2188.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel2188.TabIndex = 45
-        Me.StatusLabel2188.Text = "2188"
-        'StatusLabel1069
-        Me.StatusLabel1069.AutoSize = True
-        Me.StatusLabel1069.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel1069.Location = New System.Drawing.Point(180, 250)
-        Me.StatusLabel1069.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel1069.Name = "lbl_1069"
-        Me.StatusLabel1069.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel1069.TabIndex = 44
-        Me.StatusLabel1069.Text = "1069"
-        'StatusLabel1068
-        Me.StatusLabel1068.AutoSize = True
-        Me.StatusLabel1068.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel1068.Location = New System.Drawing.Point(120, 250)
-        Me.StatusLabel1068.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel1068.Name = "lbl_1068"
-        Me.StatusLabel1068.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel1068.TabIndex = 43
-        Me.StatusLabel1068.Text = "1068"
-        'StatusLabel1058
-        Me.StatusLabel1058.AutoSize = True
-        Me.StatusLabel1058.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel1058.Location = New System.Drawing.Point(300, 235)
-        Me.StatusLabel1058.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel1058.Name = "lbl_1058"
-        Me.StatusLabel1058.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel1058.TabIndex = 42
-        Me.StatusLabel1058.Text = "1058"
-        'StatusLabel1057
-        Me.StatusLabel1057.AutoSize = True
-        Me.StatusLabel1057.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusLabel1057.Location = New System.Drawing.Point(240, 235)
-        Me.StatusLabel1057.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.StatusLabel1057.Name = "lbl_1057"
-        Me.StatusLabel1057.Size = New System.Drawing.Size(35, 15)
-        Me.StatusLabel1057.TabIndex = 41
-        Me.StatusLabel1057.Text = "1057"
+        'lbl_5289
+        Me.lbl_5289.AutoSize = True
+        Me.lbl_5289.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_5289.Location = New System.Drawing.Point(120, 160)
+        Me.lbl_5289.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_5289.Name = "lbl_5289"
+        Me.lbl_5289.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_5289.TabIndex = 53
+        Me.lbl_5289.Text = "5289"
+        'lbl_5288
+        Me.lbl_5288.AutoSize = True
+        Me.lbl_5288.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_5288.Location = New System.Drawing.Point(60, 160)
+        Me.lbl_5288.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_5288.Name = "lbl_5288"
+        Me.lbl_5288.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_5288.TabIndex = 52
+        Me.lbl_5288.Text = "5288"
+        'lbl_3450
+        Me.lbl_3450.AutoSize = True
+        Me.lbl_3450.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_3450.Location = New System.Drawing.Point(60, 310)
+        Me.lbl_3450.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_3450.Name = "lbl_3450"
+        Me.lbl_3450.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_3450.TabIndex = 51
+        Me.lbl_3450.Text = "3450"
+        'lbl_6189
+        Me.lbl_6189.AutoSize = True
+        Me.lbl_6189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_6189.Location = New System.Drawing.Point(120, 175)
+        Me.lbl_6189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_6189.Name = "lbl_6189"
+        Me.lbl_6189.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_6189.TabIndex = 50
+        Me.lbl_6189.Text = "6189"
+        'lbl_6188
+        Me.lbl_6188.AutoSize = True
+        Me.lbl_6188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_6188.Location = New System.Drawing.Point(60, 175)
+        Me.lbl_6188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_6188.Name = "lbl_6188"
+        Me.lbl_6188.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_6188.TabIndex = 49
+        Me.lbl_6188.Text = "6188"
+        'lbl_5189
+        Me.lbl_5189.AutoSize = True
+        Me.lbl_5189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_5189.Location = New System.Drawing.Point(120, 145)
+        Me.lbl_5189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_5189.Name = "lbl_5189"
+        Me.lbl_5189.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_5189.TabIndex = 48
+        Me.lbl_5189.Text = "5189"
+        'lbl_5188
+        Me.lbl_5188.AutoSize = True
+        Me.lbl_5188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_5188.Location = New System.Drawing.Point(60, 145)
+        Me.lbl_5188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_5188.Name = "lbl_5188"
+        Me.lbl_5188.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_5188.TabIndex = 47
+        Me.lbl_5188.Text = "5188"
+        'lbl_2189
+        Me.lbl_2189.AutoSize = True
+        Me.lbl_2189.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_2189.Location = New System.Drawing.Point(120, 130)
+        Me.lbl_2189.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_2189.Name = "lbl_2189"
+        Me.lbl_2189.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_2189.TabIndex = 46
+        Me.lbl_2189.Text = "2189"
+        'lbl_2188
+        Me.lbl_2188.AutoSize = True
+        Me.lbl_2188.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_2188.Location = New System.Drawing.Point(60, 130)
+        Me.lbl_2188.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_2188.Name = "lbl_2188"
+        Me.lbl_2188.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_2188.TabIndex = 45
+        Me.lbl_2188.Text = "2188"
+        'lbl_1069
+        Me.lbl_1069.AutoSize = True
+        Me.lbl_1069.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1069.Location = New System.Drawing.Point(180, 250)
+        Me.lbl_1069.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1069.Name = "lbl_1069"
+        Me.lbl_1069.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1069.TabIndex = 44
+        Me.lbl_1069.Text = "1069"
+        'lbl_1068
+        Me.lbl_1068.AutoSize = True
+        Me.lbl_1068.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1068.Location = New System.Drawing.Point(120, 250)
+        Me.lbl_1068.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1068.Name = "lbl_1068"
+        Me.lbl_1068.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1068.TabIndex = 43
+        Me.lbl_1068.Text = "1068"
+        'lbl_1058
+        Me.lbl_1058.AutoSize = True
+        Me.lbl_1058.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1058.Location = New System.Drawing.Point(300, 235)
+        Me.lbl_1058.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1058.Name = "lbl_1058"
+        Me.lbl_1058.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1058.TabIndex = 42
+        Me.lbl_1058.Text = "1058"
+        'lbl_1057
+        Me.lbl_1057.AutoSize = True
+        Me.lbl_1057.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1057.Location = New System.Drawing.Point(240, 235)
+        Me.lbl_1057.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1057.Name = "lbl_1057"
+        Me.lbl_1057.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1057.TabIndex = 41
+        Me.lbl_1057.Text = "1057"
         'lbl_1010
         Me.Model1010Label.AutoSize = True
         Me.Model1010Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -203,24 +203,24 @@ Partial Class frmMain
         Me.Model3016ULabel.Size = New System.Drawing.Size(44, 15)
         Me.Model3016ULabel.TabIndex = 31
         Me.Model3016ULabel.Text = "3016U"
-        'WriteStatusLabel
-        Me.WriteStatusLabel.AutoSize = True
-        Me.WriteStatusLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.WriteStatusLabel.Location = New System.Drawing.Point(60, 355)
-        Me.WriteStatusLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.WriteStatusLabel.Name = "lbl_4848"
-        Me.WriteStatusLabel.Size = New System.Drawing.Size(35, 15)
-        Me.WriteStatusLabel.TabIndex = 30
-        Me.WriteStatusLabel.Text = "4848"
-        'WriteCountLabel
-        Me.WriteCountLabel.AutoSize = True
-        Me.WriteCountLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.WriteCountLabel.Location = New System.Drawing.Point(30, 340)
-        Me.WriteCountLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.WriteCountLabel.Name = "lbl_4000"
-        Me.WriteCountLabel.Size = New System.Drawing.Size(158, 15)
-        Me.WriteCountLabel.TabIndex = 29
-        Me.WriteCountLabel.Text = "4000 Series Time Switches"
+        'lbl_4848
+        Me.lbl_4848.AutoSize = True
+        Me.lbl_4848.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_4848.Location = New System.Drawing.Point(60, 355)
+        Me.lbl_4848.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_4848.Name = "lbl_4848"
+        Me.lbl_4848.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_4848.TabIndex = 30
+        Me.lbl_4848.Text = "4848"
+        'lbl_4000
+        Me.lbl_4000.AutoSize = True
+        Me.lbl_4000.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_4000.Location = New System.Drawing.Point(30, 340)
+        Me.lbl_4000.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_4000.Name = "lbl_4000"
+        Me.lbl_4000.Size = New System.Drawing.Size(158, 15)
+        Me.lbl_4000.TabIndex = 29
+        Me.lbl_4000.Text = "4000 Series Time Switches"
         'lblOS
         Me.OSLabel.AutoSize = True
         Me.OSLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -230,51 +230,51 @@ Partial Class frmMain
         Me.OSLabel.Size = New System.Drawing.Size(211, 15)
         Me.OSLabel.TabIndex = 22
         Me.OSLabel.Text = "For Windows XP, 2000, 2003, Vista, 7"
-        'TimeoutValueLabel
-        Me.TimeoutValueLabel.AutoSize = True
-        Me.TimeoutValueLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TimeoutValueLabel.Location = New System.Drawing.Point(60, 295)
-        Me.TimeoutValueLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TimeoutValueLabel.Name = "lbl_3016"
-        Me.TimeoutValueLabel.Size = New System.Drawing.Size(35, 15)
-        Me.TimeoutValueLabel.TabIndex = 28
-        Me.TimeoutValueLabel.Text = "3016"
-        'TimeoutUnitLabel
-        Me.TimeoutUnitLabel.AutoSize = True
-        Me.TimeoutUnitLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TimeoutUnitLabel.Location = New System.Drawing.Point(30, 280)
-        Me.TimeoutUnitLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TimeoutUnitLabel.Name = "lbl_3000"
-        Me.TimeoutUnitLabel.Size = New System.Drawing.Size(124, 15)
-        Me.TimeoutUnitLabel.TabIndex = 27
-        Me.TimeoutUnitLabel.Text = "3000 Series Modules"
-        'TopStatusLabel
-        Me.TopStatusLabel.AutoSize = True
-        Me.TopStatusLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TopStatusLabel.Location = New System.Drawing.Point(180, 235)
-        Me.TopStatusLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TopStatusLabel.Name = "lbl_1055S"
-        Me.TopStatusLabel.Size = New System.Drawing.Size(43, 15)
-        Me.TopStatusLabel.TabIndex = 25
-        Me.TopStatusLabel.Text = "1055S"
-        'TopValueLabel
-        Me.TopValueLabel.AutoSize = True
-        Me.TopValueLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TopValueLabel.Location = New System.Drawing.Point(120, 235)
-        Me.TopValueLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TopValueLabel.Name = "lbl_1055"
-        Me.TopValueLabel.Size = New System.Drawing.Size(35, 15)
-        Me.TopValueLabel.TabIndex = 24
-        Me.TopValueLabel.Text = "1055"
-        'TopLabel
-        Me.TopLabel.AutoSize = True
-        Me.TopLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TopLabel.Location = New System.Drawing.Point(60, 250)
-        Me.TopLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.TopLabel.Name = "lbl_1060"
-        Me.TopLabel.Size = New System.Drawing.Size(35, 15)
-        Me.TopLabel.TabIndex = 23
-        Me.TopLabel.Text = "1060"
+        'lbl_3016
+        Me.lbl_3016.AutoSize = True
+        Me.lbl_3016.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_3016.Location = New System.Drawing.Point(60, 295)
+        Me.lbl_3016.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_3016.Name = "lbl_3016"
+        Me.lbl_3016.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_3016.TabIndex = 28
+        Me.lbl_3016.Text = "3016"
+        'lbl_3000
+        Me.lbl_3000.AutoSize = True
+        Me.lbl_3000.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_3000.Location = New System.Drawing.Point(30, 280)
+        Me.lbl_3000.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_3000.Name = "lbl_3000"
+        Me.lbl_3000.Size = New System.Drawing.Size(124, 15)
+        Me.lbl_3000.TabIndex = 27
+        Me.lbl_3000.Text = "3000 Series Modules"
+        'lbl_1055S
+        Me.lbl_1055S.AutoSize = True
+        Me.lbl_1055S.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1055S.Location = New System.Drawing.Point(180, 235)
+        Me.lbl_1055S.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1055S.Name = "lbl_1055S"
+        Me.lbl_1055S.Size = New System.Drawing.Size(43, 15)
+        Me.lbl_1055S.TabIndex = 25
+        Me.lbl_1055S.Text = "1055S"
+        'lbl_1055
+        Me.lbl_1055.AutoSize = True
+        Me.lbl_1055.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1055.Location = New System.Drawing.Point(120, 235)
+        Me.lbl_1055.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1055.Name = "lbl_1055"
+        Me.lbl_1055.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1055.TabIndex = 24
+        Me.lbl_1055.Text = "1055"
+        'lbl_1060
+        Me.lbl_1060.AutoSize = True
+        Me.lbl_1060.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_1060.Location = New System.Drawing.Point(60, 250)
+        Me.lbl_1060.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl_1060.Name = "lbl_1060"
+        Me.lbl_1060.Size = New System.Drawing.Size(35, 15)
+        Me.lbl_1060.TabIndex = 23
+        Me.lbl_1060.Text = "1060"
         'lbl_1051
         Me.Model1051Label.AutoSize = True
         Me.Model1051Label.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

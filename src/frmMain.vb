@@ -46,9 +46,9 @@ Partial Public Class frmMain
         End Try
     End Sub
     Friend WithEvents cmdDown As Button
-    Friend WithEvents TopLabel As Label
-    Friend WithEvents TopStatusLabel As Label
-    Friend WithEvents TopValueLabel As Label
+    Friend WithEvents lbl_1060 As Label
+    Friend WithEvents lbl_1055S As Label
+    Friend WithEvents lbl_1055 As Label
     Friend WithEvents SaveFileDialog1 As SaveFileDialog
     Friend WithEvents TimerSearch As System.Windows.Forms.Timer
     Friend WithEvents TimerSearchAudio As System.Windows.Forms.Timer
@@ -63,8 +63,8 @@ Partial Public Class frmMain
     Friend WithEvents Label34 As Label
     Friend WithEvents cmdAudioSettings As Button
     Friend WithEvents ToolTip1 As ToolTip
-    Friend WithEvents TimeoutValueLabel As Label
-    Friend WithEvents TimeoutUnitLabel As Label
+    Friend WithEvents lbl_3016 As Label
+    Friend WithEvents lbl_3000 As Label
     Friend WithEvents TimerSearchWTimer As System.Windows.Forms.Timer
     Friend WithEvents grpTimeout As GroupBox
     Friend WithEvents lblMSec1 As Label
@@ -90,8 +90,8 @@ Partial Public Class frmMain
     Friend WithEvents Image16 As ImageList
     Friend WithEvents Label58 As Label
     Friend WithEvents txtWriteIn As TextBox
-    Friend WithEvents WriteStatusLabel As Label
-    Friend WithEvents WriteCountLabel As Label
+    Friend WithEvents lbl_4848 As Label
+    Friend WithEvents lbl_4000 As Label
     Friend WithEvents chkBaudRate10 As CheckBox
     Friend WithEvents TextBox1 As TextBox
     Friend WithEvents Label63 As Label
@@ -298,7 +298,7 @@ Partial Public Class frmMain
     Friend WithEvents ComColumn As DataGridViewTextBoxColumn
     Friend WithEvents C1 As DataGridViewTextBoxColumn
     Friend WithEvents C2 As DataGridViewTextBoxColumn
-    Friend WithEvents GridTextColumn As DataGridViewTextBoxColumn
+    Friend WithEvents C3 As DataGridViewTextBoxColumn
     Friend WithEvents C4 As DataGridViewTextBoxColumn
     Friend WithEvents C5 As DataGridViewTextBoxColumn
     Friend WithEvents C6 As DataGridViewTextBoxColumn
