@@ -108,10 +108,10 @@ Partial Class frmMotorSettings
     Friend WithEvents DataGridViewComboBoxColumn1 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ChannelTextColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ChannelComboColumn2 As System.Windows.Forms.DataGridViewComboBoxColumn
-    Friend WithEvents ChannelTextColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents ChannelTextColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents c1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents c2 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents c3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents c4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewComboBoxColumn2 As System.Windows.Forms.DataGridViewComboBoxColumn

@@ -22,10 +22,10 @@ Partial Class frmMotorSettings
         Me.cmdUpdateCh1 = New System.Windows.Forms.Button
         Me.cmdRestoreCh1 = New System.Windows.Forms.Button
         Me.Grid1 = New System.Windows.Forms.DataGridView
-        Me.ChannelTextColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ChannelComboColumn2 = New System.Windows.Forms.DataGridViewComboBoxColumn
-        Me.ChannelTextColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ChannelTextColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.c1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.c2 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.c3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.c4 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.TabStepC2 = New System.Windows.Forms.TabPage
         Me.Grid2 = New System.Windows.Forms.DataGridView
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -312,7 +312,7 @@ Partial Class frmMotorSettings
         Me.Grid1.AllowUserToResizeRows = False
         Me.Grid1.BackgroundColor = System.Drawing.Color.White
         Me.Grid1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Grid1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ChannelTextColumn1, Me.ChannelComboColumn2, Me.ChannelTextColumn3, Me.ChannelTextColumn4})
+        Me.Grid1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.c1, Me.c2, Me.c3, Me.c4})
         Me.Grid1.Location = New System.Drawing.Point(189, 15)
         Me.Grid1.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.Grid1.Name = "Grid1"
@@ -324,37 +324,37 @@ Partial Class frmMotorSettings
         Me.Grid1.Size = New System.Drawing.Size(490, 545)
         Me.Grid1.TabIndex = 76
         '
-        'ChannelTextColumn1
+        'c1
         '
-        Me.ChannelTextColumn1.HeaderText = "Ordinal"
-        Me.ChannelTextColumn1.Name = "c1"
-        Me.ChannelTextColumn1.ReadOnly = True
-        Me.ChannelTextColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ChannelTextColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ChannelTextColumn1.Width = 60
+        Me.c1.HeaderText = "Ordinal"
+        Me.c1.Name = "c1"
+        Me.c1.ReadOnly = True
+        Me.c1.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.c1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.c1.Width = 60
         '
-        'ChannelComboColumn2
+        'c2
         '
-        Me.ChannelComboColumn2.HeaderText = "Direction"
-        Me.ChannelComboColumn2.Items.AddRange(New Object() {"0 : Forward Driver", "1 : Reverse Driver"})
-        Me.ChannelComboColumn2.Name = "c2"
-        Me.ChannelComboColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ChannelComboColumn2.Width = 160
+        Me.c2.HeaderText = "Direction"
+        Me.c2.Items.AddRange(New Object() {"0 : Forward Driver", "1 : Reverse Driver"})
+        Me.c2.Name = "c2"
+        Me.c2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.c2.Width = 160
         '
-        'ChannelTextColumn3
+        'c3
         '
-        Me.ChannelTextColumn3.HeaderText = "Speed/Step"
-        Me.ChannelTextColumn3.Name = "c3"
-        Me.ChannelTextColumn3.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ChannelTextColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.c3.HeaderText = "Speed/Step"
+        Me.c3.Name = "c3"
+        Me.c3.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.c3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
-        'ChannelTextColumn4
+        'c4
         '
-        Me.ChannelTextColumn4.HeaderText = "Total Step Number"
-        Me.ChannelTextColumn4.Name = "c4"
-        Me.ChannelTextColumn4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ChannelTextColumn4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.ChannelTextColumn4.Width = 150
+        Me.c4.HeaderText = "Total Step Number"
+        Me.c4.Name = "c4"
+        Me.c4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.c4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.c4.Width = 150
         '
         'TabStepC2
         '
