@@ -47,17 +47,17 @@ Partial Class ControllerCalibrationForm
     Friend WithEvents picModule As System.Windows.Forms.Panel
     Friend WithEvents GridControllerCOM As System.Windows.Forms.DataGridView
     Friend WithEvents ComPortColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DataColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TimerSearch1188 As System.Windows.Forms.Timer
     Friend WithEvents cmdWiFiSettings As System.Windows.Forms.Button
     Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar

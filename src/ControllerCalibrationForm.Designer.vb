@@ -57,17 +57,17 @@ Partial Class ControllerCalibrationForm
         Me.VScrollBar1 = New System.Windows.Forms.VScrollBar()
         Me.GridControllerCOM = New System.Windows.Forms.DataGridView()
         Me.ComPortColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.C11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TimerSearch1188 = New System.Windows.Forms.Timer(Me.components)
         Me.grpARController.SuspendLayout()
         Me.SSTabModule.SuspendLayout()
@@ -610,7 +610,7 @@ Partial Class ControllerCalibrationForm
         Me.GridControllerCOM.AllowUserToResizeRows = False
         Me.GridControllerCOM.BackgroundColor = System.Drawing.Color.White
         Me.GridControllerCOM.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridControllerCOM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ComPortColumn, Me.DataColumn1, Me.DataColumn2, Me.DataColumn3, Me.DataColumn4, Me.DataColumn5, Me.DataColumn6, Me.DataColumn7, Me.DataColumn8, Me.DataColumn9, Me.DataColumn10, Me.DataColumn11})
+        Me.GridControllerCOM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ComPortColumn, Me.C1, Me.C2, Me.C3, Me.C4, Me.C5, Me.C6, Me.C7, Me.C8, Me.C9, Me.C10, Me.C11})
         Me.GridControllerCOM.GridColor = System.Drawing.Color.White
         Me.GridControllerCOM.Location = New System.Drawing.Point(12, 310)
         Me.GridControllerCOM.Margin = New System.Windows.Forms.Padding(2)
@@ -637,104 +637,104 @@ Partial Class ControllerCalibrationForm
         Me.ComPortColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.ComPortColumn.Width = 49
         '
-        'DataColumn1
+        'C1
         '
-        Me.DataColumn1.HeaderText = "Model"
-        Me.DataColumn1.Name = "C1"
-        Me.DataColumn1.ReadOnly = True
-        Me.DataColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn1.Width = 54
+        Me.C1.HeaderText = "Model"
+        Me.C1.Name = "C1"
+        Me.C1.ReadOnly = True
+        Me.C1.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C1.Width = 54
         '
-        'DataColumn2
+        'C2
         '
-        Me.DataColumn2.HeaderText = "Protocol"
-        Me.DataColumn2.Name = "C2"
-        Me.DataColumn2.ReadOnly = True
-        Me.DataColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn2.Width = 59
+        Me.C2.HeaderText = "Protocol"
+        Me.C2.Name = "C2"
+        Me.C2.ReadOnly = True
+        Me.C2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C2.Width = 59
         '
-        'DataColumn3
+        'C3
         '
-        Me.DataColumn3.HeaderText = "ID"
-        Me.DataColumn3.Name = "C3"
-        Me.DataColumn3.ReadOnly = True
-        Me.DataColumn3.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn3.Width = 36
+        Me.C3.HeaderText = "ID"
+        Me.C3.Name = "C3"
+        Me.C3.ReadOnly = True
+        Me.C3.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C3.Width = 36
         '
-        'DataColumn4
+        'C4
         '
-        Me.DataColumn4.HeaderText = "Baud Rate"
-        Me.DataColumn4.Name = "C4"
-        Me.DataColumn4.ReadOnly = True
-        Me.DataColumn4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn4.Width = 72
+        Me.C4.HeaderText = "Baud Rate"
+        Me.C4.Name = "C4"
+        Me.C4.ReadOnly = True
+        Me.C4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C4.Width = 72
         '
-        'DataColumn5
+        'C5
         '
-        Me.DataColumn5.HeaderText = "Parity"
-        Me.DataColumn5.Name = "C5"
-        Me.DataColumn5.ReadOnly = True
-        Me.DataColumn5.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn5.Width = 47
+        Me.C5.HeaderText = "Parity"
+        Me.C5.Name = "C5"
+        Me.C5.ReadOnly = True
+        Me.C5.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C5.Width = 47
         '
-        'DataColumn6
+        'C6
         '
-        Me.DataColumn6.HeaderText = "Data Bit"
-        Me.DataColumn6.Name = "C6"
-        Me.DataColumn6.ReadOnly = True
-        Me.DataColumn6.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn6.Width = 57
+        Me.C6.HeaderText = "Data Bit"
+        Me.C6.Name = "C6"
+        Me.C6.ReadOnly = True
+        Me.C6.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C6.Width = 57
         '
-        'DataColumn7
+        'C7
         '
-        Me.DataColumn7.HeaderText = "Stop Bit"
-        Me.DataColumn7.Name = "C7"
-        Me.DataColumn7.ReadOnly = True
-        Me.DataColumn7.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn7.Width = 57
+        Me.C7.HeaderText = "Stop Bit"
+        Me.C7.Name = "C7"
+        Me.C7.ReadOnly = True
+        Me.C7.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C7.Width = 57
         '
-        'DataColumn8
+        'C8
         '
-        Me.DataColumn8.HeaderText = "Timeout(ms)"
-        Me.DataColumn8.Name = "C8"
-        Me.DataColumn8.ReadOnly = True
-        Me.DataColumn8.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn8.Width = 81
+        Me.C8.HeaderText = "Timeout(ms)"
+        Me.C8.Name = "C8"
+        Me.C8.ReadOnly = True
+        Me.C8.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C8.Width = 81
         '
-        'DataColumn9
+        'C9
         '
-        Me.DataColumn9.HeaderText = "Delay(ms)"
-        Me.DataColumn9.Name = "C9"
-        Me.DataColumn9.ReadOnly = True
-        Me.DataColumn9.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn9.Width = 68
+        Me.C9.HeaderText = "Delay(ms)"
+        Me.C9.Name = "C9"
+        Me.C9.ReadOnly = True
+        Me.C9.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C9.Width = 68
         '
-        'DataColumn10
+        'C10
         '
-        Me.DataColumn10.HeaderText = "Register Index"
-        Me.DataColumn10.Name = "C10"
-        Me.DataColumn10.ReadOnly = True
-        Me.DataColumn10.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn10.Width = 95
+        Me.C10.HeaderText = "Register Index"
+        Me.C10.Name = "C10"
+        Me.C10.ReadOnly = True
+        Me.C10.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C10.Width = 95
         '
-        'DataColumn11
+        'C11
         '
-        Me.DataColumn11.HeaderText = "Status"
-        Me.DataColumn11.Name = "C11"
-        Me.DataColumn11.ReadOnly = True
-        Me.DataColumn11.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DataColumn11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DataColumn11.Width = 50
+        Me.C11.HeaderText = "Status"
+        Me.C11.Name = "C11"
+        Me.C11.ReadOnly = True
+        Me.C11.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C11.Width = 50
         '
         'ControllerCalibrationForm
         '
