@@ -168,7 +168,7 @@ Partial Class DatabaseForm
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.GridAnalogDisplay.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.GridAnalogDisplay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridAnalogDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.SubGridColumnGroup00, Me.SubGridColumnGroup01, Me.SubGridColumnGroup02, Me.SubGridColumnGroup03, Me.SubGridColumnGroup04, Me.SubGridColumnGroup05, Me.SubGridColumnGroup06, Me.SubGridColumnGroup07, Me.SubGridColumnGroup08, Me.SubGridColumnGroup09, Me.SubGridColumnGroup0A, Me.SubGridColumnGroup0B, Me.SubGridColumnGroup0C, Me.SubGridColumnGroup0D, Me.SubGridColumnGroup0E, Me.SubGridColumnGroup0F, Me.SubGridColumnGroup0G, Me.SubGridColumnGroup0H})
+        Me.GridAnalogDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.C00, Me.C01, Me.C02, Me.C03, Me.C04, Me.C05, Me.C06, Me.C07, Me.C08, Me.C09, Me.C0A, Me.C0B, Me.C0C, Me.C0D, Me.C0E, Me.C0F, Me.C0G, Me.C0H})
         Me.GridAnalogDisplay.Location = New System.Drawing.Point(6, 68)
         Me.GridAnalogDisplay.MultiSelect = False
         Me.GridAnalogDisplay.Name = "GridAnalogDisplay"
@@ -179,195 +179,195 @@ Partial Class DatabaseForm
         Me.GridAnalogDisplay.Size = New System.Drawing.Size(853, 180)
         Me.GridAnalogDisplay.TabIndex = 0
         '
-        'SubGridColumnGroup00
+        'C00
         '
-        Me.SubGridColumnGroup00.HeaderText = "Module"
-        Me.SubGridColumnGroup00.Name = "C00"
-        Me.SubGridColumnGroup00.ReadOnly = True
-        Me.SubGridColumnGroup00.Width = 70
+        Me.C00.HeaderText = "Module"
+        Me.C00.Name = "C00"
+        Me.C00.ReadOnly = True
+        Me.C00.Width = 70
         '
-        'SubGridColumnGroup01
+        'C01
         '
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup01.DefaultCellStyle = DataGridViewCellStyle2
-        Me.SubGridColumnGroup01.HeaderText = "Tag"
-        Me.SubGridColumnGroup01.Name = "C01"
-        Me.SubGridColumnGroup01.ReadOnly = True
-        Me.SubGridColumnGroup01.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup01.Width = 67
+        Me.C01.DefaultCellStyle = DataGridViewCellStyle2
+        Me.C01.HeaderText = "Tag"
+        Me.C01.Name = "C01"
+        Me.C01.ReadOnly = True
+        Me.C01.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C01.Width = 67
         '
-        'SubGridColumnGroup02
+        'C02
         '
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup02.DefaultCellStyle = DataGridViewCellStyle3
-        Me.SubGridColumnGroup02.HeaderText = "Value"
-        Me.SubGridColumnGroup02.Name = "C02"
-        Me.SubGridColumnGroup02.ReadOnly = True
-        Me.SubGridColumnGroup02.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup02.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup02.Width = 50
+        Me.C02.DefaultCellStyle = DataGridViewCellStyle3
+        Me.C02.HeaderText = "Value"
+        Me.C02.Name = "C02"
+        Me.C02.ReadOnly = True
+        Me.C02.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C02.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C02.Width = 50
         '
-        'SubGridColumnGroup03
+        'C03
         '
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup03.DefaultCellStyle = DataGridViewCellStyle4
-        Me.SubGridColumnGroup03.HeaderText = "Tag"
-        Me.SubGridColumnGroup03.Name = "C03"
-        Me.SubGridColumnGroup03.ReadOnly = True
-        Me.SubGridColumnGroup03.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup03.Width = 67
+        Me.C03.DefaultCellStyle = DataGridViewCellStyle4
+        Me.C03.HeaderText = "Tag"
+        Me.C03.Name = "C03"
+        Me.C03.ReadOnly = True
+        Me.C03.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C03.Width = 67
         '
-        'SubGridColumnGroup04
+        'C04
         '
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup04.DefaultCellStyle = DataGridViewCellStyle5
-        Me.SubGridColumnGroup04.HeaderText = "Value"
-        Me.SubGridColumnGroup04.Name = "C04"
-        Me.SubGridColumnGroup04.ReadOnly = True
-        Me.SubGridColumnGroup04.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup04.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup04.Width = 50
+        Me.C04.DefaultCellStyle = DataGridViewCellStyle5
+        Me.C04.HeaderText = "Value"
+        Me.C04.Name = "C04"
+        Me.C04.ReadOnly = True
+        Me.C04.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C04.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C04.Width = 50
         '
-        'SubGridColumnGroup05
+        'C05
         '
         DataGridViewCellStyle6.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup05.DefaultCellStyle = DataGridViewCellStyle6
-        Me.SubGridColumnGroup05.HeaderText = "Tag"
-        Me.SubGridColumnGroup05.Name = "C05"
-        Me.SubGridColumnGroup05.ReadOnly = True
-        Me.SubGridColumnGroup05.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup05.Width = 67
+        Me.C05.DefaultCellStyle = DataGridViewCellStyle6
+        Me.C05.HeaderText = "Tag"
+        Me.C05.Name = "C05"
+        Me.C05.ReadOnly = True
+        Me.C05.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C05.Width = 67
         '
-        'SubGridColumnGroup06
+        'C06
         '
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle7.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup06.DefaultCellStyle = DataGridViewCellStyle7
-        Me.SubGridColumnGroup06.HeaderText = "Value"
-        Me.SubGridColumnGroup06.Name = "C06"
-        Me.SubGridColumnGroup06.ReadOnly = True
-        Me.SubGridColumnGroup06.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup06.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup06.Width = 50
+        Me.C06.DefaultCellStyle = DataGridViewCellStyle7
+        Me.C06.HeaderText = "Value"
+        Me.C06.Name = "C06"
+        Me.C06.ReadOnly = True
+        Me.C06.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C06.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C06.Width = 50
         '
-        'SubGridColumnGroup07
+        'C07
         '
         DataGridViewCellStyle8.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup07.DefaultCellStyle = DataGridViewCellStyle8
-        Me.SubGridColumnGroup07.HeaderText = "Tag"
-        Me.SubGridColumnGroup07.Name = "C07"
-        Me.SubGridColumnGroup07.ReadOnly = True
-        Me.SubGridColumnGroup07.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup07.Width = 67
+        Me.C07.DefaultCellStyle = DataGridViewCellStyle8
+        Me.C07.HeaderText = "Tag"
+        Me.C07.Name = "C07"
+        Me.C07.ReadOnly = True
+        Me.C07.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C07.Width = 67
         '
-        'SubGridColumnGroup08
+        'C08
         '
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle9.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup08.DefaultCellStyle = DataGridViewCellStyle9
-        Me.SubGridColumnGroup08.HeaderText = "Value"
-        Me.SubGridColumnGroup08.Name = "C08"
-        Me.SubGridColumnGroup08.ReadOnly = True
-        Me.SubGridColumnGroup08.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup08.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup08.Width = 50
+        Me.C08.DefaultCellStyle = DataGridViewCellStyle9
+        Me.C08.HeaderText = "Value"
+        Me.C08.Name = "C08"
+        Me.C08.ReadOnly = True
+        Me.C08.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C08.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C08.Width = 50
         '
-        'SubGridColumnGroup09
+        'C09
         '
-        Me.SubGridColumnGroup09.HeaderText = "Module"
-        Me.SubGridColumnGroup09.Name = "C09"
-        Me.SubGridColumnGroup09.ReadOnly = True
-        Me.SubGridColumnGroup09.Width = 70
+        Me.C09.HeaderText = "Module"
+        Me.C09.Name = "C09"
+        Me.C09.ReadOnly = True
+        Me.C09.Width = 70
         '
-        'SubGridColumnGroup0A
+        'C0A
         '
         DataGridViewCellStyle10.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup0A.DefaultCellStyle = DataGridViewCellStyle10
-        Me.SubGridColumnGroup0A.HeaderText = "Tag"
-        Me.SubGridColumnGroup0A.Name = "C0A"
-        Me.SubGridColumnGroup0A.ReadOnly = True
-        Me.SubGridColumnGroup0A.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0A.Width = 67
+        Me.C0A.DefaultCellStyle = DataGridViewCellStyle10
+        Me.C0A.HeaderText = "Tag"
+        Me.C0A.Name = "C0A"
+        Me.C0A.ReadOnly = True
+        Me.C0A.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0A.Width = 67
         '
-        'SubGridColumnGroup0B
+        'C0B
         '
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle11.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup0B.DefaultCellStyle = DataGridViewCellStyle11
-        Me.SubGridColumnGroup0B.HeaderText = "Value"
-        Me.SubGridColumnGroup0B.Name = "C0B"
-        Me.SubGridColumnGroup0B.ReadOnly = True
-        Me.SubGridColumnGroup0B.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup0B.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0B.Width = 50
+        Me.C0B.DefaultCellStyle = DataGridViewCellStyle11
+        Me.C0B.HeaderText = "Value"
+        Me.C0B.Name = "C0B"
+        Me.C0B.ReadOnly = True
+        Me.C0B.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0B.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0B.Width = 50
         '
-        'SubGridColumnGroup0C
+        'C0C
         '
         DataGridViewCellStyle12.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup0C.DefaultCellStyle = DataGridViewCellStyle12
-        Me.SubGridColumnGroup0C.HeaderText = "Tag"
-        Me.SubGridColumnGroup0C.Name = "C0C"
-        Me.SubGridColumnGroup0C.ReadOnly = True
-        Me.SubGridColumnGroup0C.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0C.Width = 67
+        Me.C0C.DefaultCellStyle = DataGridViewCellStyle12
+        Me.C0C.HeaderText = "Tag"
+        Me.C0C.Name = "C0C"
+        Me.C0C.ReadOnly = True
+        Me.C0C.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0C.Width = 67
         '
-        'SubGridColumnGroup0D
+        'C0D
         '
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle13.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup0D.DefaultCellStyle = DataGridViewCellStyle13
-        Me.SubGridColumnGroup0D.HeaderText = "Value"
-        Me.SubGridColumnGroup0D.Name = "C0D"
-        Me.SubGridColumnGroup0D.ReadOnly = True
-        Me.SubGridColumnGroup0D.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup0D.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0D.Width = 50
+        Me.C0D.DefaultCellStyle = DataGridViewCellStyle13
+        Me.C0D.HeaderText = "Value"
+        Me.C0D.Name = "C0D"
+        Me.C0D.ReadOnly = True
+        Me.C0D.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0D.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0D.Width = 50
         '
-        'SubGridColumnGroup0E
+        'C0E
         '
         DataGridViewCellStyle14.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup0E.DefaultCellStyle = DataGridViewCellStyle14
-        Me.SubGridColumnGroup0E.HeaderText = "Tag"
-        Me.SubGridColumnGroup0E.Name = "C0E"
-        Me.SubGridColumnGroup0E.ReadOnly = True
-        Me.SubGridColumnGroup0E.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0E.Width = 67
+        Me.C0E.DefaultCellStyle = DataGridViewCellStyle14
+        Me.C0E.HeaderText = "Tag"
+        Me.C0E.Name = "C0E"
+        Me.C0E.ReadOnly = True
+        Me.C0E.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0E.Width = 67
         '
-        'SubGridColumnGroup0F
+        'C0F
         '
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle15.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup0F.DefaultCellStyle = DataGridViewCellStyle15
-        Me.SubGridColumnGroup0F.HeaderText = "Value"
-        Me.SubGridColumnGroup0F.Name = "C0F"
-        Me.SubGridColumnGroup0F.ReadOnly = True
-        Me.SubGridColumnGroup0F.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup0F.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0F.Width = 50
+        Me.C0F.DefaultCellStyle = DataGridViewCellStyle15
+        Me.C0F.HeaderText = "Value"
+        Me.C0F.Name = "C0F"
+        Me.C0F.ReadOnly = True
+        Me.C0F.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0F.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0F.Width = 50
         '
-        'SubGridColumnGroup0G
+        'C0G
         '
         DataGridViewCellStyle16.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.SubGridColumnGroup0G.DefaultCellStyle = DataGridViewCellStyle16
-        Me.SubGridColumnGroup0G.HeaderText = "Tag"
-        Me.SubGridColumnGroup0G.Name = "C0G"
-        Me.SubGridColumnGroup0G.ReadOnly = True
-        Me.SubGridColumnGroup0G.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0G.Width = 67
+        Me.C0G.DefaultCellStyle = DataGridViewCellStyle16
+        Me.C0G.HeaderText = "Tag"
+        Me.C0G.Name = "C0G"
+        Me.C0G.ReadOnly = True
+        Me.C0G.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0G.Width = 67
         '
-        'SubGridColumnGroup0H
+        'C0H
         '
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle17.ForeColor = System.Drawing.Color.Blue
-        Me.SubGridColumnGroup0H.DefaultCellStyle = DataGridViewCellStyle17
-        Me.SubGridColumnGroup0H.HeaderText = "Value"
-        Me.SubGridColumnGroup0H.Name = "C0H"
-        Me.SubGridColumnGroup0H.ReadOnly = True
-        Me.SubGridColumnGroup0H.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.SubGridColumnGroup0H.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.SubGridColumnGroup0H.Width = 50
+        Me.C0H.DefaultCellStyle = DataGridViewCellStyle17
+        Me.C0H.HeaderText = "Value"
+        Me.C0H.Name = "C0H"
+        Me.C0H.ReadOnly = True
+        Me.C0H.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0H.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0H.Width = 50
         '
         'TabAnalogFlag
         '

@@ -114,7 +114,7 @@ Partial Public Class DatabaseForm
         Me.Panel1.Controls.Add(Me.lblHighL1)
         Me.Panel1.Controls.Add(Me.lblHighR1)
         Me.Panel1.Controls.Add(Me.cmdSwitch1)
-        Me.Panel1.Controls.Add(Me.VoltagePanel1)
+        Me.Panel1.Controls.Add(Me.PenV1)
         Me.Panel1.Controls.Add(Me.Pen19)
         Me.Panel1.Controls.Add(Me.cmdPen1)
         Me.Panel1.Controls.Add(Me.lblPercentR1)
@@ -188,14 +188,14 @@ Partial Public Class DatabaseForm
         Me.lblHighR1.Text = "100"
         Me.lblHighR1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel1
+        'PenV1
         '
-        Me.VoltagePanel1.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel1.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel1.Location = New System.Drawing.Point(117, 2)
-        Me.VoltagePanel1.Name = "PenV1"
-        Me.VoltagePanel1.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel1.TabIndex = 200
+        Me.PenV1.BackColor = System.Drawing.Color.White
+        Me.PenV1.ForeColor = System.Drawing.Color.White
+        Me.PenV1.Location = New System.Drawing.Point(117, 2)
+        Me.PenV1.Name = "PenV1"
+        Me.PenV1.Size = New System.Drawing.Size(1, 87)
+        Me.PenV1.TabIndex = 200
         '
         'Pen19
         '

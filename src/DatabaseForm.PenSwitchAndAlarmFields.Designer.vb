@@ -1,7 +1,7 @@
 Partial Class DatabaseForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents VoltagePanel3 As System.Windows.Forms.Panel
+    Friend WithEvents PenV3 As System.Windows.Forms.Panel
     Friend WithEvents PenPanel39 As System.Windows.Forms.Panel
     Friend WithEvents PenPanel30 As System.Windows.Forms.Panel
     Friend WithEvents PenPanel31 As System.Windows.Forms.Panel
@@ -15,10 +15,10 @@ Partial Class DatabaseForm
     Friend WithEvents VoltagePanel8 As System.Windows.Forms.Panel
     Friend WithEvents VoltagePanel6 As System.Windows.Forms.Panel
     Friend WithEvents VoltagePanel4 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel2 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel7 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel5 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel1 As System.Windows.Forms.Panel
+    Friend WithEvents PenV2 As System.Windows.Forms.Panel
+    Friend WithEvents PenV7 As System.Windows.Forms.Panel
+    Friend WithEvents PenV5 As System.Windows.Forms.Panel
+    Friend WithEvents PenV1 As System.Windows.Forms.Panel
     Friend WithEvents cmdSwitch5 As System.Windows.Forms.Button
     Friend WithEvents cmdSwitch3 As System.Windows.Forms.Button
     Friend WithEvents cmdSwitch1 As System.Windows.Forms.Button

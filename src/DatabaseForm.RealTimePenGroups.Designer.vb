@@ -18,7 +18,7 @@ Partial Class DatabaseForm
         Me.Panel2.Controls.Add(Me.lblHighL2)
         Me.Panel2.Controls.Add(Me.lblHighR2)
         Me.Panel2.Controls.Add(Me.cmdSwitch2)
-        Me.Panel2.Controls.Add(Me.VoltagePanel2)
+        Me.Panel2.Controls.Add(Me.PenV2)
         Me.Panel2.Controls.Add(Me.Pen29)
         Me.Panel2.Controls.Add(Me.cmdPen2)
         Me.Panel2.Controls.Add(Me.lblPercentR2)
@@ -91,14 +91,14 @@ Partial Class DatabaseForm
         Me.lblHighR2.Text = "100"
         Me.lblHighR2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel2
+        'PenV2
         '
-        Me.VoltagePanel2.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel2.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel2.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel2.Name = "PenV2"
-        Me.VoltagePanel2.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel2.TabIndex = 200
+        Me.PenV2.BackColor = System.Drawing.Color.White
+        Me.PenV2.ForeColor = System.Drawing.Color.White
+        Me.PenV2.Location = New System.Drawing.Point(123, 2)
+        Me.PenV2.Name = "PenV2"
+        Me.PenV2.Size = New System.Drawing.Size(1, 87)
+        Me.PenV2.TabIndex = 200
         '
         'Pen29
         '
@@ -304,7 +304,7 @@ Partial Class DatabaseForm
         Me.Panel7.Controls.Add(Me.lblHighL7)
         Me.Panel7.Controls.Add(Me.lblHighR7)
         Me.Panel7.Controls.Add(Me.cmdSwitch7)
-        Me.Panel7.Controls.Add(Me.VoltagePanel7)
+        Me.Panel7.Controls.Add(Me.PenV7)
         Me.Panel7.Controls.Add(Me.Pen79)
         Me.Panel7.Controls.Add(Me.cmdPen7)
         Me.Panel7.Controls.Add(Me.lblPercentR7)
@@ -378,14 +378,14 @@ Partial Class DatabaseForm
         Me.lblHighR7.Text = "100"
         Me.lblHighR7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel7
+        'PenV7
         '
-        Me.VoltagePanel7.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel7.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel7.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel7.Name = "PenV7"
-        Me.VoltagePanel7.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel7.TabIndex = 200
+        Me.PenV7.BackColor = System.Drawing.Color.White
+        Me.PenV7.ForeColor = System.Drawing.Color.White
+        Me.PenV7.Location = New System.Drawing.Point(123, 2)
+        Me.PenV7.Name = "PenV7"
+        Me.PenV7.Size = New System.Drawing.Size(1, 87)
+        Me.PenV7.TabIndex = 200
         '
         'Pen79
         '
@@ -594,7 +594,7 @@ Partial Class DatabaseForm
         Me.Panel5.Controls.Add(Me.lblHighL5)
         Me.Panel5.Controls.Add(Me.lblHighR5)
         Me.Panel5.Controls.Add(Me.cmdSwitch5)
-        Me.Panel5.Controls.Add(Me.VoltagePanel5)
+        Me.Panel5.Controls.Add(Me.PenV5)
         Me.Panel5.Controls.Add(Me.Pen59)
         Me.Panel5.Controls.Add(Me.cmdPen5)
         Me.Panel5.Controls.Add(Me.lblPercentR5)
@@ -668,14 +668,14 @@ Partial Class DatabaseForm
         Me.lblHighR5.Text = "100"
         Me.lblHighR5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel5
+        'PenV5
         '
-        Me.VoltagePanel5.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel5.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel5.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel5.Name = "PenV5"
-        Me.VoltagePanel5.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel5.TabIndex = 200
+        Me.PenV5.BackColor = System.Drawing.Color.White
+        Me.PenV5.ForeColor = System.Drawing.Color.White
+        Me.PenV5.Location = New System.Drawing.Point(123, 2)
+        Me.PenV5.Name = "PenV5"
+        Me.PenV5.Size = New System.Drawing.Size(1, 87)
+        Me.PenV5.TabIndex = 200
         '
         'Pen59
         '
@@ -884,7 +884,7 @@ Partial Class DatabaseForm
         Me.Panel3.Controls.Add(Me.lblHighL3)
         Me.Panel3.Controls.Add(Me.lblHighR3)
         Me.Panel3.Controls.Add(Me.cmdSwitch3)
-        Me.Panel3.Controls.Add(Me.VoltagePanel3)
+        Me.Panel3.Controls.Add(Me.PenV3)
         Me.Panel3.Controls.Add(Me.PenPanel39)
         Me.Panel3.Controls.Add(Me.PenPanel30)
         Me.Panel3.Controls.Add(Me.PenPanel31)
@@ -958,14 +958,14 @@ Partial Class DatabaseForm
         Me.lblHighR3.Text = "100"
         Me.lblHighR3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel3
+        'PenV3
         '
-        Me.VoltagePanel3.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel3.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel3.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel3.Name = "PenV3"
-        Me.VoltagePanel3.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel3.TabIndex = 199
+        Me.PenV3.BackColor = System.Drawing.Color.White
+        Me.PenV3.ForeColor = System.Drawing.Color.White
+        Me.PenV3.Location = New System.Drawing.Point(123, 2)
+        Me.PenV3.Name = "PenV3"
+        Me.PenV3.Size = New System.Drawing.Size(1, 87)
+        Me.PenV3.TabIndex = 199
         '
         'PenPanel39
         '

@@ -22,8 +22,8 @@ Partial Public Class DatabaseForm
         grpPen1.Text = " " & LoadLangString("0270") & " 1 "
 
         Panel1.SetBounds(5, 16, 141, 115)
-        VoltagePanel1.SetBounds(117, 2, 1, 87)
-        VoltagePanel1.BackColor = Color.White
+        PenV1.SetBounds(117, 2, 1, 87)
+        PenV1.BackColor = Color.White
 
         SetPosII(lblDataL1, -2, 8, 62, 15, 8)
         lblDataL1.Text = LoadLangString("0274")
@@ -42,8 +42,8 @@ Partial Public Class DatabaseForm
         grpPen2.Text = " " & LoadLangString("0270") & " 2 "
 
         Panel2.SetBounds(5, 16, 141, 115)
-        VoltagePanel2.SetBounds(117, 2, 1, 87)
-        VoltagePanel2.BackColor = Color.White
+        PenV2.SetBounds(117, 2, 1, 87)
+        PenV2.BackColor = Color.White
 
         SetPosII(lblDataL2, -2, 8, 62, 15, 8)
         lblDataL2.Text = LoadLangString("0274")
@@ -62,8 +62,8 @@ Partial Public Class DatabaseForm
         grpPen3.Text = " " & LoadLangString("0270") & " 3 "
 
         Panel3.SetBounds(5, 16, 141, 115)
-        VoltagePanel3.SetBounds(117, 2, 1, 87)
-        VoltagePanel3.BackColor = Color.White
+        PenV3.SetBounds(117, 2, 1, 87)
+        PenV3.BackColor = Color.White
 
         SetPosII(lblDataL3, -2, 8, 62, 15, 8)
         lblDataL3.Text = LoadLangString("0274")
@@ -102,8 +102,8 @@ Partial Public Class DatabaseForm
         grpPen5.Text = " " & LoadLangString("0270") & " 5 "
 
         Panel5.SetBounds(5, 16, 141, 115)
-        VoltagePanel5.SetBounds(117, 2, 1, 87)
-        VoltagePanel5.BackColor = Color.White
+        PenV5.SetBounds(117, 2, 1, 87)
+        PenV5.BackColor = Color.White
 
         SetPosII(lblDataL5, -2, 8, 62, 15, 8)
         lblDataL5.Text = LoadLangString("0274")
@@ -142,8 +142,8 @@ Partial Public Class DatabaseForm
         grpPen7.Text = " " & LoadLangString("0270") & " 7 "
 
         Panel7.SetBounds(5, 16, 141, 115)
-        VoltagePanel7.SetBounds(117, 2, 1, 87)
-        VoltagePanel7.BackColor = Color.White
+        PenV7.SetBounds(117, 2, 1, 87)
+        PenV7.BackColor = Color.White
 
         SetPosII(lblDataL7, -2, 8, 62, 15, 8)
         lblDataL7.Text = LoadLangString("0274")

@@ -27,24 +27,24 @@ Partial Class DatabaseForm
     Friend WithEvents SubGridColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents SubGridColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents SubGridColumn16 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup00 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup01 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup02 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup03 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup04 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup05 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup06 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup07 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup08 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup09 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0A As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0B As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0C As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0D As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0E As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0F As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0G As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents SubGridColumnGroup0H As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C00 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C07 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C08 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C09 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0A As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0B As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0C As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0D As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0E As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0F As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0G As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0H As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TabTagName As System.Windows.Forms.TabPage
     Friend WithEvents SSTabTagName As System.Windows.Forms.TabControl
     Friend WithEvents TabCategory As System.Windows.Forms.TabPage
