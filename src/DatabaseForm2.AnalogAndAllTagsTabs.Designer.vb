@@ -288,7 +288,7 @@ Partial Class DatabaseForm2
         DataGridViewCellStyle50.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.GridAnalogDisplay.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle50
         Me.GridAnalogDisplay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridAnalogDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CategoryColumn00, Me.CategoryColumn01, Me.CategoryColumn02, Me.CategoryColumn03, Me.CategoryColumn04, Me.CategoryColumn05, Me.CategoryColumn06, Me.CategoryColumn07, Me.CategoryColumn08, Me.CategoryColumn09, Me.CategoryColumn0A, Me.CategoryColumn0B, Me.CategoryColumn0C, Me.CategoryColumn0D, Me.CategoryColumn0E, Me.CategoryColumn0F, Me.CategoryColumn0G, Me.CategoryColumn0H})
+        Me.GridAnalogDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.C00, Me.C01, Me.C02, Me.C03, Me.C04, Me.C05, Me.C06, Me.C07, Me.C08, Me.C09, Me.C0A, Me.C0B, Me.C0C, Me.C0D, Me.C0E, Me.C0F, Me.C0G, Me.C0H})
         Me.GridAnalogDisplay.Location = New System.Drawing.Point(6, 68)
         Me.GridAnalogDisplay.MultiSelect = False
         Me.GridAnalogDisplay.Name = "GridAnalogDisplay"
@@ -299,195 +299,195 @@ Partial Class DatabaseForm2
         Me.GridAnalogDisplay.Size = New System.Drawing.Size(853, 132)
         Me.GridAnalogDisplay.TabIndex = 0
         '
-        'CategoryColumn00
+        'C00
         '
-        Me.CategoryColumn00.HeaderText = "Module"
-        Me.CategoryColumn00.Name = "C00"
-        Me.CategoryColumn00.ReadOnly = True
-        Me.CategoryColumn00.Width = WM_WINDOWPOSCHANGING
+        Me.C00.HeaderText = "Module"
+        Me.C00.Name = "C00"
+        Me.C00.ReadOnly = True
+        Me.C00.Width = WM_WINDOWPOSCHANGING
         '
-        'CategoryColumn01
+        'C01
         '
         DataGridViewCellStyle51.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn01.DefaultCellStyle = DataGridViewCellStyle51
-        Me.CategoryColumn01.HeaderText = "Tag"
-        Me.CategoryColumn01.Name = "C01"
-        Me.CategoryColumn01.ReadOnly = True
-        Me.CategoryColumn01.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn01.Width = 67
+        Me.C01.DefaultCellStyle = DataGridViewCellStyle51
+        Me.C01.HeaderText = "Tag"
+        Me.C01.Name = "C01"
+        Me.C01.ReadOnly = True
+        Me.C01.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C01.Width = 67
         '
-        'CategoryColumn02
+        'C02
         '
         DataGridViewCellStyle52.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle52.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn02.DefaultCellStyle = DataGridViewCellStyle52
-        Me.CategoryColumn02.HeaderText = "Value"
-        Me.CategoryColumn02.Name = "C02"
-        Me.CategoryColumn02.ReadOnly = True
-        Me.CategoryColumn02.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn02.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn02.Width = 50
+        Me.C02.DefaultCellStyle = DataGridViewCellStyle52
+        Me.C02.HeaderText = "Value"
+        Me.C02.Name = "C02"
+        Me.C02.ReadOnly = True
+        Me.C02.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C02.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C02.Width = 50
         '
-        'CategoryColumn03
+        'C03
         '
         DataGridViewCellStyle53.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn03.DefaultCellStyle = DataGridViewCellStyle53
-        Me.CategoryColumn03.HeaderText = "Tag"
-        Me.CategoryColumn03.Name = "C03"
-        Me.CategoryColumn03.ReadOnly = True
-        Me.CategoryColumn03.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn03.Width = 67
+        Me.C03.DefaultCellStyle = DataGridViewCellStyle53
+        Me.C03.HeaderText = "Tag"
+        Me.C03.Name = "C03"
+        Me.C03.ReadOnly = True
+        Me.C03.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C03.Width = 67
         '
-        'CategoryColumn04
+        'C04
         '
         DataGridViewCellStyle54.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle54.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn04.DefaultCellStyle = DataGridViewCellStyle54
-        Me.CategoryColumn04.HeaderText = "Value"
-        Me.CategoryColumn04.Name = "C04"
-        Me.CategoryColumn04.ReadOnly = True
-        Me.CategoryColumn04.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn04.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn04.Width = 50
+        Me.C04.DefaultCellStyle = DataGridViewCellStyle54
+        Me.C04.HeaderText = "Value"
+        Me.C04.Name = "C04"
+        Me.C04.ReadOnly = True
+        Me.C04.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C04.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C04.Width = 50
         '
-        'CategoryColumn05
+        'C05
         '
         DataGridViewCellStyle55.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn05.DefaultCellStyle = DataGridViewCellStyle55
-        Me.CategoryColumn05.HeaderText = "Tag"
-        Me.CategoryColumn05.Name = "C05"
-        Me.CategoryColumn05.ReadOnly = True
-        Me.CategoryColumn05.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn05.Width = 67
+        Me.C05.DefaultCellStyle = DataGridViewCellStyle55
+        Me.C05.HeaderText = "Tag"
+        Me.C05.Name = "C05"
+        Me.C05.ReadOnly = True
+        Me.C05.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C05.Width = 67
         '
-        'CategoryColumn06
+        'C06
         '
         DataGridViewCellStyle56.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle56.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn06.DefaultCellStyle = DataGridViewCellStyle56
-        Me.CategoryColumn06.HeaderText = "Value"
-        Me.CategoryColumn06.Name = "C06"
-        Me.CategoryColumn06.ReadOnly = True
-        Me.CategoryColumn06.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn06.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn06.Width = 50
+        Me.C06.DefaultCellStyle = DataGridViewCellStyle56
+        Me.C06.HeaderText = "Value"
+        Me.C06.Name = "C06"
+        Me.C06.ReadOnly = True
+        Me.C06.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C06.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C06.Width = 50
         '
-        'CategoryColumn07
+        'C07
         '
         DataGridViewCellStyle57.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn07.DefaultCellStyle = DataGridViewCellStyle57
-        Me.CategoryColumn07.HeaderText = "Tag"
-        Me.CategoryColumn07.Name = "C07"
-        Me.CategoryColumn07.ReadOnly = True
-        Me.CategoryColumn07.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn07.Width = 67
+        Me.C07.DefaultCellStyle = DataGridViewCellStyle57
+        Me.C07.HeaderText = "Tag"
+        Me.C07.Name = "C07"
+        Me.C07.ReadOnly = True
+        Me.C07.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C07.Width = 67
         '
-        'CategoryColumn08
+        'C08
         '
         DataGridViewCellStyle58.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle58.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn08.DefaultCellStyle = DataGridViewCellStyle58
-        Me.CategoryColumn08.HeaderText = "Value"
-        Me.CategoryColumn08.Name = "C08"
-        Me.CategoryColumn08.ReadOnly = True
-        Me.CategoryColumn08.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn08.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn08.Width = 50
+        Me.C08.DefaultCellStyle = DataGridViewCellStyle58
+        Me.C08.HeaderText = "Value"
+        Me.C08.Name = "C08"
+        Me.C08.ReadOnly = True
+        Me.C08.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C08.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C08.Width = 50
         '
-        'CategoryColumn09
+        'C09
         '
-        Me.CategoryColumn09.HeaderText = "Module"
-        Me.CategoryColumn09.Name = "C09"
-        Me.CategoryColumn09.ReadOnly = True
-        Me.CategoryColumn09.Width = WM_WINDOWPOSCHANGING
+        Me.C09.HeaderText = "Module"
+        Me.C09.Name = "C09"
+        Me.C09.ReadOnly = True
+        Me.C09.Width = WM_WINDOWPOSCHANGING
         '
-        'CategoryColumn0A
+        'C0A
         '
         DataGridViewCellStyle59.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn0A.DefaultCellStyle = DataGridViewCellStyle59
-        Me.CategoryColumn0A.HeaderText = "Tag"
-        Me.CategoryColumn0A.Name = "C0A"
-        Me.CategoryColumn0A.ReadOnly = True
-        Me.CategoryColumn0A.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0A.Width = 67
+        Me.C0A.DefaultCellStyle = DataGridViewCellStyle59
+        Me.C0A.HeaderText = "Tag"
+        Me.C0A.Name = "C0A"
+        Me.C0A.ReadOnly = True
+        Me.C0A.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0A.Width = 67
         '
-        'CategoryColumn0B
+        'C0B
         '
         DataGridViewCellStyle60.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle60.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn0B.DefaultCellStyle = DataGridViewCellStyle60
-        Me.CategoryColumn0B.HeaderText = "Value"
-        Me.CategoryColumn0B.Name = "C0B"
-        Me.CategoryColumn0B.ReadOnly = True
-        Me.CategoryColumn0B.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn0B.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0B.Width = 50
+        Me.C0B.DefaultCellStyle = DataGridViewCellStyle60
+        Me.C0B.HeaderText = "Value"
+        Me.C0B.Name = "C0B"
+        Me.C0B.ReadOnly = True
+        Me.C0B.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0B.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0B.Width = 50
         '
-        'CategoryColumn0C
+        'C0C
         '
         DataGridViewCellStyle61.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn0C.DefaultCellStyle = DataGridViewCellStyle61
-        Me.CategoryColumn0C.HeaderText = "Tag"
-        Me.CategoryColumn0C.Name = "C0C"
-        Me.CategoryColumn0C.ReadOnly = True
-        Me.CategoryColumn0C.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0C.Width = 67
+        Me.C0C.DefaultCellStyle = DataGridViewCellStyle61
+        Me.C0C.HeaderText = "Tag"
+        Me.C0C.Name = "C0C"
+        Me.C0C.ReadOnly = True
+        Me.C0C.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0C.Width = 67
         '
-        'CategoryColumn0D
+        'C0D
         '
         DataGridViewCellStyle62.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle62.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn0D.DefaultCellStyle = DataGridViewCellStyle62
-        Me.CategoryColumn0D.HeaderText = "Value"
-        Me.CategoryColumn0D.Name = "C0D"
-        Me.CategoryColumn0D.ReadOnly = True
-        Me.CategoryColumn0D.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn0D.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0D.Width = 50
+        Me.C0D.DefaultCellStyle = DataGridViewCellStyle62
+        Me.C0D.HeaderText = "Value"
+        Me.C0D.Name = "C0D"
+        Me.C0D.ReadOnly = True
+        Me.C0D.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0D.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0D.Width = 50
         '
-        'CategoryColumn0E
+        'C0E
         '
         DataGridViewCellStyle63.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn0E.DefaultCellStyle = DataGridViewCellStyle63
-        Me.CategoryColumn0E.HeaderText = "Tag"
-        Me.CategoryColumn0E.Name = "C0E"
-        Me.CategoryColumn0E.ReadOnly = True
-        Me.CategoryColumn0E.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0E.Width = 67
+        Me.C0E.DefaultCellStyle = DataGridViewCellStyle63
+        Me.C0E.HeaderText = "Tag"
+        Me.C0E.Name = "C0E"
+        Me.C0E.ReadOnly = True
+        Me.C0E.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0E.Width = 67
         '
-        'CategoryColumn0F
+        'C0F
         '
         DataGridViewCellStyle64.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle64.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn0F.DefaultCellStyle = DataGridViewCellStyle64
-        Me.CategoryColumn0F.HeaderText = "Value"
-        Me.CategoryColumn0F.Name = "C0F"
-        Me.CategoryColumn0F.ReadOnly = True
-        Me.CategoryColumn0F.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn0F.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0F.Width = 50
+        Me.C0F.DefaultCellStyle = DataGridViewCellStyle64
+        Me.C0F.HeaderText = "Value"
+        Me.C0F.Name = "C0F"
+        Me.C0F.ReadOnly = True
+        Me.C0F.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0F.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0F.Width = 50
         '
-        'CategoryColumn0G
+        'C0G
         '
         DataGridViewCellStyle65.BackColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.CategoryColumn0G.DefaultCellStyle = DataGridViewCellStyle65
-        Me.CategoryColumn0G.HeaderText = "Tag"
-        Me.CategoryColumn0G.Name = "C0G"
-        Me.CategoryColumn0G.ReadOnly = True
-        Me.CategoryColumn0G.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0G.Width = 67
+        Me.C0G.DefaultCellStyle = DataGridViewCellStyle65
+        Me.C0G.HeaderText = "Tag"
+        Me.C0G.Name = "C0G"
+        Me.C0G.ReadOnly = True
+        Me.C0G.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0G.Width = 67
         '
-        'CategoryColumn0H
+        'C0H
         '
         DataGridViewCellStyle66.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle66.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn0H.DefaultCellStyle = DataGridViewCellStyle66
-        Me.CategoryColumn0H.HeaderText = "Value"
-        Me.CategoryColumn0H.Name = "C0H"
-        Me.CategoryColumn0H.ReadOnly = True
-        Me.CategoryColumn0H.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn0H.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn0H.Width = 50
+        Me.C0H.DefaultCellStyle = DataGridViewCellStyle66
+        Me.C0H.HeaderText = "Value"
+        Me.C0H.Name = "C0H"
+        Me.C0H.ReadOnly = True
+        Me.C0H.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C0H.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C0H.Width = 50
         '
         'TabAnalogFlag
         '

@@ -475,7 +475,7 @@ Partial Class DatabaseForm2
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.GridDigitalDisplay.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.GridDigitalDisplay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridDigitalDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DigitalDisplayColumn0, Me.DigitalDisplayColumn1, Me.DigitalDisplayColumn2, Me.DigitalDisplayColumn3, Me.DigitalDisplayColumn4, Me.DigitalDisplayColumn5, Me.DigitalDisplayColumn6, Me.DigitalDisplayColumn7, Me.DigitalDisplayColumn8, Me.DigitalDisplayColumn9, Me.DigitalDisplayColumn10, Me.CategoryColumn11, Me.CategoryColumn12, Me.CategoryColumn13, Me.CategoryColumn14, Me.CategoryColumn15, Me.CategoryColumn16})
+        Me.GridDigitalDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DigitalDisplayColumn0, Me.DigitalDisplayColumn1, Me.DigitalDisplayColumn2, Me.DigitalDisplayColumn3, Me.DigitalDisplayColumn4, Me.DigitalDisplayColumn5, Me.DigitalDisplayColumn6, Me.DigitalDisplayColumn7, Me.DigitalDisplayColumn8, Me.DigitalDisplayColumn9, Me.DigitalDisplayColumn10, Me.C11, Me.C12, Me.C13, Me.C14, Me.C15, Me.C16})
         Me.GridDigitalDisplay.Location = New System.Drawing.Point(6, 68)
         Me.GridDigitalDisplay.MultiSelect = False
         Me.GridDigitalDisplay.Name = "GridDigitalDisplay"
@@ -597,68 +597,68 @@ Partial Class DatabaseForm2
         Me.DigitalDisplayColumn10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.DigitalDisplayColumn10.Width = 43
         '
-        'CategoryColumn11
+        'C11
         '
         DataGridViewCellStyle12.BackColor = System.Drawing.Color.Azure
-        Me.CategoryColumn11.DefaultCellStyle = DataGridViewCellStyle12
-        Me.CategoryColumn11.HeaderText = "Tag"
-        Me.CategoryColumn11.Name = "C11"
-        Me.CategoryColumn11.ReadOnly = True
-        Me.CategoryColumn11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn11.Width = 72
+        Me.C11.DefaultCellStyle = DataGridViewCellStyle12
+        Me.C11.HeaderText = "Tag"
+        Me.C11.Name = "C11"
+        Me.C11.ReadOnly = True
+        Me.C11.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C11.Width = 72
         '
-        'CategoryColumn12
+        'C12
         '
         DataGridViewCellStyle13.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn12.DefaultCellStyle = DataGridViewCellStyle13
-        Me.CategoryColumn12.HeaderText = "Value"
-        Me.CategoryColumn12.Name = "C12"
-        Me.CategoryColumn12.ReadOnly = True
-        Me.CategoryColumn12.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn12.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn12.Width = 43
+        Me.C12.DefaultCellStyle = DataGridViewCellStyle13
+        Me.C12.HeaderText = "Value"
+        Me.C12.Name = "C12"
+        Me.C12.ReadOnly = True
+        Me.C12.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C12.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C12.Width = 43
         '
-        'CategoryColumn13
+        'C13
         '
         DataGridViewCellStyle14.BackColor = System.Drawing.Color.Azure
-        Me.CategoryColumn13.DefaultCellStyle = DataGridViewCellStyle14
-        Me.CategoryColumn13.HeaderText = "Tag"
-        Me.CategoryColumn13.Name = "C13"
-        Me.CategoryColumn13.ReadOnly = True
-        Me.CategoryColumn13.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn13.Width = 72
+        Me.C13.DefaultCellStyle = DataGridViewCellStyle14
+        Me.C13.HeaderText = "Tag"
+        Me.C13.Name = "C13"
+        Me.C13.ReadOnly = True
+        Me.C13.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C13.Width = 72
         '
-        'CategoryColumn14
+        'C14
         '
         DataGridViewCellStyle15.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn14.DefaultCellStyle = DataGridViewCellStyle15
-        Me.CategoryColumn14.HeaderText = "Value"
-        Me.CategoryColumn14.Name = "C14"
-        Me.CategoryColumn14.ReadOnly = True
-        Me.CategoryColumn14.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn14.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn14.Width = 43
+        Me.C14.DefaultCellStyle = DataGridViewCellStyle15
+        Me.C14.HeaderText = "Value"
+        Me.C14.Name = "C14"
+        Me.C14.ReadOnly = True
+        Me.C14.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C14.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C14.Width = 43
         '
-        'CategoryColumn15
+        'C15
         '
         DataGridViewCellStyle16.BackColor = System.Drawing.Color.Azure
-        Me.CategoryColumn15.DefaultCellStyle = DataGridViewCellStyle16
-        Me.CategoryColumn15.HeaderText = "Tag"
-        Me.CategoryColumn15.Name = "C15"
-        Me.CategoryColumn15.ReadOnly = True
-        Me.CategoryColumn15.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn15.Width = 72
+        Me.C15.DefaultCellStyle = DataGridViewCellStyle16
+        Me.C15.HeaderText = "Tag"
+        Me.C15.Name = "C15"
+        Me.C15.ReadOnly = True
+        Me.C15.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C15.Width = 72
         '
-        'CategoryColumn16
+        'C16
         '
         DataGridViewCellStyle17.ForeColor = System.Drawing.Color.Blue
-        Me.CategoryColumn16.DefaultCellStyle = DataGridViewCellStyle17
-        Me.CategoryColumn16.HeaderText = "Value"
-        Me.CategoryColumn16.Name = "C16"
-        Me.CategoryColumn16.ReadOnly = True
-        Me.CategoryColumn16.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.CategoryColumn16.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.CategoryColumn16.Width = 43
+        Me.C16.DefaultCellStyle = DataGridViewCellStyle17
+        Me.C16.HeaderText = "Value"
+        Me.C16.Name = "C16"
+        Me.C16.ReadOnly = True
+        Me.C16.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C16.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C16.Width = 43
         '
         'TabFlag
         '

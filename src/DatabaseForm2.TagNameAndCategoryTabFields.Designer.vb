@@ -1,30 +1,30 @@
 Partial Class DatabaseForm2
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents CategoryColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn16 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn00 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn01 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn02 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn03 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn04 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn05 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn06 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn07 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn08 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn09 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0A As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0B As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0C As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0D As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0E As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0F As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0G As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CategoryColumn0H As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C00 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C07 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C08 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C09 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0A As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0B As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0C As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0D As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0E As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0F As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0G As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0H As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TabTagName As System.Windows.Forms.TabPage
     Friend WithEvents SSTabTagName As System.Windows.Forms.TabControl
     Friend WithEvents TabCategory As System.Windows.Forms.TabPage
