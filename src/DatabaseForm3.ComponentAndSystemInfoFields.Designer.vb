@@ -30,7 +30,7 @@ Partial Class DatabaseForm3
     Friend WithEvents lblFirmware As System.Windows.Forms.Label
     Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
     Friend WithEvents FirmwareVersionLabel As System.Windows.Forms.Label
-    Friend WithEvents SerialNumberValueLabel As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
     Friend WithEvents grpMisc As System.Windows.Forms.GroupBox
     Friend WithEvents ScanTimeFlagCaption As System.Windows.Forms.Label
     Friend WithEvents lblScanTimeFlag As System.Windows.Forms.Label

@@ -108,7 +108,7 @@ Partial Public Class DatabaseForm3
         Me.lblFirmware = New System.Windows.Forms.Label
         Me.lblSerialNumber = New System.Windows.Forms.Label
         Me.FirmwareVersionLabel = New System.Windows.Forms.Label
-        Me.SerialNumberValueLabel = New System.Windows.Forms.Label
+        Me.lblSN = New System.Windows.Forms.Label
         Me.grpMisc = New System.Windows.Forms.GroupBox
         Me.ScanTimeFlagCaption = New System.Windows.Forms.Label
         Me.lblScanTimeFlag = New System.Windows.Forms.Label

@@ -52,7 +52,7 @@ Partial Public Class DatabaseForm3
         Me.grpBasicInfo.Controls.Add(Me.lblFirmware)
         Me.grpBasicInfo.Controls.Add(Me.lblSerialNumber)
         Me.grpBasicInfo.Controls.Add(Me.FirmwareVersionLabel)
-        Me.grpBasicInfo.Controls.Add(Me.SerialNumberValueLabel)
+        Me.grpBasicInfo.Controls.Add(Me.lblSN)
         Me.grpBasicInfo.Location = New System.Drawing.Point(30, 30)
         Me.grpBasicInfo.Name = "grpBasicInfo"
         Me.grpBasicInfo.Size = New System.Drawing.Size(346, 75)
@@ -93,14 +93,14 @@ Partial Public Class DatabaseForm3
         Me.FirmwareVersionLabel.Text = "Firmware"
         Me.FirmwareVersionLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'SerialNumberValueLabel
+        'lblSN
         '
-        Me.SerialNumberValueLabel.Location = New System.Drawing.Point(16, 45)
-        Me.SerialNumberValueLabel.Name = "lblSN"
-        Me.SerialNumberValueLabel.Size = New System.Drawing.Size(87, 15)
-        Me.SerialNumberValueLabel.TabIndex = 67
-        Me.SerialNumberValueLabel.Text = "Serial Number"
-        Me.SerialNumberValueLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSN.Location = New System.Drawing.Point(16, 45)
+        Me.lblSN.Name = "lblSN"
+        Me.lblSN.Size = New System.Drawing.Size(87, 15)
+        Me.lblSN.TabIndex = 67
+        Me.lblSN.Text = "Serial Number"
+        Me.lblSN.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'grpMisc
         '

@@ -337,8 +337,8 @@ Partial Public Class DatabaseForm3
 
         SetPosII(FirmwareVersionLabel, 16, 21, 87, 15)
         FirmwareVersionLabel.Text = LoadLangString("0131")
-        SetPosII(SerialNumberValueLabel, 16, 45, 87, 15)
-        SerialNumberValueLabel.Text = LoadLangString("0132")
+        SetPosII(lblSN, 16, 45, 87, 15)
+        lblSN.Text = LoadLangString("0132")
         lblFirmware.SetBounds(106, 21, 219, 16)
         lblFirmware.Font = g_fFontA9
         lblSerialNumber.SetBounds(106, 45, 219, 16)
@@ -350,7 +350,7 @@ Partial Public Class DatabaseForm3
         If frmMainMDI.f_sLanguage <> "Eng" Then
             iChangeWidth = 20
             FirmwareVersionLabel.Width = FirmwareVersionLabel.Width - iChangeWidth
-            SerialNumberValueLabel.Width = SerialNumberValueLabel.Width - iChangeWidth
+            lblSN.Width = lblSN.Width - iChangeWidth
 
             lblFirmware.Left = lblFirmware.Left - iChangeWidth
             lblSerialNumber.Left = lblSerialNumber.Left - iChangeWidth
