@@ -577,7 +577,7 @@ Partial Class DatabaseForm
         Me.lblLowR8 = New System.Windows.Forms.Label
         Me.lblHighL8 = New System.Windows.Forms.Label
         Me.lblHighR8 = New System.Windows.Forms.Label
-        Me.VoltagePanel8 = New System.Windows.Forms.Panel
+        Me.PenV8 = New System.Windows.Forms.Panel
         Me.Pen89 = New System.Windows.Forms.Panel
         Me.lblPercentR8 = New System.Windows.Forms.Label
         Me.lblPercentL8 = New System.Windows.Forms.Label
@@ -602,7 +602,7 @@ Partial Class DatabaseForm
         Me.lblLowR6 = New System.Windows.Forms.Label
         Me.lblHighL6 = New System.Windows.Forms.Label
         Me.lblHighR6 = New System.Windows.Forms.Label
-        Me.VoltagePanel6 = New System.Windows.Forms.Panel
+        Me.PenV6 = New System.Windows.Forms.Panel
         Me.Pen69 = New System.Windows.Forms.Panel
         Me.lblPercentR6 = New System.Windows.Forms.Label
         Me.lblPercentL6 = New System.Windows.Forms.Label
@@ -627,7 +627,7 @@ Partial Class DatabaseForm
         Me.lblLowR4 = New System.Windows.Forms.Label
         Me.lblHighL4 = New System.Windows.Forms.Label
         Me.lblHighR4 = New System.Windows.Forms.Label
-        Me.VoltagePanel4 = New System.Windows.Forms.Panel
+        Me.PenV4 = New System.Windows.Forms.Panel
         Me.Pen49 = New System.Windows.Forms.Panel
         Me.lblPercentR4 = New System.Windows.Forms.Label
         Me.lblPercentL4 = New System.Windows.Forms.Label

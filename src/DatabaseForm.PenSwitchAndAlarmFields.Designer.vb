@@ -12,9 +12,9 @@ Partial Class DatabaseForm
     Friend WithEvents PenPanel36 As System.Windows.Forms.Panel
     Friend WithEvents PenPanel37 As System.Windows.Forms.Panel
     Friend WithEvents PenPanel38 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel8 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel6 As System.Windows.Forms.Panel
-    Friend WithEvents VoltagePanel4 As System.Windows.Forms.Panel
+    Friend WithEvents PenV8 As System.Windows.Forms.Panel
+    Friend WithEvents PenV6 As System.Windows.Forms.Panel
+    Friend WithEvents PenV4 As System.Windows.Forms.Panel
     Friend WithEvents PenV2 As System.Windows.Forms.Panel
     Friend WithEvents PenV7 As System.Windows.Forms.Panel
     Friend WithEvents PenV5 As System.Windows.Forms.Panel

@@ -82,8 +82,8 @@ Partial Public Class DatabaseForm
         grpPen4.Text = " " & LoadLangString("0270") & " 4 "
 
         Panel4.SetBounds(5, 16, 141, 115)
-        VoltagePanel4.SetBounds(117, 2, 1, 87)
-        VoltagePanel4.BackColor = Color.White
+        PenV4.SetBounds(117, 2, 1, 87)
+        PenV4.BackColor = Color.White
 
         SetPosII(lblDataL4, -2, 8, 62, 15, 8)
         lblDataL4.Text = LoadLangString("0274")
@@ -122,8 +122,8 @@ Partial Public Class DatabaseForm
         grpPen6.Text = " " & LoadLangString("0270") & " 6 "
 
         Panel6.SetBounds(5, 16, 141, 115)
-        VoltagePanel6.SetBounds(117, 2, 1, 87)
-        VoltagePanel6.BackColor = Color.White
+        PenV6.SetBounds(117, 2, 1, 87)
+        PenV6.BackColor = Color.White
 
         SetPosII(lblDataL6, -2, 8, 62, 15, 8)
         lblDataL6.Text = LoadLangString("0274")
@@ -162,8 +162,8 @@ Partial Public Class DatabaseForm
         grpPen8.Text = " " & LoadLangString("0270") & " 8 "
 
         Panel8.SetBounds(5, 16, 141, 115)
-        VoltagePanel8.SetBounds(117, 2, 1, 87)
-        VoltagePanel8.BackColor = Color.White
+        PenV8.SetBounds(117, 2, 1, 87)
+        PenV8.BackColor = Color.White
 
         SetPosII(lblDataL8, -2, 8, 62, 15, 8)
         lblDataL8.Text = LoadLangString("0274")

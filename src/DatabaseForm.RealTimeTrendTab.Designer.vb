@@ -169,7 +169,7 @@ Partial Class DatabaseForm
         Me.Panel8.Controls.Add(Me.lblHighL8)
         Me.Panel8.Controls.Add(Me.lblHighR8)
         Me.Panel8.Controls.Add(Me.cmdSwitch8)
-        Me.Panel8.Controls.Add(Me.VoltagePanel8)
+        Me.Panel8.Controls.Add(Me.PenV8)
         Me.Panel8.Controls.Add(Me.Pen89)
         Me.Panel8.Controls.Add(Me.cmdPen8)
         Me.Panel8.Controls.Add(Me.lblPercentR8)
@@ -242,14 +242,14 @@ Partial Class DatabaseForm
         Me.lblHighR8.Text = "100"
         Me.lblHighR8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel8
+        'PenV8
         '
-        Me.VoltagePanel8.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel8.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel8.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel8.Name = "VoltagePanel8"
-        Me.VoltagePanel8.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel8.TabIndex = 200
+        Me.PenV8.BackColor = System.Drawing.Color.White
+        Me.PenV8.ForeColor = System.Drawing.Color.White
+        Me.PenV8.Location = New System.Drawing.Point(123, 2)
+        Me.PenV8.Name = "VoltagePanel8"
+        Me.PenV8.Size = New System.Drawing.Size(1, 87)
+        Me.PenV8.TabIndex = 200
         '
         'Pen89
         '
@@ -455,7 +455,7 @@ Partial Class DatabaseForm
         Me.Panel6.Controls.Add(Me.lblHighL6)
         Me.Panel6.Controls.Add(Me.lblHighR6)
         Me.Panel6.Controls.Add(Me.cmdSwitch6)
-        Me.Panel6.Controls.Add(Me.VoltagePanel6)
+        Me.Panel6.Controls.Add(Me.PenV6)
         Me.Panel6.Controls.Add(Me.Pen69)
         Me.Panel6.Controls.Add(Me.cmdPen6)
         Me.Panel6.Controls.Add(Me.lblPercentR6)
@@ -528,14 +528,14 @@ Partial Class DatabaseForm
         Me.lblHighR6.Text = "100"
         Me.lblHighR6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel6
+        'PenV6
         '
-        Me.VoltagePanel6.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel6.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel6.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel6.Name = "VoltagePanel6"
-        Me.VoltagePanel6.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel6.TabIndex = 200
+        Me.PenV6.BackColor = System.Drawing.Color.White
+        Me.PenV6.ForeColor = System.Drawing.Color.White
+        Me.PenV6.Location = New System.Drawing.Point(123, 2)
+        Me.PenV6.Name = "VoltagePanel6"
+        Me.PenV6.Size = New System.Drawing.Size(1, 87)
+        Me.PenV6.TabIndex = 200
         '
         'Pen69
         '
@@ -741,7 +741,7 @@ Partial Class DatabaseForm
         Me.Panel4.Controls.Add(Me.lblHighL4)
         Me.Panel4.Controls.Add(Me.lblHighR4)
         Me.Panel4.Controls.Add(Me.cmdSwitch4)
-        Me.Panel4.Controls.Add(Me.VoltagePanel4)
+        Me.Panel4.Controls.Add(Me.PenV4)
         Me.Panel4.Controls.Add(Me.Pen49)
         Me.Panel4.Controls.Add(Me.cmdPen4)
         Me.Panel4.Controls.Add(Me.lblPercentR4)
@@ -814,14 +814,14 @@ Partial Class DatabaseForm
         Me.lblHighR4.Text = "100"
         Me.lblHighR4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'VoltagePanel4
+        'PenV4
         '
-        Me.VoltagePanel4.BackColor = System.Drawing.Color.White
-        Me.VoltagePanel4.ForeColor = System.Drawing.Color.White
-        Me.VoltagePanel4.Location = New System.Drawing.Point(123, 2)
-        Me.VoltagePanel4.Name = "VoltagePanel4"
-        Me.VoltagePanel4.Size = New System.Drawing.Size(1, 87)
-        Me.VoltagePanel4.TabIndex = 200
+        Me.PenV4.BackColor = System.Drawing.Color.White
+        Me.PenV4.ForeColor = System.Drawing.Color.White
+        Me.PenV4.Location = New System.Drawing.Point(123, 2)
+        Me.PenV4.Name = "VoltagePanel4"
+        Me.PenV4.Size = New System.Drawing.Size(1, 87)
+        Me.PenV4.TabIndex = 200
         '
         'Pen49
         '
