@@ -85,17 +85,17 @@ Partial Public Class DatabaseForm2
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblRTStatusII As System.Windows.Forms.Label
-    Friend WithEvents DigitalDisplayColumn0 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DigitalDisplayColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C0 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox

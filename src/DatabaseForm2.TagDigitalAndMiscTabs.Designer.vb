@@ -475,7 +475,7 @@ Partial Class DatabaseForm2
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.GridDigitalDisplay.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.GridDigitalDisplay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GridDigitalDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DigitalDisplayColumn0, Me.DigitalDisplayColumn1, Me.DigitalDisplayColumn2, Me.DigitalDisplayColumn3, Me.DigitalDisplayColumn4, Me.DigitalDisplayColumn5, Me.DigitalDisplayColumn6, Me.DigitalDisplayColumn7, Me.DigitalDisplayColumn8, Me.DigitalDisplayColumn9, Me.DigitalDisplayColumn10, Me.C11, Me.C12, Me.C13, Me.C14, Me.C15, Me.C16})
+        Me.GridDigitalDisplay.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.C0, Me.C1, Me.C2, Me.C3, Me.C4, Me.C5, Me.C6, Me.C7, Me.C8, Me.C9, Me.C10, Me.C11, Me.C12, Me.C13, Me.C14, Me.C15, Me.C16})
         Me.GridDigitalDisplay.Location = New System.Drawing.Point(6, 68)
         Me.GridDigitalDisplay.MultiSelect = False
         Me.GridDigitalDisplay.Name = "GridDigitalDisplay"
@@ -485,117 +485,117 @@ Partial Class DatabaseForm2
         Me.GridDigitalDisplay.Size = New System.Drawing.Size(853, 379)
         Me.GridDigitalDisplay.TabIndex = 0
         '
-        'DigitalDisplayColumn0
+        'C0
         '
-        Me.DigitalDisplayColumn0.HeaderText = "Module"
-        Me.DigitalDisplayColumn0.Name = "C0"
-        Me.DigitalDisplayColumn0.ReadOnly = True
-        Me.DigitalDisplayColumn0.Width = 70
+        Me.C0.HeaderText = "Module"
+        Me.C0.Name = "C0"
+        Me.C0.ReadOnly = True
+        Me.C0.Width = 70
         '
-        'DigitalDisplayColumn1
+        'C1
         '
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.Azure
-        Me.DigitalDisplayColumn1.DefaultCellStyle = DataGridViewCellStyle2
-        Me.DigitalDisplayColumn1.HeaderText = "Tag"
-        Me.DigitalDisplayColumn1.Name = "C1"
-        Me.DigitalDisplayColumn1.ReadOnly = True
-        Me.DigitalDisplayColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn1.Width = 73
+        Me.C1.DefaultCellStyle = DataGridViewCellStyle2
+        Me.C1.HeaderText = "Tag"
+        Me.C1.Name = "C1"
+        Me.C1.ReadOnly = True
+        Me.C1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C1.Width = 73
         '
-        'DigitalDisplayColumn2
+        'C2
         '
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Blue
-        Me.DigitalDisplayColumn2.DefaultCellStyle = DataGridViewCellStyle3
-        Me.DigitalDisplayColumn2.HeaderText = "Value"
-        Me.DigitalDisplayColumn2.Name = "C2"
-        Me.DigitalDisplayColumn2.ReadOnly = True
-        Me.DigitalDisplayColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DigitalDisplayColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn2.Width = 43
+        Me.C2.DefaultCellStyle = DataGridViewCellStyle3
+        Me.C2.HeaderText = "Value"
+        Me.C2.Name = "C2"
+        Me.C2.ReadOnly = True
+        Me.C2.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C2.Width = 43
         '
-        'DigitalDisplayColumn3
+        'C3
         '
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.Azure
-        Me.DigitalDisplayColumn3.DefaultCellStyle = DataGridViewCellStyle4
-        Me.DigitalDisplayColumn3.HeaderText = "Tag"
-        Me.DigitalDisplayColumn3.Name = "C3"
-        Me.DigitalDisplayColumn3.ReadOnly = True
-        Me.DigitalDisplayColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn3.Width = 73
+        Me.C3.DefaultCellStyle = DataGridViewCellStyle4
+        Me.C3.HeaderText = "Tag"
+        Me.C3.Name = "C3"
+        Me.C3.ReadOnly = True
+        Me.C3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C3.Width = 73
         '
-        'DigitalDisplayColumn4
+        'C4
         '
         DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Blue
-        Me.DigitalDisplayColumn4.DefaultCellStyle = DataGridViewCellStyle5
-        Me.DigitalDisplayColumn4.HeaderText = "Value"
-        Me.DigitalDisplayColumn4.Name = "C4"
-        Me.DigitalDisplayColumn4.ReadOnly = True
-        Me.DigitalDisplayColumn4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DigitalDisplayColumn4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn4.Width = 43
+        Me.C4.DefaultCellStyle = DataGridViewCellStyle5
+        Me.C4.HeaderText = "Value"
+        Me.C4.Name = "C4"
+        Me.C4.ReadOnly = True
+        Me.C4.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C4.Width = 43
         '
-        'DigitalDisplayColumn5
+        'C5
         '
         DataGridViewCellStyle6.BackColor = System.Drawing.Color.Azure
-        Me.DigitalDisplayColumn5.DefaultCellStyle = DataGridViewCellStyle6
-        Me.DigitalDisplayColumn5.HeaderText = "Tag"
-        Me.DigitalDisplayColumn5.Name = "C5"
-        Me.DigitalDisplayColumn5.ReadOnly = True
-        Me.DigitalDisplayColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn5.Width = 72
+        Me.C5.DefaultCellStyle = DataGridViewCellStyle6
+        Me.C5.HeaderText = "Tag"
+        Me.C5.Name = "C5"
+        Me.C5.ReadOnly = True
+        Me.C5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C5.Width = 72
         '
-        'DigitalDisplayColumn6
+        'C6
         '
         DataGridViewCellStyle7.ForeColor = System.Drawing.Color.Blue
-        Me.DigitalDisplayColumn6.DefaultCellStyle = DataGridViewCellStyle7
-        Me.DigitalDisplayColumn6.HeaderText = "Value"
-        Me.DigitalDisplayColumn6.Name = "C6"
-        Me.DigitalDisplayColumn6.ReadOnly = True
-        Me.DigitalDisplayColumn6.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DigitalDisplayColumn6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn6.Width = 43
+        Me.C6.DefaultCellStyle = DataGridViewCellStyle7
+        Me.C6.HeaderText = "Value"
+        Me.C6.Name = "C6"
+        Me.C6.ReadOnly = True
+        Me.C6.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C6.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C6.Width = 43
         '
-        'DigitalDisplayColumn7
+        'C7
         '
         DataGridViewCellStyle8.BackColor = System.Drawing.Color.Azure
-        Me.DigitalDisplayColumn7.DefaultCellStyle = DataGridViewCellStyle8
-        Me.DigitalDisplayColumn7.HeaderText = "Tag"
-        Me.DigitalDisplayColumn7.Name = "C7"
-        Me.DigitalDisplayColumn7.ReadOnly = True
-        Me.DigitalDisplayColumn7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn7.Width = 72
+        Me.C7.DefaultCellStyle = DataGridViewCellStyle8
+        Me.C7.HeaderText = "Tag"
+        Me.C7.Name = "C7"
+        Me.C7.ReadOnly = True
+        Me.C7.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C7.Width = 72
         '
-        'DigitalDisplayColumn8
+        'C8
         '
         DataGridViewCellStyle9.ForeColor = System.Drawing.Color.Blue
-        Me.DigitalDisplayColumn8.DefaultCellStyle = DataGridViewCellStyle9
-        Me.DigitalDisplayColumn8.HeaderText = "Value"
-        Me.DigitalDisplayColumn8.Name = "C8"
-        Me.DigitalDisplayColumn8.ReadOnly = True
-        Me.DigitalDisplayColumn8.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DigitalDisplayColumn8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn8.Width = 43
+        Me.C8.DefaultCellStyle = DataGridViewCellStyle9
+        Me.C8.HeaderText = "Value"
+        Me.C8.Name = "C8"
+        Me.C8.ReadOnly = True
+        Me.C8.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C8.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C8.Width = 43
         '
-        'DigitalDisplayColumn9
+        'C9
         '
         DataGridViewCellStyle10.BackColor = System.Drawing.Color.Azure
-        Me.DigitalDisplayColumn9.DefaultCellStyle = DataGridViewCellStyle10
-        Me.DigitalDisplayColumn9.HeaderText = "Tag"
-        Me.DigitalDisplayColumn9.Name = "C9"
-        Me.DigitalDisplayColumn9.ReadOnly = True
-        Me.DigitalDisplayColumn9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn9.Width = 72
+        Me.C9.DefaultCellStyle = DataGridViewCellStyle10
+        Me.C9.HeaderText = "Tag"
+        Me.C9.Name = "C9"
+        Me.C9.ReadOnly = True
+        Me.C9.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C9.Width = 72
         '
-        'DigitalDisplayColumn10
+        'C10
         '
         DataGridViewCellStyle11.ForeColor = System.Drawing.Color.Blue
-        Me.DigitalDisplayColumn10.DefaultCellStyle = DataGridViewCellStyle11
-        Me.DigitalDisplayColumn10.HeaderText = "Value"
-        Me.DigitalDisplayColumn10.Name = "C10"
-        Me.DigitalDisplayColumn10.ReadOnly = True
-        Me.DigitalDisplayColumn10.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.DigitalDisplayColumn10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
-        Me.DigitalDisplayColumn10.Width = 43
+        Me.C10.DefaultCellStyle = DataGridViewCellStyle11
+        Me.C10.HeaderText = "Value"
+        Me.C10.Name = "C10"
+        Me.C10.ReadOnly = True
+        Me.C10.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.C10.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.C10.Width = 43
         '
         'C11
         '
