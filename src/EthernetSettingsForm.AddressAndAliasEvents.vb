@@ -77,7 +77,7 @@ Partial Public Class EthernetSettingsForm
 			txtGway4.Enabled = False
 			lblP1.ForeColor = Color.Gray
 			lblP2.ForeColor = Color.Gray
-			PortThreeLabel.ForeColor = Color.Gray
+			lblP3.ForeColor = Color.Gray
 			MaskOneLabel.ForeColor = Color.Gray
 			lblM2.ForeColor = Color.Gray
 			lblM3.ForeColor = Color.Gray
@@ -100,7 +100,7 @@ Partial Public Class EthernetSettingsForm
 				txtGway4.Enabled = True
 				lblP1.ForeColor = Color.Black
 				lblP2.ForeColor = Color.Black
-				PortThreeLabel.ForeColor = Color.Black
+				lblP3.ForeColor = Color.Black
 				MaskOneLabel.ForeColor = Color.Black
 				lblM2.ForeColor = Color.Black
 				lblM3.ForeColor = Color.Black
@@ -122,7 +122,7 @@ Partial Public Class EthernetSettingsForm
 				txtGway4.Enabled = False
 				lblP1.ForeColor = Color.Gray
 				lblP2.ForeColor = Color.Gray
-				PortThreeLabel.ForeColor = Color.Gray
+				lblP3.ForeColor = Color.Gray
 				MaskOneLabel.ForeColor = Color.Gray
 				lblM2.ForeColor = Color.Gray
 				lblM3.ForeColor = Color.Gray

@@ -113,7 +113,7 @@ Partial Class EthernetSettingsForm
         Me.txtMask1 = New System.Windows.Forms.TextBox
         Me.MaskOneLabel = New System.Windows.Forms.Label
         Me.txtMask = New System.Windows.Forms.TextBox
-        Me.PortThreeLabel = New System.Windows.Forms.Label
+        Me.lblP3 = New System.Windows.Forms.Label
         Me.lblMask = New System.Windows.Forms.Label
         Me.lblIP = New System.Windows.Forms.Label
         Me.txtIP = New System.Windows.Forms.TextBox
@@ -1216,7 +1216,7 @@ Partial Class EthernetSettingsForm
         Me.grpIP.Controls.Add(Me.txtMask1)
         Me.grpIP.Controls.Add(Me.MaskOneLabel)
         Me.grpIP.Controls.Add(Me.txtMask)
-        Me.grpIP.Controls.Add(Me.PortThreeLabel)
+        Me.grpIP.Controls.Add(Me.lblP3)
         Me.grpIP.Controls.Add(Me.lblMask)
         Me.grpIP.Controls.Add(Me.lblIP)
         Me.grpIP.Controls.Add(Me.txtIP)
@@ -1475,17 +1475,17 @@ Partial Class EthernetSettingsForm
         Me.txtMask.TabIndex = 254
         Me.txtMask.TabStop = False
         '
-        'PortThreeLabel
+        'lblP3
         '
-        Me.PortThreeLabel.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.PortThreeLabel.AutoSize = True
-        Me.PortThreeLabel.BackColor = System.Drawing.Color.White
-        Me.PortThreeLabel.Location = New System.Drawing.Point(158, 20)
-        Me.PortThreeLabel.Name = "lblP3"
-        Me.PortThreeLabel.Size = New System.Drawing.Size(10, 14)
-        Me.PortThreeLabel.TabIndex = 250
-        Me.PortThreeLabel.Text = "."
-        Me.PortThreeLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblP3.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblP3.AutoSize = True
+        Me.lblP3.BackColor = System.Drawing.Color.White
+        Me.lblP3.Location = New System.Drawing.Point(158, 20)
+        Me.lblP3.Name = "lblP3"
+        Me.lblP3.Size = New System.Drawing.Size(10, 14)
+        Me.lblP3.TabIndex = 250
+        Me.lblP3.Text = "."
+        Me.lblP3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'lblMask
         '

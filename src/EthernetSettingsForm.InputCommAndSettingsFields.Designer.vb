@@ -4,7 +4,7 @@ Partial Class EthernetSettingsForm
     Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
     Friend WithEvents MaskOneLabel As System.Windows.Forms.Label
     Friend WithEvents txtMask As System.Windows.Forms.TextBox
-    Friend WithEvents PortThreeLabel As System.Windows.Forms.Label
+    Friend WithEvents lblP3 As System.Windows.Forms.Label
     Friend WithEvents lblMask As System.Windows.Forms.Label
     Friend WithEvents lblIP As System.Windows.Forms.Label
     Friend WithEvents txtIP As System.Windows.Forms.TextBox
