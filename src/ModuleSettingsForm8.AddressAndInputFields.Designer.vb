@@ -18,7 +18,7 @@ Partial Class ModuleSettingsForm8
 	Friend WithEvents txtMask1 As System.Windows.Forms.TextBox
 	Friend WithEvents MaskLabel1 As System.Windows.Forms.Label
 	Friend WithEvents txtMask As System.Windows.Forms.TextBox
-	Friend WithEvents PortLabel3 As System.Windows.Forms.Label
+	Friend WithEvents lblP3 As System.Windows.Forms.Label
 	Friend WithEvents lblMask As System.Windows.Forms.Label
 	Friend WithEvents IPLabel As System.Windows.Forms.Label
 	Friend WithEvents txtIP As System.Windows.Forms.TextBox

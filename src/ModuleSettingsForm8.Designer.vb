@@ -76,7 +76,7 @@ Partial Class ModuleSettingsForm8
         Me.txtMask1 = New System.Windows.Forms.TextBox
         Me.MaskLabel1 = New System.Windows.Forms.Label
         Me.txtMask = New System.Windows.Forms.TextBox
-        Me.PortLabel3 = New System.Windows.Forms.Label
+        Me.lblP3 = New System.Windows.Forms.Label
         Me.lblMask = New System.Windows.Forms.Label
         Me.IPLabel = New System.Windows.Forms.Label
         Me.txtIP = New System.Windows.Forms.TextBox
@@ -703,7 +703,7 @@ Partial Class ModuleSettingsForm8
         Me.grpIP.Controls.Add(Me.txtMask1)
         Me.grpIP.Controls.Add(Me.MaskLabel1)
         Me.grpIP.Controls.Add(Me.txtMask)
-        Me.grpIP.Controls.Add(Me.PortLabel3)
+        Me.grpIP.Controls.Add(Me.lblP3)
         Me.grpIP.Controls.Add(Me.lblMask)
         Me.grpIP.Controls.Add(Me.IPLabel)
         Me.grpIP.Controls.Add(Me.txtIP)
@@ -962,17 +962,17 @@ Partial Class ModuleSettingsForm8
         Me.txtMask.TabIndex = 254
         Me.txtMask.TabStop = False
         '
-        'PortLabel3
+        'lblP3
         '
-        Me.PortLabel3.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.PortLabel3.AutoSize = True
-        Me.PortLabel3.BackColor = System.Drawing.Color.White
-        Me.PortLabel3.Location = New System.Drawing.Point(158, 20)
-        Me.PortLabel3.Name = "lblP3"
-        Me.PortLabel3.Size = New System.Drawing.Size(10, 14)
-        Me.PortLabel3.TabIndex = 250
-        Me.PortLabel3.Text = "."
-        Me.PortLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblP3.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblP3.AutoSize = True
+        Me.lblP3.BackColor = System.Drawing.Color.White
+        Me.lblP3.Location = New System.Drawing.Point(158, 20)
+        Me.lblP3.Name = "lblP3"
+        Me.lblP3.Size = New System.Drawing.Size(10, 14)
+        Me.lblP3.TabIndex = 250
+        Me.lblP3.Text = "."
+        Me.lblP3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'lblMask
         '

@@ -349,7 +349,7 @@ Partial Public Class ModuleSettingsForm8
             txtGway4.Visible = False
             lblP1.ForeColor = Color.Gray
             lblP2.ForeColor = Color.Gray
-            PortLabel3.ForeColor = Color.Gray
+            lblP3.ForeColor = Color.Gray
             MaskLabel1.ForeColor = Color.Gray
             MaskLabel2.ForeColor = Color.Gray
             MaskLabel3.ForeColor = Color.Gray
@@ -383,7 +383,7 @@ Partial Public Class ModuleSettingsForm8
                 txtGway4.Enabled = True
                 lblP1.ForeColor = Color.Black
                 lblP2.ForeColor = Color.Black
-                PortLabel3.ForeColor = Color.Black
+                lblP3.ForeColor = Color.Black
                 MaskLabel1.ForeColor = Color.Black
                 MaskLabel2.ForeColor = Color.Black
                 MaskLabel3.ForeColor = Color.Black
@@ -405,7 +405,7 @@ Partial Public Class ModuleSettingsForm8
                 txtGway4.Enabled = False
                 lblP1.ForeColor = Color.Gray
                 lblP2.ForeColor = Color.Gray
-                PortLabel3.ForeColor = Color.Gray
+                lblP3.ForeColor = Color.Gray
                 MaskLabel1.ForeColor = Color.Gray
                 MaskLabel2.ForeColor = Color.Gray
                 MaskLabel3.ForeColor = Color.Gray
