@@ -36,7 +36,7 @@ Partial Class ModuleSettingsForm13
     Friend WithEvents Label110 As System.Windows.Forms.Label
     Friend WithEvents Label111 As System.Windows.Forms.Label
     Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
-    Friend WithEvents SerialNumberValueLabel As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents txtVer As System.Windows.Forms.TextBox
     Friend WithEvents TimerSearch As System.Windows.Forms.Timer

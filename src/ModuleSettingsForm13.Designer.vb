@@ -170,7 +170,7 @@ Partial Class ModuleSettingsForm13
         Me.Label110 = New System.Windows.Forms.Label()
         Me.Label111 = New System.Windows.Forms.Label()
         Me.lblSerialNumber = New System.Windows.Forms.Label()
-        Me.SerialNumberValueLabel = New System.Windows.Forms.Label()
+        Me.lblSN = New System.Windows.Forms.Label()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.txtVer = New System.Windows.Forms.TextBox()
         Me.TimerSearch = New System.Windows.Forms.Timer(Me.components)
@@ -1880,7 +1880,7 @@ Partial Class ModuleSettingsForm13
         Me.grpARModules.Controls.Add(Me.Label110)
         Me.grpARModules.Controls.Add(Me.Label111)
         Me.grpARModules.Controls.Add(Me.lblSerialNumber)
-        Me.grpARModules.Controls.Add(Me.SerialNumberValueLabel)
+        Me.grpARModules.Controls.Add(Me.lblSN)
         Me.grpARModules.Controls.Add(Me.Label25)
         Me.grpARModules.Controls.Add(Me.txtVer)
         Me.grpARModules.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -2058,15 +2058,15 @@ Partial Class ModuleSettingsForm13
         Me.lblSerialNumber.Text = "0"
         Me.lblSerialNumber.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'SerialNumberValueLabel
+        'lblSN
         '
-        Me.SerialNumberValueLabel.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.SerialNumberValueLabel.Location = New System.Drawing.Point(7, 243)
-        Me.SerialNumberValueLabel.Name = "lblSN"
-        Me.SerialNumberValueLabel.Size = New System.Drawing.Size(33, 15)
-        Me.SerialNumberValueLabel.TabIndex = 69
-        Me.SerialNumberValueLabel.Text = "S/N :"
-        Me.SerialNumberValueLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSN.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSN.Location = New System.Drawing.Point(7, 243)
+        Me.lblSN.Name = "lblSN"
+        Me.lblSN.Size = New System.Drawing.Size(33, 15)
+        Me.lblSN.TabIndex = 69
+        Me.lblSN.Text = "S/N :"
+        Me.lblSN.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label25
         '
