@@ -32,27 +32,27 @@ Partial Class ModuleSettingsForm14
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents ImageBulb As System.Windows.Forms.ImageList
     Friend WithEvents DOGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents DOName17Label As System.Windows.Forms.Label
-    Friend WithEvents DOName18Label As System.Windows.Forms.Label
+    Friend WithEvents lbl017 As System.Windows.Forms.Label
+    Friend WithEvents lbl018 As System.Windows.Forms.Label
     Friend WithEvents txtDO As System.Windows.Forms.TextBox
     Friend WithEvents lblHexDO As System.Windows.Forms.Label
     Friend WithEvents cmdDO0 As System.Windows.Forms.Button
     Friend WithEvents cmdDO1 As System.Windows.Forms.Button
     Friend WithEvents DIGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents DIName3Label As System.Windows.Forms.Label
+    Friend WithEvents lbl003 As System.Windows.Forms.Label
     Friend WithEvents DILabel2 As System.Windows.Forms.Label
     Friend WithEvents DILabel3 As System.Windows.Forms.Label
     Friend WithEvents DIPicture2 As System.Windows.Forms.PictureBox
     Friend WithEvents DIPicture3 As System.Windows.Forms.PictureBox
-    Friend WithEvents DIName4Label As System.Windows.Forms.Label
-    Friend WithEvents DIName1Label As System.Windows.Forms.Label
+    Friend WithEvents lbl004 As System.Windows.Forms.Label
+    Friend WithEvents lbl001 As System.Windows.Forms.Label
     Friend WithEvents DILabel0 As System.Windows.Forms.Label
     Friend WithEvents DILabel1 As System.Windows.Forms.Label
     Friend WithEvents DIPicture0 As System.Windows.Forms.PictureBox
     Friend WithEvents DIPicture1 As System.Windows.Forms.PictureBox
     Friend WithEvents txtDI As System.Windows.Forms.TextBox
     Friend WithEvents lblHexDI As System.Windows.Forms.Label
-    Friend WithEvents DIName2Label As System.Windows.Forms.Label
+    Friend WithEvents lbl002 As System.Windows.Forms.Label
     Friend WithEvents SSTabModule As System.Windows.Forms.TabControl
     Friend WithEvents TabCFS As System.Windows.Forms.TabPage
     Friend WithEvents cmdUpdateCFS As System.Windows.Forms.Button

@@ -47,23 +47,23 @@ Partial Class ModuleSettingsForm14
         Me.cmdUpdateChannel = New System.Windows.Forms.Button
         Me.cmdRestoreChannel = New System.Windows.Forms.Button
         Me.DIGroup = New System.Windows.Forms.GroupBox
-        Me.DIName3Label = New System.Windows.Forms.Label
+        Me.lbl003 = New System.Windows.Forms.Label
         Me.DILabel2 = New System.Windows.Forms.Label
         Me.DILabel3 = New System.Windows.Forms.Label
         Me.DIPicture2 = New System.Windows.Forms.PictureBox
         Me.DIPicture3 = New System.Windows.Forms.PictureBox
-        Me.DIName4Label = New System.Windows.Forms.Label
-        Me.DIName1Label = New System.Windows.Forms.Label
+        Me.lbl004 = New System.Windows.Forms.Label
+        Me.lbl001 = New System.Windows.Forms.Label
         Me.DILabel0 = New System.Windows.Forms.Label
         Me.DILabel1 = New System.Windows.Forms.Label
         Me.DIPicture0 = New System.Windows.Forms.PictureBox
         Me.DIPicture1 = New System.Windows.Forms.PictureBox
         Me.txtDI = New System.Windows.Forms.TextBox
         Me.lblHexDI = New System.Windows.Forms.Label
-        Me.DIName2Label = New System.Windows.Forms.Label
+        Me.lbl002 = New System.Windows.Forms.Label
         Me.DOGroup = New System.Windows.Forms.GroupBox
-        Me.DOName17Label = New System.Windows.Forms.Label
-        Me.DOName18Label = New System.Windows.Forms.Label
+        Me.lbl017 = New System.Windows.Forms.Label
+        Me.lbl018 = New System.Windows.Forms.Label
         Me.txtDO = New System.Windows.Forms.TextBox
         Me.lblHexDO = New System.Windows.Forms.Label
         Me.cmdDO0 = New System.Windows.Forms.Button
@@ -646,20 +646,20 @@ Partial Class ModuleSettingsForm14
         '
         'DIGroup
         '
-        Me.DIGroup.Controls.Add(Me.DIName3Label)
+        Me.DIGroup.Controls.Add(Me.lbl003)
         Me.DIGroup.Controls.Add(Me.DILabel2)
         Me.DIGroup.Controls.Add(Me.DILabel3)
         Me.DIGroup.Controls.Add(Me.DIPicture2)
         Me.DIGroup.Controls.Add(Me.DIPicture3)
-        Me.DIGroup.Controls.Add(Me.DIName4Label)
-        Me.DIGroup.Controls.Add(Me.DIName1Label)
+        Me.DIGroup.Controls.Add(Me.lbl004)
+        Me.DIGroup.Controls.Add(Me.lbl001)
         Me.DIGroup.Controls.Add(Me.DILabel0)
         Me.DIGroup.Controls.Add(Me.DILabel1)
         Me.DIGroup.Controls.Add(Me.DIPicture0)
         Me.DIGroup.Controls.Add(Me.DIPicture1)
         Me.DIGroup.Controls.Add(Me.txtDI)
         Me.DIGroup.Controls.Add(Me.lblHexDI)
-        Me.DIGroup.Controls.Add(Me.DIName2Label)
+        Me.DIGroup.Controls.Add(Me.lbl002)
         Me.DIGroup.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DIGroup.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DIGroup.Location = New System.Drawing.Point(217, 308)
@@ -671,17 +671,17 @@ Partial Class ModuleSettingsForm14
         Me.DIGroup.TabStop = False
         Me.DIGroup.Text = " Digital Input "
         '
-        'DIName3Label
+        'lbl003
         '
-        Me.DIName3Label.AutoSize = True
-        Me.DIName3Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DIName3Label.Location = New System.Drawing.Point(62, 57)
-        Me.DIName3Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DIName3Label.Name = "lbl003"
-        Me.DIName3Label.Size = New System.Drawing.Size(37, 13)
-        Me.DIName3Label.TabIndex = 105
-        Me.DIName3Label.Text = "00003"
-        Me.ToolTip1.SetToolTip(Me.DIName3Label, "Modbus address")
+        Me.lbl003.AutoSize = True
+        Me.lbl003.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl003.Location = New System.Drawing.Point(62, 57)
+        Me.lbl003.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl003.Name = "lbl003"
+        Me.lbl003.Size = New System.Drawing.Size(37, 13)
+        Me.lbl003.TabIndex = 105
+        Me.lbl003.Text = "00003"
+        Me.ToolTip1.SetToolTip(Me.lbl003, "Modbus address")
         '
         'DILabel2
         '
@@ -723,29 +723,29 @@ Partial Class ModuleSettingsForm14
         Me.DIPicture3.TabIndex = 100
         Me.DIPicture3.TabStop = False
         '
-        'DIName4Label
+        'lbl004
         '
-        Me.DIName4Label.AutoSize = True
-        Me.DIName4Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DIName4Label.Location = New System.Drawing.Point(22, 57)
-        Me.DIName4Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DIName4Label.Name = "lbl004"
-        Me.DIName4Label.Size = New System.Drawing.Size(37, 13)
-        Me.DIName4Label.TabIndex = 104
-        Me.DIName4Label.Text = "00004"
-        Me.ToolTip1.SetToolTip(Me.DIName4Label, "Modbus address")
+        Me.lbl004.AutoSize = True
+        Me.lbl004.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl004.Location = New System.Drawing.Point(22, 57)
+        Me.lbl004.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl004.Name = "lbl004"
+        Me.lbl004.Size = New System.Drawing.Size(37, 13)
+        Me.lbl004.TabIndex = 104
+        Me.lbl004.Text = "00004"
+        Me.ToolTip1.SetToolTip(Me.lbl004, "Modbus address")
         '
-        'DIName1Label
+        'lbl001
         '
-        Me.DIName1Label.AutoSize = True
-        Me.DIName1Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DIName1Label.Location = New System.Drawing.Point(140, 57)
-        Me.DIName1Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DIName1Label.Name = "lbl001"
-        Me.DIName1Label.Size = New System.Drawing.Size(37, 13)
-        Me.DIName1Label.TabIndex = 99
-        Me.DIName1Label.Text = "00001"
-        Me.ToolTip1.SetToolTip(Me.DIName1Label, "Modbus address")
+        Me.lbl001.AutoSize = True
+        Me.lbl001.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl001.Location = New System.Drawing.Point(140, 57)
+        Me.lbl001.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl001.Name = "lbl001"
+        Me.lbl001.Size = New System.Drawing.Size(37, 13)
+        Me.lbl001.TabIndex = 99
+        Me.lbl001.Text = "00001"
+        Me.ToolTip1.SetToolTip(Me.lbl001, "Modbus address")
         '
         'DILabel0
         '
@@ -807,22 +807,22 @@ Partial Class ModuleSettingsForm14
         Me.lblHexDI.TabIndex = 48
         Me.lblHexDI.Text = "(Hex)"
         '
-        'DIName2Label
+        'lbl002
         '
-        Me.DIName2Label.AutoSize = True
-        Me.DIName2Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DIName2Label.Location = New System.Drawing.Point(100, 57)
-        Me.DIName2Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DIName2Label.Name = "lbl002"
-        Me.DIName2Label.Size = New System.Drawing.Size(37, 13)
-        Me.DIName2Label.TabIndex = 98
-        Me.DIName2Label.Text = "00002"
-        Me.ToolTip1.SetToolTip(Me.DIName2Label, "Modbus address")
+        Me.lbl002.AutoSize = True
+        Me.lbl002.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl002.Location = New System.Drawing.Point(100, 57)
+        Me.lbl002.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl002.Name = "lbl002"
+        Me.lbl002.Size = New System.Drawing.Size(37, 13)
+        Me.lbl002.TabIndex = 98
+        Me.lbl002.Text = "00002"
+        Me.ToolTip1.SetToolTip(Me.lbl002, "Modbus address")
         '
         'DOGroup
         '
-        Me.DOGroup.Controls.Add(Me.DOName17Label)
-        Me.DOGroup.Controls.Add(Me.DOName18Label)
+        Me.DOGroup.Controls.Add(Me.lbl017)
+        Me.DOGroup.Controls.Add(Me.lbl018)
         Me.DOGroup.Controls.Add(Me.txtDO)
         Me.DOGroup.Controls.Add(Me.lblHexDO)
         Me.DOGroup.Controls.Add(Me.cmdDO0)
@@ -838,29 +838,29 @@ Partial Class ModuleSettingsForm14
         Me.DOGroup.TabStop = False
         Me.DOGroup.Text = " Digital Output "
         '
-        'DOName17Label
+        'lbl017
         '
-        Me.DOName17Label.AutoSize = True
-        Me.DOName17Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DOName17Label.Location = New System.Drawing.Point(62, 57)
-        Me.DOName17Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DOName17Label.Name = "lbl017"
-        Me.DOName17Label.Size = New System.Drawing.Size(37, 13)
-        Me.DOName17Label.TabIndex = 101
-        Me.DOName17Label.Text = "00017"
-        Me.ToolTip1.SetToolTip(Me.DOName17Label, "Modbus address")
+        Me.lbl017.AutoSize = True
+        Me.lbl017.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl017.Location = New System.Drawing.Point(62, 57)
+        Me.lbl017.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl017.Name = "lbl017"
+        Me.lbl017.Size = New System.Drawing.Size(37, 13)
+        Me.lbl017.TabIndex = 101
+        Me.lbl017.Text = "00017"
+        Me.ToolTip1.SetToolTip(Me.lbl017, "Modbus address")
         '
-        'DOName18Label
+        'lbl018
         '
-        Me.DOName18Label.AutoSize = True
-        Me.DOName18Label.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DOName18Label.Location = New System.Drawing.Point(22, 57)
-        Me.DOName18Label.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DOName18Label.Name = "lbl018"
-        Me.DOName18Label.Size = New System.Drawing.Size(37, 13)
-        Me.DOName18Label.TabIndex = 100
-        Me.DOName18Label.Text = "00018"
-        Me.ToolTip1.SetToolTip(Me.DOName18Label, "Modbus address")
+        Me.lbl018.AutoSize = True
+        Me.lbl018.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl018.Location = New System.Drawing.Point(22, 57)
+        Me.lbl018.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl018.Name = "lbl018"
+        Me.lbl018.Size = New System.Drawing.Size(37, 13)
+        Me.lbl018.TabIndex = 100
+        Me.lbl018.Text = "00018"
+        Me.ToolTip1.SetToolTip(Me.lbl018, "Modbus address")
         '
         'txtDO
         '

@@ -180,8 +180,8 @@ Partial Public Class ModuleSettingsForm14
             cmdDO(i).Font = g_fFontA625
         Next i
 
-        DOName17Label.Font = g_fFontA75
-        DOName18Label.Font = g_fFontA75
+        lbl017.Font = g_fFontA75
+        lbl018.Font = g_fFontA75
 
         DIGroup.Font = g_fFontA9
         lblHexDI.Font = g_fFontA9
@@ -192,10 +192,10 @@ Partial Public Class ModuleSettingsForm14
         DILabel2.Font = g_fFontA675
         DILabel3.Font = g_fFontA675
 
-        DIName1Label.Font = g_fFontA75
-        DIName2Label.Font = g_fFontA75
-        DIName3Label.Font = g_fFontA75
-        DIName4Label.Font = g_fFontA75
+        lbl001.Font = g_fFontA75
+        lbl002.Font = g_fFontA75
+        lbl003.Font = g_fFontA75
+        lbl004.Font = g_fFontA75
 
         '****************************
 
