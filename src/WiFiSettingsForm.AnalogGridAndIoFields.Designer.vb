@@ -47,21 +47,21 @@ Partial Class WiFiSettingsForm
     Friend WithEvents DataGridViewTextBoxColumn72 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
     Friend WithEvents DigitalOutputGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents DoTitleLabel As System.Windows.Forms.Label
-    Friend WithEvents DoNoteLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl00017 As System.Windows.Forms.Label
+    Friend WithEvents lbl00018 As System.Windows.Forms.Label
     Friend WithEvents txtDO As System.Windows.Forms.TextBox
     Friend WithEvents lblHexDO As System.Windows.Forms.Label
     Friend WithEvents cmdDO0 As System.Windows.Forms.Button
     Friend WithEvents cmdDO1 As System.Windows.Forms.Button
     Friend WithEvents DigitalInputGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents DiTitleLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl00001 As System.Windows.Forms.Label
     Friend WithEvents DiFirstLabel As System.Windows.Forms.Label
     Friend WithEvents DiSecondLabel As System.Windows.Forms.Label
     Friend WithEvents DiFirstPicture As System.Windows.Forms.PictureBox
     Friend WithEvents DiSecondPicture As System.Windows.Forms.PictureBox
     Friend WithEvents txtDI As System.Windows.Forms.TextBox
     Friend WithEvents lblHexDI As System.Windows.Forms.Label
-    Friend WithEvents DiNoteLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl00002 As System.Windows.Forms.Label
     Friend WithEvents grpBurnoutSignal As System.Windows.Forms.GroupBox
     Friend WithEvents AiChannelLabel2 As System.Windows.Forms.Label
     Friend WithEvents AiChannelLabel3 As System.Windows.Forms.Label

@@ -71,21 +71,21 @@ Partial Class WiFiSettingsForm
         Me.DataGridViewTextBoxColumn72 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.VScrollBar1 = New System.Windows.Forms.VScrollBar()
         Me.DigitalOutputGroup = New System.Windows.Forms.GroupBox()
-        Me.DoTitleLabel = New System.Windows.Forms.Label()
-        Me.DoNoteLabel = New System.Windows.Forms.Label()
+        Me.lbl00017 = New System.Windows.Forms.Label()
+        Me.lbl00018 = New System.Windows.Forms.Label()
         Me.txtDO = New System.Windows.Forms.TextBox()
         Me.lblHexDO = New System.Windows.Forms.Label()
         Me.cmdDO0 = New System.Windows.Forms.Button()
         Me.cmdDO1 = New System.Windows.Forms.Button()
         Me.DigitalInputGroup = New System.Windows.Forms.GroupBox()
-        Me.DiTitleLabel = New System.Windows.Forms.Label()
+        Me.lbl00001 = New System.Windows.Forms.Label()
         Me.DiFirstLabel = New System.Windows.Forms.Label()
         Me.DiSecondLabel = New System.Windows.Forms.Label()
         Me.DiFirstPicture = New System.Windows.Forms.PictureBox()
         Me.DiSecondPicture = New System.Windows.Forms.PictureBox()
         Me.txtDI = New System.Windows.Forms.TextBox()
         Me.lblHexDI = New System.Windows.Forms.Label()
-        Me.DiNoteLabel = New System.Windows.Forms.Label()
+        Me.lbl00002 = New System.Windows.Forms.Label()
         Me.grpBurnoutSignal = New System.Windows.Forms.GroupBox()
         Me.AiChannelLabel2 = New System.Windows.Forms.Label()
         Me.AiChannelLabel3 = New System.Windows.Forms.Label()
@@ -736,8 +736,8 @@ Partial Class WiFiSettingsForm
         '
         'DigitalOutputGroup
         '
-        Me.DigitalOutputGroup.Controls.Add(Me.DoTitleLabel)
-        Me.DigitalOutputGroup.Controls.Add(Me.DoNoteLabel)
+        Me.DigitalOutputGroup.Controls.Add(Me.lbl00017)
+        Me.DigitalOutputGroup.Controls.Add(Me.lbl00018)
         Me.DigitalOutputGroup.Controls.Add(Me.txtDO)
         Me.DigitalOutputGroup.Controls.Add(Me.lblHexDO)
         Me.DigitalOutputGroup.Controls.Add(Me.cmdDO0)
@@ -753,27 +753,27 @@ Partial Class WiFiSettingsForm
         Me.DigitalOutputGroup.TabStop = False
         Me.DigitalOutputGroup.Text = " Digital Output "
         '
-        'DoTitleLabel
+        'lbl00017
         '
-        Me.DoTitleLabel.AutoSize = True
-        Me.DoTitleLabel.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DoTitleLabel.Location = New System.Drawing.Point(62, 57)
-        Me.DoTitleLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DoTitleLabel.Name = "lbl00017"
-        Me.DoTitleLabel.Size = New System.Drawing.Size(37, 13)
-        Me.DoTitleLabel.TabIndex = 101
-        Me.DoTitleLabel.Text = "00017"
+        Me.lbl00017.AutoSize = True
+        Me.lbl00017.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00017.Location = New System.Drawing.Point(62, 57)
+        Me.lbl00017.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00017.Name = "lbl00017"
+        Me.lbl00017.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00017.TabIndex = 101
+        Me.lbl00017.Text = "00017"
         '
-        'DoNoteLabel
+        'lbl00018
         '
-        Me.DoNoteLabel.AutoSize = True
-        Me.DoNoteLabel.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DoNoteLabel.Location = New System.Drawing.Point(22, 57)
-        Me.DoNoteLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DoNoteLabel.Name = "lbl00018"
-        Me.DoNoteLabel.Size = New System.Drawing.Size(37, 13)
-        Me.DoNoteLabel.TabIndex = 100
-        Me.DoNoteLabel.Text = "00018"
+        Me.lbl00018.AutoSize = True
+        Me.lbl00018.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00018.Location = New System.Drawing.Point(22, 57)
+        Me.lbl00018.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00018.Name = "lbl00018"
+        Me.lbl00018.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00018.TabIndex = 100
+        Me.lbl00018.Text = "00018"
         '
         'txtDO
         '
@@ -825,14 +825,14 @@ Partial Class WiFiSettingsForm
         '
         'DigitalInputGroup
         '
-        Me.DigitalInputGroup.Controls.Add(Me.DiTitleLabel)
+        Me.DigitalInputGroup.Controls.Add(Me.lbl00001)
         Me.DigitalInputGroup.Controls.Add(Me.DiFirstLabel)
         Me.DigitalInputGroup.Controls.Add(Me.DiSecondLabel)
         Me.DigitalInputGroup.Controls.Add(Me.DiFirstPicture)
         Me.DigitalInputGroup.Controls.Add(Me.DiSecondPicture)
         Me.DigitalInputGroup.Controls.Add(Me.txtDI)
         Me.DigitalInputGroup.Controls.Add(Me.lblHexDI)
-        Me.DigitalInputGroup.Controls.Add(Me.DiNoteLabel)
+        Me.DigitalInputGroup.Controls.Add(Me.lbl00002)
         Me.DigitalInputGroup.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DigitalInputGroup.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DigitalInputGroup.Location = New System.Drawing.Point(219, 293)
@@ -844,16 +844,16 @@ Partial Class WiFiSettingsForm
         Me.DigitalInputGroup.TabStop = False
         Me.DigitalInputGroup.Text = " Digital Input "
         '
-        'DiTitleLabel
+        'lbl00001
         '
-        Me.DiTitleLabel.AutoSize = True
-        Me.DiTitleLabel.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DiTitleLabel.Location = New System.Drawing.Point(62, 57)
-        Me.DiTitleLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DiTitleLabel.Name = "lbl00001"
-        Me.DiTitleLabel.Size = New System.Drawing.Size(37, 13)
-        Me.DiTitleLabel.TabIndex = 99
-        Me.DiTitleLabel.Text = "00001"
+        Me.lbl00001.AutoSize = True
+        Me.lbl00001.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00001.Location = New System.Drawing.Point(62, 57)
+        Me.lbl00001.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00001.Name = "lbl00001"
+        Me.lbl00001.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00001.TabIndex = 99
+        Me.lbl00001.Text = "00001"
         '
         'DiFirstLabel
         '
@@ -915,16 +915,16 @@ Partial Class WiFiSettingsForm
         Me.lblHexDI.TabIndex = 48
         Me.lblHexDI.Text = "(Hex)"
         '
-        'DiNoteLabel
+        'lbl00002
         '
-        Me.DiNoteLabel.AutoSize = True
-        Me.DiNoteLabel.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DiNoteLabel.Location = New System.Drawing.Point(22, 57)
-        Me.DiNoteLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DiNoteLabel.Name = "lbl00002"
-        Me.DiNoteLabel.Size = New System.Drawing.Size(37, 13)
-        Me.DiNoteLabel.TabIndex = 98
-        Me.DiNoteLabel.Text = "00002"
+        Me.lbl00002.AutoSize = True
+        Me.lbl00002.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00002.Location = New System.Drawing.Point(22, 57)
+        Me.lbl00002.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00002.Name = "lbl00002"
+        Me.lbl00002.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00002.TabIndex = 98
+        Me.lbl00002.Text = "00002"
         '
         'grpBurnoutSignal
         '

@@ -393,7 +393,7 @@ Partial Public Class WiFiSettingsForm
             For k = 0 To UBound(cmdDO)
                 cmdDO(k).Font = g_fFontA625
             Next
-            DoTitleLabel.Font = g_fFontA8 : DoNoteLabel.Font = g_fFontA8
+            lbl00017.Font = g_fFontA8 : lbl00018.Font = g_fFontA8
             'end DO
 
             'DI
@@ -403,7 +403,7 @@ Partial Public Class WiFiSettingsForm
             txtDI.Font = g_fFontA9
             DiFirstLabel.Font = g_fFontA675
             DiSecondLabel.Font = g_fFontA675
-            DiTitleLabel.Font = g_fFontA8 : DiNoteLabel.Font = g_fFontA8
+            lbl00001.Font = g_fFontA8 : lbl00002.Font = g_fFontA8
             'end DI
 
             'Burn-Out Signal
