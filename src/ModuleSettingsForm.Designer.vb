@@ -178,7 +178,7 @@ Partial Class ModuleSettingsForm
         Me.txtTimeout = New System.Windows.Forms.TextBox
         Me.lblTimeout = New System.Windows.Forms.Label
         Me.lblSerialNumber = New System.Windows.Forms.Label
-        Me.SerialNumberValueLabel = New System.Windows.Forms.Label
+        Me.lblSN = New System.Windows.Forms.Label
         Me.txtDataBit = New System.Windows.Forms.TextBox
         Me.lblDataBit = New System.Windows.Forms.Label
         Me.cmdUp = New System.Windows.Forms.Button
@@ -1914,7 +1914,7 @@ Partial Class ModuleSettingsForm
         Me.grpARModules.Controls.Add(Me.txtTimeout)
         Me.grpARModules.Controls.Add(Me.lblTimeout)
         Me.grpARModules.Controls.Add(Me.lblSerialNumber)
-        Me.grpARModules.Controls.Add(Me.SerialNumberValueLabel)
+        Me.grpARModules.Controls.Add(Me.lblSN)
         Me.grpARModules.Controls.Add(Me.txtDataBit)
         Me.grpARModules.Controls.Add(Me.lblDataBit)
         Me.grpARModules.Controls.Add(Me.cmdUp)
@@ -1991,15 +1991,15 @@ Partial Class ModuleSettingsForm
         Me.lblSerialNumber.Text = "0"
         Me.lblSerialNumber.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'SerialNumberValueLabel
+        'lblSN
         '
-        Me.SerialNumberValueLabel.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.SerialNumberValueLabel.Location = New System.Drawing.Point(11, 251)
-        Me.SerialNumberValueLabel.Name = "SerialNumberValueLabel"
-        Me.SerialNumberValueLabel.Size = New System.Drawing.Size(33, 15)
-        Me.SerialNumberValueLabel.TabIndex = 69
-        Me.SerialNumberValueLabel.Text = "S/N :"
-        Me.SerialNumberValueLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSN.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblSN.Location = New System.Drawing.Point(11, 251)
+        Me.lblSN.Name = "SerialNumberValueLabel"
+        Me.lblSN.Size = New System.Drawing.Size(33, 15)
+        Me.lblSN.TabIndex = 69
+        Me.lblSN.Text = "S/N :"
+        Me.lblSN.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'txtDataBit
         '

@@ -46,7 +46,7 @@ Partial Class ModuleSettingsForm
     Friend WithEvents cmdUpdateCode As System.Windows.Forms.Button
     Friend WithEvents cmdRestoreCode As System.Windows.Forms.Button
     Friend WithEvents lblSerialNumber As System.Windows.Forms.Label
-    Friend WithEvents SerialNumberValueLabel As System.Windows.Forms.Label
+    Friend WithEvents lblSN As System.Windows.Forms.Label
     Friend WithEvents cmdUpdateCodeOutput As System.Windows.Forms.Button
     Friend WithEvents cmdRestoreCodeOutput As System.Windows.Forms.Button
     Friend WithEvents grpOutputType As System.Windows.Forms.GroupBox

@@ -81,7 +81,7 @@ Partial Class ModuleSettingsForm7
         Me.picDI2 = New System.Windows.Forms.PictureBox()
         Me.picDI3 = New System.Windows.Forms.PictureBox()
         Me.DiStatusLabel = New System.Windows.Forms.Label()
-        Me.DiTitleLabel = New System.Windows.Forms.Label()
+        Me.lbl00001 = New System.Windows.Forms.Label()
         Me.lblDI0 = New System.Windows.Forms.Label()
         Me.lblDI1 = New System.Windows.Forms.Label()
         Me.picDI0 = New System.Windows.Forms.PictureBox()
@@ -784,7 +784,7 @@ Partial Class ModuleSettingsForm7
         Me.grpDI.Controls.Add(Me.picDI2)
         Me.grpDI.Controls.Add(Me.picDI3)
         Me.grpDI.Controls.Add(Me.DiStatusLabel)
-        Me.grpDI.Controls.Add(Me.DiTitleLabel)
+        Me.grpDI.Controls.Add(Me.lbl00001)
         Me.grpDI.Controls.Add(Me.lblDI0)
         Me.grpDI.Controls.Add(Me.lblDI1)
         Me.grpDI.Controls.Add(Me.picDI0)
@@ -867,17 +867,17 @@ Partial Class ModuleSettingsForm7
         Me.DiStatusLabel.Text = "00004"
         Me.ToolTip1.SetToolTip(Me.DiStatusLabel, "Modbus address")
         '
-        'DiTitleLabel
+        'lbl00001
         '
-        Me.DiTitleLabel.AutoSize = True
-        Me.DiTitleLabel.Font = New System.Drawing.Font("Arial", 7.5!)
-        Me.DiTitleLabel.Location = New System.Drawing.Point(140, 57)
-        Me.DiTitleLabel.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
-        Me.DiTitleLabel.Name = "DiTitleLabel"
-        Me.DiTitleLabel.Size = New System.Drawing.Size(37, 13)
-        Me.DiTitleLabel.TabIndex = 99
-        Me.DiTitleLabel.Text = "00001"
-        Me.ToolTip1.SetToolTip(Me.DiTitleLabel, "Modbus address")
+        Me.lbl00001.AutoSize = True
+        Me.lbl00001.Font = New System.Drawing.Font("Arial", 7.5!)
+        Me.lbl00001.Location = New System.Drawing.Point(140, 57)
+        Me.lbl00001.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+        Me.lbl00001.Name = "DiTitleLabel"
+        Me.lbl00001.Size = New System.Drawing.Size(37, 13)
+        Me.lbl00001.TabIndex = 99
+        Me.lbl00001.Text = "00001"
+        Me.ToolTip1.SetToolTip(Me.lbl00001, "Modbus address")
         '
         'lblDI0
         '

@@ -415,7 +415,7 @@ Partial Public Class ModuleSettingsForm7
             lblDI1.Font = g_fFontA675
             lblDI2.Font = g_fFontA675
             lblDI3.Font = g_fFontA675
-            DiTitleLabel.Font = g_fFontA8
+            lbl00001.Font = g_fFontA8
             BurnoutTitleLabel.Font = g_fFontA8
             DiGroupLabel.Font = g_fFontA8
             DiStatusLabel.Font = g_fFontA8

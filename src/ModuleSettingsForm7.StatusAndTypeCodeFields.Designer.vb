@@ -15,7 +15,7 @@ Partial Class ModuleSettingsForm7
     Friend WithEvents picDI2 As System.Windows.Forms.PictureBox
     Friend WithEvents picDI3 As System.Windows.Forms.PictureBox
     Friend WithEvents DiStatusLabel As System.Windows.Forms.Label
-    Friend WithEvents DiTitleLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl00001 As System.Windows.Forms.Label
     Friend WithEvents lblDI0 As System.Windows.Forms.Label
     Friend WithEvents lblDI1 As System.Windows.Forms.Label
     Friend WithEvents picDI0 As System.Windows.Forms.PictureBox
