@@ -93,7 +93,7 @@ Partial Public Class AnalogInputForm
         End If
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sCode As String
         Dim iCode0, iCode1 As Integer, sHead As String
         Dim sCode1, sCode2 As String
@@ -122,9 +122,9 @@ Partial Public Class AnalogInputForm
 
         sHead = sCode & sCode1 & sCode2
         If g_sModuleType = sHead Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 
@@ -183,7 +183,7 @@ Partial Public Class AnalogInputForm
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 ' Station 0 passes on model match alone; no settings are read back for it.
                 If g_iStation = 0 Then
                     Me.m_flgPass = True

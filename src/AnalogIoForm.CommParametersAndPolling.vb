@@ -444,7 +444,7 @@ Partial Public Class AnalogIoForm
     ''' zero bytes are dropped. Example: "1234" + "41" + "00" gives "1234A", which must equal
     ''' g_sModuleType exactly.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sOverRange, sByte1, sByte2 As String
         Dim iByte1, iByte2 As Integer
 
@@ -466,9 +466,9 @@ Partial Public Class AnalogIoForm
         sOverRange = sOverRange & sByte1 & sByte2
 
         If g_sModuleType = sOverRange Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 

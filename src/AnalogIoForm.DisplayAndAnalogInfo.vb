@@ -59,7 +59,7 @@ Partial Public Class AnalogIoForm
                 TimerSearch.Enabled = True
                 Exit Sub
             End If
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 ' Station 0 passes on the model match alone. Other stations must also report
                 ' parity and stop bits that match characters 1 and 5 of g_sSettings.
                 If g_iStation = 0 Then

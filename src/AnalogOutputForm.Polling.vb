@@ -97,7 +97,7 @@ Partial Public Class AnalogOutputForm
     End Sub
 #End Region
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sModule As String
         Dim sBoardNo As String
         Dim sBoardRevision As String
@@ -206,7 +206,7 @@ Partial Public Class AnalogOutputForm
             Exit Sub
         End If
 
-        If IsMoudleMatched(g_sModule) = False Then
+        If IsModuleMatched(g_sModule) = False Then
             m_flgPass = False
             g_strErrMessage = "Disconnected"
             ClearFormForTimeout(g_strErrMessage)

@@ -88,7 +88,7 @@ Partial Public Class ControllerCalibrationForm
 
         ' Registers 210 and 211 hold the ID number. If it does not match, the grid is left as
         ' is, and exitSub clears the view.
-        If IsMoudleMatched(g_sModule) = False Then
+        If IsModuleMatched(g_sModule) = False Then
             g_strErrMessage = "Disconnected"
             GoTo exitSub
         End If

@@ -460,7 +460,7 @@ Partial Public Class ControllerCalibrationForm
         End If
     End Sub
 
-    Private Function IsMoudleMatched(sRet As String) As Boolean
+    Private Function IsModuleMatched(sRet As String) As Boolean
         Dim sModuleType As String
         Dim sMajor, sMinor As String
         Dim iMajor, iMinor As Integer
@@ -488,9 +488,9 @@ Partial Public Class ControllerCalibrationForm
 
         ' The match is an exact string comparison with g_sModuleType.
         If g_sModuleType = sModuleType Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 

@@ -422,7 +422,7 @@ Public Class ControllerRtcForm
     ''' dropped. For example, "1188" followed by "4100" gives "1188A", and "1188" followed by "0000"
     ''' gives "1188". The check passes only on an exact match with g_sModuleType.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sTmpModule As String, iFirstByte As Integer, iSecondByte As Integer, sFirstByte As String, sSecondByte As String
 
         sTmpModule = Mid(sRet, 1, 4)
@@ -1187,7 +1187,7 @@ Public Class ControllerRtcForm
         End If
 
         ' A reply from a different model is treated as disconnected, and the grid is skipped.
-        If Not IsMoudleMatched(g_sModule) Then
+        If Not IsModuleMatched(g_sModule) Then
             g_strErrMessage = "Disconnected"
             GoTo Ending1188
         End If

@@ -448,7 +448,7 @@ Partial Public Class DiDoMonitorForm
     ''' "00" adding nothing. For example, "12344100" gives "1234A", which must equal g_sModuleType
     ''' exactly.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
 
         Dim sModuleType As String
         Dim sNum1, sNum2 As Integer

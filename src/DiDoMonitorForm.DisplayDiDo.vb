@@ -60,7 +60,7 @@ Partial Public Class DiDoMonitorForm
                     Exit Sub
                 End If
 
-                If (IsMoudleMatched(g_sModule)) Then
+                If (IsModuleMatched(g_sModule)) Then
                     ' Station 0 passes on module match alone, without comparing parity and stop
                     ' bits.
                     If g_iStation = 0 Then

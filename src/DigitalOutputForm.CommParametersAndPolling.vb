@@ -513,7 +513,7 @@ Partial Public Class DigitalOutputForm
     ''' The first 4 characters are compared as they are. The next two hex bytes are turned into
     ''' characters, and a zero byte is dropped. Example: "ABCD4100" becomes "ABCDA".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sAscii As String
         Dim sLetter01 As String
         Dim sLetter02 As String

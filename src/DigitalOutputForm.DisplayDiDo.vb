@@ -58,7 +58,7 @@ Partial Public Class DigitalOutputForm
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) = True Then
+            If IsModuleMatched(g_sModule) = True Then
                 ' Station 0 skips the parity and stop-bit comparison.
                 If g_iStation = 0 Then
                     m_flgPass = True
@@ -101,7 +101,7 @@ Partial Public Class DigitalOutputForm
 NotMcthed:
             End If
 
-            ' Reached on a settings mismatch or when IsMoudleMatched fails. Outputs stay
+            ' Reached on a settings mismatch or when IsModuleMatched fails. Outputs stay
             ' hidden until a later check passes.
             m_flgPass = False
             g_strErrMessage = "Disconnected"

@@ -78,7 +78,7 @@ Partial Public Class DigitalOutputForm2
     ''' The reply starts with a 4-character type, followed by two hex bytes that are appended as
     ''' characters. A zero byte adds nothing, so "40084400" becomes "4008D".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iHigh, iLow As Integer
         Dim sType, sHigh, sLow As String
 
@@ -176,7 +176,7 @@ Partial Public Class DigitalOutputForm2
                 Exit Sub
             End If
 
-            If Not IsMoudleMatched(g_sModule) Then 'check com and match module
+            If Not IsModuleMatched(g_sModule) Then 'check com and match module
                 GoTo ModuleIsDisMatched
             End If
 

@@ -427,7 +427,7 @@ Partial Public Class DigitalOutputForm3
     ''' The expected type is the first 4 characters as they stand, followed by two hex byte
     ''' pairs turned into characters, where zero bytes add nothing. "12344100" gives "1234A".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iDec1 As Integer
         Dim iDec2 As Integer
         Dim sTmp As String

@@ -60,7 +60,7 @@ Partial Public Class DigitalOutputForm3
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 ' Without changing the ID, module will be 0 to query
                 If g_iStation = 0 Then
                     m_flgPass = True
@@ -97,9 +97,9 @@ Partial Public Class DigitalOutputForm3
                 m_flgPass = True
                 GoTo PASSED
 
-            End If 'End of IsMoudleMatched(g_sModule)
+            End If 'End of IsModuleMatched(g_sModule)
 
-' This is also reached when IsMoudleMatched returns False.
+' This is also reached when IsModuleMatched returns False.
 NO_PASS:
             m_flgPass = False
             g_strErrMessage = "Disconnected"

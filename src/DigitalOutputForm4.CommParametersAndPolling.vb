@@ -488,7 +488,7 @@ Partial Public Class DigitalOutputForm4
     ''' characters are kept as text, and the next two hex bytes become characters, with zero bytes
     ''' dropped. Example: "1255" &amp; "41" &amp; "00" gives "1255A".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sHead As String
         Dim sCh1Val As String
         Dim sCh2Val As String

@@ -84,7 +84,7 @@ Partial Public Class DigitalOutputForm4
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display1"
         If _usesTcp = True Then
             ' Two holding registers from address 210 identify the module. Any reply that
-            ' IsMoudleMatched rejects ends in the Disconnected branch below.
+            ' IsModuleMatched rejects ends in the Disconnected branch below.
             g_sModule = Modbus03H_TCP(g_iStation, 210, 2, False)
         Else
             If g_sProtocol = "RTU" Then
@@ -107,7 +107,7 @@ Partial Public Class DigitalOutputForm4
             TimerSearch.Enabled = True
             Exit Sub
         End If
-        If IsMoudleMatched(g_sModule) = True Then
+        If IsModuleMatched(g_sModule) = True Then
             If g_iStation >= 0 Then
                 flgModuleMatched = True
                 GoTo FindRegisterAddress

@@ -213,7 +213,7 @@ Partial Public Class DigitalOutputForm5
     ''' <param name="sRet">current station number's module ID will be examined in this function</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim idx1st, idx2nd As Integer
         Dim sRom As String
         Dim sStartChr As String
@@ -344,7 +344,7 @@ Partial Public Class DigitalOutputForm5
                 Exit Sub
             End If
             '************************************************************************************************
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 m_flgPass = True
                 m_iLabelMismatched = 0
             Else

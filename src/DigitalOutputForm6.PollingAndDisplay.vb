@@ -109,7 +109,7 @@ Partial Public Class DigitalOutputForm6
         End If
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim strModule As String
         Dim sChr1 As String
         Dim sChr2 As String
@@ -138,9 +138,9 @@ Partial Public Class DigitalOutputForm6
 
         strModule = strModule & sChr1 & sChr2
         If g_sModuleType = strModule Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 
@@ -204,7 +204,7 @@ Partial Public Class DigitalOutputForm6
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) = True Then
+            If IsModuleMatched(g_sModule) = True Then
                 ' Station 0 skips the settings comparison and is treated as matching.
                 If g_iStation = 0 Then
                     flgOK = True

@@ -218,7 +218,7 @@ Partial Public Class EthernetSettingsForm
         End If
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iAsc1 As Integer, iAsc2 As Integer
         Dim sTemp As String, sHigh As String, sLow As String
 
@@ -358,7 +358,7 @@ Partial Public Class EthernetSettingsForm
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 m_flgPass = True
                 m_iLabelMismatched = 0
             Else

@@ -216,7 +216,7 @@ Partial Public Class EthernetSettingsForm2
         End If
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iAsc1 As Integer, iAsc2 As Integer
         Dim sTemp As String, sHigh As String, sLow As String
 
@@ -356,7 +356,7 @@ Partial Public Class EthernetSettingsForm2
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 m_flgPass = True
                 m_iLabelMismatched = 0
             Else

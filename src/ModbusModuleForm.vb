@@ -1229,7 +1229,7 @@ splRestart:
     ''' characters are kept as text. The last two bytes become characters, and zero bytes are
     ''' dropped. For example, "12344100" gives "1234A".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iHex1 As Integer, iHex2 As Integer
         Dim sAsc1 As String, sAsc2 As String
         Dim sTemp As String, sModuleType As String
@@ -1256,11 +1256,11 @@ splRestart:
 
         If g_sModuleType = sModuleType Then
 
-            IsMoudleMatched = True
+            IsModuleMatched = True
 
         Else
 
-            IsMoudleMatched = False
+            IsModuleMatched = False
 
         End If
 
@@ -1317,7 +1317,7 @@ splRestart:
         ' turned back on.
         If g_flgCmdPressing Then g_flgCmdPressing = False : TimerSearch.Enabled = True : Exit Sub
 
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
 
             ' Station 0 is only checked for module type. Its serial settings are not compared.
             If g_iStation = 0 Then

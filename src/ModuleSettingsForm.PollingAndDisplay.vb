@@ -99,7 +99,7 @@ Partial Public Class ModuleSettingsForm
     ''' Keeps the first 4 characters as they are, turns the next two hex pairs into characters, and
     ''' drops zero bytes. Example: "ABCD4100" becomes "ABCDA".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
 
         Dim sHigh As String
         Dim sLow As String
@@ -130,9 +130,9 @@ Partial Public Class ModuleSettingsForm
         sAscii2 = sAscii1 + sHigh + sLow
 
         If g_sModuleType = sAscii2 Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
 
     End Function
@@ -198,7 +198,7 @@ Partial Public Class ModuleSettingsForm
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) = True Then
+            If IsModuleMatched(g_sModule) = True Then
 
                 ' Station 0 passes on the model match alone, without the parity and stop-bit
                 ' checks.

@@ -525,7 +525,7 @@ Partial Public Class ModuleSettingsForm10
     ''' characters, with zero bytes dropped. For example, "12344142" gives "1234AB", and "12340000"
     ''' gives "1234".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim Code As String, sCpuAddress1 As String, sCpuAddress2 As String, i1 As Integer, i2 As Integer
 
         Code = Mid(sRet, 1, 4)
@@ -547,9 +547,9 @@ Partial Public Class ModuleSettingsForm10
         Code = Code & sCpuAddress1 & sCpuAddress2
 
         If g_sModuleType = Code Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 End Class

@@ -121,7 +121,7 @@ Partial Public Class ModuleSettingsForm10
             TimerSearch.Enabled = True
             Exit Sub
         End If
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
             ' With a non-negative station the register 302 check is skipped; it runs only for a
             ' negative station.
             If g_iStation >= 0 Then

@@ -194,7 +194,7 @@ SetInterval:
     ''' The first four characters are kept as they are. Characters 5-6 and 7-8 are hex bytes that
     ''' become characters, and zero bytes are dropped. Example: "1234" &amp; "4100" gives "1234A".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iHi, iLo As Integer
         Dim stype As String
         Dim Hi As String
@@ -294,7 +294,7 @@ SetInterval:
                 Exit Sub
             End If
             If Not g_flgUpdate Then
-                If IsMoudleMatched(g_sModule) Then
+                If IsModuleMatched(g_sModule) Then
                     m_flgPass = True
                     m_iLabelMismatched = 0
                 Else

@@ -125,7 +125,7 @@ Partial Public Class ModuleSettingsForm12
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 m_flgPass = True
                 m_iLabelMismatched = 0
             Else

@@ -454,7 +454,7 @@ UpdateEthernet:
     ''' characters, with zero bytes dropped. For example, "70604400" gives "7060D", which must equal
     ''' g_sModuleType exactly.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sP0 As String
         Dim sP1 As String
         Dim sP2 As String

@@ -112,7 +112,7 @@ Partial Public Class ModuleSettingsForm13
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) = True Then
+            If IsModuleMatched(g_sModule) = True Then
                 m_flgPass = True
                 m_iLabelMismatched = 0
             Else

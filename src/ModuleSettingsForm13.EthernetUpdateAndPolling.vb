@@ -448,7 +448,7 @@ ErrHandler:
     ''' added as characters, and zero bytes are skipped. "12344100" gives "1234A", which must
     ''' equal g_sModuleType exactly.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sFixed, s1, s2 As String
         Dim iP1, iP2 As Integer
 

@@ -504,7 +504,7 @@ Partial Public Class ModuleSettingsForm14
     ''' zero bytes are dropped. Example: "ABCD4100" gives "ABCDA", which is compared with
     ''' g_sModuleType.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iStation1, iStation2 As Integer
         Dim sStation1, sStation2, sStation3 As String
 
@@ -528,9 +528,9 @@ Partial Public Class ModuleSettingsForm14
         sStation3 = sStation3 & sStation1 & sStation2
 
         If g_sModuleType = sStation3 Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
     End Function
 

@@ -56,7 +56,7 @@ Partial Public Class ModuleSettingsForm14
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 ' Station 0 skips the parity and stop-bit comparison and passes directly.
                 If g_iStation <> 0 Then
 
@@ -94,7 +94,7 @@ Partial Public Class ModuleSettingsForm14
                     GoTo CMD2
                 End If
             End If
-' Also reached when IsMoudleMatched fails, because that branch falls through to here.
+' Also reached when IsModuleMatched fails, because that branch falls through to here.
 CMD1:
             m_flgPass = False
             g_strErrMessage = "Disconnected"

@@ -75,7 +75,7 @@ Partial Public Class ModuleSettingsForm15
 
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iHI As Integer
         Dim iLO As Integer
         Dim sHI As String

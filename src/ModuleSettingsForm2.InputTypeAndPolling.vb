@@ -254,7 +254,7 @@ Partial Public Class ModuleSettingsForm2
     ''' letters, with zero bytes dropped. "10194100" gives "1019A" and "10190000" gives "1019". The
     ''' match must be exact.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         'Checks if the module is 1019
         '<----Exceptions------->
         'g_sMoudleType may = "1815" then check the 5,6,7,8th digits
@@ -346,7 +346,7 @@ Partial Public Class ModuleSettingsForm2
                 Exit Sub
             End If
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 If g_iStation = 0 Then              ' Address 00 can not checksum.
                     m_flgPass = True
                     GoTo OK

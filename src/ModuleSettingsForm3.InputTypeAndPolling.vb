@@ -210,7 +210,7 @@ Partial Public Class ModuleSettingsForm3
     ''' character codes, and a code of 00 adds nothing. For example, "ABCD4100" becomes "ABCDA",
     ''' which must equal g_sModuleType exactly.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         'Minor is 001102 => m=00B0 ,n=02
         Dim iMinorNO As Integer, iSubVersionNO As Integer
         Dim sC As String, sN As String, sMinor As String
@@ -235,7 +235,7 @@ Partial Public Class ModuleSettingsForm3
         If g_sModuleType = sC Then
             flgIsMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
             Exit Function
         End If
         Return flgIsMatched
@@ -281,7 +281,7 @@ Partial Public Class ModuleSettingsForm3
                 TimerSearch.Enabled = True
                 Exit Sub
             End If
-            If IsMoudleMatched(g_sModule) = True Then
+            If IsModuleMatched(g_sModule) = True Then
                 'Checking Station No.=0 for PC is not matched
                 If g_iStation = 0 Then
                     m_flgPass = True

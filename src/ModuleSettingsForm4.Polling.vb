@@ -142,7 +142,7 @@ Partial Public Class ModuleSettingsForm4
 	''' Builds the type from the reply: its first 4 characters plus the two hex bytes at positions
 	''' 5-6 and 7-8 as characters. A zero byte adds nothing, so "1026" &amp; "4100" gives "1026A".
 	''' </summary>
-	Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+	Private Function IsModuleMatched(ByVal sRet As String) As Boolean
 		Dim iChar1 As Integer
 		Dim iChar2 As Integer
 		Dim sModelType As String
@@ -170,9 +170,9 @@ Partial Public Class ModuleSettingsForm4
 		sModelType = sModelType & sSuffix1 & sSuffix2
 		
 		If g_sModuleType = sModelType Then
-			IsMoudleMatched = True
+			IsModuleMatched = True
 		Else
-			IsMoudleMatched = False
+			IsModuleMatched = False
 		End If
 	End Function
 	
@@ -231,7 +231,7 @@ Partial Public Class ModuleSettingsForm4
 				Exit Sub
 			End If
 			
-			If IsMoudleMatched(g_sModule) Then
+			If IsModuleMatched(g_sModule) Then
 				' Station 0 skips the settings comparison and goes straight to the display.
 				If g_iStation = 0 Then
 					m_flgPass = True

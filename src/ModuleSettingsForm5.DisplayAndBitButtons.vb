@@ -65,7 +65,7 @@ Partial Public Class ModuleSettingsForm5
             End If
 
 
-            If IsMoudleMatched(g_sModule) Then
+            If IsModuleMatched(g_sModule) Then
                 ' Station 0 skips the settings comparison and passes on the module match
                 ' alone.
                 If g_iStation <> 0 Then

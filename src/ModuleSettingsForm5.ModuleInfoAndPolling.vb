@@ -493,7 +493,7 @@ Partial Public Class ModuleSettingsForm5
 
 
     'Can make sure correspond the commport with connection point
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sModType As String, sFirst As String, sSecond As String
         Dim iFirst As Integer, iSecond As Integer
 
@@ -516,7 +516,7 @@ Partial Public Class ModuleSettingsForm5
         End If
 
         sModType = sModType & sFirst & sSecond
-        If g_sModuleType = sModType Then IsMoudleMatched = True Else Return (False)
+        If g_sModuleType = sModType Then IsModuleMatched = True Else Return (False)
 
     End Function
 

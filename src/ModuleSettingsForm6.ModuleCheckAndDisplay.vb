@@ -9,7 +9,7 @@ Partial Public Class ModuleSettingsForm6
     ''' characters 5-6 and 7-8 are hex byte codes turned into characters. For example,
     ''' "12344100" gives "1234" &amp; Chr(&amp;H41) = "1234A". A code of 00 adds nothing.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iFirstCode As Integer
         Dim iSecondCode As Integer
 
@@ -153,7 +153,7 @@ Partial Public Class ModuleSettingsForm6
             Exit Sub
         End If
 
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
 
             ' The register 302 check below runs only when g_iStation is negative. Any station
             ' of 0 or above counts as matched once the type matches.

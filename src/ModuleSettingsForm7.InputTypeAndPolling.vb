@@ -231,7 +231,7 @@ Partial Public Class ModuleSettingsForm7
         End If
     End Sub
 
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iFirst, iSecond As Integer
         Dim sModule As String
         Dim sFirst, sSecond As String

@@ -77,7 +77,7 @@ Partial Public Class ModuleSettingsForm7
         i = -1
 
         If _useTcp Then
-            ' This reads two registers at 210 to identify the module. IsMoudleMatched must
+            ' This reads two registers at 210 to identify the module. IsModuleMatched must
             ' accept the reply before any input is read.
             g_sModule = Modbus03H_TCP(g_iStation, 210, 2, False)
         Else
@@ -104,7 +104,7 @@ Partial Public Class ModuleSettingsForm7
             Exit Sub
         End If
 
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
             ' A non-negative station skips the serial-settings check. Other stations must
             ' match both parity and stop bit.
             If g_iStation >= 0 Then

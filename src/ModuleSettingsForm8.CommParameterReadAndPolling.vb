@@ -529,7 +529,7 @@ Partial Public Class ModuleSettingsForm8
 
     End Sub
 
-    Private Function IsMoudleMatched(sRet As String) As Boolean
+    Private Function IsModuleMatched(sRet As String) As Boolean
         Dim sTmp As String
         Dim sStart As String
         Dim sEnd As String
@@ -551,9 +551,9 @@ Partial Public Class ModuleSettingsForm8
         sTmp = sTmp & sStart & sEnd
 
         If g_sModuleType = sTmp Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
 
     End Function

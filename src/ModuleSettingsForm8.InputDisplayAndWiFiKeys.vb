@@ -104,7 +104,7 @@ Partial Public Class ModuleSettingsForm8
         ' compete with the remaining reads.
         If g_flgCmdPressing Then g_flgCmdPressing = False : TimerSearch.Enabled = True : Exit Sub
 
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
             ' With a station number of 0 or more, the serial settings check is skipped and the
             ' inputs are shown directly.
             If g_iStation >= 0 Then flgDisplayCounter = True : GoTo Continue1

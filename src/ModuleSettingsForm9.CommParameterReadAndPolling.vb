@@ -525,7 +525,7 @@ Partial Public Class ModuleSettingsForm9
     End Sub
 
     '========================================================
-    'Name:	IsMoudleMatched
+    'Name:	IsModuleMatched
     'Inputs:
     '	sRet - Module name
     'Return:
@@ -533,7 +533,7 @@ Partial Public Class ModuleSettingsForm9
     'Summary:
     '	Check if the module matches
     '==========================================================
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sPre2Chars As String
         Dim sMid2Chars As String
         Dim sLast2Chars As String

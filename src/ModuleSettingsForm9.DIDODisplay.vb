@@ -81,7 +81,7 @@ Partial Public Class ModuleSettingsForm9
         g_sLog = Mid(grpARModules.Text, 2, 4) & "Display1"
         If _useTcp Then
             ' Two registers from 210 are read first, and the rest of the poll only goes on if
-            ' IsMoudleMatched accepts them.
+            ' IsModuleMatched accepts them.
             g_sModule = Modbus03H_TCP(g_iStation, 210, 2, False)
         Else
             If g_sProtocol = "RTU" Then
@@ -108,7 +108,7 @@ Partial Public Class ModuleSettingsForm9
             Exit Sub
         End If
 
-        If IsMoudleMatched(g_sModule) Then
+        If IsModuleMatched(g_sModule) Then
             'check DI module
             If g_iStation >= 0 Then
                 flgCheckModule = True

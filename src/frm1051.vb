@@ -960,7 +960,7 @@ Public Class frm1051
     ''' dropping zero bytes, e.g. "12344100" gives "1234A". The result is compared with
     ''' g_sModuleType.
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim iItem1, iItem2 As Integer
 
         Dim sType As String = Mid(sRet, 1, 4)
@@ -1032,7 +1032,7 @@ Public Class frm1051
                 g_flgCmdPressing = False
                 TimerSearch.Enabled = True
                 Exit Sub
-            ElseIf IsMoudleMatched(g_sModule) Then
+            ElseIf IsModuleMatched(g_sModule) Then
                 ' Station 0 is the station used in update mode, and for it the parity and stop-bit
                 ' comparison is skipped.
                 If g_iStation = 0 Then

@@ -20,7 +20,7 @@ Partial Public Class frmMain
                 Return False
             End If
         Else
-            DevideServerIP()
+            DivideServerIP()
             If txtIP1.Text = "" Then
                 txtIP1.Focus()
                 Return False

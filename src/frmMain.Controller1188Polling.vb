@@ -93,7 +93,7 @@ Partial Public Class frmMain
         End If
         ' A failed module check sets g_strErrMessage to "Disconnected", so the check after the
         ' loop fails and Clear1188ForTimeout runs instead of the clock read.
-        If IsMoudleMatched(m_sModule) = False Then 'Verify the module type
+        If IsModuleMatched(m_sModule) = False Then 'Verify the module type
             g_strErrMessage = "Disconnected"
         Else
 

@@ -132,7 +132,7 @@ Partial Public Class frmMain
 
         'Search for module first
         If m_sProtocol = "RTU" Then
-            ' Reads 2 registers at 0xD2, and IsMoudleMatched decides from the reply whether the
+            ' Reads 2 registers at 0xD2, and IsModuleMatched decides from the reply whether the
             ' expected module answers at this station.
             m_sModule = Modbus03H_RTU(m_iStation, &HD2, 2, False)
         Else
@@ -162,7 +162,7 @@ Partial Public Class frmMain
         ' After a mismatch g_strErrMessage is not "OK", so every guarded read below is skipped.
         ' The empty replies then fall back to "00"/"0000", which turns all lamps off and blanks
         ' txtDI/txtDO.
-        If IsMoudleMatched(m_sModule) = False Then
+        If IsModuleMatched(m_sModule) = False Then
             g_strErrMessage = "Disconnected"
             GoTo EndDisplayDOs
         End If

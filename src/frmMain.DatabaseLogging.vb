@@ -146,7 +146,7 @@ Partial Public Class frmMain
     ''' Reply layout: characters 1-4 are the module name, 5-6 and 7-8 are hex bytes. Each non-zero
     ''' byte becomes one character, e.g. "ABCD4100" gives "ABCDA".
     ''' </summary>
-    Private Function IsMoudleMatched(ByVal sRet As String) As Boolean
+    Private Function IsModuleMatched(ByVal sRet As String) As Boolean
         Dim sMod As String
         Dim sAddr As String
         Dim sID As String
@@ -176,9 +176,9 @@ Partial Public Class frmMain
         sMod = sMod & sAddr & sID
 
         If m_sModuleType = sMod Then
-            IsMoudleMatched = True
+            IsModuleMatched = True
         Else
-            IsMoudleMatched = False
+            IsModuleMatched = False
         End If
 
     End Function

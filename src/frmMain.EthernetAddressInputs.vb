@@ -218,7 +218,7 @@ Partial Public Class frmMain
     End Sub
 
     'サーバー側（COM）のIPからＩＰ１～４の要素を分離
-    Private Sub DevideServerIP()
+    Private Sub DivideServerIP()
         Dim arrIP() As String
 
         If m_sServerIP = "" Then

@@ -137,7 +137,7 @@ Partial Public Class frmMain
 					End If
 
 					' Station 0 skips the line-settings check and goes straight to the type check.
-					If IsMoudleMatched(m_sModule) Then
+					If IsModuleMatched(m_sModule) Then
 						If m_iStation = 0 Then
 							GoTo ContinueLoop
 						End If

@@ -339,7 +339,7 @@ Partial Public Class frmMain
             'Link setting to their right place.
             cboConnection.Text = g_arrCOMModule(g_iModuleIndex).sConnection
             m_sServerIP = g_arrCOMModule(g_iModuleIndex).sServerIP
-            DevideServerIP()
+            DivideServerIP()
             txtPortTx.Text = g_arrCOMModule(g_iModuleIndex).iPortTx
             txtPortRx.Text = g_arrCOMModule(g_iModuleIndex).iPortRx
             If cboConnection.Text = "Modbus RTU Over TCP/IP" Then

@@ -334,7 +334,7 @@ Partial Public Class frmMainMDI
         Else
             ' The four boxes are refilled from g_sServerIP before checking. Focus goes to the
             ' first empty or out-of-range box.
-            DevideServerIP()
+            DivideServerIP()
             If frmEthernet.txtIP1.Text = "" Then
                 frmEthernet.txtIP1.Focus()
                 Return False
@@ -373,7 +373,7 @@ Partial Public Class frmMainMDI
         Return True
     End Function
 
-    Private Sub DevideServerIP()
+    Private Sub DivideServerIP()
 
         If g_sServerIP = "" Then
             frmEthernet.txtIP1.Text = ""

@@ -358,7 +358,7 @@ Public Class frmTree
 
                     frmEthernet.cboConnection.Text = g_arrCOMModule(g_iModuleIndex).sConnection
                     g_sServerIP = g_arrCOMModule(g_iModuleIndex).sServerIP
-                    DevideServerIP()
+                    DivideServerIP()
                     frmEthernet.txtPortTx.Text = g_arrCOMModule(g_iModuleIndex).iPortTx
                     frmEthernet.txtPortRx.Text = g_arrCOMModule(g_iModuleIndex).iPortRx
 
@@ -1142,7 +1142,7 @@ ExitTree:
             End If
 
         Else
-            DevideServerIP()
+            DivideServerIP()
 
             If frmEthernet.txtIP1.Text = "" Then
                 frmEthernet.txtIP1.Focus()
@@ -1199,7 +1199,7 @@ ExitTree:
     End Function
 
 
-    Private Sub DevideServerIP()
+    Private Sub DivideServerIP()
         Dim sIP() As String
 
         If g_sServerIP = "" Then
