@@ -81,23 +81,22 @@ Public Class frmForceAOMDI
     Private Sub ValueChanged()
         If m_flgLoaded = False Then Exit Sub
 
-        Dim m_strValue As String
+        Dim strValue As String
         Dim FrequencyVal As Double
-        Dim m_strValue1 As String
+        Dim strFrequency As String
 
         ' An empty box shows 0 Hz instead of computing.
         If txtValue.Text = "" Then
             lblShowFrequency.Text = "(0 Hz) [0.05ms/pulse]"
         Else
-            m_strValue = txtValue.Text
+            strValue = txtValue.Text
             ' The value counts 0.05 ms steps, and one period is two of them, so Hz = 1000 ms /
             ' period. For example, 100 gives 1000 / (100 * 0.05 * 2) = 100 Hz, and 1 gives 10000
             ' Hz, matching the designer text. Val converts the text to a number, reading leading
             ' digits and giving 0 for text that has none.
-            FrequencyVal = (1000 / (Val(m_strValue) * 0.05 * 2))
-            m_strValue1 = ""
-            m_strValue1 = Format(FrequencyVal, "##0.00")
-            lblShowFrequency.Text = "(" & m_strValue1 & " Hz) [0.05ms/pulse]"
+            FrequencyVal = (1000 / (Val(strValue) * 0.05 * 2))
+            strFrequency = Format(FrequencyVal, "##0.00")
+            lblShowFrequency.Text = "(" & strFrequency & " Hz) [0.05ms/pulse]"
         End If
     End Sub
 
@@ -105,8 +104,8 @@ Public Class frmForceAOMDI
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
 
         Dim strTempString As String
-        Dim m_strAddr As String
-        Dim m_strData As String
+        Dim strHexValue As String
+        Dim strReply As String
 
         If Trim(txtValue.Text) = "" Then
             MsgBox(LoadLangString("0318") & Space(6), MsgBoxStyle.Exclamation, "Utility")
@@ -146,19 +145,19 @@ Public Class frmForceAOMDI
         End If
 
         strTempString = txtValue.Text
-        m_strAddr = Microsoft.VisualBasic.Right("000" & Hex(strTempString), 4)
-        m_strData = ""
+        strHexValue = Microsoft.VisualBasic.Right("000" & Hex(strTempString), 4)
+        strReply = ""
 
         ' TCP takes precedence over f_sProtocol. On serial, a protocol other than "RTU" or "ASCII"
-        ' sends nothing and leaves m_strData empty, which ends in the failure message below.
+        ' sends nothing and leaves strReply empty, which ends in the failure message below.
         If f_flgTCP Then
             ' Modbus function 06H writes a single holding register.
-            m_strData = Modbus06H_TCP(f_iStation, f_iAddr, strTempString, False)
+            strReply = Modbus06H_TCP(f_iStation, f_iAddr, strTempString, False)
         Else
             If f_sProtocol = "RTU" Then
-                m_strData = Modbus06H_RTU(f_iStation, f_iAddr, strTempString, False)
+                strReply = Modbus06H_RTU(f_iStation, f_iAddr, strTempString, False)
             ElseIf f_sProtocol = "ASCII" Then
-                m_strData = Modbus06H_ASCII(f_iStation, f_iAddr, strTempString, False)
+                strReply = Modbus06H_ASCII(f_iStation, f_iAddr, strTempString, False)
             End If
         End If
 
@@ -171,7 +170,7 @@ Public Class frmForceAOMDI
             Exit Sub
         End If
         ' Success needs both "OK" and a non-empty reply.
-        If g_strErrMessage = "OK" And m_strData <> "" Then
+        If g_strErrMessage = "OK" And strReply <> "" Then
             If f_strForm = "1010" Then
                 If f_iIndex = 0 Then
                     AnalogIoForm.txtAQ0.Text = txtValue.Text
