@@ -18,16 +18,9 @@ Module modOperation
     Public Const g_iTreeIndexAR As Integer = 7
     Public Const g_iTreeIndexAR_Selected As Integer = 8
     Public Const g_iTreeIndexALL As Integer = 9
-    ''' <summary>
-    ''' The value 10 also sets the millisecond sleep in CommandButtonPreHandle.
-    ''' </summary>
     Public Const g_iTreeIndexALL_Selected As Integer = 10
     Public Const g_iTreeIndexTSRTU As Integer = 11
     Public Const g_iTreeIndexTSRTU_Selected As Integer = 12
-    ''' <summary>
-    ''' The value 13 also serves as the bit position of the lowest nibble in GetSignedNumber, so
-    ''' changing it changes that result.
-    ''' </summary>
     Public Const g_iTreeIndexTSASC As Integer = 13
     Public Const g_iTreeIndexTSASC_Selected As Integer = 14
     Public Const g_iTreeIndexDongle As Integer = 15
