@@ -254,10 +254,9 @@ Public Class frmRFLogicGate
         ' -1 makes SelectedIndexChanged disable OK and show the warning.
         Dim i As Integer
 
-        For i = 0 To 15
+        For i = 0 To RuleForm.f_iTimerMaxIndex
             If RuleForm.f_arrTimerIndex(i) = False Then
-                FindTimerIndex = i
-                Return FindTimerIndex
+                Return i
             End If
         Next
 
@@ -269,10 +268,9 @@ Public Class frmRFLogicGate
         ' Same rule for counters: first free slot 0-15, or -1 when all 16 are in use.
         Dim i As Integer
 
-        For i = 0 To 15
+        For i = 0 To RuleForm.f_iCounterMaxIndex
             If RuleForm.f_arrCounterIndex(i) = False Then
-                FindCounterIndex = i
-                Return FindCounterIndex
+                Return i
             End If
         Next
 
@@ -284,10 +282,9 @@ Public Class frmRFLogicGate
         ' Entity outputs have 7 slots, 0-6. Returns -1 when all are in use.
         Dim i As Integer
 
-        For i = 0 To 6
+        For i = 0 To RuleForm.f_iEntityMaxIndex
             If RuleForm.f_arrEntityIndex(i) = False Then
-                FindEntityIndex = i
-                Return FindEntityIndex
+                Return i
             End If
         Next
 
@@ -299,10 +296,9 @@ Public Class frmRFLogicGate
         ' M Flags have 32 slots, 0-31. Returns -1 when all are in use.
         Dim i As Integer
 
-        For i = 0 To 31
+        For i = 0 To RuleForm.f_iMFlagMaxIndex
             If RuleForm.f_arrMFlagIndex(i) = False Then
-                FindMFlagIndex = i
-                Return FindMFlagIndex
+                Return i
             End If
         Next
 
@@ -338,21 +334,21 @@ Public Class frmRFLogicGate
 
         Select Case sType
             Case "Timer"
-                For iTimerIndex = 0 To 15
+                For iTimerIndex = 0 To RuleForm.f_iTimerMaxIndex
                     If RuleForm.f_arrTimerIndex(iTimerIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iTimerIndex <> iTimerIndex Then
                     Else
                         cboIndex.Items.Add(iTimerIndex)
                     End If
                 Next
             Case "Counter"
-                For iCounterIndex = 0 To 15
+                For iCounterIndex = 0 To RuleForm.f_iCounterMaxIndex
                     If RuleForm.f_arrCounterIndex(iCounterIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iCounterIndex <> iCounterIndex Then
                     Else
                         cboIndex.Items.Add(iCounterIndex)
                     End If
                 Next
             Case "Entity Output"
-                For iEntityIndex = 0 To 6
+                For iEntityIndex = 0 To RuleForm.f_iEntityMaxIndex
                     If RuleForm.f_arrEntityIndex(iEntityIndex) = True AndAlso RuleForm.f_structRule(RuleForm.f_iRuleIndex).iEntityIndex <> iEntityIndex Then
                     Else
                         cboIndex.Items.Add(iEntityIndex)
@@ -360,7 +356,7 @@ Public Class frmRFLogicGate
 
                 Next
             Case "M Flag"
-                For iMFlag = 0 To 31
+                For iMFlag = 0 To RuleForm.f_iMFlagMaxIndex
                     cboIndex.Items.Add(iMFlag)
                 Next
         End Select
