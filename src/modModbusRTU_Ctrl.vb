@@ -27,9 +27,9 @@ Module modModbusRTU_Ctrl
     '    Desc: Cal CRC16 & return CRC16 string
     '    Note: CRC initialization value $FFFF
     '          ModBus protocol use low High. EX: 0102 is 0201
-    '  Int: bit_Rate, CountBit, CRC_16, Data_First, Data_Rear, Data_Shang, Data_Value, i
-    '  Lon: CRC_Shang
-    '  Str: CRC_Data, CRC_Format
+    '  Int: bit_Rate, CountBit, CRC_Rear, Data_First, Data_Rear, Data_Index, Data_Value, i
+    '  Lon: CRC_First
+    '  Str: CRC_RearTable, CRC_FirstTable
     '  XRef: modModbusRTU_Ctrl
     '  Dtd: 20130522
     '*********************************************************************
@@ -37,14 +37,14 @@ Module modModbusRTU_Ctrl
         ' Builds the CRC as two separate bytes, returned as four hex digits with the low byte
         ' first, the order the frame carries it.
         Dim CountBit As Int32
-        Dim CRC_Shang As Int64
-        Dim CRC_16 As Int32
+        Dim CRC_First As Int64
+        Dim CRC_Rear As Int32
         Dim bit_Rate As Int32 '1Byte=bit_Rate*Hex
 
 
         ' Each table has 256 entries, indexed by the running low byte XOR the next data byte; both
         ' tables must stay exactly this size.
-        Dim CRC_Format As String() = {"00", "C1", "81", "40", "01", "C0", "80", "41", "01", "C0", "80", "41", "00", "C1", "81", "40", _
+        Dim CRC_FirstTable As String() = {"00", "C1", "81", "40", "01", "C0", "80", "41", "01", "C0", "80", "41", "00", "C1", "81", "40", _
                 "01", "C0", "80", "41", "00", "C1", "81", "40", "00", "C1", "81", "40", "01", "C0", "80", "41", _
                 "01", "C0", "80", "41", "00", "C1", "81", "40", "00", "C1", "81", "40", "01", "C0", "80", "41", _
                 "00", "C1", "81", "40", "01", "C0", "80", "41", "01", "C0", "80", "41", "00", "C1", "81", "40", _
@@ -61,7 +61,7 @@ Module modModbusRTU_Ctrl
                 "01", "C0", "80", "41", "00", "C1", "81", "40", "00", "C1", "81", "40", "01", "C0", "80", "41", _
                 "00", "C1", "81", "40", "01", "C0", "80", "41", "01", "C0", "80", "41", "00", "C1", "81", "40" _
                 }
-        Dim CRC_Data As String() = {"00", "C0", "C1", "01", "C3", "03", "02", "C2", "C6", "06", "07", "C7", "05", "C5", "C4", "04", _
+        Dim CRC_RearTable As String() = {"00", "C0", "C1", "01", "C3", "03", "02", "C2", "C6", "06", "07", "C7", "05", "C5", "C4", "04", _
                  "CC", "0C", "0D", "CD", "0F", "CF", "CE", "0E", "0A", "CA", "CB", "0B", "C9", "09", "08", "C8", _
                  "D8", "18", "19", "D9", "1B", "DB", "DA", "1A", "1E", "DE", "DF", "1F", "DD", "1D", "1C", "DC", _
                  "14", "D4", "D5", "15", "D7", "17", "16", "D6", "D2", "12", "13", "D3", "11", "D1", "D0", "10", _
@@ -79,7 +79,7 @@ Module modModbusRTU_Ctrl
                  "44", "84", "85", "45", "87", "47", "46", "86", "82", "42", "43", "83", "41", "81", "80", "40"}
 
         ' Both bytes start at FF, which together give the FFFF start value from the header.
-        CRC_Shang = &HFF : CRC_16 = &HFF
+        CRC_First = &HFF : CRC_Rear = &HFF
         bit_Rate = 2
         ' dataStr must hold an even count of hex digits, because "/" rounds to the nearest even
         ' number, e.g. a length of 7 gives 4 steps and reads a lone last digit.
@@ -90,21 +90,21 @@ Module modModbusRTU_Ctrl
         Dim Data_Value As Integer
         Dim Data_First As Integer
         Dim Data_Rear As Integer
-        Dim Data_Shang As Integer
+        Dim Data_Index As Integer
         For i = 0 To CountBit - 1 Step 1
             ' Val stops at the first non-hex character, so dataStr must hold hex digits only.
             Data_Value = Val("&h" & Mid(dataStr, 1 + i * bit_Rate, 2))
-            Data_Shang = CRC_Shang Xor Data_Value
-            Data_First = CRC_16 Xor Val("&h" & CRC_Format(Data_Shang))
-            Data_Rear = Val("&h" & CRC_Data(Data_Shang))
-            CRC_Shang = Data_First
-            CRC_16 = Data_Rear
+            Data_Index = CRC_First Xor Data_Value
+            Data_First = CRC_Rear Xor Val("&h" & CRC_FirstTable(Data_Index))
+            Data_Rear = Val("&h" & CRC_RearTable(Data_Index))
+            CRC_First = Data_First
+            CRC_Rear = Data_Rear
         Next
 
 
         ' Hex gives uppercase digits, and the reply check compares this text with uppercase reply
         ' text, so both sides must keep coming from Hex.
-        Return Microsoft.VisualBasic.Right("00" & Hex(CRC_Shang Mod 256), bit_Rate) & Microsoft.VisualBasic.Right("00" & Hex(CRC_16), bit_Rate)
+        Return Microsoft.VisualBasic.Right("00" & Hex(CRC_First Mod 256), bit_Rate) & Microsoft.VisualBasic.Right("00" & Hex(CRC_Rear), bit_Rate)
     End Function
 
     ''' <summary>
