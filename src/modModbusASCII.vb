@@ -489,7 +489,7 @@ Module modModbusASCII
         ElseIf g_iSignalFrom = 1 AndAlso g_flgCmdPressing Then
             g_strErrMessage = g_str0921
             Return ""
-        ElseIf g_iSignalFrom = 3 AndAlso Not g_isInSearching Then
+        ElseIf g_iSignalFrom = eSignalFrom.eSearchCancel AndAlso Not g_isInSearching Then
             g_strErrMessage = g_str0921
             Dim sLogInfo As String = DateAndTime.Now & " " & g_sLog & ",  ASC-3, " & SerialPort1.BaudRate & ", " & sFunCode & ", " & g_strErrMessage & ", " & sTx & ", " & sRetData & vbNewLine
             If g_flgWriteToLog Then

@@ -592,7 +592,7 @@ SUS_Ret:
             Exit Function
         End If
 
-        If g_iSignalFrom = 3 And g_isInSearching = False Then
+        If g_iSignalFrom = eSignalFrom.eSearchCancel And g_isInSearching = False Then
             g_strErrMessage = "Stop polling"
             errMsgStream = Now & " " & g_iLogNumber & ", " & m_iCount & ",  ASC-04, " & frmMain.SerialPort1.BaudRate & ", " & sFunCode & ", " & g_strErrMessage & ", " & sTx & ", " & sStream & vbCrLf
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\ErrMsg.log", errMsgStream, True, System.Text.Encoding.Default)

@@ -269,7 +269,7 @@ Module modModbusRTU
         ElseIf g_iSignalFrom = 1 AndAlso g_flgCmdPressing Then
             g_strErrMessage = g_str0921
             Return ""
-        ElseIf g_iSignalFrom = 3 AndAlso Not g_isInSearching Then
+        ElseIf g_iSignalFrom = eSignalFrom.eSearchCancel AndAlso Not g_isInSearching Then
             g_strErrMessage = g_str0921
             WriteLog("RTU-3", sFunCode, sTx, sRetData)
             Return ""

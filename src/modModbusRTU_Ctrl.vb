@@ -612,7 +612,7 @@ Module modModbusRTU_Ctrl
             g_strErrMessage = "Stop polling" '20130703
 
             BinaryMode_Transceiver = ""
-        ElseIf g_iSignalFrom = 3 And g_isInSearching = False Then '20130819
+        ElseIf g_iSignalFrom = eSignalFrom.eSearchCancel And g_isInSearching = False Then '20130819
             g_strErrMessage = "Stop polling" '20130819
             sCombineErrMsg = Now & VB.Space(1) & g_iLogNumber & ", " & m_iCount & ",  RTU-04, " & frmMain.SerialPort1.BaudRate & ", " & sFunCode & ", " & g_strErrMessage & ", " & sTx & ", " & sRxCRC16 & vbCrLf
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\ErrMsg.log", sCombineErrMsg, True, System.Text.Encoding.Default)

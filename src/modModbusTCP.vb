@@ -670,7 +670,7 @@ Module modModbusTCP
         ElseIf g_iSignalFrom = 1 AndAlso g_flgCmdPressing Then
             g_strErrMessage = g_str0921
             Return ""
-        ElseIf g_iSignalFrom = 3 AndAlso Not g_isInSearching Then  '只有searching才會判斷 g_iSignalFrom 為3的情況
+        ElseIf g_iSignalFrom = eSignalFrom.eSearchCancel AndAlso Not g_isInSearching Then  '只有searching才會判斷 g_iSignalFrom 為3的情況
             g_strErrMessage = g_str0921
             sErrMessage = Now() & " " & g_sLog & ",  TCP-3, " & SerialPort1.BaudRate & ", " & sFunCode & _
                           ", " & g_strErrMessage & ", " & sTx & ", " & sRecData & vbCrLf
