@@ -997,7 +997,7 @@ Public Class frm1051
         Dim sDigitalData1 As String
         Dim sDigitalData2 As String
         Dim sDigitalData As String
-        Dim sThHex As String
+        Dim sChannel As String
 
         If g_sJasonKey = "DebugKey" Then Exit Sub
         On Error Resume Next
@@ -1160,8 +1160,8 @@ CheckProtocol:
             ''MOD GRID
             irow = iIndex + 1
             ' Two-digit decimal channel index for the description, e.g. 7 gives "07".
-            sThHex = iIndex
-            sThHex = IIf(Len(sThHex) = 2, sThHex, "0" & sThHex)
+            sChannel = iIndex
+            sChannel = IIf(Len(sChannel) = 2, sChannel, "0" & sChannel)
             With GridMapping
                 ' Rows are filled from row 0 in channel order. Load sized the grid to m_iDI rows,
                 ' so the row count and m_iDI must agree.
@@ -1171,7 +1171,7 @@ CheckProtocol:
                 .Rows(iNewRowDeviceStatus).Cells(0).Value = "000" & IIf(Len(CStr(irow)) = 2, irow, "0" & CStr(irow))
                 .Rows(iNewRowDeviceStatus).Cells(1).Value = "Bit"
                 .Rows(iNewRowDeviceStatus).Cells(2).Value = sString(iIndex)
-                .Rows(iNewRowDeviceStatus).Cells(3).Value = "DI CH:" & sThHex
+                .Rows(iNewRowDeviceStatus).Cells(3).Value = "DI CH:" & sChannel
             End With
         Next iIndex
         txtCSEnable.Text = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSEnable
