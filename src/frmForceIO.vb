@@ -16,7 +16,7 @@ Public Class frmForceIO
         '載入目前弱點之點表(Tag)之詳細資訊
         Dim scmd As OleDbCommand
         Dim srd As OleDbDataReader
-        Dim strCMD, strA As String
+        Dim strCMD, strTagType As String
 
         strCMD = "Select * From TagName Where SNum=? And Tags=?"
         scmd = New OleDbCommand(strCMD, g_cnControl)
@@ -65,10 +65,10 @@ Public Class frmForceIO
         Else
             optOff.Checked = True
         End If
-        strA = Mid(f_strTag, 1, 1)
-        If strA = "I" Then
+        strTagType = Mid(f_strTag, 1, 1)
+        If strTagType = "I" Then
             lblType.Text = "Type : Input"
-        ElseIf strA = "Q" Then
+        ElseIf strTagType = "Q" Then
             lblType.Text = "Type : Output"
         End If
         ' Index is everything after the first character; for example, "I001" gives "001".
