@@ -245,7 +245,7 @@ Public Class frmWiFi
     ''' frame built from the reboot reply.
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Dim nRst, iValue As Integer
+        Dim nCharCode, iValue As Integer
         Dim iIP1, iIP2, iIP3, iIP4 As Integer
         Dim iMask1, iMask2, iMask3, iMask4 As Integer
         Dim sTemp, sData, sHex, sText, sStr As String
@@ -365,8 +365,8 @@ Public Class frmWiFi
         For iLoop = 1 To 32
             If iLoop <= nLen Then
                 sStr = Mid(txtSSID.Text, iLoop, 1)
-                nRst = Asc(sStr)
-                sStr = Microsoft.VisualBasic.Right("000" & Hex(nRst), 4)
+                nCharCode = Asc(sStr)
+                sStr = Microsoft.VisualBasic.Right("000" & Hex(nCharCode), 4)
                 sTemp = sTemp & sStr
             Else
                 sTemp = sTemp & "0000"
@@ -382,8 +382,8 @@ Public Class frmWiFi
         For iLoop = 1 To 64
             If iLoop <= nLen Then
                 sStr = Mid(txtPassword.Text, iLoop, 1)
-                nRst = Asc(sStr)
-                sStr = Microsoft.VisualBasic.Right("000" & Hex(nRst), 4)
+                nCharCode = Asc(sStr)
+                sStr = Microsoft.VisualBasic.Right("000" & Hex(nCharCode), 4)
                 sTemp = sTemp & sStr
             Else
                 sTemp = sTemp & "0000"
