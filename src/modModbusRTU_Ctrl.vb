@@ -544,7 +544,7 @@ Module modModbusRTU_Ctrl
         Dim dblTimeMin, dblTimeMax As Long
         Dim iDelayT As Integer
         Dim sCombineErrMsg As String
-        Dim slenTx As Long '20130624 Modify from Byte to Long
+        Dim lngTxLen As Long '20130624 Modify from Byte to Long
 
         sRxCRC16 = "" '20130109
 
@@ -553,9 +553,9 @@ Module modModbusRTU_Ctrl
         Dim iCountBit As Integer
         ' sTx is hex text, two digits per byte, e.g. "0103" becomes the bytes 01 and 03.
         iCountBit = Len(sTx)
-        slenTx = iCountBit / 2 '20130624
-        ReDim bTx(slenTx - 1)
-        For i = 0 To slenTx - 1 '20130624
+        lngTxLen = iCountBit / 2 '20130624
+        ReDim bTx(lngTxLen - 1)
+        For i = 0 To lngTxLen - 1 '20130624
             bTx(i) = CByte(Val("&H" & Mid(sTx, i * 2 + 1, 2))) '20130624
         Next
 
@@ -564,7 +564,7 @@ Module modModbusRTU_Ctrl
             frmMain.SerialPort1.DiscardInBuffer() '20130202
             frmMain.SerialPort1.DiscardOutBuffer() '20130510 '20130202
 
-            frmMain.SerialPort1.Write(bTx, 0, slenTx) '20130624 iCountBit to slenTx
+            frmMain.SerialPort1.Write(bTx, 0, lngTxLen) '20130624 iCountBit to lngTxLen
 
             ' Ticks / 10000 gives milliseconds; elapsed time is measured from just after the
             ' write, so it includes the wait below.
