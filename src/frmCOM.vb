@@ -289,7 +289,7 @@ Public Class frmCOM
         End If
     End Sub
     Public Sub txtStation0_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtStation0.LostFocus
-        Dim iStation As String
+        Dim sStation As String
         Dim strHex As String
         Dim SqlString As String
         Dim Cmd As OleDb.OleDbCommand
@@ -298,22 +298,22 @@ Public Class frmCOM
         txtStation0.Text = Trim(txtStation0.Text)
         ' Val keeps only the leading number, so the box is rewritten as plain decimal without
         ' leading zeros, e.g. 007 becomes 7.
-        iStation = Val(txtStation0.Text)
+        sStation = Val(txtStation0.Text)
         If Len(txtStation0.Text) = 0 Then
             txtStation0.Text = "1"
-            iStation = "1"
-        ElseIf Val(iStation) > 255 Then
+            sStation = "1"
+        ElseIf Val(sStation) > 255 Then
             txtStation0.Text = 255
-            iStation = 255
+            sStation = 255
         Else
-            txtStation0.Text = iStation
+            txtStation0.Text = sStation
         End If
         ' The only in-memory store for the start address. Disposed does not copy it, and Load
         ' reads it back the next time it runs.
         g_iStation0 = Val(txtStation0.Text)
 
 
-        strHex = Hex$(iStation)
+        strHex = Hex$(sStation)
         strHex = IIf(Len(strHex) = 2, strHex, "0" & strHex)
 
         lblHex0.Text = "(Hex : " & strHex & ")"
@@ -353,27 +353,27 @@ Public Class frmCOM
     ''' column.
     ''' </summary>
     Public Sub txtStation1_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtStation1.LostFocus
-        Dim iStation As String
+        Dim sStation As String
         Dim strHex As String
         Dim SqlString As String
         Dim Cmd As OleDb.OleDbCommand
         Dim RetValue As Integer
 
         txtStation1.Text = Trim(txtStation1.Text)
-        iStation = Val(txtStation1.Text)
+        sStation = Val(txtStation1.Text)
 
         If Len(txtStation1.Text) = 0 Then
             txtStation1.Text = "1"
-            iStation = "1"
-        ElseIf Val(iStation) > 255 Then
+            sStation = "1"
+        ElseIf Val(sStation) > 255 Then
             txtStation1.Text = 255
-            iStation = 255
+            sStation = 255
         Else
-            txtStation1.Text = iStation
+            txtStation1.Text = sStation
         End If
         g_iStation1 = Val(txtStation1.Text)
 
-        strHex = Hex$(iStation)
+        strHex = Hex$(sStation)
         strHex = IIf(Len(strHex) = 2, strHex, "0" & strHex)
 
         lblHex1.Text = "(Hex : " & strHex & ")"
