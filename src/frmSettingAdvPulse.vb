@@ -115,7 +115,7 @@ Partial Public Class frmSettingAdvPulse
     Private Sub txtHourOn_TextChanged _
                 (ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourOn.TextChanged
 
-        Dim times As Integer
+        Dim iMaxHour As Integer
 
         With frmWTimer
 
@@ -123,14 +123,14 @@ Partial Public Class frmSettingAdvPulse
 
             ' The 12-hour limit is 11 because AM/PM carries the half-day; 24-hour mode allows 23.
             If .opt12hr.Checked = True Then
-                times = 11
+                iMaxHour = 11
             ElseIf .opt24hr.Checked = True Then
-                times = 23
+                iMaxHour = 23
             End If
 
-            If Val(txtHourOn.Text) > times Then
-                txtHourOn.Text = CStr(times)
-                MsgBox("The maximum value is " & CStr(times) & "." & Space(6), _
+            If Val(txtHourOn.Text) > iMaxHour Then
+                txtHourOn.Text = CStr(iMaxHour)
+                MsgBox("The maximum value is " & CStr(iMaxHour) & "." & Space(6), _
                        vbOKOnly + vbInformation, "ATC")
             End If
 

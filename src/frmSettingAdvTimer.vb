@@ -179,7 +179,7 @@ Partial Public Class frmSettingAdvTimer
     Private Sub txtHourOn_TextChanged _
                 (ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourOn.TextChanged
 
-        Dim times As Integer
+        Dim iMaxHour As Integer
 
         With frmWTimer
 
@@ -187,22 +187,22 @@ Partial Public Class frmSettingAdvTimer
             ' after filling the boxes, so loaded values go unclamped if the flag was set on entry.
             If .f_flgExitSub = True Then Exit Sub
 
-            ' If neither opt12hr nor opt24hr is checked, times stays 0 and any nonzero hour is cut
+            ' If neither opt12hr nor opt24hr is checked, iMaxHour stays 0 and any nonzero hour is cut
             ' to 0.
             If .opt12hr.Checked = True Then
                 ' The 12-hour limit is 11 because AM/PM carries the half-day. Typing "15" in
                 ' 12-hour mode becomes "11", and 24-hour mode allows up to 23.
-                times = 11
+                iMaxHour = 11
             ElseIf .opt24hr.Checked = True Then
-                times = 23
+                iMaxHour = 23
             End If
 
             ' Val of empty text is 0, so a cleared box is never clamped; IsNull catches it on OK.
-            If Val(txtHourOn.Text) > times Then
+            If Val(txtHourOn.Text) > iMaxHour Then
                 ' Setting Text raises TextChanged again, but the new value is within range, so the
                 ' message shows only once.
-                txtHourOn.Text = CStr(times)
-                MsgBox("The maximum value is " & CStr(times) & "." & Space(6), _
+                txtHourOn.Text = CStr(iMaxHour)
+                MsgBox("The maximum value is " & CStr(iMaxHour) & "." & Space(6), _
                        vbOKOnly + vbInformation, "ATC")
             End If
 
@@ -270,21 +270,21 @@ Partial Public Class frmSettingAdvTimer
     Private Sub txtHourOff_TextChanged _
                 (ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHourOff.TextChanged
 
-        Dim times As Integer
+        Dim iMaxHour As Integer
 
         With frmWTimer
 
             If .f_flgExitSub = True Then Exit Sub
 
             If .opt12hr.Checked = True Then
-                times = 11
+                iMaxHour = 11
             ElseIf .opt24hr.Checked = True Then
-                times = 23
+                iMaxHour = 23
             End If
 
-            If Val(txtHourOff.Text) > times Then
-                txtHourOff.Text = CStr(times)
-                MsgBox("The maximum value is " & CStr(times) & "." & Space(6), _
+            If Val(txtHourOff.Text) > iMaxHour Then
+                txtHourOff.Text = CStr(iMaxHour)
+                MsgBox("The maximum value is " & CStr(iMaxHour) & "." & Space(6), _
                        vbOKOnly + vbInformation, "ATC")
             End If
 
