@@ -449,7 +449,7 @@ Public Class frmSettingBasic
         Dim flgMidnight As Boolean
         Dim GridBasic As DataGridView
         Dim intSelectedIndex As Integer
-        Dim intF As Integer
+        Dim intRecord As Integer
         Dim strMsg As String
         Dim intStartTime As Integer
         Dim intFinishTime As Integer
@@ -588,40 +588,40 @@ Public Class frmSettingBasic
 
         ' Rows 0 to 19 are always read, so the grid must have at least 20 rows. The ordinal text
         ' only has to cover 1st to 20th.
-        For intF = 0 To 19
-            If intF = 0 Then
+        For intRecord = 0 To 19
+            If intRecord = 0 Then
                 strMsg = "1st"
-            ElseIf intF = 1 Then
+            ElseIf intRecord = 1 Then
                 strMsg = "2nd"
-            ElseIf intF = 2 Then
+            ElseIf intRecord = 2 Then
                 strMsg = "3rd"
             Else
-                strMsg = (intF + 1) & "th"
+                strMsg = (intRecord + 1) & "th"
             End If
 
             ' The row being edited is skipped so the entry is not compared with its own old
             ' values.
-            If Not intF = intSelectedIndex Then
+            If Not intRecord = intSelectedIndex Then
                 ' Check the Timer/Cycle List is empty or not in Grid.
-                If Not GridBasic.Rows(intF).Cells(1).Value = "" Then
+                If Not GridBasic.Rows(intRecord).Cells(1).Value = "" Then
                     ' A non-empty grid row is expected to have numeric hours in arrTimeInterval at
                     ' the same index; CInt raises an error on empty or non-numeric text.
-                    intHourFromRec = CInt(frmWTimer.arrTimeInterval(intF).sHourFrom)
-                    intHourToRec = CInt(frmWTimer.arrTimeInterval(intF).sHourTo)
+                    intHourFromRec = CInt(frmWTimer.arrTimeInterval(intRecord).sHourFrom)
+                    intHourToRec = CInt(frmWTimer.arrTimeInterval(intRecord).sHourTo)
                     ' From here the MinFrom/MinTo record variables hold minutes since midnight,
                     ' not the minute fields.
-                    intMinFromRec = intHourFromRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinFrom)
-                    intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinTo)
+                    intMinFromRec = intHourFromRec * 60 + Val(frmWTimer.arrTimeInterval(intRecord).sMinFrom)
+                    intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intRecord).sMinTo)
                     ' The record passes midnight, so its end is moved into the next day. For
                     ' example, 23:00-01:30 becomes 1380-1530.
                     If intMinFromRec > intMinToRec Then
                         intHourToRec = intHourToRec + 24
-                        intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinTo)
+                        intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intRecord).sMinTo)
 
                         ' When both this entry and the record pass midnight, both contain
                         ' midnight, so they always overlap and no time comparison is needed.
                         If flgMidnight = True Then
-                            MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intF).sHourFrom & ":" & frmWTimer.arrTimeInterval(intF).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intF).sHourTo & ":" & frmWTimer.arrTimeInterval(intF).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
+                            MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intRecord).sHourFrom & ":" & frmWTimer.arrTimeInterval(intRecord).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intRecord).sHourTo & ":" & frmWTimer.arrTimeInterval(intRecord).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
                             Exit Sub
                         Else
                             ' The record wraps but this entry does not, so this entry is moved
@@ -640,7 +640,7 @@ Public Class frmSettingBasic
                                intFinishTime >= intMinFromRec And intFinishTime <= intMinToRec Or _
                                intMinFromRec >= intStartTime And intMinFromRec <= intFinishTime Or _
                                intMinToRec >= intFinishTime And intMinToRec <= intFinishTime Then
-                                MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intF).sHourFrom & ":" & frmWTimer.arrTimeInterval(intF).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intF).sHourTo & ":" & frmWTimer.arrTimeInterval(intF).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
+                                MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intRecord).sHourFrom & ":" & frmWTimer.arrTimeInterval(intRecord).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intRecord).sHourTo & ":" & frmWTimer.arrTimeInterval(intRecord).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
                                 Exit Sub
                             End If
                         End If
@@ -657,7 +657,7 @@ Public Class frmSettingBasic
                        intFinishTime >= intMinFromRec And intFinishTime <= intMinToRec Or _
                        intMinFromRec >= intStartTime And intMinFromRec <= intFinishTime Or _
                        intMinToRec >= intFinishTime And intMinToRec <= intFinishTime Then
-                        MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intF).sHourFrom & ":" & frmWTimer.arrTimeInterval(intF).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intF).sHourTo & ":" & frmWTimer.arrTimeInterval(intF).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
+                        MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intRecord).sHourFrom & ":" & frmWTimer.arrTimeInterval(intRecord).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intRecord).sHourTo & ":" & frmWTimer.arrTimeInterval(intRecord).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
                         Exit Sub
                     End If
 
@@ -667,15 +667,15 @@ Public Class frmSettingBasic
                     If flgMidnight = True Then
                         intHourFromRec = intHourFromRec + 24
                         intHourToRec = intHourToRec + 24
-                        intMinFromRec = intHourFromRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinFrom)
-                        intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intF).sMinTo)
+                        intMinFromRec = intHourFromRec * 60 + Val(frmWTimer.arrTimeInterval(intRecord).sMinFrom)
+                        intMinToRec = intHourToRec * 60 + Val(frmWTimer.arrTimeInterval(intRecord).sMinTo)
 
                         ' Compare with each row
                         If intStartTime >= intMinFromRec And intStartTime <= intMinToRec Or _
                            intFinishTime >= intMinFromRec And intFinishTime <= intMinToRec Or _
                            intMinFromRec >= intStartTime And intMinFromRec <= intFinishTime Or _
                            intMinToRec >= intFinishTime And intMinToRec <= intFinishTime Then
-                            MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intF).sHourFrom & ":" & frmWTimer.arrTimeInterval(intF).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intF).sHourTo & ":" & frmWTimer.arrTimeInterval(intF).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
+                            MsgBox("The settings overlap the " & strMsg & " record(" & frmWTimer.arrTimeInterval(intRecord).sHourFrom & ":" & frmWTimer.arrTimeInterval(intRecord).sMinFrom & " ~ " & frmWTimer.arrTimeInterval(intRecord).sHourTo & ":" & frmWTimer.arrTimeInterval(intRecord).sMinTo & ") in grid." & Space(6), MsgBoxStyle.Exclamation, "ATC")
                             Exit Sub
                         End If
                     End If
