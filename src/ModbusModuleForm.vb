@@ -142,7 +142,7 @@ splTimer:
 
     Private Sub cmdUpdateModuleCommParameter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUpdateModuleCommParameter.Click
 
-        Dim sRet, sSend, sTemp, sDecimal As String
+        Dim sRet, sEcho, sTemp, sDecimal As String
 
         If Not CommandButtonPreHandle(TimerSearch) Then Exit Sub
         On Error Resume Next
@@ -215,12 +215,12 @@ splRestart:
 
         ' Writes go to address 0, the station used in update mode. Only update mode enables
         ' this button.
-        sSend = Modbus06H_RTU(0, 301, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 301, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
         ' Compared by numeric value so that a hex echo matches the decimal-text code. For
         ' 57600 the echo "000A" gives 10, and Val("0010") is also 10.
-        If sSend = "" Or Val("&H" & sSend) <> Val(sTemp) Then ErrHandle() : Exit Sub
+        If sEcho = "" Or Val("&H" & sEcho) <> Val(sTemp) Then ErrHandle() : Exit Sub
 
         If cboParity.Text = "None" Then
             sTemp = "0000"
@@ -230,12 +230,12 @@ splRestart:
             sTemp = "0002"
         End If
 
-        sSend = Modbus06H_RTU(0, 302, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 302, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
         ' Parity and stop-bit codes are single digits, so the 4-character echo can be compared
         ' as text.
-        If sSend <> sTemp Then ErrHandle() : Exit Sub
+        If sEcho <> sTemp Then ErrHandle() : Exit Sub
 
         If cboStopBits.Text = "1" Then
             sTemp = "0000"
@@ -243,10 +243,10 @@ splRestart:
             sTemp = "0001"
         End If
 
-        sSend = Modbus06H_RTU(0, 303, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 303, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sTemp Then ErrHandle() : Exit Sub
+        If sEcho <> sTemp Then ErrHandle() : Exit Sub
 
         sTemp = txtRFWait.Text
         ' The expected echo is the value as 4 hex digits. For 300: Hex gives "12C", which
@@ -254,10 +254,10 @@ splRestart:
         ' at 65535, which keeps it within 4 hex digits.
         sDecimal = Strings.Right("000" & Hex(sTemp), 4)
 
-        sSend = Modbus06H_RTU(0, 304, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 304, sTemp, False)
         Thread.Sleep(g_iDelay)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
 
         Cursor = Cursors.Default
@@ -342,7 +342,7 @@ splRestart:
 
         If g_sGartatiaKey = "GartatiaKey" Then Exit Sub
 
-        Dim sRet, sTemp, sSend, sDecimal As String
+        Dim sRet, sTemp, sEcho, sDecimal As String
 
         If Not CommandButtonPreHandle(TimerSearch) Then Exit Sub
 
@@ -387,44 +387,44 @@ splRestart:
 
         ' RF registers: group 229, ID 230, power 231, channel 232, model 233. These match the
         ' 5-register block that ReadRFSettings reads from 229.
-        sSend = Modbus06H_RTU(0, 229, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 229, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
         sTemp = txtRFID.Text
         sDecimal = Strings.Right("000" & Hex(sTemp), 4)
 
-        sSend = Modbus06H_RTU(0, 230, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 230, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
         sTemp = txtRFPower.Text
         sDecimal = Strings.Right("000" & Hex(sTemp), 4)
 
-        sSend = Modbus06H_RTU(0, 231, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 231, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
         sTemp = txtRFChannel.Text
         sDecimal = Strings.Right("000" & Hex(sTemp), 4)
 
-        sSend = Modbus06H_RTU(0, 232, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 232, sTemp, False)
         Thread.Sleep(g_iDelay)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
 
         sTemp = txtRFSyncTime.Text
         sDecimal = Strings.Right("000" & Hex(sTemp), 4)
 
         ' Sync time is in register 306, outside the 229-233 block.
-        sSend = Modbus06H_RTU(0, 306, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 306, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
         ' Slave is written as 0 and Master as 1, matching the decoding in ReadRFSettings.
         If cboRFModel.Text = "Slave" Then
@@ -436,10 +436,10 @@ splRestart:
 
         End If
 
-        sSend = Modbus06H_RTU(0, 233, sTemp, False)
+        sEcho = Modbus06H_RTU(0, 233, sTemp, False)
         Thread.Sleep(10)
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then DisconnectedHandle() : Exit Sub
-        If sSend <> sDecimal Then ErrHandle() : Exit Sub
+        If sEcho <> sDecimal Then ErrHandle() : Exit Sub
 
         ' Puts the combo back to the text that matches the code just written.
         If sDecimal = "0000" Then
