@@ -79,7 +79,7 @@ Partial Public Class frmMain
 
          TreeView1.Enabled = True
          g_flgForcedLeave = True
-         g_iSignalFrom = 3
+         g_iSignalFrom = eSignalFrom.eSearchCancel
 
 
          TimerDisplay.Enabled = False

@@ -380,7 +380,7 @@ SaveFailed:
             g_isInSearching = False
             frmTree.TreeView1.Enabled = True
             g_flgForcedLeave = True
-            g_iSignalFrom = 3
+            g_iSignalFrom = eSignalFrom.eSearchCancel
             TimerDisplay.Enabled = False
             Call EnableScreen()
             ToolbarSearchStop.Enabled = False
@@ -438,7 +438,7 @@ SaveFailed:
             g_isInSearching = False
             frmTree.TreeView1.Enabled = True
             g_flgForcedLeave = True
-            g_iSignalFrom = 3
+            g_iSignalFrom = eSignalFrom.eSearchCancel
             TimerDisplay.Enabled = False
             ToolbarSearchStop.Enabled = False
             MenuItemSearchStop.Enabled = False
