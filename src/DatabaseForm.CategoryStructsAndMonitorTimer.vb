@@ -128,7 +128,7 @@ Partial Public Class DatabaseForm
 		TimerDisplay.Enabled = False
 		TimerMonitor.Enabled = False
 		
-		g_flgSingalFromController = False
+		g_flgSignalFromController = False
 		''''''''''''''
 		'delete no used serial number in db
 		''''''''''''''

@@ -692,7 +692,7 @@ Partial Public Class DatabaseForm
         ' the form is disposed.
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         Dim strSQL As String
         Dim strDBName As String

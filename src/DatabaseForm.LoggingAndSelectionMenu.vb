@@ -240,7 +240,7 @@ Partial Public Class DatabaseForm
     ''' ComIsDisconnected runs. That call therefore runs after this form's controls are gone.
     ''' </summary>
     Private Sub USBIsDisconnected()
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
         Call ExitForm()
         Me.Dispose()
         Call ComIsDisconnected()

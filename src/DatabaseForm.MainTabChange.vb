@@ -481,7 +481,7 @@ Partial Public Class DatabaseForm
                 Me.Cursor = Cursors.WaitCursor
                 TimerDisplay.Enabled = True
                 TimerMonitor.Enabled = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 ProgressBar1.Visible = False
                 SetSystemInfo()
                 SetLayoutTagConfiguration()
@@ -549,7 +549,7 @@ Partial Public Class DatabaseForm
                 Next
                 m_flgJustLoaded = False
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 SetDBLayout()
                 Me.Cursor = Cursors.Default
                 m_flgTabDatabaseLoaded = True
@@ -583,7 +583,7 @@ Partial Public Class DatabaseForm
                 m_iHistTrendLength = 30
                 m_flgJustLoaded = False
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
 
                 InitComboBox("HistTrend")
                 SetHistTrendLayout()
@@ -800,7 +800,7 @@ Partial Public Class DatabaseForm
 
                 m_flgJustLoaded = False
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
 
                 SetRTTrendLayout()
                 Me.Cursor = Cursors.Default

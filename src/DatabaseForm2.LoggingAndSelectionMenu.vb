@@ -302,7 +302,7 @@ Partial Public Class DatabaseForm2
     ''' controls.
     ''' </summary>
     Private Sub USBIsDisconnected()
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
         Call ExitForm()
         Me.Dispose()
         Call ComIsDisconnected()

@@ -443,7 +443,7 @@ Partial Public Class DatabaseForm2
                 ' Timers start only on the first load of this tab.
                 TimerDisplay.Enabled = True
                 TimerMonitor.Enabled = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 ProgressBar1.Visible = False
                 Call SetSystemInfo()
                 Call SetLayoutTagConfiguration()
@@ -521,7 +521,7 @@ Partial Public Class DatabaseForm2
             Next
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call SetDBLayout()
             Me.Cursor = Cursors.Default
             m_flgTabDatabaseLoaded = True
@@ -560,7 +560,7 @@ Partial Public Class DatabaseForm2
             m_iHistTrendLength = 30
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call InitComboBox("HistTrend")
             Call SetHistTrendLayout()
             Me.Cursor = Cursors.Default
@@ -814,7 +814,7 @@ Partial Public Class DatabaseForm2
             Next j
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call SetRTTrendLayout()
             Me.Cursor = Cursors.Default
             m_flgTabRTTrendLoaded = True

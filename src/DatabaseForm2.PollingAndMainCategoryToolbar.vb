@@ -128,7 +128,7 @@ Partial Public Class DatabaseForm2
         Dim DataReader As OleDbDataReader
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         Sql = "Select * From SerialNumber"
         Command = New OleDbCommand(Sql, g_cnControl)

@@ -154,7 +154,7 @@ Partial Public Class DatabaseForm2
         ' the form is disposed.
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         Dim strSQL As String
         Dim strDBName As String

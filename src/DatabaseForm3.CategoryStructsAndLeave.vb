@@ -136,7 +136,7 @@ Partial Public Class DatabaseForm3
         ' while rows are deleted and the form is disposed.
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         ' All serial numbers are collected, and this reader is closed, before any of them is
         ' deleted from the same table.

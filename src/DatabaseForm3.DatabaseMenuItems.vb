@@ -270,7 +270,7 @@ Partial Public Class DatabaseForm3
     ''' and disposed, and ComIsDisconnected runs last, after this form is already disposed.
     ''' </summary>
     Private Sub USBIsDisconnected()
-		g_flgSingalFromController = False
+		g_flgSignalFromController = False
 		ExitForm()
 		Me.Dispose()
 		ComIsDisconnected()

@@ -495,7 +495,7 @@ Partial Public Class DatabaseForm3
                 ' The timers start only after every grid has its rows and labels.
                 TimerDisplay.Enabled = True
                 TimerMonitor.Enabled = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 ProgressBar1.Visible = False
                 Call SetSystemInfo()
                 Call SetLayoutTagConfiguration()
@@ -574,7 +574,7 @@ Partial Public Class DatabaseForm3
                 ' m_flgJustLoaded is True only while the initial query and combo setup run.
                 m_flgJustLoaded = False
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 Call SetDBLayout()
 
                 Me.Cursor = Cursors.Default
@@ -621,7 +621,7 @@ Partial Public Class DatabaseForm3
                 m_flgJustLoaded = False
 
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
                 Call InitComboBox("HistTrend")
                 Call SetHistTrendLayout()
 
@@ -854,7 +854,7 @@ Partial Public Class DatabaseForm3
                 m_flgJustLoaded = False
 
                 m_flgLoadHasDone = True
-                g_flgSingalFromController = True
+                g_flgSignalFromController = True
 
                 ' The layout runs after the arrays are sized and the controls are mapped.
                 Call SetRTTrendLayout()

@@ -187,7 +187,7 @@ Partial Public Class DatabaseForm3
         ' ticks happen while the form shuts down.
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         ' Only a form that last used another .mdb file reopens the shared connection. The cleanup
         ' below always runs against the main database file through g_cnControl.

@@ -368,7 +368,7 @@ Partial Public Class frmAnalogInfo
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
 
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
         ExitForm()
         Dispose()
     End Sub

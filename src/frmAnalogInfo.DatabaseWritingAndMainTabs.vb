@@ -180,7 +180,7 @@ Partial Public Class frmAnalogInfo
 #End Region
 
 	Private Sub USBIsDisconnected()
-		g_flgSingalFromController = False
+		g_flgSignalFromController = False
 		ExitForm()
 		' Everything after Dispose runs against a disposed form, so calls placed here must not
 		' touch this form's controls. The flag is cleared first, before the form is torn down.
@@ -234,7 +234,7 @@ Partial Public Class frmAnalogInfo
 
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call SetDBLayout()
             Me.Cursor = Cursors.Default
             m_flgTabDatabaseLoaded = True
@@ -265,7 +265,7 @@ Partial Public Class frmAnalogInfo
             m_iHistTrendLength = 30
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call InitComboBox("HistTrend")
             Call SetHistTrendLayout()
             Me.Cursor = Cursors.Default
@@ -600,7 +600,7 @@ Partial Public Class frmAnalogInfo
             ' and the controller signal as present.
             m_flgJustLoaded = False
             m_flgLoadHasDone = True
-            g_flgSingalFromController = True
+            g_flgSignalFromController = True
             Call SetRTTrendLayout()
             Me.Cursor = Cursors.Default
             m_flgTabRTTrendLoaded = True

@@ -377,7 +377,7 @@ Partial Public Class frmAnalogInfo
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
 
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         ' Housekeeping always runs against ARAnalog.mdb in the startup folder. If another file was
         ' in use, the connection is reopened on that file first.

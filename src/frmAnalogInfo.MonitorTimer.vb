@@ -32,7 +32,7 @@ Partial Public Class frmAnalogInfo
         TimerDisplay.Enabled = False
         TimerMonitor.Enabled = False
 
-        g_flgSingalFromController = False
+        g_flgSignalFromController = False
 
         Dim sSql As String
         ' The arrays start with one element. i stays -1 for an empty table, and that skips the

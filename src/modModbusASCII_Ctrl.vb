@@ -549,7 +549,7 @@ SUS_Ret:
             Exit Function
         End Try
 
-        If g_flgSingalFromController = True Then
+        If g_flgSignalFromController = True Then
             ' For "self" frames the timeout set by ModbusSelf_ASCII_Ctrl is kept unless this
             ' controller flag overrides it.
             g_iTimeout = CInt(CDbl(frmMain.txtTimeout.Text) + 120)

@@ -582,7 +582,7 @@ Module modModbusRTU_Ctrl
 
         ' Picks the timeout for the length check below: the text box value plus 120 ms for
         ' controller signals, 3000 ms for replies over 100 bytes, otherwise the text box value.
-        If g_flgSingalFromController = True Then '20130803
+        If g_flgSignalFromController = True Then '20130803
             g_iTimeout = CDbl(WindowsApplication1.frmMain.txtTimeout.Text) + 120 '20130624 +120 because + Delay(frmMain.SerialPort1.BaudRate) less than 20 ms
         ElseIf sFunCode = "self" Then '20130304 Add else if for Stop command
             Wait(250)

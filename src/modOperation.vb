@@ -151,7 +151,7 @@ Module modOperation
     Public g_flgStopQuerying As Boolean
     Public g_flgForcedLeave As Boolean
     Public g_flgRedo As Boolean
-    Public g_flgSingalFromController As Boolean
+    Public g_flgSignalFromController As Boolean
     Public g_strTabFileName As String
     Public g_iTBarVolumeValue As Integer
     Public g_flgSettingsMDB As Boolean = False
