@@ -456,24 +456,27 @@ CheckDIDOSteady:
         End If
 
         ' The reply holds four hex characters for the enable state, then four for the flag. "0000"
-        ' means disabled and clears the stored flag.
-        g_sCSEnable = Mid(sResponseDIDO, 1, 4)
-        g_sCSFlag = Mid(sResponseDIDO, 5, 4)
-        If g_sCSEnable = "0000" Then
-            g_sCSEnable = "Disabled"
-            g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSEnable = g_sCSEnable
-            g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag = ""
-            g_sCSFlag = ""
-        Else
-            g_sCSEnable = "Enabled"
-            g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSEnable = g_sCSEnable
-            If g_sCSFlag = "0000" Or g_sCSFlag = "" Then
-                g_sCSFlag = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag
-            ElseIf g_sCSFlag = "0001" Then
-                g_sCSFlag = Now
-                g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag = g_sCSFlag
+        ' means disabled and clears the stored flag. When the read above was skipped, both keep
+        ' their last state.
+        If flgOK = True And g_strErrMessage = "OK" Then
+            g_sCSEnable = Mid(sResponseDIDO, 1, 4)
+            g_sCSFlag = Mid(sResponseDIDO, 5, 4)
+            If g_sCSEnable = "0000" Then
+                g_sCSEnable = "Disabled"
+                g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSEnable = g_sCSEnable
+                g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag = ""
+                g_sCSFlag = ""
             Else
-                g_sCSFlag = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag
+                g_sCSEnable = "Enabled"
+                g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSEnable = g_sCSEnable
+                If g_sCSFlag = "0000" Or g_sCSFlag = "" Then
+                    g_sCSFlag = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag
+                ElseIf g_sCSFlag = "0001" Then
+                    g_sCSFlag = Now
+                    g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag = g_sCSFlag
+                Else
+                    g_sCSFlag = g_arrCOMModule(g_iModuleIndex).arrModuleInfo(g_iModInfoIndex).sCSFlag
+                End If
             End If
         End If
 

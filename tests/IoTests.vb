@@ -339,4 +339,23 @@ Public Class IoTests
         Assert.Equal(New Object() {"M Flag", 2}, Ui.Run(Function() New Object() {rf.f_structRule(1).sInput0, rf.f_structRule(1).iIndex0}))
     End Sub
 
+    <Fact>
+    Public Sub RfScreenKeepsTheCommSafetyStateThroughAFailedSettingsCheck()
+        CoreTests.OpenFromCom3(28, "(28)3016U")
+        Dim f = Ui.Run(Function() WindowsApplication1.My.MyProject.Forms.DigitalOutputForm6)
+        Dim seen As New List(Of String)
+        ' Comm safety is off (register 214 is 0). The module is given even parity (register 302)
+        ' while the line stays n,8,1, so every 12th poll finds the settings mismatched.
+        Ui.Run(Sub()
+                   AddHandler f.TimerSearch.Tick, Sub() seen.Add(f.txtCSEnable.Text)
+                   modModbusRTU.Modbus06H_RTU(28, 302, "2")
+               End Sub)
+        Try
+            Assert.True(Ui.WaitFor(Function() seen.Count >= 14, 30000))
+            Assert.Equal({"Disabled"}, Ui.Run(Function() seen.Distinct().ToArray()))
+        Finally
+            Ui.Run(Function() modModbusRTU.Modbus06H_RTU(28, 302, "0"))
+        End Try
+    End Sub
+
 End Class
