@@ -380,7 +380,11 @@ Partial Public Class ModuleSettingsForm3
 
 		' Writes the same 8-register block at 64 that ReadAIType reads. Each channel adds four
 		' hex digits, in channel order.
-		strCommand = Modbus10H_RTU(g_iStation, 64, 8, strData)
+		If g_sProtocol = "RTU" Then
+			strCommand = Modbus10H_RTU(g_iStation, 64, 8, strData)
+		ElseIf g_sProtocol = "ASCII" Then
+			strCommand = Modbus10H_ASCII(g_iStation, 64, 8, strData)
+		End If
 
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)
