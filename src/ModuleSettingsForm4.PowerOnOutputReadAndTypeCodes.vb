@@ -387,7 +387,11 @@ Partial Public Class ModuleSettingsForm4
             strTH2 = strTH2 & "0001"
         End If
 
-        strResponse = Modbus10H_RTU(g_iStation, 80, 6, strTH2)
+        If g_sProtocol = "RTU" Then
+            strResponse = Modbus10H_RTU(g_iStation, 80, 6, strTH2)
+        ElseIf g_sProtocol = "ASCII" Then
+            strResponse = Modbus10H_ASCII(g_iStation, 80, 6, strTH2)
+        End If
         ' A lost port removes the module and exits with no message. The timeout handling below
         ' is for other failures.
         If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
