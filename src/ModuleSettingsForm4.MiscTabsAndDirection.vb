@@ -181,7 +181,12 @@ Partial Public Class ModuleSettingsForm4
 			strWrite = strWrite & GetWriteValue(CInt(txtAQOffset(l).Text))
 		Next l
 		
-		strResult = Modbus10H_RTU(0, 1266, 6, strWrite)
+		Select Case g_sProtocol
+			Case "RTU"
+				strResult = Modbus10H_RTU(0, 1266, 6, strWrite)
+			Case "ASCII"
+				strResult = Modbus10H_ASCII(0, 1266, 6, strWrite)
+		End Select
 		
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)
@@ -202,7 +207,12 @@ Partial Public Class ModuleSettingsForm4
 			strWrite = strWrite & GetWriteValue(CInt(txtAQOffset_10(i).Text))
 		Next
 		
-		strResult = Modbus10H_RTU(0, 1274, 6, strWrite)
+		Select Case g_sProtocol
+			Case "RTU"
+				strResult = Modbus10H_RTU(0, 1274, 6, strWrite)
+			Case "ASCII"
+				strResult = Modbus10H_ASCII(0, 1274, 6, strWrite)
+		End Select
 		
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)
