@@ -325,6 +325,8 @@ Partial Public Class ModuleSettingsForm7
 
         If _useTcp Then
             str = Modbus06H_TCP(0, 224, CStr(iData), False)
+        ElseIf g_sProtocol = "ASCII" Then
+            str = Modbus06H_ASCII(0, 224, CStr(iData), False)
         Else
             str = Modbus06H_RTU(0, 224, CStr(iData), False)
         End If
@@ -350,6 +352,8 @@ Partial Public Class ModuleSettingsForm7
         'write Ai Offset
         If _useTcp Then
             str = Modbus10H_TCP(0, 225, 8, sData)
+        ElseIf g_sProtocol = "ASCII" Then
+            str = Modbus10H_ASCII(0, 225, 8, sData)
         Else
             str = Modbus10H_RTU(0, 225, 8, sData)
         End If
