@@ -311,6 +311,8 @@ Partial Public Class ModuleSettingsForm6
 		Next k
 		If _useTcp = True Then
 			strRet = Modbus10H_TCP(0, 225, 4, strWrite)
+		ElseIf g_sProtocol = "ASCII" Then
+			strRet = Modbus10H_ASCII(0, 225, 4, strWrite)
 		Else
 			strRet = Modbus10H_RTU(0, 225, 4, strWrite)
 		End If
