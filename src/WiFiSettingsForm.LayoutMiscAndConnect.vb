@@ -364,6 +364,8 @@ Partial Public Class WiFiSettingsForm
             ' sHex holds four 4-digit words, which is 8 bytes, starting at the same register 225
             ' that ReadMisc reads.
             sResponse = Modbus10H_TCP(0, 225, 4, sHex)
+        ElseIf g_sProtocol = "ASCII" Then
+            sResponse = Modbus10H_ASCII(0, 225, 4, sHex)
         Else
             sResponse = Modbus10H_RTU(0, 225, 4, sHex)
         End If
