@@ -58,10 +58,10 @@ Partial Public Class AnalogOutputForm
 
         ' Sends all eight offsets in one Modbus 10H write to station 0, starting at register 1274.
         ' sWriteValue holds 32 hex characters.
-        If g_sProtocol = "RTU" Then
-            strOutput = Modbus10H_RTU(0, 1274, 8, sWriteValue)
-        ElseIf g_sProtocol = "ASCII" Then
+        If g_sProtocol = "ASCII" Then
             strOutput = Modbus10H_ASCII(0, 1274, 8, sWriteValue)
+        Else
+            strOutput = Modbus10H_RTU(0, 1274, 8, sWriteValue)
         End If
 
         ' A lost port after the write removes the module from the tree instead of showing a

@@ -380,10 +380,10 @@ Partial Public Class ModuleSettingsForm3
 
 		' Writes the same 8-register block at 64 that ReadAIType reads. Each channel adds four
 		' hex digits, in channel order.
-		If g_sProtocol = "RTU" Then
-			strCommand = Modbus10H_RTU(g_iStation, 64, 8, strData)
-		ElseIf g_sProtocol = "ASCII" Then
+		If g_sProtocol = "ASCII" Then
 			strCommand = Modbus10H_ASCII(g_iStation, 64, 8, strData)
+		Else
+			strCommand = Modbus10H_RTU(g_iStation, 64, 8, strData)
 		End If
 
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then

@@ -181,12 +181,11 @@ Partial Public Class ModuleSettingsForm4
 			strWrite = strWrite & GetWriteValue(CInt(txtAQOffset(l).Text))
 		Next l
 		
-		Select Case g_sProtocol
-			Case "RTU"
-				strResult = Modbus10H_RTU(0, 1266, 6, strWrite)
-			Case "ASCII"
-				strResult = Modbus10H_ASCII(0, 1266, 6, strWrite)
-		End Select
+		If g_sProtocol = "ASCII" Then
+			strResult = Modbus10H_ASCII(0, 1266, 6, strWrite)
+		Else
+			strResult = Modbus10H_RTU(0, 1266, 6, strWrite)
+		End If
 		
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)
@@ -207,12 +206,11 @@ Partial Public Class ModuleSettingsForm4
 			strWrite = strWrite & GetWriteValue(CInt(txtAQOffset_10(i).Text))
 		Next
 		
-		Select Case g_sProtocol
-			Case "RTU"
-				strResult = Modbus10H_RTU(0, 1274, 6, strWrite)
-			Case "ASCII"
-				strResult = Modbus10H_ASCII(0, 1274, 6, strWrite)
-		End Select
+		If g_sProtocol = "ASCII" Then
+			strResult = Modbus10H_ASCII(0, 1274, 6, strWrite)
+		Else
+			strResult = Modbus10H_RTU(0, 1274, 6, strWrite)
+		End If
 		
 		If g_strErrMessage = "COM" & g_iCOMPort & " " & g_strIsDisconnected Then
 			RemoveModuleNodes(g_SelectedNode)

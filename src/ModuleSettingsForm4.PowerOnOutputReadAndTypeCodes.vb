@@ -387,10 +387,10 @@ Partial Public Class ModuleSettingsForm4
             strTH2 = strTH2 & "0001"
         End If
 
-        If g_sProtocol = "RTU" Then
-            strResponse = Modbus10H_RTU(g_iStation, 80, 6, strTH2)
-        ElseIf g_sProtocol = "ASCII" Then
+        If g_sProtocol = "ASCII" Then
             strResponse = Modbus10H_ASCII(g_iStation, 80, 6, strTH2)
+        Else
+            strResponse = Modbus10H_RTU(g_iStation, 80, 6, strTH2)
         End If
         ' A lost port removes the module and exits with no message. The timeout handling below
         ' is for other failures.
