@@ -62,10 +62,10 @@ Partial Public Class frmAnalogInfo
         ' The button flips only after the write was accepted, so a failed write leaves the Tag
         ' matching the last read.
         If btn(Index).Tag = "0" Then
-            btn(Index).Image = Image16.Images.Item(5)
+            btn(Index).Image = Image16.Images.Item(4)
             btn(Index).Tag = "1"
         ElseIf btn(Index).Tag = "1" Then 
-            btn(Index).Image = Image16.Images.Item(4)
+            btn(Index).Image = Image16.Images.Item(5)
             btn(Index).Tag = "0"
         End If
 		

@@ -563,4 +563,30 @@ Public Class FrmMainTests
                    f.Dispose()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnalogInfoAuxButtonClickedOnShowsTheImageTheNextReadShows()
+        Dim peer As New Peer()
+        Ui.Run(Sub()
+                   Dim f As New frmAnalogInfo()
+                   f.f_sProtocol = "RTU" : f.f_iStation = 1 : f.f_iBaudRate = 9600
+                   ' The resx holds blank placeholders: the on (4) and off (5) images are painted apart.
+                   For Each i In {4, 5}
+                       Dim b As New Drawing.Bitmap(16, 16)
+                       Using g = Drawing.Graphics.FromImage(b) : g.Clear(If(i = 4, Drawing.Color.Red, Drawing.Color.Blue)) : End Using
+                       f.Image16.Images(i) = b
+                   Next
+                   Invoke(f, "SetDigital")
+                   f.SSTabMain.SelectedTab = f.TabController
+                   f.SSTabController.SelectedTab = f.TabDigital
+                   Invoke(f, "DisplayAuxMem4097")
+                   Invoke(f, "btn_Click", 5)
+                   Assert.True(peer.Coils(4101))
+                   Dim clicked = CType(f.btn5.Image, Drawing.Bitmap).GetPixel(8, 8)
+                   Invoke(f, "DisplayAuxMem4097")
+                   Assert.Equal("1", CStr(f.btn5.Tag))
+                   Assert.Equal(CType(f.btn5.Image, Drawing.Bitmap).GetPixel(8, 8), clicked)
+                   f.Dispose()
+               End Sub)
+    End Sub
 End Class
