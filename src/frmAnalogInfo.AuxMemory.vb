@@ -681,10 +681,10 @@ Partial Public Class frmAnalogInfo
         Threading.Thread.Sleep(Delay(f_iBaudRate))
 
         If AuxKButtons(Index).Tag = "0" Then
-            AuxKButtons(Index).Image = Image16.Images.Item(5)
+            AuxKButtons(Index).Image = Image16.Images.Item(4)
             AuxKButtons(Index).Tag = "1"
         ElseIf AuxKButtons(Index).Tag = "1" Then 
-            AuxKButtons(Index).Image = Image16.Images.Item(4)
+            AuxKButtons(Index).Image = Image16.Images.Item(5)
             AuxKButtons(Index).Tag = "0"
         End If
 		

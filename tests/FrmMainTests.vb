@@ -586,6 +586,14 @@ Public Class FrmMainTests
                    Invoke(f, "DisplayAuxMem4097")
                    Assert.Equal("1", CStr(f.btn5.Tag))
                    Assert.Equal(CType(f.btn5.Image, Drawing.Bitmap).GetPixel(8, 8), clicked)
+                   ' The same for an auxiliary K button.
+                   Invoke(f, "DisplayAuxKMem6145")
+                   Invoke(f, "bb_Click", 5)
+                   Assert.True(peer.Coils(6149))
+                   clicked = CType(f.bb5.Image, Drawing.Bitmap).GetPixel(8, 8)
+                   Invoke(f, "DisplayAuxKMem6145")
+                   Assert.Equal("1", CStr(f.bb5.Tag))
+                   Assert.Equal(CType(f.bb5.Image, Drawing.Bitmap).GetPixel(8, 8), clicked)
                    f.Dispose()
                End Sub)
     End Sub
