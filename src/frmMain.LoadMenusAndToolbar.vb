@@ -628,12 +628,12 @@ Partial Public Class frmMain
 
                         l_strResult = strReadData
                         strReadData = l_strResult
-                        ' Up to 8 outputs are read as one byte. Otherwise the first byte is kept
-                        ' whole and only 4 characters of the reversed second byte are added, and
-                        ' the joined string is reversed so the highest-numbered output comes
-                        ' first.
+                        ' Up to 8 outputs are read as one byte, of which the m_iDO lowest bits are
+                        ' kept, highest first. Otherwise the first byte is kept whole and only 4
+                        ' characters of the reversed second byte are added, and the joined string
+                        ' is reversed so the highest-numbered output comes first.
                         If m_iDO <= 8 Then
-                            strReadData = HexToBin(strReadData)
+                            strReadData = Strings.Right(HexToBin(strReadData), m_iDO)
                         Else
                             sBin1 = Mid(strReadData, 1, 2)
                             sBin2 = Mid(strReadData, 3, 2)
@@ -681,7 +681,7 @@ Partial Public Class frmMain
                         End If
 
                         If m_iDO <= 8 Then
-                            strReadData = HexToBin(strReadData)
+                            strReadData = Strings.Right(HexToBin(strReadData), m_iDO)
                         Else
                             sBin1 = Mid(strReadData, 1, 2)
                             sBin2 = Mid(strReadData, 3, 2)
