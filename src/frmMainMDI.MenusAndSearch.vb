@@ -212,11 +212,11 @@ Partial Public Class frmMainMDI
                 End If
                 sModType = sResponse
                 sResponse = sModType
-                ' Up to 8 states come from one reply byte. With more, the first byte gives all its
-                ' bits and the second byte gives only four bits after reversal. The combined
-                ' string is then reversed.
+                ' Up to 8 states are the m_iDO lowest bits of one reply byte. With more, the first
+                ' byte gives all its bits and the second byte gives only four bits after reversal.
+                ' The combined string is then reversed.
                 If m_iDO <= 8 Then
-                    sResponse = HexToBin(sResponse)
+                    sResponse = VB.Right(HexToBin(sResponse), m_iDO)
                 Else
                     sCOMBuf = Mid(sResponse, 1, 2)
                     sChar = Mid(sResponse, 3, 2)
@@ -249,7 +249,7 @@ Partial Public Class frmMainMDI
                     GoTo NextChild
                 End If
                 If m_iDO <= 8 Then
-                    sResponse = HexToBin(sResponse)
+                    sResponse = VB.Right(HexToBin(sResponse), m_iDO)
                 Else
                     sCOMBuf = Mid(sResponse, 1, 2)
                     sChar = Mid(sResponse, 3, 2)

@@ -376,4 +376,47 @@ Public Class CoreTests
                           End Function)
         Assert.Equal(New Object() {"0.602", "0.676", "0.826"}, rows)
     End Sub
+
+    <Fact>
+    Public Sub SavedReportLabelsA4OutputModulesStatesD3ToD0()
+        ' The 1010 at station 1 (four outputs) holds its output 0 on in fail-safe (coil 48).
+        Dim coil = Sub(b As Byte)
+                       Using c As New TcpClient("127.0.0.1", 5020)
+                           c.GetStream().Write(New Byte() {0, 1, 0, 0, 0, 6, 1, 5, 0, 48, b, 0}, 0, 12)
+                           c.GetStream().Read(New Byte(11) {}, 0, 12)
+                       End Using
+                   End Sub
+        Assert.Equal(0, m_Device.Value)
+        Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        coil(255)
+        Try
+            Dim f = Ui.MainForm()
+            Dim com = Ui.Run(Function()
+                                 Dim node = SelectNode("Ports", "COM3")
+                                 WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation0.Text = "1"
+                                 WindowsApplication1.My.MyProject.Forms.frmCOM.txtStation1.Text = "1"
+                                 Return node
+                             End Function)
+            Assert.Equal("(1)1010", Search(com))
+            Dim all = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Ui.Run(Sub()
+                       Ui.Messages.Clear()
+                       ' The dialog's default folder, the desktop, is missing here.
+                       f.SaveFileDialog1.InitialDirectory = IO.Path.GetTempPath()
+                       ' Posted, so the file is picked in the dialog the click opens and the messages get answered.
+                       f.BeginInvoke(New Action(Sub()
+                                                    f.BeginInvoke(New Action(Sub()
+                                                                                 GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(f.SaveFileDialog1).Text = sFile
+                                                                                 CType(GetType(FileDialog).GetField("openSaveButton", all).GetValue(f.SaveFileDialog1), Button).PerformClick()
+                                                                             End Sub))
+                                                    f.ToolbarSave.PerformClick()
+                                                End Sub))
+                   End Sub)
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0512"))), 60000), String.Join("|", Ui.Messages))
+            Assert.Contains("CFS(D3:0 D2:0 D1:0 D0:1)", IO.File.ReadAllText(sFile))
+        Finally
+            coil(0)
+            IO.File.Delete(sFile)
+        End Try
+    End Sub
 End Class
