@@ -412,6 +412,25 @@ Public Class SettingsTests
         Assert.Equal(New Byte() {3, 8, 0, &H96, &HFF, &H9C, 0, 0, 0, &HC8}, Station0(3, 0, 225, 0, 4))
     End Sub
 
+    ''' <summary>A module found by a Modbus ASCII search takes its offsets in ASCII frames, as its
+    ''' screen reads them. The device stand-in answers both framings, so its log (tests/run.sh turns
+    ''' it on) tells which one came.</summary>
+    <Fact>
+    Public Sub AnalogInputOffsetsUpdateOnAnAsciiLinkIsSentInAsciiFrames()
+        ' The COM panel, once the main window has loaded, shows these boxes: ASCII only.
+        Ui.MainForm()
+        Ui.Run(Sub()
+                   g_flgChkModbus(0) = False : g_flgChkModbus(1) = True
+               End Sub)
+        Dim f = OpenInSetupMode("1219")
+        Click(CType(Shown(f, "cmdUpdateMisc"), Button), Function() Ui.Messages.Count > 0)
+        Assert.Equal(g_strUpdateSuccess.Trim(), Ui.Messages(0).Trim())
+        Dim sLog = IO.File.ReadAllText(IO.Path.Combine(If(Environment.GetEnvironmentVariable("DEVICE_RUN"), "/tmp/device-standin-3"), "device.log"))
+        ' Eight offsets from register 225 (E1h).
+        Dim sFrame = ":001000E10008"
+        Assert.Contains("serial rx " & String.Concat(sFrame.Select(Function(c) AscW(c).ToString("X2"))), sLog)
+    End Sub
+
     <Fact>
     Public Sub EthernetUpdate1812WithAutoReportOffWritesTheOffPeriod()
         ' Firmware C3.22 shows the auto report; it is off (523 = 0) and the local port is 502.

@@ -7,6 +7,8 @@
 set -uo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$ROOT/tests/WindowsApplication1.Tests.vbproj" -nologo -v q || exit 1
+# The device stand-in logs each frame it takes: a test reads there which framing came.
+export DEVICE_VERBOSE=1
 "$ROOT/stubs/device-up.sh" || exit 1
 trap '"$ROOT/stubs/device-up.sh" stop' EXIT
 cd "$ROOT/tests/bin/Debug/net48"
