@@ -377,18 +377,45 @@ Public Class CoreTests
         Assert.Equal(New Object() {"0.602", "0.676", "0.826"}, rows)
     End Sub
 
+    ''' <summary>Turns output 0 of the 1010 at station 1 of the device stand-in on (255) or off (0) in
+    ''' fail-safe (coil 48).</summary>
+    Friend Shared Sub SetFailSafeOutput0Of1010(b As Byte)
+        Using c As New TcpClient("127.0.0.1", 5020)
+            c.GetStream().Write(New Byte() {0, 1, 0, 0, 0, 6, 1, 5, 0, 48, b, 0}, 0, 12)
+            c.GetStream().Read(New Byte(11) {}, 0, 12)
+        End Using
+    End Sub
+
+    ''' <summary>Saves the report of window f as the user does: its Save button, a file picked in
+    ''' the dialog dlg, the closing message answered. Returns the report's lines.</summary>
+    Friend Shared Function SaveReport(f As Form, dlg As FileDialog, save As ToolStripItem) As String()
+        Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        Dim all = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Try
+            Ui.Run(Sub()
+                       Ui.Messages.Clear()
+                       ' The dialog's default folder, the desktop, is missing here.
+                       dlg.InitialDirectory = IO.Path.GetTempPath()
+                       ' Posted, so the file is picked in the dialog the click opens and the messages get answered.
+                       f.BeginInvoke(New Action(Sub()
+                                                    f.BeginInvoke(New Action(Sub()
+                                                                                 GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(dlg).Text = sFile
+                                                                                 CType(GetType(FileDialog).GetField("openSaveButton", all).GetValue(dlg), Button).PerformClick()
+                                                                             End Sub))
+                                                    save.PerformClick()
+                                                End Sub))
+                   End Sub)
+            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0512"))), 60000), String.Join("|", Ui.Messages))
+            Return IO.File.ReadAllLines(sFile)
+        Finally
+            IO.File.Delete(sFile)
+        End Try
+    End Function
+
     <Fact>
     Public Sub SavedReportLabelsA4OutputModulesStatesD3ToD0()
-        ' The 1010 at station 1 (four outputs) holds its output 0 on in fail-safe (coil 48).
-        Dim coil = Sub(b As Byte)
-                       Using c As New TcpClient("127.0.0.1", 5020)
-                           c.GetStream().Write(New Byte() {0, 1, 0, 0, 0, 6, 1, 5, 0, 48, b, 0}, 0, 12)
-                           c.GetStream().Read(New Byte(11) {}, 0, 12)
-                       End Using
-                   End Sub
         Assert.Equal(0, m_Device.Value)
-        Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
-        coil(255)
+        SetFailSafeOutput0Of1010(255)
         Try
             Dim f = Ui.MainForm()
             Dim com = Ui.Run(Function()
@@ -398,25 +425,9 @@ Public Class CoreTests
                                  Return node
                              End Function)
             Assert.Equal("(1)1010", Search(com))
-            Dim all = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-            Ui.Run(Sub()
-                       Ui.Messages.Clear()
-                       ' The dialog's default folder, the desktop, is missing here.
-                       f.SaveFileDialog1.InitialDirectory = IO.Path.GetTempPath()
-                       ' Posted, so the file is picked in the dialog the click opens and the messages get answered.
-                       f.BeginInvoke(New Action(Sub()
-                                                    f.BeginInvoke(New Action(Sub()
-                                                                                 GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(f.SaveFileDialog1).Text = sFile
-                                                                                 CType(GetType(FileDialog).GetField("openSaveButton", all).GetValue(f.SaveFileDialog1), Button).PerformClick()
-                                                                             End Sub))
-                                                    f.ToolbarSave.PerformClick()
-                                                End Sub))
-                   End Sub)
-            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0512"))), 60000), String.Join("|", Ui.Messages))
-            Assert.Contains("CFS(D3:0 D2:0 D1:0 D0:1)", IO.File.ReadAllText(sFile))
+            Assert.Contains("CFS(D3:0 D2:0 D1:0 D0:1)", String.Join(vbCrLf, SaveReport(f, f.SaveFileDialog1, f.ToolbarSave)))
         Finally
-            coil(0)
-            IO.File.Delete(sFile)
+            SetFailSafeOutput0Of1010(0)
         End Try
     End Sub
 End Class

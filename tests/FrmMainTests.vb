@@ -600,37 +600,14 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub SavedReportOfTheOldMainWindowLabelsA4OutputModulesStatesD3ToD0()
-        ' The 1010 at station 1 (four outputs) holds its output 0 on in fail-safe (coil 48).
-        Dim coil = Sub(b As Byte)
-                       Using c As New TcpClient("127.0.0.1", 5020)
-                           c.GetStream().Write(New Byte() {0, 1, 0, 0, 0, 6, 1, 5, 0, 48, b, 0}, 0, 12)
-                           c.GetStream().Read(New Byte(11) {}, 0, 12)
-                       End Using
-                   End Sub
-        Dim sFile = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
-        coil(255)
+        CoreTests.SetFailSafeOutput0Of1010(255)
         Try
             Dim f = OpenFromTreeAs4848(1, 33)
-            Ui.Messages.Clear()
-            Ui.Run(Sub()
-                       f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
-                       ' The dialog's default folder, the desktop, is missing here.
-                       f.SaveFileDialog1.InitialDirectory = IO.Path.GetTempPath()
-                       ' Posted, so the file is picked in the dialog the click opens and the messages get answered.
-                       f.BeginInvoke(New Action(Sub()
-                                                    f.BeginInvoke(New Action(Sub()
-                                                                                 GetType(FileDialog).GetField("fileNameComboBox", ALL).GetValue(f.SaveFileDialog1).Text = sFile
-                                                                                 CType(GetType(FileDialog).GetField("openSaveButton", ALL).GetValue(f.SaveFileDialog1), Button).PerformClick()
-                                                                             End Sub))
-                                                    f.ToolbarSave.PerformClick()
-                                                End Sub))
-                   End Sub)
-            Assert.True(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains(LoadLangString("0512"))), 60000), String.Join("|", Ui.Messages))
-            Dim sLine = IO.File.ReadAllLines(sFile).First(Function(l) l.Contains("(1)1010"))
+            Ui.Run(Sub() f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0))
+            Dim sLine = CoreTests.SaveReport(f, f.SaveFileDialog1, f.ToolbarSave).First(Function(l) l.Contains("(1)1010"))
             Assert.Contains("CFS(D3:0 D2:0 D1:0 D0:1)   PODO(D3:0 D2:0 D1:0 D0:0)", sLine)
         Finally
-            coil(0)
-            IO.File.Delete(sFile)
+            CoreTests.SetFailSafeOutput0Of1010(0)
         End Try
     End Sub
 End Class
