@@ -778,12 +778,12 @@ OK:
                 Return ""
             End Try
             '接收資料中
-            sReceiveASCII = Mid(sRecData, 3, 2)   ' 取出function code
+            sReceiveASCII = Mid(sRecData, 15, 2)   ' 取出function code
             If Len(sRecData) > 0 Then
                 ' An exception reply carries the request's function code plus 80H, for example 03H
                 ' becomes 83H, followed by an exception code.
                 If Val("&H" & sReceiveASCII) = Val("&H" & sFunCode) + Val("&H80") Then
-                    iValue = CInt(Val("&H" & Mid(sRecData, 5, 2)))   'Error Code
+                    iValue = CInt(Val("&H" & Mid(sRecData, 17, 2)))   'Error Code
                     ' Only codes 1 to 11 are mapped. Any other code leaves g_strErrMessage as it
                     ' was, and "" is still returned.
                     If iValue = 1 Then
