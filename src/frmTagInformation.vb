@@ -28,6 +28,7 @@ Public Class frmTagInformation
         rs.Read()
 
         If rs.HasRows = False Then
+            rs.Close()
             Close()
         Else
             ' Category holds the primary ID in characters 1-4 and the secondary ID in 5-8. For
