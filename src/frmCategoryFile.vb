@@ -154,6 +154,8 @@ Public Class frmCategoryFile
                 Me.Cursor = Cursors.Default
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
                 ' A failure stops the import. Rows already deleted or written stay as they are.
+                m_BackupReader.Close()
+                m_BackupConnection.Close()
                 Exit Sub
             End Try
         End While
@@ -179,6 +181,8 @@ Public Class frmCategoryFile
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+                m_BackupReader.Close()
+                m_BackupConnection.Close()
                 Exit Sub
             End Try
         End While
@@ -215,6 +219,8 @@ Public Class frmCategoryFile
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+                    m_BackupReader.Close()
+                    m_BackupConnection.Close()
                     Exit Sub
                 End Try
             End If
@@ -244,6 +250,8 @@ Public Class frmCategoryFile
                 myResult = myCommand.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+                m_BackupReader.Close()
+                m_BackupConnection.Close()
                 Exit Sub
             End Try
         End While
@@ -277,6 +285,8 @@ Public Class frmCategoryFile
                 myResult = myCommand.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ATC")
+                m_BackupReader.Close()
+                m_BackupConnection.Close()
                 Exit Sub
             End Try
         End While
@@ -292,6 +302,7 @@ Public Class frmCategoryFile
             DatabaseForm3.f_flgRefreshDB1188 = True
         End If
 
+        m_BackupConnection.Close()
         m_BackupConnection = Nothing
         m_BackupCommand = Nothing
         m_BackupReader = Nothing
@@ -302,6 +313,7 @@ Public Class frmCategoryFile
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        m_BackupConnection.Close()
         m_BackupConnection = Nothing
         m_BackupCommand = Nothing
         m_BackupReader = Nothing

@@ -350,6 +350,39 @@ Public Class Db1188Tests
     End Sub
 
     <Fact>
+    Public Sub ImportThatFailsLetsGoOfTheBackup()
+        Dim f As DatabaseForm = OpenDatabaseForm()
+        Dim sError As String = Ui.Run(Function()
+                                          Dim sSNum As String = CStr(Member(f, "m_sSNum"))
+                                          Dim tCn As Type = GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbConnection")
+                                          Dim tCmd As Type = GetType(frmMainMDI).Assembly.GetType("System.Data.OleDb.OleDbCommand")
+                                          ' The backup: a copy of this database with a secondary category of this
+                                          ' controller whose primary is missing, so its insert here is refused.
+                                          Dim sBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "db1188_" & Guid.NewGuid().ToString("N") & ".mdb")
+                                          IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ARController.mdb"), sBackup)
+                                          Dim cn As Object = Activator.CreateInstance(tCn, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sBackup)
+                                          cn.Open()
+                                          Activator.CreateInstance(tCmd, "Pragma foreign_keys=Off", cn).ExecuteNonQuery()
+                                          Activator.CreateInstance(tCmd, "Insert Into CategorySecondary Values ('" & sSNum & "','0009','0001','No primary')", cn).ExecuteNonQuery()
+                                          f.SSTabMain.SelectedTab = f.TabController
+                                          f.SSTabController.SelectedTab = f.TabTagName
+                                          f.SSTabTagName.SelectedTab = f.TabCategory
+                                          ' The insert's error is answered and the dialog closes.
+                                          Import(f, f.OpenCategoryFile, f.btnImport, sBackup, sSNum)
+                                          ' Another user of the backup file writes to it.
+                                          Try
+                                              Activator.CreateInstance(tCmd, "Delete From CategorySecondary", cn).ExecuteNonQuery()
+                                              Return ""
+                                          Catch ex As Exception
+                                              Return ex.Message
+                                          Finally
+                                              cn.Close()
+                                          End Try
+                                      End Function)
+        Assert.Equal("", sError)
+    End Sub
+
+    <Fact>
     Public Sub OpeningTheLiveDatabaseAfterABackupBringsBackItsTabsAndPolling()
         Dim f As DatabaseForm = OpenDatabaseForm()
         Dim states As List(Of String) = Ui.Run(Function()
